@@ -1,0 +1,55 @@
+Partial Class CalcBendStress
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents DAT_PIPEWT As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MAXS As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MAXMOM As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MAXDEF As System.Windows.Forms.TextBox
+    Public WithEvents LBL_PIPEWT As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXS As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXMOM As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXDEF As System.Windows.Forms.Label
+    Public WithEvents FRM_5 As System.Windows.Forms.GroupBox
+    Public WithEvents DAT_MB As System.Windows.Forms.TextBox
+    Public WithEvents DAT_RB As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MA As System.Windows.Forms.TextBox
+    Public WithEvents DAT_RA As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_ENDB As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_LST_ENDA As System.Windows.Forms.ComboBox
+    Public WithEvents UNITS_MOM As System.Windows.Forms.Label
+    Public WithEvents LBL_SUP As System.Windows.Forms.Label
+    Public WithEvents UNITS_REACT As System.Windows.Forms.Label
+    Public WithEvents LBL_ENDA As System.Windows.Forms.Label
+    Public WithEvents LBL_ENDB As System.Windows.Forms.Label
+    Public WithEvents FRM_3 As System.Windows.Forms.GroupBox
+    Public WithEvents DAT_LOC As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_WTLUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_PTLD As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LOAD As System.Windows.Forms.TextBox
+    Public WithEvents UNITS_LOC As System.Windows.Forms.Label
+    Public WithEvents LBL_LOC As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PTLD As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_LOAD As System.Windows.Forms.Label
+    Public WithEvents UNITS_PTLD As System.Windows.Forms.Label
+    Public WithEvents FRM_2 As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_SEL_MOD As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_SMYS As System.Windows.Forms.Button
+    Public WithEvents DAT_SMYS As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MOD As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_MUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_PSMYS As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_SUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_BSTRESS As System.Windows.Forms.TextBox
+    Public WithEvents LBL_MOD As System.Windows.Forms.Label
+    Public WithEvents UNITS_BSTRESS As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PSMYS As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_BSTRESS As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_SMYS As System.Windows.Forms.Label
+    Public WithEvents FRM_4 As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_OPEN As System.Windows.Forms.Button
+    Public WithEvents CMD_CLOSE As System.Windows.Forms.Button
+    Public WithEvents CMD_SAVE As System.Windows.Forms.Button
+    Public WithEvents CMD_PRINT As System.Windows.Forms.Button
+    Public WithEvents CMD_CALC As System.Windows.Forms.Button
+    Public WithEvents CMD_PIPE_INFO As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class CalcHDD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GRD As System.Windows.Forms.DataGridView
+    Public WithEvents FRM_BOREDATA As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_BACK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT2 As System.Windows.Forms.Button
+    Friend WithEvents TB_pipe_profile As System.Windows.Forms.TabPage
+    Public WithEvents FRM_METHOD As System.Windows.Forms.GroupBox
+    Public WithEvents LST_METHOD As System.Windows.Forms.ComboBox
+    Friend WithEvents DAT_POISSON As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_POISSON As System.Windows.Forms.Label
+    Friend WithEvents LBL_MODULUS As System.Windows.Forms.Label
+    Public WithEvents FRM_BOREPROF As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_BACK5 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT5 As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_PR As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_MOD As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_SUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_ZUS As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_PDENSITY As System.Windows.Forms.Label
+    Public WithEvents DAT_PIPE_DENSITY As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_DENUS As System.Windows.Forms.ComboBox
+    Friend WithEvents GRF_BORE As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents DAT_INTERVAL As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_INTERVAL As System.Windows.Forms.Label
+    Public WithEvents DAT_MODULUS As System.Windows.Forms.TextBox
+    Friend WithEvents DAT_DEPTH As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_DEPTH As System.Windows.Forms.Label
+    Friend WithEvents LBL_GRF_NT_COMPUTED As System.Windows.Forms.Label
+    Friend WithEvents UNITS_OBST_L As System.Windows.Forms.Label
+    Friend WithEvents DAT_OBST_LENGTH As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_OBST_LENGTH As System.Windows.Forms.Label
+    Friend WithEvents TB_stationing As System.Windows.Forms.TabPage
+    Public WithEvents FRM_STATION As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_BACK4 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT4 As System.Windows.Forms.Button
+    Friend WithEvents LBL_LOPROF As System.Windows.Forms.Label
+    Friend WithEvents DAT_SLURRY_COEFF As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_SLURRY_COEFF As System.Windows.Forms.Label
+    Friend WithEvents UNITS_OBST_Z As System.Windows.Forms.Label
+    Friend WithEvents DAT_OBST_LOW_ELV As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_OBST_LOW_ELV As System.Windows.Forms.Label
+    Friend WithEvents DAT_SLURRY_DENSITY As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_DENUS2 As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_SLURRY_DENSITY As System.Windows.Forms.Label
+    Friend WithEvents DAT_SOIL_COEFF As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_SOIL_COEFF As System.Windows.Forms.Label
+    Public WithEvents DAT_PULLALLOW As System.Windows.Forms.TextBox
+    Public WithEvents LBL_LTOTAL As System.Windows.Forms.Label
+    Public WithEvents UNITS_FORCE As System.Windows.Forms.Label
+    Public WithEvents UNIT_LST_FORCEUS As System.Windows.Forms.ComboBox
+End Class

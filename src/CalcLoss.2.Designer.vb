@@ -1,0 +1,53 @@
+Partial Class CalcLoss
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents UNIT_LST_VOLUS2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_LOSTVOL As System.Windows.Forms.TextBox
+    Public WithEvents DAT_HR As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MIN As System.Windows.Forms.TextBox
+    Public WithEvents CK_2WAY As System.Windows.Forms.CheckBox
+    Public WithEvents LBL_SEVERED As System.Windows.Forms.Label
+    Public WithEvents FRM_SEVERED As System.Windows.Forms.GroupBox
+    Public WithEvents LBL_PER As System.Windows.Forms.Label
+    Public WithEvents LBL_UNITVAL As System.Windows.Forms.Label
+    Public WithEvents LBL_VALUE As System.Windows.Forms.Label
+    Public WithEvents LBL_DAMAGE As System.Windows.Forms.Label
+    Public WithEvents LBL_PBREAK As System.Windows.Forms.Label
+    Public WithEvents LBL_ZBREAK As System.Windows.Forms.Label
+    Public WithEvents LBL_TIME As System.Windows.Forms.Label
+    Public WithEvents LBL_LOSTVOL As System.Windows.Forms.Label
+    Public WithEvents LBL_HR As System.Windows.Forms.Label
+    Public WithEvents LBL_MIN As System.Windows.Forms.Label
+    Public WithEvents FRM_BREAK As System.Windows.Forms.GroupBox
+    Public WithEvents TB_BREAK As System.Windows.Forms.TabPage
+    Public WithEvents DAT_POUT1 As System.Windows.Forms.TextBox
+    Public WithEvents CMD_BACK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT2 As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_QUS1 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_QLIM1 As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_QUS2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Q1 As System.Windows.Forms.TextBox
+    Public WithEvents LST_EQ As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_EUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_E As System.Windows.Forms.TextBox
+    Public WithEvents CMD_CMP_CLR1 As System.Windows.Forms.Button
+    Public WithEvents CMD_CMP_INS1 As System.Windows.Forms.Button
+    Public WithEvents CMD_CMP_DEL1 As System.Windows.Forms.Button
+    Public WithEvents CMD_CMP_ADD1 As System.Windows.Forms.Button
+    Public WithEvents COMP_1 As System.Windows.Forms.ListBox
+    Public WithEvents DAT_P1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Z1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_T1 As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TUS As System.Windows.Forms.ComboBox
+    Public WithEvents CK_QLIM1 As System.Windows.Forms.CheckBox
+    Public WithEvents LBL_POUT1 As System.Windows.Forms.Label
+    Public WithEvents UNITS_Z1 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q1 As System.Windows.Forms.Label
+    Public WithEvents LBL_EQN As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF As System.Windows.Forms.Label
+    Public WithEvents LBL_Z1 As System.Windows.Forms.Label
+    Public WithEvents LBL_P1 As System.Windows.Forms.Label
+    Public WithEvents LBL_T1 As System.Windows.Forms.Label
+    Public WithEvents TB_SUPPLY1 As System.Windows.Forms.TabPage
+End Class

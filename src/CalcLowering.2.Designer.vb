@@ -1,0 +1,52 @@
+Partial Class CalcLowering
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GRD_OTHER As System.Windows.Forms.DataGridView
+    Friend WithEvents UNITS_TO As System.Windows.Forms.Label
+    Public WithEvents UNIT_LST_TUS As System.Windows.Forms.ComboBox
+    Friend WithEvents DAT_TO As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_TO As System.Windows.Forms.Label
+    Friend WithEvents DAT_TI As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_TI As System.Windows.Forms.Label
+    Public WithEvents FRM_TRENCH As System.Windows.Forms.GroupBox
+    Friend WithEvents LBL_ZPIPE As System.Windows.Forms.Label
+    Public WithEvents CMD_BACK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT2 As System.Windows.Forms.Button
+    Friend WithEvents DAT_DFACT As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_DFACT As System.Windows.Forms.Label
+    Friend WithEvents DAT_ZPIPE As System.Windows.Forms.TextBox
+    Friend WithEvents DAT_DSTRESS As System.Windows.Forms.TextBox
+    Friend WithEvents DAT_LTRENCH As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_LTRENCH As System.Windows.Forms.Label
+    Friend WithEvents UNITS_LTRENCH As System.Windows.Forms.Label
+    Friend WithEvents TB_GRAPH As System.Windows.Forms.TabPage
+    Public WithEvents FRM_METHOD As System.Windows.Forms.GroupBox
+    Public WithEvents LST_METHOD As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_XCOEFF As System.Windows.Forms.Label
+    Friend WithEvents DAT_POISSON As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_POISSON As System.Windows.Forms.Label
+    Friend WithEvents LBL_EMOD As System.Windows.Forms.Label
+    Public WithEvents FRM_GRAPH As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_BACK5 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT5 As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_POIS As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_MOD As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_XC As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_MODUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_XUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_ZUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_PUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_SUS As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_RHOMTRL As System.Windows.Forms.Label
+    Public WithEvents CMD_SEL_PMD As System.Windows.Forms.Button
+    Public WithEvents DAT_RHOMTRL As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_RHOUS As System.Windows.Forms.ComboBox
+    Friend WithEvents GRF_PIPE_PROFILE As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents DAT_INTERVAL As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_INTERVAL As System.Windows.Forms.Label
+    Public WithEvents DAT_EMOD As System.Windows.Forms.TextBox
+    Public WithEvents DAT_XCOEFF As System.Windows.Forms.TextBox
+    Public WithEvents IMG_ADD As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_INSERT As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_DEL As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class CalcMonitor
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents LBL_STA_ID As System.Windows.Forms.Label
+    Public WithEvents LBL_NEXT As System.Windows.Forms.Label
+    Public WithEvents FRM_GENERAL As System.Windows.Forms.GroupBox
+    Public WithEvents TB_GENERAL As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT2 As System.Windows.Forms.Button
+    Public WithEvents DAT_POUT_S As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS1 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_PIN_S As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_ZUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Z As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_EQ_S As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_T_S As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TUS As System.Windows.Forms.ComboBox
+    Public WithEvents COMP_SUPPLY As System.Windows.Forms.ListBox
+    Public WithEvents CMD_ADD_S As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL_S As System.Windows.Forms.Button
+    Public WithEvents CMD_INS_S As System.Windows.Forms.Button
+    Public WithEvents CMD_CLR_S As System.Windows.Forms.Button
+    Public WithEvents DAT_EFF_S As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_EUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Q_S As System.Windows.Forms.TextBox
+    Public WithEvents DAT_VEL_S As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_VELUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_TF_S As System.Windows.Forms.TextBox
+    Public WithEvents LBL_CALC_S As System.Windows.Forms.Label
+    Public WithEvents LBL_PIN_S As System.Windows.Forms.Label
+    Public WithEvents LBL_Z As System.Windows.Forms.Label
+    Public WithEvents LBL_EQ_S As System.Windows.Forms.Label
+    Public WithEvents LBL_T_S As System.Windows.Forms.Label
+    Public WithEvents LBL_COND_S As System.Windows.Forms.Label
+    Public WithEvents LBL_POUT_S As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP_S As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF_S As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_S As System.Windows.Forms.Label
+    Public WithEvents LBL_VEL_S As System.Windows.Forms.Label
+    Public WithEvents LBL_TF_S As System.Windows.Forms.Label
+    Public WithEvents FRM_SUPPLY As System.Windows.Forms.GroupBox
+    Public WithEvents TB_SUPPLY As System.Windows.Forms.TabPage
+    Public WithEvents LST_MDL As System.Windows.Forms.ComboBox
+    Public WithEvents CMD_BACK3 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT3 As System.Windows.Forms.Button
+    Public WithEvents DAT_CGCALC_UP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_CGRATE_UP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_RATIO_UP As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_PSET_UP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_UPREG As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Q_UP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PIN_UP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_POUT_UP As System.Windows.Forms.TextBox
+    Public WithEvents CMD_SEL_UP As System.Windows.Forms.Button
+End Class

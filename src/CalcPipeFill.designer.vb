@@ -1,0 +1,51 @@
+Partial Class CalcPipeFill
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents LBL_VF As System.Windows.Forms.Label
+    Public WithEvents LBL_VI As System.Windows.Forms.Label
+    Public WithEvents FRM_2 As System.Windows.Forms.GroupBox
+    Public WithEvents COMP_FILL As System.Windows.Forms.ListBox
+    Public WithEvents CMD_ADD2 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL2 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS2 As System.Windows.Forms.Button
+    Public WithEvents CMD_CLR2 As System.Windows.Forms.Button
+    Public WithEvents LST_EQ As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_TIME As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TIMEUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_EUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_EFF As System.Windows.Forms.TextBox
+    Public WithEvents CK_ATMOP As System.Windows.Forms.CheckBox
+    Public WithEvents CK_SUPP As System.Windows.Forms.CheckBox
+    Public WithEvents DAT_PF As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PI As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_ZUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_PUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_P As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Z As System.Windows.Forms.TextBox
+    Public WithEvents DAT_T As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TUS As System.Windows.Forms.ComboBox
+    Public WithEvents CMD_CLR1 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS1 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL1 As System.Windows.Forms.Button
+    Public WithEvents CMD_ADD1 As System.Windows.Forms.Button
+    Public WithEvents COMP_PIPE As System.Windows.Forms.ListBox
+    Public WithEvents UNITS_PF As System.Windows.Forms.Label
+    Public WithEvents UNITS_PI As System.Windows.Forms.Label
+    Public WithEvents LBL_PI As System.Windows.Forms.Label
+    Public WithEvents LBL_EQ As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF As System.Windows.Forms.Label
+    Public WithEvents LBL_CON As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_TIME As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PF As System.Windows.Forms.Label
+    Public WithEvents LBL_CONDF As System.Windows.Forms.Label
+    Public WithEvents LBL_CONDS As System.Windows.Forms.Label
+    Public WithEvents LBL_CONDI As System.Windows.Forms.Label
+    Public WithEvents LBL_Z As System.Windows.Forms.Label
+    Public WithEvents LBL_P As System.Windows.Forms.Label
+    Public WithEvents LBL_T As System.Windows.Forms.Label
+    Public WithEvents LBL_SEG As System.Windows.Forms.Label
+    Public WithEvents FRM_1 As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_NOTE As System.Windows.Forms.Button
+    Public WithEvents CMD_OPEN As System.Windows.Forms.Button
+    Public WithEvents CMD_CALC As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class CalcPipeTran
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents DAT_STATUS As System.Windows.Forms.TextBox
+    Public WithEvents CMD_CALC_CANCEL As System.Windows.Forms.Button
+    Public WithEvents CK_END As System.Windows.Forms.CheckBox
+    Public WithEvents DAT_LST_TIME_INCR As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_TIME As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TEMP As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_TEMP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PIN As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PIN As System.Windows.Forms.ComboBox
+    Public WithEvents LBL_TIME_MAX As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_SET As System.Windows.Forms.Label
+    Public WithEvents LBL_TIME_INCR As System.Windows.Forms.Label
+    Public WithEvents UNITS_TIME As System.Windows.Forms.Label
+    Public WithEvents LBL_TIME_DUR As System.Windows.Forms.Label
+    Public WithEvents LBL_TEMP As System.Windows.Forms.Label
+    Public WithEvents LBL_PIN As System.Windows.Forms.Label
+    Public WithEvents LBL_OCOND As System.Windows.Forms.Label
+    Public WithEvents FRM_OTHER As System.Windows.Forms.GroupBox
+    Public WithEvents EDIT_LST_SEG As System.Windows.Forms.ComboBox
+    Public WithEvents EDIT_DAT_SEG As System.Windows.Forms.TextBox
+    Public WithEvents IMG_ADD_SEG As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_INSERT_SEG As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_DEL_SEG As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_MOVE_SEG As System.Windows.Forms.PictureBox
+    Public WithEvents FRM_SEGMENT As System.Windows.Forms.GroupBox
+    Public WithEvents EDIT_LST_OUTLET As System.Windows.Forms.ComboBox
+    Public WithEvents EDIT_DAT_OUTLET As System.Windows.Forms.TextBox
+    Public WithEvents IMG_ADD_OUTLET As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_INSERT_OUTLET As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_DEL_OUTLET As System.Windows.Forms.PictureBox
+    Public WithEvents IMG_MOVE_OUTLET As System.Windows.Forms.PictureBox
+    Public WithEvents FRM_OUTLET As System.Windows.Forms.GroupBox
+    Public WithEvents TB_DATA As System.Windows.Forms.TabPage
+    Public WithEvents RTXT As System.Windows.Forms.RichTextBox
+    Public WithEvents TB_CALCULATED As System.Windows.Forms.TabPage
+    Public WithEvents IMG_COPY As System.Windows.Forms.PictureBox
+    Public WithEvents LST_LBL_PLOT As System.Windows.Forms.Label
+    Public WithEvents LST_LBL_PIPE As System.Windows.Forms.Label
+    Public WithEvents PICT_0 As System.Windows.Forms.PictureBox
+    Public WithEvents LST_PLOT As System.Windows.Forms.ComboBox
+    Public WithEvents LST_PIPE As System.Windows.Forms.ComboBox
+    Public WithEvents CMD_PLOT_PAUSE As System.Windows.Forms.Button
+    Public WithEvents CMD_PLAY_BKWD As System.Windows.Forms.Button
+    Public WithEvents CMD_PLAY_FWD As System.Windows.Forms.Button
+    Public WithEvents CMD_FAST_FWD As System.Windows.Forms.Button
+    Public WithEvents CMD_FAST_BKWD As System.Windows.Forms.Button
+    Public WithEvents CMD_PLOT_FIRST As System.Windows.Forms.Button
+    Public WithEvents CMD_END As System.Windows.Forms.Button
+    Public WithEvents CMD_1STEP_BACK As System.Windows.Forms.Button
+    Public WithEvents CMD_1STEP_FWD As System.Windows.Forms.Button
+    Public WithEvents TB_PLOTTED As System.Windows.Forms.TabPage
+End Class

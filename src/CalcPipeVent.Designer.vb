@@ -1,0 +1,55 @@
+Partial Class CalcPipeVent
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents DAT_VOLIN As System.Windows.Forms.TextBox
+    Public WithEvents DAT_N As System.Windows.Forms.TextBox
+    Public WithEvents COMP_VENT As System.Windows.Forms.ListBox
+    Public WithEvents CMD_ADD2 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL2 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS2 As System.Windows.Forms.Button
+    Public WithEvents CMD_CLR2 As System.Windows.Forms.Button
+    Public WithEvents DAT_LST_EQ As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_TIME As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TIMEUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_EUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_E As System.Windows.Forms.TextBox
+    Public WithEvents CK_PF As System.Windows.Forms.CheckBox
+    Public WithEvents DAT_PF As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PIN As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS As System.Windows.Forms.ComboBox
+    Public WithEvents UNIT_LST_ZUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Z As System.Windows.Forms.TextBox
+    Public WithEvents DAT_T As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_TUS As System.Windows.Forms.ComboBox
+    Public WithEvents CMD_CLR1 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS1 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL1 As System.Windows.Forms.Button
+    Public WithEvents CMD_ADD1 As System.Windows.Forms.Button
+    Public WithEvents COMP_PIPE As System.Windows.Forms.ListBox
+    Public WithEvents UNITS_POUT As System.Windows.Forms.Label
+    Public WithEvents UNITS_PF As System.Windows.Forms.Label
+    Public WithEvents LBL_PF As System.Windows.Forms.Label
+    Public WithEvents LBL_POUT As System.Windows.Forms.Label
+    Public WithEvents LBL_DVOL As System.Windows.Forms.Label
+    Public WithEvents UNITS_DVOL As System.Windows.Forms.Label
+    Public WithEvents LBL_VOLF As System.Windows.Forms.Label
+    Public WithEvents UNITS_VOLF As System.Windows.Forms.Label
+    Public WithEvents LBL_VOLIN As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC As System.Windows.Forms.Label
+    Public WithEvents LBL_N As System.Windows.Forms.Label
+    Public WithEvents LBL_PIN As System.Windows.Forms.Label
+    Public WithEvents LBL_EQ As System.Windows.Forms.Label
+    Public WithEvents LBL_E As System.Windows.Forms.Label
+    Public WithEvents LBL_VENT As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_TIME As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PF As System.Windows.Forms.Label
+    Public WithEvents LBL_COND As System.Windows.Forms.Label
+    Public WithEvents LBL_Z As System.Windows.Forms.Label
+    Public WithEvents LBL_T As System.Windows.Forms.Label
+    Public WithEvents LBL_SEG As System.Windows.Forms.Label
+    Public WithEvents FRM_DATA As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_NOTE As System.Windows.Forms.Button
+    Public WithEvents CMD_OPEN As System.Windows.Forms.Button
+    Public WithEvents CMD_BASE As System.Windows.Forms.Button
+    Public WithEvents CMD_CALC As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class CalcRegRlf
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents DAT_EFF_SUP As System.Windows.Forms.TextBox
+    Public WithEvents CMD_CLR_SUP As System.Windows.Forms.Button
+    Public WithEvents CMD_INS_SUP As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL_SUP As System.Windows.Forms.Button
+    Public WithEvents CMD_ADD_SUP As System.Windows.Forms.Button
+    Public WithEvents COMP_SUPPLY As System.Windows.Forms.ListBox
+    Public WithEvents UNIT_LST_TUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_T_SUP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Z As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_ZUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_PMAX_SUP As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS1 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_POUT_SUP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_EQ_SUP As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_VEL_SUP As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_VELUS As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_PMIN_SUP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PIN_SUP As System.Windows.Forms.TextBox
+    Public WithEvents CMD_BACK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT2 As System.Windows.Forms.Button
+    Public WithEvents LBL_Q_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_POUT_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_COND_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_T_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_Z As System.Windows.Forms.Label
+    Public WithEvents LBL_PMAX_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_EQ_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_VEL_SUP As System.Windows.Forms.Label
+    Public WithEvents LBL_PMIN_SUP As System.Windows.Forms.Label
+    Public WithEvents UNITS_PMAX As System.Windows.Forms.Label
+    Public WithEvents LBL_PIN_SUP As System.Windows.Forms.Label
+    Public WithEvents FRM_SUPPLY As System.Windows.Forms.GroupBox
+    Public WithEvents TB_SUPPLY As System.Windows.Forms.TabPage
+    Public WithEvents DAT_POUT_REG As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PIN_REG As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Q_REG As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_REG As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_CGRATE As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PSET_REG As System.Windows.Forms.TextBox
+    Public WithEvents CMD_SEL_REG As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_PUS2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_VEL_REG As System.Windows.Forms.TextBox
+    Public WithEvents DAT_T_REG As System.Windows.Forms.TextBox
+    Public WithEvents DAT_SOUND_REG As System.Windows.Forms.TextBox
+    Public WithEvents DAT_CGCALC As System.Windows.Forms.TextBox
+    Public WithEvents DAT_CGRATIO As System.Windows.Forms.TextBox
+    Public WithEvents CMD_REG_INFO As System.Windows.Forms.Button
+    Public WithEvents DAT_MODE_REG As System.Windows.Forms.TextBox
+End Class

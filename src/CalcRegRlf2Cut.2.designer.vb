@@ -1,0 +1,52 @@
+Partial Class CalcRegRlf2Cut
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents LBL_OUTP_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_QCOND_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_TEMP_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_ELEV_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXP_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_EQN_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_SUP1 As System.Windows.Forms.Label
+    Public WithEvents LBL_MINP_SUP1 As System.Windows.Forms.Label
+    Public WithEvents UNITS_PUS_SUP1 As System.Windows.Forms.Label
+    Public WithEvents FRM_SUP1 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_SUP1 As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK_REG1 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_REG1 As System.Windows.Forms.Button
+    Public WithEvents CMD_INFO_REG1 As System.Windows.Forms.Button
+    Public WithEvents DAT_CFACT_REG1 As System.Windows.Forms.TextBox
+    Public WithEvents OPT_NORM_REG1 As System.Windows.Forms.RadioButton
+    Public WithEvents OPT_FAIL_REG1 As System.Windows.Forms.RadioButton
+    Public WithEvents CMD_SEL_REG1 As System.Windows.Forms.Button
+    Public WithEvents DAT_SETP_REG1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_WFACT_REG1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_REG1 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Q_REG1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_REG1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_OUTP_REG1 As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS_REG1 As System.Windows.Forms.ComboBox
+    Public WithEvents LBL_CFACT_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_OP_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_SETP_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_WFACT_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_STC_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_VLV_REG1 As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTP_REG1 As System.Windows.Forms.Label
+    Public WithEvents FRM_REG1 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_REG1 As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK_INT1 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_INT1 As System.Windows.Forms.Button
+    Public WithEvents DAT_MAXVEL_INT1 As System.Windows.Forms.TextBox
+    Public WithEvents COMP_INT1 As System.Windows.Forms.ListBox
+    Public WithEvents CMD_ADD_INT1 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL_INT1 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS_INT1 As System.Windows.Forms.Button
+    Public WithEvents CMD_CLR_INT1 As System.Windows.Forms.Button
+    Public WithEvents DAT_OUTP_INT1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_INT1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Q_INT1 As System.Windows.Forms.TextBox
+End Class

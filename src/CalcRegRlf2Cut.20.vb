@@ -1,0 +1,176 @@
+Partial Friend Class CalcRegRlf2Cut
+    Inherits System.Windows.Forms.Form
+
+#Region " Fail Open for PV Top with no rupture disc "
+    ''' <summary>
+    ''' Returns 0 on success and -1 if any helper reports an error; ALLOW_EMPTY is only passed on.
+    ''' </summary>
+    Public Function Calc_Fail_Fail_1(ByRef ALLOW_EMPTY As Short) As Short
+
+        Dim k As Short
+        Dim count As Short
+        Dim Q_Old, Q_Max, Q_New As Double
+        Dim SET_P_RLF, SET_P_VENT As Single
+        Dim QLOOP As Short
+        Dim NOTE_RLF, NOTE_REC As String
+        Dim ERR1 As Single
+        Dim CRODI As Double
+        Dim RLF_INDEX As Short
+        Dim CV, CV_SV As Single
+        Dim DP As Single
+        Dim MU1, PB1, TB1, MU2 As Single
+        Dim CPCV As Short
+        Dim TF As Single
+
+        NOTE_RLF = ""
+        NOTE_REC = ""
+
+        count = 0
+
+        Q_Old = 0.0#
+        QLOOP = 1
+        CRODI = 0.0
+
+        ' Each pass feeds the previous flow CRODI back into Calc_Fail_First and stops once two
+        ' successive Calc_Fail_Second flows differ by at most Q_TOL; after 100 passes the last
+        ' values are used regardless.
+        For k = 1 To 100
+            Q_Max = Q_Old
+
+            If Calc_Fail_First(Q_Old, SET_P_RLF, NOTE_REC, ERR1, CRODI, NOTE_RLF, SET_P_VENT, DP, CV_SV, PATM, CV, MU1, PB1, TB1, MU2, CPCV, TF, RLF_INDEX, QLOOP, ALLOW_EMPTY) Then GoTo Err_Handler
+            If Calc_Fail_Second(Q_New, SET_P_RLF, NOTE_REC, ERR1, NOTE_RLF, SET_P_VENT, DP, CV_SV, PATM, CV, MU1, PB1, TB1, MU2, CPCV, TF, RLF_INDEX, QLOOP, ALLOW_EMPTY) Then GoTo Err_Handler
+            If Math.Abs(Q_New - CRODI) <= Q_TOL Then Exit For
+            CRODI = Q_New
+        Next k
+
+        ' Runs once, on the relief set pressure and valve coefficients left by the iteration.
+        If Calc_Normal_Outlet(SET_P_RLF, CV_SV, PATM, CV, MU1, TB1, MU2, PB1, CPCV, ALLOW_EMPTY) Then GoTo Err_Handler
+
+Sub_Exit:
+        Calc_Fail_Fail_1 = count
+        Exit Function
+
+Err_Handler:
+        count = -1
+        GoTo Sub_Exit
+
+    End Function
+#End Region
+
+#Region " Calculate REV from QMAX tailpipe "
+    Public Function Calc_Max_RV(ByRef MAOP_INT As Single, ByRef PATM As Single, ByRef RLF_INDEX As Short, ByRef CV As Single,
+                            ByRef SET_P_RLF As Single, ByRef MIN_DP As Single, ByRef Q_MAX As Double, ByRef P_STACK As Single,
+                            ByRef TF As Single, ByRef SG As Single, ByRef CPCV As Single, ByRef ZF As Single,
+                            ByRef EQ56 As Short, ByRef D56 As Single, ByRef L56 As Single, ByRef E56 As Single,
+                            ByRef R56 As Single, ByRef Z1 As Single) As Short
+        Dim P2 As Single
+        Dim P1 As Single
+        Dim IVENT As Short
+        Dim QSTEP As Double
+        Dim Q1 As Double
+        Dim Q2 As Double
+        Dim IRES As Short
+        Dim k As Short
+        Dim icount As Short
+        Dim VENT_LIM As Single
+        Dim err_num As Short
+
+        ' A nonzero MAOP_INT takes the limit from the allowable pressure; otherwise it is relief
+        ' set point plus MIN_DP plus P_STACK, all gauge, and PATM then makes it absolute.
+        If MAOP_INT <> 0 Then
+            VENT_LIM = Calc_Allowable(MAOP_INT, REGCODE)
+        Else
+            VENT_LIM = SET_P_RLF + MIN_DP + P_STACK
+        End If
+
+        VENT_LIM = VENT_LIM + PATM
+
+        Q2 = 9999999999.0#
+        Q1 = 0.1
+        IVENT = 0
+        IRES = 0
+        icount = 0
+
+        ' Each pass samples 11 evenly spaced flows from Q1 to Q2. For example, the first pass
+        ' steps about 1e9 from 0.1; if P1 first falls below P_STACK at k = 3, the next bracket is
+        ' about 2e9 to 3e9, stepping near 1e8.
+        Do
+            icount = icount + 1
+            QSTEP = (Q2 - Q1) / 10
+            For k = 0 To 10
+                Q_MAX = Q1 + k * QSTEP
+                ' Q1 can be reset to zero, so that sample is skipped.
+                If Q_MAX <= 0 Then GoTo Continue2
+                ' Z1 is original inlet
+
+                ' inlet has no other devices
+                err_no = Calc_Relief("P2", RLF_INDEX, CV, Q_MAX, VENT_LIM, P2, TF, pb, tb, PATM, SG, CPCV, ZF, err_num, SET_P_RLF, verbose, ignored)
+
+                If err_no = -2367 Then
+                    IRES = -1
+                    Exit Do
+                End If
+
+                Call Ck_Verbose(verbose)
+
+                ' P2 is gauge
+                P2 = P2 - PATM
+
+                ' Below stack pressure nothing vents, so this flow is already too high.
+                If P2 < P_STACK Then
+                    ' no flow
+                    IVENT = -1
+                    Exit For
+                End If
+                ' Now get P1 in the vent.
+                If MAOP_INT - P2 < MIN_DP Then P2 = MAOP_INT - MIN_DP
+                ' When D56 is nonzero, Calc_Pipe derives P1 from the capped P2 across the vent
+                ' piping at Q_MAX; otherwise no pipe loss is applied.
+                If D56 Then
+                    Calc_Pipe(EQ56, "P2", D56, L56, E56, R56, Q_MAX, P2, P1, Z1, Z1, pb, tb, TF, SG, mu, CPCV, PATM, PATM, ZF, 0, 0, 0.0#, 0, 0, Nothing)
+                Else
+                    P1 = P2
+                End If
+                If Math.Abs(P1 - P_STACK) < P_TOL Then
+                    IVENT = 1
+                    Exit For
+                ElseIf P1 < P_STACK Then
+                    IVENT = -1
+                    Exit For
+                ElseIf IVENT = 2 Then
+                    Exit For
+                End If
+Continue2:
+            Next k
+            ' -1 means the limit was crossed and the bracket narrows; 1 (P1 within P_TOL) or 2
+            ' means done; 0 means no sample crossed, which becomes a failure.
+            If IVENT >= 0 Then Exit Do
+            ' now reset Q1 to Q_MAX - QSTEP
+            Q1 = Q_MAX - QSTEP
+            If Q1 < 0.0# Then
+                Q1 = 0.0#
+            Else
+                If k = 0 Then Q1 = 0.0#
+            End If
+            ' Once the step is below Q_TOL, both ends collapse to the last flow still above
+            ' P_STACK, so the final pass returns that flow.
+            Select Case QSTEP
+                Case Is < Q_TOL
+                    IVENT = 2
+                    Q2 = Q_MAX - QSTEP
+                Case Else
+                    IVENT = 0
+                    Q2 = Q_MAX
+            End Select
+        Loop
+        If IVENT = 0 Then IRES = -1
+
+Sub_Exit:
+        ' Any failure reports zero flow.
+        If IRES Then Q_MAX = 0.0#
+        Calc_Max_RV = IRES
+        Exit Function
+
+    End Function
+#End Region
+End Class

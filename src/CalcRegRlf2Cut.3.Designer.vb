@@ -1,0 +1,52 @@
+Partial Class CalcRegRlf2Cut
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents DAT_LST_EQN_INT1 As ComboBox
+    Public WithEvents DAT_EFF_INT1 As TextBox
+    Public WithEvents LBL_MAXVEL_INT1 As Label
+    Public WithEvents LBL_COMP_INT1 As Label
+    Public WithEvents LBL_OUTP_INT1 As Label
+    Public WithEvents LBL_INP_INT1 As Label
+    Public WithEvents LBL_Q_INT1 As Label
+    Public WithEvents LBL_CALC_INT1 As Label
+    Public WithEvents LBL_QEQN_INT1 As Label
+    Public WithEvents LBL_EFF_INT1 As Label
+    Public WithEvents UNITS_EUS_INT1 As Label
+    Public WithEvents FRM_INT1 As GroupBox
+    Public WithEvents TB_INT1 As TabPage
+    Public WithEvents DAT_LST_NO_RLF1 As ComboBox
+    Public WithEvents CMD_BACK_RLF1 As Button
+    Public WithEvents CMD_NEXT_RLF1 As Button
+    Public WithEvents CMD_INFO_RLF1 As Button
+    Public WithEvents CMD_SEL_RLF1 As Button
+    Public WithEvents UNIT_LST_AUS_RLF1 As ComboBox
+    Public WithEvents DAT_FACTOR_RLF1 As TextBox
+    Public WithEvents DAT_OP_RLF1 As TextBox
+    Public WithEvents DAT_SETP_RLF1 As TextBox
+    Public WithEvents DAT_INP_RLF1 As TextBox
+    Public WithEvents DAT_Q_RLF1 As TextBox
+    Public WithEvents DAT_LST_RLF1 As ComboBox
+    Public WithEvents DAT_OUTP_RLF1 As TextBox
+    Public WithEvents UNIT_LST_PUS_RLF1 As ComboBox
+    Public WithEvents DAT_BUILD_RLF1 As TextBox
+    Public WithEvents LBL_BUILD_RLF1 As Label
+    Public WithEvents LBL_FACT_RLF1 As Label
+    Public WithEvents LBL_OP_RLF1 As Label
+    Public WithEvents LBL_SETP_RLF1 As Label
+    Public WithEvents LBL_VLV_RLF1 As Label
+    Public WithEvents LBL_CALC_RLF1 As Label
+    Public WithEvents LBL_Q_RLF1 As Label
+    Public WithEvents LBL_INP_RLF1 As Label
+    Public WithEvents LBL_STC_RLF1 As Label
+    Public WithEvents LBL_OUTP_RLF1 As Label
+    Public WithEvents LBL_NO_RLF1 As Label
+    Public WithEvents UNITS_BUILD_RLF1 As Label
+    Public WithEvents FRM_RLF1 As GroupBox
+    Public WithEvents TB_RLF1 As TabPage
+    Public WithEvents CMD_BACK_STK1 As Button
+    Public WithEvents CMD_NEXT_STK1 As Button
+    Public WithEvents DAT_QOUTP_STK1 As TextBox
+    Public WithEvents CK_ATMP_STK1 As CheckBox
+    Public WithEvents DAT_LST_EQN_STK1 As ComboBox
+    Public WithEvents COMP_STK1 As ListBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class CalcRegRlf2Cut
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents CMD_ADD_STK1 As Button
+    Public WithEvents CMD_DEL_STK1 As Button
+    Public WithEvents CMD_INS_STK1 As Button
+    Public WithEvents CMD_CLR_STK1 As Button
+    Public WithEvents DAT_MAXVEL_STK1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_STK1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Q_STK1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_EFF_STK1 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_OUTP_STK1 As System.Windows.Forms.TextBox
+    Public WithEvents LBL_CALC_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_OUTP_STK1 As System.Windows.Forms.Label
+    Public WithEvents UNITS_PUS_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_EQN_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXVEL_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_QCOND_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF_STK1 As System.Windows.Forms.Label
+    Public WithEvents UNITS_EUS_STK1 As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTP_STK1 As System.Windows.Forms.Label
+    Public WithEvents FRM_STK1 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_STK1 As System.Windows.Forms.TabPage
+    Public WithEvents TB_BOTTOM1 As System.Windows.Forms.TabControl
+    Public WithEvents TB_STAGE1 As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK_SUP2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_SUP2 As System.Windows.Forms.Button
+    Public WithEvents DAT_OUTP_SUP2 As System.Windows.Forms.TextBox
+    Public WithEvents COMP_SUP2 As System.Windows.Forms.ListBox
+    Public WithEvents CMD_ADD_SUP2 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL_SUP2 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS_SUP2 As System.Windows.Forms.Button
+    Public WithEvents CMD_CLR_SUP2 As System.Windows.Forms.Button
+    Public WithEvents DAT_Q_SUP2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MAXVEL_SUP2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_SUP2 As System.Windows.Forms.TextBox
+    Public WithEvents LBL_CALC_SUP2 As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTP_SUP2 As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP_SUP2 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_SUP2 As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXVEL_SUP2 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_SUP2 As System.Windows.Forms.Label
+    Public WithEvents FRM_SUP2 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_SUP2 As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK_REG2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_REG2 As System.Windows.Forms.Button
+    Public WithEvents CMD_INFO_REG2 As System.Windows.Forms.Button
+    Public WithEvents DAT_CFACT_REG2 As System.Windows.Forms.TextBox
+    Public WithEvents OPT_NORM_REG2 As System.Windows.Forms.RadioButton
+End Class

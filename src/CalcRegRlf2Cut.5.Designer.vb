@@ -1,0 +1,52 @@
+Partial Class CalcRegRlf2Cut
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents OPT_FAIL_REG2 As System.Windows.Forms.RadioButton
+    Public WithEvents CMD_SEL_REG2 As System.Windows.Forms.Button
+    Public WithEvents DAT_SETP_REG2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_WFACT_REG2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_REG2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_Q_REG2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_REG2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_OUTP_REG2 As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS_REG2 As System.Windows.Forms.ComboBox
+    Public WithEvents LBL_CFACT_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_OP_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_SETP_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_WFACT_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_STC_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_VLV_REG2 As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTP_REG2 As System.Windows.Forms.Label
+    Public WithEvents FRM_REG2 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_REG2 As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK_INT2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_INT2 As System.Windows.Forms.Button
+    Public WithEvents DAT_LST_EQN_INT2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_MAXVEL_INT2 As System.Windows.Forms.TextBox
+    Public WithEvents COMP_INT2 As System.Windows.Forms.ListBox
+    Public WithEvents CMD_ADD_INT2 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL_INT2 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS_INT2 As System.Windows.Forms.Button
+    Public WithEvents CMD_CLR_INT2 As System.Windows.Forms.Button
+    Public WithEvents DAT_OUTP_INT2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_INT2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Q_INT2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_EFF_INT2 As System.Windows.Forms.TextBox
+    Public WithEvents LBL_EQN_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXVEL_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTP_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_INT2 As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF_INT2 As System.Windows.Forms.Label
+    Public WithEvents UNITS_EFF_INT2 As System.Windows.Forms.Label
+    Public WithEvents FRM_INT2 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_INT2 As System.Windows.Forms.TabPage
+    Public WithEvents DAT_LST_NO_RLF2 As System.Windows.Forms.ComboBox
+    Public WithEvents CMD_BACK_RLF2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_RLF2 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,50 @@
+Partial Class CalcRegRlf2Cut
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents CMD_INFO_RLF2 As System.Windows.Forms.Button
+    Public WithEvents CMD_SEL_RLF2 As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_AUS_RLF2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_FACT_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_OP_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_SETP_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_Q_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LST_RLF2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_OUTP_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_PUS_RLF2 As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_BUILD_RLF2 As System.Windows.Forms.TextBox
+    Public WithEvents LBL_BUILD_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_FACTOR_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_OP_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_SETP_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_VLV_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_CALC_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_STC_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTP_RLF2 As System.Windows.Forms.Label
+    Public WithEvents LBL_NO_RLF2 As System.Windows.Forms.Label
+    Public WithEvents UNITS_BUILD_RLF2 As System.Windows.Forms.Label
+    Public WithEvents FRM_RLF2 As System.Windows.Forms.GroupBox
+    Public WithEvents TB_RLF2 As System.Windows.Forms.TabPage
+    Public WithEvents CMD_BACK_STK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_NEXT_STK2 As System.Windows.Forms.Button
+    Public WithEvents DAT_Q_STK2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INP_STK2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MAXVEL_STK2 As System.Windows.Forms.TextBox
+    Public WithEvents CMD_CLR_STK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_INS_STK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_DEL_STK2 As System.Windows.Forms.Button
+    Public WithEvents CMD_ADD_STK2 As System.Windows.Forms.Button
+    Public WithEvents COMP_STK2 As System.Windows.Forms.ListBox
+    Public WithEvents CK_ATMP_STK2 As System.Windows.Forms.CheckBox
+    Public WithEvents DAT_QOUTP_STK2 As System.Windows.Forms.TextBox
+    Public WithEvents DAT_OUTP_STK2 As System.Windows.Forms.TextBox
+    Public WithEvents LBL_QCOND_STK2 As System.Windows.Forms.Label
+    Public WithEvents LBL_Q_STK2 As System.Windows.Forms.Label
+    Public WithEvents LBL_INP_STK2 As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXVEL_STK2 As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP_STK2 As System.Windows.Forms.Label
+    Public WithEvents UNITS_PUS_STK2 As System.Windows.Forms.Label
+    Public WithEvents LBL_QOUTP_STK2 As System.Windows.Forms.Label
+End Class

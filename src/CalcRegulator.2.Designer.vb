@@ -1,0 +1,6 @@
+Partial Class CalcRegulator
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents CMD_SAVE As System.Windows.Forms.Button
+    Public WithEvents CMD_CLOSE As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class CalcRegulator
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents UNIT_LST_PUS2 As ComboBox
+    Public WithEvents UNIT_LST_PUS1 As ComboBox
+    Public WithEvents DAT_Q As TextBox
+    Public WithEvents DAT_POUT As TextBox
+    Public WithEvents UNIT_LST_QUS As ComboBox
+    Public WithEvents DAT_Z As TextBox
+    Public WithEvents DAT_TIN As TextBox
+    Public WithEvents UNIT_LST_ZUS As ComboBox
+    Public WithEvents UNIT_LST_TUS As ComboBox
+    Public WithEvents DAT_PIN As TextBox
+    Public WithEvents CALC_LBL_P As Label
+    Public WithEvents LBL_DROOP As Label
+    Public WithEvents UNITS_P As Label
+    Public WithEvents CALC_LBL_PSET As Label
+    Public WithEvents CALC_LBL_PIN As Label
+    Public WithEvents CALC_LBL_Q As Label
+    Public WithEvents CALC_LBL_POUT As Label
+    Public WithEvents LBL_Z As Label
+    Public WithEvents LBL_TIN As Label
+    Public WithEvents FRM_OP As GroupBox
+    Public WithEvents CMD_OPEN As Button
+    Public WithEvents DAT_NOISE As TextBox
+    Public WithEvents UNIT_LST_VELUS As ComboBox
+    Public WithEvents DAT_VEL As TextBox
+    Public WithEvents DAT_MODE As TextBox
+    Public WithEvents DAT_RATIO As TextBox
+    Public WithEvents DAT_DP As TextBox
+    Public WithEvents DAT_TOUT As TextBox
+    Public WithEvents LBL_NOISE As Label
+    Public WithEvents LBL_VEL As Label
+    Public WithEvents LBL_MODE As Label
+    Public WithEvents LBL_RATIO As Label
+    Public WithEvents LBL_TOUT As Label
+    Public WithEvents LBL_DP As Label
+    Public WithEvents FRM_CALC As GroupBox
+    Public WithEvents CMD_REG_INFO As Button
+    Public WithEvents OPT_NORMAL As RadioButton
+    Public WithEvents OPT_FAIL As RadioButton
+    Public WithEvents CMD_SEL_REG As Button
+    Public WithEvents DAT_CGCALC As TextBox
+    Public WithEvents DAT_CGRATE As TextBox
+    Public WithEvents DAT_LST_ST As ComboBox
+    Public WithEvents LBL_TYPE As Label
+    Public WithEvents LBL_ST As Label
+    Public WithEvents CALC_LBL_CG As Label
+    Public WithEvents LBL_VFRATE As Label
+    Public WithEvents FRM_VALVE As GroupBox
+    Public WithEvents CMD_CALC As Button
+    Public WithEvents CMD_PRINT As Button
+End Class

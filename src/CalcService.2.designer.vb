@@ -1,0 +1,56 @@
+Partial Class CalcService
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents DAT_LST_TAP As System.Windows.Forms.ComboBox
+    Public WithEvents DAT_LST_EFV As System.Windows.Forms.ComboBox
+    Public WithEvents LBL_SIZING As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_Q As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PD As System.Windows.Forms.Label
+    Public WithEvents LBL_ELEVD As System.Windows.Forms.Label
+    Public WithEvents LBL_DEMAND As System.Windows.Forms.Label
+    Public WithEvents UNITS_Z As System.Windows.Forms.Label
+    Public WithEvents UNITS_P As System.Windows.Forms.Label
+    Public WithEvents LBL_RISER As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_VEL As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_D As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_L As System.Windows.Forms.Label
+    Public WithEvents LBL_SERV As System.Windows.Forms.Label
+    Public WithEvents LBL_TEMP As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PS As System.Windows.Forms.Label
+    Public WithEvents LBL_ELEVS As System.Windows.Forms.Label
+    Public WithEvents LBL_SUPPLY As System.Windows.Forms.Label
+    Public WithEvents LBL_COMP As System.Windows.Forms.Label
+    Public WithEvents LBL_EFF As System.Windows.Forms.Label
+    Public WithEvents LBL_EQN As System.Windows.Forms.Label
+    Public WithEvents LBL_TAP As System.Windows.Forms.Label
+    Public WithEvents LBL_EFV As System.Windows.Forms.Label
+    Public WithEvents FRM_1 As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_CLEAR As System.Windows.Forms.Button
+    Public WithEvents CMD_CANCEL As System.Windows.Forms.Button
+    Public WithEvents DAT_QMIN_SEV As System.Windows.Forms.TextBox
+    Public WithEvents DAT_LMAX As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MINTRIP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_MAXTRIP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_EQL As System.Windows.Forms.TextBox
+    Public WithEvents DAT_RESET_EFV As System.Windows.Forms.TextBox
+    Public WithEvents DAT_QMAX_EFV As System.Windows.Forms.TextBox
+    Public WithEvents DAT_DP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_PIPESIZE As System.Windows.Forms.TextBox
+    Public WithEvents LBL_MINQ As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXL As System.Windows.Forms.Label
+    Public WithEvents LBL_MINEFV As System.Windows.Forms.Label
+    Public WithEvents LBL_MAXEFV As System.Windows.Forms.Label
+    Public WithEvents LBL_EQUIVL As System.Windows.Forms.Label
+    Public WithEvents LBL_EFVTIME As System.Windows.Forms.Label
+    Public WithEvents LBL_EFVRATE As System.Windows.Forms.Label
+    Public WithEvents LBL_PDROP As System.Windows.Forms.Label
+    Public WithEvents LBL_PIPESIZE As System.Windows.Forms.Label
+    Public WithEvents FRM_2 As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_NOTE As System.Windows.Forms.Button
+    Public WithEvents CMD_OPEN As System.Windows.Forms.Button
+    Public WithEvents CMD_BASE As System.Windows.Forms.Button
+    Public WithEvents CMD_CALC As System.Windows.Forms.Button
+    Public WithEvents CMD_PRINT As System.Windows.Forms.Button
+    Public WithEvents CMD_SAVE As System.Windows.Forms.Button
+    Public WithEvents CMD_CLOSE As System.Windows.Forms.Button
+End Class

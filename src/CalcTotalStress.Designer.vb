@@ -1,0 +1,57 @@
+Partial Class CalcTotalStress
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents UNITS_S_CA As System.Windows.Forms.Label
+    Public WithEvents LBL_COMB As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_LA As System.Windows.Forms.Label
+    Public WithEvents LBL_LALLOW As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_CT As System.Windows.Forms.Label
+    Public WithEvents LBL_LONG As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_LT As System.Windows.Forms.Label
+    Public WithEvents FRM_CALC As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_HELP As System.Windows.Forms.Button
+    Public WithEvents LST_METHOD As System.Windows.Forms.ComboBox
+    Public WithEvents FRM_METHOD As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_CLEAR As System.Windows.Forms.Button
+    Public WithEvents CMD_CANCEL As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_MUS As System.Windows.Forms.ComboBox
+    Public WithEvents CMD_IFOUT As System.Windows.Forms.Button
+    Public WithEvents DAT_IFOUT As System.Windows.Forms.TextBox
+    Public WithEvents CMD_IFIN As System.Windows.Forms.Button
+    Public WithEvents DAT_IFIN As System.Windows.Forms.TextBox
+    Public WithEvents DAT_HOOP As System.Windows.Forms.TextBox
+    Public WithEvents DAT_TORSION As System.Windows.Forms.TextBox
+    Public WithEvents DAT_INPLANE As System.Windows.Forms.TextBox
+    Public WithEvents CMD_THERMAL As System.Windows.Forms.Button
+    Public WithEvents DAT_THERM As System.Windows.Forms.TextBox
+    Public WithEvents CMD_BEND As System.Windows.Forms.Button
+    Public WithEvents DAT_OUTPLANE As System.Windows.Forms.TextBox
+    Public WithEvents DAT_AXIAL As System.Windows.Forms.TextBox
+    Public WithEvents DAT_BEND As System.Windows.Forms.TextBox
+    Public WithEvents CMD_HOOP As System.Windows.Forms.Button
+    Public WithEvents DAT_PI As System.Windows.Forms.TextBox
+    Public WithEvents UNIT_LST_SUS As System.Windows.Forms.ComboBox
+    Public WithEvents LBL_IFOUT As System.Windows.Forms.Label
+    Public WithEvents LBL_IFIN As System.Windows.Forms.Label
+    Public WithEvents LBL_TORSION As System.Windows.Forms.Label
+    Public WithEvents UNITS_M2 As System.Windows.Forms.Label
+    Public WithEvents LBL_INPLANE As System.Windows.Forms.Label
+    Public WithEvents LBL_THERM As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_T As System.Windows.Forms.Label
+    Public WithEvents LBL_OUTPLANE As System.Windows.Forms.Label
+    Public WithEvents UNITS_M1 As System.Windows.Forms.Label
+    Public WithEvents LBL_AXIAL As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_A As System.Windows.Forms.Label
+    Public WithEvents LBL_BEND As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_B As System.Windows.Forms.Label
+    Public WithEvents UNITS_S_P As System.Windows.Forms.Label
+    Public WithEvents CALC_LBL_PI As System.Windows.Forms.Label
+    Public WithEvents LBL_HOOP As System.Windows.Forms.Label
+    Public WithEvents FRM_STRESS As System.Windows.Forms.GroupBox
+    Public WithEvents CMD_NOTE As System.Windows.Forms.Button
+    Public WithEvents DAT_SMYS As System.Windows.Forms.TextBox
+    Public WithEvents CMD_SMYS As System.Windows.Forms.Button
+    Public WithEvents UNIT_LST_SMYSUS As System.Windows.Forms.ComboBox
+    Public WithEvents LBL_SMYS As System.Windows.Forms.Label
+    Public WithEvents FRM_STRENGTH As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class LantaNia
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnu_vf_matchdev As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFitting As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_loss As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_sep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_misc_comp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_well As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_heater As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_sep2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_misc_tap As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_velocity As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_reynolds As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_sep3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_misc_anode As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_volume As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_rstrength As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_wobbe As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_impressed As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_misc_sep4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_misc_aprop As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMiscellaneous As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_util_units As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_util_energy As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_util_sep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_util_interpolate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_util_extrapolate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_util_sep2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_util_regtbl As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_util_sep3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_util_prop As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuUTIL As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_app_add As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_app_del As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_app_sep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_app_calc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_app_sep2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuApp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_win_icons As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_win_screens As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_win_sep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_win_closeall As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents menuWin As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_tech_contact As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_tech_regno As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_tech_email As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_tech_b3pecom As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_tech_usrcnt As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_help_support As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_help_sep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_help_demo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_help_start As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_help_sep2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnu_help_update As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnu_help_about As System.Windows.Forms.ToolStripMenuItem
+End Class
