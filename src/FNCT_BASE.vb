@@ -5,7 +5,7 @@ Module FNCT_BASE
     ''' SetBaseCond as a modal dialog, so the dialog can take the starting values, the flag and the
     ''' conversion choice from them.
     ''' </summary>
-    Public SET_BASE_BP As LantaNia.FNCT_PROP.BASE_PROP
+    Public SET_BASE_BP As FNCT_PROP.BASE_PROP
     Public SET_BASE_BP_OK As Short
     Public SET_BASE_CONVERT As Short
 
@@ -48,7 +48,7 @@ Module FNCT_BASE
     ''' form to exist. Get_Base_Props checks this first. PA_FACT is always derived from the pressure
     ''' unit here, even when no conversion is asked for.
     ''' </summary>
-    Public Function Get_Base_Form(ByRef CONVERT As Short, ByRef GP As LantaNia.FNCT_PROP.BASE_PROP) As Short
+    Public Function Get_Base_Form(ByRef CONVERT As Short, ByRef GP As FNCT_PROP.BASE_PROP) As Short
 
         Get_Base_Form = 0
         GP.PBUS = SetBaseCond.UNIT_LST_PUS.Text
@@ -205,7 +205,7 @@ Module FNCT_BASE
     ''' While the dialog is open, its current, unsaved control values are used. Otherwise the saved
     ''' file is read.
     ''' </summary>
-    Public Function Get_Base_Props(ByRef CONVERT As Short, ByRef GP As LantaNia.FNCT_PROP.BASE_PROP) As Short
+    Public Function Get_Base_Props(ByRef CONVERT As Short, ByRef GP As FNCT_PROP.BASE_PROP) As Short
         Get_Base_Props = 0
 
         If APPFORM(3).OPEN <> 0 Then
@@ -218,7 +218,7 @@ Module FNCT_BASE
     ''' Clears PATM_METHOD, HV, HVUS and SG_REAL first, because the GC40 reader never sets them.
     ''' Without this, values from an earlier call would carry over.
     ''' </summary>
-    Public Function Get_Base_Vars(ByRef CONVERT As Short, ByRef GP As LantaNia.FNCT_PROP.BASE_PROP) As Short
+    Public Function Get_Base_Vars(ByRef CONVERT As Short, ByRef GP As FNCT_PROP.BASE_PROP) As Short
         Dim DATAFILE As String, D As String = ""
         On Error Resume Next
         GP.PATM_METHOD = 0
@@ -263,7 +263,7 @@ Module FNCT_BASE
     ''' Reads the GC50 layout: a leading value, the rest of that line, and two counts that set how
     ''' many Short values are skipped. The same fields as GC60 follow in the same order.
     ''' </summary>
-    Public Sub Get_GC50_Base(ByRef DATAFILE As String, ByRef GP As LantaNia.FNCT_PROP.BASE_PROP)
+    Public Sub Get_GC50_Base(ByRef DATAFILE As String, ByRef GP As FNCT_PROP.BASE_PROP)
         Dim i As Short, com As Short, fnum As Short, D As String = ""
         Dim CNT1 As Short, CNT2 As Short
         On Error Resume Next
@@ -307,7 +307,7 @@ Module FNCT_BASE
     ''' ShowDialog is modal, so this returns only after SetBaseCond closes. The three module fields
     ''' must be set before the dialog starts.
     ''' </summary>
-    Public Sub Set_Base_Props(ByRef CONVERT As Short, ByRef BP As LantaNia.FNCT_PROP.BASE_PROP)
+    Public Sub Set_Base_Props(ByRef CONVERT As Short, ByRef BP As FNCT_PROP.BASE_PROP)
         SET_BASE_BP = BP
         SET_BASE_BP_OK = 1
         SET_BASE_CONVERT = CONVERT
@@ -369,7 +369,7 @@ filerr:
     ''' Reads the GC60 layout: a leading value, the rest of that line, then fixed-order fields. This
     ''' order must match the order in which the file was written, since Input reads by position.
     ''' </summary>
-    Public Sub Get_GC60_Base(ByRef DATAFILE As String, ByRef GP As LantaNia.FNCT_PROP.BASE_PROP)
+    Public Sub Get_GC60_Base(ByRef DATAFILE As String, ByRef GP As FNCT_PROP.BASE_PROP)
         Dim D As String = ""
         Dim fnum As Short
         On Error Resume Next
@@ -400,7 +400,7 @@ filerr:
     ''' set, gas properties are then loaded from the named property file. The reload runs first, so
     ''' the second step uses the fresh PRP.
     ''' </summary>
-    Public Sub Ck_Base_Prefs(ByRef GP As LantaNia.FNCT_PROP.BASE_PROP)
+    Public Sub Ck_Base_Prefs(ByRef GP As FNCT_PROP.BASE_PROP)
         Dim CONVERT As Short
 
         If PREF(9) <> 0 Then
