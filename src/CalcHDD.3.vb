@@ -296,7 +296,7 @@ Partial Friend Class CalcHDD
 		' against a limit of 1000 fails, while exactly 1000 passes.
 		If RADIUS_ENT < RADIUS_US Then
 			' Only failing values are coloured red; passing rows keep the grid's default colour.
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -308,7 +308,7 @@ Partial Friend Class CalcHDD
 		GRD.Rows(GRID_ROW).Cells(0).Value = "Average Exit Radius Of Curvature"
 		GRD.Rows(GRID_ROW).Cells(1).Value = Format(RADIUS_EXT / RADIUS_UNIT_FAC, DEC(9).FORMAT_STR) & " " & UNIT_LST_RADIUS.Text
 		If RADIUS_EXT < RADIUS_US Then
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -322,7 +322,7 @@ Partial Friend Class CalcHDD
 		' Collapse fails when the critical collapse pressure is greater than the collapse rating
 		' returned with it; equal values pass.
 		If CRIT_COL_PRESS > PPI_COLLAPSE_RATE Then
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -336,7 +336,7 @@ Partial Friend Class CalcHDD
 		' Each of the four stress points is checked against the same CRIT_YLD limit, and a stress
 		' equal to the limit passes.
 		If ENT_STRESS > CRIT_YLD Then
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -348,7 +348,7 @@ Partial Friend Class CalcHDD
 		GRD.Rows(GRID_ROW).Cells(0).Value = "Stress At First Tangent Point"
 		GRD.Rows(GRID_ROW).Cells(1).Value = Format(APEX_1_STRESS / PRES_UNIT_FAC, DEC(33).FORMAT_STR) & " " & PRES_UNIT
 		If APEX_1_STRESS > CRIT_YLD Then
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -360,7 +360,7 @@ Partial Friend Class CalcHDD
 		GRD.Rows(GRID_ROW).Cells(0).Value = "Stress At Second Tangent Point"
 		GRD.Rows(GRID_ROW).Cells(1).Value = Format(APEX_2_STRESS / PRES_UNIT_FAC, DEC(33).FORMAT_STR) & " " & PRES_UNIT
 		If APEX_2_STRESS > CRIT_YLD Then
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -372,7 +372,7 @@ Partial Friend Class CalcHDD
 		GRD.Rows(GRID_ROW).Cells(0).Value = "Stress At Point Of Exit"
 		GRD.Rows(GRID_ROW).Cells(1).Value = Format(EXT_STRESS / PRES_UNIT_FAC, DEC(33).FORMAT_STR) & " " & PRES_UNIT
 		If EXT_STRESS > CRIT_YLD Then
-			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(vbRed)
+			GRD.Rows(GRID_ROW).Cells(1).Style.ForeColor = Set_VB_Color(RED)
 			DAT_TEXT = " - FAIL"
 		Else
 			DAT_TEXT = " - OK"
@@ -408,16 +408,16 @@ Partial Friend Class CalcHDD
 			Select Case KEY_PT
 				Case 0
 					GRF_BORE.Series(1).Points(KEY_PT).Label = "Point Of Exit"
-					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(vbWindowBackground)
+					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(WINDOW_BACKGROUND)
 				Case 1
 					GRF_BORE.Series(1).Points(KEY_PT).Label = "2nd Tangent"
-					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(vbWindowBackground)
+					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(WINDOW_BACKGROUND)
 				Case 2
 					GRF_BORE.Series(1).Points(KEY_PT).Label = "1st Tangent"
-					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(vbWindowBackground)
+					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(WINDOW_BACKGROUND)
 				Case 3
 					GRF_BORE.Series(1).Points(KEY_PT).Label = "Point Of Entry"
-					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(vbWindowBackground)
+					GRF_BORE.Series(1).Points(KEY_PT).LabelBackColor = Set_VB_Color(WINDOW_BACKGROUND)
 			End Select
 		Next
 		

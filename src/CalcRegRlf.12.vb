@@ -192,10 +192,10 @@ Partial Class CalcRegRlf
             Case 1  'Failed
                 LBL_CGRATE.Text = "Wide-Open Valve Factor:"
 
-                LN_SUPPLY.BorderColor = Set_VB_Color(vbRed)
-                LN_INT.BorderColor = Set_VB_Color(vbRed)
-                LN_OUT.BorderColor = Set_VB_Color(vbYellow)
-                LN_STACK.BorderColor = Set_VB_Color(vbRed)
+                LN_SUPPLY.BorderColor = Set_VB_Color(RED)
+                LN_INT.BorderColor = Set_VB_Color(RED)
+                LN_OUT.BorderColor = Set_VB_Color(YELLOW)
+                LN_STACK.BorderColor = Set_VB_Color(RED)
 
                 IMG_REGFAIL.Visible = True
                 IMG_REGNORM.Visible = false
@@ -210,10 +210,10 @@ Partial Class CalcRegRlf
 
                 LBL_CGRATE.Text = "Controlling Valve Factor:"
 
-                LN_SUPPLY.BorderColor = Set_VB_Color(vbRed)
-                LN_INT.BorderColor = Set_VB_Color(vbBlue)
-                LN_OUT.BorderColor = Set_VB_Color(vbBlue)
-                LN_STACK.BorderColor = Set_VB_Color(vbGreen)
+                LN_SUPPLY.BorderColor = Set_VB_Color(RED)
+                LN_INT.BorderColor = Set_VB_Color(BLUE)
+                LN_OUT.BorderColor = Set_VB_Color(BLUE)
+                LN_STACK.BorderColor = Set_VB_Color(GREEN)
 
                 IMG_REGNORM.Visible = True
                 IMG_REGFAIL.Visible = false

@@ -435,31 +435,31 @@ L_ERR:
         If PREF(5) Then
             LBAD = 0
             ' ToOle turns the ForeColor into an OLE color integer so it can be compared with
-            ' vbRed; any red result field marks its tab. Index 1 covers the upstream results.
-            If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_UP.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_MAXV_UP.ForeColor) = vbRed Then LBAD = 1
+            ' RED; any red result field marks its tab. Index 1 covers the upstream results.
+            If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_UP.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_MAXV_UP.ForeColor) = RED Then LBAD = 1
             ' Each flag is set both ways, so a tab whose fields are no longer red drops out of the
             ' blinking.
             If LBAD Then TB_BAD(1) = 1 Else TB_BAD(1) = 0
 
             LBAD = 0
-            If System.Drawing.ColorTranslator.ToOle(DAT_INP_V.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_V.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_Q_V.ForeColor) = vbRed Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INP_V.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_V.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_Q_V.ForeColor) = RED Then LBAD = 1
             ' Index 2 covers the relief valve results.
             If LBAD Then TB_BAD(2) = 1 Else TB_BAD(2) = 0
 
             LBAD = 0
-            If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_Q_STK.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_MAXV_STK.ForeColor) = vbRed Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_Q_STK.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_MAXV_STK.ForeColor) = RED Then LBAD = 1
             ' Index 3 covers the stack results.
             If LBAD Then TB_BAD(3) = 1 Else TB_BAD(3) = 0
 
             LBAD = 0
-            If System.Drawing.ColorTranslator.ToOle(DAT_CAP_CALC.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_BUILD_CALC.ForeColor) = vbRed Then LBAD = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_MAXV_CALC.ForeColor) = vbRed Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_CAP_CALC.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_BUILD_CALC.ForeColor) = RED Then LBAD = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_MAXV_CALC.ForeColor) = RED Then LBAD = 1
             ' Index 4 covers the compliance results; index 0 is never set by this routine.
             If LBAD Then TB_BAD(4) = 1 Else TB_BAD(4) = 0
 

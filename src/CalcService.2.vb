@@ -710,14 +710,14 @@ Partial Friend Class CalcService
                 EROR = EROR & "   - Select A Larger Diameter Pipe Size" & LINEFEED
                 EROR = EROR & "   - Cause The Total Equivalent Service Line Length To Be Shorter" & LINEFEED
                 MsgBox(EROR, MsgBoxStyle.Critical, "LantaNia Error...")
-                DAT_MINTRIP.ForeColor = Set_VB_Color(vbRed)
+                DAT_MINTRIP.ForeColor = Set_VB_Color(RED)
             End If
             If Q > QMIN_EFV Then
                 EROR = "Warning - The Load Value Is Greater Than The Minimum Trip Point For The Selected EFV. To Correct:" & LINEFEED & LINEFEED
                 EROR = EROR & "   - Select A Larger Capacity EFV" & LINEFEED
                 EROR = EROR & "   - Decrease The Load Value" & LINEFEED
                 MsgBox(EROR, MsgBoxStyle.Critical, "LantaNia Error...")
-                DAT_MINTRIP.ForeColor = Set_VB_Color(vbRed)
+                DAT_MINTRIP.ForeColor = Set_VB_Color(RED)
             End If
             DAT_MINTRIP.Text = Format((QMIN_EFV / Qf), DEC(6).FORMAT_STR) & " " & QUS
         Else

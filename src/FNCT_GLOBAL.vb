@@ -25,6 +25,14 @@ Module FNCT_GLOBAL
     Public Const WT_STEEL As Short = 490
     Public Const WIN_BACK As Integer = &H80000005
     ''' <summary>
+    ''' Two-state switches stored in Short flags, with VB's True (-1) and False (0) values, so a
+    ''' flag set to YES or ON also passes a plain If test.
+    ''' </summary>
+    Public Const YES As Short = -1
+    Public Const NO As Short = 0
+    Public Const [ON] As Short = -1
+    Public Const OFF As Short = 0
+    ''' <summary>
     ''' Like every field in this module, this starts at its type's default (0 here) and keeps
     ''' whatever the last writer stored, because all forms share one copy.
     ''' </summary>

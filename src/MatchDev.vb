@@ -898,7 +898,7 @@ ERR_HANDLER:
         ' Number formats come from the DEC table.
         With GRD
             .DefaultCellStyle.SelectionBackColor = ROW_HILIT_SYS
-            .DefaultCellStyle.SelectionForeColor = Set_VB_Color(VbSysColor.SysColorWindowText)
+            .DefaultCellStyle.SelectionForeColor = Set_VB_Color(WINDOW_TEXT)
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .ColumnCount = 8
             .RowHeadersVisible = False
@@ -1072,7 +1072,7 @@ SKIP_MATCH:
     Sub Make_Grid_Reg()
         With GRD
             .DefaultCellStyle.SelectionBackColor = ROW_HILIT_SYS
-            .DefaultCellStyle.SelectionForeColor = Set_VB_Color(VbSysColor.SysColorWindowText)
+            .DefaultCellStyle.SelectionForeColor = Set_VB_Color(WINDOW_TEXT)
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .ColumnCount = 8
             .RowHeadersVisible = False
@@ -1093,7 +1093,7 @@ SKIP_MATCH:
     Sub Make_Grid_RV()
         With GRD
             .DefaultCellStyle.SelectionBackColor = ROW_HILIT_SYS
-            .DefaultCellStyle.SelectionForeColor = Set_VB_Color(VbSysColor.SysColorWindowText)
+            .DefaultCellStyle.SelectionForeColor = Set_VB_Color(WINDOW_TEXT)
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .ColumnCount = 8
             .Columns(0).HeaderText = "Size/Type Code"
