@@ -1,0 +1,8 @@
+#!/usr/bin/env bash
+# Starts LantaNia the way its launcher starts a demonstration install, with the local stand-ins it needs.
+set -e
+cd "$(dirname "$0")"
+dotnet build src/LantaNia.vbproj -v q -nologo
+. stubs/services.sh
+cd src/bin/Debug/net48
+exec mono LantaNia.exe /NO_LIC DEMONSTRATION

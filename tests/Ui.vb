@@ -1,0 +1,100 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Starts the program once, on its own UI thread, through its own entry point (the application
+''' framework with the LantaNia default instance as main window), and answers the modal boxes it
+''' shows the way a user would, keeping their text in Messages.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Called on the UI thread for each modal window; returns True when it handled it.</summary>
+    Public Responder As Func(Of Form, String, Boolean)
+    Private UiThread As Thread
+    Private ReadOnly Answered As New HashSet(Of Form)
+
+    Public ReadOnly Property Main As Global.LantaNia.LantaNia
+        Get
+            Return Application.OpenForms.OfType(Of Global.LantaNia.LantaNia)().FirstOrDefault()
+        End Get
+    End Property
+
+    Public Sub Start()
+        If UiThread IsNot Nothing Then Return
+        UiThread = New Thread(Sub() GetType(Global.LantaNia.LantaNia).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Dim watcher As New Thread(AddressOf Watch) With {.IsBackground = True}
+        watcher.Start()
+        Dim limit = DateTime.Now.AddSeconds(60)
+        While (Main Is Nothing OrElse Not Main.Visible) AndAlso DateTime.Now < limit
+            Thread.Sleep(100)
+        End While
+        If Main Is Nothing Then Throw New TimeoutException("the main window did not come up")
+        Thread.Sleep(500)
+    End Sub
+
+    ''' <summary>Runs an action on the UI thread and waits for it.</summary>
+    Public Sub Run(action As Action)
+        Start()
+        Main.Invoke(action)
+    End Sub
+
+    Public Function [Get](Of T)(fn As Func(Of T)) As T
+        Dim result As T
+        Run(Sub() result = fn())
+        Return result
+    End Function
+
+    ''' <summary>Clicks a menu item and returns the calculation window it opened.</summary>
+    Public Function Open(Of T As Form)(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem)) As T
+        Return [Get](Function()
+                         item(Main).PerformClick()
+                         Return Main.MdiChildren.OfType(Of T)().Last()
+                     End Function)
+    End Function
+
+    Public Function Text(form As Form) As String
+        Dim f = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f IsNot Nothing Then Return CStr(f.GetValue(form))
+        Return form.Text
+    End Function
+
+    Private Sub Watch()
+        Do
+            Thread.Sleep(100)
+            Try
+                For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+                    If f.Modal AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
+                        Answered.Add(f)
+                        f.BeginInvoke(New Action(Sub() Answer(f)))
+                    End If
+                Next
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+    End Sub
+
+    Private Sub Answer(f As Form)
+        Dim words = Text(f)
+        SyncLock Messages
+            Messages.Add(words)
+        End SyncLock
+        If Responder IsNot Nothing AndAlso Responder(f, words) Then Return
+        Dim buttons = f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If buttons IsNot Nothing Then
+            DirectCast(buttons.GetValue(f), Button())(0).PerformClick()
+        ElseIf f.AcceptButton IsNot Nothing Then
+            f.AcceptButton.PerformClick()
+        Else
+            f.Close()
+        End If
+    End Sub
+
+    Public Function LastMessages(count As Integer) As String
+        SyncLock Messages
+            Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
+        End SyncLock
+    End Function
+End Module

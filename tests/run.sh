@@ -1,0 +1,9 @@
+#!/usr/bin/env bash
+# Builds the program and its tests, starts the local stand-ins, and runs the tests in-process,
+# started like the program with the launcher's demonstration arguments.
+set -e
+cd "$(dirname "$0")/.."
+dotnet build tests/LantaNia.Tests.vbproj -v q -nologo
+. stubs/services.sh
+cd tests/bin/Debug/net48
+mono LantaNia.Tests.exe /NO_LIC DEMONSTRATION
