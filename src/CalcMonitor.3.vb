@@ -94,7 +94,7 @@ Partial Friend Class CalcMonitor
 			.PUS = UNIT_LST_PUS1.Text
 			.Z1 = DAT_Z.Text
 			.ZUS = UNIT_LST_ZUS.Text
-			.PA_METHOD = PATM_METHOD
+			.PA_METHOD = GP.PATM_METHOD
 			.T1 = DAT_T_S.Text
 			.TUS = UNIT_LST_TUS.Text
 			.VELUS = UNIT_LST_VELUS.Text

@@ -68,7 +68,7 @@ Partial Friend Class CalcMonitor
         If (PRINT_SCHEMATIC <> 0) Then
             ' Printed right after the header and before General Data, so the schematic sits above
             ' all tabulated values.
-            Call Print_Schematic(0, LINE_NUM)
+            Call Me.Print_Schematic(0, LINE_NUM)
         End If
 
         'PRINT GENERAL DATA

@@ -59,12 +59,12 @@ Partial Friend Class CalcRegulator
         Dim cval As Single
         ' cval is the rated factor from DAT_CGRATE and is used only for the ratio display near the
         ' end.
-        cval = CVal(DAT_CGRATE.Text)
+        cval = FNCT_CVAL.CVal(DAT_CGRATE.Text)
 
         ' convert calc factor
         Dim calc_cval As Single
         If DAT_CGCALC.Enabled = True Then
-            calc_cval = CVal(DAT_CGCALC.Text)
+            calc_cval = FNCT_CVAL.CVal(DAT_CGCALC.Text)
         Else
             ' vapor flow rate is not calculated, set to dummy value to bypass next check
             calc_cval = 0.1
@@ -86,7 +86,7 @@ Partial Friend Class CalcRegulator
         ' divided back. For example, with a factor of 1000 an entry of 5 gives q = 5000, shown
         ' again as 5000 / 1000 = 5.
         q_fact = FNCT_CALCFACT.Calc_Fact("QUS", qus_units, 0)
-        q = CVal(DAT_Q.Text) * q_fact
+        q = FNCT_CVAL.CVal(DAT_Q.Text) * q_fact
 
         ' convert pressures
         Dim pin As Single
@@ -95,7 +95,7 @@ Partial Friend Class CalcRegulator
         ' pb converts the inlet pressure. It is reused to show a solved P1 and the pressure drop,
         ' so both appear in the inlet unit.
         pb = FNCT_CALCFACT.Calc_Fact("PUS", pus1_units, 0)
-        pin = CVal(DAT_PIN.Text) * pb
+        pin = FNCT_CVAL.CVal(DAT_PIN.Text) * pb
 
         Dim pbase As Single
         Dim pus2_units As String = UNIT_LST_PUS2.Text
@@ -103,23 +103,23 @@ Partial Friend Class CalcRegulator
         ' both back for display.
         pbase = FNCT_CALCFACT.Calc_Fact("PUS", pus2_units, 0)
         Dim pout_base As Single
-        pout_base = CVal(DAT_POUT.Text) * pbase
+        pout_base = FNCT_CVAL.CVal(DAT_POUT.Text) * pbase
 
         Dim pset_base As Single
-        pset_base = CVal(DAT_PSET.Text) * pbase
+        pset_base = FNCT_CVAL.CVal(DAT_PSET.Text) * pbase
 
         ' convert temperature
         Dim tf As Single
         Dim t_units As String = UNIT_LST_TUS.Text
         ' The flowing temperature is held in Rankine. t_out is also in Rankine and is converted
         ' back to the user's unit only for display.
-        tf = FNCT_CALCFACT.Calc_T(t_units, "R", CVal(DAT_TIN.Text))
+        tf = FNCT_CALCFACT.Calc_T(t_units, "R", FNCT_CVAL.CVal(DAT_TIN.Text))
 
         ' convert compressibility & displacement volume/speed
         Dim zi As Single
         ' DAT_Z serves two uses. With base_tc_idx 11 it is read as a pressure, and otherwise
         ' zi_base is its value scaled by the length (LUS) factor of the same unit list.
-        zi = CVal(DAT_Z.Text)
+        zi = FNCT_CVAL.CVal(DAT_Z.Text)
         Dim zi_base As Single
         Dim zus_patm As String = UNIT_LST_ZUS.Text
 
@@ -173,7 +173,7 @@ Partial Friend Class CalcRegulator
                 droop_units = UNIT_LST_DROOP.Text
                 droop_fact = FNCT_CALCFACT.Calc_Fact("PUS", droop_units, 0)
         End Select
-        droop_val = CVal(DAT_LST_DROOP.Text) * droop_fact
+        droop_val = FNCT_CVAL.CVal(DAT_LST_DROOP.Text) * droop_fact
 
         ' convert calculation value into pressure or insert into combo list
         If Cg_sytle = 0 Then

@@ -67,7 +67,7 @@ Partial Friend Class CalcRelief
 
         ' Equation 19 cannot solve for outlet pressure, so this is rejected before any other input
         ' is read.
-        If CALC_ITEM = FNCT_CALC.CAL_ITEM.P2 Then
+        If CALC_ITEM = CALC_ITEM_POUT Then
             Select Case FNCT_PROP.RLF(RLF_IDX).EQ
                 Case 19
                     MsgBox("The Equation Associated With The Selected Relief Valve Does Not Support The Calculation Of The Outlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -139,32 +139,32 @@ Partial Friend Class CalcRelief
             ' calc_item_txt tells Calc_Relief which unknown to solve for. It also picks which box
             ' receives the result.
             Select Case CALC_ITEM 'the unit calc_type selected by user
-                Case FNCT_CALC.CAL_ITEM.CG
+                Case CALC_ITEM_CG
                     calc_item_txt = "CG" 'set coefficient to allow CG to be calculated
-                Case FNCT_CALC.CAL_ITEM.Q
+                Case CALC_ITEM_Q
                     calc_item_txt = "Q" 'set equation to allow flow to be calculated
-                Case FNCT_CALC.CAL_ITEM.P1
+                Case CALC_ITEM_PIN
                     calc_item_txt = "P1"
-                Case FNCT_CALC.CAL_ITEM.P2
+                Case CALC_ITEM_POUT
                     calc_item_txt = "P2"
                 Case Else
                     MsgBox("No Item Selected For Calculation.", MsgBoxStyle.Critical, "LantaNia Error...")
                     Exit Sub
             End Select
 
-            If CGCALC <= 0 And CALC_ITEM <> FNCT_CALC.CAL_ITEM.CG Then
+            If CGCALC <= 0 And CALC_ITEM <> CALC_ITEM_CG Then
                 MsgBox("Unacceptable Valve Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_CGCALC.Focus()
                 Exit Sub
             End If
 
-            If pin <= 0 And CALC_ITEM <> FNCT_CALC.CAL_ITEM.P1 Then
+            If pin <= 0 And CALC_ITEM <> CALC_ITEM_PIN Then
                 MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_PIN.Focus()
                 Exit Sub
             End If
 
-            If pout <= 0 And CALC_ITEM <> FNCT_CALC.CAL_ITEM.P2 Then
+            If pout <= 0 And CALC_ITEM <> CALC_ITEM_POUT Then
                 MsgBox("Unacceptable Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_POUT.Focus()
                 Exit Sub
@@ -174,7 +174,7 @@ Partial Friend Class CalcRelief
             ' solved for.
             If pin <= pout Then
                 Select Case CALC_ITEM
-                    Case FNCT_CALC.CAL_ITEM.P1, FNCT_CALC.CAL_ITEM.P2 'allow outlet pressure to be greater than inlet pressure if calculating inlet or outlet pressure
+                    Case CALC_ITEM_PIN, CALC_ITEM_POUT 'allow outlet pressure to be greater than inlet pressure if calculating inlet or outlet pressure
                         'do nothing
                     Case Else
                         MsgBox("Unacceptable Pressure Value - Inlet Pressure Must Be Greater Than Outlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -183,7 +183,7 @@ Partial Friend Class CalcRelief
                 End Select
             End If
 
-            If Q <= 0 And CALC_ITEM <> FNCT_CALC.CAL_ITEM.Q Then
+            If Q <= 0 And CALC_ITEM <> CALC_ITEM_Q Then
                 MsgBox("Unacceptable Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_Q.Focus()
                 Exit Sub
@@ -243,7 +243,7 @@ Partial Friend Class CalcRelief
                 calc_tbl_units_are_abs = False
             End If
 
-            calc_table_idx = FNCT_TABLE.CALC_TABLE_TYP.RELIEF
+            calc_table_idx = FNCT_TABLE.CALC_TABLE_RLF
             form_calc_table = New CalcTable
             form_calc_table.show()
 
@@ -433,7 +433,7 @@ PROC_ERR:
         FNCT_FORMS.Place_Form(Me, 37, 0.5!, 0.5!, 1, 0)
         FNCT_HELP.Enable_Help_CMD(Name, CMD_HELP)
 
-        APPFORM(37).STYLE = FNCT_CONST.FNCT_FORM.RLF_STYLE
+        APPFORM(37).STYLE = FNCT_FORMS.SHARE_STYLE_STA
 
         OK_A_LIST = False
 

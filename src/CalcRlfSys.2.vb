@@ -94,7 +94,7 @@ Partial Friend Class CalcRlfSys
             .PUS = UNIT_LST_PUS.Text
             .Z1 = DAT_Z.Text
             .ZUS = UNIT_LST_ZUS.Text
-            .PA_METHOD = PATM_METHOD
+            .PA_METHOD = GP.PATM_METHOD
             .T1 = DAT_TEMP_UP.Text
             .TUS = UNIT_LST_TUS.Text
             .Q_MAX = DAT_Q_UP.Text

@@ -147,6 +147,8 @@ Module FNCT_PROP
     Public Const TIDX_EFV As Short = 8
     Public Const TIDX_ANODE As Short = 9
     Public Const TIDX_GP As Short = 99
+    Public Const TIDX_FILTER As Short = 10
+    Public Const TIDX_SCRUBBER As Short = 11
 
     Sub Read_Vlv_List()
 

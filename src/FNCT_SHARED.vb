@@ -252,6 +252,14 @@ Module FNCT_SHARED
     End Structure
 
     ''' <summary>
+    ''' Ck_Shared_Form results: no other form of the style open, or this form the active shared one.
+    ''' </summary>
+    Public Enum SHARED_DATA As Short
+        NONE = 0
+        THIS_FORM = 2
+    End Enum
+
+    ''' <summary>
     ''' Returns 2 when FORMNO is already the active shared form. Otherwise it returns 1 when another
     ''' open form in APPFORM slots 1 to 150 has the same STYLE, and 0 when none does. The search
     ''' stops at the first match, so that path never goes above 1. Example: forms 3 and 7 are open

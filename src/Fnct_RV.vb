@@ -15,6 +15,17 @@ Module FNCT_RV
     ''' 14.7 the ratio bp_const / PB is 1.
     ''' </summary>
     Const bp_const As Double = 14.7
+    ''' <summary>
+    ''' FLOW_MODE values as Calc_Relief and the routines it calls return them; 4 is the regulator
+    ''' routines' flow above the maximum capacity.
+    ''' </summary>
+    Public Enum RV_MODE_TYPE As Short
+        RV_MODE_NA = 0
+        RV_MODE_NORM = 1
+        RV_MODE_CRIT = 2
+        RV_MODE_OVER = 3
+        MAX_EXCEEDS_CAP = 4
+    End Enum
     '''''''''''''''''''''''''''''''''''''''''
     ''' <summary>
     ''' Calc_RV_ASME

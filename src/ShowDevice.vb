@@ -117,38 +117,38 @@ Friend Class ShowDevice
 		' DEV_SHOW.IDX, sets the caption ending in "..." and appends rows from index 0.
 		Select Case DEV_SHOW.STYLE
 			
-			Case DEV_TYPE_PIPE
+			Case TIDX_PIPE
 				Make_Pipe_Grid()
 				
-			Case DEV_TYPE_FTG
+			Case TIDX_FITTING
 				Make_Fitting_Grid()
 				
-			Case DEV_TYPE_METER
+			Case TIDX_METER
 				Make_Meter_Grid()
 				
-			Case DEV_TYPE_REG
+			Case TIDX_REG
 				Make_Reg_Grid()
 				
-			Case DEV_TYPE_EFV
+			Case TIDX_EFV
 				Make_EFV_Grid()
 				
-			Case DEV_TYPE_RLF
+			Case TIDX_RLF
 				Make_Rlf_Grid()
 				
-			Case DEV_TYPE_VALVE
+			Case TIDX_VALVE
 				Make_Valve_Grid()
 				
-			Case DEV_TYPE_ANODE
+			Case TIDX_ANODE
 				Make_Anode_Grid()
 				
-			Case DEV_TYPE_GP
+			Case TIDX_GP
 				Make_Gas_Prop_Grid()
 				
 			' Filter and scrubber kinds, and any STYLE not listed, add no rows. The grid keeps its
 			' two headers with no data, and the caption keeps the designer text.
-			Case DEV_TYPE_FILTER
+			Case TIDX_FILTER
 				
-			Case DEV_TYPE_SCRUBBER
+			Case TIDX_SCRUBBER
 				
 		End Select
 		
@@ -206,7 +206,7 @@ Friend Class ShowDevice
 		
 		' Reads the record at DEV_SHOW.IDX in PROP.PIPE. An index outside that array fails here,
 		' before any row or caption is changed.
-		With PROP.PIPE(DEV_SHOW.IDX)
+		With FNCT_PROP.PIPE(DEV_SHOW.IDX)
 			DUS = MakeStr(.DUS)
 			SUS = "     "
 			
@@ -223,7 +223,7 @@ Friend Class ShowDevice
 				.Columns(1).MinimumWidth = 247
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -231,7 +231,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Material"
-				SITEM = MakeStr(.MTRL)
+				SITEM = MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).MTRL)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -239,7 +239,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Size"
-				SITEM = MakeStr(.SIZE)
+				SITEM = MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).SIZE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -248,7 +248,7 @@ Friend Class ShowDevice
 				
 				SDESC = "Use When Sizing"
 				' Any non-zero OPTI shows as Yes; only zero shows as No.
-				If .OPTI <> 0 Then
+				If FNCT_PROP.PIPE(DEV_SHOW.IDX).OPTI <> 0 Then
 					SITEM = "Yes"
 				Else
 					SITEM = "No"
@@ -263,7 +263,7 @@ Friend Class ShowDevice
 				' DEC(1) is the format entry this file uses for every diameter-like value, so
 				' outside diameter, wall thickness and inside diameter all show the same
 				' precision.
-				SITEM = Format(.OD, DEC(1).FORMAT_STR) & " " & DUS
+				SITEM = Format(FNCT_PROP.PIPE(DEV_SHOW.IDX).OD, DEC(1).FORMAT_STR) & " " & DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -271,7 +271,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Wall Thickness"
-				SITEM = Format(.T, DEC(1).FORMAT_STR) & " " & DUS
+				SITEM = Format(FNCT_PROP.PIPE(DEV_SHOW.IDX).T, DEC(1).FORMAT_STR) & " " & DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -279,7 +279,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Inside Diameter"
-				SITEM = Format(.ID, DEC(1).FORMAT_STR) & " " & DUS
+				SITEM = Format(FNCT_PROP.PIPE(DEV_SHOW.IDX).ID, DEC(1).FORMAT_STR) & " " & DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -287,7 +287,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Roughness"
-				SITEM = Format(.R, DEC(11).FORMAT_STR) & " " & DUS
+				SITEM = Format(FNCT_PROP.PIPE(DEV_SHOW.IDX).R, DEC(11).FORMAT_STR) & " " & DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -295,7 +295,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Efficiency"
-				SITEM = Format(.OD, DEC(2).FORMAT_STR) & " %"
+				SITEM = Format(FNCT_PROP.PIPE(DEV_SHOW.IDX).E, DEC(2).FORMAT_STR) & " %"
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -303,9 +303,9 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Specified Minimum Yield Strength"
-				' Inside the With block, .SUS is the record's own strength-units member. The bare
+				' Here .SUS is the record's own strength-units member. The bare
 				' SUS on the next lines is the local five-space pad.
-				SITEM = Format(.SMYS, DEC(33).FORMAT_STR) & " " & MakeStr(.SUS)
+				SITEM = Format(FNCT_PROP.PIPE(DEV_SHOW.IDX).SMYS, DEC(33).FORMAT_STR) & " " & MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).SUS)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -313,7 +313,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -321,7 +321,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -329,7 +329,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.PIPE(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -350,7 +350,7 @@ Friend Class ShowDevice
 		Dim DUS, LUS As String
 		Dim T1 As String
 		
-		With PROP.FTG(DEV_SHOW.IDX)
+		With FNCT_PROP.FTG(DEV_SHOW.IDX)
 			DUS = MakeStr(.DUS)
 			LUS = MakeStr(.LUS)
 			T1 = "     "
@@ -364,7 +364,7 @@ Friend Class ShowDevice
 				.Columns(1).MinimumWidth = 312
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.FTG(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -372,7 +372,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Fitting Type"
-				SITEM = MakeStr(.FTG_TYPE)
+				SITEM = MakeStr(FNCT_PROP.FTG(DEV_SHOW.IDX).FTG_TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -380,7 +380,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Nominal Size"
-				SITEM = MakeStr(.SIZE)
+				SITEM = MakeStr(FNCT_PROP.FTG(DEV_SHOW.IDX).SIZE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -390,7 +390,7 @@ Friend Class ShowDevice
 				SDESC = "Equivalent Diameter"
 				' The units here come straight from the record's .DUS member, not from the local
 				' DUS copied above. The roughness row does the same.
-				SITEM = Format(.EQ_D, DEC(1).FORMAT_STR) & " " & .DUS
+				SITEM = Format(FNCT_PROP.FTG(DEV_SHOW.IDX).EQ_D, DEC(1).FORMAT_STR) & " " & FNCT_PROP.FTG(DEV_SHOW.IDX).DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -398,7 +398,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Roughness"
-				SITEM = Format(.EQ_R, DEC(11).FORMAT_STR) & " " & .DUS
+				SITEM = Format(FNCT_PROP.FTG(DEV_SHOW.IDX).EQ_R, DEC(11).FORMAT_STR) & " " & FNCT_PROP.FTG(DEV_SHOW.IDX).DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -407,7 +407,7 @@ Friend Class ShowDevice
 				
 				SDESC = "Efficiency"
 				' The percent sign is joined with no space in front, unlike the pipe grid's " %".
-				SITEM = Format(.EQ_E, DEC(2).FORMAT_STR) & "%"
+				SITEM = Format(FNCT_PROP.FTG(DEV_SHOW.IDX).EQ_E, DEC(2).FORMAT_STR) & "%"
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -417,7 +417,7 @@ Friend Class ShowDevice
 				SDESC = "Equivalent Length"
 				' DEC(9) is the format entry this file uses for lengths; the EFV equivalent length
 				' and the anode length use it too.
-				SITEM = Format(.EQ_L, DEC(9).FORMAT_STR) & " " & .LUS
+				SITEM = Format(FNCT_PROP.FTG(DEV_SHOW.IDX).EQ_L, DEC(9).FORMAT_STR) & " " & FNCT_PROP.FTG(DEV_SHOW.IDX).LUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -425,7 +425,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.FTG(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -433,7 +433,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.FTG(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -441,7 +441,7 @@ Friend Class ShowDevice
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.FTG(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & T1
@@ -617,7 +617,7 @@ PRINT_ERROR:
 		Dim SITEM As String
 		Dim SUS As String
 		
-		With PROP.METER(DEV_SHOW.IDX)
+		With FNCT_PROP.METER(DEV_SHOW.IDX)
 			
 			SUS = "     "
 			
@@ -630,7 +630,7 @@ PRINT_ERROR:
 				.Columns(1).MinimumWidth = 268
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -638,7 +638,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Manufacturer"
-				SITEM = MakeStr(.MAKE)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).MAKE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -646,7 +646,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Model"
-				SITEM = MakeStr(.MODEL)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).MODEL)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -654,7 +654,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Meter Type/Style"
-				SITEM = MakeStr(.STYLE)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).STYLE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -662,21 +662,21 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Size"
-				SITEM = MakeStr(.SIZE) & " " & MakeStr(.SIZEUS)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).SIZE) & " " & MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).SIZEUS)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
 				.Rows(I).Cells(1).Value = SITEM & SUS
 				I = I + 1
 				
-				' Only MSTYLE_SM meters get an Inside Diameter row. .ID is put into the string
+				' Only MTR_IDX_SONIC meters get an Inside Diameter row. .ID is put into the string
 				' without formatting, through the implicit conversion that Option Strict Off
 				' allows.
-				Select Case .STYLE
+				Select Case FNCT_PROP.METER(DEV_SHOW.IDX).STYLE
 					
-					Case MSTYLE_SM
+					Case MTR_IDX_SONIC
 						SDESC = "Inside Diameter"
-						SITEM = .ID
+						SITEM = FNCT_PROP.METER(DEV_SHOW.IDX).ID
 						
 						.RowCount = I + 1
 						.Rows(I).Cells(0).Value = SDESC & SUS
@@ -688,7 +688,7 @@ PRINT_ERROR:
 				End Select
 				
 				SDESC = "Minimum Rated Capacity"
-				SITEM = Format(.Q_MIN, DEC(6).FORMAT_STR) & " " & .QUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).Q_MIN, DEC(6).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).QUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -696,7 +696,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Maximum Rated Capacity"
-				SITEM = Format(.Q_MAX, DEC(6).FORMAT_STR) & " " & .QUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).Q_MAX, DEC(6).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).QUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -704,7 +704,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Maximum Rated Velocity"
-				SITEM = Format(.VEL_MAX, DEC(14).FORMAT_STR) & " " & .VEL_US
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).VEL_MAX, DEC(14).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).VEL_US
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -712,7 +712,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Meter Factor"
-				SITEM = Format(.METER_FACTOR, DEC(7).FORMAT_STR) & " " & .METER_FACTOR_US
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).METER_FACTOR, DEC(7).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).METER_FACTOR_US
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -724,8 +724,8 @@ PRINT_ERROR:
 				' dividing by zero. For example, Q_MAX 1000 and Q_MIN 50 give 20, formatted by
 				' DEC(6), followed by " : 1". If either capacity is zero the row reads "Not
 				' Calculated".
-				Dim RANGEABLE As Boolean = (.Q_MAX <> 0 And .Q_MIN <> 0)
-				If RANGEABLE Then SITEM = Format(.Q_MAX / .Q_MIN, DEC(6).FORMAT_STR) & " : 1" Else SITEM = "Not Calculated"
+				Dim RANGEABLE As Boolean = (FNCT_PROP.METER(DEV_SHOW.IDX).Q_MAX <> 0 And FNCT_PROP.METER(DEV_SHOW.IDX).Q_MIN <> 0)
+				If RANGEABLE Then SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).Q_MAX / FNCT_PROP.METER(DEV_SHOW.IDX).Q_MIN, DEC(6).FORMAT_STR) & " : 1" Else SITEM = "Not Calculated"
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -734,17 +734,17 @@ PRINT_ERROR:
 				
 				' VB Case blocks never run into the next case. SM, RT, LD and TURB each match an
 				' empty case, so the Rated Differential row appears only for other styles.
-				Select Case .STYLE
+				Select Case FNCT_PROP.METER(DEV_SHOW.IDX).STYLE
 					
-					Case MSTYLE_SM
+					Case MTR_IDX_SONIC
 						
-					Case MSTYLE_RT
-					Case MSTYLE_LD
-					Case MSTYLE_TURB
+					Case MTR_IDX_ROT
+					Case MTR_IDX_DIA
+					Case MTR_IDX_TURB
 						
 				Case Else
 						SDESC = "Rated Differential"
-						SITEM = Format(.H, DEC(10).FORMAT_STR) & " " & .HUS
+						SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).H, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).HUS
 						
 						.RowCount = I + 1
 						.Rows(I).Cells(0).Value = SDESC & SUS
@@ -756,13 +756,13 @@ PRINT_ERROR:
 				' Frictional Loss here and Maximum Differential below appear for every style
 				' except SM. An SM meter therefore has one extra diameter row and three fewer
 				' differential rows, so row indexes from here on depend on STYLE.
-				Select Case .STYLE
+				Select Case FNCT_PROP.METER(DEV_SHOW.IDX).STYLE
 					
-					Case MSTYLE_SM
+					Case MTR_IDX_SONIC
 						
 				Case Else
 						SDESC = "Frictional Loss"
-						SITEM = Format(.HF, DEC(10).FORMAT_STR) & " " & .HUS
+						SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).HF, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).HUS
 						
 						.RowCount = I + 1
 						.Rows(I).Cells(0).Value = SDESC & SUS
@@ -771,13 +771,13 @@ PRINT_ERROR:
 						
 				End Select
 				
-				Select Case .STYLE
+				Select Case FNCT_PROP.METER(DEV_SHOW.IDX).STYLE
 					
-					Case MSTYLE_SM
+					Case MTR_IDX_SONIC
 						
 				Case Else
 						SDESC = "Maximum Differential"
-						SITEM = Format(.HMAX, DEC(10).FORMAT_STR) & " " & .HUS
+						SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).HMAX, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).HUS
 						
 						.RowCount = I + 1
 						.Rows(I).Cells(0).Value = SDESC & SUS
@@ -787,7 +787,7 @@ PRINT_ERROR:
 				End Select
 				
 				SDESC = "Rated Inlet Pressure"
-				SITEM = Format(.PF, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).PF, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -795,7 +795,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Maximum Pressure"
-				SITEM = Format(.PMAX, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).PMAX, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -803,7 +803,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Inlet Temperature"
-				SITEM = Format(.TF, DEC(13).FORMAT_STR) & " " & .TUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).TF, DEC(13).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).TUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -811,7 +811,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Specific Gravity"
-				SITEM = Format(.SG, DEC(12).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).SG, DEC(12).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -819,7 +819,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Compressibility Factor"
-				SITEM = Format(.ZF, DEC(18).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).ZF, DEC(18).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -827,7 +827,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Atmospheric Pressure"
-				SITEM = Format(.PATM, DEC(10).FORMAT_STR) & " " & .PBUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).PATM, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).PBUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -835,7 +835,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Base Pressure"
-				SITEM = Format(.PB, DEC(10).FORMAT_STR) & " " & .PBUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).PB, DEC(10).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).PBUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -843,7 +843,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Base Temperature"
-				SITEM = Format(.TB, DEC(13).FORMAT_STR) & " " & .TBUS
+				SITEM = Format(FNCT_PROP.METER(DEV_SHOW.IDX).TB, DEC(13).FORMAT_STR) & " " & FNCT_PROP.METER(DEV_SHOW.IDX).TBUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -851,7 +851,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -859,7 +859,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -867,7 +867,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.METER(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -889,7 +889,7 @@ PRINT_ERROR:
 		Dim SITEM As String
 		Dim DUS, PUS, SUS As String
 		
-		With PROP.REG(DEV_SHOW.IDX)
+		With FNCT_PROP.REG(DEV_SHOW.IDX)
 			DUS = MakeStr(.DUS)
 			PUS = MakeStr(.PUS)
 			SUS = "     "
@@ -903,7 +903,7 @@ PRINT_ERROR:
 				.Columns(1).MinimumWidth = 279
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -911,7 +911,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Manufacturer"
-				SITEM = MakeStr(.MAKE)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).MAKE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -919,7 +919,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Model"
-				SITEM = MakeStr(.MODEL)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).MODEL)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -927,7 +927,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Body Size"
-				SITEM = MakeStr(.BODY)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).BODY)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -935,7 +935,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Orifice Size"
-				SITEM = MakeStr(.ORIFICE) & " " & DUS
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).ORIFICE) & " " & DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -943,7 +943,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Outlet Diameter"
-				SITEM = Format(.D, DEC(1).FORMAT_STR) & " " & DUS
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).D, DEC(1).FORMAT_STR) & " " & DUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -967,7 +967,7 @@ PRINT_ERROR:
 				SDESC = "Equation (Control)"
 				' Get_Reg_Str turns the stored equation code into text for display. The Failed
 				' group below uses it the same way.
-				SITEM = Get_Reg_Str(.EQ_C)
+				SITEM = Get_Reg_Str(FNCT_PROP.REG(DEV_SHOW.IDX).EQ_C)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -978,7 +978,7 @@ PRINT_ERROR:
 				' the first 12 characters and then opens Table_Reg using this cell's value as the
 				' file name; the Failed row below relies on the same match.
 				SDESC = "Sizing Table (Control)"
-				SITEM = MakeStr(.TABLE_C)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).TABLE_C)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -987,10 +987,10 @@ PRINT_ERROR:
 				
 				SDESC = "Valve Factor (Control)"
 				' A negative control factor shows as N/A instead of a number.
-				If .CG_C < 0 Then
+				If FNCT_PROP.REG(DEV_SHOW.IDX).CG_C < 0 Then
 					SITEM = "N/A"
 				Else
-					SITEM = Format(.CG_C, DEC(40).FORMAT_STR)
+					SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).CG_C, DEC(40).FORMAT_STR)
 				End If
 				
 				.RowCount = I + 1
@@ -999,7 +999,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Parameter 1 (Control)"
-				SITEM = Format(.P1_C, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).P1_C, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1007,7 +1007,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Parameter 2 (Control)"
-				SITEM = Format(.P2_C, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).P2_C, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1015,7 +1015,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Equation (Failed)"
-				SITEM = Get_Reg_Str(.EQ_F)
+				SITEM = Get_Reg_Str(FNCT_PROP.REG(DEV_SHOW.IDX).EQ_F)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1023,7 +1023,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Sizing Table (Failed)"
-				SITEM = MakeStr(.TABLE_F)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).TABLE_F)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1031,10 +1031,10 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Wide-Open Factor (Failed)"
-				If .CG_C < 0 Then
+				If FNCT_PROP.REG(DEV_SHOW.IDX).CG_C < 0 Then
 					SITEM = "N/A"
 				Else
-					SITEM = Format(.CG_F, DEC(40).FORMAT_STR)
+					SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).CG_F, DEC(40).FORMAT_STR)
 				End If
 				
 				.RowCount = I + 1
@@ -1043,7 +1043,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Parameter 1 (Failed)"
-				SITEM = Format(.P1_F, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).P1_F, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1051,7 +1051,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Parameter 2 (Failed)"
-				SITEM = Format(.P2_F, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).P2_F, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1059,7 +1059,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Min Differential"
-				SITEM = Format(.DP, DEC(10).FORMAT_STR) & " " & PUS
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).DP, DEC(10).FORMAT_STR) & " " & PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1067,7 +1067,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Max Inlet Pressure"
-				SITEM = Format(.PI_MAX, DEC(10).FORMAT_STR) & " " & PUS
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).PI_MAX, DEC(10).FORMAT_STR) & " " & PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1075,7 +1075,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Max Outlet Pressure"
-				SITEM = Format(.PO_MAX, DEC(10).FORMAT_STR) & " " & PUS
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).PO_MAX, DEC(10).FORMAT_STR) & " " & PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1083,7 +1083,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Min Outlet Pressure"
-				SITEM = Format(.PO_MIN, DEC(10).FORMAT_STR) & " " & PUS
+				SITEM = Format(FNCT_PROP.REG(DEV_SHOW.IDX).PO_MIN, DEC(10).FORMAT_STR) & " " & PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1091,7 +1091,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1099,7 +1099,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1107,7 +1107,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.REG(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1128,7 +1128,7 @@ PRINT_ERROR:
 		Dim SITEM As String
 		Dim SUS As String
 		
-		With PROP.EFV(DEV_SHOW.IDX)
+		With FNCT_PROP.EFV(DEV_SHOW.IDX)
 			
 			SUS = "     "
 			
@@ -1141,7 +1141,7 @@ PRINT_ERROR:
 				.Columns(1).MinimumWidth = 312
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1149,7 +1149,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Manufacturer"
-				SITEM = MakeStr(.MAKE)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).MAKE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1157,7 +1157,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Model"
-				SITEM = MakeStr(.MODEL)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).MODEL)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1165,7 +1165,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Body Size"
-				SITEM = MakeStr(.SIZE)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).SIZE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1173,7 +1173,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Equivalent Diameter"
-				SITEM = Format(.EQ_D, DEC(1).FORMAT_STR) & " " & MakeStr(.DUS)
+				SITEM = Format(FNCT_PROP.EFV(DEV_SHOW.IDX).EQ_D, DEC(1).FORMAT_STR) & " " & MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).DUS)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1181,7 +1181,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Equivalent Length"
-				SITEM = Format(.EQ_L, DEC(9).FORMAT_STR) & " " & MakeStr(.LUS)
+				SITEM = Format(FNCT_PROP.EFV(DEV_SHOW.IDX).EQ_L, DEC(9).FORMAT_STR) & " " & MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).LUS)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1189,7 +1189,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Rated Capacity"
-				SITEM = Format(.Q, DEC(6).FORMAT_STR) & " " & .QUS
+				SITEM = Format(FNCT_PROP.EFV(DEV_SHOW.IDX).Q, DEC(6).FORMAT_STR) & " " & FNCT_PROP.EFV(DEV_SHOW.IDX).QUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1197,7 +1197,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Pressure Rating"
-				SITEM = Format(.PMAX, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.EFV(DEV_SHOW.IDX).PMAX, DEC(10).FORMAT_STR) & " " & FNCT_PROP.EFV(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1205,7 +1205,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Data Table"
-				SITEM = MakeStr(.DATA_TABLE)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).DATA_TABLE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1213,7 +1213,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1221,7 +1221,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1229,7 +1229,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.EFV(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1250,7 +1250,7 @@ PRINT_ERROR:
 		Dim SITEM As String
 		Dim SUS As String
 		
-		With PROP.RLF(DEV_SHOW.IDX)
+		With FNCT_PROP.RLF(DEV_SHOW.IDX)
 			
 			SUS = "     "
 			
@@ -1263,7 +1263,7 @@ PRINT_ERROR:
 				.Columns(1).MinimumWidth = 323
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1271,7 +1271,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Manufacturer"
-				SITEM = MakeStr(.MAKE)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).MAKE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1279,7 +1279,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Model"
-				SITEM = MakeStr(.MODEL)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).MODEL)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1287,7 +1287,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Body Size"
-				SITEM = MakeStr(.BODY)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).BODY)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1296,7 +1296,7 @@ PRINT_ERROR:
 				
 				SDESC = "Diameter, Inlet"
 				' The inlet and outlet diameters are formatted by DEC(1) but shown without units.
-				SITEM = Format(.D_IN, DEC(1).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).D_IN, DEC(1).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1304,7 +1304,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Diameter, Outlet"
-				SITEM = Format(.D_OUT, DEC(1).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).D_OUT, DEC(1).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1312,7 +1312,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Orifice Size"
-				SITEM = MakeStr(.ORIFICE)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).ORIFICE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1320,7 +1320,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Orifice Area"
-				SITEM = Format(.A, DEC(44).FORMAT_STR) & " " & .AUS
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).A, DEC(44).FORMAT_STR) & " " & FNCT_PROP.RLF(DEV_SHOW.IDX).AUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1342,7 +1342,7 @@ PRINT_ERROR:
 				SDESC = "Equation"
 				' Get_Rlf_Str gets the stored equation code plus a fixed second argument, and the
 				' text it returns is shown unchanged.
-				SITEM = Get_Rlf_Str(.EQ, "GC.6.0")
+				SITEM = Get_Rlf_Str(FNCT_PROP.RLF(DEV_SHOW.IDX).EQ, "GC.6.0")
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1350,7 +1350,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Valve Factor"
-				SITEM = Format(.CV, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).CV, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1358,7 +1358,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Parameter 1"
-				SITEM = Format(.P1, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).P1, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1366,7 +1366,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Parameter 2"
-				SITEM = Format(.P2, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).P2, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1374,7 +1374,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Min Differential"
-				SITEM = Format(.DP_MIN, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).DP_MIN, DEC(10).FORMAT_STR) & " " & FNCT_PROP.RLF(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1382,7 +1382,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Reset Differential"
-				SITEM = Format(.DP_RESET, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).DP_RESET, DEC(10).FORMAT_STR) & " " & FNCT_PROP.RLF(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1390,7 +1390,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Max Inlet Pressure"
-				SITEM = Format(.PI_MAX, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).PI_MAX, DEC(10).FORMAT_STR) & " " & FNCT_PROP.RLF(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1398,7 +1398,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Max Set Pressure"
-				SITEM = Format(.PO_MAX, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).PO_MAX, DEC(10).FORMAT_STR) & " " & FNCT_PROP.RLF(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1406,7 +1406,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Min Set Pressure"
-				SITEM = Format(.PO_MIN, DEC(10).FORMAT_STR) & " " & .PUS
+				SITEM = Format(FNCT_PROP.RLF(DEV_SHOW.IDX).PO_MIN, DEC(10).FORMAT_STR) & " " & FNCT_PROP.RLF(DEV_SHOW.IDX).PUS
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1414,7 +1414,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1422,7 +1422,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1430,7 +1430,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.RLF(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1451,7 +1451,7 @@ PRINT_ERROR:
 		Dim SITEM As String
 		Dim SUS As String
 		
-		With PROP.VLV(DEV_SHOW.IDX)
+		With FNCT_PROP.VLV(DEV_SHOW.IDX)
 			
 			SUS = "     "
 			
@@ -1464,7 +1464,7 @@ PRINT_ERROR:
 				.Columns(1).MinimumWidth = 289
 				
 				SDESC = "Size/Type Code"
-				SITEM = MakeStr(.TYPE)
+				SITEM = MakeStr(FNCT_PROP.VLV(DEV_SHOW.IDX).TYPE)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1472,7 +1472,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Body Size"
-				SITEM = Format(.D, DEC(1).FORMAT_STR) & " " & MakeStr(.DUS)
+				SITEM = Format(FNCT_PROP.VLV(DEV_SHOW.IDX).D, DEC(1).FORMAT_STR) & " " & MakeStr(FNCT_PROP.VLV(DEV_SHOW.IDX).DUS)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1480,7 +1480,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Sizing Equation"
-				SITEM = Get_Valve_Str(.EQ)
+				SITEM = Get_Valve_Str(FNCT_PROP.VLV(DEV_SHOW.IDX).EQ)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1488,7 +1488,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Valve Sizing Factor"
-				SITEM = Format(.CV, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.VLV(DEV_SHOW.IDX).CV, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1496,7 +1496,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Sizing Parameter 1"
-				SITEM = Format(.P1, DEC(40).FORMAT_STR)
+				SITEM = Format(FNCT_PROP.VLV(DEV_SHOW.IDX).P1, DEC(40).FORMAT_STR)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1504,7 +1504,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Max Operating Pressure"
-				SITEM = Format(.P_MAX, DEC(10).FORMAT_STR) & " " & MakeStr(.PUS)
+				SITEM = Format(FNCT_PROP.VLV(DEV_SHOW.IDX).P_MAX, DEC(10).FORMAT_STR) & " " & MakeStr(FNCT_PROP.VLV(DEV_SHOW.IDX).PUS)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1512,7 +1512,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Description"
-				SITEM = MakeStr(.DESC)
+				SITEM = MakeStr(FNCT_PROP.VLV(DEV_SHOW.IDX).DESC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1520,7 +1520,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Reference"
-				SITEM = MakeStr(.REF)
+				SITEM = MakeStr(FNCT_PROP.VLV(DEV_SHOW.IDX).REF)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1528,7 +1528,7 @@ PRINT_ERROR:
 				I = I + 1
 				
 				SDESC = "Specification"
-				SITEM = MakeStr(.SPEC)
+				SITEM = MakeStr(FNCT_PROP.VLV(DEV_SHOW.IDX).SPEC)
 				
 				.RowCount = I + 1
 				.Rows(I).Cells(0).Value = SDESC & SUS
@@ -1550,7 +1550,7 @@ PRINT_ERROR:
         Dim DUS, LUS As String
         Dim T1 As String
 
-        With PROP.ANODE(DEV_SHOW.IDX)
+        With FNCT_PROP.ANODE(DEV_SHOW.IDX)
             DUS = MakeStr(.DUS)
             LUS = MakeStr(.LUS)
             T1 = "     "
@@ -1564,7 +1564,7 @@ PRINT_ERROR:
                 .Columns(1).MinimumWidth = 315
 
                 SDESC = "Size/Type Code"
-                SITEM = MakeStr(.TYPE)
+                SITEM = MakeStr(FNCT_PROP.ANODE(DEV_SHOW.IDX).TYPE)
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1572,7 +1572,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Manufacturer"
-                SITEM = MakeStr(.MAKE)
+                SITEM = MakeStr(FNCT_PROP.ANODE(DEV_SHOW.IDX).MAKE)
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1580,7 +1580,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Material"
-                SITEM = MakeStr(.MTRL)
+                SITEM = MakeStr(FNCT_PROP.ANODE(DEV_SHOW.IDX).MTRL)
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1588,7 +1588,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Weight"
-                SITEM = Format(.WT, DEC(17).FORMAT_STR) & " " & .WTUS
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).WT, DEC(17).FORMAT_STR) & " " & FNCT_PROP.ANODE(DEV_SHOW.IDX).WTUS
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1596,7 +1596,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Diameter"
-                SITEM = Format(.D, DEC(1).FORMAT_STR) & " " & .DUS
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).D, DEC(1).FORMAT_STR) & " " & FNCT_PROP.ANODE(DEV_SHOW.IDX).DUS
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1604,7 +1604,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Length"
-                SITEM = Format(.L, DEC(9).FORMAT_STR) & " " & .LUS
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).L, DEC(9).FORMAT_STR) & " " & FNCT_PROP.ANODE(DEV_SHOW.IDX).LUS
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1612,7 +1612,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Current Capacity"
-                SITEM = Format(.I, DEC(46).FORMAT_STR) & " " & .IUS
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).I, DEC(46).FORMAT_STR) & " " & FNCT_PROP.ANODE(DEV_SHOW.IDX).IUS
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1620,7 +1620,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Efficiency"
-                SITEM = Format(.EFF, DEC(2).FORMAT_STR) & "%"
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).EFF, DEC(2).FORMAT_STR) & "%"
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1630,7 +1630,7 @@ PRINT_ERROR:
                 SDESC = "Dissipation Rate"
                 ' Uses a literal format instead of a DEC entry: up to ten decimal places with
                 ' trailing zeros dropped, so 0.00012 shows as "0.00012".
-                SITEM = Format(.D_RATE, "0.##########") & " " & .RTUS
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).D_RATE, "0.##########") & " " & FNCT_PROP.ANODE(DEV_SHOW.IDX).RTUS
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1639,7 +1639,7 @@ PRINT_ERROR:
 
                 SDESC = "Potential"
                 ' The potential is always labelled in volts; no units member is read.
-                SITEM = Format(.VDP, DEC(49).FORMAT_STR) & " V"
+                SITEM = Format(FNCT_PROP.ANODE(DEV_SHOW.IDX).VDP, DEC(49).FORMAT_STR) & " V"
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1647,7 +1647,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Description"
-                SITEM = MakeStr(.DESC)
+                SITEM = MakeStr(FNCT_PROP.ANODE(DEV_SHOW.IDX).DESC)
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1655,7 +1655,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Reference"
-                SITEM = MakeStr(.REF)
+                SITEM = MakeStr(FNCT_PROP.ANODE(DEV_SHOW.IDX).REF)
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1663,7 +1663,7 @@ PRINT_ERROR:
                 I = I + 1
 
                 SDESC = "Specification"
-                SITEM = MakeStr(.SPEC)
+                SITEM = MakeStr(FNCT_PROP.ANODE(DEV_SHOW.IDX).SPEC)
 
                 .RowCount = I + 1
                 .Rows(I).Cells(0).Value = SDESC & T1
@@ -1704,9 +1704,9 @@ PRINT_ERROR:
 
             ' Relief valves have an empty case. Like every kind other than regulators, they reach
             ' the Specification check after the Select.
-            Case DEV_TYPE_RLF
+            Case TIDX_RLF
 
-            Case DEV_TYPE_REG
+            Case TIDX_REG
 
                 ' Matches both the "Sizing Table (Control)" and "Sizing Table (Failed)" rows. The
                 ' cell value becomes the shared TABLE_REG_FILE; the sizing table opens and this
@@ -1974,7 +1974,7 @@ PRINT_ERROR:
         Dim R As Short = GRD.CurrentCell.RowIndex
 
         Select Case DEV_SHOW.STYLE
-            Case DEV_TYPE_REG
+            Case TIDX_REG
             Case Else
                 Exit Sub
         End Select
