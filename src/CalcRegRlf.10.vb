@@ -468,4 +468,16 @@ CALC_ERR:
 
   End Function
 
+  ''' <summary>
+  ''' Maximum station capacity with no velocity limit: the Calc_Max_Vel search run with the velocity
+  ''' limit at its sonic setting (VELOCITY_NORM = -1), so only sonic flow ends it. The user's limit
+  ''' is put back afterwards, and the return codes are those of Calc_Max_Vel.
+  ''' </summary>
+  Public Function Calc_Max_No_Vel(ByRef Q_IN As Double, ByRef Q_OUT As Double, ByRef Q_STACK As Double, ByRef Q_MAX As Double, ByRef Q_MIN As Double, ByRef P1 As Single, ByRef P2 As Single, ByRef P3 As Single, ByRef P4 As Single, ByRef P5 As Single, ByRef P_STACK As Single, ByRef P7 As Single, ByRef REG_Q As Double, ByRef VEL12 As Single, ByRef VEL34 As Single, ByRef VEL47 As Single, ByRef VEL56 As Single, ByRef VEL_REG As Single, ByRef VEL_RV As Single, ByRef TF12 As Single, ByRef TF34 As Single, ByRef TF56 As Single, ByRef CG_REQ As Single, ByRef REG_MODE As Short, ByRef ALLOW_EMPTY As Short, ByRef pb As Single, ByRef tb As Single, ByRef sg As Single, ByRef mu As Single, ByRef cpcv As Single, ByRef patm_method As Short) As Short
+    Dim VEL_HOLD As Single = VELOCITY_NORM
+    VELOCITY_NORM = -1
+    Calc_Max_No_Vel = Calc_Max_Vel(Q_IN, Q_OUT, Q_STACK, Q_MAX, Q_MIN, P1, P2, P3, P4, P5, P_STACK, P7, REG_Q, VEL12, VEL34, VEL47, VEL56, VEL_REG, VEL_RV, TF12, TF34, TF56, CG_REQ, REG_MODE, ALLOW_EMPTY, pb, tb, sg, mu, cpcv, patm_method)
+    VELOCITY_NORM = VEL_HOLD
+  End Function
+
 End Class

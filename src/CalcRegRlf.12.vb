@@ -62,20 +62,20 @@ Partial Class CalcRegRlf
 
                     'Controlling or wide open CG factor
 
-                    If PROP.REG(INDEX).EQ_F = 9 then
+                    If FNCT_PROP.REG(INDEX).EQ_F = 9 then
                         DAT_CGRATE.Text = "N/A"
                     Else
-                        DAT_CGRATE.Text = Format(PROP.REG(INDEX).CG_F, DEC(40).FORMAT_STR)
+                        DAT_CGRATE.Text = Format(FNCT_PROP.REG(INDEX).CG_F, DEC(40).FORMAT_STR)
                     End if
 
                 Case Else   'Normal
 
                     'Controlling or wide open CG factor
 
-                    If PROP.REG(INDEX).EQ_C = 9 then
+                    If FNCT_PROP.REG(INDEX).EQ_C = 9 then
                         DAT_CGRATE.Text = "N/A"
                     Else
-                        DAT_CGRATE.Text = Format(PROP.REG(INDEX).CG_C, DEC(40).FORMAT_STR)
+                        DAT_CGRATE.Text = Format(FNCT_PROP.REG(INDEX).CG_C, DEC(40).FORMAT_STR)
                     End if
 
             End Select
@@ -99,7 +99,7 @@ Partial Class CalcRegRlf
         Dim INDEX As long = Get_List_Itemdata(DAT_LST_RLF)
 
         If INDEX > 0 then
-            With PROP.RLF(INDEX)
+            With FNCT_PROP.RLF(INDEX)
                 Select Case .EQ
                     Case 12, 13, 14 'Varible Orifice
 
@@ -368,24 +368,24 @@ Partial Class CalcRegRlf
 
         APPFORM(26).STYLE = 2
 
-        Make_List_Units(UNIT_LST_EUS,"EUS")
-        Make_List_Units(UNIT_LST_PUS1,"PUS")
-        Make_List_Units(UNIT_LST_ZUS,"LUS")
-        Make_List_Units(UNIT_LST_TUS,"TUS")
-        Make_List_Units(UNIT_LST_PUS2,"PUS")
-        Make_List_Units(UNIT_LST_QUS,"QUS")
-        Make_List_Units(UNIT_LST_PUS3,"PUS")
-        Make_List_Units(UNIT_LST_AUS,"AUS")
-        Make_List_Units(UNIT_LST_VELUS,"VELUS")
+        Make_List_Units(UNIT_LST_EUS,"EUS",True)
+        Make_List_Units(UNIT_LST_PUS1,"PUS",True)
+        Make_List_Units(UNIT_LST_ZUS,"LUS",True)
+        Make_List_Units(UNIT_LST_TUS,"TUS",True)
+        Make_List_Units(UNIT_LST_PUS2,"PUS",True)
+        Make_List_Units(UNIT_LST_QUS,"QUS",True)
+        Make_List_Units(UNIT_LST_PUS3,"PUS",True)
+        Make_List_Units(UNIT_LST_AUS,"AUS",True)
+        Make_List_Units(UNIT_LST_VELUS,"VELUS",True)
 
-        Make_List("EQ",DAT_LST_EQ_SUP)
-        Make_List_Prop(DAT_LST_REG,"REG_W_TABLES")
-        Make_List_Prop(DAT_LST_RLF,"RLF")
-        Make_List("1TO2",DAT_LST_NV)
-        Make_List("EQ",DAT_LST_EQ_INT)
-        Make_List("EQ",DAT_LST_EQ_STK)
+        Make_List("EQ",DAT_LST_EQ_SUP,True)
+        Make_List_Prop(DAT_LST_REG,"REG_W_TABLES",True)
+        Make_List_Prop(DAT_LST_RLF,"RLF",True)
+        Make_List("1TO2",DAT_LST_NV,True)
+        Make_List("EQ",DAT_LST_EQ_INT,True)
+        Make_List("EQ",DAT_LST_EQ_STK,True)
 
-        Make_List("REGCODE",LST_CODE)
+        Make_List("REGCODE",LST_CODE,True)
 
         ' The item data 0 to 3 here is what the handlers in this form test. Only 1 is treated as
         ' failed, and the two maximum-capacity modes display like Normal.

@@ -26,7 +26,7 @@ Partial Friend Class CalcRegRlf
         ' Any read or conversion error is passed over and execution continues with the next
         ' statement, so the whole load runs through to FileClose without raising to the caller.
         On Error Resume Next
-        CALC_OK = APP_FALSE
+        CALC_OK = False
         i = FreeFile()
         FileOpen(i, DATAFILE, OpenMode.Input)
         Input(i, ANSWER)
@@ -216,7 +216,7 @@ Partial Friend Class CalcRegRlf
         ' cancel, -3 for an abandoned print error.
         APP_CANCEL = 0 : ERRNUM = 0
         ' KX is passed to every print helper; it is negated for Do_Print_Prgm and then reused as
-        ' APP_FALSE for Set_App_Wait.
+        ' False for Set_App_Wait.
         Dim KX As Short = 1
         SKIP_DATE = 1
         ' The event arguments are kept in shared state so the print helpers can draw on the same
@@ -323,7 +323,7 @@ Partial Friend Class CalcRegRlf
         Application.DoEvents()
         ' On a user cancel, the code records -2 and joins the normal cleanup below; both paths end
         ' at the same label.
-        If APP_CANCEL = APP_TRUE Then ERRNUM = -2 : GoTo Print_Calc_Header
+        If APP_CANCEL = True Then ERRNUM = -2 : GoTo Print_Calc_Header
 
 ' Cleanup shared by the normal, cancel and abandoned-error exits: it ends the page, closes the
 ' print dialog, clears the wait state and reports the outcome.
@@ -331,7 +331,7 @@ Print_Calc_Header:
         PRINT_EVENT.HasMorePages = False
         SetPrint.Close()
         On Error GoTo 0
-        KX = APP_FALSE
+        KX = False
         Call Set_App_Wait(KX)
         Call Do_Print_Msg(ERRNUM)
         Exit Sub
@@ -340,7 +340,7 @@ PrintError:
         ' Retry falls through to Resume, which reruns the failing statement; Cancel records -3 and
         ' jumps to the cleanup.
         If MsgBox("Print Error - Check Printer and Connections & Try Again.", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.RetryCancel, MsgBoxStyle), "LantaNia Error...") = MsgBoxResult.Cancel Then
-            APP_CANCEL = APP_TRUE : ERRNUM = -3 : Resume Print_Calc_Header
+            APP_CANCEL = True : ERRNUM = -3 : Resume Print_Calc_Header
         End If
         ' Reruns the statement that raised the error, so the prompt repeats until that statement
         ' succeeds or the user cancels.

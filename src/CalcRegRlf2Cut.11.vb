@@ -4,6 +4,9 @@ Option Explicit On
 Partial Friend Class CalcRegRlf2Cut
 	Inherits System.Windows.Forms.Form
 	
+	' The relief valve line a version 2 file holds ahead of the supply values (see Get_GC50).
+	Private REG_OPENING_TYPE As String
+	
 	
 	''' <summary>
 	''' Fields are read strictly in the order the file stores them, so every Input or LineInput here
@@ -326,7 +329,7 @@ GC50_GC5_Read_Err:
 		ELV_UNIT = False
 		' A label that starts with "A" means the input already shows atmospheric pressure, so its
 		' current unit is already an absolute pressure unit.
-		If Left(LBL_ELEV_SUP1.Text, 1) = "A" Then
+		If Strings.Left(LBL_ELEV_SUP1.Text, 1) = "A" Then
 			ELV_UNIT = True
 		End If
 		Select Case PA_METHOD

@@ -490,7 +490,7 @@ Partial Friend Class CalcRegRlf2Cut
             ' result is taken from V_OUT1. The same elevation and the same PATM are given for both
             ' ends, so no change in height is modelled.
             FNCT_PIPECALC.Calc_Pipe(INDX, "P2", PIDX, TIDX, EFF_SUP1, CIDX, S_DOWN, P_SUP1, V_OUT1,
-                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF)
+                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             ' With no components there is no pipe loss, so the regulator inlet equals the supply
             ' pressure.
@@ -527,7 +527,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' The intermediate pipe starts from the regulator outlet pressure P_OUT and yields V_OUT2.
         If (N_COMP2 <> 0) Then
             FNCT_PIPECALC.Calc_Pipe(INDX1, "P2", PIDX1, TIDX1, EFF_INT1, CIDX1, S_DOWN, P_OUT, V_OUT2,
-                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF)
+                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             V_OUT2 = P_OUT
         End If
@@ -536,7 +536,7 @@ Partial Friend Class CalcRegRlf2Cut
             ' The second stage supply pipe continues from the first intermediate outlet V_OUT2; an
             ' empty section leaves V_SUP2 equal to V_OUT2.
             FNCT_PIPECALC.Calc_Pipe(INDX1, "P2", PIDX2, TIDX2, EFF_INT1, CIDX2, S_DOWN, V_OUT2, V_SUP2,
-                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF)
+                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             V_SUP2 = V_OUT2
         End If
@@ -565,14 +565,14 @@ Partial Friend Class CalcRegRlf2Cut
             ' The second stage intermediate and outlet pipes carry the chain on from P_OUT2 to
             ' P_DOWN, the pressure delivered downstream.
             FNCT_PIPECALC.Calc_Pipe(INDX2, "P2", PIDX3, TIDX3, EFF_INT2, CIDX3, S_DOWN, P_OUT2, V_INT2,
-                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF)
+                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             V_INT2 = P_OUT2
         End If
 
         If (N_COMP5 <> 0) Then
             FNCT_PIPECALC.Calc_Pipe(INDX2, "P2", PIDX4, TIDX4, EFF_INT2, CIDX4, S_DOWN, V_INT2, P_DOWN,
-                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF)
+                                    Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             P_DOWN = V_INT2
         End If
@@ -638,7 +638,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_SUP1.Text = Format(V_OUT1 / P_FACT, FNCT_DEC.DEC(10).FORMAT_STR) & P_UNITS
         DAT_Q_SUP1.Text = Format(S_DOWN / Q_FACT, FNCT_DEC.DEC(6).FORMAT_STR) & Q_UNITS
 
-        DAT_MAXVEL_SUP1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_OUTS, VEL_LMT))
+        DAT_MAXVEL_SUP1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_OUTS, VEL_LMT, 0))
         DAT_MAXVEL_SUP1.Text = Format(V_OUTS / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR)
 
         ' The regulator inlet is the supply pipe outlet, so its text is copied instead of being
@@ -654,7 +654,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_INT1.Text = Format(V_OUT2 / P_SF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_Q_INT1.Text = DAT_Q_SUP1.Text
 
-        DAT_MAXVEL_INT1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_INTS, VEL_LMT))
+        DAT_MAXVEL_INT1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_INTS, VEL_LMT, 0))
         DAT_MAXVEL_INT1.Text = Format(V_INTS / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & TEMP_STR
         '
         DAT_INP_RLF1.Text = DAT_OUTP_INT1.Text
@@ -669,7 +669,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_STK1.Text = DAT_INP_STK1.Text
         DAT_Q_STK1.Text = DAT_Q_RLF1.Text
 
-        DAT_MAXVEL_STK1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_STKS, VEL_LMT))
+        DAT_MAXVEL_STK1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_STKS, VEL_LMT, 0))
         DAT_MAXVEL_STK1.Text = Format(V_STKS / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & TEMP_STR
         '
         LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(&H80000008)
@@ -748,7 +748,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_SUP2.Text = Format(V_SUP2 / P_SF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_Q_SUP2.Text = DAT_Q_SUP1.Text
         '
-        DAT_MAXVEL_SUP2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_SUPD, VEL_LMT))
+        DAT_MAXVEL_SUP2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_SUPD, VEL_LMT, 0))
         DAT_MAXVEL_SUP2.Text = Format(V_SUPD / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & TEMP_STR
         '
         DAT_INP_REG2.Text = DAT_OUTP_SUP2.Text
@@ -761,7 +761,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_INT2.Text = Format(V_INT2 / P_SF2, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2
         DAT_Q_INT2.Text = DAT_Q_SUP2.Text
 
-        DAT_MAXVEL_INT2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_INTD, VEL_LMT))
+        DAT_MAXVEL_INT2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_INTD, VEL_LMT, 0))
         DAT_MAXVEL_INT2.Text = Format(V_INTD / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & TEMP_STR
         '
         DAT_INP_RLF2.Text = DAT_OUTP_INT2.Text
@@ -777,7 +777,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_STK2.Text = DAT_INP_STK2.Text
         DAT_Q_STK2.Text = DAT_Q_RLF2.Text
 
-        DAT_MAXVEL_STK2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_STKD, VEL_LMT))
+        DAT_MAXVEL_STK2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_STKD, VEL_LMT, 0))
         DAT_MAXVEL_STK2.Text = Format(V_STKD / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & TEMP_STR
         '
         ' ************************************
@@ -822,7 +822,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_OUTP_DOWN.Text = Format(P_DOWN / P_SF2, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2
         DAT_Q_DOWN.Text = Format(S_DOWN / Q_FACT, FNCT_DEC.DEC(6).FORMAT_STR) & Q_UNITS
 
-        DAT_MAXVEL_DOWN.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_DOWN, VEL_LMT))
+        DAT_MAXVEL_DOWN.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_DOWN, VEL_LMT, 0))
         DAT_MAXVEL_DOWN.Text = Format(V_DOWN / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & " " & TEMP_STR
         '
         ' ************************************

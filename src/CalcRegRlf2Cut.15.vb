@@ -737,7 +737,7 @@ Partial Class CalcRegRlf2Cut
                         ' valve's flow.
                         Call FNCT_PIPECALC.Calc_Pipe(Stk_EQN, "P1",
                                             Stk_W, Stk_L, Stk_Pout, Stk_Volt, MBP, MIP, RV_PIN,
-                                            Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                            Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                     Else
                         MIP = RV_PIN
                     End If
@@ -777,7 +777,7 @@ Partial Class CalcRegRlf2Cut
                         If Lat_L <> 0 Then
                             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
                                                 Lat_W, Lat_L, PD_vdot, Int_Volt, MBP, D_LI, D_L,
-                                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                         Else
                             D_LI = D_L
                         End If
@@ -785,14 +785,14 @@ Partial Class CalcRegRlf2Cut
                         If Hdr_L <> 0 Then
                             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
                                                 Hdr_W, Hdr_L, PD_vdot, Int_Volt, MBP * RV_No, D_LD, D_LI,
-                                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                         Else
                             D_LD = D_LI
                         End If
 
                         Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
                                                    W2, L2, PD_vdot, Int_Volt, Reg1_Set_P, Reg1_Pout, D_LD,
-                                                   Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                                   Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
 
                     Else
 
@@ -826,7 +826,7 @@ Partial Class CalcRegRlf2Cut
                     If Ck_Sup <> 0 Then
                         Call FNCT_PIPECALC.Calc_Pipe(Sup_EQN, "P1",
                                                    W1, L1, Sup_vdot, Sup_Volt, Reg1_Set_P, Sup_InP, Reg1_InP,
-                                                   Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                                   Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                     Else
                         Sup_InP = Reg1_InP
                     End If
@@ -896,7 +896,7 @@ Success_out:
         If Ck_Stk <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Stk_EQN, "P1",
                 Stk_W, Stk_L, Stk_Pout, Stk_Volt, MBP, MIP, StkOUT_MaxP,
-                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             MIP = StkOUT_MaxP
         End If
@@ -911,7 +911,7 @@ Success_out:
                 If Lat_L <> 0 Then
                     Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
                                         Lat_W, Lat_L, PD_vdot, Int_Volt, MBP, D_LI, D_L,
-                                        Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                        Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                 Else
                     D_LI = D_L
                 End If
@@ -919,14 +919,14 @@ Success_out:
                 If Hdr_L <> 0 Then
                     Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
                                         Hdr_W, Hdr_L, PD_vdot, Int_Volt, MBP * RV_No, D_LD, D_LI,
-                                        Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                        Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                 Else
                     D_LD = D_LI
                 End If
 
                 Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
                                         W2, L2, PD_vdot, Int_Volt, Reg1_Set_P, Reg1_Pout, D_LD,
-                                        Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                        Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
 
             Else
                 D_LI = D_L
@@ -948,7 +948,7 @@ Success_out:
             ' header outlet pressure D_LD.
             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P2",
                                 Sup2_W, Sup2_L, PD_vdot, Dwn_Volt, MinQ, D_LD, Reg2_Pin,
-                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Reg2_Pin = D_LD
         End If
@@ -971,7 +971,7 @@ Success_out:
         If Ck_Int2 <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Int2_EQN, "P2",
                                 Int2_W, Int2_L, PU2_vdot, Int2_Volt, MinQ, Reg2_Pout, Int2_Pout,
-                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Int2_Pout = Reg2_Pout
         End If
@@ -979,7 +979,7 @@ Success_out:
         If Ck_Out <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Int2_EQN, "P2",
                                 Out_W, Out_L, PU2_vdot, Out_Volt, MinQ, Int2_Pout, Dwn_POut,
-                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF)
+                                Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Dwn_POut = Int2_Pout
         End If

@@ -62,7 +62,7 @@ Partial Friend Class CalcRegRlf2Cut
 		
         Do_Print_Filename(FILENAME, PRINT_LANDSCAPE)
 
-        If PRINT_SCHEMATIC Then Print_Schematic(0, PRINT_LANDSCAPE)
+        If PRINT_SCHEMATIC Then Me.Print_Schematic(0, PRINT_LANDSCAPE)
 		
 		Do_Print_Section_Title("General Data...", PRINT_LANDSCAPE, 0)
 		' PRINT_Y is the shared vertical cursor; adding PRINT_LSPACE without printing leaves one

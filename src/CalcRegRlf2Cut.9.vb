@@ -2,6 +2,15 @@ Partial Friend Class CalcRegRlf2Cut
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Operating modes Calc_Fail_First tests to choose the pressure it returns in P3.
+    ''' </summary>
+    Private Enum EN_MODE As Short
+        DIRECT = 0
+        RESTRICT = 1
+        STACK = 2
+    End Enum
+
+    ''' <summary>
     ''' Simulates a first-stage regulator that has failed wide open. It checks the form inputs, then
     ''' searches for the inlet flow Q_IN at which the pressure, worked back from the stack outlet to
     ''' the supply inlet, matches the maximum inlet pressure. Then it shows the pressures,
@@ -238,7 +247,7 @@ Partial Friend Class CalcRegRlf2Cut
         DP_MIN = 0
         ' DP_MIN stays 0 unless preference 11 selects the minimum-pressure option, and it only
         ' feeds the partly-open warning at the end.
-        If PREF(11) = EN_PREF_RLF.MIN_P Then
+        If PREF(11) = 0 Then
             DP_MIN = RLF(DC_3).DP_MIN * PFACT_R
         End If
 
@@ -261,7 +270,7 @@ Partial Friend Class CalcRegRlf2Cut
             ' With the barometric method the elevation entry is read as a pressure, factored by
             ' the unit named in the elevation unit list; other methods pass the factored elevation
             ' Z1 to Calc_Patm.
-            Case EN_PATM_TYPE.BAROM_ELEV
+            Case PATM_METHOD_ENTERED
                 PATM = DP_2 * Calc_Fact("PUS", AUS, 0)
             Case Else
                 PATM = Calc_Patm(Z1, Z1, patm_method)
