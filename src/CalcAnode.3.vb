@@ -4,6 +4,16 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class CalcAnode
     Inherits System.Windows.Forms.Form
 
+    ' Saved CALC_ITEM and CALC_ITEM_2 codes, the Tags of the result labels: anode count
+    ' (CALC_LBL_NANODE 0) or pipe length (CALC_LBL_LPIPE 1), utilization factor
+    ' (CALC_LBL_UFACT 4) or life (CALC_LBL_LIFE 5).
+    Private Enum Calculation_Type As Short
+        Perpendicular = 0
+        Parallel = 1
+        Enter_Current_Density_Enter_Current = 4
+        Enter_Life_Enter_Current = 5
+    End Enum
+
     ''' <summary>
     ''' The fields are read strictly in the order they were written, so any change to this sequence
     ''' must match the writer. The verno argument is not read here.
@@ -225,7 +235,7 @@ Partial Friend Class CalcAnode
             ' The conversion always starts from the stored catalogue value, not the box text, so
             ' repeated unit switches do not compound rounding.
             ln_d = ln_x * Calc_Fact("DUS", ln_x_str, 0) / Calc_Fact("DUS", ln_y_str, 0)
-            DAT_DANODE.Text = VB.Format(ln_d, FNCT_DEC.DEC(Float_Enum.dus).FORMAT_STR)
+            DAT_DANODE.Text = VB.Format(ln_d, FNCT_DEC.DEC(FNCT_DEC.DEC_D).FORMAT_STR)
         End If
         Call Clear_Form()
     End Sub
@@ -267,7 +277,7 @@ Partial Friend Class CalcAnode
             ln_x_str = FNCT_PROP.ANODE(ln_s).LUS
             ln_y_str = UNIT_LST_LUS2.Text
             ln_d = ln_x * Calc_Fact("LUS", ln_x_str, 0) / Calc_Fact("LUS", ln_y_str, 0)
-            DAT_LANODE.Text = VB.Format(ln_d, FNCT_DEC.DEC(Float_Enum.dus).FORMAT_STR)
+            DAT_LANODE.Text = VB.Format(ln_d, FNCT_DEC.DEC(FNCT_DEC.DEC_D).FORMAT_STR)
         End If
         Call Clear_Form()
     End Sub
@@ -299,7 +309,7 @@ Partial Friend Class CalcAnode
             ln_x_str = FNCT_PROP.ANODE(ln_s).WTUS
             ln_y_str = UNIT_LST_WTUS.Text
             ln_wt = ln_x * Calc_Fact("WTUS", ln_x_str, 0) / Calc_Fact("WTUS", ln_y_str, 0)
-            DAT_WEIGHT.Text = VB.Format(ln_wt, FNCT_DEC.DEC(Float_Enum.WT).FORMAT_STR)
+            DAT_WEIGHT.Text = VB.Format(ln_wt, FNCT_DEC.DEC(FNCT_DEC.DEC_W).FORMAT_STR)
         End If
         Call Clear_Form()
     End Sub
@@ -356,7 +366,7 @@ Partial Friend Class CalcAnode
 
 
         If Not lll = -1 Then
-            FNCT_APP.Show_Device(Device_Enum.subsoilanode, 0, lll, "", "", "", "", "")
+            FNCT_APP.Show_Device(FNCT_PROP.TIDX_ANODE, 0, lll, "", "", "", "", "")
         Else
             MsgBox("No Data Available For This Size/Type Code.", MsgBoxStyle.Exclamation, "LantaNia Warning...")
         End If
@@ -390,7 +400,7 @@ Partial Friend Class CalcAnode
         ' the unit is copied back even when the dialog is cancelled. The value is applied and
         ' CK_Calc runs only when APP_CANCEL is False.
         SET_SELECT_UNIT = UNIT_LST_RUS.Text
-        SET_SELECT_STYLE = Float_Enum.rsoil
+        SET_SELECT_STYLE = SET_SOIL_R
         SelectData.ShowDialog()
         UNIT_LST_RUS.Text = SET_SELECT_UNIT
         If APP_CANCEL = False Then

@@ -1,6 +1,14 @@
 Partial Friend Class CalcCompressor
     Inherits System.Windows.Forms.Form
 
+    ' LST_METHOD item data, the PPSIA codes Calculate switches on: 0 theoretic isentropic
+    ' (adiabatic), 1 rule of thumb (Calc_Comp_ROT), 3 theoretic polytropic.
+    Private Enum CALC_METHOD_COMP As Short
+        COMP_TH = 0
+        COMP_RT = 1
+        COMP_POLY = 3
+    End Enum
+
     ''' <summary>
     ''' Focus handling for every input box goes to Form_Got_Focus with the box itself, so each Enter
     ''' handler on this form differs only in the control it passes.

@@ -1,6 +1,13 @@
 Partial Friend Class CalcExternal
     Inherits System.Windows.Forms.Form
 
+    ' Item data of the Plastics Pipe Institute methods in LST_METHOD (CALC_METHOD), as Calc_PPI_Ext
+    ' numbers them: roadway method B, roadway method T, railway, static load.
+    Private Const GAS_RD As Short = 2
+    Private Const GAS_RR As Short = 3
+    Private Const GAS_WF As Short = 4
+    Private Const GAS_US_CBORE As Short = 6
+
 #Region "Private Setup Code"
     ''' <summary>
     ''' Switches the shared form controls into the plastic-pipe external-load layout. It shows the

@@ -138,7 +138,7 @@ Partial Friend Class CalcMAOP
     Public Sub Print_Handler(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
         Dim TMP_Q As Short, PRINT_TITLE As String, TMP_NOTES As String
         Dim LOOP_CNT As Short, oneOK As Short
-        Dim CALC_METHOD As Short, ERR_NO As Short
+        Dim CALC_METHOD As Short, ERR_NO As Short, PRINT_PAGE As Short
 
         ' These shared print globals are reset so that a cancel or page count left over from an
         ' earlier print cannot carry into this one.

@@ -2,7 +2,23 @@ Partial Friend Class CalcMAOP
     Inherits System.Windows.Forms.Form
 
 #Region "DECLARATIONS"
-
+    ' Item data of the CK_LST_OTHER condition entries read by Calc_MAOP_DOT_2020_rev1, the same
+    ' codes the Set_DOT_Other... builders give each entry and Calc_MAOP_DOT_2020 tests.
+    Private Enum OPF_BASIS As Short
+        STAT1970 = 101      ' Uprated Steel Pipeline To Less Than 30% SMYS Or Other Material
+        OLDR2010 = 103      ' Uprated Steel Pipeline To 30% SMYS Or More
+        NO = 104            ' Highest Actual Operating Pressure (read from the HOP field)
+        MOHI = 105          ' Converted Under 192.14
+        NEW1970 = 106       ' Offshore Non-Platform Segment
+        NEW1991 = 107       ' Offshore Platform Or Pipe Riser Segment
+        NCB = 111           ' 192.620 Alternative MAOP (has its own routine, Calc_MAOP_DOT_620)
+        TPLST = 201         ' Onshore Gathering Line First Subject To Part 192 After April 13, 2006
+        TPWITHOUT = 202     ' Onshore Transmission Line That Was Gathering Line Before March 15, 2006
+        TPKNOWNUNK = 203    ' Offshore Gathering Line
+        REG_OK = 301        ' Service Lines Not Equipped With Series Regulators
+        JOINT_OK = 302      ' Contains Unreinforced Bell And Spigot Joints
+        MHP = 303           ' Limited By Parting Pressure Of Pipe Joint
+    End Enum
 #End Region
 #Region "SETUP PROCEDURES"
 

@@ -329,9 +329,9 @@ Partial Friend Class CalcMAOP
                             DAT_MSAOP.Visible = True
                             UNIT_LST_PUS3.Visible = True
                         Else
-                            LBL_MSAOP.Visible = HIDE
-                            DAT_MSAOP.Visible = HIDE
-                            UNIT_LST_PUS3.Visible = HIDE
+                            LBL_MSAOP.Visible = NO
+                            DAT_MSAOP.Visible = NO
+                            UNIT_LST_PUS3.Visible = NO
                         End If
                     End If
 			End Select
@@ -352,23 +352,23 @@ Partial Friend Class CalcMAOP
 				Case 5
 					LBL_MSP.Text = "Uprated Pressure:"
 			End Select
-			LBL_MSP.Visible = SHOW
-			DAT_MSP.Visible = SHOW
-			UNITS_MSP.Visible = SHOW
+			LBL_MSP.Visible = YES
+			DAT_MSP.Visible = YES
+			UNITS_MSP.Visible = YES
 		Else
-			LBL_MSP.Visible = HIDE
-			DAT_MSP.Visible = HIDE
-			UNITS_MSP.Visible = HIDE
+			LBL_MSP.Visible = NO
+			DAT_MSP.Visible = NO
+			UNITS_MSP.Visible = NO
 		End If
 		
 		If POS > 0 Then	
-			LBL_HOP.Visible = SHOW
-			DAT_HOP.Visible = SHOW
-			UNITS_HOP.Visible = SHOW
+			LBL_HOP.Visible = YES
+			DAT_HOP.Visible = YES
+			UNITS_HOP.Visible = YES
 		Else
-			LBL_HOP.Visible = HIDE
-			DAT_HOP.Visible = HIDE
-			UNITS_HOP.Visible = HIDE
+			LBL_HOP.Visible = NO
+			DAT_HOP.Visible = NO
+			UNITS_HOP.Visible = NO
 		End If
 		
 		' Any checklist change invalidates the shown results.
@@ -425,15 +425,15 @@ Partial Friend Class CalcMAOP
 					' checked, the yield/test pressure group (LBL_YTP, DAT_YTP, its units and
 					' CK_UNK_YTP) is shown.
 					Case 0, 3
-						DAT_DP.Enabled = SHOW
-						UNIT_LST_PUS1.Enabled = SHOW
+						DAT_DP.Enabled = YES
+						UNIT_LST_PUS1.Enabled = YES
 						If CK_UNK_DP.CheckState Then
 							Set_Calc(DAT_DP, [ON], OFF, TT)
 							CMD_DFACT.Enabled = NO
-							FLAG = SHOW
+							FLAG = YES
 						Else
 							Set_Calc(DAT_DP, OFF, OFF, TT)
-							CMD_DFACT.Enabled = SHOW
+							CMD_DFACT.Enabled = YES
 							FLAG = NO
 							' CK_UNK_YTP is reset while it is still visible, so its own
 							' CheckStateChanged handler runs. That handler re-enables DAT_YTP,
@@ -520,7 +520,7 @@ Partial Friend Class CalcMAOP
 				If CK_UNK_TP.CheckState Then
 					DAT_TDATE.Enabled = NO
 				Else
-					DAT_TDATE.Enabled = SHOW
+					DAT_TDATE.Enabled = YES
 				End If
 		End Select
 		
@@ -551,16 +551,16 @@ Partial Friend Class CalcMAOP
 				UNIT_LST_PUS2.Enabled = NO
 			Else
 				FLAG = NO
-				DAT_YTP.Enabled = SHOW
-				UNIT_LST_PUS2.Enabled = SHOW
+				DAT_YTP.Enabled = YES
+				UNIT_LST_PUS2.Enabled = YES
 			End If
 			LBL_OD.Visible = FLAG
 			DAT_LST_OD.Visible = FLAG
 			UNIT_LST_DUS.Visible = FLAG
 		Else
-			LBL_OD.Visible = HIDE
-			DAT_LST_OD.Visible = HIDE
-			UNIT_LST_DUS.Visible = HIDE
+			LBL_OD.Visible = NO
+			DAT_LST_OD.Visible = NO
+			UNIT_LST_DUS.Visible = NO
 		End If
 		
 		Clear_Form()

@@ -3,6 +3,15 @@ Imports System.Math
 Partial Friend Class CalcPDesign
     Inherits System.Windows.Forms.Form
 
+    ' Solve codes held in CALC_ITEM, the Tag of each item label (CALC_LBL_OD 0, CALC_LBL_THICK 1,
+    ' CALC_LBL_HDS 4, CALC_LBL_DP 5).
+    Private Enum CalcSel As Short
+        M_OD = 0
+        M_T = 1
+        M_S = 4
+        M_P = 5
+    End Enum
+
     ''' <summary>
     ''' Solves one unknown of the wall-thickness design formula, using the outside diameter, wall
     ''' thickness, hydrostatic design basis, design pressure and design factor entered on the form.

@@ -14,7 +14,7 @@ Partial Class CalcPipeTran
     Sub Draw_Plot()
         ' Routine to draw the transient pipe flow plots
         Dim CONVA As Single
-        Dim TXT_WIDTH, TXT_HEIGHT, TXT_START As Single
+        Dim TXT_WIDTH, TXT_HEIGHT, TEXT_START As Single
         Dim PLUS_TEXT, ZERO_TEXT As String
         Dim I As Long
         Dim ROW_HT As Single

@@ -1146,7 +1146,7 @@ Friend Class CalcSDesign
 
         ' DoEvents lets a cancel request register. APP_CANCEL -1 turns into LOOP_OK -2, which
         ' Do_Print_Msg reports.
-        DoEvents()
+        Application.DoEvents()
         If APP_CANCEL = -1 Then
             LOOP_OK = -2
         End If

@@ -57,34 +57,34 @@ Partial Friend Class CalcTotalStress
         ' Each stress row is printed only when its label is visible, so the report lists just the
         ' rows the selected method uses.
         If LBL_HOOP.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_HOOP), DAT_HOOP.Text & " " & UNIT_LST_SUS.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_HOOP.Text), DAT_HOOP.Text & " " & UNIT_LST_SUS.Text, LCV, 0)
         End If
 
         If CALC_LBL_PI.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_PI), DAT_PI.Text & " " & UNITS_S_P.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_PI.Text), DAT_PI.Text & " " & UNITS_S_P.Text, LCV, 0)
         End If
 
         If LBL_BEND.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_BEND), DAT_BEND.Text & " " & UNITS_S_B.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_BEND.Text), DAT_BEND.Text & " " & UNITS_S_B.Text, LCV, 0)
         End If
 
         If LBL_AXIAL.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_AXIAL), DAT_AXIAL.Text & " " & UNITS_S_A.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_AXIAL.Text), DAT_AXIAL.Text & " " & UNITS_S_A.Text, LCV, 0)
         End If
 
         If LBL_THERM.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_THERM), DAT_THERM.Text & " " & UNITS_S_T.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_THERM.Text), DAT_THERM.Text & " " & UNITS_S_T.Text, LCV, 0)
         End If
 
         PRINT_Y = PRINT_Y + PRINT_LSPACE
         Call Do_Print_Notes("Conditions...", 0#, LCV, 0)
 
         If LBL_TOP.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_TOP), DAT_TOP.Text & " " & UNIT_LST_TUS.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_TOP.Text), DAT_TOP.Text & " " & UNIT_LST_TUS.Text, LCV, 0)
         End If
 
         If LST_DUR.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_DUR), LST_DUR.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_DUR.Text), LST_DUR.Text, LCV, 0)
         End If
 
         PRINT_Y = PRINT_Y + PRINT_LSPACE
@@ -96,22 +96,22 @@ Partial Friend Class CalcTotalStress
         Call Do_Print_Notes("Calculated Values...", 0#, LCV, 0)
 
         If LBL_LONG.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_LONG), DAT_LONG.Text & " " & UNITS_S_LT.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_LONG.Text), DAT_LONG.Text & " " & UNITS_S_LT.Text, LCV, 0)
         End If
 
         ' The extra blank line after the longitudinal allowable separates the longitudinal pair
         ' from the combined pair.
         If LBL_LALLOW.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_LALLOW), DAT_LALLOW.Text & " " & UNITS_S_LA.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_LALLOW.Text), DAT_LALLOW.Text & " " & UNITS_S_LA.Text, LCV, 0)
             PRINT_Y = PRINT_Y + PRINT_LSPACE
         End If
 
         If LBL_COMB.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_COMB), DAT_COMB.Text & " " & UNITS_S_CT.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_COMB.Text), DAT_COMB.Text & " " & UNITS_S_CT.Text, LCV, 0)
         End If
 
         If LBL_CALLOW.Visible = True Then
-            Call Do_One_Line("  " & Get_Print_Lbl(LBL_CALLOW), DAT_CALLOW.Text & " " & UNITS_S_CA.Text, LCV, 0)
+            Call Do_One_Line("  " & Get_Print_Lbl(LBL_CALLOW.Text), DAT_CALLOW.Text & " " & UNITS_S_CA.Text, LCV, 0)
         End If
 
         Call Do_Print_Notes_Title(LCV)

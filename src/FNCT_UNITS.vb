@@ -3,6 +3,12 @@
 ''' with no shared state or required call order.
 ''' </summary>
 Module FNCT_UNITS
+    ''' <summary>
+    ''' Pressure unit names as the "PUS" unit list shows them, for a saved file whose unit field is
+    ''' empty. Pounds per square inch, absolute or not, stands in that list as "Psi".
+    ''' </summary>
+    Public Const UNIT_DB_LST_PSIA As String = "Psi"
+    Public Const UNIT_DB_LST_LBLIN As String = "Psi"
     Public Function Convert_Legacy_Units(UNIT_STR As String) As String
 
         ' Seeding the result with the input means an unmatched string comes back in its original
