@@ -190,9 +190,9 @@ Friend Class CalcEnergy
         PrintLine(FILENO, UNIT_LST_CONV.Text)
         FileClose(FILENO)
 
-        ' On any error during the save, a message box shows the file path, with PrimaryRevLabel's
-        ' text as its title.
-        If Err.Number Then Call MsgBox(FILE, MsgBoxStyle.Exclamation + MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Information + MsgBoxStyle.OKOnly, LantaNia.PrimaryRevLabel.Text)
+        ' On any error during the save, a message box shows the file path, with the program name
+        ' and revision (PRGM_VER) as its title.
+        If Err.Number Then Call MsgBox(FILE, MsgBoxStyle.Exclamation + MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Information + MsgBoxStyle.OKOnly, PRGM_VER)
 
         On Error GoTo 0
 

@@ -291,7 +291,7 @@ Friend Class CalcExtrapolate
 		
 		' Marking the run done and dropping the asterisks from the caption are the only signs that
 		' results are current; Clear_Form undoes both.
-		CALC_DONE = FNCT_GLOBAL.TRUE_Renamed
+		CALC_DONE = FNCT_GLOBAL.TRUE_
 		CMD_CALC.Text = "Ca&lculate"
 		
 	End Sub
@@ -310,8 +310,8 @@ Friend Class CalcExtrapolate
 		
 		' From here on, Enter keys and method changes recalculate through CK_Calc until Load, a
 		' file read or Clear_All turns this off.
-		CALC_OK = FNCT_GLOBAL.TRUE_Renamed
-		VERBOSE = FNCT_GLOBAL.TRUE_Renamed
+		CALC_OK = FNCT_GLOBAL.TRUE_
+		VERBOSE = FNCT_GLOBAL.TRUE_
 		
 		Call Calculate(VERBOSE)
 		
@@ -340,7 +340,7 @@ Friend Class CalcExtrapolate
 		End If
 		
 		' Cleared so that FormClosed writes the ini file.
-		CANCEL_OK = FNCT_GLOBAL.FALSE_Renamed
+		CANCEL_OK = FNCT_GLOBAL.FALSE_
 		
 		Me.Close()
 		
@@ -349,7 +349,7 @@ Friend Class CalcExtrapolate
 	Private Sub CMD_CANCEL_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CANCEL.Click
 		
 		' FormClosed sees this flag and skips the ini save.
-		CANCEL_OK = FNCT_GLOBAL.TRUE_Renamed
+		CANCEL_OK = FNCT_GLOBAL.TRUE_
 		
 		Me.Close()
 		
@@ -374,8 +374,8 @@ Friend Class CalcExtrapolate
 		
 		' When the helper reports a loaded file, automatic recalculation is switched off until
 		' Calculate is pressed, and stale results are blanked.
-		If FNCT_FILE.Get_File(Me, FNCT_GLOBAL.TRUE_Renamed, FILENAME, FILE_EXT, FORM_TITLE) Then
-			CALC_OK = FNCT_GLOBAL.FALSE_Renamed
+		If FNCT_FILE.Get_File(Me, FNCT_GLOBAL.TRUE_, FILENAME, FILE_EXT, FORM_TITLE) Then
+			CALC_OK = FNCT_GLOBAL.FALSE_
 			Clear_Form()
 			Me.Text = "Value Extrapolation - " & LCase(FILENAME) & "..."
 		End If
@@ -399,7 +399,7 @@ Friend Class CalcExtrapolate
 		
 		' File_IO returns the literal CANCEL when the user backs out; any other result saves to
 		' FILENAME as it stands after the call.
-		TEMPSTR = FNCT_APP.File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, FNCT_GLOBAL.TRUE_Renamed)
+		TEMPSTR = FNCT_APP.File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, FNCT_GLOBAL.TRUE_)
 		
 		If TEMPSTR <> "CANCEL" Then
 			Save_Data(FILENAME)
@@ -420,7 +420,7 @@ Friend Class CalcExtrapolate
 		' Form_Key_Press_Clear returns the key code, and 13 is Enter, which routes through CK_Calc
 		' to recalculate or only clear results; every input box and the method list share this
 		' pattern.
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -432,7 +432,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_X1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_X1.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -444,7 +444,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_X1Y1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_X1Y1.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -456,7 +456,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_X1Y2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_X1Y2.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -468,7 +468,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_X2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_X2.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -480,7 +480,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_X2Y1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_X2Y1.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -492,7 +492,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_X2Y2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_X2Y2.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -504,7 +504,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_Y_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_Y.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -516,7 +516,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_Y1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_Y1.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -528,7 +528,7 @@ Friend Class CalcExtrapolate
 
 	Private Sub DAT_Y2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_Y2.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -546,15 +546,15 @@ Friend Class CalcExtrapolate
 		CALC_OK = 0
 		' BASE_BLOCK stays set while this window is open and is cleared again at the end of
 		' FormClosed.
-		FNCT_GLOBAL.BASE_BLOCK = FNCT_GLOBAL.TRUE_Renamed
+		FNCT_GLOBAL.BASE_BLOCK = FNCT_GLOBAL.TRUE_
 
 		' Display Instructions
-		FORM_LOADING = FNCT_GLOBAL.TRUE_Renamed
+		FORM_LOADING = FNCT_GLOBAL.TRUE_
 		' Results start as stale, with the starred caption that a successful Calculate removes.
-		CALC_DONE = FNCT_GLOBAL.FALSE_Renamed
+		CALC_DONE = FNCT_GLOBAL.FALSE_
 		CMD_CALC.Text = "*** Ca&lculate ***"
 
-		Call FNCT_FORMS.Place_Form(Me, FORMNO, 0.5!, 0.5!, FNCT_GLOBAL.TRUE_Renamed, 0)
+		Call FNCT_FORMS.Place_Form(Me, FORMNO, 0.5!, 0.5!, FNCT_GLOBAL.TRUE_, 0)
 
 		' Initialize The Form For Help
 		Call FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
@@ -586,15 +586,15 @@ Friend Class CalcExtrapolate
 
 		' Clear_Form works normally from here on; any call made earlier in Load only raised
 		' CHANGED.
-		FORM_LOADING = FNCT_GLOBAL.FALSE_Renamed
+		FORM_LOADING = FNCT_GLOBAL.FALSE_
 
 	End Sub
 
 	Private Sub CalcExtrapolate_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 		
-		If FIRST_PAINT Then FIRST_PAINT = FNCT_GLOBAL.FALSE_Renamed
+		If FIRST_PAINT Then FIRST_PAINT = FNCT_GLOBAL.FALSE_
 		' Method Doesn't Change Form
-		CHANGED = FNCT_GLOBAL.FALSE_Renamed
+		CHANGED = FNCT_GLOBAL.FALSE_
 		
 	End Sub
 
@@ -605,16 +605,16 @@ Friend Class CalcExtrapolate
 		' Unless the window was cancelled, the current values and notes go to FRM_INI_PATH plus
 		' the form name plus .ini, which is CalcExtrapolate.ini under the designer name, in the
 		' same layout as a calculation file.
-		If CANCEL_OK = FNCT_GLOBAL.FALSE_Renamed Then
+		If CANCEL_OK = FNCT_GLOBAL.FALSE_ Then
 			' Save Any Updated Information
 			INI_FILE_PATH = FRM_INI_PATH & Me.Name & ".ini"
 			Save_Data(INI_FILE_PATH)
 		End If
 		
 		' Window placement is saved whether or not the window was cancelled.
-		Call FNCT_FORMS.Save_Form(Me, FORMNO, FNCT_GLOBAL.FALSE_Renamed, FNCT_GLOBAL.TRUE_Renamed)
+		Call FNCT_FORMS.Save_Form(Me, FORMNO, FNCT_GLOBAL.FALSE_, FNCT_GLOBAL.TRUE_)
 		
-		FNCT_GLOBAL.BASE_BLOCK = FNCT_GLOBAL.FALSE_Renamed
+		FNCT_GLOBAL.BASE_BLOCK = FNCT_GLOBAL.FALSE_
 		
 	End Sub
 	
@@ -686,11 +686,11 @@ EH:
 		
 		' Reset Results On A Form
 		
-		CHANGED = FNCT_GLOBAL.TRUE_Renamed
+		CHANGED = FNCT_GLOBAL.TRUE_
 		
 		' CHANGED is raised before this check, so during loading a call marks the sheet changed
 		' while touching no controls.
-		If FORM_LOADING = FNCT_GLOBAL.TRUE_Renamed Then Exit Sub
+		If FORM_LOADING = FNCT_GLOBAL.TRUE_ Then Exit Sub
 		
 		' Only the five result boxes are blanked; inputs, notes and FILENAME survive, which is why
 		' this runs before every recalculation.
@@ -699,7 +699,7 @@ EH:
 		DAT_X1Y.Text = ""
 		DAT_X2Y.Text = ""
 		DAT_XY.Text = ""
-		CALC_DONE = FNCT_GLOBAL.FALSE_Renamed
+		CALC_DONE = FNCT_GLOBAL.FALSE_
 		CMD_CALC.Text = "*** Ca&lculate ***"
 		
 	End Sub
@@ -716,10 +716,10 @@ EH:
 		
 		' PERROR ends as this FALSE value on success, -2 after a user cancel or -3 after an
 		' abandoned print error, and Do_Print_Msg reports it.
-		FNCT_GLOBAL.APP_CANCEL = FNCT_GLOBAL.FALSE_Renamed
-		PERROR = FNCT_GLOBAL.FALSE_Renamed
+		FNCT_GLOBAL.APP_CANCEL = FNCT_GLOBAL.FALSE_
+		PERROR = FNCT_GLOBAL.FALSE_
 		
-		FNCT_PRINT.SKIP_DATE = FNCT_GLOBAL.FALSE_Renamed
+		FNCT_PRINT.SKIP_DATE = FNCT_GLOBAL.FALSE_
 		' Stored so that the shared print helpers draw on this page.
 		FNCT_PRINT.PRINT_EVENT = e
 		
@@ -731,13 +731,13 @@ EH:
 		
 		' If The User Has Requested The Cover Page Of Information Print It
 		' Else Print A Standard Upper Portion Of The Sheet
-		Call FNCT_PRINT.Do_Print_Title("Value Extrapolation Calculation", LOCAL_TITLE, FNCT_GLOBAL.TRUE_Renamed)
+		Call FNCT_PRINT.Do_Print_Title("Value Extrapolation Calculation", LOCAL_TITLE, FNCT_GLOBAL.TRUE_)
 		
-		Call FNCT_PRINT.Do_Print_Project(FNCT_GLOBAL.TRUE_Renamed, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, FNCT_GLOBAL.TRUE_Renamed)
+		Call FNCT_PRINT.Do_Print_Project(FNCT_GLOBAL.TRUE_, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, FNCT_GLOBAL.TRUE_)
 		
-		Call FNCT_PRINT.Do_Print_Filename(FILENAME, FNCT_GLOBAL.TRUE_Renamed)
+		Call FNCT_PRINT.Do_Print_Filename(FILENAME, FNCT_GLOBAL.TRUE_)
 		
-		Call FNCT_PRINT.Do_Print_Calc_Title(FNCT_GLOBAL.FALSE_Renamed, FNCT_GLOBAL.TRUE_Renamed, "")
+		Call FNCT_PRINT.Do_Print_Calc_Title(FNCT_GLOBAL.FALSE_, FNCT_GLOBAL.TRUE_, "")
 		
 		' Skip A Print Line
 		FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
@@ -752,53 +752,53 @@ EH:
 			Case 0 ' -----------------------------------------------
 				' X CASES
 				' Print The Method & The X1, X2, & X Values
-				Call FNCT_PRINT.Do_One_Line("Extrapolation Style", "Single X Value Extrapolation", FNCT_GLOBAL.TRUE_Renamed, False)
+				Call FNCT_PRINT.Do_One_Line("Extrapolation Style", "Single X Value Extrapolation", FNCT_GLOBAL.TRUE_, False)
 				FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-				Call FNCT_PRINT.Do_Print_Notes("Data Values...", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+				Call FNCT_PRINT.Do_Print_Notes("Data Values...", 0, FNCT_GLOBAL.TRUE_, 0)
 				' Do a Two Line For Each Data Value
-				Call FNCT_PRINT.Do_Two_Line("  X1", DAT_X1.Text, "Value @ X1", DAT_X1Y1.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Two_Line("  X2", DAT_X2.Text, "Value @ X2", DAT_X2Y1.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Two_Line("  X", DAT_X.Text, "Value @ X", DAT_XY1.Text, FNCT_GLOBAL.TRUE_Renamed)
+				Call FNCT_PRINT.Do_Two_Line("  X1", DAT_X1.Text, "Value @ X1", DAT_X1Y1.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Two_Line("  X2", DAT_X2.Text, "Value @ X2", DAT_X2Y1.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Two_Line("  X", DAT_X.Text, "Value @ X", DAT_XY1.Text, FNCT_GLOBAL.TRUE_)
 				
 			Case 1 ' -----------------------------------------------
 				' Y CASES
 				' Print The Method & The Y1, Y2, & Y Values
-				Call FNCT_PRINT.Do_One_Line("Extrapolation Style", "Single Y Value Extrapolation", FNCT_GLOBAL.TRUE_Renamed, False)
+				Call FNCT_PRINT.Do_One_Line("Extrapolation Style", "Single Y Value Extrapolation", FNCT_GLOBAL.TRUE_, False)
 				FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-				Call FNCT_PRINT.Do_Print_Notes("Data Values...", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+				Call FNCT_PRINT.Do_Print_Notes("Data Values...", 0, FNCT_GLOBAL.TRUE_, 0)
 				' Do a Two Line For Each Data Value
-				Call FNCT_PRINT.Do_Two_Line("  Y1", DAT_Y1.Text, "Value @ Y1", DAT_X1Y1.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Two_Line("  Y2", DAT_Y2.Text, "Value @ Y2", DAT_X1Y2.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Two_Line("  Y", DAT_Y.Text, "Value @ Y", DAT_X1Y.Text, FNCT_GLOBAL.TRUE_Renamed)
+				Call FNCT_PRINT.Do_Two_Line("  Y1", DAT_Y1.Text, "Value @ Y1", DAT_X1Y1.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Two_Line("  Y2", DAT_Y2.Text, "Value @ Y2", DAT_X1Y2.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Two_Line("  Y", DAT_Y.Text, "Value @ Y", DAT_X1Y.Text, FNCT_GLOBAL.TRUE_)
 				
 			Case 2 ' -----------------------------------------------
 				' X & Y CASES
 				' Print The Method & The X & Y Values
-				Call FNCT_PRINT.Do_One_Line("Extrapolation Style", "Double X-Y Value Extrapolation", FNCT_GLOBAL.TRUE_Renamed, False)
+				Call FNCT_PRINT.Do_One_Line("Extrapolation Style", "Double X-Y Value Extrapolation", FNCT_GLOBAL.TRUE_, False)
 				FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 				' Do a Three Line For Each Data Value
-				Call FNCT_PRINT.Do_Print_Notes("Data Values...", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+				Call FNCT_PRINT.Do_Print_Notes("Data Values...", 0, FNCT_GLOBAL.TRUE_, 0)
 				' Nine rows, one block for each of Y1, Y2 and Y with X1, X2 and X in each; the Y1
 				' and Y2 blocks mix entered data with the extrapolated DAT_XY1 and DAT_XY2, and
 				' the Y block is all results.
-				Call FNCT_PRINT.Do_Three_Line("  X1", DAT_X1.Text, "Y1", DAT_Y1.Text, "Value @ X1, Y1", DAT_X1Y1.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Three_Line("  X2", DAT_X2.Text, "Y1", DAT_Y1.Text, "Value @ X2, Y1", DAT_X2Y1.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Three_Line("  X", DAT_X.Text, "Y1", DAT_Y1.Text, "Value @ X, Y1", DAT_XY1.Text, FNCT_GLOBAL.TRUE_Renamed)
+				Call FNCT_PRINT.Do_Three_Line("  X1", DAT_X1.Text, "Y1", DAT_Y1.Text, "Value @ X1, Y1", DAT_X1Y1.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Three_Line("  X2", DAT_X2.Text, "Y1", DAT_Y1.Text, "Value @ X2, Y1", DAT_X2Y1.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Three_Line("  X", DAT_X.Text, "Y1", DAT_Y1.Text, "Value @ X, Y1", DAT_XY1.Text, FNCT_GLOBAL.TRUE_)
 				FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-				Call FNCT_PRINT.Do_Three_Line("  X1", DAT_X1.Text, "Y2", DAT_Y2.Text, "Value @ X1, Y2", DAT_X1Y2.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Three_Line("  X2", DAT_X2.Text, "Y2", DAT_Y2.Text, "Value @ X2, Y2", DAT_X2Y2.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Three_Line("  X", DAT_X.Text, "Y2", DAT_Y2.Text, "Value @ X, Y2", DAT_XY2.Text, FNCT_GLOBAL.TRUE_Renamed)
+				Call FNCT_PRINT.Do_Three_Line("  X1", DAT_X1.Text, "Y2", DAT_Y2.Text, "Value @ X1, Y2", DAT_X1Y2.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Three_Line("  X2", DAT_X2.Text, "Y2", DAT_Y2.Text, "Value @ X2, Y2", DAT_X2Y2.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Three_Line("  X", DAT_X.Text, "Y2", DAT_Y2.Text, "Value @ X, Y2", DAT_XY2.Text, FNCT_GLOBAL.TRUE_)
 				FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-				Call FNCT_PRINT.Do_Three_Line("  X1", DAT_X1.Text, "Y", DAT_Y.Text, "Value @ X1, Y", DAT_X1Y.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Three_Line("  X2", DAT_X2.Text, "Y", DAT_Y.Text, "Value @ X2, Y", DAT_X2Y.Text, FNCT_GLOBAL.TRUE_Renamed)
-				Call FNCT_PRINT.Do_Three_Line("  X", DAT_X.Text, "Y", DAT_Y.Text, "Value @ X, Y", DAT_XY.Text, FNCT_GLOBAL.TRUE_Renamed)
+				Call FNCT_PRINT.Do_Three_Line("  X1", DAT_X1.Text, "Y", DAT_Y.Text, "Value @ X1, Y", DAT_X1Y.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Three_Line("  X2", DAT_X2.Text, "Y", DAT_Y.Text, "Value @ X2, Y", DAT_X2Y.Text, FNCT_GLOBAL.TRUE_)
+				Call FNCT_PRINT.Do_Three_Line("  X", DAT_X.Text, "Y", DAT_Y.Text, "Value @ X, Y", DAT_XY.Text, FNCT_GLOBAL.TRUE_)
 	
 		End Select
 		
 		' PRINT CALC NOTES
 		' If The User Wants The Calc Notes Then Print Them Up To The First Blank Line
 		' Make Sure There Is Enough Room at the Bottom of the Sheet to Print.
-		Call FNCT_PRINT.Do_Print_Notes_Title(FNCT_GLOBAL.TRUE_Renamed)
+		Call FNCT_PRINT.Do_Print_Notes_Title(FNCT_GLOBAL.TRUE_)
 		FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 		
 		' CALC_DONE is false whenever Clear_Form ran after the last successful Calculate, as after
@@ -807,33 +807,33 @@ EH:
 		If CALC_DONE Then
 			Select Case DCASE
 				Case 0 ' - - - - - - - - - - - - - - - - - - - - - - - 
-					Call FNCT_PRINT.Do_Print_Notes("The value at X was calculated.", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+					Call FNCT_PRINT.Do_Print_Notes("The value at X was calculated.", 0, FNCT_GLOBAL.TRUE_, 0)
 				Case 1 ' - - - - - - - - - - - - - - - - - - - - - - - 
-					Call FNCT_PRINT.Do_Print_Notes("The value at Y was calculated.", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+					Call FNCT_PRINT.Do_Print_Notes("The value at Y was calculated.", 0, FNCT_GLOBAL.TRUE_, 0)
 				Case 2 ' - - - - - - - - - - - - - - - - - - - - - - - 
-					Call FNCT_PRINT.Do_Print_Notes("The value at X-Y and the values at X1-Y, X2-Y, X-Y2 were calculated.", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+					Call FNCT_PRINT.Do_Print_Notes("The value at X-Y and the values at X1-Y, X2-Y, X-Y2 were calculated.", 0, FNCT_GLOBAL.TRUE_, 0)
 			End Select
 			' - - - - - - - - - - - - - - - - - - - - - - - - - - - - -
 			FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-			Call FNCT_PRINT.Do_Print_Notes("Comments:", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
-			Call FNCT_PRINT.Do_Print_Notes("These calculations are only valid for data where linear extrapolation is applicable and appropriate.", 0.1!, FNCT_GLOBAL.TRUE_Renamed, 0)
+			Call FNCT_PRINT.Do_Print_Notes("Comments:", 0, FNCT_GLOBAL.TRUE_, 0)
+			Call FNCT_PRINT.Do_Print_Notes("These calculations are only valid for data where linear extrapolation is applicable and appropriate.", 0.1!, FNCT_GLOBAL.TRUE_, 0)
 		Else
-			Call FNCT_PRINT.Do_Print_Notes("*** Calculation Not Completed ***", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
+			Call FNCT_PRINT.Do_Print_Notes("*** Calculation Not Completed ***", 0, FNCT_GLOBAL.TRUE_, 0)
 		End If
 
 		' Print List Of References
 		FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-		Call FNCT_PRINT.Do_Print_Notes("References:", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
-		Call FNCT_PRINT.Do_Print_Notes("Calculation Method - Derived. See the Calculation Reference for documentation.", 0.1!, FNCT_GLOBAL.TRUE_Renamed, 0)
+		Call FNCT_PRINT.Do_Print_Notes("References:", 0, FNCT_GLOBAL.TRUE_, 0)
+		Call FNCT_PRINT.Do_Print_Notes("Calculation Method - Derived. See the Calculation Reference for documentation.", 0.1!, FNCT_GLOBAL.TRUE_, 0)
 		
 		' ALWAYS PRINT THE CALCULATION NOTES (CARRY OVER)...
 		FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 		' The project notes print on every sheet, whether or not the calculation finished.
-		Call FNCT_PRINT.Do_Print_Notes("Calculation Notes:", 0, FNCT_GLOBAL.TRUE_Renamed, 0)
-		Call FNCT_PRINT.Do_Print_Notes(LOCAL_NOTES, 0.1!, FNCT_GLOBAL.TRUE_Renamed, 0)
+		Call FNCT_PRINT.Do_Print_Notes("Calculation Notes:", 0, FNCT_GLOBAL.TRUE_, 0)
+		Call FNCT_PRINT.Do_Print_Notes(LOCAL_NOTES, 0.1!, FNCT_GLOBAL.TRUE_, 0)
 		
 		' Print The Program Version Information and close the printout.
-		Call FNCT_PRINT.Do_Print_Prgm((FNCT_GLOBAL.TRUE_Renamed * -1))
+		Call FNCT_PRINT.Do_Print_Prgm((FNCT_GLOBAL.TRUE_ * -1))
 		
 		' Request The Last Page & Exit
 		Application.DoEvents()
@@ -851,7 +851,7 @@ PRINT_DONE:
 		
 		On Error GoTo 0
 		
-		Call FNCT_APP.Set_App_Wait(FNCT_GLOBAL.FALSE_Renamed)
+		Call FNCT_APP.Set_App_Wait(FNCT_GLOBAL.FALSE_)
 		
 		Call FNCT_PRINT.Do_Print_Msg(PERROR)
 		
@@ -891,7 +891,7 @@ ERROR1:
 		' reading carries on with the next statement.
 		On Error Resume Next
 		' Automatic recalculation stays off after a load, as CMD_OPEN_Click also ensures.
-		CALC_OK = FNCT_GLOBAL.FALSE_Renamed
+		CALC_OK = FNCT_GLOBAL.FALSE_
 		
 		INUM = FreeFile
 		FileOpen(INUM, DATAFILE, OpenMode.Input)
@@ -1062,7 +1062,7 @@ ERROR1:
 	Public Sub Clear_All()
 
 		' Turns off automatic recalculation until the next Calculate.
-		CALC_OK = FNCT_GLOBAL.FALSE_Renamed
+		CALC_OK = FNCT_GLOBAL.FALSE_
 
 		DAT_X1.Text = ""
 		DAT_X2.Text = ""
@@ -1105,7 +1105,7 @@ ERROR1:
 	
 	Private Sub LST_METHOD_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles LST_METHOD.KeyPress
 		
-		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_Renamed) = 13 Then CK_Calc()
+		If FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, FNCT_GLOBAL.TRUE_) = 13 Then CK_Calc()
 		
 	End Sub
 
@@ -1124,7 +1124,7 @@ ERROR1:
 		' Errors are ignored, so a short file raises no message and reading continues with the
 		' next statement.
 		On Error Resume Next
-		CALC_OK = FNCT_GLOBAL.FALSE_Renamed
+		CALC_OK = FNCT_GLOBAL.FALSE_
 		
 		INUM = FreeFile
 		FileOpen(INUM, DATAFILE, OpenMode.Input)

@@ -53,6 +53,11 @@ Friend Class CalcPArea
 	''' </summary>
 	Private CHANGED As Short
 	''' <summary>
+	''' Picks Print_Handler's pipe-data layout and reference: 0 cites the Plastics Pipe Institute
+	''' handbook, 1 and 2 the derived method. Nothing in this form sets it, so it stays 0.
+	''' </summary>
+	Private UNIT_TYPE As Short
+	''' <summary>
 	''' Written as the first line of every saved file. File_Router matches it to choose Get_GC60.
 	''' </summary>
 	Private Const VER_NO As String = "GC60_PAREA" 'Form File Version Number

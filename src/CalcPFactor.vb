@@ -554,8 +554,8 @@ Friend Class CalcPFactor
 			' taken only when the checkbox is unchecked, which mirrors what Deactivate publishes.
 			' Set_Patm runs before the elevation value so the unit list matches the shared method.
 			Select Case Ck_Shared_Form(FORMNO)
-				Case SHARE_SETTINGS.NO
-				Case SHARE_SETTINGS.[SET]
+				Case SHARE_FORMNO.NONE
+				Case SHARE_FORMNO.SAME
 					Set_Shared_Form(Me)
 				Case Else
 					With SHARED_METER_VOLUME_DATA

@@ -498,7 +498,7 @@ ERROR_HANDLER:
 	''' </summary>
 	Private Sub CalcPipePerm_Deactivate(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 		If CANCEL_OK <> 0 Then Exit Sub
-		If PREF(ProgramPreference.AutoShare) = 0 Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
 		Clear_Share(APPFORM(FORMNO).STYLE)
@@ -545,7 +545,7 @@ ERROR_HANDLER:
 	
 	Private Sub CalcPipePerm_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 		If FIRST_PAINT <> 0 Then
-			If PREF(ProgramPreference.AutoShare) <> 0 Then
+			If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 				' A result of 0 loads nothing, 2 registers this window as the shared form, and any
 				' other value copies SHARED_PIPE_DATA into the inputs.
 				Select Case Ck_Shared_Form((67))

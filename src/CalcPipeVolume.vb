@@ -83,6 +83,16 @@ Friend Partial Class CalcPipeVolume
     Const FORMNO As Short = 10
     Const FORM_TITLE As String = "Pipe Volume"
     Const FILE_EXT As String = "pvl"
+    ''' <summary>
+    ''' Method numbers of the base conditions that this form tests: 0 is no atmospheric
+    ''' adjustment ("None") and no compressibility method (IDX_ZF_NONE); 11 is a value the user
+    ''' enters, in the atmospheric pressure and the compressibility lists alike (IDX_ZF_ENTERED).
+    ''' </summary>
+    Enum Eqs As Short
+        NO_Adjust = 0
+        GP_CHOICE0 = 0
+        GP_CHOICE11 = 11
+    End Enum
 
     ''' <summary>
     ''' Reads the inputs, converts them to base units and validates them, then works out

@@ -5,6 +5,22 @@ Partial Friend Class CalcService
 #Region "CALCULATIONS"
 
     ''' <summary>
+    ''' Calc_Service's codes for a non-positive pressure (-11 downstream of the tap, -12 of the
+    ''' EFV, -13 of the service line, -14 of the components) and for the load and sizing searches
+    ''' (-15 the maximum flow cannot be found, -16 the flow search gives up, -17 the service line
+    ''' inlet is not above its outlet).
+    ''' </summary>
+    Enum CalcERRs As Short
+        InsufftPDwn = -11
+        InsufEfvPDwn = -12
+        InsufPipePDwn = -13
+        InsufCompPDwn = -14
+        NoLdCalc = -15
+        ErrorLdCalc = -16
+        NoLdIter = -17
+    End Enum
+
+    ''' <summary>
     ''' Solves for the one unknown chosen by CALC_ITEM (P1, D, L, Q or P2) from the form inputs.
     ''' It then works out the minimum severed-line flow, the equivalent length of the fittings,
     ''' and the EFV trip, reset and protected-length values, and writes every result back to the

@@ -174,7 +174,7 @@ Friend Class CalcTherm
 	Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
 		' Yes saves and closes, No closes without writing FILENAME, and Cancel keeps the form
 		' open. There is no prompt for a calculation that was never saved to a file.
-		If FILENAME <> EMPTY And CHANGED <> NO Then
+		If FILENAME <> String.Empty And CHANGED <> NO Then
 			Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "LantaNia Message...")
 				Case MsgBoxResult.Yes
 					Call Save_Data(FILENAME)
@@ -1027,7 +1027,7 @@ Friend Class CalcTherm
 
         CHANGED = YES
         If FORM_LOADING <> NO Then Exit Sub
-        DAT_CALC.Text = EMPTY
+        DAT_CALC.Text = String.Empty
         CALC_DONE = NO
         CMD_CALC.Text = "*** Ca&lculate ***"
         ' The late-bound Close throws when no table was opened or it was already disposed, and
@@ -1069,7 +1069,7 @@ Friend Class CalcTherm
         Dim msg_type As Short
         Dim xtra_ln As Short
         Dim B_COND As BASE_PROP_OK ' Base condition status.
-        Dim dtstr As String = EMPTY
+        Dim dtstr As String = String.Empty
         Dim calc_title As String = "Calculation Details"
         Dim col_width As Double : col_width = 0.05 ' Inches
 
@@ -1120,7 +1120,7 @@ Friend Class CalcTherm
             For gx = 0 To .Rows.Count - 1
                 ' Only components with a positive percentage are printed, so zero rows are left
                 ' out.
-                If CVal(.Rows(gx).Cells(1).Value) > 0 Then Call Do_Two_Line("    " & .Rows(gx).Cells(0).Value, EMPTY, "  " & .Rows(gx).Cells(1).Value, EMPTY, pr_type)
+                If CVal(.Rows(gx).Cells(1).Value) > 0 Then Call Do_Two_Line("    " & .Rows(gx).Cells(0).Value, String.Empty, "  " & .Rows(gx).Cells(1).Value, String.Empty, pr_type)
             Next
         End With
 
@@ -1134,7 +1134,7 @@ Friend Class CalcTherm
             Call Do_One_Line(LST_CALCITEM.Text, DAT_CALC.Text & " " & UNIT_LST_CALC.Text, pr_type, 0) ' Print the calculated value.
             PRINT_Y = PRINT_Y + PRINT_LSPACE
             dtstr = DETAIL1 & DETAIL2
-            Call Do_One_Line(calc_title, EMPTY, pr_type, 0)
+            Call Do_One_Line(calc_title, String.Empty, pr_type, 0)
             ' Details from AGA 10 and from the module pass different last arguments to
             ' Do_Print_Notes.
             Select Case calc_method
@@ -1169,7 +1169,7 @@ Friend Class CalcTherm
             Call Do_Print_Notes("These values are only valid within the constraints of the specified calculation method.", 0.1, pr_type, 0)
         Else
             Call Do_Print_Notes("*** Calculation Not Completed ***", 0, pr_type, 0)
-            If calc_msg <> EMPTY Then
+            If calc_msg <> String.Empty Then
                 PRINT_Y = PRINT_Y + PRINT_LSPACE
                 Call Do_Print_Notes("*** " & calc_msg & " ***", 0, pr_type, 0)
             End If
@@ -1235,16 +1235,16 @@ PHERR:
         Dim gx As Short
 
         CALC_OK = NO
-        DAT_Z.Text = EMPTY
-        DAT_P.Text = EMPTY
-        DAT_T.Text = EMPTY
+        DAT_Z.Text = String.Empty
+        DAT_P.Text = String.Empty
+        DAT_T.Text = String.Empty
         ' Hide_Edit(False) runs before the grid is emptied, so an open edit box cannot write its
         ' text back into the cleared rows.
         Call Hide_Edit(False)
         With GRD
             .ClearSelection()
             For gx = 0 To .Rows.Count - 1
-                .Rows(gx).Cells(1).Value = EMPTY
+                .Rows(gx).Cells(1).Value = String.Empty
             Next gx
         End With
         Call Calc_Comp_Total()
@@ -1252,14 +1252,14 @@ PHERR:
         ' If this changes the selection, LST_PRP_SelectedIndexChanged runs for the first
         ' properties entry.
         LST_PRP.SelectedIndex = 0
-        LOCAL_TITLE = EMPTY
-        LOCAL_PROJECT = EMPTY
-        LOCAL_PREPARED = EMPTY
-        LOCAL_REVIEWED = EMPTY
-        LOCAL_NOTES = EMPTY
+        LOCAL_TITLE = String.Empty
+        LOCAL_PROJECT = String.Empty
+        LOCAL_PREPARED = String.Empty
+        LOCAL_REVIEWED = String.Empty
+        LOCAL_NOTES = String.Empty
 
         Call Clear_Form()
-        FILENAME = EMPTY
+        FILENAME = String.Empty
         Me.Text = FORM_TITLE & "..."
     End Sub
 
@@ -1531,7 +1531,7 @@ PHERR:
         Dim GP_PA_VAL As Single
         Dim GP_MET As String = ""
         Dim PRP_NAME As String
-        Dim MSG As String = EMPTY
+        Dim MSG As String = String.Empty
         Dim busy As Short
         Dim gx As Short
         Dim method_Str As String = ""
@@ -1606,7 +1606,7 @@ PHERR:
         Dim dif As Double
         Dim com(23) As Decimal
         Dim com_forced(23) As Decimal
-        Dim msg As String = EMPTY
+        Dim msg As String = String.Empty
         Dim iters As Integer = 5
         Dim RC As Short = 0
 

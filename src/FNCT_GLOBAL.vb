@@ -33,6 +33,14 @@ Module FNCT_GLOBAL
     Public Const [ON] As Short = -1
     Public Const OFF As Short = 0
     ''' <summary>
+    ''' The program's own TRUE and FALSE flag values, 1 and 0: the values Set_Calc,
+    ''' Set_Calc_Tip_ and Set_Font_Underline select on, that Print_Base_Props compares its
+    ''' BASE_PROP_OK flags with, and that a File_Router returns, where Get_File takes a positive
+    ''' answer as success and -1 as an unknown file version.
+    ''' </summary>
+    Public Const TRUE_ As Short = 1
+    Public Const FALSE_ As Short = 0
+    ''' <summary>
     ''' Like every field in this module, this starts at its type's default (0 here) and keeps
     ''' whatever the last writer stored, because all forms share one copy.
     ''' </summary>

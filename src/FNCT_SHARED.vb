@@ -287,6 +287,15 @@ Module FNCT_SHARED
 
     End Function
 
+    ''' <summary>
+    ''' Names for Ck_Shared_Form's answers that a calculator's first Paint selects on: NONE (0)
+    ''' when no other open form shares its style, SAME (2) when it is already the shared form.
+    ''' </summary>
+    Enum SHARE_FORMNO As Short
+        NONE = 0
+        SAME = 2
+    End Enum
+
     Sub Clear_Share(ByRef STYLE As Short)
         Dim J As Short
     End Sub
