@@ -25,12 +25,12 @@ Module FNCT_GLOBAL
     Public Const WT_STEEL As Short = 490
     Public Const WIN_BACK As Integer = &H80000005
     ''' <summary>
-    ''' Two-state switches stored in Short flags, with VB's True (-1) and False (0) values, so a
-    ''' flag set to YES or ON also passes a plain If test.
+    ''' Two-state switches stored in Short flags. YES and ON are 1, the value the routines they are
+    ''' handed to select on (Set_Calc's Case 1, Get_File's positive answer, Print_Base_Props' 1).
     ''' </summary>
-    Public Const YES As Short = -1
+    Public Const YES As Short = 1
     Public Const NO As Short = 0
-    Public Const [ON] As Short = -1
+    Public Const [ON] As Short = 1
     Public Const OFF As Short = 0
     ''' <summary>
     ''' The program's own TRUE and FALSE flag values, 1 and 0: the values Set_Calc,
