@@ -80,7 +80,7 @@ Module FNCT_CALC_T
             ' The extra parentheses pass copies, so Calc_Density cannot alter P1, P2 or PB.
             ' Flowing density feeds the film correlation, while base density multiplies PIPEQ to
             ' form WCP inside the methods.
-            PIPEDensity_BASE = Calc_Density((PB), (PB), SG, TB)
+            PIPEDensity_BASE = Calc_Density((PB), (PB), SG, TB, 1)
             ' Depends only on CPCV and SG, so it is identical on every pass; CPCV must differ from
             ' 1 and SG from 0 for a finite value.
             PIPECP = 0.0687 * CPCV / ((CPCV - 1) * SG)

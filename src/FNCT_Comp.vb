@@ -21,6 +21,10 @@ Module FNCT_COMP
 	'****************************************************************
 	Public SET_COMP_RV_FITTING As Short
 	' SET_COMP_RV_FITTING = use in case you are forcing Comp type to RV Fitting
+	' SUCCEED is True (-1), the value SetComponent's Cancel leaves in APP_CANCEL and the
+	' value SetComponent tests SET_COMP_RV_FITTING for; FAIL is False (0)
+	Public Const SUCCEED As Short = -1
+	Public Const FAIL As Short = 0
 
 	'****************************************************************
 	'* Function : Comp_Del                                          *

@@ -599,8 +599,8 @@ Module FNCT_FORMS
                     'THIS SETS THE COLOR OF THE TEXT BOX TO INDICATE THE VARIABLE
                     'IS BEING ENTERED BY THE USER....
 
-                    .BackColor = Set_VB_Color(DATA_INPUT)
-                    .ForeColor = Set_VB_Color(DATA_INPUT_TXT)
+                    .BackColor = Set_VB_Color(WINDOW_BACKGROUND)
+                    .ForeColor = Set_VB_Color(WINDOW_TEXT)
                     .READONLY = False                       ' SET THE CONTROLS STYLE...
 
                     'LST_OK IS 1 IF DATA CAN BE EITHER ENTERED OR SELECTED....
@@ -640,7 +640,7 @@ Module FNCT_FORMS
                     'THIS SETS THE COLOR OF THE TEXT BOX TO INDICATE THE VARIABLE
                     'IS BEING CALCULATED AND IS A SYSTEM GENERATED VARIABLE...
 
-                    .BackColor = Set_VB_Color(DATA_RESULT)
+                    .BackColor = Set_VB_Color(CALC_COLOR)
                     'SET THE CONTROLS STYLE...
 
                     If LST_OK = 0 Then         'IF ONLY CALCULATED VALUES CAN BE ENTERED...

@@ -1,4 +1,6 @@
 Module FNCT_ISO
+    'Six-Decimal Format For The DETAIL Report Values...
+    Private Const FMTR6 As String = "0.000000"
 
 
     'Subroutine To Calculate International Standard Organization 5167...
@@ -117,7 +119,7 @@ Module FNCT_ISO
         EPS = 1.0 - (0.41 + 0.35 * BETA ^ 4) * DP_US / (CPCV * PF_US)
 
         'Call The Compressibility Factor Subroutine...
-        If Z_METHOD <> COMPRESSIBILITY_FACTOR_METHODS.NA_NONE Then
+        If Z_METHOD <> IDX_ZF_NONE Then
 
             ' DF is passed so Calc_ZF can return the flowing density, and the base call below does
             ' the same for DB at PB and TB; both densities are needed by every case.

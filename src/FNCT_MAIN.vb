@@ -17,6 +17,23 @@ Module FNCT_MAIN
     Public Const LIC_PATH_DFLT As String = ""           'Default Licensing Path Name
 
     ''' <summary>
+    ''' Start_Up and Show_GC set their flags to APP_OK or to APP_CANCEL, which is still 0 there,
+    ''' and PREF switches keep 1 for on. Ini_IO writes the settings file for APP_SAVE (the 0 that
+    ''' the exit and the preference screens pass) and reads it for APP_READ.
+    ''' </summary>
+    Public Const APP_OK As Short = 1
+    Public Const APP_SAVE As Short = 0
+    Public Const APP_READ As Short = 1
+    ''' <summary>
+    ''' Edition styles held in APP_STYLE: Get_About_GC shows 0 as the demonstration version and 1
+    ''' and 2 as licensed editions, and the main window hides the licence exit items only for 0.
+    ''' </summary>
+    Public Const APP_DEMO As Short = 0
+    Public Const APP_NORM As Short = 1
+    Public Const APP_DEV As Short = 2
+    Public Const APP_TRAIN As Short = 3
+
+    ''' <summary>
     ''' Runs in a fixed order: parse the command line, pick the edition, set globals, size PREF and
     ''' load the settings file, read the exit mode, show the main form, read window metrics, load
     ''' properties, then reopen saved forms only when the main window is normal or maximized.
@@ -155,8 +172,8 @@ Module FNCT_MAIN
         Call Show_GC(GC_STATE, GC_LEFT, GC_TOP, GC_WIDTH, GC_HEIGHT)
         Application.DoEvents()
 
-        WIN_BWIDTH_X = GETSYSTEMMETRICS(SM_CXSIZEFRAME)     'Windows Border Width.
-        WIN_BWIDTH_Y = GETSYSTEMMETRICS(SM_CYSIZEFRAME)
+        WIN_BWIDTH_X = GETSYSTEMMETRICS(SM_CXFRAME)         'Windows Border Width.
+        WIN_BWIDTH_Y = GETSYSTEMMETRICS(SM_CYFRAME)
 
         WIN_3D_X = GETSYSTEMMETRICS(SM_CXEDGE)              'Windows X Edge Width.
         WIN_3D_Y = GETSYSTEMMETRICS(SM_CYEDGE)              'Windows Y Edge Width.

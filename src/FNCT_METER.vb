@@ -429,6 +429,186 @@ Module FNCT_METER
         Return status
     End Function
     ''' <summary>
+    ''' AGA Report No. 3 (1985) orifice solver: Qb = C' * sqrt(hw * Pf1) in Cfh at PB and TB, with
+    ''' C' = Fb * Fr * Y1 * Fpb * Ftb * Ftf * Fg * Fpv. Fb = 338.178 * d^2 * Ko takes the Buckingham
+    ''' coefficient of the differential taps (DPTAP 1 pipe taps, any other value flange taps) and
+    ''' Fr = 1 + E / Rd the orifice Reynolds number. Solves ORF, DP or Q as CALC_VAR says, like
+    ''' EQ_AGA3_1992, and leaves ZF negative when the flowing compressibility cannot be found.
+    ''' </summary>
+    Public Sub EQ_AGA3_1985(ByRef CALC_VAR As String, ByRef DR As Single, ByRef ORFR As Single, ByRef DP As Single, ByRef Q As Double, ByRef PF As Single, ByRef PB As Single,
+                            ByRef TB As Single, ByRef TF As Single, ByRef SG As Single, ByRef SG_REAL As Short, ByRef MU As Single, ByRef PA As Single, ByRef ZB As Single,
+                            ByRef ZF As Single, ByRef DPTAP As Short, ByRef CPCV As Single, ByRef Z_METHOD As Short, ByRef PRP As String, ByRef TR_ORF As Single,
+                            ByRef X_ORF As Single, ByRef PTAP As Short, ByRef DETAIL As String, ByRef verbose As Short)
+        Dim I As Short, TAP As Short, IGNORED As Short
+        Dim ROE As Single, PF1 As Single, DS1 As Single
+        Dim D As Double, DT As Double, B As Double, KO As Double, E As Double, FB As Double, FR As Double
+        Dim Y As Double, X1 As Double, RD As Double, C As Double, QS As Double
+        Dim FPB As Double, FTB As Double, FTF As Double, FG As Double, FPV As Double
+        Dim FMT As String
+
+        'INITIALIZE VARIABLES & CONSTANTS
+        FMT = "0.000000"
+        B = 0.5 : KO = 0 : E = 0 : FB = 0 : FR = 1 : Y = 1 : X1 = 0 : RD = 0 : QS = 0
+        ' Corner taps take the flange tap coefficient and expansion factor.
+        If DPTAP = 1 Then TAP = 1 Else TAP = 0
+
+        'FLOWING PRESSURE AT THE UPSTREAM TAP
+        If PTAP = 3 Then
+            PF1 = PF
+        Else
+            PF1 = PF + (DP / 27.707)
+        End If
+
+        'FLOWING BORE & TUBE DIAMETER
+        DT = ORFR * (1 + (X_ORF * (TF - TR_ORF)))
+        D = DR
+
+        'COMPRESSIBILITY FACTORS - ENTERED VALUES ARE KEPT
+        If Z_METHOD <> IDX_ZF_ENTERED Then
+            ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PF1, PA, PB, TB, SG, TF, PRP, ROE, IGNORED, 1, verbose)
+            If ZF <= 0 Then
+                If verbose Then
+                    verbose = -1
+                    MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - Select Another Method & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
+                End If
+                ZF = -1
+                Exit Sub
+            End If
+            ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PB, PA, PB, TB, SG, TB, PRP, ROE, IGNORED, 1, verbose)
+            If ZB <= 0 Then
+                If verbose Then
+                    verbose = -1
+                    MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
+                End If
+                ZB = 1
+            End If
+        End If
+
+        'BASE PRESSURE, BASE & FLOWING TEMPERATURE, SPECIFIC GRAVITY & SUPERCOMPRESSIBILITY FACTORS
+        FPB = 14.73 / PB
+        FTB = TB / 519.67
+        FTF = (519.67 / TF) ^ 0.5
+        FG = (1 / SG) ^ 0.5
+        FPV = (ZB / ZF) ^ 0.5
+
+        Select Case CALC_VAR
+            'ORIFICE DIAMETER
+            Case "ORF"
+                If Q > 0 And DP > 0 And D > 0 Then
+                    ' The bore is scaled by sqrt(Q / QS) from half the tube until the flow matches.
+                    DT = 0.5 * D
+                    For I = 1 To 30
+                        B = DT / D
+                        KO = Calc_AGA3_85_KO(B, D, DT, TAP, E)
+                        FB = 338.178 * DT * DT * KO
+                        RD = Calc_AGA3_92_RE(Q, PB, SG, MU, DT, TB, ZB)
+                        If RD > 0 Then FR = 1 + (E / RD)
+                        Y = Calc_AGA3_92_Y(B, CPCV, DP, PF1, X1, 3, TAP)
+                        QS = FB * FR * Y * FPB * FTB * FTF * FG * FPV * (DP * PF1) ^ 0.5
+                        If Math.Abs(Q - QS) < 0.0001 Then Exit For
+                        DT = (Q / QS) ^ 0.5 * DT
+                    Next I
+                Else
+                    DT = 0
+                End If
+                ORFR = DT / (1 + (X_ORF * (TF - TR_ORF)))
+
+            'PRESSURE DIFFERENTIAL
+            Case "DP"
+                If Q > 0 And DT > 0 And D > 0 Then
+                    B = DT / D
+                    KO = Calc_AGA3_85_KO(B, D, DT, TAP, E)
+                    FB = 338.178 * DT * DT * KO
+                    RD = Calc_AGA3_92_RE(Q, PB, SG, MU, DT, TB, ZB)
+                    If RD > 0 Then FR = 1 + (E / RD)
+                    C = FB * FR * FPB * FTB * FTF * FG * FPV
+                    ' Y1 depends on the differential, so DP is solved again with each new Y1.
+                    DS1 = 0
+                    For I = 1 To 20
+                        DP = (Q / (C * Y)) ^ 2 / PF1
+                        If PTAP <> 3 Then PF1 = PF + (DP / 27.707)
+                        Y = Calc_AGA3_92_Y(B, CPCV, DP, PF1, X1, 3, TAP)
+                        If Math.Abs(DP - DS1) < P_TOL Then Exit For
+                        DS1 = DP
+                    Next I
+                Else
+                    DP = 0
+                End If
+
+            'VOLUMETRIC FLOW RATE
+            Case "Q"
+                If DT > 0 And D > 0 Then
+                    B = DT / D
+                    KO = Calc_AGA3_85_KO(B, D, DT, TAP, E)
+                    FB = 338.178 * DT * DT * KO
+                    Y = Calc_AGA3_92_Y(B, CPCV, DP, PF1, X1, 3, TAP)
+                    C = FB * Y * FPB * FTB * FTF * FG * FPV * (DP * PF1) ^ 0.5
+                    ' Fr follows the Reynolds number of the flow it gives, starting from Fr = 1.
+                    QS = C
+                    For I = 1 To 30
+                        RD = Calc_AGA3_92_RE(QS, PB, SG, MU, DT, TB, ZB)
+                        If RD > 0 Then FR = 1 + (E / RD)
+                        If Math.Abs(C * FR - QS) < 0.0001 Then Exit For
+                        QS = C * FR
+                    Next I
+                    Q = C * FR
+                Else
+                    Q = 0
+                End If
+        End Select
+
+        'CONSTRUCT DETAIL STRING
+        DETAIL = "  Calculated Orifice Diameter (d) = " & Format(DT, FMT) & " Inches" & LINEFEED
+        DETAIL = DETAIL & "  Calculated Run Diameter (D) = " & Format(D, FMT) & " Inches" & LINEFEED
+        DETAIL = DETAIL & "  Beta Factor (B) = " & Format(B, FMT) & LINEFEED & LINEFEED
+
+        DETAIL = DETAIL & "  Flow Coefficient (Ko) = " & Format(KO, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Reynolds Number Constant (E) = " & Format(E, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Basic Orifice Factor (Fb) = " & Format(FB, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Reynolds Number Factor (Fr) = " & Format(FR, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Pressure Ratio (x1) = " & Format(X1, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Expansion Factor (Y1) = " & Format(Y, FMT) & LINEFEED & LINEFEED
+
+        DETAIL = DETAIL & "  Base Pressure Factor (Fpb) = " & Format(FPB, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Base Temperature Factor (Ftb) = " & Format(FTB, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Flowing Temperature Factor (Ftf) = " & Format(FTF, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Specific Gravity Factor (Fg) = " & Format(FG, FMT) & LINEFEED & LINEFEED
+        DETAIL = DETAIL & "  Base Compressibility Factor (Zb) = " & Format(ZB, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Compressibility Factor (Zf) = " & Format(ZF, FMT) & LINEFEED
+        DETAIL = DETAIL & "  Supercompressibility Factor (Fpv) = " & Format(FPV, FMT) & LINEFEED & LINEFEED
+        DETAIL = DETAIL & "  Orifice Reynolds Number (Rd) = " & Format(RD, "0") & LINEFEED & LINEFEED
+        DETAIL = DETAIL & "  Static Upstream Pressure (Pf1) = " & Format(PF1, "0.000") & " Psi (abs)" & LINEFEED
+        DETAIL = DETAIL & "  Atmospheric Pressure (Patm) = " & Format(PA, "0.000") & " Psi (abs)" & LINEFEED & LINEFEED
+        DETAIL = DETAIL & "  Extension = " & Format((DP * PF1) ^ 0.5, FMT) & LINEFEED & LINEFEED
+        DETAIL = DETAIL & "  Composite Orifice Factor (C') = " & Format(FB * FR * Y * FPB * FTB * FTF * FG * FPV, FMT) & LINEFEED & LINEFEED
+        DETAIL = DETAIL & "  Volumetric Flow Rate, Base (Qb) = " & Format(Q, "0") & " Cfh" & LINEFEED
+
+    End Sub
+    ''' <summary>
+    ''' Buckingham flow coefficient Ko of the 1985 AGA-3 report, for beta B, tube D and bore DT in
+    ''' inches: pipe taps for DPTAP 1 and flange taps otherwise. E, the constant of K = Ko * (1 + E /
+    ''' Rd), is written back. Terms whose base would go negative are dropped.
+    ''' </summary>
+    Public Function Calc_AGA3_85_KO(ByVal B As Double, ByVal D As Double, ByVal DT As Double, ByVal DPTAP As Short, ByRef E As Double) As Double
+        Dim KE As Double, T As Double
+        If DPTAP = 1 Then
+            'PIPE TAPS
+            KE = 0.5925 + (0.0182 / D) + ((0.44 - (0.06 / D)) * B ^ 2) + ((0.935 + (0.225 / D)) * B ^ 5) + (1.35 * B ^ 14)
+            If B < 0.25 Then KE = KE + ((1.43 / D ^ 0.5) * (0.25 - B) ^ 2.5)
+            E = DT * (830 - (5000 * B) + (9000 * B ^ 2) - (4200 * B ^ 3) + (875 / D) + 75)
+        Else
+            'FLANGE TAPS
+            KE = 0.5993 + (0.007 / D) + ((0.364 + (0.076 / D ^ 0.5)) * B ^ 4)
+            T = (0.07 + (0.5 / D)) - B
+            If T > 0 Then KE = KE + (0.4 * (1.6 - (1 / D)) ^ 5 * T ^ 2.5)
+            If B < 0.5 Then KE = KE - ((0.009 + (0.034 / D)) * (0.5 - B) ^ 1.5)
+            If B > 0.7 Then KE = KE + (((65 / D ^ 2) + 3) * (B - 0.7) ^ 2.5)
+            E = DT * (830 - (5000 * B) + (9000 * B ^ 2) - (4200 * B ^ 3) + (530 / D ^ 0.5))
+        End If
+        ' Ke is the coefficient at Rd = 1,000,000 * d / 15, so Ko = Ke / (1 + 15 * E / (1,000,000 * d)).
+        Calc_AGA3_85_KO = KE / (1 + (15 * E / (1000000 * DT)))
+    End Function
+    ''' <summary>
     ''' Guards the cone differential, then runs Eq_McCrometer with calc_method passed as the
     ''' expansion-factor style. The return is 0 even when Eq_McCrometer fails. Failures show up only
     ''' in the outputs it zeroes or sets negative: orf, dp or Q set to 0, or zf set to -1.

@@ -1482,7 +1482,7 @@ L1:
         ' then the stored base variables.
         If SHWE Then
             'CHECK IF DLG IS OPEN
-            If APPFORM(SetBaseCond.Index).OPEN Then
+            If APPFORM(FORM_SETBASE).OPEN Then
                 ' GET IT
 
                 PB_LBL = SetBaseCond.DAT_P.Text & " " & SetBaseCond.LST_FILE.Text
