@@ -54,7 +54,7 @@ Partial Class CalcTable
         Input(IDX, dbl)
         ' The first number fills DAT_NAME using a shared DEC format. The six range values that
         ' follow use a format of up to ten decimals, which drops trailing zeros.
-        DAT_NAME.Text = Format(dbl, DEC(DEC_10).FORMAT_STR)
+        DAT_NAME.Text = Format(dbl, DEC(DEC_P).FORMAT_STR)
         Input(IDX, dbl)
         DAT_X_MIN.Text = Format(dbl, "0.##########")
         Input(IDX, dbl)
@@ -327,11 +327,14 @@ Partial Class CalcTable
 
             Case 10
                 ' This table reorders the columns to x, s, y and uses a row step of 1. When the x
-                ' unit is not absolute, p1 and p2 become the base pressures for the two ends.
+                ' unit is not absolute, p1 and p2 become the base pressures for the two ends. The
+                ' outlet has no unit list of its own and is entered in the inlet unit.
                 x_col = 0
                 y_col = 2
                 s_col = 1
                 row_step = 1
+                sus = xus
+                cf_s = cf_ps
                 If (Pus_Is_Abs(xus) = False) Then
                     bp_min = p1
                     bp_max = p2

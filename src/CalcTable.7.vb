@@ -305,6 +305,323 @@ Partial Class CalcTable
         End Select
     End Function
 
+    ''' <summary>
+    ''' The table engine. For every x(i) and s(j) it runs the calculation of the window the table
+    ''' belongs to (table_idx) and fills tbl_data from row_start on: x and s as entered, y in the
+    ''' calculation's internal unit, which the grid divides by cf_y. cf_x and cf_s turn the entered
+    ''' x and s into internal units, and bp_min and bp_max are the atmospheric pressures added to a
+    ''' gauge x and s (0 for absolute units); temperatures go through Calc_T with xus or sus instead.
+    ''' row_step 0 runs the series (s) in the outer loop, so the rows come grouped by s as the graph
+    ''' reads them; 1 groups them by x (the pipe flow table graphs each inlet pressure as a series).
+    ''' A point outside Ck_Min_Bounds, Ck_Max_Bounds or Calc_Table_Val_Ck, or one that
+    ''' Create_Table_Error_Handling marks 1, is left out and reported once. row_max returns the last
+    ''' row filled. The return is 0 when rows were made, otherwise negative and the grid stays empty.
+    ''' </summary>
+    Public Function Create_Table_XY_Series(ByVal xus As String, ByVal yus As String, ByVal sus As String, ByVal cf_x As Single, ByVal cf_y As Single, ByVal cf_s As Single, _
+                                           ByVal bp_min As Single, ByVal bp_max As Single, ByRef x() As Double, ByRef s() As Double, ByVal row_start As Short, _
+                                           ByRef tbl_data() As Row_Data, ByRef row_max As Long, ByVal table_idx As Short, ByVal row_step As Short) As Short
+        Dim i, j, k, m As Integer
+        Dim n_outer, n_inner As Integer
+        Dim row As Long
+        Dim skipped_calc As Integer
+        Dim err_no As Long
+        Dim result As Short
+        Dim verbose As Short
+        Dim item_no As Short
+        Dim x_val, s_val, y_val As Double
+        Dim x_calc, s_calc As Single
+        Dim x_lo, s_lo, x_hi, s_hi As Double
+        Dim q_val, q_min, q_1, q_2 As Double
+        Dim p_1, p_2, dp_val, t_val, z_val, factor, range_val As Single
+        Dim zb_in, zf_in, zs_in, zb_row, zf_row, zs_row, rho_row, rho_stp_row As Single
+        Dim vel_1, vel_2, vfb As Single
+        Dim th_hr, th_sr, th_cv, th_cp, th_jt As Single
+        Dim flow_mode, ignored, tdel As Short
+        Dim z_one As Single = 1
+        Dim calc_var As String = "Q"
+        Dim detail As String = ""
+        Dim detail_2 As String = ""
+        Dim pp_row() As Single
+        Dim zf_dbl, rc As Double
+
+        Create_Table_XY_Series = 0
+        row_max = 0
+        row = row_start - 1
+        skipped_calc = 0
+        ' The first point may show the calculation's own warnings; the rest run quietly.
+        verbose = 1
+
+        ' The inputs that a calculation may write back are kept, so every point starts from the
+        ' values handed over by the calculation window.
+        zb_in = zb
+        zf_in = zf
+        zs_in = zs
+
+        ' The graph widens its x axis to the values actually tabulated.
+        x_min = x(1)
+        x_max = x(x_cnt)
+        s_min = s(1)
+        s_max = s(s_cnt)
+
+        If row_step = 0 Then
+            n_outer = s_cnt
+            n_inner = x_cnt
+        Else
+            n_outer = x_cnt
+            n_inner = s_cnt
+        End If
+
+        Try
+            For k = 1 To n_outer
+                For m = 1 To n_inner
+                    If row_step = 0 Then
+                        j = k : i = m
+                    Else
+                        i = k : j = m
+                    End If
+
+                    x_val = x(i)
+                    s_val = s(j)
+                    y_val = 0
+                    err_no = 0
+
+                    ' Internal values: absolute pressures (psia) and Rankine temperatures by
+                    ' default, with the bounds each must lie inside.
+                    x_calc = x_val * cf_x + bp_min
+                    s_calc = s_val * cf_s + bp_max
+                    x_lo = 0
+                    s_lo = 0
+                    x_hi = Double.MaxValue
+                    s_hi = Double.MaxValue
+
+                    Select Case table_idx
+                        Case 2
+                            ' The outlet pressure is entered in the inlet unit, so it takes the
+                            ' inlet's atmospheric pressure.
+                            s_calc = s_val * cf_s + bp_min
+                        Case 3, 7
+                            ' Differential pressure, below the static pressure.
+                            s_calc = s_val * cf_s
+                            s_hi = x_calc
+                            If table_idx = 7 Then s_hi = x_calc / H2OPSI
+                        Case 6
+                            ' Differential in inches of water (cf_s carries the 27.707).
+                            s_calc = s_val * cf_s
+                            s_hi = x_calc * H2OPSI
+                        Case 4, 5, 13
+                            s_calc = 1
+                            If table_idx = 13 And calc_item = "1" Then
+                                ' Elevation in feet; it may lie below sea level.
+                                x_calc = x_val * cf_x
+                                x_lo = -Double.MaxValue
+                            End If
+                        Case 8, 11, 14
+                            s_calc = Calc_T(sus, "R", s_val)
+                        Case 9
+                            If calc_method = 0 Then
+                                x_calc = Calc_T(xus, "R", x_val)
+                                s_calc = 1
+                            Else
+                                s_calc = Calc_T(sus, "R", s_val)
+                            End If
+                        Case 10
+                            ' The outlet must stay below the inlet.
+                            s_hi = x_calc
+                        Case 12
+                            s_calc = 1
+                            If calc_item = "1" Then x_calc = Calc_T(xus, "R", x_val)
+                    End Select
+
+                    If Ck_Min_Bounds(x_calc, s_calc, skipped_calc, x_lo, s_lo) = 0 AndAlso _
+                       Ck_Max_Bounds(x_calc, s_calc, skipped_calc, x_hi, s_hi) = 0 AndAlso _
+                       Calc_Table_Val_Ck(table_idx, calc_item, x_calc, s_calc) = 0 Then
+
+                        q_val = 0
+                        flow_mode = 0
+                        ignored = 0
+                        factor = 0
+                        detail = ""
+                        detail_2 = ""
+                        zb_row = zb_in
+                        zf_row = zf_in
+                        zs_row = zs_in
+                        p_1 = x_calc
+                        p_2 = s_calc
+
+                        Select Case table_idx
+                            Case 1 '    Regulator capacity...
+                                err_no = Calc_Reg(calc_var, dev_idx, cg, q_val, p_1, p_2, patm, pb, tb, sg, tf, cpcv, z_one, flow_mode, style, 0)
+                                y_val = q_val
+
+                            Case 2 '    Relief valve capacity...
+                                err_no = Calc_Relief(calc_var, dev_idx, cv, q_val, p_1, p_2, tf, pb, tb, patm, sg, cpcv, z_one, flow_mode, , verbose, ignored)
+                                y_val = q_val
+
+                            Case 3 '    Diaphragm meter capacity...
+                                dp_val = s_calc
+                                err_no = Calc_Diaphragm(calc_method, calc_var, dev_idx, p_1, dp_val, q_val, tf, sg, pb, tb, zb, zf, factor, verbose)
+                                y_val = q_val
+
+                            Case 4 '    Turbine meter capacity...
+                                range_val = range
+                                err_no = Calc_Turbine(calc_method, calc_var, dev_idx, p_1, dp_val, q_val, tf, sg, pb, tb, zb, zf, q_min, range_val, factor)
+                                y_val = q_val
+
+                            Case 5 '    Rotary meter capacity...
+                                err_no = Calc_Rotary(calc_method, calc_var, dev_idx, p_1, q_val, tf, sg, pb, tb, zb, zf, factor)
+                                y_val = q_val
+
+                            Case 6 '    Orifice meter capacity (item 3 is the flow rate)...
+                                item_no = 3
+                                dp_val = s_calc
+                                rho_row = rho
+                                rho_stp_row = rho_stp
+                                err_no = Calc_Orifice(calc_method, item_no, orf_dptap, orifice, d, ignored, orf_ptap, calc_var, dp_val, q_val, p_1, pb, tb, tf, sg, sg_real, mu, patm, _
+                                                      zb_row, zf_row, zs_row, cpcv, z_method, prp_file, t1, x1, detail, t2, x2, rho_row, rho_stp_row, verbose)
+                                y_val = q_val
+
+                            Case 7 '    Cone meter capacity (item 3 is the flow rate)...
+                                item_no = 3
+                                dp_val = s_calc
+                                rho_row = rho
+                                err_no = Calc_Cone(calc_method, item_no, d, orifice, dp_val, q_val, p_1, tf, pb, tb, sg, sg_real, mu, zb_row, zf_row, cpcv, z_method, prp_file, _
+                                                   t1, t2, x1, x2, coeff, vel_1, vel_2, m_fact, ignored, patm, rho_row, detail, verbose)
+                                y_val = q_val
+
+                            Case 8 '    Compressibility factor...
+                                rho_row = rho
+                                t_val = s_calc
+                                y_val = Calc_ZF(calc_method, p_1, patm, pb, tb, sg, t_val, prp_file, rho_row, ignored, 1, verbose)
+                                ' Zero marks a method the routine does not support.
+                                If y_val = 0 Then err_no = -1 Else err_no = Math.Floor(y_val)
+
+                            Case 9 '    Sonic velocity...
+                                If calc_method = 0 Then
+                                    t_val = x_calc
+                                    p_1 = 0
+                                Else
+                                    t_val = s_calc
+                                End If
+                                y_val = Calc_Sonic(calc_method, cpcv, t_val, sg, p_1, zf_row, patm, gp, detail, verbose, 1)
+                                err_no = Math.Floor(y_val)
+
+                            Case 10 '    Pipe flow rate (gauge pressures with each end's atmospheric pressure)...
+                                p_1 = x_val * cf_x
+                                p_2 = s_val * cf_s
+                                err_no = Calc_Pipe(calc_method, calc_var, d, l, e, r, q_val, p_1, p_2, z1, z2, pb, tb, tf, sg, mu, cpcv, bp_min, bp_max, zf, 0)
+                                y_val = q_val
+
+                            Case 11 '    Measured or base volume...
+                                q_1 = q1
+                                q_2 = q2
+                                t_val = s_calc
+                                err_no = Calc_Qstd(calc_item, p_1, q_1, t_val, p2, q_2, t2, zf, zb)
+                                If calc_item = "Q1" Then y_val = q_1 Else y_val = q_2
+
+                            Case 12 '    Hydrate formation...
+                                item_no = CShort(calc_item)
+                                If item_no = 0 Then
+                                    ' Gauge pressure in, temperature out in degrees F.
+                                    p_1 = x_val * cf_x
+                                    err_no = Calc_Hydrate(calc_method, p_1, t_val, yus, bp_min, sg, item_no, Me.x, prp_file, verbose)
+                                    y_val = Calc_T("F", yus, t_val)
+                                Else
+                                    ' Temperature in, pressure out above bp_min (the y unit's base).
+                                    t_val = x_val
+                                    err_no = Calc_Hydrate(calc_method, p_1, t_val, xus, bp_min, sg, item_no, Me.x, prp_file, verbose)
+                                    y_val = p_1
+                                End If
+
+                            Case 13 '    Atmospheric pressure / elevation...
+                                If calc_item = "0" Then
+                                    z_val = Calc_Elev(p_1, calc_method)
+                                    If z_val = 0 Then err_no = -1
+                                Else
+                                    z_val = Calc_Patm(p_1, p_1, calc_method)
+                                    If z_val < 0 Then err_no = -1
+                                End If
+                                y_val = z_val
+
+                            Case 14 '    Thermodynamic properties...
+                                item_no = CShort(calc_item)
+                                t_val = s_calc
+                                Select Case calc_method
+                                    Case 0
+                                        pp_row = CType(pp_single.Clone(), Single())
+                                        vfb = 0
+                                        zf_dbl = Calc_AGA_8_92_Detail_Temp_PP_Ver(p_1, t_val, pp_row, vfb, verbose)
+                                        If zf_dbl < 0 Then
+                                            err_no = -1
+                                        Else
+                                            zf_row = zf_dbl
+                                            If zf_row = 1 Then vfb = Calc_Density(p_1, p_1, sg, t_val, zf_row)
+                                            z_val = 0
+                                            err_no = Calc_AGA10_Therm(item_no, p_1, t_val, zf_row, z_val, vfb, patm, pp_row, th_hr, th_sr, th_cv, th_cp, th_jt, detail, detail_2, verbose)
+                                            Select Case err_no
+                                                Case 1 : y_val = th_hr
+                                                Case 2 : y_val = th_sr
+                                                Case 3 : y_val = th_cv * 1000
+                                                Case 4 : y_val = th_cp * 1000
+                                                Case 5 : y_val = th_jt
+                                            End Select
+                                        End If
+                                    Case Else
+                                        tdel = 0
+                                        detail = Init_Str(1281)
+                                        rc = CalcTherm_API(calc_method, item_no, p_1, t_val, gp.Z_METHOD, x_double(0), tdel, detail, 1, 0)
+                                        err_no = Math.Floor(rc)
+                                        If item_no = 5 Then y_val = rc Else y_val = rc * 1000
+                                End Select
+
+                            Case Else
+                                err_no = -1
+                        End Select
+
+                        verbose = 0
+                        result = Create_Table_Error_Handling(table_idx, err_no, item_no)
+                        Select Case result
+                            Case 0
+                                row = row + 1
+                                tbl_data(row).x = x_val
+                                tbl_data(row).s = s_val
+                                tbl_data(row).y = y_val
+                                ' The printout shows the flowing (and base) factor of a one-row table.
+                                Select Case table_idx
+                                    Case 6, 7, 9, 14
+                                        zf = zf_row
+                                        zb = zb_row
+                                End Select
+                            Case 1
+                                skipped_calc = 1
+                            Case Else
+                                Create_Table_XY_Series = result
+                                Exit For
+                        End Select
+                    End If
+                Next m
+                If Create_Table_XY_Series <> 0 Then Exit For
+            Next k
+        Catch ex As Exception
+            Create_Table_XY_Series = -1
+        End Try
+
+        row_max = row
+
+        If Create_Table_XY_Series <> 0 Then
+            Set_App_Wait(False)
+            MsgBox("Error Calculating Table Values - Check Data Values & Dimensional Units.", MsgBoxStyle.Critical, "LantaNia Error...")
+        ElseIf row < row_start Then
+            Set_App_Wait(False)
+            MsgBox("No Table Values Could Be Calculated Within The Entered Ranges." & LINEFEED & LINEFEED & _
+                   "Revise Values & Try Again...", MsgBoxStyle.Critical, "LantaNia Error...")
+            Create_Table_XY_Series = -1
+        ElseIf skipped_calc <> 0 Then
+            Set_App_Wait(False)
+            MsgBox("Some Table Values Could Not Be Calculated Within The Entered Ranges And Have Been Left Out.", MsgBoxStyle.Exclamation, "LantaNia Warning...")
+        End If
+
+    End Function
+
     Private Sub MENU_CALC_GRAPH_Click(sender As Object, e As EventArgs) Handles MENU_CALC_GRAPH.Click
         Dim i As Integer
         Dim max_x_rng As Double
