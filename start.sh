@@ -4,5 +4,5 @@ set -e
 cd "$(dirname "$0")"
 dotnet build src/LantaNia.vbproj -v q -nologo
 . stubs/services.sh
-cd src/bin/Debug/net48
+cd "$(lower_dir "$PWD/src/bin")"
 exec mono LantaNia.exe /NO_LIC DEMONSTRATION

@@ -8,3 +8,12 @@ if [ -z "${DISPLAY:-}" ]; then
   fi
 fi
 export MONO_IOMAP=all
+# The program lower-cases its own folder (Set_Globals) and Mono matches letter case, so a folder
+# with capitals is reached through a lower-case link.
+lower_dir() {
+  case "$1" in
+    *[A-Z]*) local link="/tmp/lantania-$(printf %s "$1" | md5sum | cut -c1-8)"
+             ln -sfn "$1" "$link"; echo "$link" ;;
+    *) echo "$1" ;;
+  esac
+}

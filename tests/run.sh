@@ -5,5 +5,5 @@ set -e
 cd "$(dirname "$0")/.."
 dotnet build tests/LantaNia.Tests.vbproj -v q -nologo
 . stubs/services.sh
-cd tests/bin/Debug/net48
+cd "$(lower_dir "$PWD/tests/bin")"
 mono LantaNia.Tests.exe /NO_LIC DEMONSTRATION
