@@ -992,6 +992,298 @@ Partial Module FNCT_GERG_08
 
     End Function
 
+    ''' <summary>
+    ''' Sums the binary departure function of pair I, J: the polynomial terms 1 to K_P and the
+    ''' exponential terms K_P+1 to K_P+K_E. Each exponential term is the polynomial form multiplied
+    ''' by exp(-ETA*(DELTA-EPS)^2 - BTA*(DELTA-GMA)). Pair (1, 15) has K_E=0, so only its four
+    ''' polynomial terms count.
+    ''' </summary>
+    Private Function Calc_AlphaRIJ(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef J As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K)) * Math.Exp(-ETA(I, J, K) * (DELTA - EPS(I, J, K)) ^ 2 - BTA(I, J, K) * (DELTA - GMA(I, J, K)))
+        Next
+
+        Calc_AlphaRIJ = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' DELTA times the first delta derivative of Calc_AlphaRI. A polynomial term is multiplied by
+    ''' D, an exponential term by (D - C*DELTA^C).
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRI_Delta_1st(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + D_IK(I, K) * Calc_ZetaIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + (D_IK(I, K) - C_IK(I, K) * DELTA ^ C_IK(I, K)) * Calc_PsiIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K), C_IK(I, K))
+        Next
+
+        Calc_Partial_AlphaRI_Delta_1st = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' DELTA^2 times the second delta derivative of Calc_AlphaRI. A polynomial term is multiplied
+    ''' by D*(D-1), an exponential term by (D - C*DELTA^C)*(D - 1 - C*DELTA^C) - C^2*DELTA^C.
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRI_Delta_2nd(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+        Dim DELTA_C As Double
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + D_IK(I, K) * (D_IK(I, K) - 1) * Calc_ZetaIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            DELTA_C = C_IK(I, K) * DELTA ^ C_IK(I, K)
+            SOMMATORIA_0 = SOMMATORIA_0 + ((D_IK(I, K) - DELTA_C) * (D_IK(I, K) - 1 - DELTA_C) - C_IK(I, K) * DELTA_C) * Calc_PsiIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K), C_IK(I, K))
+        Next
+
+        Calc_Partial_AlphaRI_Delta_2nd = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' TAU times the first tau derivative of Calc_AlphaRI. Every term, polynomial or exponential,
+    ''' is multiplied by its T exponent.
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRI_Tau_1st(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + T_IK(I, K) * Calc_ZetaIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + T_IK(I, K) * Calc_PsiIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K), C_IK(I, K))
+        Next
+
+        Calc_Partial_AlphaRI_Tau_1st = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' TAU^2 times the second tau derivative of Calc_AlphaRI. Every term is multiplied by T*(T-1).
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRI_Tau_2nd(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + T_IK(I, K) * (T_IK(I, K) - 1) * Calc_ZetaIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + T_IK(I, K) * (T_IK(I, K) - 1) * Calc_PsiIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K), C_IK(I, K))
+        Next
+
+        Calc_Partial_AlphaRI_Tau_2nd = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' DELTA*TAU times the mixed derivative of Calc_AlphaRI: the delta factor of
+    ''' Calc_Partial_AlphaRI_Delta_1st times the T exponent.
+    ''' </summary>
+    Private Function Calc_Mixed_AlphaRI_Delta_Tau(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + D_IK(I, K) * T_IK(I, K) * Calc_ZetaIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + (D_IK(I, K) - C_IK(I, K) * DELTA ^ C_IK(I, K)) * T_IK(I, K) * Calc_PsiIK(DELTA, TAU, N_IK(I, K), T_IK(I, K), D_IK(I, K), C_IK(I, K))
+        Next
+
+        Calc_Mixed_AlphaRI_Delta_Tau = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' DELTA times the first delta derivative of Calc_AlphaRIJ. A polynomial term is multiplied by
+    ''' D, an exponential term by D - 2*ETA*DELTA*(DELTA-EPS) - BTA*DELTA.
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRIJ_Delta_1st(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef J As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + D_IJK(I, J, K) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + (D_IJK(I, J, K) - 2 * ETA(I, J, K) * DELTA * (DELTA - EPS(I, J, K)) - BTA(I, J, K) * DELTA) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K)) * Math.Exp(-ETA(I, J, K) * (DELTA - EPS(I, J, K)) ^ 2 - BTA(I, J, K) * (DELTA - GMA(I, J, K)))
+        Next
+
+        Calc_Partial_AlphaRIJ_Delta_1st = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' DELTA^2 times the second delta derivative of Calc_AlphaRIJ. A polynomial term is multiplied
+    ''' by D*(D-1), an exponential term by the square of its Delta_1st factor less D and
+    ''' 2*ETA*DELTA^2.
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRIJ_Delta_2nd(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef J As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+        Dim DELTA_F As Double
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + D_IJK(I, J, K) * (D_IJK(I, J, K) - 1) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            DELTA_F = D_IJK(I, J, K) - 2 * ETA(I, J, K) * DELTA * (DELTA - EPS(I, J, K)) - BTA(I, J, K) * DELTA
+            SOMMATORIA_0 = SOMMATORIA_0 + (DELTA_F ^ 2 - D_IJK(I, J, K) - 2 * ETA(I, J, K) * DELTA ^ 2) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K)) * Math.Exp(-ETA(I, J, K) * (DELTA - EPS(I, J, K)) ^ 2 - BTA(I, J, K) * (DELTA - GMA(I, J, K)))
+        Next
+
+        Calc_Partial_AlphaRIJ_Delta_2nd = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' TAU times the first tau derivative of Calc_AlphaRIJ. Every term is multiplied by its T
+    ''' exponent.
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRIJ_Tau_1st(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef J As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + T_IJK(I, J, K) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + T_IJK(I, J, K) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K)) * Math.Exp(-ETA(I, J, K) * (DELTA - EPS(I, J, K)) ^ 2 - BTA(I, J, K) * (DELTA - GMA(I, J, K)))
+        Next
+
+        Calc_Partial_AlphaRIJ_Tau_1st = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' TAU^2 times the second tau derivative of Calc_AlphaRIJ. Every term is multiplied by
+    ''' T*(T-1).
+    ''' </summary>
+    Private Function Calc_Partial_AlphaRIJ_Tau_2nd(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef J As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + T_IJK(I, J, K) * (T_IJK(I, J, K) - 1) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + T_IJK(I, J, K) * (T_IJK(I, J, K) - 1) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K)) * Math.Exp(-ETA(I, J, K) * (DELTA - EPS(I, J, K)) ^ 2 - BTA(I, J, K) * (DELTA - GMA(I, J, K)))
+        Next
+
+        Calc_Partial_AlphaRIJ_Tau_2nd = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
+    ''' <summary>
+    ''' DELTA*TAU times the mixed derivative of Calc_AlphaRIJ: the delta factor of
+    ''' Calc_Partial_AlphaRIJ_Delta_1st times the T exponent.
+    ''' </summary>
+    Private Function Calc_Mixed_AlphaRIJ_Delta_Tau(ByRef DELTA As Double, ByRef TAU As Double, ByRef I As Short, ByRef J As Short, ByRef K_P As Short, ByRef K_E As Short) As Double
+
+        Dim K As Short
+
+        Dim K_P_1 As Short = K_P + 1
+        Dim K_E_1 As Short = K_P + K_E
+
+        Dim SOMMATORIA_0 As Double = 0
+        Dim SOMMATORIA_1 As Double = 0
+
+        For K = 1 To K_P
+            SOMMATORIA_1 = SOMMATORIA_1 + D_IJK(I, J, K) * T_IJK(I, J, K) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K))
+        Next
+
+        For K = K_P_1 To K_E_1
+            SOMMATORIA_0 = SOMMATORIA_0 + (D_IJK(I, J, K) - 2 * ETA(I, J, K) * DELTA * (DELTA - EPS(I, J, K)) - BTA(I, J, K) * DELTA) * T_IJK(I, J, K) * Calc_ZetaIK(DELTA, TAU, N_IJK(I, J, K), T_IJK(I, J, K), D_IJK(I, J, K)) * Math.Exp(-ETA(I, J, K) * (DELTA - EPS(I, J, K)) ^ 2 - BTA(I, J, K) * (DELTA - GMA(I, J, K)))
+        Next
+
+        Calc_Mixed_AlphaRIJ_Delta_Tau = SOMMATORIA_1 + SOMMATORIA_0
+
+    End Function
+
 #End Region
 
 End Module
