@@ -657,7 +657,7 @@ Partial Module FNCT_GERG_08
     'Eq 6.1 of the GERG Technical Monograph 15 by KUNZ/WAGNER
     '******************************************************************************
 
-    Private Function Calc_Alpha0(ByRef T As Double, ByRef LITTLED As Double, ByRef X() As Decimal) As Double
+    Friend Function Calc_Alpha0(ByRef T As Double, ByRef LITTLED As Double, ByRef X() As Decimal) As Double
 
         ' Ideal-gas part of the mixture. For each component with a nonzero fraction, it builds
         ' ln(LITTLED/D_0) plus the temperature terms from N_IK0 and the THETA arrays, and adds

@@ -10,7 +10,7 @@ Partial Module FNCT_GERG_08
     ''' calls.
     ''' </summary>
     Private TAU As Double
-    Private D_0 As Double
+    Friend D_0 As Double
     Private D_C(21) As Decimal
     Private T_C(21) As Decimal
 
@@ -177,7 +177,7 @@ Partial Module FNCT_GERG_08
     ''' Every literal is reassigned before the rescaling loop, so calling this again resets the
     ''' table and does not apply the rescale twice.
     ''' </summary>
-    Private Sub Set_GERG_08_Ideal_Parm()
+    Friend Sub Set_GERG_08_Ideal_Parm()
 
         ' Each component block sets columns 1 to 7 of its row, and column 2 is the only column
         ' changed afterwards.

@@ -424,7 +424,7 @@ Partial Module FNCT_GERG_08
     ''' Arg/TanH(Arg) terms from THETA_4 and THETA_6, and T2 holds the Arg*TanH(Arg) terms from
     ''' THETA_5 and THETA_7.
     ''' </summary>
-    Private Function Calc_Alpha0_Tau_1st(ByRef T As Double, ByRef X() As Decimal) As Double
+    Friend Function Calc_Alpha0_Tau_1st(ByRef T As Double, ByRef X() As Decimal) As Double
 
         'Espressione OK 20081215 @@
         Dim Arg1, Arg2 As Double
@@ -483,7 +483,7 @@ Partial Module FNCT_GERG_08
     ''' + T2). Here both hyperbolic groups are added, unlike the first derivative where T2 is
     ''' subtracted.
     ''' </summary>
-    Private Function Calc_Alpha0_Tau_2nd(ByRef T As Double, ByRef X() As Decimal) As Double
+    Friend Function Calc_Alpha0_Tau_2nd(ByRef T As Double, ByRef X() As Decimal) As Double
 
         'Espressione OK 20081215 @@
         Dim I As Short
