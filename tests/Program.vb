@@ -18,15 +18,15 @@ Public Module Program
         Dim filter = Environment.GetEnvironmentVariable("TEST_FILTER")
         Using runner = AssemblyRunner.WithoutAppDomain(Assembly.GetExecutingAssembly().Location)
             If Not String.IsNullOrEmpty(filter) Then runner.TestCaseFilter = Function(tc) tc.DisplayName.Contains(filter)
-            AddHandler runner.OnTestPassed, Sub(i)
+            runner.OnTestPassed = Sub(i)
                                                 Passed += 1
                                                 Console.WriteLine("PASS " & i.TestDisplayName)
                                             End Sub
-            AddHandler runner.OnTestFailed, Sub(i)
+            runner.OnTestFailed = Sub(i)
                                                 Failed += 1
                                                 Console.WriteLine("FAIL " & i.TestDisplayName & ": " & i.ExceptionMessage & vbLf & i.ExceptionStackTrace)
                                             End Sub
-            AddHandler runner.OnExecutionComplete, Sub(i) Done.Set()
+            runner.OnExecutionComplete = Sub(i) Done.Set()
             runner.Start(parallel:=False)
             Done.WaitOne()
             While runner.Status <> AssemblyRunnerStatus.Idle

@@ -6,7 +6,7 @@ Imports System.Threading
 ''' framework with the LantaNia default instance as main window), and answers the modal boxes it
 ''' shows the way a user would, keeping their text in Messages.
 ''' </summary>
-Public Module Ui
+Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Called on the UI thread for each modal window; returns True when it handled it.</summary>
     Public Responder As Func(Of Form, String, Boolean)
@@ -54,6 +54,16 @@ Public Module Ui
                          Return Main.MdiChildren.OfType(Of T)().Last()
                      End Function)
     End Function
+
+    ''' <summary>Clicks a control the way a user does (labels and pictures have no PerformClick).</summary>
+    Public Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Chooses a list entry by its text, as a user picks it.</summary>
+    Public Sub Pick(list As ComboBox, entry As String)
+        list.SelectedIndex = list.Items.Cast(Of Object)().ToList().FindIndex(Function(i) list.GetItemText(i) = entry)
+    End Sub
 
     Public Function Text(form As Form) As String
         Dim f = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
