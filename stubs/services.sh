@@ -8,12 +8,12 @@ if [ -z "${DISPLAY:-}" ]; then
   fi
 fi
 export MONO_IOMAP=all
-# The program lower-cases its own folder (Set_Globals) and Mono matches letter case, so a folder
-# with capitals is reached through a lower-case link.
+# The program lower-cases its own folder (Set_Globals) and Mono matches letter case (and resolves
+# links), so a build folder whose path has capitals is run from a copy in a lower-case folder.
 lower_dir() {
   case "$1" in
-    *[A-Z]*) local link="/tmp/lantania-$(printf %s "$1" | md5sum | cut -c1-8)"
-             ln -sfn "$1" "$link"; echo "$link" ;;
+    *[A-Z]*) local copy="/tmp/lantania-$(printf %s "$1" | md5sum | cut -c1-8)"
+             mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
     *) echo "$1" ;;
   esac
 }
