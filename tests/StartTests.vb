@@ -1,11 +1,18 @@
+Imports LantaNia
+
 Public Class StartTests
     <Fact>
-    Public Sub DemonstrationStartShowsMainWindowBehindTheLicenceRefusal()
+    Public Sub DemonstrationStartRunsStartUpBehindTheLicenceRefusal()
         Ui.Start()
-        Assert.Equal("LantaNia", Ui.Get(Function() Ui.Main.Name))
-        Assert.True(Ui.Get(Function() Ui.Main.IsMdiContainer))
+        Assert.True(Ui.Get(Function() Ui.Main.IsMdiContainer AndAlso Ui.Main.MainMenuStrip IsNot Nothing OrElse Ui.Main.Controls.OfType(Of MenuStrip).Any()))
         Assert.Contains(Ui.Messages, Function(m) m.Contains("API License Is Invalid"))
-        Assert.Equal(CShort(-99), Global.LantaNia.DLL_GCAPI.api_lic_ok)
-        Assert.Equal(CShort(0), Global.LantaNia.FNCT_GLOBAL.APP_STYLE)
+        Assert.Equal(CShort(-99), DLL_GCAPI.api_lic_ok)
+        Assert.Equal(FNCT_MAIN.APP_DEMO, FNCT_GLOBAL.APP_STYLE)
+        Assert.Equal(FNCT_MAIN.APP_OK, FNCT_GLOBAL.CODE_CK)
+        ' The demonstration notice stays open beside the main window until Continue.
+        Dim notice = Ui.Get(Function() Application.OpenForms.OfType(Of ShowDemoWords)().FirstOrDefault())
+        Assert.NotNull(notice)
+        Ui.Run(Sub() Ui.Click(notice.CMD_CONT))
+        Assert.False(Ui.Get(Function() Application.OpenForms.OfType(Of ShowDemoWords)().Any()))
     End Sub
 End Class

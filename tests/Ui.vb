@@ -28,7 +28,7 @@ Friend Module Ui
         Dim watcher As New Thread(AddressOf Watch) With {.IsBackground = True}
         watcher.Start()
         Dim limit = DateTime.Now.AddSeconds(60)
-        While (Main Is Nothing OrElse Not Main.Visible) AndAlso DateTime.Now < limit
+        While (Main Is Nothing OrElse Global.LantaNia.FNCT_GLOBAL.CODE_CK = 0) AndAlso DateTime.Now < limit ' CODE_CK is Start_Up's last step
             Thread.Sleep(100)
         End While
         If Main Is Nothing Then Throw New TimeoutException("the main window did not come up")
