@@ -594,16 +594,16 @@ Set_Up_DONE_2:
         End Select
 Show_GC_DONE_A1:
 
-        ' Top and left must lie from half the primary screen dimension up to the full dimension,
-        ' or the saved bounds are dropped.
+        ' Top and left must lie from minus half the primary screen dimension up to the full
+        ' dimension, or the saved bounds are dropped.
         Select Case GC_TOP
-            Case (Screen.PrimaryScreen.Bounds.Height / 2) To Screen.PrimaryScreen.Bounds.Height
+            Case -(Screen.PrimaryScreen.Bounds.Height / 2) To Screen.PrimaryScreen.Bounds.Height
             Case Else
                 BAD = APP_OK
         End Select
 
         Select Case GC_LEFT
-            Case (Screen.PrimaryScreen.Bounds.Width / 2) To Screen.PrimaryScreen.Bounds.Width
+            Case -(Screen.PrimaryScreen.Bounds.Width / 2) To Screen.PrimaryScreen.Bounds.Width
             Case Else
                 BAD = APP_OK
         End Select

@@ -1346,6 +1346,7 @@ Partial Class LantaNia
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(764, 340)
         Me.Controls.Add(Me.MainMenu1)
+        Me.MainMenuStrip = Me.MainMenu1
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.IsMdiContainer = True

@@ -691,6 +691,18 @@ EXIT_SUB:
 
     End Sub
 
+    Private Sub mnu_win_icons_Click(sender As Object, e As EventArgs) Handles mnu_win_icons.Click
+
+        Me.LayoutMdi(MdiLayout.ArrangeIcons)
+
+    End Sub
+
+    Private Sub mnu_win_screens_Click(sender As Object, e As EventArgs) Handles mnu_win_screens.Click
+
+        Me.LayoutMdi(MdiLayout.Cascade)
+
+    End Sub
+
     Public Sub mnu_vf_calcsta_Click(sender As Object, e As EventArgs) Handles mnu_vf_calcsta.Click
 
     End Sub

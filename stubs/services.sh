@@ -17,3 +17,5 @@ lower_dir() {
     *) echo "$1" ;;
   esac
 }
+# calc.exe (Applications > Calculator) is found on PATH: stubs/bin holds the stand-in that starts xcalc.
+export PATH="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/bin:$PATH"
