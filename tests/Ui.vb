@@ -107,4 +107,9 @@ Friend Module Ui
             Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
         End SyncLock
     End Function
+
+    ''' <summary>Lets the next showing of a dialog kept between showings (a default instance shown with ShowDialog) be answered again.</summary>
+    Public Sub Forget(f As Form)
+        Answered.Remove(f)
+    End Sub
 End Module
