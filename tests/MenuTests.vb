@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -130,5 +131,102 @@ Public Class MenuTests
                                     End Sub)
                          End Try
                      End Sub)
+    End Sub
+    <Fact>
+    Public Sub AddedApplicationIsOnTheMenuLaunchesAndIsDeleted()
+        Dim folder = NewFolder("app")
+        Dim program = folder & "launch"
+        IO.File.WriteAllText(program, "#!/bin/sh" & vbLf & "touch """ & folder & "ran""" & vbLf)
+        Process.Start("chmod", "+x " & program).WaitForExit()
+        Dim fixedItems = Ui.Get(Function() Ui.Main.mnuApp.DropDownItems.Count)
+        Try
+            ' A description is required; then the named program goes on the menu.
+            Ui.Responder = Function(f, words)
+                               Dim a = TryCast(f, AppAdd)
+                               If a Is Nothing Then Return False
+                               a.DAT_DESC.Text = "" : a.DAT_PATH.Text = program
+                               Ui.Click(a.CMD_CLOSE)
+                               a.DAT_DESC.Text = "Marker Program"
+                               Ui.Click(a.CMD_CLOSE)
+                               Ui.Forget(a)
+                               Return True
+                           End Function
+            Dim seen = Ui.Messages.Count
+            Ui.Run(Sub() Ui.Main.mnu_app_add.PerformClick())
+            Assert.Equal({"Unacceptable Description Value.", "Unacceptable Description Value."}.Take(1), Ui.Messages.Skip(seen + 1).Take(1))
+            Dim item = Ui.Get(Function() Ui.Main.mnuApp.DropDownItems(fixedItems))
+            Assert.Equal("Marker Program", item.Text)
+            Ui.Run(Sub() item.PerformClick())
+            Dim limit = DateTime.Now.AddSeconds(10)
+            While Not IO.File.Exists(folder & "ran") AndAlso DateTime.Now < limit
+                Thread.Sleep(100)
+            End While
+            Assert.True(IO.File.Exists(folder & "ran"))
+            ' Delete refuses without a selection, then asks and takes it off the menu.
+            Ui.Responder = Function(f, words)
+                               Dim d = TryCast(f, AppDel)
+                               If d Is Nothing Then Return False
+                               Ui.Click(d.CMD_DELETE)
+                               d.LST_APPS.SelectedIndex = d.LST_APPS.Items.IndexOf("Marker Program")
+                               Ui.Click(d.CMD_DELETE)
+                               Ui.Forget(d)
+                               Return True
+                           End Function
+            seen = Ui.Messages.Count
+            Ui.Run(Sub() Ui.Main.mnu_app_del.PerformClick())
+            Assert.Equal({"No Application Selected (Highlighted).", "Really Delete The Marker Program Application."}, Ui.Messages.Skip(seen + 1).Take(2))
+            Assert.Equal(fixedItems, Ui.Get(Function() Ui.Main.mnuApp.DropDownItems.Count))
+            Assert.DoesNotContain("Marker Program", Ui.Get(Function() XAPP_D.ToList()))
+        Finally
+            Ui.Responder = Nothing
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>The xcalc processes on this test run's display (calc.exe execs xcalc).</summary>
+    Private Shared Function Calculators() As List(Of Integer)
+        Dim display = "DISPLAY=" & Environment.GetEnvironmentVariable("DISPLAY")
+        Dim found As New List(Of Integer)
+        For Each proc In Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).Where(Function(n) n.All(AddressOf Char.IsDigit))
+            Try
+                If IO.File.ReadAllText("/proc/" & proc & "/comm").Trim() = "xcalc" AndAlso IO.File.ReadAllText("/proc/" & proc & "/environ").Split(ChrW(0)).Contains(display) Then found.Add(CInt(proc))
+            Catch ex As Exception
+            End Try
+        Next
+        Return found
+    End Function
+
+    <Fact>
+    Public Sub CalculatorStartsTheDesktopCalculator()
+        Dim before = Calculators()
+        Ui.Run(Sub() Ui.Main.mnu_app_calc.PerformClick())
+        Dim started As New List(Of Integer)
+        Dim limit = DateTime.Now.AddSeconds(10)
+        While started.Count = 0 AndAlso DateTime.Now < limit
+            Thread.Sleep(200)
+            started = Calculators().Except(before).ToList()
+        End While
+        Assert.Single(started)
+        Process.GetProcessById(started(0)).Kill()
+    End Sub
+
+    <Fact>
+    Public Sub WindowMenuArrangesSwitchesAndClosesTheCalculationScreens()
+        Dim pvt = Ui.Open(Of CalcPVT)(Function(m) m.mnu_gp_pvt)
+        Dim tave = Ui.Open(Of CalcTave)(Function(m) m.mnu_gp_tave)
+        ' Arrange Screens cascades the windows down the diagonal.
+        Ui.Run(Sub()
+                   pvt.Location = New Point(200, 150) : tave.Location = New Point(200, 150)
+                   Ui.Main.mnu_win_screens.PerformClick()
+               End Sub)
+        Dim places = Ui.Get(Function() Ui.Main.MdiChildren.Select(Function(c) c.Location).ToList())
+        Assert.All(places, Sub(p) Assert.Equal(p.X, p.Y))
+        Assert.Equal(places.Count, places.Distinct().Count())
+        ' The window list switches to the window picked.
+        Assert.Same(tave, Ui.Get(Function() Ui.Main.ActiveMdiChild))
+        Ui.Run(Sub() Ui.Main.menuWin.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith(" " & pvt.Text)).PerformClick())
+        Assert.Same(pvt, Ui.Get(Function() Ui.Main.ActiveMdiChild))
+        Ui.Run(Sub() Ui.Main.mnu_win_closeall.PerformClick())
+        Assert.Empty(Ui.Get(Function() Ui.Main.MdiChildren))
     End Sub
 End Class
