@@ -355,16 +355,16 @@ Set_Up_DONE_2:
                     PREF(3) = J                             'Get Debugger Setting
 
                     FILE_PATH = LineInput(I)
-                    K = "Files"
+                    K = FILE_PATH_DFLT
                     Call Ck_Path_Setting(K, FILE_PATH)      'Check Path Setting
                     INI_PATH = LineInput(I)
-                    K = "Ini"
+                    K = INI_PATH_DFLT
                     Call Ck_Path_Setting(K, INI_PATH)       'Check Path Setting
                     PROP_PATH = LineInput(I)
-                    K = "Properties"
+                    K = PROP_PATH_DFLT
                     Call Ck_Path_Setting(K, PROP_PATH)      'Check Path Setting
                     SPEC_PATH = LineInput(I)
-                    K = "Specifications"
+                    K = SPEC_PATH_DFLT
                     Call Ck_Path_Setting(K, SPEC_PATH)      'Check Path Setting
 
                     ' Files older than 61 hold an extra line here, which is read and discarded to
