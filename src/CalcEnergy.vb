@@ -408,7 +408,7 @@ Friend Class CalcEnergy
 
             ' "Chord" is only added to the unit list for the two wood cases, by the fuel handlers,
             ' and it uses a fixed energy per chord instead of a weight-based factor.
-            Case "WOOD - OAK (12 MOISTURE)"
+            Case "WOOD - OAK (12% MOISTURE)"
 
                 ' DO SPECIALS HERE
                 If Not UNIT_LST.Text = "Chord" Then
@@ -425,7 +425,7 @@ Friend Class CalcEnergy
                 End If
 
 
-            Case "WOOD - YELLOW PINE (12)"
+            Case "WOOD - YELLOW PINE (12%)"
 
                 ' DO SPECIALS HERE
                 If Not UNIT_LST.Text = "Chord" Then
@@ -610,7 +610,7 @@ Friend Class CalcEnergy
 
                 Call Make_List_Units(UNIT_LST_CONV, "WTUS", -1)
 
-            Case "WOOD - OAK (12 MOISTURE)", "WOOD - YELLOW PINE (12)"
+            Case "WOOD - OAK (12% MOISTURE)", "WOOD - YELLOW PINE (12%)"
 
                 Call Make_List_Units(UNIT_LST_CONV, "WTUS", -1)
                 ' "Chord" is appended after the weight units and matches the exact text Get_Fact
@@ -743,7 +743,7 @@ Friend Class CalcEnergy
                 ' 9000 BTU / LB
                 Call Make_List_Units(UNIT_LST_KNOWN, "WTUS", -1)
 
-            Case "WOOD - OAK (12 MOISTURE)", "WOOD - YELLOW PINE (12)"
+            Case "WOOD - OAK (12% MOISTURE)", "WOOD - YELLOW PINE (12%)"
 
                 Call Make_List_Units(UNIT_LST_KNOWN, "WTUS", -1)
                 ' Same as the converted side: the wood fuels get "Chord" after the weight units.

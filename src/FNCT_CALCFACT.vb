@@ -413,12 +413,12 @@ Module FNCT_CALCFACT
                         Fact = 1 / 12 / 1000
                     Case "KIP/FT"
                         Fact = 1 / 12
-                    Case "KNEWTON/M"
+                    Case "KNEWTON/M", "KN/M"
                         Fact = 1 / 175.13
                     Case "NEWTON/M", "N/M"
                         Fact = 1 / 175130
                     Case "KGF/M"
-                        Fact = 2.2046
+                        Fact = 2.2046 * IN_M / 1000
                 End Select
             'WEIGHT PER CC D
             Case "DENSITY"
