@@ -63,6 +63,10 @@ Module FNCT_COLOR
     Public Const BUTTON_SHADOW As Int32 = &H80000010
     Public Const GRAY_TEXT As Int32 = &H80000011
     Public Const BUTTON_TEXT As Int32 = &H80000012
+    ''' <summary>
+    ''' The system colors in the order of the references above, SCROLL_BARS to BUTTON_TEXT.
+    ''' </summary>
+    Private ReadOnly SYS_COLOR() As KnownColor = {KnownColor.ScrollBar, KnownColor.Desktop, KnownColor.ActiveCaption, KnownColor.InactiveCaption, KnownColor.Menu, KnownColor.Window, KnownColor.WindowFrame, KnownColor.MenuText, KnownColor.WindowText, KnownColor.ActiveCaptionText, KnownColor.ActiveBorder, KnownColor.InactiveBorder, KnownColor.AppWorkspace, KnownColor.Highlight, KnownColor.HighlightText, KnownColor.Control, KnownColor.ControlDark, KnownColor.GrayText, KnownColor.ControlText}
     Public HEADER_CELL As System.Drawing.Color
 
     ''' <summary>
@@ -70,6 +74,9 @@ Module FNCT_COLOR
     ''' and must fit in Integer range.
     ''' </summary>
     Function Set_VB_Color(ByVal COLOR_VAL As Long) As System.Drawing.Color
+        ' Mono's FromOle reads only the RGB bytes of a system-color reference (the window background
+        ' came out black), so the references above are looked up by their index here.
+        If (COLOR_VAL And &H80000000L) <> 0 And (COLOR_VAL And &HFFFFFFL) <= (BUTTON_TEXT And &HFFFFFF) Then Return Color.FromKnownColor(SYS_COLOR(COLOR_VAL And &HFFFFFFL))
         Set_VB_Color = ColorTranslator.FromOle(COLOR_VAL)
     End Function
 
