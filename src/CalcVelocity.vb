@@ -428,7 +428,7 @@ CALC_Z_FACTOR_AGAIN:
             ' pressure arguments and TB both temperature arguments.
             ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PB, PATM, PB, TB, SG, TB, REF1, ROE, IGNORED, 0, 1)
 
-            Select Case ZF
+            Select Case ZB
 
                 'METHOD NOT SUPPORTED
 
@@ -439,8 +439,8 @@ CALC_Z_FACTOR_AGAIN:
                     'CALCULATION ERROR
 
                 Case Is < 0
-                    MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
-                    ZF = 1
+                    MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
+                    ZB = 1
 
             End Select
 
