@@ -888,6 +888,11 @@ Friend Class CalcVolume
         End If
 
         '*** SET ATM PRESSURE VALUES
+        ' An absolute filled-pressure unit already includes the atmosphere, as in the other
+        ' calculators, so no atmospheric pressure is added to it.
+        If Pus_Is_Abs(UNIT_LST_PUS.Text) <> 0 Then
+            PATM = 0
+        Else
         Select Case (PA_METHOD)
             ' Method 11 means DAT_Z holds an atmospheric pressure typed by the user. It is
             ' converted with the PUS factor for the unit chosen in the elevation list.
@@ -899,6 +904,7 @@ Friend Class CalcVolume
                 ' elevation.
                 PATM = Calc_Patm(Z_ELEV, Z_ELEV, PA_METHOD)
         End Select
+        End If
 
         ' This check runs before PATM is added to the filled pressure.
         If PATM < 0 Then
