@@ -225,7 +225,7 @@ Module FNCT_BASE
         GP.HV = 0
         GP.HVUS = ""
         GP.SG_REAL = 0
-        DATAFILE = "setbasecond"
+        DATAFILE = "SetBaseCond"
         ' Get_INI returns the version tag of the file, and that tag picks the reader. An empty tag
         ' is treated as a missing file.
         Select Case Get_INI(DATAFILE)
@@ -329,7 +329,7 @@ Module FNCT_BASE
 
         On Error Resume Next
         Get_Base_Vars_For_Printing = 0
-        DATAFILE = "setbasecond"
+        DATAFILE = "SetBaseCond"
         Select Case Get_INI(DATAFILE)
 
             Case "GC60_BASE"

@@ -1176,7 +1176,7 @@ CK_GP_VALUES_EXIT:
 
             ' The override applies only when File_Ck reports the INI file; otherwise LC stays 0
             ' and no conversion happens.
-            If File_Ck(INI_PATH & "setbasecond.ini",
+            If File_Ck(INI_PATH & "SetBaseCond.ini",
                        0) Then
 
                 III = FreeFile()
