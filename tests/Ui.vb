@@ -75,8 +75,10 @@ Friend Module Ui
         Do
             Thread.Sleep(100)
             Try
+                ' A default-instance dialog (SetBaseCond) is hidden, not disposed, and shown again later.
+                Answered.RemoveWhere(Function(a) Not a.Visible)
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.Modal AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
+                    If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
                         Answered.Add(f)
                         f.BeginInvoke(New Action(Sub() Answer(f)))
                     End If
