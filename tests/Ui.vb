@@ -28,7 +28,7 @@ Friend Module Ui
         Dim watcher As New Thread(AddressOf Watch) With {.IsBackground = True}
         watcher.Start()
         Dim limit = DateTime.Now.AddSeconds(60)
-        While (Main Is Nothing OrElse Not Main.Visible) AndAlso DateTime.Now < limit
+        While (Main Is Nothing OrElse Global.LantaNia.FNCT_GLOBAL.CODE_CK = 0) AndAlso DateTime.Now < limit ' CODE_CK is Start_Up's last step
             Thread.Sleep(100)
         End While
         If Main Is Nothing Then Throw New TimeoutException("the main window did not come up")
@@ -75,8 +75,10 @@ Friend Module Ui
         Do
             Thread.Sleep(100)
             Try
+                ' A default-instance dialog (SetBaseCond) is hidden, not disposed, and shown again later.
+                Answered.RemoveWhere(Function(a) Not a.Visible)
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.Modal AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
+                    If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
                         Answered.Add(f)
                         f.BeginInvoke(New Action(Sub() Answer(f)))
                     End If
