@@ -659,6 +659,7 @@ Show_GC_DONE_A1:
         INI_VERNO = "GC61.2_INI"                             'Ini File Version Number
         lic_verno = "gc61.00"                                'Licensing File Version Number
         WWW_PATH = "https://www.calritec.example"                'HTTP://Host Path Name + Suffix
+        If Environ("LANTANIA_WWW") <> "" Then WWW_PATH = Environ("LANTANIA_WWW") 'Host Set By LANTANIA_WWW (Local Stand-In)
         DOCS_PATH = "/app_docs/gc60/"                       'HTTP://Host Documents Path Name
         update_path = "/app_support/gc60/updates/"          'HTTP://Host GC Update Files (Existing People)
         DEMO_GUIDE = "LantaNia_DemoGuide.pdf"

@@ -349,7 +349,7 @@ Partial Class LantaNia
 
             On Error GoTo 0
 
-            CMD_ERR = ShellExecute(Me.Handle.ToInt32, "OPEN", "http://www.engineering-tools.example/contact.html", "", "", 1)
+            CMD_ERR = ShellExecute(Me.Handle.ToInt32, "OPEN", If(Environ("LANTANIA_WWW") <> "", Environ("LANTANIA_WWW"), "http://www.engineering-tools.example") & "/contact.html", "", "", 1)
 
             ' ShellExecute returns a value greater than 32 on success and 32 or less on failure,
             ' as documented for Win32.
@@ -389,7 +389,7 @@ Partial Class LantaNia
         ' of 0, so the check below still reports a failure (0 <= 32).
         On Error Resume Next
 
-        CMD_ERR = ShellExecute(Me.Handle.ToInt32, "OPEN", "http://www.engineering-tools.example", "", "", 1)
+        CMD_ERR = ShellExecute(Me.Handle.ToInt32, "OPEN", If(Environ("LANTANIA_WWW") <> "", Environ("LANTANIA_WWW"), "http://www.engineering-tools.example"), "", "", 1)
 
         On Error GoTo 0
 
@@ -914,6 +914,7 @@ EXIT_SUB:
             ' The same URL is used for both the existence check and the shell open, so the two
             ' always refer to the same file.
             STR_URL = "https://www.engineering-tools.example/docs/LantaNia_UpdateNotes.pdf"
+            If Environ("LANTANIA_WWW") <> "" Then STR_URL = Environ("LANTANIA_WWW") & "/docs/LantaNia_UpdateNotes.pdf"
 
             '/* Check that the update notes file exists on the website */
 

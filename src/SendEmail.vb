@@ -259,6 +259,7 @@ Partial Friend Class SendEmail
         End With
 
         'CREATE MAIL PROTOCOL CLIENT
+        If Environ("LANTANIA_SMTP") <> "" Then SMTPIn = Split(Environ("LANTANIA_SMTP"), ":")(0)
         EmailClient = New SmtpClient(SMTPIn)
         With EmailClient
             .UseDefaultCredentials = False
@@ -266,6 +267,7 @@ Partial Friend Class SendEmail
             ' Port 587 with EnableSsl set makes SmtpClient upgrade the connection with STARTTLS
             ' before it sends the credentials.
             .Port = 587
+            If InStr(Environ("LANTANIA_SMTP"), ":") Then .Port = CInt(Split(Environ("LANTANIA_SMTP"), ":")(1))
             .EnableSsl = True
 
             'SEND EMAIL TO PROVIDER

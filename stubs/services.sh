@@ -8,3 +8,47 @@ if [ -z "${DISPLAY:-}" ]; then
   fi
 fi
 export MONO_IOMAP=all
+
+# Each stand-in below starts once: a second source finds its port answering and leaves it be.
+# Debian packages: python3 (http.server), python3-aiosmtpd (SMTP receiver), openssl and
+# ca-certificates-mono (cert-sync, from mono-complete) for the receiver's certificate.
+LANTANIA_STUBS=$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)
+LANTANIA_STATE=${TMPDIR:-/tmp}/lantania-stubs-$(id -u)
+(umask 077; mkdir -p "$LANTANIA_STATE")
+lantania_port_up() { (: </dev/tcp/127.0.0.1/"$1") 2>/dev/null; }
+lantania_wait_port() { for _ in $(seq 50); do lantania_port_up "$1" && break; sleep 0.1; done; }
+
+# The maker's web site (guides, help pages, update notes, terms, contact page, property-table
+# updates): Python's http.server over stubs/www; LANTANIA_WWW replaces the maker's addresses.
+export LANTANIA_WWW=http://127.0.0.1:8097
+if ! lantania_port_up 8097; then
+  setsid /usr/bin/python3 -m http.server 8097 --bind 127.0.0.1 --directory "$LANTANIA_STUBS/www" \
+    >"$LANTANIA_STATE/www.log" 2>&1 </dev/null &
+  lantania_wait_port 8097
+fi
+
+# The help desk's SMTP server (Send Help Request): stubs/smtp/receiver.py with STARTTLS under a
+# certificate from a local CA, limited to the name localhost, that Mono trusts through cert-sync;
+# each message is kept as a file in $LANTANIA_MAILDIR/new. LANTANIA_SMTP is the host:port.
+export LANTANIA_SMTP=localhost:2597 LANTANIA_MAILDIR=$LANTANIA_STATE/mail
+if ! lantania_port_up 2597; then
+  (
+    set -e
+    umask 077
+    cd "$LANTANIA_STATE"
+    if [ ! -s smtp.crt ]; then
+      openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=LantaNia stand-in CA" \
+        -keyout ca.key -out ca.crt -addext "basicConstraints=critical,CA:TRUE" \
+        -addext "keyUsage=critical,keyCertSign,cRLSign" -addext "nameConstraints=critical,permitted;DNS:localhost"
+      openssl req -newkey rsa:2048 -nodes -subj "/CN=localhost" -keyout smtp.key -out smtp.csr
+      printf 'subjectAltName=DNS:localhost\nextendedKeyUsage=serverAuth\n' >smtp.ext
+      openssl x509 -req -in smtp.csr -CA ca.crt -CAkey ca.key -CAcreateserial -days 3650 \
+        -extfile smtp.ext -out smtp.crt
+    fi
+    cert-sync --quiet --user ca.crt
+  ) >"$LANTANIA_STATE/smtp-cert.log" 2>&1 || echo "services.sh: see $LANTANIA_STATE/smtp-cert.log" >&2
+  setsid /usr/bin/python3 -W ignore "$LANTANIA_STUBS/smtp/receiver.py" 127.0.0.1 2597 \
+    "$LANTANIA_STATE/smtp.crt" "$LANTANIA_STATE/smtp.key" "$LANTANIA_MAILDIR" \
+    >"$LANTANIA_STATE/smtp.log" 2>&1 </dev/null &
+  lantania_wait_port 2597
+fi
