@@ -25,13 +25,21 @@ Module FNCT_GLOBAL
     Public Const WT_STEEL As Short = 490
     Public Const WIN_BACK As Integer = &H80000005
     ''' <summary>
-    ''' Two-state switches stored in Short flags, with VB's True (-1) and False (0) values, so a
-    ''' flag set to YES or ON also passes a plain If test.
+    ''' Two-state switches stored in Short flags. YES and ON are 1, the value the routines they are
+    ''' handed to select on (Set_Calc's Case 1, Get_File's positive answer, Print_Base_Props' 1).
     ''' </summary>
-    Public Const YES As Short = -1
+    Public Const YES As Short = 1
     Public Const NO As Short = 0
-    Public Const [ON] As Short = -1
+    Public Const [ON] As Short = 1
     Public Const OFF As Short = 0
+    ''' <summary>
+    ''' The program's own TRUE and FALSE flag values, 1 and 0: the values Set_Calc,
+    ''' Set_Calc_Tip_ and Set_Font_Underline select on, that Print_Base_Props compares its
+    ''' BASE_PROP_OK flags with, and that a File_Router returns, where Get_File takes a positive
+    ''' answer as success and -1 as an unknown file version.
+    ''' </summary>
+    Public Const TRUE_ As Short = 1
+    Public Const FALSE_ As Short = 0
     ''' <summary>
     ''' Like every field in this module, this starts at its type's default (0 here) and keeps
     ''' whatever the last writer stored, because all forms share one copy.
