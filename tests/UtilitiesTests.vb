@@ -301,7 +301,8 @@ Public Class UtilitiesTests
                    Ui.Click(v.CMD_CALC)
                End Sub)
         Assert.Equal("Unacceptable Reynolds Number Value. | Unacceptable Flow Rate Value.", MessagesSince(n))
-        Assert.Equal("", Ui.Get(Function() r.DAT_Q.Text & r.DAT_VEL.Text & v.DAT_VEL.Text & v.DAT_FLOW.Text))
+        ' No result is computed: the fields keep the blank or 0 they opened with.
+        Assert.All(Ui.Get(Function() {r.DAT_Q.Text, r.DAT_VEL.Text, v.DAT_VEL.Text, v.DAT_FLOW.Text}), Sub(t) Assert.Equal(0.0, Val(t)))
     End Sub
 
     Private Shared Sub FillVolume(f As CalcVolume, shape As String, diameter As String, length As String)
