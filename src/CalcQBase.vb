@@ -267,9 +267,13 @@ Friend Class CalcQBase
 
         ' *** Display Results
         If CALC_ITEM = 1 Then DAT_VB1.Text = Format(Q1 / CF_Q1, FNCT_DEC.DEC(16).FORMAT_STR)     ' Return Q1 To Intial Units***
-        ' A solved volume is divided by its unit factor to return it to the unit selected beside
-        ' it; solved pressures and temperatures are not written back to their boxes here.
+        ' A solved volume or pressure is divided by its unit factor to return it to the unit
+        ' selected beside it; a solved temperature goes back from Rankine through Calc_T.
         If CALC_ITEM = 5 Then DAT_VB2.Text = Format(Q2 / CF_Q2, FNCT_DEC.DEC(16).FORMAT_STR)     ' Return Q2 To Intial Units***
+        If CALC_ITEM = 0 Then DAT_PB1.Text = Format(P1 / CF_PB1, FNCT_DEC.DEC(10).FORMAT_STR)
+        If CALC_ITEM = 4 Then DAT_PB2.Text = Format(PB2 / CF_PB2, FNCT_DEC.DEC(10).FORMAT_STR)
+        If CALC_ITEM = 2 Then DAT_TB1.Text = Format(Calc_T("R", UNIT_LST_TUS1.Text, CF_T1), FNCT_DEC.DEC(13).FORMAT_STR)
+        If CALC_ITEM = 6 Then DAT_TB2.Text = Format(Calc_T("R", UNIT_LST_TUS2.Text, CF_T2), FNCT_DEC.DEC(13).FORMAT_STR)
         ' The factor is the ratio of the two volumes in common units, so it does not depend on
         ' which volume units are chosen. Example: Q1 = 1000 and Q2 = 1034.48 give a factor of
         ' 1.03448.

@@ -70,6 +70,9 @@ Module FNCT_COLOR
     ''' and must fit in Integer range.
     ''' </summary>
     Function Set_VB_Color(ByVal COLOR_VAL As Long) As System.Drawing.Color
+        ' Mono's FromOle reads a system-color reference (high bit set) as a plain RGB value (near black), so
+        ' those are resolved here by their system-color index, as FromOle does on Windows.
+        If COLOR_VAL < 0 Then Return New Color() {SystemColors.ScrollBar, SystemColors.Desktop, SystemColors.ActiveCaption, SystemColors.InactiveCaption, SystemColors.Menu, SystemColors.Window, SystemColors.WindowFrame, SystemColors.MenuText, SystemColors.WindowText, SystemColors.ActiveCaptionText, SystemColors.ActiveBorder, SystemColors.InactiveBorder, SystemColors.AppWorkspace, SystemColors.Highlight, SystemColors.HighlightText, SystemColors.Control, SystemColors.ControlDark, SystemColors.GrayText, SystemColors.ControlText}(COLOR_VAL And &HFF)
         Set_VB_Color = ColorTranslator.FromOle(COLOR_VAL)
     End Function
 
