@@ -622,8 +622,8 @@ Module FNCT_METER
             Case 2
             Case Else
                 ' When calc_item is 2 the differential is the unknown, so the check is skipped. In
-                ' every other case dp × 27.707 is compared with pf.
-                If dp * 27.707 >= pf Then
+                ' every other case dp is compared with pf; both are in psi here.
+                If dp >= pf Then
                     If verbose Then
                         verbose = -1
                         Call MsgBox("The Differential Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")

@@ -81,28 +81,38 @@ Public Class MeterTests
         Scratch.Dump(f, "qcmp") : Shots.Shot("qcmp")
     End Sub
 
+    ''' <summary>
+    ''' The Base Conditions dialog filled as in GasPropertiesTests, with the viscosity in lbm/ft-sec and
+    ''' the compressibility factors entered in the window (no gas properties file ships).
+    ''' </summary>
     Friend Shared Function Base(f As Form, words As String) As Boolean
         Dim b = TryCast(f, SetBaseCond)
-        If b IsNot Nothing Then Ui.Pick(b.UNIT_LST_VUS, "Lbm/ft-sec")
-        Return GasPropertiesTests.BaseConditions(f, words)
+        If b Is Nothing Then Return False
+        b.DAT_P.Text = "14.73" : Ui.Pick(b.UNIT_LST_PUS, "Psi (Abs)")
+        b.DAT_T.Text = "60" : Ui.Pick(b.UNIT_LST_TUS, "Fahrenheit")
+        b.DAT_SG.Text = "0.6" : b.DAT_SHR.Text = "1.31" : b.DAT_VIS.Text = "0.0000069" : Ui.Pick(b.UNIT_LST_VUS, "Lbm/ft-sec") : b.DAT_HV.Text = "1000"
+        Ui.Pick(b.LST_PATM, "None - Entered Value") : Ui.Pick(b.LST_ZF, "None - Entered Values")
+        Ui.Click(b.CMD_APPLY)
+        Return True
     End Function
 
     <Fact>
     Public Sub OrificeScratch()
         Dim f = Ui.Open(Of CalcOrifice)(Function(m) m.mnu_meter_orifice)
         Ui.Responder = AddressOf Base
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
         Dim q As New List(Of String)
         For Each m In {"American Gas Association Report No 3 1985", "American Gas Association Report No 3 1992", "American Gas Association Report No 3 2013"}
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
                    Ui.Pick(f.LST_METHOD, m)
                    Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_ORF.Text = "2"
                    Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "50"
                    Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_RT_ORF.Text = "68" : f.DAT_RT_TUBE.Text = "68"
+                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_RT_ORF.Text = "60" : f.DAT_RT_TUBE.Text = "60"
                    Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XORF.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : f.DAT_ZS.Text = "1"
                    f.OPT_FLANGE.Checked = True
                    Ui.Pick(f.UNIT_LST_QUS, "Cfh")
                    Ui.Click(f.CALC_LBL_Q)
@@ -113,5 +123,44 @@ Public Class MeterTests
         Next
         Ui.Responder = Nothing
         System.IO.File.WriteAllText("/tmp/meters/orfq.txt", String.Join(vbLf & "=====" & vbLf, q))
+    End Sub
+    <Fact>
+    Public Sub ConeScratch()
+        Dim f = Ui.Open(Of CalcCone)(Function(m) m.mnu_meter_cone)
+        Ui.Responder = AddressOf Base
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+        Dim q As New List(Of String)
+        For Each dp In {"150", "50"}
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "McCrometer - V-Cone Flowmeters")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_CONE.Text = "2.8"
+                   f.DAT_METER.Text = "0.8" : f.DAT_MFACTOR.Text = "1"
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = dp
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_TR_CONE.Text = "60" : f.DAT_TR_TUBE.Text = "60"
+                   Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XCONE.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Scratch.Dump(f, "cone" & q.Count) : q.Add(Ui.Get(Function() f.DAT_Q.Text & vbLf & f.DAT_OTHER.Text))
+        If q.Count = 1 Then Shots.Shot("cone")
+        Next
+        Ui.Responder = Nothing
+        System.IO.File.WriteAllText("/tmp/meters/coneq.txt", String.Join(vbLf & "=====" & vbLf, q))
+    End Sub
+    <Fact>
+    Public Sub ConeDirect()
+        Dim r As Short
+        Dim n0 = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Dim m As Short = 2, ci As Short = 3, d As Single = 4.026F, o As Single = 2.8F, dp As Single = 5.414F, q As Double = 0, pf As Single = 114.73F, tf As Single = 519.67F, pb As Single = 14.73F, tb As Single = 519.67F
+                   Dim sg As Single = 0.6F, sgr As Short = 0, mu As Single = 0.0000069F, zb As Single = 1, zf As Single = 1, k As Single = 1.31F, zm As Short = 11, prp = "", tro As Single = 519.67F, trt As Single = 519.67F, xo As Single = 0, xt As Single = 0, cf As Single = 0.8F, vp As Single, vt As Single, mf As Single = 1, ig As Short, pa As Single = 14.73F, roe As Single, det = "", v As Short = 1
+                   r = FNCT_METER.Calc_Cone(m, ci, d, o, dp, q, pf, tf, pb, tb, sg, sgr, mu, zb, zf, k, zm, prp, tro, trt, xo, xt, cf, vp, vt, mf, ig, pa, roe, det, v)
+               End Sub)
+        System.IO.File.WriteAllText("/tmp/meters/conedirect.txt", r & vbLf & String.Join(vbLf, Ui.Messages.Skip(n0)))
     End Sub
 End Class
