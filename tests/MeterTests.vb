@@ -163,4 +163,44 @@ Public Class MeterTests
                End Sub)
         System.IO.File.WriteAllText("/tmp/meters/conedirect.txt", r & vbLf & String.Join(vbLf, Ui.Messages.Skip(n0)))
     End Sub
+    <Fact>
+    Public Sub PulseScratch()
+        Dim f = Ui.Open(Of CalcPulse)(Function(m) m.mnu_meter_pulse)
+        Ui.Responder = AddressOf Base
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+
+                   Ui.Pick(f.LST_METHOD, "American Gas Association Report No 7 (K-Factor Method)")
+                   Ui.Pick(f.UNIT_LST_VOLUS1, "Cf") : f.DAT_MF.Text = "10"
+                   f.DAT_CNT.Text = "1000"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "5"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
+                   Ui.Pick(f.UNIT_LST_VOLUS2, "Cf")
+                   Ui.Click(f.CALC_LBL_VOL)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Scratch.Dump(f, "pulse") : Shots.Shot("pulse")
+    End Sub
+    <Fact>
+    Public Sub FlowLimitScratch()
+        Dim f = Ui.Open(Of CalcFlowLimit)(Function(m) m.mnu_meter_flowlimit)
+        Ui.Responder = AddressOf Base
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "Sonic Nozzle")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_ORF.Text = "0.5"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Scratch.Dump(f, "flim") : Shots.Shot("flim")
+    End Sub
 End Class
