@@ -253,8 +253,8 @@ Friend Class CalcRotary
                     GoTo CALC_EXIT
                 End If
                 If ZB < 0 Then
-                    MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
-                    ZF = 1
+                    MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
+                    ZB = 1
                 End If
                 ' Flowing compressibility uses the current absolute PF and TF_FACT, so during the
                 ' pressure loop it is recomputed on every pass.

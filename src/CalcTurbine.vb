@@ -226,13 +226,13 @@ Partial Friend Class CalcTurbine
                 Else
                     ' Base compressibility is evaluated at base pressure and base temperature.
                     ZB = Calc_ZF(ZM, CSng(PB), PATM, PB, TB, CSng(SG), TB, DUMMY_STR, ROE, IGNORED, False, 1)
-                    Select Case ZF
+                    Select Case ZB
                         Case 0
                             MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "LantaNia Error...")
                             Exit Sub
                         Case Is < 0
-                            MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "LantaNia Error...")
-                            ZF = 1.0#
+                            MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "LantaNia Error...")
+                            ZB = 1.0#
                     End Select
                     ' On the first pressure-solving pass the pressure is still the entered guess,
                     ' so ZF is taken as unity. Later passes use the pressure produced by the

@@ -203,4 +203,24 @@ Public Class MeterTests
         Ui.Responder = Nothing
         Scratch.Dump(f, "flim") : Shots.Shot("flim")
     End Sub
+    <Fact>
+    Public Sub SonicScratch()
+        Dim f = Ui.Open(Of CalcUltraSonic)(Function(m) m.mnu_meter_sos)
+        Ui.Responder = AddressOf Base
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "Generic Ultrasonic Meter Flow")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_D.Text = "4.026"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec") : f.DAT_VEL.Text = "20"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Scratch.Dump(f, "sonic") : Shots.Shot("sonic")
+    End Sub
 End Class
