@@ -223,4 +223,80 @@ Public Class MeterTests
         Ui.Responder = Nothing
         Scratch.Dump(f, "sonic") : Shots.Shot("sonic")
     End Sub
+    <Fact>
+    Public Sub MeterTableDump()
+        Dim sb As New System.Text.StringBuilder
+        Ui.Run(Sub()
+                   sb.AppendLine("CNT " & FNCT_PROP.METER_CNT)
+                   For i = 0 To FNCT_PROP.METER_CNT
+                       Dim m As Object = FNCT_PROP.METER(i)
+                       For Each fi In m.GetType().GetFields()
+                           Dim v = fi.GetValue(m)
+                           If TypeOf v Is Char() Then v = New String(DirectCast(v, Char())).Trim()
+                           sb.Append(fi.Name & "=" & CStr(If(v, "")) & "; ")
+                       Next
+                       sb.AppendLine()
+                   Next
+               End Sub)
+        System.IO.File.WriteAllText("/tmp/meters/metertable.txt", sb.ToString())
+    End Sub
+    <Fact>
+    Public Sub DiaphragmScratch()
+        Dim f = Ui.Open(Of CalcDiaphragm)(Function(m) m.mnu_meter_dia)
+        Ui.Responder = AddressOf Base
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+        Dim q As New List(Of String)
+        For Each m In {"Rockwell Diaphragm Meter Sizing", "Sprague Diaphragm Meter Sizing", "GRI/SWRI Diaphragm Meter Sizing"}
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, m)
+                   Ui.Pick(f.DAT_LST_METER, "AL-425")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "0.25"
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "0.5"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Scratch.Dump(f, "dia" & q.Count) : q.Add(Ui.Get(Function() f.DAT_Q.Text & " " & f.DAT_CALC.Text))
+        If q.Count = 1 Then Shots.Shot("dia")
+        Next
+        Ui.Responder = Nothing
+        System.IO.File.WriteAllText("/tmp/meters/diaq.txt", String.Join(vbLf, q))
+    End Sub
+    <Fact>
+    Public Sub RotTurbScratch()
+        Dim r = Ui.Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary)
+        Ui.Responder = AddressOf Base
+        Ui.Run(Sub()
+                   Ui.Click(r.CMD_BASE)
+                   Ui.Pick(r.LST_METHOD, "Generic Rotary Meter Flow")
+                   Ui.Pick(r.DAT_LST_METER, "3M175")
+                   Ui.Pick(r.UNIT_LST_PUS, "Psi") : r.DAT_P.Text = "5"
+                   Ui.Pick(r.UNIT_LST_ZUS, "Psi (Abs)") : r.DAT_Z.Text = "14.73"
+                   Ui.Pick(r.UNIT_LST_TUS, "Fahrenheit") : r.DAT_TF.Text = "60"
+                   r.DAT_ZF.Text = "1" : r.DAT_ZB.Text = "1"
+                   Ui.Pick(r.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(r.CALC_LBL_Q)
+                   Ui.Click(r.CMD_CALC)
+               End Sub)
+        Scratch.Dump(r, "rot") : Shots.Shot("rot")
+        Dim t = Ui.Open(Of CalcTurbine)(Function(m) m.mnu_meter_turbine)
+        Ui.Run(Sub()
+                   Ui.Click(t.CMD_BASE)
+                   Ui.Pick(t.LST_METHOD, "Generic Turbine Meter Flow")
+                   Ui.Pick(t.DAT_LST_METER, "T-18 4in")
+                   Ui.Pick(t.UNIT_LST_PUS, "Psi") : t.DAT_P.Text = "100"
+                   Ui.Pick(t.UNIT_LST_ZUS, "Psi (Abs)") : t.DAT_Z.Text = "14.73"
+                   Ui.Pick(t.UNIT_LST_TUS, "Fahrenheit") : t.DAT_TF.Text = "60"
+                   Ui.Pick(t.UNIT_LST_DPUS, "Inches H2O")
+                   t.DAT_ZF.Text = "1" : t.DAT_ZB.Text = "1"
+                   Ui.Pick(t.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(t.CALC_LBL_Q)
+                   Ui.Click(t.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Scratch.Dump(t, "turb") : Shots.Shot("turb")
+    End Sub
 End Class
