@@ -928,10 +928,10 @@ Module FNCT_METER
         ' after the call. Every solver therefore works with the combined pressure.
         PF = PF + PA
         ' Diaphragm entries always use the Rockwell form here; Sprague_Diaphragm is reached only
-        ' through Calc_Diaphragm.
+        ' through Calc_Diaphragm. As there, ZF fills its compressibility slot (Z is the elevation).
         Select Case METER(METER_IDX).STYLE
             Case MTR_IDX_DIA
-                status = Rockwell_Diaphragm(VAR, METER_IDX, PF, DP, Q, Z, TF, SG, PB, TB, ZB, ZF, FACTOR)
+                status = Rockwell_Diaphragm(VAR, METER_IDX, PF, DP, Q, ZF, TF, SG, PB, TB, ZB, ZF, FACTOR)
             Case MTR_IDX_ROT
                 status = Bean_Rotary(VAR, METER_IDX, PF, Q, TF, SG, PB, TB, ZB, ZF, FACTOR)
             Case MTR_IDX_TURB

@@ -1102,8 +1102,9 @@ PRINT_ERROR:
                     If PF > PMAX_RDIV_PMAX And STYLE <> 1 Then Continue For
 
                     'Calc sets PMAX as drop across meter and returns Qmax
+                    ' PF goes as a copy: Calc_Meter_Match adds PATM to the variable it is given.
                     Qmax2 = 0
-                    CH = Calc_Meter_Match("Q", ROWNO, PF, PMAXC, Qmax2, Z, PATM, TBS, SG, PB, TB, DUMMY1, DUMMY2, Qmin2, PMAX_CALC, CFP_RDIV_SGV, VEL_MAX)
+                    CH = Calc_Meter_Match("Q", ROWNO, (PF), PMAXC, Qmax2, Z, PATM, TBS, SG, PB, TB, DUMMY1, DUMMY2, Qmin2, PMAX_CALC, CFP_RDIV_SGV, VEL_MAX)
 
                     ' A non-zero return marks a failed capacity calculation; it drops the meter in
                     ' match mode, while list-all still shows it.

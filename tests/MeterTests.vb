@@ -299,4 +299,33 @@ Public Class MeterTests
         Ui.Responder = Nothing
         Scratch.Dump(t, "turb") : Shots.Shot("turb")
     End Sub
+    <Fact>
+    Public Sub MatchScratch()
+        Dim f = Ui.Open(Of MatchMeter)(Function(m) m.mnu_meter_match)
+        Ui.Responder = AddressOf Base
+        Dim rows As New List(Of String)
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_TYPE, "Rotary")
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_MAXQ.Text = "5000"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "5"
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "1"
+                   f.DAT_LOWER.Text = "10" : f.DAT_UPPER.Text = "90"
+                   Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec") : f.DAT_MAXVEL.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Click(f.CMD_MATCH)
+                   For Each r As DataGridViewRow In f.GRD.Rows
+                       rows.Add(String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(If(c.Value, "")))))
+                   Next
+                   rows.Add("----- ALL")
+                   Ui.Pick(f.LST_TYPE, "Any/All")
+                   Ui.Click(f.CMD_ALL)
+                   For Each r As DataGridViewRow In f.GRD.Rows
+                       rows.Add(String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(If(c.Value, "")))))
+                   Next
+               End Sub)
+        Ui.Responder = Nothing
+        Scratch.Dump(f, "match") : Shots.Shot("match")
+        System.IO.File.WriteAllText("/tmp/meters/matchrows.txt", String.Join(vbLf, rows))
+    End Sub
 End Class
