@@ -1,311 +1,299 @@
 Imports LantaNia
 
+''' <summary>
+''' The Meters menu: each window opened from its menu item, base conditions set with its own Base
+''' Conditions button (14.73 psia, 60 F, gravity 0.6, viscosity 0.0000069 lbm/ft-sec, k 1.31,
+''' atmospheric pressure entered in the window as 14.73 psia, compressibility factors entered as 1, or
+''' none where the window takes no entered factors),
+''' inputs typed, Calculate pressed and the shown result checked against the formula the code names.
+''' </summary>
 Public Class MeterTests
-    ''' <summary>
-    ''' 5 psig with 14.73 psia atmosphere, 1000 cf metered, base 14.73 psia, Z = 1:
-    ''' VB = 1000 * 19.73 / 14.73 = 1339.443 cf; the factor is VB / V = 1.339443.
-    ''' </summary>
+    Private Shared Function Base(f As Form, zMethod As String) As Boolean
+        Dim b = TryCast(f, SetBaseCond)
+        If b Is Nothing Then Return False
+        b.DAT_P.Text = "14.73" : Ui.Pick(b.UNIT_LST_PUS, "Psi (Abs)")
+        b.DAT_T.Text = "60" : Ui.Pick(b.UNIT_LST_TUS, "Fahrenheit")
+        b.DAT_SG.Text = "0.6" : b.DAT_SHR.Text = "1.31" : b.DAT_HV.Text = "1000"
+        b.DAT_VIS.Text = "0.0000069" : Ui.Pick(b.UNIT_LST_VUS, "Lbm/ft-sec")
+        Ui.Pick(b.LST_PATM, "None - Entered Value") : Ui.Pick(b.LST_ZF, zMethod)
+        Ui.Click(b.CMD_APPLY)
+        Return True
+    End Function
+
+    ''' <summary>Opens a meter window and applies the base conditions through its Base Conditions button.</summary>
+    Private Shared Function Open(Of T As Form)(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem), baseButton As Func(Of T, Button), Optional zMethod As String = "None - Entered Values") As T
+        Dim f = Ui.Open(Of T)(item)
+        Ui.Responder = Function(d, words) Base(d, zMethod)
+        Ui.Run(Sub() Ui.Click(baseButton(f)))
+        Ui.Responder = Nothing
+        Return f
+    End Function
+
+    ''' <summary>5 psig + 14.73 psia, 1000 cf, base 14.73 psia, Z = 1: VB = 1000 * 19.73 / 14.73 = 1339.443 cf.</summary>
     <Fact>
     Public Sub PFactorGivesTheBaseVolumeAndFactor()
-        Dim f = Ui.Open(Of CalcPFactor)(Function(m) m.mnu_meter_fpf)
-        Ui.Responder = AddressOf GasPropertiesTests.BaseConditions
+        Dim f = Open(Of CalcPFactor)(Function(m) m.mnu_meter_fpf, Function(w) w.CMD_BASE, "None")
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
                    Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_P1.Text = "5"
                    Ui.Pick(f.UNIT_LST_VUS1, "Cf") : f.DAT_V.Text = "1000"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_VUS2, "Cf")
+                   Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB.Text = "14.73" : Ui.Pick(f.UNIT_LST_VUS2, "Cf")
                    Ui.Click(f.CALC_LBL_VB)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(f, "pf") : Shots.Shot("pf")
         Assert.Equal(1339.443, CDbl(Ui.Get(Function() f.DAT_VB.Text)), 2)
-        Assert.Equal(1.339443, CDbl(Ui.Get(Function() f.DAT_FPM.Text)), 3)
+        Assert.Equal(1.339, CDbl(Ui.Get(Function() f.DAT_FPM.Text)), 3)
     End Sub
 
+    ''' <summary>5 psig + 14.73 psia at 40 F, 1000 cf, to 14.73 psia and 60 F: 1000 * 19.73 * 519.67 / (14.73 * 499.67) = 1393.056 cf.</summary>
     <Fact>
-    Public Sub QstdScratch()
-        Dim f = Ui.Open(Of CalcQstd)(Function(m) m.mnu_meter_qstd)
-        Ui.Responder = AddressOf GasPropertiesTests.BaseConditions
+    Public Sub QstdGivesTheStandardVolume()
+        Dim f = Open(Of CalcQstd)(Function(m) m.mnu_meter_qstd, Function(w) w.CMD_BASE)
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
                    Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PF.Text = "5"
                    Ui.Pick(f.UNIT_LST_QUS1, "Cf") : f.DAT_VF.Text = "1000"
                    Ui.Pick(f.UNIT_LST_TUS1, "Fahrenheit") : f.DAT_TF.Text = "40"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
                    Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB.Text = "60"
-                   Ui.Pick(f.UNIT_LST_QUS2, "Cf")
+                   Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB.Text = "60" : Ui.Pick(f.UNIT_LST_QUS2, "Cf")
                    Ui.Click(f.CALC_LBL_VB)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(f, "qstd") : Shots.Shot("qstd")
+        Assert.Equal(1393.056, CDbl(Ui.Get(Function() f.DAT_VB.Text)), 2)
     End Sub
 
+    ''' <summary>
+    ''' 1000 cf at 14.73 psia and 60 F is 1000 * 14.73 / 14.65 = 1005.461 cf at 14.65 psia; solving the
+    ''' first pressure back from that volume shows 14.73 in its box.
+    ''' </summary>
     <Fact>
-    Public Sub QBaseScratch()
+    Public Sub QBaseConvertsTheVolumeAndShowsASolvedPressure()
         Dim f = Ui.Open(Of CalcQBase)(Function(m) m.mnu_meter_qbase)
         Ui.Run(Sub()
                    Ui.Pick(f.UNIT_LST_PUS1, "Psi (Abs)") : f.DAT_PB1.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_QUS1, "Cf") : f.DAT_VB1.Text = "1000"
                    Ui.Pick(f.UNIT_LST_TUS1, "Fahrenheit") : f.DAT_TB1.Text = "60"
                    Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB2.Text = "14.65"
-                   Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB2.Text = "60"
-                   Ui.Pick(f.UNIT_LST_QUS2, "Cf")
+                   Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB2.Text = "60" : Ui.Pick(f.UNIT_LST_QUS2, "Cf")
                    Ui.Click(f.CALC_LBL_VB2)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Scratch.Dump(f, "qbase") : Shots.Shot("qbase")
+        Assert.Equal(1005.461, CDbl(Ui.Get(Function() f.DAT_VB2.Text)), 2)
         Ui.Run(Sub()
-                   Ui.Click(f.CALC_LBL_TB2)
+                   f.DAT_PB1.Text = ""
+                   Ui.Click(f.CALC_LBL_PB1)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Scratch.Dump(f, "qbase2")
+        Assert.Equal(14.73, CDbl(Ui.Get(Function() f.DAT_PB1.Text)), 2)
     End Sub
 
+    ''' <summary>The second meter's 1000 cf at 14.73 psia is 1005.461 cf at the first's 14.65 psia, so 1000 cf reads -0.54 %.</summary>
     <Fact>
-    Public Sub QCompareScratch()
+    Public Sub QCompareGivesThePercentDifference()
         Dim f = Ui.Open(Of CalcQCompare)(Function(m) m.mnu_meter_qcompare)
         Ui.Run(Sub()
                    Ui.Pick(f.UNIT_LST_PUS1, "Psi (Abs)") : f.DAT_PB1.Text = "14.65"
                    Ui.Pick(f.UNIT_LST_VOLUS1, "Cf") : f.DAT_VB1.Text = "1000"
                    Ui.Pick(f.UNIT_LST_TUS1, "Fahrenheit") : f.DAT_TB1.Text = "60"
                    Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB2.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB2.Text = "60"
                    Ui.Pick(f.UNIT_LST_VOLUS2, "Cf") : f.DAT_VB2.Text = "1000"
+                   Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB2.Text = "60"
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Scratch.Dump(f, "qcmp") : Shots.Shot("qcmp")
+        Assert.Equal("1005.461 Cf", Ui.Get(Function() f.DAT_CALC1.Text))
+        Assert.Equal("-0.54 %", Ui.Get(Function() f.DAT_CALC2.Text))
+    End Sub
+
+    ''' <summary>The window's own checks refuse a non-numeric pressure and a negative volume.</summary>
+    <Fact>
+    Public Sub QCompareRefusesBadInputs()
+        Dim f = Ui.Open(Of CalcQCompare)(Function(m) m.mnu_meter_qcompare)
+        Ui.Run(Sub()
+                   f.DAT_PB1.Text = "abc" : f.DAT_VB1.Text = "1000" : f.DAT_TB1.Text = "60"
+                   f.DAT_PB2.Text = "14.73" : f.DAT_VB2.Text = "1000" : f.DAT_TB2.Text = "60"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable First Base Pressure Value.", Ui.LastMessages(1))
+        Ui.Run(Sub()
+                   f.DAT_PB1.Text = "14.65" : f.DAT_VB2.Text = "-5"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Second Volume Value.", Ui.LastMessages(1))
+        Assert.Equal("", Ui.Get(Function() f.DAT_CALC2.Text))
     End Sub
 
     ''' <summary>
-    ''' The Base Conditions dialog filled as in GasPropertiesTests, with the viscosity in lbm/ft-sec and
-    ''' the compressibility factors entered in the window (no gas properties file ships).
+    ''' AGA-3 1985, flange taps, 2 in bore in a 4.026 in tube, 50 in H2O at 100 psig + 14.73, 60 F, G 0.6:
+    ''' Qb = Fb * Fr * Y1 * Fg * sqrt(hw * Pf1) with Fb = 338.178 d² Ko (Buckingham Ko = 0.62256),
+    ''' Fr = 1.00055, Y1 = 0.99482 gives 81962 cfh; the 1992 method (Reader-Harris/Gallagher) agrees
+    ''' within 0.1 %, and solving the bore from the 1985 flow gives the 2 in back.
     ''' </summary>
-    Friend Shared Function Base(f As Form, words As String) As Boolean
-        Dim b = TryCast(f, SetBaseCond)
-        If b Is Nothing Then Return False
-        b.DAT_P.Text = "14.73" : Ui.Pick(b.UNIT_LST_PUS, "Psi (Abs)")
-        b.DAT_T.Text = "60" : Ui.Pick(b.UNIT_LST_TUS, "Fahrenheit")
-        b.DAT_SG.Text = "0.6" : b.DAT_SHR.Text = "1.31" : b.DAT_VIS.Text = "0.0000069" : Ui.Pick(b.UNIT_LST_VUS, "Lbm/ft-sec") : b.DAT_HV.Text = "1000"
-        Ui.Pick(b.LST_PATM, "None - Entered Value") : Ui.Pick(b.LST_ZF, "None - Entered Values")
-        Ui.Click(b.CMD_APPLY)
-        Return True
-    End Function
+    <Fact>
+    Public Sub OrificeAga3Of1985AgreesWithThe1992Method()
+        Dim f = Open(Of CalcOrifice)(Function(m) m.mnu_meter_orifice, Function(w) w.CMD_BASE)
+        Dim flow = Function(method As String) Ui.Get(Function()
+                                                           Ui.Pick(f.LST_METHOD, method)
+                                                           Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_ORF.Text = "2"
+                                                           Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "50"
+                                                           Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                                                           Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                                                           Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                                                           Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_RT_ORF.Text = "60" : f.DAT_RT_TUBE.Text = "60"
+                                                           Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XORF.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
+                                                           f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : f.DAT_ZS.Text = "1"
+                                                           f.OPT_FLANGE.Checked = True : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                                                           Ui.Click(f.CALC_LBL_Q)
+                                                           Ui.Click(f.CMD_CALC)
+                                                           Return CDbl(f.DAT_Q.Text)
+                                                       End Function)
+        Dim q1992 = flow("American Gas Association Report No 3 1992")
+        Dim q1985 = flow("American Gas Association Report No 3 1985")
+        Assert.InRange(q1985, 81959.0, 81965.0)
+        Assert.InRange(q1985 / q1992, 0.999, 1.001)
+        Ui.Run(Sub()
+                   f.DAT_ORF.Text = ""
+                   Ui.Click(f.CALC_LBL_ORF)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(2.0, CDbl(Ui.Get(Function() f.DAT_ORF.Text)), 3)
+    End Sub
 
+    ''' <summary>Rockwell: AL-425 (425 cfh at 0.5 in H2O, 14.73 psia): 0.5 in H2O at 0.25 psig gives 425 * sqrt(14.98 / 14.73) = 428.591 cfh.</summary>
     <Fact>
-    Public Sub OrificeScratch()
-        Dim f = Ui.Open(Of CalcOrifice)(Function(m) m.mnu_meter_orifice)
-        Ui.Responder = AddressOf Base
-        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
-        Dim q As New List(Of String)
-        For Each m In {"American Gas Association Report No 3 1985", "American Gas Association Report No 3 1992", "American Gas Association Report No 3 2013"}
+    Public Sub DiaphragmGivesTheFlowOfATableMeter()
+        Dim f = Open(Of CalcDiaphragm)(Function(m) m.mnu_meter_dia, Function(w) w.CMD_BASE)
         Ui.Run(Sub()
-                   Ui.Pick(f.LST_METHOD, m)
-                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_ORF.Text = "2"
-                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "50"
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.LST_METHOD, "Rockwell Diaphragm Meter Sizing")
+                   Ui.Pick(f.DAT_LST_METER, "AL-425")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "0.25"
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "0.5"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_RT_ORF.Text = "60" : f.DAT_RT_TUBE.Text = "60"
-                   Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XORF.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : f.DAT_ZS.Text = "1"
-                   f.OPT_FLANGE.Checked = True
-                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
                    Ui.Click(f.CALC_LBL_Q)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Scratch.Dump(f, "orf" & q.Count) : q.Add(Ui.Get(Function() f.DAT_Q.Text & vbLf & f.DAT_OTHER.Text))
-        If q.Count = 1 Then Shots.Shot("orf")
-        Next
-        Ui.Responder = Nothing
-        System.IO.File.WriteAllText("/tmp/meters/orfq.txt", String.Join(vbLf & "=====" & vbLf, q))
+        Assert.Equal(428.591, CDbl(Ui.Get(Function() f.DAT_Q.Text)), 2)
     End Sub
-    <Fact>
-    Public Sub ConeScratch()
-        Dim f = Ui.Open(Of CalcCone)(Function(m) m.mnu_meter_cone)
-        Ui.Responder = AddressOf Base
-        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
-        Dim q As New List(Of String)
-        For Each dp In {"150", "50"}
-        Ui.Run(Sub()
-                   Ui.Pick(f.LST_METHOD, "McCrometer - V-Cone Flowmeters")
-                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_CONE.Text = "2.8"
-                   f.DAT_METER.Text = "0.8" : f.DAT_MFACTOR.Text = "1"
-                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = dp
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
-                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_TR_CONE.Text = "60" : f.DAT_TR_TUBE.Text = "60"
-                   Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XCONE.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
-                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
-                   Ui.Click(f.CALC_LBL_Q)
-                   Ui.Click(f.CMD_CALC)
-               End Sub)
-        Scratch.Dump(f, "cone" & q.Count) : q.Add(Ui.Get(Function() f.DAT_Q.Text & vbLf & f.DAT_OTHER.Text))
-        If q.Count = 1 Then Shots.Shot("cone")
-        Next
-        Ui.Responder = Nothing
-        System.IO.File.WriteAllText("/tmp/meters/coneq.txt", String.Join(vbLf & "=====" & vbLf, q))
-    End Sub
-    <Fact>
-    Public Sub ConeDirect()
-        Dim r As Short
-        Dim n0 = Ui.Messages.Count
-        Ui.Run(Sub()
-                   Dim m As Short = 2, ci As Short = 3, d As Single = 4.026F, o As Single = 2.8F, dp As Single = 5.414F, q As Double = 0, pf As Single = 114.73F, tf As Single = 519.67F, pb As Single = 14.73F, tb As Single = 519.67F
-                   Dim sg As Single = 0.6F, sgr As Short = 0, mu As Single = 0.0000069F, zb As Single = 1, zf As Single = 1, k As Single = 1.31F, zm As Short = 11, prp = "", tro As Single = 519.67F, trt As Single = 519.67F, xo As Single = 0, xt As Single = 0, cf As Single = 0.8F, vp As Single, vt As Single, mf As Single = 1, ig As Short, pa As Single = 14.73F, roe As Single, det = "", v As Short = 1
-                   r = FNCT_METER.Calc_Cone(m, ci, d, o, dp, q, pf, tf, pb, tb, sg, sgr, mu, zb, zf, k, zm, prp, tro, trt, xo, xt, cf, vp, vt, mf, ig, pa, roe, det, v)
-               End Sub)
-        System.IO.File.WriteAllText("/tmp/meters/conedirect.txt", r & vbLf & String.Join(vbLf, Ui.Messages.Skip(n0)))
-    End Sub
-    <Fact>
-    Public Sub PulseScratch()
-        Dim f = Ui.Open(Of CalcPulse)(Function(m) m.mnu_meter_pulse)
-        Ui.Responder = AddressOf Base
-        Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
 
-                   Ui.Pick(f.LST_METHOD, "American Gas Association Report No 7 (K-Factor Method)")
-                   Ui.Pick(f.UNIT_LST_VOLUS1, "Cf") : f.DAT_MF.Text = "10"
-                   f.DAT_CNT.Text = "1000"
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "5"
-                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
-                   Ui.Pick(f.UNIT_LST_VOLUS2, "Cf")
-                   Ui.Click(f.CALC_LBL_VOL)
-                   Ui.Click(f.CMD_CALC)
-               End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(f, "pulse") : Shots.Shot("pulse")
-    End Sub
+    ''' <summary>3M175 (3000 acfh at 14.73 psia) at 5 psig: 3000 * 19.73 / 14.73 = 4018.330 cfh, factor 1.339.</summary>
     <Fact>
-    Public Sub FlowLimitScratch()
-        Dim f = Ui.Open(Of CalcFlowLimit)(Function(m) m.mnu_meter_flowlimit)
-        Ui.Responder = AddressOf Base
+    Public Sub RotaryGivesTheFlowOfATableMeter()
+        Dim f = Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary, Function(w) w.CMD_BASE, "None")
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
-                   Ui.Pick(f.LST_METHOD, "Sonic Nozzle")
-                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_ORF.Text = "0.5"
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.LST_METHOD, "Generic Rotary Meter Flow")
+                   Ui.Pick(f.DAT_LST_METER, "3M175")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "5"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
-                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
                    Ui.Click(f.CALC_LBL_Q)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(f, "flim") : Shots.Shot("flim")
+        Assert.Equal(4018.33, CDbl(Ui.Get(Function() f.DAT_Q.Text)), 2)
+        Assert.Equal("1.339", Ui.Get(Function() f.DAT_CALC.Text))
     End Sub
+
+    ''' <summary>20 ft/s in a 4.026 in bore at 100 psig + 14.73: 20 * 4.026² * 114.73 / (0.05092958 * 14.73) = 49577.165 cfh.</summary>
     <Fact>
-    Public Sub SonicScratch()
-        Dim f = Ui.Open(Of CalcUltraSonic)(Function(m) m.mnu_meter_sos)
-        Ui.Responder = AddressOf Base
+    Public Sub UltrasonicGivesTheFlowFromTheVelocity()
+        Dim f = Open(Of CalcUltraSonic)(Function(m) m.mnu_meter_sos, Function(w) w.CMD_BASE)
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
                    Ui.Pick(f.LST_METHOD, "Generic Ultrasonic Meter Flow")
                    Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_D.Text = "4.026"
                    Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "100"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
                    Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec") : f.DAT_VEL.Text = "20"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
-                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
                    Ui.Click(f.CALC_LBL_Q)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(f, "sonic") : Shots.Shot("sonic")
+        Assert.Equal(49577.165, CDbl(Ui.Get(Function() f.DAT_Q.Text)), 2)
     End Sub
+
+    ''' <summary>
+    ''' T-18 (18000 acfh, 900 min, 1.5 in H2O) at 100 psig: 18000 * 114.73 / 14.73 = 140199.589 cfh, minimum
+    ''' 900 * sqrt(114.73 / 14.73) = 2511.769 cfh, differential 1.5 * 114.73 / 14.73 = 11.683 in H2O.
+    ''' </summary>
     <Fact>
-    Public Sub MeterTableDump()
-        Dim sb As New System.Text.StringBuilder
+    Public Sub TurbineGivesTheFlowOfATableMeter()
+        Dim f = Open(Of CalcTurbine)(Function(m) m.mnu_meter_turbine, Function(w) w.CMD_BASE, "None")
         Ui.Run(Sub()
-                   sb.AppendLine("CNT " & FNCT_PROP.METER_CNT)
-                   For i = 0 To FNCT_PROP.METER_CNT
-                       Dim m As Object = FNCT_PROP.METER(i)
-                       For Each fi In m.GetType().GetFields()
-                           Dim v = fi.GetValue(m)
-                           If TypeOf v Is Char() Then v = New String(DirectCast(v, Char())).Trim()
-                           sb.Append(fi.Name & "=" & CStr(If(v, "")) & "; ")
-                       Next
-                       sb.AppendLine()
-                   Next
-               End Sub)
-        System.IO.File.WriteAllText("/tmp/meters/metertable.txt", sb.ToString())
-    End Sub
-    <Fact>
-    Public Sub DiaphragmScratch()
-        Dim f = Ui.Open(Of CalcDiaphragm)(Function(m) m.mnu_meter_dia)
-        Ui.Responder = AddressOf Base
-        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
-        Dim q As New List(Of String)
-        For Each m In {"Rockwell Diaphragm Meter Sizing", "Sprague Diaphragm Meter Sizing", "GRI/SWRI Diaphragm Meter Sizing"}
-        Ui.Run(Sub()
-                   Ui.Pick(f.LST_METHOD, m)
-                   Ui.Pick(f.DAT_LST_METER, "AL-425")
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "0.25"
-                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "0.5"
+                   Ui.Pick(f.LST_METHOD, "Generic Turbine Meter Flow")
+                   Ui.Pick(f.DAT_LST_METER, "T-18 4in")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "100"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
-                   Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O")
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
                    Ui.Click(f.CALC_LBL_Q)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Scratch.Dump(f, "dia" & q.Count) : q.Add(Ui.Get(Function() f.DAT_Q.Text & " " & f.DAT_CALC.Text))
-        If q.Count = 1 Then Shots.Shot("dia")
-        Next
-        Ui.Responder = Nothing
-        System.IO.File.WriteAllText("/tmp/meters/diaq.txt", String.Join(vbLf, q))
+        Assert.Equal(140199.589, CDbl(Ui.Get(Function() f.DAT_Q.Text)), 1)
+        Assert.Equal("2511.769 Cfh", Ui.Get(Function() f.DAT_QMINADJ.Text))
+        Assert.Equal(11.683, CDbl(Ui.Get(Function() f.DAT_ESTDIFF.Text)), 3)
     End Sub
+
+    ''' <summary>
+    ''' V-cone, 2.8 in cone in a 4.026 in tube (beta 0.71855), coefficient 0.8, 150 in H2O (5.41 psi, under the
+    ''' 114.73 psia inlet) at 100 psig, 60 F: Qa = 6.30024 (D/12)² β² / sqrt(1 - β⁴) Cf Y sqrt(ΔP psf / ρ) =
+    ''' 15.4919 ft³/s, Y = 1 - (0.649 + 0.696 β⁴) ΔP / (k P) = 0.96994, ρ = 2.6988 G P / T; base flow
+    ''' Qa * 114.73 / 14.73 * 3600 = 434391.2 cfh.
+    ''' </summary>
     <Fact>
-    Public Sub RotTurbScratch()
-        Dim r = Ui.Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary)
-        Ui.Responder = AddressOf Base
+    Public Sub ConeGivesTheFlowOfAVCone()
+        Dim f = Open(Of CalcCone)(Function(m) m.mnu_meter_cone, Function(w) w.CMD_BASE)
         Ui.Run(Sub()
-                   Ui.Click(r.CMD_BASE)
-                   Ui.Pick(r.LST_METHOD, "Generic Rotary Meter Flow")
-                   Ui.Pick(r.DAT_LST_METER, "3M175")
-                   Ui.Pick(r.UNIT_LST_PUS, "Psi") : r.DAT_P.Text = "5"
-                   Ui.Pick(r.UNIT_LST_ZUS, "Psi (Abs)") : r.DAT_Z.Text = "14.73"
-                   Ui.Pick(r.UNIT_LST_TUS, "Fahrenheit") : r.DAT_TF.Text = "60"
-                   r.DAT_ZF.Text = "1" : r.DAT_ZB.Text = "1"
-                   Ui.Pick(r.UNIT_LST_QUS, "Cfh")
-                   Ui.Click(r.CALC_LBL_Q)
-                   Ui.Click(r.CMD_CALC)
+                   Ui.Pick(f.LST_METHOD, "McCrometer - V-Cone Flowmeters")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_CONE.Text = "2.8"
+                   f.DAT_METER.Text = "0.8" : f.DAT_MFACTOR.Text = "1"
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "150"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_TR_CONE.Text = "60" : f.DAT_TR_TUBE.Text = "60"
+                   Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XCONE.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
                End Sub)
-        Scratch.Dump(r, "rot") : Shots.Shot("rot")
-        Dim t = Ui.Open(Of CalcTurbine)(Function(m) m.mnu_meter_turbine)
-        Ui.Run(Sub()
-                   Ui.Click(t.CMD_BASE)
-                   Ui.Pick(t.LST_METHOD, "Generic Turbine Meter Flow")
-                   Ui.Pick(t.DAT_LST_METER, "T-18 4in")
-                   Ui.Pick(t.UNIT_LST_PUS, "Psi") : t.DAT_P.Text = "100"
-                   Ui.Pick(t.UNIT_LST_ZUS, "Psi (Abs)") : t.DAT_Z.Text = "14.73"
-                   Ui.Pick(t.UNIT_LST_TUS, "Fahrenheit") : t.DAT_TF.Text = "60"
-                   Ui.Pick(t.UNIT_LST_DPUS, "Inches H2O")
-                   t.DAT_ZF.Text = "1" : t.DAT_ZB.Text = "1"
-                   Ui.Pick(t.UNIT_LST_QUS, "Cfh")
-                   Ui.Click(t.CALC_LBL_Q)
-                   Ui.Click(t.CMD_CALC)
-               End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(t, "turb") : Shots.Shot("turb")
+        Assert.InRange(CDbl(Ui.Get(Function() f.DAT_Q.Text)), 434390.0, 434393.0)
     End Sub
+
+    ''' <summary>AGA-7: 1000 pulses at 10 pulses/cf, 5 psig + 14.73, 60 F: 1000 / 10 * 19.73 / 14.73 = 133.944 cf.</summary>
     <Fact>
-    Public Sub MatchScratch()
-        Dim f = Ui.Open(Of MatchMeter)(Function(m) m.mnu_meter_match)
-        Ui.Responder = AddressOf Base
-        Dim rows As New List(Of String)
+    Public Sub PulseGivesTheBaseVolumeOfACount()
+        Dim f = Open(Of CalcPulse)(Function(m) m.mnu_meter_pulse, Function(w) w.CMD_BASE)
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "American Gas Association Report No 7 (K-Factor Method)")
+                   Ui.Pick(f.LST_METER, "N/A - Entered Values")
+                   Ui.Pick(f.UNIT_LST_VOLUS1, "Cf") : f.DAT_MF.Text = "10" : f.DAT_CNT.Text = "1000"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "5"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_VOLUS2, "Cf")
+                   Ui.Click(f.CALC_LBL_VOL)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(133.944, CDbl(Ui.Get(Function() f.DAT_VOL.Text)), 3)
+        Assert.Equal("1.339", Ui.Get(Function() f.DAT_CALC2.Text))
+    End Sub
+
+    ''' <summary>
+    ''' 5000 cfh at 5 psig, 10-90 % of capacity: of the rotary meters only 5M175 (capacity 5000 * 19.73 / 14.73,
+    ''' 90 % = 6027.495) and 11M175 fit; List All shows all ten table meters, the AC-250 diaphragm at 1 in H2O
+    ''' with 90 % of 250 * sqrt(1 / 0.5) * sqrt(19.73 / 14.73) = 368.264 cfh.
+    ''' </summary>
+    <Fact>
+    Public Sub MatchMakerListsTheTableMetersThatFit()
+        Dim f = Open(Of MatchMeter)(Function(m) m.mnu_meter_match, Function(w) w.CMD_BASE)
+        Dim rows = Function(button As Button) Ui.Get(Function()
+                                                          Ui.Click(button)
+                                                          Return f.GRD.Rows.Cast(Of DataGridViewRow)().ToDictionary(Function(r) CStr(r.Cells("ST_CODE").Value), Function(r) CDbl(r.Cells("Q_MAX").Value))
+                                                      End Function)
+        Ui.Run(Sub()
                    Ui.Pick(f.LST_TYPE, "Rotary")
                    Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_MAXQ.Text = "5000"
                    Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "5"
@@ -313,19 +301,32 @@ Public Class MeterTests
                    f.DAT_LOWER.Text = "10" : f.DAT_UPPER.Text = "90"
                    Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec") : f.DAT_MAXVEL.Text = "100"
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                   Ui.Click(f.CMD_MATCH)
-                   For Each r As DataGridViewRow In f.GRD.Rows
-                       rows.Add(String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(If(c.Value, "")))))
-                   Next
-                   rows.Add("----- ALL")
-                   Ui.Pick(f.LST_TYPE, "Any/All")
-                   Ui.Click(f.CMD_ALL)
-                   For Each r As DataGridViewRow In f.GRD.Rows
-                       rows.Add(String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(If(c.Value, "")))))
-                   Next
                End Sub)
-        Ui.Responder = Nothing
-        Scratch.Dump(f, "match") : Shots.Shot("match")
-        System.IO.File.WriteAllText("/tmp/meters/matchrows.txt", String.Join(vbLf, rows))
+        Dim match = rows(f.CMD_MATCH)
+        Assert.Equal({"5M175", "11M175"}, match.Keys)
+        Assert.Equal(6027.49, match("5M175"), 2)
+        Ui.Run(Sub() Ui.Pick(f.LST_TYPE, "Any/All"))
+        Dim all = rows(f.CMD_ALL)
+        Assert.Equal(10, all.Count)
+        Assert.Equal(6027.49, all("5M175"), 2)
+        Assert.Equal(368.264, all("AC-250"), 2)
+    End Sub
+
+    ''' <summary>Sonic nozzle 0.5 in at 100 psig + 14.73, 60 F, G 0.6: 0.6^-0.5 * (0.5 / 0.00893)² * 114.73 / 14.73 = 31523.594 cfh.</summary>
+    <Fact>
+    Public Sub FlowLimitGivesTheFlowOfANozzle()
+        Dim f = Open(Of CalcFlowLimit)(Function(m) m.mnu_meter_flowlimit, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Sonic Nozzle")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_ORF.Text = "0.5"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(31523.594, CDbl(Ui.Get(Function() f.DAT_Q.Text)), 2)
+        Assert.Equal(57.365, CDbl(Ui.Get(Function() f.DAT_CALC2.Text)), 3)
     End Sub
 End Class
