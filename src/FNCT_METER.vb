@@ -622,8 +622,8 @@ Module FNCT_METER
             Case 2
             Case Else
                 ' When calc_item is 2 the differential is the unknown, so the check is skipped. In
-                ' every other case dp × 27.707 is compared with pf.
-                If dp * 27.707 >= pf Then
+                ' every other case dp is compared with pf; both are in psi here.
+                If dp >= pf Then
                     If verbose Then
                         verbose = -1
                         Call MsgBox("The Differential Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -928,10 +928,10 @@ Module FNCT_METER
         ' after the call. Every solver therefore works with the combined pressure.
         PF = PF + PA
         ' Diaphragm entries always use the Rockwell form here; Sprague_Diaphragm is reached only
-        ' through Calc_Diaphragm.
+        ' through Calc_Diaphragm. As there, ZF fills its compressibility slot (Z is the elevation).
         Select Case METER(METER_IDX).STYLE
             Case MTR_IDX_DIA
-                status = Rockwell_Diaphragm(VAR, METER_IDX, PF, DP, Q, Z, TF, SG, PB, TB, ZB, ZF, FACTOR)
+                status = Rockwell_Diaphragm(VAR, METER_IDX, PF, DP, Q, ZF, TF, SG, PB, TB, ZB, ZF, FACTOR)
             Case MTR_IDX_ROT
                 status = Bean_Rotary(VAR, METER_IDX, PF, Q, TF, SG, PB, TB, ZB, ZF, FACTOR)
             Case MTR_IDX_TURB
