@@ -42,7 +42,6 @@ Public Class MenuTests
                                                 If p Is Nothing Then Return False
                                                 p.DAT_CALC.Text = files : p.DAT_INI.Text = ini : p.DAT_PROP.Text = props : p.DAT_SPEC.Text = specs
                                                 Ui.Click(p.CMD_CLOSE)
-                                                Ui.Forget(p)
                                                 Return True
                                             End Function
                              Dim seen = Ui.Messages.Count
@@ -148,7 +147,6 @@ Public Class MenuTests
                                Ui.Click(a.CMD_CLOSE)
                                a.DAT_DESC.Text = "Marker Program"
                                Ui.Click(a.CMD_CLOSE)
-                               Ui.Forget(a)
                                Return True
                            End Function
             Dim seen = Ui.Messages.Count
@@ -169,7 +167,6 @@ Public Class MenuTests
                                Ui.Click(d.CMD_DELETE)
                                d.LST_APPS.SelectedIndex = d.LST_APPS.Items.IndexOf("Marker Program")
                                Ui.Click(d.CMD_DELETE)
-                               Ui.Forget(d)
                                Return True
                            End Function
             seen = Ui.Messages.Count
@@ -228,5 +225,41 @@ Public Class MenuTests
         Assert.Same(pvt, Ui.Get(Function() Ui.Main.ActiveMdiChild))
         Ui.Run(Sub() Ui.Main.mnu_win_closeall.PerformClick())
         Assert.Empty(Ui.Get(Function() Ui.Main.MdiChildren))
+    End Sub
+
+    <Fact>
+    Public Sub FactorDecimalsAreChosenUpToTenAndShown()
+        Dim kept = Ui.Get(Function() DEC(DEC_IDX_FPM))
+        Dim f = Ui.Open(Of CalcPFactor)(Function(m) m.mnu_meter_fpf)
+        Ui.Responder = Function(form, words)
+                           Dim d = TryCast(form, SetDecimals)
+                           If d Is Nothing Then Return GasPropertiesTests.BaseConditions(form, words)
+                           d.LST.Text = "11"
+                           Ui.Click(d.CMD_APPLY)
+                           d.LST.Text = "5"
+                           Ui.Click(d.CMD_APPLY)
+                           Return True
+                       End Function
+        Try
+            Ui.Run(Sub()
+                       Ui.Click(f.CMD_BASE)
+                       Ui.Pick(f.UNIT_LST_PUS1, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_VUS1, "Cf") : Ui.Pick(f.UNIT_LST_VUS2, "Cf")
+                       f.DAT_P1.Text = "100" : f.DAT_V.Text = "1000" : f.DAT_Z.Text = "0"
+                       Ui.Click(f.CALC_LBL_VB)
+                       Ui.Click(f.CMD_CALC)
+                   End Sub)
+            Console.WriteLine("FPM before: " & Ui.Get(Function() f.DAT_FPM.Text & " " & f.DAT_VB.Text) & " // " & Ui.LastMessages(3))
+            Dim seen = Ui.Messages.Count
+            Ui.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DAT_FPM, New Object() {EventArgs.Empty}))
+            Console.WriteLine("FPM after: " & Ui.Get(Function() f.DAT_FPM.Text) & " // " & Ui.LastMessages(3))
+            Assert.Contains("The Maximum Number Of Decimals Is Ten (10) - Try Again.", Ui.Messages.Skip(seen))
+            Assert.Equal(CShort(5), Ui.Get(Function() DEC(DEC_IDX_FPM).CNT))
+        Finally
+            Ui.Responder = Nothing
+            Ui.Run(Sub()
+                       DEC(DEC_IDX_FPM) = kept
+                       f.Close()
+                   End Sub)
+        End Try
     End Sub
 End Class

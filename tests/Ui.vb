@@ -75,8 +75,10 @@ Friend Module Ui
         Do
             Thread.Sleep(100)
             Try
+                ' A default-instance dialog (SetBaseCond) is hidden, not disposed, and shown again later.
+                Answered.RemoveWhere(Function(a) Not a.Visible)
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.Modal AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
+                    If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
                         Answered.Add(f)
                         f.BeginInvoke(New Action(Sub() Answer(f)))
                     End If
@@ -107,9 +109,4 @@ Friend Module Ui
             Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
         End SyncLock
     End Function
-
-    ''' <summary>Lets the next showing of a dialog kept between showings (a default instance shown with ShowDialog) be answered again.</summary>
-    Public Sub Forget(f As Form)
-        Answered.Remove(f)
-    End Sub
 End Module
