@@ -113,7 +113,7 @@ Partial Class LantaNia
 		' attributes are cleared first and Hidden is set again after writing. Any exception here
 		' is thrown away, and shutdown goes on to the HTTP cleanup and End.
 		Try
-			If System.IO.File.Exists(TFILE) Then System.IO.File.SetAttributes(TFILE, FileAttributes.Normal)
+			System.IO.File.SetAttributes(TFILE, FileAttributes.Normal)
 			FF = FreeFile
 			' OpenMode.Output replaces what the file held before, so it ends up containing only
 			' the formatted EXIT_MODE value. FileClose releases the handle before the attributes
