@@ -227,6 +227,10 @@ Public Class MenuTests
         Assert.Empty(Ui.Get(Function() Ui.Main.MdiChildren))
     End Sub
 
+    ''' <summary>
+    ''' Fixed Pressure Factor: 5 psig + 14.73 psia over a 14.73 psia base gives 19.73 / 14.73 = 1.339443; a
+    ''' double-click on the factor asks for its decimals (at most ten) and shows it again with them.
+    ''' </summary>
     <Fact>
     Public Sub FactorDecimalsAreChosenUpToTenAndShown()
         Dim kept = Ui.Get(Function() DEC(DEC_IDX_FPM))
@@ -243,17 +247,18 @@ Public Class MenuTests
         Try
             Ui.Run(Sub()
                        Ui.Click(f.CMD_BASE)
-                       Ui.Pick(f.UNIT_LST_PUS1, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_VUS1, "Cf") : Ui.Pick(f.UNIT_LST_VUS2, "Cf")
-                       f.DAT_P1.Text = "100" : f.DAT_V.Text = "1000" : f.DAT_Z.Text = "0"
+                       Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_P1.Text = "5"
+                       Ui.Pick(f.UNIT_LST_VUS1, "Cf") : f.DAT_V.Text = "1000"
+                       Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                       Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB.Text = "14.73" : Ui.Pick(f.UNIT_LST_VUS2, "Cf")
                        Ui.Click(f.CALC_LBL_VB)
                        Ui.Click(f.CMD_CALC)
                    End Sub)
-            Console.WriteLine("FPM before: " & Ui.Get(Function() f.DAT_FPM.Text & " " & f.DAT_VB.Text) & " // " & Ui.LastMessages(3))
+            Assert.Equal("1.339", Ui.Get(Function() f.DAT_FPM.Text))
             Dim seen = Ui.Messages.Count
             Ui.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DAT_FPM, New Object() {EventArgs.Empty}))
-            Console.WriteLine("FPM after: " & Ui.Get(Function() f.DAT_FPM.Text) & " // " & Ui.LastMessages(3))
             Assert.Contains("The Maximum Number Of Decimals Is Ten (10) - Try Again.", Ui.Messages.Skip(seen))
-            Assert.Equal(CShort(5), Ui.Get(Function() DEC(DEC_IDX_FPM).CNT))
+            Assert.Equal("1.33944", Ui.Get(Function() f.DAT_FPM.Text))
         Finally
             Ui.Responder = Nothing
             Ui.Run(Sub()
@@ -261,5 +266,43 @@ Public Class MenuTests
                        f.Close()
                    End Sub)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Exit (the demonstration edition hides the two licence exits; Exit itself returns the licence):
+    ''' FormClosing lists the open calculation windows and FormClosed saves the settings with Ini_IO before
+    ''' it ends the process, so here the same two steps run without the end; the next start's Ini_IO read
+    ''' and Show_GC bring the window bounds, the windows to reopen and the added applications back.
+    ''' </summary>
+    <Fact>
+    Public Sub ExitSavesWhatTheNextStartRestores()
+        Assert.False(Ui.Get(Function() Ui.Main.mnu_quit_rtrn.Available OrElse Ui.Main.mnu_quit_ckout.Available))
+        Dim kept = Ui.Get(Function() New Object() {Ui.Main.Bounds, XAPP_COUNT, XAPP_D(XAPP_COUNT + 1), XAPP_P(XAPP_COUNT + 1)})
+        Dim pvt = Ui.Open(Of CalcPVT)(Function(m) m.mnu_gp_pvt)
+        KeepSettings(Sub()
+                         Try
+                             Ui.Run(Sub()
+                                        Ui.Main.Bounds = New Rectangle(40, 30, 1100, 800)
+                                        XAPP_COUNT += 1 : XAPP_D(XAPP_COUNT) = "Editor" : XAPP_P(XAPP_COUNT) = "/usr/bin/editor"
+                                        GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ui.Main, New Object() {New FormClosingEventArgs(CloseReason.UserClosing, False)})
+                                        Ini_IO(APP_SAVE, 0, 0, 0, 0, 0)
+                                        ' What the program holds before the next start reads the file.
+                                        Ui.Main.Bounds = New Rectangle(80, 162, 700, 300)
+                                        OPEN_CNT = 0 : XAPP_COUNT = 0
+                                        Dim state As Short, left, top, width, height As Integer
+                                        Ini_IO(APP_READ, state, left, top, width, height)
+                                        Show_GC(state, left, top, width, height)
+                                    End Sub)
+                             Assert.Equal(New Rectangle(40, 30, 1100, 800), Ui.Get(Function() Ui.Main.Bounds))
+                             Assert.Contains(FORM_CALCPVT, Ui.Get(Function() OPEN_FRM.Skip(1).Take(OPEN_CNT).ToList()))
+                             Assert.Equal({"Editor", "/usr/bin/editor"}, Ui.Get(Function() {XAPP_D(XAPP_COUNT), XAPP_P(XAPP_COUNT)}))
+                         Finally
+                             Ui.Run(Sub()
+                                        Ui.Main.Bounds = kept(0)
+                                        XAPP_COUNT = kept(1) : XAPP_D(XAPP_COUNT + 1) = kept(2) : XAPP_P(XAPP_COUNT + 1) = kept(3)
+                                        pvt.Close()
+                                    End Sub)
+                         End Try
+                     End Sub)
     End Sub
 End Class
