@@ -272,36 +272,39 @@ Public Class MenuTests
     ''' Exit (the demonstration edition hides the two licence exits; Exit itself returns the licence):
     ''' FormClosing lists the open calculation windows and FormClosed saves the settings with Ini_IO before
     ''' it ends the process, so here the same two steps run without the end; the next start's Ini_IO read
-    ''' and Show_GC bring the window bounds, the windows to reopen and the added applications back.
+    ''' and Show_GC bring the window bounds, the paths, the windows to reopen and the added applications back.
     ''' </summary>
     <Fact>
     Public Sub ExitSavesWhatTheNextStartRestores()
         Assert.False(Ui.Get(Function() Ui.Main.mnu_quit_rtrn.Available OrElse Ui.Main.mnu_quit_ckout.Available))
-        Dim kept = Ui.Get(Function() New Object() {Ui.Main.Bounds, XAPP_COUNT, XAPP_D(XAPP_COUNT + 1), XAPP_P(XAPP_COUNT + 1)})
+        Dim kept = Ui.Get(Function() New Object() {Ui.Main.Bounds, XAPP_COUNT, XAPP_D(XAPP_COUNT + 1), XAPP_P(XAPP_COUNT + 1), FILE_PATH})
+        Dim files = NewFolder("files").TrimEnd("/"c) & "\"
         Dim pvt = Ui.Open(Of CalcPVT)(Function(m) m.mnu_gp_pvt)
         KeepSettings(Sub()
                          Try
                              Ui.Run(Sub()
                                         Ui.Main.Bounds = New Rectangle(40, 30, 1100, 800)
                                         XAPP_COUNT += 1 : XAPP_D(XAPP_COUNT) = "Editor" : XAPP_P(XAPP_COUNT) = "/usr/bin/editor"
+                                        FILE_PATH = files
                                         GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ui.Main, New Object() {New FormClosingEventArgs(CloseReason.UserClosing, False)})
                                         Ini_IO(APP_SAVE, 0, 0, 0, 0, 0)
                                         ' What the program holds before the next start reads the file.
                                         Ui.Main.Bounds = New Rectangle(80, 162, 700, 300)
-                                        OPEN_CNT = 0 : XAPP_COUNT = 0
+                                        OPEN_CNT = 0 : XAPP_COUNT = 0 : FILE_PATH = ""
                                         Dim state As Short, left, top, width, height As Integer
                                         Ini_IO(APP_READ, state, left, top, width, height)
                                         Show_GC(state, left, top, width, height)
                                     End Sub)
                              Assert.Equal(New Rectangle(40, 30, 1100, 800), Ui.Get(Function() Ui.Main.Bounds))
                              Assert.Contains(FORM_CALCPVT, Ui.Get(Function() OPEN_FRM.Skip(1).Take(OPEN_CNT).ToList()))
-                             Assert.Equal({"Editor", "/usr/bin/editor"}, Ui.Get(Function() {XAPP_D(XAPP_COUNT), XAPP_P(XAPP_COUNT)}))
+                             Assert.Equal({"Editor", "/usr/bin/editor", files}, Ui.Get(Function() {XAPP_D(XAPP_COUNT), XAPP_P(XAPP_COUNT), FILE_PATH}))
                          Finally
                              Ui.Run(Sub()
                                         Ui.Main.Bounds = kept(0)
-                                        XAPP_COUNT = kept(1) : XAPP_D(XAPP_COUNT + 1) = kept(2) : XAPP_P(XAPP_COUNT + 1) = kept(3)
+                                        XAPP_COUNT = kept(1) : XAPP_D(XAPP_COUNT + 1) = kept(2) : XAPP_P(XAPP_COUNT + 1) = kept(3) : FILE_PATH = kept(4)
                                         pvt.Close()
                                     End Sub)
+                             Directory.Delete(files, True)
                          End Try
                      End Sub)
     End Sub
