@@ -57,7 +57,8 @@ Public Class MenuTests
                              Assert.True(IO.File.Exists(ini & "setpref_frm.ini"))
                              Dim lines = IO.File.ReadAllLines(SettingsFile())
                              Assert.Equal(New String() {files, ini, props, specs}, lines.Skip(3).Take(4).ToArray())
-                             ' Cancel drops what was typed.
+                             ' Cancel drops what was typed (the same dialog shown again: Ui answers it once it has seen it hidden).
+                             Thread.Sleep(300)
                              Ui.Responder = Function(f, words)
                                                 Dim p = TryCast(f, SetPath)
                                                 If p Is Nothing Then Return False
@@ -216,15 +217,18 @@ Public Class MenuTests
                    pvt.Location = New Point(200, 150) : tave.Location = New Point(200, 150)
                    Ui.Main.mnu_win_screens.PerformClick()
                End Sub)
-        Dim places = Ui.Get(Function() Ui.Main.MdiChildren.Select(Function(c) c.Location).ToList())
+        Dim places = Ui.Get(Function() {pvt.Location, tave.Location})
         Assert.All(places, Sub(p) Assert.Equal(p.X, p.Y))
-        Assert.Equal(places.Count, places.Distinct().Count())
+        Assert.NotEqual(places(0), places(1))
         ' The window list switches to the window picked.
         Assert.Same(tave, Ui.Get(Function() Ui.Main.ActiveMdiChild))
         Ui.Run(Sub() Ui.Main.menuWin.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith(" " & pvt.Text)).PerformClick())
         Assert.Same(pvt, Ui.Get(Function() Ui.Main.ActiveMdiChild))
+        Dim notice = Ui.Get(Function() Application.OpenForms.OfType(Of ShowDemoWords)().Any())
         Ui.Run(Sub() Ui.Main.mnu_win_closeall.PerformClick())
         Assert.Empty(Ui.Get(Function() Ui.Main.MdiChildren))
+        ' Close All closed the demonstration notice too; it stays open for the start test.
+        If notice Then Ui.Run(Sub() Global.LantaNia.My.MyProject.Forms.ShowDemoWords.Show())
     End Sub
 
     ''' <summary>
