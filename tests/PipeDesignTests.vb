@@ -1,0 +1,71 @@
+Imports LantaNia
+
+Public Class PipeDesignTests
+    ''' <summary>Customary method: inside diameter = OD - 2 t = 4.5 - 2 * 0.237 = 4.026 in.</summary>
+    <Fact>
+    Public Sub HydraulicDiameterGivesTheInsideDiameterFromWallAndOutsideDiameter()
+        Dim f = Ui.Open(Of CalcPId)(Function(m) m.mnu_pipe_pid)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Outside Diameter & Wall Thickness - Customary")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches")
+                   f.DAT_LST_OD.Text = "4.5" : f.DAT_THICK.Text = "0.237"
+                   Ui.Click(f.CALC_LBL_ID)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(4.026, CDbl(Ui.Get(Function() f.DAT_ID.Text)), 3)
+    End Sub
+
+    ''' <summary>Flow area = pi (OD - 2 t)^2 / 4 = pi * 4.026^2 / 4 = 12.7303 sq in.</summary>
+    <Fact>
+    Public Sub FlowAreaComesFromTheInsideDiameter()
+        Dim f = Ui.Open(Of CalcPArea)(Function(m) m.mnu_pipe_parea)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_AUS, "Inches sq")
+                   f.DAT_LST_OD.Text = "4.5" : f.DAT_THICK.Text = "0.237"
+                   Ui.Click(f.CALC_LBL_AREA)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(12.7303, CDbl(Ui.Get(Function() f.DAT_AREA.Text)), 3)
+    End Sub
+
+    ''' <summary>
+    ''' Outside diameter method: S = P D / 2 t = 1000 * 12.75 / 2 / 0.25 = 25500 psi; longitudinal
+    ''' 0.3 S = 7650 restrained and 0.5 S = 12750 unrestrained; radial = P = 1000.
+    ''' </summary>
+    <Fact>
+    Public Sub HoopStressFollowsBarlow()
+        Dim f = Ui.Open(Of CalcHoopStress)(Function(m) m.mnu_pipe_hoop)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Based On Outside Diameter Value (Traditional Industry)")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_SUS, "Psi") : Ui.Pick(f.UNIT_LST_SMYSUS, "Psi")
+                   f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.25" : f.DAT_P.Text = "1000"
+                   f.DAT_SMYS.Text = "52000" : f.DAT_PSMYS.Text = "72"
+                   Ui.Click(f.CALC_LBL_HOOP)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(25500, CDbl(Ui.Get(Function() f.DAT_HOOP.Text)), 0)
+        Assert.Equal(7650, CDbl(Ui.Get(Function() f.DAT_RES.Text)), 0)
+        Assert.Equal(12750, CDbl(Ui.Get(Function() f.DAT_UNRES.Text)), 0)
+        Assert.Equal(1000, CDbl(Ui.Get(Function() f.DAT_RAD.Text)), 0)
+    End Sub
+
+    ''' <summary>
+    ''' US DOT 192.105, class 1 (F 0.72), seamless API 5L (E 1), 250 F or less (T 1):
+    ''' P = 2 S t / D * F E T = 2 * 52000 * 0.25 / 12.75 * 0.72 = 1468.24 psi.
+    ''' </summary>
+    <Fact>
+    Public Sub SteelDesignPressureFollowsDot192105()
+        Dim f = Ui.Open(Of CalcSDesign)(Function(m) m.mnu_pipe_sdesign)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "US DOT 192.105 - 2011")
+                   Ui.Pick(f.LST_LOC, "Class 1") : Ui.Pick(f.LST_JOINT, "API 5L - Seamless")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_SUS, "Psi") : Ui.Pick(f.UNIT_LST_PUS, "Psi")
+                   f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.25" : f.DAT_SMYS.Text = "52000"
+                   Ui.Click(f.CALC_LBL_P)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(0.72, CDbl(Ui.Get(Function() f.DAT_DF.Text)), 3)
+        Assert.Equal(1468.24, CDbl(Ui.Get(Function() f.DAT_P.Text)), 1)
+    End Sub
+End Class
