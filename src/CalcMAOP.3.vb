@@ -644,10 +644,9 @@ Partial Friend Class CalcMAOP
         CK_UNK_TP_CheckStateChanged(CK_UNK_TP, New System.EventArgs())
 
         ' Runs the item-check handler as if item 0 were being unchecked, with its current state as
-        ' the old value, so the fields that depend on the other items are refreshed. This needs
-        ' CK_LST_OTHER to hold at least one item, because GetItemCheckState(0) fails on an empty
-        ' list.
-        CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New ItemCheckEventArgs(0, CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
+        ' the old value, so the fields that depend on the other items are refreshed. An empty
+        ' CK_LST_OTHER (the first method picked in a new window) has no item 0 and nothing to refresh.
+        If CK_LST_OTHER.Items.Count > 0 Then CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New ItemCheckEventArgs(0, CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
     End Sub
 
 End Class

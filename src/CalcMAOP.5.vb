@@ -816,9 +816,9 @@ Partial Class CalcMAOP
         UNIT_LST_PUS3.Visible = False
 
         Call CK_UNK_TP_CheckStateChanged(CK_UNK_TP, New EventArgs())
-        ' The checklist handler is fed a synthetic event for item 0. GetItemCheckState(0) requires
-        ' CK_LST_OTHER to hold at least one item at this point.
-        Call CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New System.Windows.Forms.ItemCheckEventArgs(0, System.Windows.Forms.CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
+        ' The checklist handler is fed a synthetic event for item 0 when CK_LST_OTHER holds one (it
+        ' is empty when this is the first method picked in a new window).
+        If CK_LST_OTHER.Items.Count > 0 Then Call CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New System.Windows.Forms.ItemCheckEventArgs(0, System.Windows.Forms.CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
     End Sub
 
 End Class

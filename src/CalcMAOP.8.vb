@@ -108,9 +108,9 @@ Partial Friend Class CalcMAOP
         Call CK_UNK_DP_CheckStateChanged(CK_UNK_DP, New System.EventArgs())
         Call CK_UNK_TP_CheckStateChanged(CK_UNK_TP, New System.EventArgs())
         ' These arguments report item 0 changing from its current state to Unchecked.
-        ' GetItemCheckState(0) throws if the list is empty, so the condition list must already
-        ' hold at least one item at this point.
-        Call CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New System.Windows.Forms.ItemCheckEventArgs(0, System.Windows.Forms.CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
+        ' GetItemCheckState(0) throws on an empty list (the first method picked in a new window),
+        ' which has nothing to refresh.
+        If CK_LST_OTHER.Items.Count > 0 Then Call CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New System.Windows.Forms.ItemCheckEventArgs(0, System.Windows.Forms.CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
 
     End Sub
 
@@ -659,7 +659,7 @@ FAC_CHECK:
 
         Call CK_UNK_DP_CheckStateChanged(CK_UNK_DP, New System.EventArgs())
         Call CK_UNK_TP_CheckStateChanged(CK_UNK_TP, New System.EventArgs())
-        Call CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New System.Windows.Forms.ItemCheckEventArgs(0, System.Windows.Forms.CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
+        If CK_LST_OTHER.Items.Count > 0 Then Call CK_LST_OTHER_ItemCheck(CK_LST_OTHER, New System.Windows.Forms.ItemCheckEventArgs(0, System.Windows.Forms.CheckState.Unchecked, CK_LST_OTHER.GetItemCheckState(0)))
 
     End Sub
 

@@ -68,4 +68,48 @@ Public Class PipeDesignTests
         Assert.Equal(0.72, CDbl(Ui.Get(Function() f.DAT_DF.Text)), 3)
         Assert.Equal(1468.24, CDbl(Ui.Get(Function() f.DAT_P.Text)), 1)
     End Sub
+
+    ''' <summary>
+    ''' US DOT 192.121 (2011) wall thickness method, polyethylene (DF 0.32): P = 2 S / (D/t - 1) * DF
+    ''' = 2 * 1250 / (4.5 / 0.45 - 1) * 0.32 = 88.889 psi.
+    ''' </summary>
+    <Fact>
+    Public Sub PlasticDesignPressureFollowsDot192121()
+        Dim f = Ui.Open(Of CalcPDesign)(Function(m) m.mnu_pipe_pdesign)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "US DOT 192.121 - 2011 - Wall Thickness Method")
+                   Ui.Pick(f.DAT_LST_DF, "0.32 - Polyethylene")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_DPUS, "Psi")
+                   f.DAT_LST_OD.Text = "4.5" : f.DAT_THICK.Text = "0.45" : f.DAT_HDS.Text = "1250"
+                   Ui.Click(f.CALC_LBL_DP)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(88.889, CDbl(Ui.Get(Function() f.DAT_DP.Text)), 2)
+    End Sub
+
+    ''' <summary>
+    ''' ASME B31.8 845, steel main without services in class 3, picked as the first method of a new
+    ''' window: the test pressure divided by the class factor 1.4, 1000 / 1.4 = 714.286 psi, lies
+    ''' below the 800 psi design pressure, so it is the MAOP, on the basis of 845.213(b).
+    ''' </summary>
+    <Fact>
+    Public Sub MaopIsTheTestPressureOverTheClassFactor()
+        Dim f = Ui.Open(Of CalcMAOP)(Function(m) m.mnu_pipe_maop)
+        Dim n = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "ASME B31.8.845 - 2007 - Control And Limiting Of Gas Pressure")
+                   Ui.Pick(f.LST_FAC, "Non-Distribution Main or Pipeline Without Services")
+                   Ui.Pick(f.LST_MTRL, "Steel") : Ui.Pick(f.LST_CLASS, "Class 3")
+                   For Each u In {f.UNIT_LST_PUS1, f.UNIT_LST_PUS4, f.UNIT_LST_PUS5, f.UNIT_LST_PUS6}
+                       Ui.Pick(u, "Psi")
+                   Next
+                   f.DAT_DP.Text = "800" : f.DAT_TP.Text = "1000" : f.DAT_MAXIOP.Text = "700"
+                   f.DAT_IDATE.Text = "01/01/2000" : f.DAT_TDATE.Text = "01/02/2000"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(714.286, CDbl(Ui.Get(Function() f.DAT_MAOP.Text)), 2)
+        Assert.Equal(1.4, CDbl(Ui.Get(Function() f.DAT_ADJF.Text)), 3)
+        Assert.Contains("845.213(b)", Ui.Get(Function() f.DAT_BASIS.Text))
+        Assert.Empty(Ui.Messages.Skip(n))
+    End Sub
 End Class
