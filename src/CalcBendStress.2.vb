@@ -103,7 +103,7 @@ Partial Class CalcBendStress
                 MOMENT_FACTOR = 1
                 MOM_FACT = 1
                 MOM_UNITS = "In-Kip"
-            Case "KNEWTON/M"
+            Case "KNEWTON/M", "KN/M"
                 MOMENT_FACTOR = 0.22480892!
                 MOM_FACT = 8.850727!
                 MOM_UNITS = "kN-m"

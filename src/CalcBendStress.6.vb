@@ -291,7 +291,7 @@ PrintTrap:
                 UNITS_PTLD_STR = "Kip" 'Kips
                 UNITS_REACT_STR = "Kip"
                 UNITS_MOM_STR = "In-Kip"
-            Case "KNEWTON/M"
+            Case "KNEWTON/M", "KN/M"
                 UNITS_PTLD_STR = "kNewtons"
                 UNITS_REACT_STR = "kN"
                 UNITS_MOM_STR = "kN-m"

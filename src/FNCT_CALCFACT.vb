@@ -413,7 +413,7 @@ Module FNCT_CALCFACT
                         Fact = 1 / 12 / 1000
                     Case "KIP/FT"
                         Fact = 1 / 12
-                    Case "KNEWTON/M"
+                    Case "KNEWTON/M", "KN/M"
                         Fact = 1 / 175.13
                     Case "NEWTON/M", "N/M"
                         Fact = 1 / 175130

@@ -112,4 +112,41 @@ Public Class PipeDesignTests
         Assert.Contains("845.213(b)", Ui.Get(Function() f.DAT_BASIS.Text))
         Assert.Empty(Ui.Messages.Skip(n))
     End Sub
+
+    ''' <summary>
+    ''' A 40 ft span of 12.75 x 0.375 in steel (490 lbf/cf) pinned at both ends under its own weight:
+    ''' w = 490 * pi (12.75^2 - 12^2) / 4 / 144 = 49.609 lbf/ft, M = w L^2 / 8 = 9921.8 ft-lbf,
+    ''' S = M / Z with Z = pi (12.75^4 - 12^4) / (32 * 12.75) = 43.817 in^3, so 2717 psi; each
+    ''' reaction w L / 2 = 992.18 lbf, or 4.4135 kN with the load unit kN/m. Free at both ends is
+    ''' refused.
+    ''' </summary>
+    <Fact>
+    Public Sub BendingStressOfAPinnedSpanUnderItsOwnWeight()
+        Dim f = Ui.Open(Of CalcBendStress)(Function(m) m.mnu_pipe_bending)
+        Ui.Run(Sub()
+                   Ui.Pick(f.DAT_LST_ENDA, "Pinned - No Movement With Rotation") : Ui.Pick(f.DAT_LST_ENDB, "Pinned - No Movement With Rotation")
+                   Ui.Pick(f.LST_CONTENT, "Gas")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_LUS, "Feet") : Ui.Pick(f.UNIT_LST_WTLUS, "Lbf/ft")
+                   Ui.Pick(f.UNIT_LST_MUS, "Psi") : Ui.Pick(f.UNIT_LST_SUS, "Psi") : Ui.Pick(f.UNIT_LST_DENUS, "Lbf/cf")
+                   f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.375" : f.DAT_L.Text = "40"
+                   f.DAT_LOAD.Text = "0" : f.DAT_PTLD.Text = "0" : f.DAT_LOC.Text = "0"
+                   f.DAT_DEN.Text = "490" : f.DAT_MOD.Text = "29000000" : f.DAT_SMYS.Text = "52000" : f.DAT_PSMYS.Text = "72"
+                   Ui.Click(f.CALC_LBL_BSTRESS)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(2717, CDbl(Ui.Get(Function() f.DAT_BSTRESS.Text)), 0)
+        Assert.Equal(992.18, CDbl(Ui.Get(Function() f.DAT_RA.Text)), 1)
+        Assert.StartsWith("9921.", Ui.Get(Function() f.DAT_MAXMOM.Text))
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_WTLUS, "kN/m")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(2717, CDbl(Ui.Get(Function() f.DAT_BSTRESS.Text)), 0)
+        Assert.Equal(4.4134, CDbl(Ui.Get(Function() f.DAT_RA.Text)), 2)
+        Ui.Run(Sub()
+                   Ui.Pick(f.DAT_LST_ENDA, "Free - No Restraint") : Ui.Pick(f.DAT_LST_ENDB, "Free - No Restraint")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable End Conditions. One End Must Be Fixed Or Both Ends Must Be Supported.", Ui.LastMessages(1))
+    End Sub
 End Class
