@@ -149,4 +149,48 @@ Public Class PipeDesignTests
                End Sub)
         Assert.Equal("Unacceptable End Conditions. One End Must Be Fixed Or Both Ends Must Be Supported.", Ui.LastMessages(1))
     End Sub
+
+    ''' <summary>Answers the Data Box Selection dialog by clicking its third row and Apply.</summary>
+    Private Shared Function PickThirdRow(f As Form, words As String) As Boolean
+        Dim d = TryCast(f, SelectData)
+        If d Is Nothing Then Return False
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.GRD, New Object() {New DataGridViewCellEventArgs(1, 2)})
+        d.CMD_APPLY.PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' GPTC Z380.1 G-192-15, through the Next pages, with the backfill density (third row, 135 lbf/cf
+    ''' shown as 2 gmf/cc) and the wheel load (third row, AASHTO H-20, 16000 lbf) taken from their
+    ''' selection screens: clay backfill, 2 ft trench, 4 ft cover, open trench support (E 0.108,
+    ''' F 0.235), impact 2.0. Hoop P D / 2 t = 12750 psi; external 3 F M 3E7 D t / (3E7 t^3 + 3 E P D^3)
+    ''' with M = 0.0833 Cd w B^2 + 0.0104 L D I / (pi H^2) = 12510.9 psi; combined 25260.86 psi,
+    ''' 48.58 % of SMYS.
+    ''' </summary>
+    <Fact>
+    Public Sub ExternalLoadingGivesTheCombinedStressOfAGptcCrossing()
+        Dim f = Ui.Open(Of CalcExternal)(Function(m) m.mnu_pipe_external)
+        Ui.Responder = AddressOf PickThirdRow
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Gas Piping Technology Committee Z380.1 Appendix G-192-15")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_SMYS, "Psi")
+                   f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.25" : f.DAT_P.Text = "500" : f.DAT_SMYS.Text = "52000"
+                   Ui.Click(f.CMD_NEXT1)
+                   Ui.Pick(f.UNIT_LST_WIDTH, "Feet") : Ui.Pick(f.UNIT_LST_DEPTH, "Feet")
+                   f.DAT_WIDTH.Text = "2" : f.DAT_DEPTH.Text = "4"
+                   Ui.Pick(f.LST_FILL, "Clay - Ordinary Filling")
+                   Ui.Click(f.CMD_FILL2)
+                   Ui.Click(f.CMD_NEXT2)
+                   Ui.Pick(f.UNIT_LST_LOAD, "Lbf")
+                   Ui.Click(f.CMD_LOAD)
+                   Ui.Click(f.CALC_LBL_STRESS)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal(2, Ui.Get(Function() f.TB.SelectedIndex))
+        Assert.Equal("2 gmf/cc", Ui.Get(Function() f.DAT_FILL2.Text & " " & f.UNIT_LST_FILL2.Text))
+        Assert.Equal(16000, CDbl(Ui.Get(Function() f.DAT_LOAD.Text)))
+        Assert.Equal(25260.86, CDbl(Ui.Get(Function() f.DAT_COMBINE.Text)), 0)
+        Assert.Equal(48.58, CDbl(Ui.Get(Function() f.DAT_PSMYS.Text)), 2)
+    End Sub
 End Class

@@ -75,6 +75,7 @@ Friend Module Ui
         Do
             Thread.Sleep(100)
             Try
+                Answered.RemoveWhere(Function(x) Not x.Visible) ' a dialog shown again (a default instance) is answered again
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
                     If f.Modal AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
                         Answered.Add(f)
