@@ -193,4 +193,32 @@ Public Class PipeDesignTests
         Assert.Equal(25260.86, CDbl(Ui.Get(Function() f.DAT_COMBINE.Text)), 0)
         Assert.Equal(48.58, CDbl(Ui.Get(Function() f.DAT_PSMYS.Text)), 2)
     End Sub
+
+    ''' <summary>
+    ''' 1000 ft installed at 60 F, alpha 6.5E-6 /F: at 40 F dL = alpha (40 - 60) L = -0.13 ft = -1.56 in,
+    ''' at 120 F +4.68 in, 6.24 in in all; stress E dL / L = 3770 and 11310 psi. A maximum check
+    ''' temperature below the minimum is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub ThermalExpansionOfARestrainedLength()
+        Dim f = Ui.Open(Of CalcThermal)(Function(m) m.mnu_pipe_thermal)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_LUS1, "Feet") : Ui.Pick(f.UNIT_LST_LUS2, "Inches") : Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(f.UNIT_LST_SUS1, "Psi") : Ui.Pick(f.UNIT_LST_SUS2, "Psi")
+                   f.DAT_OL.Text = "1000" : f.DAT_XCOEFF.Text = "0.0000065" : f.DAT_TI.Text = "60" : f.DAT_TMIN.Text = "40" : f.DAT_TMAX.Text = "120"
+                   f.DAT_SMYS.Text = "52000" : f.DAT_PSMYS.Text = "72" : f.DAT_MOE.Text = "29000000"
+                   Ui.Click(f.CALC_LBL_DL)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(-1.56, CDbl(Ui.Get(Function() f.DAT_DLMIN.Text)), 3)
+        Assert.Equal(4.68, CDbl(Ui.Get(Function() f.DAT_DLMAX.Text)), 3)
+        Assert.Equal("6.240 Inches", Ui.Get(Function() f.DAT_DLMINCALC.Text))
+        Assert.Equal("3770 Psi", Ui.Get(Function() f.DAT_STRESSMIN.Text))
+        Assert.Equal("11310 Psi", Ui.Get(Function() f.DAT_STRESSMAX.Text))
+        Ui.Run(Sub()
+                   f.DAT_TMAX.Text = "30"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Maximum Check Temperature Must Be Greater Than Minimum Temperature.", Ui.LastMessages(1))
+    End Sub
 End Class
