@@ -461,7 +461,7 @@ L1:
     Private Sub CMD_CANCEL_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CANCEL.Click
 
         ' HOOP_OPEN is cleared when the form runs in the mode marked by the "&Apply..." caption.
-        If Me.CMD_SMYS.Text = "&Apply..." Then HOOP_OPEN = 0
+        If Me.CMD_CLOSE.Text = "&Apply..." Then HOOP_OPEN = 0
         ' While this is set, FormClosed skips the ini save and Deactivate skips sharing data.
         CANCEL_OK = 1 'CANCEL BUTTON CLICKED...
         Me.Close()

@@ -307,6 +307,8 @@ ERR_CALCULATE:
 
     Private Sub CMD_CANCEL_Click(eventSender As Object, eventArgs As EventArgs) Handles CMD_CANCEL.Click
 
+        ' In apply mode (opened from Total Pipe Stress) the waiting caller is released, as Close does.
+        If CMD_CLOSE.Text = "&Apply..." Then THERMAL_OPEN = 0
         ' The flag is set before closing so that the Deactivate handler skips pipe data sharing.
         CANCEL_OK = 1
         Me.Close()

@@ -221,4 +221,75 @@ Public Class PipeDesignTests
                End Sub)
         Assert.Equal("Maximum Check Temperature Must Be Greater Than Minimum Temperature.", Ui.LastMessages(1))
     End Sub
+
+    ''' <summary>
+    ''' Waits for a calculation window that another window opened and is waiting on, until no
+    ''' message box is open over it.
+    ''' </summary>
+    Private Shared Function Opened(Of T As Form)() As T
+        For k = 1 To 100
+            Dim w = Ui.Get(Function() If(Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal), Nothing, Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)))
+            Threading.Thread.Sleep(300)
+            If w IsNot Nothing AndAlso Not Ui.Get(Function() Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal)) Then Return w
+        Next
+        Throw New TimeoutException(GetType(T).Name & " did not open")
+    End Function
+
+    ''' <summary>
+    ''' B31.8 833 restrained pipe. The Hoop button opens Hoop Stress, whose Apply hands back
+    ''' S = 1000 * 12.75 / 2 / 0.25 = 25500 psi and the restrained longitudinal 0.3 S = 7650 psi;
+    ''' with bending 2717 and thermal 11310 psi typed: SL = 7650 + 11310 + 2717 = 21677 psi and
+    ''' combined sqrt(SL^2 - SL SH + SH^2) = 23820 psi, both allowed 0.9 * 52000 = 46800 psi.
+    ''' </summary>
+    <Fact>
+    Public Sub TotalStressTakesTheHoopStressFromItsHoopButton()
+        Dim f = Ui.Open(Of CalcTotalStress)(Function(m) m.mnu_pipe_totalstress)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "ASME B31.8.833 - 2007 - Design For Longitudinal Stress, Restrained Pipe")
+                   Ui.Pick(f.UNIT_LST_SUS, "Psi") : Ui.Pick(f.UNIT_LST_SMYSUS, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(f.LST_DUR, "Long Duration")
+                   f.DAT_SMYS.Text = "52000" : f.DAT_TOP.Text = "60" : f.DAT_AXIAL.Text = "0" : f.DAT_BEND.Text = "2717" : f.DAT_THERM.Text = "11310"
+               End Sub)
+        Dim waiting = Ui.Main.BeginInvoke(New Action(Sub() Ui.Click(f.CMD_HOOP)))
+        Dim h = Opened(Of CalcHoopStress)()
+        Ui.Run(Sub()
+                   Ui.Pick(h.LST_METHOD, "Based On Outside Diameter Value (Traditional Industry)")
+                   Ui.Pick(h.UNIT_LST_DUS, "Inches") : Ui.Pick(h.UNIT_LST_PUS, "Psi") : Ui.Pick(h.UNIT_LST_SUS, "Psi") : Ui.Pick(h.UNIT_LST_SMYSUS, "Psi")
+                   h.DAT_LST_OD.Text = "12.75" : h.DAT_THICK.Text = "0.25" : h.DAT_P.Text = "1000" : h.DAT_SMYS.Text = "52000" : h.DAT_PSMYS.Text = "72"
+                   h.OPT_RES.Checked = True
+                   Ui.Click(h.CMD_CALC)
+                   Ui.Click(h.CMD_CLOSE)
+               End Sub)
+        Assert.True(waiting.AsyncWaitHandle.WaitOne(5000))
+        Assert.Equal("25500", Ui.Get(Function() f.DAT_HOOP.Text))
+        Assert.Equal("7650", Ui.Get(Function() f.DAT_PI.Text))
+        Ui.Run(Sub() Ui.Click(f.CMD_CALC))
+        Assert.Equal("21677", Ui.Get(Function() f.DAT_LONG.Text))
+        Assert.Equal("23820", Ui.Get(Function() f.DAT_COMB.Text))
+        Assert.Equal("46800", Ui.Get(Function() f.DAT_LALLOW.Text))
+        Assert.Equal("46800", Ui.Get(Function() f.DAT_CALLOW.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Cancel in the Hoop, Bend or Thermal window opened from Total Pipe Stress hands control back
+    ''' to it without a value.
+    ''' </summary>
+    <Fact>
+    Public Sub TotalStressGetsControlBackWhenItsHelperWindowIsCancelled()
+        Dim f = Ui.Open(Of CalcTotalStress)(Function(m) m.mnu_pipe_totalstress)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "ASME B31.8.833 - 2007 - Design For Longitudinal Stress, Restrained Pipe")
+                   f.DAT_HOOP.Text = "1" : f.DAT_BEND.Text = "2" : f.DAT_THERM.Text = "3"
+               End Sub)
+        Dim waiting = Ui.Main.BeginInvoke(New Action(Sub() Ui.Click(f.CMD_HOOP)))
+        Ui.Run(Sub() Ui.Click(Opened(Of CalcHoopStress)().CMD_CANCEL))
+        Assert.True(waiting.AsyncWaitHandle.WaitOne(5000))
+        waiting = Ui.Main.BeginInvoke(New Action(Sub() Ui.Click(f.CMD_BEND)))
+        Ui.Run(Sub() Ui.Click(Opened(Of CalcBendStress)().CMD_CANCEL))
+        Assert.True(waiting.AsyncWaitHandle.WaitOne(5000))
+        waiting = Ui.Main.BeginInvoke(New Action(Sub() Ui.Click(f.CMD_THERMAL)))
+        Ui.Run(Sub() Ui.Click(Opened(Of CalcThermal)().CMD_CANCEL))
+        Assert.True(waiting.AsyncWaitHandle.WaitOne(5000))
+        Assert.Equal("1 2 3", Ui.Get(Function() f.DAT_HOOP.Text & " " & f.DAT_BEND.Text & " " & f.DAT_THERM.Text))
+    End Sub
 End Class
