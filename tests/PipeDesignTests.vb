@@ -292,4 +292,24 @@ Public Class PipeDesignTests
         Assert.True(waiting.AsyncWaitHandle.WaitOne(5000))
         Assert.Equal("1 2 3", Ui.Get(Function() f.DAT_HOOP.Text & " " & f.DAT_BEND.Text & " " & f.DAT_THERM.Text))
     End Sub
+
+    ''' <summary>
+    ''' 12.75 x 0.375 in steel (490 lbf/cf) in fresh water: weight 490 pi (12.75^2 - 12^2) / 576 =
+    ''' 49.609 lbf/ft, displaced water 62.5 pi 12.75^2 / 576 = 55.415 lbf/ft, so it floats with
+    ''' 5.806 lbf/ft, 11.348 and 16.889 lbf/ft with 10 and 20 % more lift.
+    ''' </summary>
+    <Fact>
+    Public Sub BuoyancyOfAnEmptySteelPipeInFreshWater()
+        Dim f = Ui.Open(Of CalcBuoyancy)(Function(m) m.mnu_pipe_buoy)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_DENUS, "Lbf/cf") : Ui.Pick(f.UNIT_LST_WTUS, "Lbf/ft")
+                   Ui.Pick(f.DAT_LST_SG, "1.00 - Fresh Water")
+                   f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.375" : f.DAT_DEN.Text = "490"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(49.609, CDbl(Ui.Get(Function() f.DAT_PWT.Text)), 2)
+        Assert.Equal("5.806 Lbf/ft (floats)", Ui.Get(Function() f.DAT_NETB.Text))
+        Assert.StartsWith("11.34", Ui.Get(Function() f.DAT_10B.Text))
+        Assert.StartsWith("16.88", Ui.Get(Function() f.DAT_20B.Text))
+    End Sub
 End Class
