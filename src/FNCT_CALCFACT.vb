@@ -418,7 +418,7 @@ Module FNCT_CALCFACT
                     Case "NEWTON/M", "N/M"
                         Fact = 1 / 175130
                     Case "KGF/M"
-                        Fact = 2.2046
+                        Fact = 2.2046 * IN_M / 1000
                 End Select
             'WEIGHT PER CC D
             Case "DENSITY"
