@@ -228,7 +228,7 @@ Public Class PipeDesignTests
     ''' </summary>
     Private Shared Function Opened(Of T As Form)() As T
         For k = 1 To 100
-            Dim w = Ui.Get(Function() If(Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal), Nothing, Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)))
+            Dim w = Ui.Get(Function() If(Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal), Nothing, Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible)))
             Threading.Thread.Sleep(300)
             If w IsNot Nothing AndAlso Not Ui.Get(Function() Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal)) Then Return w
         Next
