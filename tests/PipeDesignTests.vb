@@ -312,4 +312,39 @@ Public Class PipeDesignTests
         Assert.StartsWith("11.34", Ui.Get(Function() f.DAT_10B.Text))
         Assert.StartsWith("16.88", Ui.Get(Function() f.DAT_20B.Text))
     End Sub
+
+    ''' <summary>Fills base conditions, and adds 1000 ft of 2 in IPS PE SDR 11 in the Piping Components dialog.</summary>
+    Private Shared Function BaseAndPePipe(f As Form, words As String) As Boolean
+        If GasPropertiesTests.BaseConditions(f, words) Then Return True
+        Dim d = TryCast(f, SetComponent)
+        If d Is Nothing Then Return False
+        Ui.Pick(d.LST_CODE_PIPE, "2 IPS PE SDR11") : Ui.Pick(d.LST_LUS, "Feet") : d.DAT_LENGTH.Text = "1000"
+        Ui.Click(d.CMD_ADD)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 1000 ft of 2 in IPS PE SDR 11 (2.375 x 0.216 in) at 60 psi, permeability 0.5 ft3-mil/ft2-day-atm,
+    ''' base 14.73 psia and 60 F: Q = (D L / t) K P with K = 1.780948E-5 (14.73 / 519.67) (532.67 / 14.73)
+    ''' for the 73 F reference, = 10995.4 * 1.82550E-5 * 0.5 * 60 = 6.022 cf/day. No segment is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub PermeationThroughAPolyethyleneSegment()
+        Dim f = Ui.Open(Of CalcPipePerm)(Function(m) m.mnu_pipe_perm)
+        Ui.Responder = AddressOf BaseAndPePipe
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_PERMUS, "Ft3-mil/ft2-day-atm") : Ui.Pick(f.UNIT_LST_VOLUS, "Cf") : Ui.Pick(f.UNIT_LST_TIMEUS1, "Day")
+                   f.DAT_P.Text = "60" : f.DAT_PERM.Text = "0.5"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Segment Area Value.", Ui.LastMessages(1))
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_ADD)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal("P: 2 IPS PE SDR11  L: 1000 Feet", Ui.Get(Function() f.COMP_SEG.Items(0).ToString()))
+        Assert.Equal(6.022, CDbl(Ui.Get(Function() f.DAT_VOL.Text)), 2)
+    End Sub
 End Class
