@@ -347,4 +347,35 @@ Public Class PipeDesignTests
         Assert.Equal("P: 2 IPS PE SDR11  L: 1000 Feet", Ui.Get(Function() f.COMP_SEG.Items(0).ToString()))
         Assert.Equal(6.022, CDbl(Ui.Get(Function() f.DAT_VOL.Text)), 2)
     End Sub
+
+    ''' <summary>Picks 12 STL STD X42 on the Full List page of the pipe selection dialog.</summary>
+    Private Shared Function PickTwelveInchSteel(f As Form, words As String) As Boolean
+        Dim d = TryCast(f, SelectPipe)
+        If d Is Nothing Then Return False
+        d.TB.SelectedIndex = 1
+        d.FULL_LIST.SelectedIndex = d.FULL_LIST.FindStringExact("12 STL STD X42")
+        Ui.Click(d.CMD_APPLY)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The pipe Select button puts the table's code in the diameter box, and the table's
+    ''' 12.75 x 0.375 in walls give S = 1000 * 12.75 / 2 / 0.375 = 17000 psi.
+    ''' </summary>
+    <Fact>
+    Public Sub HoopStressOfAPipeChosenFromThePipeTable()
+        Dim f = Ui.Open(Of CalcHoopStress)(Function(m) m.mnu_pipe_hoop)
+        Ui.Responder = AddressOf PickTwelveInchSteel
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Based On Outside Diameter Value (Traditional Industry)")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_SUS, "Psi") : Ui.Pick(f.UNIT_LST_SMYSUS, "Psi")
+                   f.DAT_P.Text = "1000" : f.DAT_SMYS.Text = "42000" : f.DAT_PSMYS.Text = "72"
+                   Ui.Click(f.CALC_LBL_HOOP)
+                   Ui.Click(f.CMD_SEL_PIPE)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal("12 STL STD X42", Ui.Get(Function() f.DAT_LST_OD.Text))
+        Assert.Equal(17000, CDbl(Ui.Get(Function() f.DAT_HOOP.Text)), 0)
+    End Sub
 End Class
