@@ -378,4 +378,78 @@ Public Class PipeDesignTests
         Assert.Equal("12 STL STD X42", Ui.Get(Function() f.DAT_LST_OD.Text))
         Assert.Equal(17000, CDbl(Ui.Get(Function() f.DAT_HOOP.Text)), 0)
     End Sub
+
+    ''' <summary>
+    ''' API RP 1117, 12.75 x 0.375 in steel at 500 psi lowered 2 ft under a 10 ft obstruction, its
+    ''' existing profile typed into the profile grid (0/100, 100/99, 200/98 ft): available stress
+    ''' 0.72 * 52000 - 0.3 * 500 * 12.75 / (2 * 0.375) = 34890 psi; L = sqrt(E 24 (16 D + 2.67 * 24) / Sa) / 12
+    ''' = 192.71 ft, so the trench is 202.71 ft; elongation 2.67 E (2 / L)^2 = 8340 psi. The mid
+    ''' point lies 2 ft below the profile (97.000 ft) and the profile view plots the lowered pipe,
+    ''' the 3 existing points and their best fit line.
+    ''' </summary>
+    <Fact>
+    Public Sub PipeLoweringUnderAnObstructionFromATypedProfile()
+        Dim f = Ui.Open(Of CalcLowering)(Function(m) m.mnu_pipe_lower)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "American Petroleum Institute Recommended Practice 1117 - In-Service Pipe Movement")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_SMYS, "Psi") : Ui.Pick(f.UNIT_LST_MODUS, "Psi") : Ui.Pick(f.UNIT_LST_SUS, "Psi")
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : Ui.Pick(f.UNIT_LST_ZUS, "Feet") : Ui.Pick(f.UNIT_LST_STAUS, "Feet") : Ui.Pick(f.UNIT_LST_RHOUS, "Lbf/cf")
+                   f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.375" : f.DAT_P.Text = "500" : f.DAT_SMYS.Text = "52000" : f.DAT_DFACT.Text = "0.72"
+                   f.DAT_EMOD.Text = "29000000" : f.DAT_XCOEFF.Text = "0.0000065" : f.DAT_POISSON.Text = "0.3" : f.DAT_TI.Text = "60" : f.DAT_TO.Text = "60"
+                   Ui.Click(f.CMD_NEXT1)
+                   f.CK_HORIZONTAL.Checked = False : f.OPT_DEPTH.Checked = True
+                   f.DAT_ZPIPE.Text = "2" : f.DAT_INTERVAL.Text = "10" : f.DAT_PIPE_OBST.Text = "10" : f.DAT_RHOMTRL.Text = "490" : f.DAT_DSTRESS.Text = "0"
+                   Ui.Click(f.CMD_NEXT2)
+                   ' The grid's editor opens on a clicked cell; Enter saves it and moves on.
+                   Dim cellClick = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Dim keyPress = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Ui.Click(f.IMG_ADD)
+                   For Each v In {"0", "100", "100", "99", "200", "98"}
+                       If Not f.DAT_EXPROF.Visible Then cellClick.Invoke(f.GRD_EXPROFILE, New Object() {New DataGridViewCellEventArgs(f.GRD_EXPROFILE.CurrentCell.ColumnIndex, f.GRD_EXPROFILE.CurrentCell.RowIndex)})
+                       f.DAT_EXPROF.Text = v
+                       keyPress.Invoke(f.DAT_EXPROF, New Object() {New KeyPressEventArgs(ChrW(13))})
+                   Next
+                   f.CMD_CALC.Focus()
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("34890", Ui.Get(Function() f.DAT_STRESSAVAIL.Text))
+        Assert.Equal(202.71, CDbl(Ui.Get(Function() f.DAT_LTRENCH.Text)), 2)
+        Assert.Contains("Longitudinal Stress Due To Elongation From Lowering=8340 Psi", Ui.Get(Function() String.Join(";", f.GRD_OTHER.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CStr(r.Cells(1).Value)))))
+        Assert.Equal("97.000", Ui.Get(Function() f.GRD_LOPROFILE.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).EndsWith("Mid Point")).Cells(1).Value))
+        Assert.True(Ui.Get(Function() f.GRF_PIPE_PROFILE.Series(0).Points.Count > 20))
+        Assert.Equal(3, Ui.Get(Function() f.GRF_PIPE_PROFILE.Series(1).Points.Count))
+        Assert.Equal(3, Ui.Get(Function() f.GRF_PIPE_PROFILE.Series(2).Points.Count))
+    End Sub
+
+    ''' <summary>
+    ''' PPI HDD pull of 4.5 x 0.409 in PE (DR 11) entering at 12 and leaving at 8 degrees under a 100 ft
+    ''' obstruction 10 ft deep: the horizontal lengths add up (95.144 + 100 + 143.007 = 338.150 ft),
+    ''' the allowed pullback is pi D^2 S (1/DR - 1/DR^2) with the 509 psi stress limit shown, and the
+    ''' bore graph marks its four key points.
+    ''' </summary>
+    <Fact>
+    Public Sub HorizontalDirectionalDrillingPullback()
+        Dim f = Ui.Open(Of CalcHDD)(Function(m) m.mnu_pipe_hdd)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Plastics Pipe Institute - Horizontal Directional Drilling For PE Pipe")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_SUS, "Psi") : Ui.Pick(f.UNIT_LST_LUS, "Feet") : Ui.Pick(f.UNIT_LST_RADIUS, "Feet") : Ui.Pick(f.UNIT_LST_ZUS, "Feet")
+                   Ui.Pick(f.UNIT_LST_DENUS, "Lbf/cf") : Ui.Pick(f.UNIT_LST_DENUS2, "Lbf/cf") : Ui.Pick(f.UNIT_LST_FORCEUS, "Lbf") : Ui.Pick(f.UNIT_LST_ANGLEUS, "Degrees")
+                   f.DAT_LST_OD.Text = "4.5" : f.DAT_THICK.Text = "0.409" : f.DAT_ENTRY_ANGLE.Text = "12" : f.DAT_EXIT_ANGLE.Text = "8"
+                   f.DAT_MODULUS.Text = "28250" : f.DAT_POISSON.Text = "0.45" : f.DAT_PIPE_DENSITY.Text = "59.6" : f.DAT_ENTRY_LENGTH.Text = "20"
+                   Ui.Click(f.CMD_NEXT1)
+                   f.DAT_OBST_LENGTH.Text = "100" : f.DAT_DEPTH.Text = "10" : f.DAT_INTERVAL.Text = "10" : f.DAT_SLURRY_DENSITY.Text = "75"
+                   f.DAT_SLURRY_COEFF.Text = "0.025" : f.DAT_SOIL_COEFF.Text = "0.3" : f.DAT_RADIUS.Text = "100" : f.DAT_OBST_LOW_ELV.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim rows = Ui.Get(Function() f.GRD.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CStr(r.Cells(0).Value), Function(r) CStr(r.Cells(1).Value) & "|" & CStr(r.Cells(2).Value)))
+        Dim feet = Function(k As String) CDbl(rows(k).Split(" "c)(0))
+        Assert.Equal(feet("Total Horizontal Length"), feet("Horizontal Length From Entry To First Tangent") + 100 + feet("Horizontal Length From Second Tangent To Exit"), 2)
+        Dim limit = CDbl(rows("Stress At Point Of Entry").Split("|"c)(1).Split(" "c)(0))
+        Dim dr = 4.5 / 0.409
+        Dim allowed = Math.PI * 4.5 ^ 2 * limit * (1 / dr - 1 / dr ^ 2) ' the limit is shown rounded to 1 psi
+        Assert.InRange(CDbl(Ui.Get(Function() f.DAT_PULLALLOW.Text)), allowed * (1 - 1 / limit), allowed * (1 + 1 / limit))
+        Assert.True(CDbl(Ui.Get(Function() f.DAT_MAXPULL.Text)) > 0)
+        Assert.Equal({"Point Of Exit", "2nd Tangent", "1st Tangent", "Point Of Entry"}, Ui.Get(Function() f.GRF_BORE.Series(1).Points.Select(Function(p) p.Label).ToArray()))
+        Assert.True(Ui.Get(Function() f.GRF_BORE.Series(0).Points.Count > 100))
+    End Sub
 End Class
