@@ -416,9 +416,10 @@ Public Class PipeDesignTests
         Assert.Equal(202.71, CDbl(Ui.Get(Function() f.DAT_LTRENCH.Text)), 2)
         Assert.Contains("Longitudinal Stress Due To Elongation From Lowering=8340 Psi", Ui.Get(Function() String.Join(";", f.GRD_OTHER.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CStr(r.Cells(1).Value)))))
         Assert.Equal("97.000", Ui.Get(Function() f.GRD_LOPROFILE.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).EndsWith("Mid Point")).Cells(1).Value))
-        Assert.True(Ui.Get(Function() f.GRF_PIPE_PROFILE.Series(0).Points.Count > 20))
-        Assert.Equal(3, Ui.Get(Function() f.GRF_PIPE_PROFILE.Series(1).Points.Count))
-        Assert.Equal(3, Ui.Get(Function() f.GRF_PIPE_PROFILE.Series(2).Points.Count))
+        Dim view As Object = Ui.Get(Function() f.Controls.Find("GRF_PIPE_PROFILE", True)(0)) ' the chart, late bound
+        Assert.True(Ui.Get(Function() CInt(view.Series(0).Points.Count) > 20))
+        Assert.Equal(3, Ui.Get(Function() CInt(view.Series(1).Points.Count)))
+        Assert.Equal(3, Ui.Get(Function() CInt(view.Series(2).Points.Count)))
     End Sub
 
     ''' <summary>
@@ -449,7 +450,8 @@ Public Class PipeDesignTests
         Dim allowed = Math.PI * 4.5 ^ 2 * limit * (1 / dr - 1 / dr ^ 2) ' the limit is shown rounded to 1 psi
         Assert.InRange(CDbl(Ui.Get(Function() f.DAT_PULLALLOW.Text)), allowed * (1 - 1 / limit), allowed * (1 + 1 / limit))
         Assert.True(CDbl(Ui.Get(Function() f.DAT_MAXPULL.Text)) > 0)
-        Assert.Equal({"Point Of Exit", "2nd Tangent", "1st Tangent", "Point Of Entry"}, Ui.Get(Function() f.GRF_BORE.Series(1).Points.Select(Function(p) p.Label).ToArray()))
-        Assert.True(Ui.Get(Function() f.GRF_BORE.Series(0).Points.Count > 100))
+        Dim graph As Object = Ui.Get(Function() f.Controls.Find("GRF_BORE", True)(0)) ' the chart, late bound
+        Assert.Equal({"Point Of Exit", "2nd Tangent", "1st Tangent", "Point Of Entry"}, Ui.Get(Function() Enumerable.Range(0, CInt(graph.Series(1).Points.Count)).Select(Function(i) CStr(graph.Series(1).Points(i).Label)).ToArray()))
+        Assert.True(Ui.Get(Function() CInt(graph.Series(0).Points.Count) > 100))
     End Sub
 End Class
