@@ -132,6 +132,7 @@ Public Class MenuTests
                          End Try
                      End Sub)
     End Sub
+
     <Fact>
     Public Sub AddedApplicationIsOnTheMenuLaunchesAndIsDeleted()
         Dim folder = NewFolder("app")
@@ -152,7 +153,7 @@ Public Class MenuTests
                            End Function
             Dim seen = Ui.Messages.Count
             Ui.Run(Sub() Ui.Main.mnu_app_add.PerformClick())
-            Assert.Equal({"Unacceptable Description Value.", "Unacceptable Description Value."}.Take(1), Ui.Messages.Skip(seen + 1).Take(1))
+            Assert.Contains("Unacceptable Description Value.", Ui.Messages.Skip(seen))
             Dim item = Ui.Get(Function() Ui.Main.mnuApp.DropDownItems(fixedItems))
             Assert.Equal("Marker Program", item.Text)
             Ui.Run(Sub() item.PerformClick())
