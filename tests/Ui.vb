@@ -76,16 +76,38 @@ Friend Module Ui
             Thread.Sleep(100)
             Try
                 ' A default-instance dialog (SetBaseCond) is hidden, not disposed, and shown again later.
-                Answered.RemoveWhere(Function(a) Not a.Visible)
-                For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
-                        Answered.Add(f)
-                        f.BeginInvoke(New Action(Sub() Answer(f)))
-                    End If
-                Next
+                SyncLock Answered
+                    Answered.RemoveWhere(Function(a) Not a.Visible)
+                    For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+                        If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Shown(f) AndAlso Not Answered.Contains(f) Then
+                            Answered.Add(f)
+                            AddHandler f.VisibleChanged, AddressOf Forget
+                            f.BeginInvoke(New Action(Sub() Answer(f)))
+                        End If
+                    Next
+                End SyncLock
             Catch ex As InvalidOperationException
             End Try
         Loop
+    End Sub
+
+    ''' <summary>
+    ''' True once the dialog's Load has finished and it is on screen (Mono's Form.shown_raised): a Load
+    ''' that pumps messages (DoEvents) must not have its dialog answered before a user could see it.
+    ''' </summary>
+    Private Function Shown(f As Form) As Boolean
+        Dim raised = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return raised Is Nothing OrElse CBool(raised.GetValue(f))
+    End Function
+
+    ''' <summary>Forgets a dialog once it is hidden, so it is answered again even when shown again at once.</summary>
+    Private Sub Forget(sender As Object, e As EventArgs)
+        Dim f = DirectCast(sender, Form)
+        If f.Visible Then Return
+        RemoveHandler f.VisibleChanged, AddressOf Forget
+        SyncLock Answered
+            Answered.Remove(f)
+        End SyncLock
     End Sub
 
     Private Sub Answer(f As Form)
