@@ -970,10 +970,10 @@ EXIT_SUB:
 
 
     ''' <summary>
-    ''' Handled through the mnu_gp_interchange item. It creates a new CalcInterchange form and shows
+    ''' Handled through the mnu_gp_interchange and mnu_misc_interchange items. It creates a new CalcInterchange form and shows
     ''' it non-modally, like the other calculators.
     ''' </summary>
-    Public Sub mnu_misc_interchange_Click(sender As Object, e As EventArgs) Handles mnu_gp_interchange.Click
+    Public Sub mnu_misc_interchange_Click(sender As Object, e As EventArgs) Handles mnu_gp_interchange.Click, mnu_misc_interchange.Click
 
         Dim mi_GP_INTERCHANGE As New CalcInterchange
 

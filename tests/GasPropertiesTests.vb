@@ -38,4 +38,477 @@ Public Class GasPropertiesTests
         Ui.Responder = Nothing
         Assert.Equal(534.2989, CDbl(Ui.Get(Function() f.DAT_V2.Text)), 3)
     End Sub
+
+    ''' <summary>The gas file the composition windows read: 90% methane, 5% ethane, 2% propane, 2% nitrogen, 1% CO2.</summary>
+    Friend Const GAS_FILE As String = "gas90.prp"
+
+    ''' <summary>
+    ''' Makes the gas properties file as a user does: Physical Properties, Clear, the composition typed
+    ''' in, GPSA 1998 heating values, Calculate, Save as gas90.prp in the data files folder.
+    ''' </summary>
+    Friend Shared Function MakeGasFile() As CalcGasProp
+        Dim f = Ui.Open(Of CalcGasProp)(Function(m) m.mnu_gp_prop)
+        Dim path = FNCT_GLOBAL.FILE_PATH & GAS_FILE
+        Ui.Responder = Function(d, words) BaseConditions(d, words) OrElse Ui.ChooseFile(d, path)
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Click(f.CMD_CLEAR)
+                   Ui.Pick(f.LST_METHOD, "Gas Processors Suppliers Association 1998")
+                   Ui.Pick(f.UNIT_LST_HVUS, "Btu/cf") : Ui.Pick(f.UNIT_LST_VISUS, "Centipoise")
+                   f.DAT_METHANE.Text = "90" : f.DAT_ETHANE.Text = "5" : f.DAT_PROPANE.Text = "2"
+                   f.DAT_NITROGEN.Text = "2" : f.DAT_CDIOXIDE.Text = "1"
+                   Ui.Click(f.CMD_CALC)
+                   Ui.Click(f.CMD_SAVE)
+               End Sub)
+        Ui.Responder = Nothing
+        Return f
+    End Function
+
+    Friend Shared Function GasFile() As String
+        If Not IO.File.Exists(FNCT_GLOBAL.FILE_PATH & GAS_FILE) Then MakeGasFile()
+        Return GAS_FILE
+    End Function
+
+    ''' <summary>
+    ''' The Base Conditions dialog filled like BaseConditions, then a gas properties file chosen (its
+    ''' gravity, heat ratio, viscosity and heating value replace the typed ones) and a compressibility method.
+    ''' </summary>
+    Friend Shared Function BaseConditionsWith(file As String, zf As String) As Func(Of Form, String, Boolean)
+        Return Function(f, words)
+                   Dim b = TryCast(f, SetBaseCond)
+                   If b Is Nothing Then Return False
+                   Ui.Pick(b.LST_FILE, "None")
+                   b.DAT_SG.Text = "0.6" : b.DAT_SHR.Text = "1.31" : b.DAT_VIS.Text = "0.0000069" : b.DAT_HV.Text = "1000"
+                   b.DAT_P.Text = "14.73" : Ui.Pick(b.UNIT_LST_PUS, "Psi (Abs)")
+                   b.DAT_T.Text = "60" : Ui.Pick(b.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(b.LST_FILE, file) : Ui.Pick(b.LST_PATM, "None - Entered Value") : Ui.Pick(b.LST_ZF, zf)
+                   Ui.Click(b.CMD_APPLY)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>The number in front of the unit a result box shows ("92.052 Psi").</summary>
+    Private Shared Function Num(box As Control) As Double
+        Return CDbl(Ui.Get(Function() box.Text.Trim().Split(" "c)(0)))
+    End Function
+
+    ''' <summary>
+    ''' GPSA 1998: (0.90 x 1010.0 + 0.05 x 1769.6 + 0.02 x 2516.1) Btu/cf at 14.696 psia x 14.73 / 14.696
+    ''' = 1050.226 Btu/cf; ideal gravity (0.9 x 16.043 + 0.05 x 30.07 + 0.02 x 44.097 + 0.02 x 28.0134
+    ''' + 0.01 x 44.01) / 28.9625 = 0.615. The saved file starts with its tag and the methane percent.
+    ''' </summary>
+    <Fact>
+    Public Sub PhysicalPropertiesComputesFromTheCompositionAndSavesAGasFile()
+        Dim f = MakeGasFile()
+        Assert.Equal(1050.226, Num(f.DAT_HV), 3)
+        Assert.Equal(0.615, Num(f.DAT_SG), 3)
+        Dim lines = IO.File.ReadAllLines(FNCT_GLOBAL.FILE_PATH & GAS_FILE)
+        Assert.Equal("GC61_PRP", lines(0))
+        Assert.Equal(90.0, CDbl(lines(2)))
+    End Sub
+
+    <Fact>
+    Public Sub PhysicalPropertiesRefusesACompositionThatIsNot100Percent()
+        Dim f = Ui.Open(Of CalcGasProp)(Function(m) m.mnu_gp_prop)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Click(f.CMD_CLEAR)
+                   Ui.Pick(f.LST_METHOD, "Gas Processors Suppliers Association 1998")
+                   f.DAT_METHANE.Text = "90" : f.DAT_ETHANE.Text = "9"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal("Composition Does Not Total 100 Percent (Total = 99.00).", Ui.LastMessages(1))
+        Assert.Equal("", Ui.Get(Function() f.DAT_HV.Text))
+    End Sub
+
+    ''' <summary>
+    ''' AGA 10 (the program's own code) real-gas Cp of gas90 at 500 psia and 60 F, the composition
+    ''' loaded into the window's grid from the gas file: the program's AGA8-2017 detail equation gives
+    ''' 2.3387 kJ/kg-K for the same state.
+    ''' </summary>
+    <Fact>
+    Public Sub ThermodynamicAga10ComputesTheHeatCapacity()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcTherm)(Function(m) m.mnu_gp_thermo)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "American Gas Association Report No 10 2003")
+                   Ui.Pick(f.LST_CALCITEM, "Real Gas Constant Pressure Specific Heat Capacity")
+                   Ui.Pick(f.UNIT_LST_CALC, "kJ/kg-K")
+                   Ui.Pick(f.LST_PRP, gas)
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   f.DAT_P.Text = "500" : f.DAT_T.Text = "60"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal("90", CStr(Ui.Get(Function() f.GRD.Rows(0).Cells(1).Value)))
+        Assert.InRange(Num(f.DAT_CALC), 2.3357, 2.3417)
+    End Sub
+
+    ''' <summary>
+    ''' AGA8-2017 and GERG-2008 call the licensed library's CalcTherm directly (no licence check in
+    ''' front); under Mono that call throws before any result is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ThermodynamicAga8AndGergCallTheLicensedLibraryDirectly()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcTherm)(Function(m) m.mnu_gp_thermo)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+        Ui.Responder = Nothing
+        For Each method In {"American Gas Association Report No 8 2017 - Detail", "American Gas Association Report No 8 2017 - GERG 2008"}
+            Ui.Run(Sub()
+                       Ui.Pick(f.LST_METHOD, method)
+                       Ui.Pick(f.LST_CALCITEM, "Isobaric Heat Capacity")
+                       Ui.Pick(f.LST_PRP, gas)
+                       Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                       f.DAT_P.Text = "500" : f.DAT_T.Text = "60"
+                   End Sub)
+            Assert.ThrowsAny(Of Exception)(Sub() Ui.Run(Sub() Ui.Click(f.CMD_CALC)))
+            Assert.Equal("", Ui.Get(Function() f.DAT_CALC.Text))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' GPSA at 500 psia, 60 F, gravity 0.6: h = 1 + 500 x 344400 x 10^(1.785 x 0.6) / 519.67^3.825
+    ''' = 1.0831, Z = 0.923; at base 14.73 psia h = 1 + 0.0002 x 14.73, Zb = 0.997; density
+    ''' 500 x 0.6 x 28.96256 / 10.73164 / (519.67 x 0.9233) = 1.687 Lbm/cf.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressibilityGpsaComputesZAndDensity()
+        Dim f = Ui.Open(Of CalcZFactor)(Function(m) m.mnu_gp_zfactor)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BCOND)
+                   Ui.Pick(f.LST_METHOD, "Gas Processors Suppliers Association")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_DUS, "Lbm/cf")
+                   f.DAT_PAVE.Text = "500" : f.DAT_TAVE.Text = "60"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal(0.923, Num(f.DAT_ZF), 3)
+        Assert.Equal(0.997, Num(f.DAT_ZB), 3)
+        Assert.Equal(1.687, Num(f.DAT_RHO), 3)
+    End Sub
+
+    ''' <summary>
+    ''' Composition methods need a gas file; GERG-88 (the program's own code) gives gas90's Z at 500 psia
+    ''' and 60 F (the program's AGA8-2017 detail equation: 0.9212); AGA8-92 goes to the licensed library
+    ''' and stops at the program's licence message, showing its unity fallback.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressibilityCompositionMethodsNeedAGasFileAndLicensedOnesStopAtTheLicence()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcZFactor)(Function(m) m.mnu_gp_zfactor)
+        Dim calc = Sub(method As String)
+                       Ui.Run(Sub()
+                                  Ui.Click(f.CMD_BCOND)
+                                  Ui.Pick(f.LST_METHOD, method)
+                                  Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                                  f.DAT_PAVE.Text = "500" : f.DAT_TAVE.Text = "60"
+                                  Ui.Click(f.CMD_CALC)
+                              End Sub)
+                   End Sub
+        Ui.Responder = BaseConditionsWith("None", "None")
+        calc("Groupe Europeen de Recherches Gazieres (GERG) 1988")
+        Assert.Equal("Selected Calculation Method Requires Gas Properties.", Ui.LastMessages(1))
+        Ui.Responder = BaseConditionsWith(gas, "None")
+        calc("Groupe Europeen de Recherches Gazieres (GERG) 1988")
+        Assert.InRange(Num(f.DAT_ZF), 0.92, 0.9225)
+        calc("American Gas Association Report No 8 1992 - Detailed")
+        Ui.Responder = Nothing
+        Assert.Contains("Requires The Use Of The LantaNia API - The API Is Not Currently Available.", Ui.LastMessages(1))
+        Assert.Equal(1.0, Num(f.DAT_ZF))
+    End Sub
+
+    ''' <summary>GPSA: 223 x (1.31 x 519.67 / (0.6 x 28.96256))^0.5 = 1395.758 ft/s.</summary>
+    <Fact>
+    Public Sub SonicVelocityGpsaComputesFromTheBaseGravity()
+        Dim f = Ui.Open(Of CalcSonic)(Function(m) m.mnu_gp_sos)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "Gas Processors Suppliers Association")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec")
+                   f.DAT_P.Text = "500" : f.DAT_T.Text = "60"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal(1395.758, Num(f.DAT_SONIC), 3)
+    End Sub
+
+    ''' <summary>
+    ''' gas90 at 500 psia and 60 F: the three composition methods (the program's own AGA 10, AGA8-2017
+    ''' and GERG-2008 code) agree on about 1323 ft/s (403 m/s). AGA 10 takes the entered Z after the
+    ''' user ignores its AGA8-92 warning; with AGA8-92 as the Z method it stops at the licence message.
+    ''' </summary>
+    <Fact>
+    Public Sub SonicVelocityCompositionMethodsAgree()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcSonic)(Function(m) m.mnu_gp_sos)
+        Dim calc = Sub(method As String)
+                       Ui.Run(Sub()
+                                  Ui.Click(f.CMD_BASE)
+                                  Ui.Pick(f.LST_METHOD, method)
+                                  Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec")
+                                  f.DAT_P.Text = "500" : f.DAT_T.Text = "60" : f.DAT_ZF.Text = "0.9212"
+                                  Ui.Click(f.CMD_CALC)
+                              End Sub)
+                   End Sub
+        Ui.Responder = BaseConditionsWith(gas, "None - Entered Values")
+        For Each method In {"American Gas Association Report No 10 2003", "American Gas Association Report No 8 2017 - Detail", "American Gas Association Report No 8 2017 - GERG 2008"}
+            calc(method)
+            Assert.InRange(Num(f.DAT_SONIC), 1320.0, 1326.0)
+        Next
+        Ui.Responder = BaseConditionsWith(gas, "AGA8-92-Detailed")
+        calc("American Gas Association Report No 10 2003")
+        Ui.Responder = Nothing
+        Assert.Contains("Requires The Use Of The LantaNia API", Ui.LastMessages(2))
+        Assert.Equal("Error Calculating Gas Density.", Ui.LastMessages(1))
+        Assert.Equal("", Ui.Get(Function() f.DAT_SONIC.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Motiee at 1000 psia, gravity 0.6: T = -238.24469 + 78.996674 x 3 - 5.352544 x 9 + 349.473877 x 0.6
+    ''' - 150.854675 x 0.36 - 27.604065 x 0.6 x 3 = 56.262 F; its pressure fit at 56.262 F gives
+    ''' 10^(5.23479 - 0.004243 T + 0.000218 T^2 - 7.766945 x 0.6 + 3.500079 x 0.36 + 0.019957 x 0.6 T) = 911.35 psia.
+    ''' </summary>
+    <Fact>
+    Public Sub HydratesMotieeComputesTemperatureAndPressure()
+        Dim f = Ui.Open(Of CalcHydrate)(Function(m) m.mnu_gp_hydrate)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "M. Motiee, 1991")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   f.DAT_P.Text = "1000"
+                   Ui.Click(f.CALC_LBL_T)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(56.262, Num(f.DAT_T), 3)
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_P)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.InRange(Num(f.DAT_P), 911.33, 911.37)
+    End Sub
+
+    ''' <summary>Ameripour and Barrufet with gas90's composition: the temperature at 1000 psia gives 1000 psia back.</summary>
+    <Fact>
+    Public Sub HydratesAmeripourUsesTheGasFileComposition()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcHydrate)(Function(m) m.mnu_gp_hydrate)
+        Ui.Responder = BaseConditionsWith(gas, "None")
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "S. Ameripour & M. Barrufet, 2009")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   f.DAT_P.Text = "1000"
+                   Ui.Click(f.CALC_LBL_T)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.InRange(Num(f.DAT_T), 55.0, 65.0)
+        Ui.Run(Sub()
+                   f.DAT_P.Text = ""
+                   Ui.Click(f.CALC_LBL_P)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal(1000.0, Num(f.DAT_P), 0)
+    End Sub
+
+    ''' <summary>
+    ''' Entered gases, 1000 Btu/cf at 0.6 and 1100 Btu/cf at 0.65: Wobbe 1000 / 0.6^0.5 = 1290.994 and
+    ''' 1100 / 0.65^0.5 = 1364.382, difference -5.68 %, flow factor (0.6 / 0.65)^0.5 = 0.961; without gas
+    ''' files the AGA-36 indices are not calculated. A missing gravity is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub InterchangeabilityComparesWobbeIndices()
+        Dim f = Ui.Open(Of CalcInterchange)(Function(m) m.mnu_gp_interchange)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_PRP_A, "None") : Ui.Pick(f.UNIT_LST_HVUS_A, "Btu/cf") : f.DAT_HV_A.Text = "1000" : f.DAT_SG_A.Text = ""
+                   Ui.Pick(f.LST_PRP_S, "Ignore - Use Adjustment Gas Only")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Adjustment Gas Specific Gravity Value.", Ui.LastMessages(1))
+        Ui.Run(Sub()
+                   f.DAT_SG_A.Text = "0.6"
+                   Ui.Pick(f.LST_PRP_S, "None") : Ui.Pick(f.UNIT_LST_HVUS_S, "Btu/cf") : f.DAT_HV_S.Text = "1100" : f.DAT_SG_S.Text = "0.65"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("The AGA-36 Interchangeability Indices Have Not Been Calculated - A Gas Properties File Is Required.", Ui.LastMessages(1))
+        Dim shown = Ui.Get(Function() f.DAT_CALC.Text)
+        Assert.Contains("Wobbe Index = 1290.994 Btu/cf", shown)
+        Assert.Contains("Wobbe Index = 1364.382 Btu/cf", shown)
+        Assert.Contains("Wobbe Index Percent Difference = -5.68%", shown)
+        Assert.Contains("Flow Rate Change Factor = 0.961", shown)
+    End Sub
+
+    ''' <summary>
+    ''' The same gas file as adjustment and substitute gas: the AGA-36 and Weaver indices read "no
+    ''' change", but for the flash-back index, which is then (1050.226 / 1000)^0.5 = 1.02481.
+    ''' </summary>
+    <Fact>
+    Public Sub InterchangeabilityAga36IndicesFromGasFiles()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcInterchange)(Function(m) m.mnu_gp_interchange)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_PRP_A, gas) : Ui.Pick(f.LST_PRP_S, gas)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim shown = Ui.Get(Function() f.DAT_CALC.Text)
+        Assert.Equal("1050.226", Ui.Get(Function() f.DAT_HV_A.Text))
+        Assert.Contains("Wobbe Index Percent Difference = 0.00%", shown)
+        Assert.Contains("AGA Lifting Index (I_L) = 1.00000000", shown)
+        Assert.Contains("AGA Flash-Back Index (I_F) = 1.02480", shown)
+        Assert.Contains("Weaver Index (J_H) = 1.00000000", shown)
+        Assert.Contains("Weaver Flash-Back Index (J_F) = 0.00000000", shown)
+    End Sub
+
+    ''' <summary>Every atmospheric pressure method is in the licensed library: the program's licence message and N/A.</summary>
+    <Fact>
+    Public Sub AtmosphericPressureStopsAtTheLicenceCheck()
+        Dim f = Ui.Open(Of CalcPatm)(Function(m) m.mnu_gp_patm)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_ZUS, "Feet") : Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)")
+                   f.LST_METHOD.SelectedIndex = -1
+                   f.DAT_Z.Text = "1000"
+                   Ui.Click(f.CALC_LBL_P)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("No Calculation Method Selected.", Ui.LastMessages(1))
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "American Gas Association")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Contains("Requires The Use Of The LantaNia API - The API Is Not Currently Available.", Ui.LastMessages(1))
+        Assert.Equal("N/A", Ui.Get(Function() f.DAT_P.Text))
+    End Sub
+
+    ''' <summary>
+    ''' 100 and 50 psig with 14.73 psia entered at both points: 114.73 and 64.73 psia. Hydraulic
+    ''' 2/3 (P1 + P2 - P1 P2 / (P1 + P2)) = 92.052 psia, 77.322 psig; linear (P1 + P2) / 2 = 89.73 psia.
+    ''' </summary>
+    <Fact>
+    Public Sub AveragePressureHydraulicAndLinear()
+        Dim f = Ui.Open(Of CalcPAve)(Function(m) m.mnu_gp_pave)
+        Ui.Responder = AddressOf BaseConditions
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, "Hydraulic Average")
+                   Ui.Pick(f.UNIT_LST_PUS1, "Psi") : Ui.Pick(f.UNIT_LST_PUS2, "Psi") : Ui.Pick(f.UNIT_LST_ZUS, "Psi")
+                   f.DAT_Z1.Text = "14.73" : f.DAT_Z2.Text = "14.73" : f.DAT_P1.Text = "100" : f.DAT_P2.Text = "50"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal(92.052, Num(f.DAT_PAVE1), 3)
+        Assert.Equal(77.322, Num(f.DAT_PAVE2), 3)
+        Assert.Equal(14.73, Num(f.DAT_PATM), 3)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Linear (Arithmetic) Average")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(89.73, Num(f.DAT_PAVE1), 3)
+    End Sub
+
+    ''' <summary>40 F and 80 F average 60 F, 519.67 R; a temperature below absolute zero is refused.</summary>
+    <Fact>
+    Public Sub AverageTemperatureAveragesOnTheAbsoluteScale()
+        Dim f = Ui.Open(Of CalcTave)(Function(m) m.mnu_gp_tave)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   f.DAT_T1.Text = "40" : f.DAT_T2.Text = "80"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("519.670 Rankine", Ui.Get(Function() f.DAT_TAVE1.Text))
+        Assert.Equal("60.000 Fahrenheit", Ui.Get(Function() f.DAT_TAVE2.Text))
+        Ui.Run(Sub()
+                   f.DAT_T1.Text = "-500"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Temperature 1 Value.", Ui.LastMessages(1))
+        Assert.Equal("", Ui.Get(Function() f.DAT_TAVE1.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Set Base Conditions from the Gas Properties menu: the gas info shows the file's composition; a
+    ''' gas-file Z method without a file is refused; Save, Clear and Open bring the values back; Apply with
+    ''' "Apply Conditions To All Calculations" sets PREF(9), so the menu reads "(All)" and a window opened
+    ''' afterwards computes with the applied gravity (GPSA Z at 500 psia, 60 F, gravity 0.7: 0.889).
+    ''' </summary>
+    <Fact>
+    Public Sub SetBaseConditionsSavesOpensAndAppliesToAllCalculations()
+        Dim gas = GasFile()
+        Dim bsc = FNCT_GLOBAL.FILE_PATH & "base07.bsc"
+        Dim z = Ui.Open(Of CalcZFactor)(Function(m) m.mnu_gp_zfactor)
+        Ui.Run(Sub() Ui.Click(z.CMD_CLOSE))
+        Dim info = "", cleared = "x", opened = ""
+        Dim applyAll = True
+        Ui.Responder = Function(f, words)
+                           If TypeOf f Is ShowDevice Then
+                               info = CStr(DirectCast(f, ShowDevice).GRD.Rows(0).Cells(1).Value).Trim()
+                               f.Close()
+                               Return True
+                           End If
+                           If Ui.ChooseFile(f, bsc) Then Return True
+                           Dim b = TryCast(f, SetBaseCond)
+                           If b Is Nothing Then Return False
+                           If Not applyAll Then
+                               b.CK_APPLY.Checked = False
+                               Ui.Click(b.CMD_APPLY)
+                               Return True
+                           End If
+                           Ui.Pick(b.LST_FILE, gas)
+                           Ui.Click(b.CMD_GP_INFO)
+                           Ui.Pick(b.LST_FILE, "None")
+                           b.DAT_P.Text = "14.73" : Ui.Pick(b.UNIT_LST_PUS, "Psi (Abs)")
+                           b.DAT_T.Text = "60" : Ui.Pick(b.UNIT_LST_TUS, "Fahrenheit")
+                           b.DAT_SG.Text = "0.7" : b.DAT_SHR.Text = "1.31" : b.DAT_VIS.Text = "0.0000069" : b.DAT_HV.Text = "1000"
+                           Ui.Pick(b.LST_PATM, "None - Entered Value") : Ui.Pick(b.LST_ZF, "AGA8-92-Detailed")
+                           Ui.Click(b.CMD_APPLY)
+                           Ui.Pick(b.LST_ZF, "None")
+                           Ui.Click(b.CMD_SAVE)
+                           Ui.Click(b.CMD_CLEAR)
+                           cleared = b.DAT_SG.Text
+                           Ui.Click(b.CMD_OPEN)
+                           opened = b.DAT_SG.Text
+                           b.CK_APPLY.Checked = True
+                           Ui.Click(b.CMD_APPLY)
+                           Return True
+                       End Function
+        Try
+            Ui.Run(Sub() Ui.Main.mnu_gp_base.PerformClick())
+            Assert.Equal("90", info)
+            Assert.Contains("The Selected Compressibility Factor Method Requires A Gas Properties File.", Ui.Messages)
+            Assert.Equal("", cleared)
+            Assert.Equal("0.7", opened)
+            Assert.Equal("&Set Base Conditions (All)", Ui.Get(Function()
+                                                                  Ui.Main.mnuProp.PerformClick()
+                                                                  Ui.Main.mnuProp.HideDropDown()
+                                                                  Return Ui.Main.mnu_gp_base.Text
+                                                              End Function))
+            z = Ui.Open(Of CalcZFactor)(Function(m) m.mnu_gp_zfactor)
+            Ui.Run(Sub()
+                       Ui.Pick(z.LST_METHOD, "Gas Processors Suppliers Association")
+                       Ui.Pick(z.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(z.UNIT_LST_TUS, "Fahrenheit")
+                       z.DAT_PAVE.Text = "500" : z.DAT_TAVE.Text = "60"
+                       Ui.Click(z.CMD_CALC)
+                   End Sub)
+            Assert.Equal(0.889, Num(z.DAT_ZF), 3)
+            applyAll = False
+            Ui.Run(Sub() Ui.Main.mnu_gp_base.PerformClick())
+            Assert.Equal("&Set Base Conditions", Ui.Get(Function()
+                                                            Ui.Main.mnuProp.PerformClick()
+                                                            Ui.Main.mnuProp.HideDropDown()
+                                                            Return Ui.Main.mnu_gp_base.Text
+                                                        End Function))
+        Finally
+            Ui.Responder = Nothing
+            FNCT_GLOBAL.PREF(9) = 0
+        End Try
+    End Sub
 End Class

@@ -131,4 +131,26 @@ Friend Module Ui
             Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
         End SyncLock
     End Function
+
+    ''' <summary>
+    ''' Answers a file dialog (Mono draws its own Open/Save form) as a user does: types the full path
+    ''' in the file name box and presses Open or Save. Returns False for any other window.
+    ''' </summary>
+    Public Function ChooseFile(f As Form, path As String) As Boolean
+        If f.GetType().DeclaringType IsNot GetType(CommonDialog) Then Return False
+        Dim boxes As New List(Of ComboBox)
+        Dim walk As Action(Of Control) = Nothing
+        walk = Sub(c)
+                   For Each k As Control In c.Controls
+                       If k.GetType() Is GetType(ComboBox) Then boxes.Add(DirectCast(k, ComboBox))
+                       walk(k)
+                   Next
+               End Sub
+        walk(f)
+        Dim name = boxes.FirstOrDefault(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown)
+        If name Is Nothing OrElse f.AcceptButton Is Nothing Then Return False
+        name.Text = path
+        f.AcceptButton.PerformClick()
+        Return True
+    End Function
 End Module
