@@ -79,7 +79,7 @@ Friend Module Ui
                 SyncLock Answered
                     Answered.RemoveWhere(Function(a) Not a.Visible)
                     For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                        If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Shown(f) AndAlso Not Answered.Contains(f) Then
+                        If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
                             Answered.Add(f)
                             AddHandler f.VisibleChanged, AddressOf Forget
                             f.BeginInvoke(New Action(Sub() Answer(f)))
@@ -92,12 +92,11 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' True once the dialog's Load has finished and it is on screen (Mono's Form.shown_raised): a Load
-    ''' that pumps messages (DoEvents) must not have its dialog answered before a user could see it.
+    ''' True while the dialog's own Load is running: a Load that pumps messages (DoEvents) must not have
+    ''' its dialog answered before a user could see it filled.
     ''' </summary>
-    Private Function Shown(f As Form) As Boolean
-        Dim raised = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return raised Is Nothing OrElse CBool(raised.GetValue(f))
+    Private Function Loading(f As Form) As Boolean
+        Return New StackTrace().GetFrames().Any(Function(s) s.GetMethod() IsNot Nothing AndAlso s.GetMethod().DeclaringType Is f.GetType() AndAlso s.GetMethod().Name.EndsWith("_Load"))
     End Function
 
     ''' <summary>Forgets a dialog once it is hidden, so it is answered again even when shown again at once.</summary>
@@ -111,6 +110,12 @@ Friend Module Ui
     End Sub
 
     Private Sub Answer(f As Form)
+        If Loading(f) Then ' answered again on the watcher's next look, once Load is done
+            SyncLock Answered
+                Answered.Remove(f)
+            End SyncLock
+            Return
+        End If
         Dim words = Text(f)
         SyncLock Messages
             Messages.Add(words)
