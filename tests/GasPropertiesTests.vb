@@ -150,7 +150,8 @@ Public Class GasPropertiesTests
 
     ''' <summary>
     ''' AGA8-2017 and GERG-2008 call the licensed library's CalcTherm directly (no licence check in
-    ''' front); under Mono that call throws before any result is shown.
+    ''' front); here that call throws (the stand-in has no CalcTherm; Mono could not marshal its ByRef
+    ''' String either) before any result is shown, and with no handler the program itself ends.
     ''' </summary>
     <Fact>
     Public Sub ThermodynamicAga8AndGergCallTheLicensedLibraryDirectly()
