@@ -13,7 +13,7 @@ export MONO_IOMAP=all
 lower_dir() {
   case "$1" in
     *[A-Z]*) local copy="/tmp/lantania-$(printf %s "$1" | md5sum | cut -c1-8)"
-             [ -L "$copy" ] && rm "$copy"; mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
+             rm -rf "$copy"; mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
     *) echo "$1" ;;
   esac
 }
