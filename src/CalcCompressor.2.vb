@@ -622,11 +622,11 @@ PRINT_ERROR_UNKNOWN:
     ''' A change of method goes straight to CK_Calc, the same routine that Enter triggers from the
     ''' input boxes.
     ''' </summary>
-    Private Sub LST_METHOD_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub LST_METHOD_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LST_METHOD.SelectedIndexChanged
         CK_Calc()
     End Sub
 
-    Private Sub LST_METHOD_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub LST_METHOD_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles LST_METHOD.KeyPress
         If Form_Key_Press_Clear(Me, eventArgs, True) = 13 Then CK_Calc()
     End Sub
 End Class

@@ -1117,7 +1117,7 @@ EH:
     DESIGN_P = CVal(DAT_P.Text)
     DESIGN_PUS = UNIT_LST_PUS.Text
 
-    CalcMAOP.CMD_CLOSE.Text = "&Apply"
+    CalcMAOP.CMD_CLOSE.Text = "&Apply..."
     '  Show the Max Allowable Operating Pressure Calculation
     CalcMAOP.Show()
 
@@ -1144,7 +1144,7 @@ EH:
     DESIGN_P = 0
     DESIGN_P_OPEN = 1
 
-    CalcSDesign.CMD_CLOSE.Text = "&Apply"
+    CalcSDesign.CMD_CLOSE.Text = "&Apply..."
     CalcSDesign.Show()
 
     ' Invoked on CalcSDesign right after it is shown, as if its pressure label had been clicked.
