@@ -21,7 +21,7 @@ Partial Friend Class CalcAnode
     Private Function Calc_Resist(ByRef CALC_METHOD As Short, ByRef N As Integer, ByRef P As Single, ByRef L As Single, ByRef D As Single, ByRef S As Single) As Single
         If CALC_METHOD = 0 Then
             'DEEP
-            Calc_Resist = (P / (2 * Pi * L)) * (Math.Log((4 * L ^ 2 + 4 * L * Math.Sqrt(S ^ 2 + L ^ 2)) / (D * S) + S / L - Math.Sqrt(S ^ 2 + L ^ 2) / L - 1))
+            Calc_Resist = (P / (2 * Pi * L)) * (Math.Log((4 * L ^ 2 + 4 * L * Math.Sqrt(S ^ 2 + L ^ 2)) / (D * S)) + S / L - Math.Sqrt(S ^ 2 + L ^ 2) / L - 1)
         Else
             ' The multi-anode term needs N > 1 and S > 0 so that 2L/S is defined; for example P =
             ' 1000, N = 2, L = 1, D = 0.1, S = 3 gives 1000/(2π·2)·(ln 80 − 1 + 0.667·ln 1.312) ≈
