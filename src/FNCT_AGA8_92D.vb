@@ -371,7 +371,7 @@ Exit_Sub_NOW:
         'Table 4 values
         Dim A(23), B1(23), B2(23), ET1(23), ET2(23), Alpha1(23), Alpha2(23), G(23), V(23), OD(23), OM(23) As Single
         ' The table arrays are local and indexed in the same 1 to 21 component order as X.
-        Call Set_AGA10_03_Table4(A, B1, B2, ET1, ET2, Alpha1, Alpha2, G, V, OD, OM)
+        Call Set_AGA10_03_Table4(Alpha2, A, B1, ET1, B2, ET2, G, Alpha1, V, OD, OM)
 
 
         Dim sum_XI_CV As Double    'J/(g-mol K) & later kJ/(kg-mol K)
