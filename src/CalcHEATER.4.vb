@@ -494,8 +494,8 @@ Partial Friend Class CalcHeater
             Exit Function
         End If
 
-        ' Component values are divided by 100 for indices 1 to 23; index 0 is left unchanged.
-        For R1 = 1 To 23
+        ' Component percentages become fractions, index 0 (air, counted as nitrogen) included.
+        For R1 = 0 To 23
             PCOMP(R1) = PCOMP(R1) / 100.0
         Next
 
