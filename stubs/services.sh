@@ -61,3 +61,6 @@ if ! lantania_port_up 2597; then
     >"$LANTANIA_STATE/smtp.log" 2>&1 </dev/null &
   lantania_wait_port 2597
 fi
+
+# calc.exe (Applications > Calculator) is found on PATH: stubs/bin holds the stand-in that starts xcalc.
+export PATH="$LANTANIA_STUBS/bin:$PATH"

@@ -76,19 +76,46 @@ Friend Module Ui
             Thread.Sleep(100)
             Try
                 ' A default-instance dialog (SetBaseCond) is hidden, not disposed, and shown again later.
-                Answered.RemoveWhere(Function(a) Not a.Visible)
-                For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
-                        Answered.Add(f)
-                        f.BeginInvoke(New Action(Sub() Answer(f)))
-                    End If
-                Next
+                SyncLock Answered
+                    Answered.RemoveWhere(Function(a) Not a.Visible)
+                    For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+                        If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
+                            Answered.Add(f)
+                            AddHandler f.VisibleChanged, AddressOf Forget
+                            f.BeginInvoke(New Action(Sub() Answer(f)))
+                        End If
+                    Next
+                End SyncLock
             Catch ex As InvalidOperationException
             End Try
         Loop
     End Sub
 
+    ''' <summary>
+    ''' True while the dialog's own Load is running: a Load that pumps messages (DoEvents) must not have
+    ''' its dialog answered before a user could see it filled.
+    ''' </summary>
+    Private Function Loading(f As Form) As Boolean
+        Return New StackTrace().GetFrames().Any(Function(s) s.GetMethod() IsNot Nothing AndAlso s.GetMethod().DeclaringType Is f.GetType() AndAlso s.GetMethod().Name.EndsWith("_Load"))
+    End Function
+
+    ''' <summary>Forgets a dialog once it is hidden, so it is answered again even when shown again at once.</summary>
+    Private Sub Forget(sender As Object, e As EventArgs)
+        Dim f = DirectCast(sender, Form)
+        If f.Visible Then Return
+        RemoveHandler f.VisibleChanged, AddressOf Forget
+        SyncLock Answered
+            Answered.Remove(f)
+        End SyncLock
+    End Sub
+
     Private Sub Answer(f As Form)
+        If Loading(f) Then ' answered again on the watcher's next look, once Load is done
+            SyncLock Answered
+                Answered.Remove(f)
+            End SyncLock
+            Return
+        End If
         Dim words = Text(f)
         SyncLock Messages
             Messages.Add(words)
@@ -108,5 +135,27 @@ Friend Module Ui
         SyncLock Messages
             Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
         End SyncLock
+    End Function
+
+    ''' <summary>
+    ''' Answers a file dialog (Mono draws its own Open/Save form) as a user does: types the full path
+    ''' in the file name box and presses Open or Save. Returns False for any other window.
+    ''' </summary>
+    Public Function ChooseFile(f As Form, path As String) As Boolean
+        If f.GetType().DeclaringType IsNot GetType(CommonDialog) Then Return False
+        Dim boxes As New List(Of ComboBox)
+        Dim walk As Action(Of Control) = Nothing
+        walk = Sub(c)
+                   For Each k As Control In c.Controls
+                       If k.GetType() Is GetType(ComboBox) Then boxes.Add(DirectCast(k, ComboBox))
+                       walk(k)
+                   Next
+               End Sub
+        walk(f)
+        Dim name = boxes.FirstOrDefault(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown)
+        If name Is Nothing OrElse f.AcceptButton Is Nothing Then Return False
+        name.Text = path
+        f.AcceptButton.PerformClick()
+        Return True
     End Function
 End Module
