@@ -274,8 +274,8 @@ Public Class MiscTests
     End Sub
 
     ''' <summary>
-    ''' Calculated enthalpy: a gas of 95 % methane, 3 % ethane, 1 % nitrogen and 1 % air written by the
-    ''' Gas Properties window and chosen in the heater's Base Conditions. AGA-10 gives the enthalpies and
+    ''' Calculated enthalpy: a gas of 95 % methane, 3 % ethane, 1 % nitrogen and 1 % air saved from the
+    ''' Physical Properties window and chosen in the heater's Base Conditions. AGA-10 gives the enthalpies and
     ''' a Joule-Thomson coefficient near 0.044 F/psi (about 4 K/MPa for such a gas at 1000 psia, 40 F), so
     ''' the heater must reach 50 + 500 JT; the rating is the mass flow Q G 0.076497 lbm/cf times the
     ''' enthalpy rise over E, and fuel is the rating over the gas heating value.
@@ -284,27 +284,20 @@ Public Class MiscTests
     Public Sub LineHeaterCalculatedEnthalpyComesFromTheGasComposition()
         Dim g = Ui.Open(Of CalcGasProp)(Function(m) m.mnu_gp_prop)
         Dim gas = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH & "misc_heater_gas.prp")
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, gas)
         Dim props = Ui.Get(Function()
-                               For Each t In {g.DAT_METHANE, g.DAT_ETHYLENE, g.DAT_ETHANE, g.DAT_PROPANE, g.DAT_IBUTANE, g.DAT_NBUTANE, g.DAT_IPENTANE, g.DAT_NPENTANE, g.DAT_HEXANE, g.DAT_HEPTANE, g.DAT_OCTANE, g.DAT_NONANE, g.DAT_DECANE, g.DAT_AIR, g.DAT_WATER, g.DAT_ARGON, g.DAT_CMONOXIDE, g.DAT_CDIOXIDE, g.DAT_HSULFIDE, g.DAT_HELIUM, g.DAT_HYDROGEN, g.DAT_NITROGEN, g.DAT_OXYGEN, g.DAT_OTHER}
-                                   t.Text = "0"
-                               Next
+                               Ui.Click(g.CMD_CLEAR)
+                               Ui.Pick(g.LST_METHOD, "Gas Processors Suppliers Association 1998")
+                               Ui.Pick(g.UNIT_LST_HVUS, "Btu/cf") : Ui.Pick(g.UNIT_LST_VISUS, "Centipoise")
                                g.DAT_METHANE.Text = "95" : g.DAT_ETHANE.Text = "3" : g.DAT_NITROGEN.Text = "1" : g.DAT_AIR.Text = "1"
-                               Ui.Pick(g.LST_METHOD, "American Gas Association Report No 8 1992") : Ui.Pick(g.UNIT_LST_HVUS, "Btu/cf")
                                Ui.Click(g.CMD_CALC)
-                               g.Save_Data(gas)
-                               Dim sgHv = {Num(g.DAT_SG.Text), Num(g.DAT_HV.Text)}
-                               Ui.Click(g.CMD_CANCEL)
-                               Return sgHv
+                               Ui.Click(g.CMD_SAVE)
+                               Return {Num(g.DAT_SG.Text), Num(g.DAT_HV.Text)}
                            End Function)
+        Ui.Responder = Nothing
         Try
             Dim f = HeaterWindow()
-            Ui.Responder = Function(d, words)
-                               Dim b = TryCast(d, SetBaseCond)
-                               If b Is Nothing Then Return False
-                               Ui.Pick(b.LST_FILE, "misc_heater_gas.prp") : Ui.Pick(b.LST_PATM, "None - Entered Value") : Ui.Pick(b.LST_ZF, "None")
-                               Ui.Click(b.CMD_APPLY)
-                               Return True
-                           End Function
+            Ui.Responder = GasPropertiesTests.BaseConditionsWith("misc_heater_gas.prp", "None")
             Ui.Run(Sub() Ui.Click(f.CMD_BASE))
             Ui.Responder = Nothing
             Dim n = Ui.Messages.Count
@@ -325,6 +318,7 @@ Public Class MiscTests
             Ui.Run(Sub()
                        Ui.Click(f.CMD_BASE)
                        Ui.Click(f.CMD_CANCEL)
+                       Ui.Click(g.CMD_CANCEL)
                    End Sub)
             Ui.Responder = Nothing
         Finally
