@@ -70,8 +70,18 @@ Module FNCT_COLOR
     ''' and must fit in Integer range.
     ''' </summary>
     Function Set_VB_Color(ByVal COLOR_VAL As Long) As System.Drawing.Color
+        ' Mono's FromOle reads a system-color reference as a plain RGB value (window background
+        ' &H80000005 as near black), so those take the system color .NET gives their index.
+        If COLOR_VAL >= SCROLL_BARS And COLOR_VAL <= BUTTON_TEXT Then
+            Return System.Drawing.Color.FromKnownColor(SYSTEM_COLORS(COLOR_VAL - SCROLL_BARS))
+        End If
         Set_VB_Color = ColorTranslator.FromOle(COLOR_VAL)
     End Function
+
+    ''' <summary>
+    ''' The system colors of the references SCROLL_BARS to BUTTON_TEXT, in their index order.
+    ''' </summary>
+    Private ReadOnly SYSTEM_COLORS() As KnownColor = {KnownColor.ScrollBar, KnownColor.Desktop, KnownColor.ActiveCaption, KnownColor.InactiveCaption, KnownColor.Menu, KnownColor.Window, KnownColor.WindowFrame, KnownColor.MenuText, KnownColor.WindowText, KnownColor.ActiveCaptionText, KnownColor.ActiveBorder, KnownColor.InactiveBorder, KnownColor.AppWorkspace, KnownColor.Highlight, KnownColor.HighlightText, KnownColor.Control, KnownColor.ControlDark, KnownColor.GrayText, KnownColor.ControlText}
 
     Sub Set_Calc_Backcolor(ByVal RSLT As Object)
         ' RSLT is late-bound, so any object with a settable Color BackColor works, and other

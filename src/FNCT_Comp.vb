@@ -159,7 +159,8 @@ Module FNCT_COMP
         ' COMP_VAL is cleared before the dialog runs, and the resulting entry is appended at the
         ' end whatever is selected.
         COMP_VAL = ""
-        Comp_Add = SUCCEED
+        ' 0 tells the caller the list has changed; a cancel returns True (-1), as every caller tests it.
+        Comp_Add = 0
 
         'Initialize the condition of the COMP_ADD dialog for a RV
         'so that the add list will allow the addition of a RV_FIT to a list
@@ -181,7 +182,7 @@ Module FNCT_COMP
 
         'Add the pipe/fitting to the list unless the dialog was cancelled
         If APP_CANCEL = SUCCEED Then
-            Comp_Add = FAIL
+            Comp_Add = True
         Else
             On Error Resume Next
             LST.Items.Add(COMP_VAL)

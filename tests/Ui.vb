@@ -76,17 +76,30 @@ Friend Module Ui
             Thread.Sleep(100)
             Try
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If f.Modal AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
-                        Answered.Add(f)
-                        f.BeginInvoke(New Action(Sub() Answer(f)))
-                    End If
+                    SyncLock Answered
+                        If f.Modal AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso Not Answered.Contains(f) Then
+                            Answered.Add(f)
+                            f.BeginInvoke(New Action(Sub() Answer(f)))
+                        End If
+                    End SyncLock
                 Next
             Catch ex As InvalidOperationException
             End Try
         Loop
     End Sub
 
+    ''' <summary>A dialog kept as a default instance is answered again each time it is shown.</summary>
+    Private Sub Forget(sender As Object, e As EventArgs)
+        Dim f = DirectCast(sender, Form)
+        If f.Visible Then Return
+        RemoveHandler f.VisibleChanged, AddressOf Forget
+        SyncLock Answered
+            Answered.Remove(f)
+        End SyncLock
+    End Sub
+
     Private Sub Answer(f As Form)
+        AddHandler f.VisibleChanged, AddressOf Forget
         Dim words = Text(f)
         SyncLock Messages
             Messages.Add(words)
