@@ -355,16 +355,16 @@ Set_Up_DONE_2:
                     PREF(3) = J                             'Get Debugger Setting
 
                     FILE_PATH = LineInput(I)
-                    K = "Files"
+                    K = FILE_PATH_DFLT
                     Call Ck_Path_Setting(K, FILE_PATH)      'Check Path Setting
                     INI_PATH = LineInput(I)
-                    K = "Ini"
+                    K = INI_PATH_DFLT
                     Call Ck_Path_Setting(K, INI_PATH)       'Check Path Setting
                     PROP_PATH = LineInput(I)
-                    K = "Properties"
+                    K = PROP_PATH_DFLT
                     Call Ck_Path_Setting(K, PROP_PATH)      'Check Path Setting
                     SPEC_PATH = LineInput(I)
-                    K = "Specifications"
+                    K = SPEC_PATH_DFLT
                     Call Ck_Path_Setting(K, SPEC_PATH)      'Check Path Setting
 
                     ' Files older than 61 hold an extra line here, which is read and discarded to
@@ -676,6 +676,7 @@ Show_GC_DONE_A1:
         INI_VERNO = "GC61.2_INI"                             'Ini File Version Number
         lic_verno = "gc61.00"                                'Licensing File Version Number
         WWW_PATH = "https://www.calritec.example"                'HTTP://Host Path Name + Suffix
+        If Environ("LANTANIA_WWW") <> "" Then WWW_PATH = Environ("LANTANIA_WWW") 'Host Set By LANTANIA_WWW (Local Stand-In)
         DOCS_PATH = "/app_docs/gc60/"                       'HTTP://Host Documents Path Name
         update_path = "/app_support/gc60/updates/"          'HTTP://Host GC Update Files (Existing People)
         DEMO_GUIDE = "LantaNia_DemoGuide.pdf"

@@ -75,9 +75,13 @@ Friend Module Ui
         Do
             Thread.Sleep(100)
             Try
+                ' A default-instance dialog (SetBaseCond) is hidden, not disposed, and shown again later.
+                SyncLock Answered
+                    Answered.RemoveWhere(Function(a) Not a.Visible)
+                End SyncLock
                 For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
                     SyncLock Answered
-                        If f.Modal AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso Not Answered.Contains(f) Then
+                        If f.Modal AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso Not Answered.Contains(f) Then
                             Answered.Add(f)
                             f.BeginInvoke(New Action(Sub() Answer(f)))
                         End If
@@ -88,7 +92,7 @@ Friend Module Ui
         Loop
     End Sub
 
-    ''' <summary>A dialog kept as a default instance is answered again each time it is shown.</summary>
+    ''' <summary>Forgets an answered dialog as it hides, so one hidden and shown again between two looks (Add, then Insert) is answered again.</summary>
     Private Sub Forget(sender As Object, e As EventArgs)
         Dim f = DirectCast(sender, Form)
         If f.Visible Then Return
