@@ -476,24 +476,24 @@ Partial Friend Class CalcBlowDown
         WriteLine(FNO, CVal(DAT_TIME.Text))
         WriteLine(FNO, CVal(DAT_Z.Text))
         WriteLine(FNO, CVal(DAT_T.Text))
-        WriteLine(FNO, DAT_LST_DIN.Text)
-        WriteLine(FNO, DAT_LST_CHOKE.Text)
-        WriteLine(FNO, DAT_LST_D2.Text)
-        WriteLine(FNO, DAT_LST_CF2.Text)
-        WriteLine(FNO, DAT_LST_D3.Text)
-        WriteLine(FNO, DAT_LST_CF3.Text)
-        WriteLine(FNO, UNIT_LST_PUS.Text)
-        WriteLine(FNO, UNIT_LST_DUS.Text)
-        WriteLine(FNO, UNIT_LST_TIMEUS.Text)
-        WriteLine(FNO, UNIT_LST_ZUS.Text)
-        WriteLine(FNO, UNIT_LST_TUS.Text)
-        WriteLine(FNO, UNIT_LST_VOLUS.Text)
+        PrintLine(FNO, DAT_LST_DIN.Text)
+        PrintLine(FNO, DAT_LST_CHOKE.Text)
+        PrintLine(FNO, DAT_LST_D2.Text)
+        PrintLine(FNO, DAT_LST_CF2.Text)
+        PrintLine(FNO, DAT_LST_D3.Text)
+        PrintLine(FNO, DAT_LST_CF3.Text)
+        PrintLine(FNO, UNIT_LST_PUS.Text)
+        PrintLine(FNO, UNIT_LST_DUS.Text)
+        PrintLine(FNO, UNIT_LST_TIMEUS.Text)
+        PrintLine(FNO, UNIT_LST_ZUS.Text)
+        PrintLine(FNO, UNIT_LST_TUS.Text)
+        PrintLine(FNO, UNIT_LST_VOLUS.Text)
         With COMP_SEG
             ' The stored value is the last index, not the count. Three components write 2 and then
             ' three lines, and an empty list writes -1 and no lines.
             WriteLine(FNO, .Items.Count - 1)
             For X = 0 To .Items.Count - 1
-                WriteLine(FNO, COMP_SEG.Items.Item(X).ToString)
+                PrintLine(FNO, COMP_SEG.Items.Item(X).ToString)
             Next X
         End With
         ' CheckState is written as its enum value, the state of the second and third pipe check
@@ -504,11 +504,11 @@ Partial Friend Class CalcBlowDown
         Write_GP(FNO, GP)
 
         'FILE INFO
-        WriteLine(FNO, LOCAL_TITLE)
-        WriteLine(FNO, LOCAL_PROJECT)
-        WriteLine(FNO, LOCAL_PREPARED)
-        WriteLine(FNO, LOCAL_REVIEWED)
-        WriteLine(FNO, LOCAL_NOTES)
+        PrintLine(FNO, LOCAL_TITLE)
+        PrintLine(FNO, LOCAL_PROJECT)
+        PrintLine(FNO, LOCAL_PREPARED)
+        PrintLine(FNO, LOCAL_REVIEWED)
+        PrintLine(FNO, LOCAL_NOTES)
 
         FileClose(FNO)
         ' Normal error handling is restored before Clear_Form, so errors raised there are not

@@ -446,17 +446,20 @@ Partial Friend Class CalcPipePurge
         PrintLine(V, Get_List_Itemdata(LST_EQ))
         PrintLine(V, LST_METHOD.Text)
         PrintLine(V, CK_ATMOP.CheckState)
-        ' One line is written for each checked option, using codes 0 to 5, 7 and 8; code 6 is
-        ' never written. The number of lines depends on how many of these buttons are checked,
-        ' which shifts every later line.
+        ' One line is written for each group of options: the checked option's code (0 to 5, 7 or
+        ' 8; code 6 is never written), or -1 for a group with none checked, so the reader's three
+        ' lines always line up.
         If OPT_AIRI.Checked = True Then PrintLine(V, 0)
         If OPT_GASI.Checked = True Then PrintLine(V, 1)
         If OPT_NI.Checked = True Then PrintLine(V, 2)
+        If Not (OPT_AIRI.Checked Or OPT_GASI.Checked Or OPT_NI.Checked) Then PrintLine(V, -1)
         If OPT_AIRP.Checked = True Then PrintLine(V, 3)
         If OPT_GASP.Checked = True Then PrintLine(V, 4)
         If OPT_NP.Checked = True Then PrintLine(V, 5)
+        If Not (OPT_AIRP.Checked Or OPT_GASP.Checked Or OPT_NP.Checked) Then PrintLine(V, -1)
         If OPT_VOLEX.Checked = True Then PrintLine(V, 7)
         If OPT_TIME.Checked = True Then PrintLine(V, 8)
+        If Not (OPT_VOLEX.Checked Or OPT_TIME.Checked) Then PrintLine(V, -1)
         ' Here the count line holds the item count minus one, unlike the shared arrays, which hold
         ' the count itself. Three items write 2 followed by three lines, and an empty list writes
         ' -1 with no item lines.

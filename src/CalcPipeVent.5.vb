@@ -18,7 +18,7 @@ Partial Friend Class CalcPipeVent
     ''' Cancel stops the close entirely, Yes saves to the existing FILENAME first, and No closes
     ''' without saving.
     ''' </summary>
-    Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
 		If FILENAME <> "" And CHANGED Then
 			Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "LantaNia Message...")
 				Case MsgBoxResult.Cancel
@@ -56,7 +56,7 @@ Partial Friend Class CalcPipeVent
 			Me.Text = "Pipe Vent Time - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
-    Private Sub CMD_PRINT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMD_PRINT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_PRINT.Click
         SetPrint.ShowDialog
         ' The calculation is printed only if APP_CANCEL is not set after the print setup dialog
         ' closes.
