@@ -13,7 +13,7 @@ export MONO_IOMAP=all
 lower_dir() {
   case "$1" in
     *[A-Z]*) local copy="/tmp/lantania-$(printf %s "$1" | md5sum | cut -c1-8)"
-             [ -L "$copy" ] && rm "$copy"; mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
+             rm -rf "$copy"; mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
     *) echo "$1" ;;
   esac
 }
@@ -61,3 +61,6 @@ if ! lantania_port_up 2597; then
     >"$LANTANIA_STATE/smtp.log" 2>&1 </dev/null &
   lantania_wait_port 2597
 fi
+
+# calc.exe (Applications > Calculator) is found on PATH: stubs/bin holds the stand-in that starts xcalc.
+export PATH="$LANTANIA_STUBS/bin:$PATH"
