@@ -386,7 +386,7 @@ L1:
         DRAW_TXT = New SizeF
         DRAW_RECT = New RectangleF
         ' Measured in the current page unit, which is inches once Calc_Line_Height has run.
-        DRAW_TXT = PRINT_EVENT.Graphics.MeasureString(STR_VAL, PRINT_FONT)
+        DRAW_TXT = Print_Text_Size(PRINT_EVENT.Graphics, STR_VAL, PRINT_FONT)
 
         ' FORCE INTO RANGE
         If FIT_STYLE = FIT_X Then
@@ -408,7 +408,7 @@ L1:
         DRAW_RECT.Width = DRAW_TXT.Width
 
         'DRAW THE STRING
-        PRINT_EVENT.Graphics.DrawString(STR_VAL, PRINT_FONT, PRINT_BRUSH, DRAW_RECT)
+        Print_Text(PRINT_EVENT.Graphics, STR_VAL, PRINT_FONT, PRINT_BRUSH, DRAW_RECT)
 
         'ADJUST PRINT SPOT AFTER DRAW
         If SAMELINE <> 0 Then
@@ -472,7 +472,7 @@ L1:
         Do_Print_Fit(DLINE, CK_RIGHT, LBL_1 & DUS & VAL_1, FIT_WID, PG_CNT, FIT_X)
         If DRAW_LINE > 0 Then
             ' Measures the full, unclipped text, so the rule starts after the whole string.
-            L_1 = DLINE + PRINT_EVENT.Graphics.MeasureString(LBL_1 & DUS & VAL_1, PRINT_FONT).Width + 0.1
+            L_1 = DLINE + Print_Text_Size(PRINT_EVENT.Graphics, LBL_1 & DUS & VAL_1, PRINT_FONT).Width + 0.1
             L_2 = CK_RIGHT
             ' PRINT_Y has already been advanced by Do_Print_Fit, so the rule lies along the top of
             ' the next line, under the text.
@@ -531,8 +531,8 @@ L1:
         DUS = DUS & "Date: " & Today()
         ' Right alignment: the text width is subtracted from the right text limit, so the string
         ' ends at PG_LMARG + PG_WID - 0.1.
-        DUS1 = PG_LMARG + PG_WID - 0.1 - PRINT_EVENT.Graphics.MeasureString(DUS, PRINT_FONT).Width
-        PRINT_EVENT.Graphics.DrawString(DUS, PRINT_FONT, PRINT_BRUSH, DUS1, PRINT_Y)
+        DUS1 = PG_LMARG + PG_WID - 0.1 - Print_Text_Size(PRINT_EVENT.Graphics, DUS, PRINT_FONT).Width
+        Print_Text(PRINT_EVENT.Graphics, DUS, PRINT_FONT, PRINT_BRUSH, DUS1, PRINT_Y)
 
 
     End Sub
@@ -657,12 +657,12 @@ L1:
             ' from OUTSTR each pass.
             While True
                 ' MEASURE THE LINES' LENGTH TO SEE IF IT IS WITHIN THE RIGHT LIMIT
-                STLEN = PRINT_EVENT.Graphics.MeasureString(OUTSTR, PRINT_FONT).Width
+                STLEN = Print_Text_Size(PRINT_EVENT.Graphics, OUTSTR, PRINT_FONT).Width
 
                 'WITHIN THE RIGHT MARGIN?
                 If STLEN < OUTLEN Then
                     ' YEP
-                    PRINT_EVENT.Graphics.DrawString(OUTSTR, PRINT_FONT, PRINT_BRUSH, UR, PRINT_Y)
+                    Print_Text(PRINT_EVENT.Graphics, OUTSTR, PRINT_FONT, PRINT_BRUSH, UR, PRINT_Y)
                     PRINT_Y = PRINT_Y + PRINT_LSPACE
                     Exit While
                 End If
@@ -670,13 +670,13 @@ L1:
 
                 'OVER SO GET THE LONGEST STRING LEFT OF RIGHT MARGIN AS POSSIBLE
                 For HGT = Len(OUTSTR) To 1 Step -1
-                    STLEN = PRINT_EVENT.Graphics.MeasureString(VB.Left(OUTSTR, HGT), PRINT_FONT).Width
+                    STLEN = Print_Text_Size(PRINT_EVENT.Graphics, VB.Left(OUTSTR, HGT), PRINT_FONT).Width
                     If STLEN < OUTLEN Then
                         'BREAK ONLY AT A SPACE
                         Select Case Mid(OUTSTR, HGT, 1)
                             Case "", " "
                                 'PRINT THE LINE
-                                PRINT_EVENT.Graphics.DrawString(VB.Left(OUTSTR, HGT), PRINT_FONT, PRINT_BRUSH, UR, PRINT_Y)
+                                Print_Text(PRINT_EVENT.Graphics, VB.Left(OUTSTR, HGT), PRINT_FONT, PRINT_BRUSH, UR, PRINT_Y)
                                 PRINT_Y = PRINT_Y + PRINT_LSPACE
                                 SP_OK = 1
                                 Exit For
@@ -688,12 +688,12 @@ L1:
                 If SP_OK = 0 Then
                     ' NO SPACE FOUND, JUST SPLIT THE STRING
                     For HGT = Len(OUTSTR) To 1 Step -1
-                        STLEN = PRINT_EVENT.Graphics.MeasureString(VB.Left(OUTSTR, HGT), PRINT_FONT).Width
+                        STLEN = Print_Text_Size(PRINT_EVENT.Graphics, VB.Left(OUTSTR, HGT), PRINT_FONT).Width
 
                         'SUCCESSFUL
                         If STLEN < OUTLEN Then
                             'PRINT THE LINE
-                            PRINT_EVENT.Graphics.DrawString(VB.Left(OUTSTR, HGT), PRINT_FONT, PRINT_BRUSH, UR, PRINT_Y)
+                            Print_Text(PRINT_EVENT.Graphics, VB.Left(OUTSTR, HGT), PRINT_FONT, PRINT_BRUSH, UR, PRINT_Y)
                             PRINT_Y = PRINT_Y + PRINT_LSPACE
                             Exit For
                         End If
@@ -1177,11 +1177,45 @@ L1:
         ' The parameter shadows the module's PRINT_EVENT, which this method does not assign.
         PRINT_EVENT.Graphics.PageUnit = GraphicsUnit.Inch
 
-        PRINT_LSPACE = PRINT_EVENT.Graphics.MeasureString("ABC", PRINT_FONT).Height
+        PRINT_LSPACE = Print_Text_Size(PRINT_EVENT.Graphics, "ABC", PRINT_FONT).Height
         ' Two lines are kept free above the bottom margin for the footer; e.g. PG_TMARG 0.75,
         ' PG_LEN 9 and a 0.17 line give CKLEN = 9.75 - 0.34 = 9.41.
         CKLEN = PG_TMARG + PG_LEN - PRINT_LSPACE * 2
 
+    End Sub
+    ''' <summary>
+    ''' Text on the inch page set by Calc_Line_Height. Mono's System.Drawing (libgdiplus) places and
+    ''' clips printed text in PostScript points and sizes and measures it at 96 dots per inch, whatever
+    ''' the page unit; there the text goes on a point page with the font scaled by 72/96 and is measured
+    ''' in points, which gives the inch layout a Windows printer gives. Elsewhere these are the plain
+    ''' Graphics calls.
+    ''' </summary>
+    Private ReadOnly TEXT_IN_POINTS As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+    Private Function Text_Font(ByVal FNT As Font) As Font
+        Return New Font(FNT.FontFamily, FNT.SizeInPoints * 72 / 96, FNT.Style)
+    End Function
+    Public Function Print_Text_Size(ByVal G As Graphics, ByVal STR_VAL As String, ByVal FNT As Font) As SizeF
+        If Not TEXT_IN_POINTS Or G.PageUnit <> GraphicsUnit.Inch Then Return G.MeasureString(STR_VAL, FNT)
+        Dim SZ As SizeF = G.MeasureString(STR_VAL, Text_Font(FNT))
+        Return New SizeF(SZ.Width / 72, SZ.Height / 72)
+    End Function
+    Public Sub Print_Text(ByVal G As Graphics, ByVal STR_VAL As String, ByVal FNT As Font, ByVal BRUSH As Brush, ByVal RECT As RectangleF)
+        If Not TEXT_IN_POINTS Or G.PageUnit <> GraphicsUnit.Inch Then
+            G.DrawString(STR_VAL, FNT, BRUSH, RECT)
+        Else
+            G.PageUnit = GraphicsUnit.Point
+            G.DrawString(STR_VAL, Text_Font(FNT), BRUSH, New RectangleF(RECT.X * 72, RECT.Y * 72, RECT.Width * 72, RECT.Height * 72))
+            G.PageUnit = GraphicsUnit.Inch
+        End If
+    End Sub
+    Public Sub Print_Text(ByVal G As Graphics, ByVal STR_VAL As String, ByVal FNT As Font, ByVal BRUSH As Brush, ByVal X As Single, ByVal Y As Single)
+        If Not TEXT_IN_POINTS Or G.PageUnit <> GraphicsUnit.Inch Then
+            G.DrawString(STR_VAL, FNT, BRUSH, X, Y)
+        Else
+            G.PageUnit = GraphicsUnit.Point
+            G.DrawString(STR_VAL, Text_Font(FNT), BRUSH, X * 72, Y * 72)
+            G.PageUnit = GraphicsUnit.Inch
+        End If
     End Sub
     ''' <summary>
     ''' Five-cell version of Do_Print_Four_Line: boundaries are running sums of W1 to W5 over their

@@ -280,7 +280,7 @@ LOOP_BTM:
     '
     Public Function Get_Print_Ratio(ByRef FRM As System.Windows.Forms.Form, ByVal FONT_SIZE As Single) As Single
         '
-        Get_Print_Ratio = PRINT_EVENT.Graphics.MeasureString("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", PRINT_FONT).Width / Get_Text_Width("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", FONT_SIZE)
+        Get_Print_Ratio = Print_Text_Size(PRINT_EVENT.Graphics, "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", PRINT_FONT).Width / Get_Text_Width("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", FONT_SIZE)
         '
     End Function
     '
@@ -290,12 +290,12 @@ LOOP_BTM:
         '
         PRINT_Y = PG_LEN + PG_TMARG - PG_INCY
         LASTX = PG_LMARG
-        PRINT_EVENT.Graphics.DrawString(PRGM_VER, PRINT_FONT, PRINT_BRUSH, LASTX, PRINT_Y)
+        Print_Text(PRINT_EVENT.Graphics, PRGM_VER, PRINT_FONT, PRINT_BRUSH, LASTX, PRINT_Y)
         PRINT_Y = PG_LEN + PG_TMARG - PG_INCY
         ' The right-hand text ends 0.1 short of the right margin. With PG_LMARG 0.5, PG_WID 7.5
         ' and text 1.2 wide, it starts at 6.7.
-        LASTX = PG_LMARG + PG_WID - 0.1 - PRINT_EVENT.Graphics.MeasureString(SCRATCH, PRINT_FONT).Width
-        PRINT_EVENT.Graphics.DrawString(SCRATCH, PRINT_FONT, PRINT_BRUSH, LASTX, PRINT_Y)
+        LASTX = PG_LMARG + PG_WID - 0.1 - Print_Text_Size(PRINT_EVENT.Graphics, SCRATCH, PRINT_FONT).Width
+        Print_Text(PRINT_EVENT.Graphics, SCRATCH, PRINT_FONT, PRINT_BRUSH, LASTX, PRINT_Y)
         '
     End Sub
     '

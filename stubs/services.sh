@@ -17,3 +17,14 @@ lower_dir() {
     *) echo "$1" ;;
   esac
 }
+# The printer: the user's Windows printer is stood in for by Debian's CUPS (cupsd) with a cups-pdf queue
+# named PDF, set as the default printer; each printed page lands as a PDF in $LANTANIA_PDF_DIR.
+export LANTANIA_PDF_DIR=/tmp/lantania-pdf
+if command -v cupsd >/dev/null 2>&1 && [ -x /usr/lib/cups/backend/cups-pdf ]; then
+  lpstat -r >/dev/null 2>&1 || cupsd
+  for _ in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
+  mkdir -p "$LANTANIA_PDF_DIR"
+  [ -f /etc/cups/cups-pdf-PDF.conf ] || printf 'Out %s\n' "$LANTANIA_PDF_DIR" > /etc/cups/cups-pdf-PDF.conf
+  lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/PDF -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null
+  lpstat -d 2>/dev/null | grep -q ": PDF$" || lpadmin -d PDF
+fi
