@@ -32,7 +32,7 @@ Module DLL_WIN_API
     ''' StartPage and EndPage are called as a pair around each page drawn on a printer device
     ''' context.
     ''' </summary>
-    Public Declare Function EndPage Lib "gdi32.dll" (ByVal hdc As Integer) As Integer
-    Public Declare Function StartPage Lib "gdi32.dll" (ByVal hdc As Integer) As Integer
+    Public Declare Function EndPage Lib "gdi32.dll" (ByVal hdc As IntPtr) As Integer
+    Public Declare Function StartPage Lib "gdi32.dll" (ByVal hdc As IntPtr) As Integer
 
 End Module
