@@ -251,6 +251,9 @@ Module FNCT_PRINT
         ' The stored number is converted directly to the Duplex setting.
         PRINT_DOC.PrinterSettings.Duplex = CVal(ROPT(12))
 
+        'NUMBER OF COPIES
+        PRINT_DOC.PrinterSettings.Copies = CVal(ROPT(7))
+
         'SET ORIENTATION
         PRINT_DOC.DefaultPageSettings.Landscape = (CNTR <> 0)
         On Error GoTo 0

@@ -24,7 +24,9 @@ if command -v cupsd >/dev/null 2>&1 && [ -x /usr/lib/cups/backend/cups-pdf ]; th
   lpstat -r >/dev/null 2>&1 || cupsd
   for _ in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
   mkdir -p "$LANTANIA_PDF_DIR"
-  [ -f /etc/cups/cups-pdf-PDF.conf ] || printf 'Out %s\n' "$LANTANIA_PDF_DIR" > /etc/cups/cups-pdf-PDF.conf
+  # Pages keep the orientation they are printed in (the default GSCall lets Ghostscript turn them).
+  grep -qs AutoRotatePages=/None /etc/cups/cups-pdf-PDF.conf || printf 'GSCall %s\nOut %s\n' \
+    '%s -q -dCompatibilityLevel=%s -dNOPAUSE -dBATCH -dSAFER -sDEVICE=pdfwrite -sOutputFile="%s" -dAutoRotatePages=/None -dAutoFilterColorImages=false -dColorImageFilter=/FlateEncode -dPDFSETTINGS=/prepress -c -f %s' "$LANTANIA_PDF_DIR" > /etc/cups/cups-pdf-PDF.conf
   lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/PDF -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null
   lpstat -d 2>/dev/null | grep -q ": PDF$" || lpadmin -d PDF
 fi
