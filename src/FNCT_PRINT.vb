@@ -234,7 +234,7 @@ Module FNCT_PRINT
 
         'SET PRINT NAME
         If PNAME <> UCase(MakeStr(PRINT_DOC.PrinterSettings.PrinterName)) Then
-            PRINT_DOC.PrinterSettings.PrinterName = PNAME
+            PRINT_DOC.PrinterSettings.PrinterName = PRNT_NAME
         End If
 
         ' From here on an option the printer rejects is skipped and the remaining settings are
