@@ -109,4 +109,15 @@ Friend Module Ui
             Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
         End SyncLock
     End Function
+
+    ''' <summary>Types a full file name into an open or save dialog (Mono's file dialog form) and presses its Open/Save button.</summary>
+    Public Function AnswerFile(f As Form, path As String) As Boolean
+        Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim d = If(owner Is Nothing, Nothing, TryCast(owner.GetValue(f), FileDialog))
+        If d Is Nothing Then Return False
+        Dim part = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+        DirectCast(part("fileNameComboBox"), ComboBox).Text = path
+        DirectCast(part("openSaveButton"), Button).PerformClick()
+        Return True
+    End Function
 End Module
