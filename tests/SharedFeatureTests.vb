@@ -49,24 +49,19 @@ Public Class SharedFeatureTests
         End SyncLock
     End Function
 
-    ''' <summary>
-    ''' Clicks a window's print button, answers Print Settings with the PDF printer, one copy, 1 inch
-    ''' margins and portrait (or Cancel), and returns the text of the PDF the print lands as, or ""
-    ''' when none comes.
-    ''' </summary>
-    Private Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False) As String
-        Dim before = Directory.GetFiles(PdfDir)
-        Ui.Responder = Function(d, words)
-                           Dim p = TryCast(d, SetPrint)
-                           If p Is Nothing Then Return False
-                           Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1" : p.CK_LAND.Checked = False
-                           p.DAT_TM.Text = "1" : p.DAT_BM.Text = "1" : p.DAT_LM.Text = "1" : p.DAT_RM.Text = "1"
-                           Ui.Click(If(cancel, p.CMD_CANCEL, p.CMD_PRINT))
-                           Return True
-                       End Function
-        Ui.Run(Sub() Ui.Click(button()))
-        Ui.Responder = Nothing
-        Dim limit = DateTime.Now.AddSeconds(If(cancel, 5, 40))
+    ''' <summary>Answers Print Settings with the PDF printer, one copy, 1 inch margins and portrait, then Print (or Cancel).</summary>
+    Private Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False) As Boolean
+        Dim p = TryCast(d, SetPrint)
+        If p Is Nothing Then Return False
+        Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1" : p.CK_LAND.Checked = False
+        p.DAT_TM.Text = "1" : p.DAT_BM.Text = "1" : p.DAT_LM.Text = "1" : p.DAT_RM.Text = "1"
+        Ui.Click(If(cancel, p.CMD_CANCEL, p.CMD_PRINT))
+        Return True
+    End Function
+
+    ''' <summary>The text of the first PDF to land in the printer's folder that is not in before, or "" when none comes in time.</summary>
+    Private Shared Function PdfText(before As String(), seconds As Integer) As String
+        Dim limit = DateTime.Now.AddSeconds(seconds)
         Do
             Dim pdf = Directory.GetFiles(PdfDir).Except(before).FirstOrDefault()
             If pdf IsNot Nothing Then
@@ -79,6 +74,15 @@ Public Class SharedFeatureTests
             Thread.Sleep(200)
         Loop While DateTime.Now < limit
         Return ""
+    End Function
+
+    ''' <summary>Clicks a window's print button, answers Print Settings and returns the text of the PDF the print lands as.</summary>
+    Private Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False) As String
+        Dim before = Directory.GetFiles(PdfDir)
+        Ui.Responder = Function(d, words) PrintSettings(d, cancel)
+        Ui.Run(Sub() Ui.Click(button()))
+        Ui.Responder = Nothing
+        Return PdfText(before, If(cancel, 5, 40))
     End Function
 
     ''' <summary>Clicks a button with BROWSER set to a recorder script and returns the URL the shell stand-in handed it.</summary>
@@ -279,7 +283,7 @@ Public Class SharedFeatureTests
 
     ''' <summary>
     ''' J8: Select Pipe fills the window's pipe code from the pipe table (material, size, code as picked),
-    ''' and the info button shows that pipe's record.
+    ''' and the info button shows that pipe's record, which prints.
     ''' </summary>
     <Fact>
     Public Sub SelectedPipeFillsTheWindowAndItsDataIsShown()
@@ -294,16 +298,19 @@ Public Class SharedFeatureTests
         Ui.Run(Sub() Ui.Click(f.CMD_SEL_PIPE))
         Assert.Equal("2 STL S40", Ui.Get(Function() f.DAT_LST_OD.Text))
         Dim record As String() = Nothing
+        Dim before = Directory.GetFiles(PdfDir)
         Ui.Responder = Function(d, words)
                            Dim s = TryCast(d, ShowDevice)
-                           If s Is Nothing Then Return False
-                           record = {s.Text, CStr(s.GRD.Rows(0).Cells(1).Value)}
+                           If s Is Nothing Then Return PrintSettings(d)
+                           record = {s.Text, Trim(CStr(s.GRD.Rows(0).Cells(1).Value))}
+                           Ui.Click(s.CMD_PRINT)
                            Ui.Click(s.CMD_CLOSE)
                            Return True
                        End Function
         Ui.Run(Sub() Ui.Click(f.CMD_INFO))
         Ui.Responder = Nothing
         Assert.Equal({"Pipe Data - 2 STL S40...", "2 STL S40"}, record)
+        Assert.Contains("2 STL S40", PdfText(before, 40))
     End Sub
 
     ''' <summary>
