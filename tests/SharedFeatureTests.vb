@@ -291,7 +291,7 @@ Public Class SharedFeatureTests
         Ui.Responder = Function(d, words)
                            Dim s = TryCast(d, SelectPipe)
                            If s Is Nothing Then Return False
-                           Ui.Pick(s.LST_MATERIAL, "Steel - Carbon") : Ui.Pick(s.LST_SIZE, "2") : Ui.Pick(s.LST_CODE, "2 STL S40")
+                           s.TB.SelectedIndex = 0 : Ui.Pick(s.LST_MATERIAL, "Steel - Carbon") : Ui.Pick(s.LST_SIZE, "2") : Ui.Pick(s.LST_CODE, "2 STL S40")
                            Ui.Click(s.CMD_APPLY)
                            Return True
                        End Function
