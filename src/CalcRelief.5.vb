@@ -115,7 +115,7 @@ Partial Class CalcRelief
 
         Set_Pressure = FNCT_LIST.Get_List_Itemdata(Me.LST_ST)
 
-        If FNCT_PROP.RLF(Set_Pressure).EQ = 20 Then
+        If Set_Pressure > -1 AndAlso FNCT_PROP.RLF(Set_Pressure).EQ = 20 Then
 
             LBL_SETP.Enabled = True
             DAT_SETP.Enabled = True

@@ -209,13 +209,13 @@ Module FNCT_EFV
         End Select
 
         ' Flows move from the table's base conditions to the caller's. PB_U is multiplied by the
-        ' Calc_Fact factor for PSU and TB_U goes to Rankine, then the value is scaled by PB/PB_U ×
-        ' TB_U/TB. Bases of 14.73 and 14.65 at equal temperature give about 0.9946.
+        ' Calc_Fact factor for PSU and TB_U goes to Rankine, then the value is scaled by PB_U/PB ×
+        ' TB/TB_U. A table at 14.73 read on a 14.65 base at equal temperature gives about 1.0055.
         Select Case ITEM
             Case "QMIN", "QMAX", "BYPASS"
                 PB_U = CSng(PB_U * Calc_Fact("PUS", PSU, 0))
                 TB_U = Calc_T(TSU, "R", TB_U)
-                Get_EFV_Val = Get_EFV_Val * PB / PB_U * TB_U / TB
+                Get_EFV_Val = Get_EFV_Val * PB_U / PB * TB / TB_U
             Case "RESET"
                 ' A zero Q_U yields 0 instead of dividing by zero.
                 If Q_U <> 0.0# Then

@@ -1165,10 +1165,9 @@ SKIP_MATCH:
                     VEL = Calc_Velocity(Q, .D_OUT * Calc_Fact("DUS", .AUS, 0), PB, PATM, TB_REF, TB, VEL_UFACT, P_FACT, 0)
 
                     Q_REF = 0
-                    ' Capacity Q_REF is rated at the absolute set pressure discharging to PATM. It
-                    ' uses base properties taken straight from GP rather than the PB, TB, SG and
-                    ' CPCV passed in.
-                    If Calc_Relief("Q", L, CV_CK, Q_REF, P2 + PATM, (PATM), TB_REF, GP.PB, GP.TB, PATM, GP.SG, GP.CPCV, 1, 0, 0, 1, 0) = 0 Then GoTo SKIP_MATCH
+                    ' Capacity Q_REF is rated at the absolute set pressure discharging to PATM, on
+                    ' the converted base pressure and temperature (PB, TB) passed in, as Match_Reg.
+                    If Calc_Relief("Q", L, CV_CK, Q_REF, P2 + PATM, (PATM), TB_REF, PB, TB, PATM, GP.SG, GP.CPCV, 1, 0, 0, 1, 0) = 0 Then GoTo SKIP_MATCH
 
 
                     Q_Limit_HI = Q_REF * HI_RLF_CK / 100
