@@ -2665,9 +2665,9 @@ Calc_Eq_Universal_64_Exit:
     ''' Looks up Q or P2 in a capacity table file: the style's TABLE_C or TABLE_F name plus ".rtb"
     ''' under PROP_PATH. FLOW_MODE reports the outcome to Calc_Reg: -1 finished, -10 point outside
     ''' the table or not bracketed, -11 no table file or wrong style, -12 unknown variable, -13
-    ''' coefficient requested. A "P1" request returns at once with FLOW_MODE -1.
+    ''' coefficient requested. A "P1" request returns at once with P1 = 0 and FLOW_MODE -1.
     ''' </summary>
-    Public Sub Calc_Eq_Table(ByRef CALC_VAR As String, ByRef IDX As Short, ByRef CG As Single, ByRef Q As Double, ByVal P1 As Single, ByRef P2 As Single, ByRef PATM As Single, ByRef PB As Single, ByRef TB As Single, ByRef SG As Single, ByRef TF As Single, ByRef FLOW_MODE As Short, ByRef STYLE As Short)
+    Public Sub Calc_Eq_Table(ByRef CALC_VAR As String, ByRef IDX As Short, ByRef CG As Single, ByRef Q As Double, ByRef P1 As Single, ByRef P2 As Single, ByRef PATM As Single, ByRef PB As Single, ByRef TB As Single, ByRef SG As Single, ByRef TF As Single, ByRef FLOW_MODE As Short, ByRef STYLE As Short)
 
         Dim NUMREC As Integer
         Dim P1_C As Single

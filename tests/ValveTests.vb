@@ -71,10 +71,10 @@ Public Class ValveTests
     ''' <summary>
     ''' An inlet of 600 psig is beyond the table (60 to 500 psig): the window warns and the record's own
     ''' Fisher equation answers; at 35 psig out the flow is critical, Q = GI * Cg * P1 = 1.2914 * 110 *
-    ''' 614.73 psia on the 14.73 psia / 60 F base.
+    ''' 614.73 psia on the 14.73 psia / 60 F base. A table gives no inlet pressure: that shows Error.
     ''' </summary>
     <Fact>
-    Public Sub RegulatorOutsideItsTableFallsBackToItsEquationWithAWarning()
+    Public Sub RegulatorTableLimitsFallBackToTheEquationOrShowError()
         Dim f = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
         Dim before = Ui.Messages.Count
         Dim shown = Ui.Get(Function()
@@ -90,6 +90,13 @@ Public Class ValveTests
         Assert.Contains("Outside The Range Of Values Included In The Assigned Sizing Table", MessagesSince(before))
         Assert.Equal(GI * 110 * 614.73 * PAIR, Num(shown(0)), 0)
         Assert.Equal("Sonic - Critical Flow", shown(1))
+        Dim inlet = Ui.Get(Function()
+                               Ui.Click(f.CALC_LBL_PIN)
+                               f.DAT_Q.Text = "13680"
+                               Ui.Click(f.CMD_CALC)
+                               Return f.DAT_PIN.Text
+                           End Function)
+        Assert.Equal("Error", inlet)
     End Sub
 
     ''' <summary>
