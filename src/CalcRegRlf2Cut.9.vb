@@ -765,10 +765,9 @@ Partial Friend Class CalcRegRlf2Cut
                             GoTo CALC_EXIT
                         End If
                     Else
-                        ' With no supply components, the inlet pressure PMAX is overwritten by the
-                        ' regulator inlet value, and that value is what the inlet-pressure display
-                        ' shows later.
-                        PMAX = DP_CAL
+                        ' With no supply components, the supply piping has no pressure drop, so the
+                        ' computed inlet pressure is the regulator inlet value.
+                        DP_7 = DP_CAL
                     End If
 
                     ' The search has converged when the computed inlet pressure is within P_TOL of
