@@ -380,7 +380,7 @@ Partial Friend Class CalcRlfSys
                 End If
 
                 ' Calculate Actual Relief Valve Inlet Pressure.
-                Calc_Relief("P2", calc_code, l3_vin_vlv, q_rlf, pin_rlf + PATM, pout_rlf, t_temp1, c_t_b_rlf, c_p_b_rlf, PATM, c_gs_rlf, c_kappa_rlf, ZF, iter2, p1_rlf, pre_iter1, warn_err)
+                Calc_Relief("P1", calc_code, l3_vin_vlv, q_rlf, pin_rlf, pout_rlf + PATM, t_temp1, c_t_b_rlf, c_p_b_rlf, PATM, c_gs_rlf, c_kappa_rlf, ZF, iter2, p1_rlf, pre_iter1, warn_err)
 
                 ' Returns the valve inlet pressure to the basis without PATM, matching s_start and
                 ' pout_rlf.
