@@ -2393,6 +2393,7 @@ EXIT_DEF:
                                 qs = GI * CG * P1
                                 FLOW_MODE = 2
                             Else
+                                FLOW_MODE = 1
                                 qs = GI * CG * P1 * Math.Sin(59.638 / CV * Xc ^ 0.5)
                             End If
                             'Check Flows...
