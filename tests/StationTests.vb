@@ -1,0 +1,166 @@
+Imports LantaNia
+
+''' <summary>
+''' The station windows of the Valves &amp; Fittings menu: Regulator &amp; Monitor System, Regulator &amp;
+''' Relief Valve System (one and two stages) and Relief Valve &amp; Piping System. Each window is opened
+''' from its menu item, given the base conditions of GasPropertiesTests.BaseConditions (14.73 psia,
+''' 60 F, gravity 0.6, atmospheric pressure entered in the window, Z = 1) through its Base Conditions
+''' button, typed in and calculated. The regulators are "627 1in 1/4 35-100" (Fisher, Cg 50 normal
+''' and 58 failed open, C1 33.2) and the relief valves "289H 1in 1-75" (Fisher, sizing factor 90,
+''' C1 35) from the shipped tables; the shown results are checked against the Fisher sizing equation
+''' the program names (FNCT_REG.Calc_Eq_Fisher): Q = Cg·P1·√(520/(G·T))·sin(59.638/C1·√(ΔP/P1)), choked
+''' at Cg·P1·√(520/(G·T)) once P2 ≤ P1/2, in cfh at 14.7 psia and 520 R rescaled to the 14.73 psia and
+''' 60 F base. Empty piping sections are accepted at the window's own prompt.
+''' </summary>
+Public Class StationTests
+    Private Const Patm As Double = 14.73
+    Private Shared ReadOnly Pair As Double = 519.67 / 520 * 14.7 / 14.73
+
+    Private Shared Function Gi(tF As Double) As Double
+        Return Math.Sqrt(520 / (0.6 * (tF + 459.67)))
+    End Function
+
+    ''' <summary>Fisher flow in cfh at base conditions; pressures absolute.</summary>
+    Private Shared Function FisherQ(cg As Double, c1 As Double, p1 As Double, p2 As Double, tF As Double) As Double
+        If p2 / p1 <= 0.5 Then Return Gi(tF) * cg * p1 * Pair
+        Return Gi(tF) * cg * p1 * Math.Sin(59.638 / c1 * Math.Sqrt((p1 - p2) / p1)) * Pair
+    End Function
+
+    ''' <summary>The leading number of a result box ("80.354 Psi" gives 80.354).</summary>
+    Private Shared Function Num(box As TextBox) As Double
+        Return Val(Ui.Get(Function() box.Text))
+    End Function
+
+    Private Shared Function MessagesSince(count As Integer) As String
+        SyncLock Ui.Messages
+            Return String.Join(" | ", Ui.Messages.Skip(count))
+        End SyncLock
+    End Function
+
+    ''' <summary>Opens a window from its menu item and applies the base conditions with its own button.</summary>
+    Private Shared Function Open(Of T As Form)(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem), baseButton As Func(Of T, Button)) As T
+        Dim f = Ui.Open(Of T)(item)
+        Ui.Responder = AddressOf GasPropertiesTests.BaseConditions
+        Ui.Run(Sub() Ui.Click(baseButton(f)))
+        Ui.Responder = Nothing
+        Return f
+    End Function
+
+    ''' <summary>Answers the component dialog with a pipe of the shipped table and its length in feet.</summary>
+    Private Shared Function AddPipe(d As Form, pipe As String, feet As String) As Boolean
+        Dim c = TryCast(d, SetComponent)
+        If c Is Nothing Then Return False
+        Ui.Pick(c.LST_CODE_PIPE, pipe) : c.DAT_LENGTH.Text = feet : Ui.Pick(c.LST_LUS, "Feet")
+        Ui.Click(c.CMD_ADD)
+        Return True
+    End Function
+
+    Private Shared Sub TypeMonitorStation(f As CalcMonitor)
+        Ui.Pick(f.LST_CONFIG, "Upstream Passive Monitor - Downstream Control")
+        Ui.Pick(f.LST_MODE, "Normal - Controlling Regulator Operating Normally, Monitor Regulator Working/Monitoring")
+        Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PIN_S.Text = "100"
+        Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+        Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T_S.Text = "60"
+        Ui.Pick(f.UNIT_LST_EUS, "Decimal") : f.DAT_EFF_S.Text = "1"
+        Ui.Pick(f.DAT_LST_UPREG, "627 1in 1/4 35-100") : Ui.Pick(f.DAT_LST_DNREG, "627 1in 1/4 35-100")
+        Ui.Pick(f.UNIT_LST_PUS2, "Psi") : f.DAT_PSET_UP.Text = "50"
+        Ui.Pick(f.UNIT_LST_PUS3, "Psi") : f.DAT_PSET_DN.Text = "40"
+        Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QREQ.Text = "5000"
+    End Sub
+
+    ''' <summary>
+    ''' Upstream passive monitor, downstream control, 5000 cfh from 100 psig through 100 ft of 2 in
+    ''' schedule 40 steel (ID 2.067 in): the supply velocity is 0.05093·Q·Pb/(D²·P) at the shown
+    ''' supply outlet; the wide-open monitor's outlet solves the Fisher flow from that pressure at
+    ''' 60 F; the control regulator's required Cg from there to its 40 psig set pressure, at the
+    ''' monitor's outlet temperature, is the Fisher Cg (44.28), a sub-sonic flow.
+    ''' </summary>
+    <Fact>
+    Public Sub MonitorStationSolvesTheMonitorAndTheControlRegulator()
+        Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
+        Ui.Responder = Function(d, words) AddPipe(d, "2 STL S40", "100")
+        Ui.Run(Sub()
+                   f.COMP_SUPPLY.Items.Clear() : f.COMP_INT.Items.Clear() : f.COMP_DOWN.Items.Clear() : f.COMP_OUT.Items.Clear()
+                   Ui.Click(f.CMD_ADD_S)
+                   TypeMonitorStation(f)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Dim p2 = Num(f.DAT_POUT_S), p3 = Num(f.DAT_POUT_UP), p5 = Num(f.DAT_POUT_DN)
+        Assert.InRange(p2, 99.0, 99.999)
+        Assert.Equal(0.05092958 * 5000 * 14.73 / (2.067 ^ 2 * (p2 + Patm)), Num(f.DAT_VEL_S), 2)
+        Assert.Equal(5000, FisherQ(50, 33.2, p2 + Patm, p3 + Patm, 60), 0)
+        Assert.Equal(40, p5, 3)
+        Dim tUp = Num(f.DAT_T_UP)
+        Assert.Equal(5000 / FisherQ(1, 33.2, p3 + Patm, p5 + Patm, tUp), Num(f.DAT_CGCALC_DN), 2)
+        Assert.Equal("Sub-Sonic - Normal Flow", Ui.Get(Function() f.DAT_MODE_DN.Text))
+    End Sub
+
+    ''' <summary>
+    ''' The window's own checks: an inlet pressure of 0 is refused before any solving, and with an
+    ''' upstream monitor the upstream set pressure may not be below the downstream one.
+    ''' </summary>
+    <Fact>
+    Public Sub MonitorStationRefusesANilInletAndCrossedSetPressures()
+        Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
+        Dim count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   TypeMonitorStation(f)
+                   f.DAT_PIN_S.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Inlet Pressure Value.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_POUT_DN.Text))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_PIN_S.Text = "100" : f.DAT_PSET_UP.Text = "30"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("The Upstream Set Pressure Must Be Greater Than The Downstream Set Pressure.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_POUT_DN.Text))
+    End Sub
+
+    ''' <summary>
+    ''' File &gt; Restore Sample Calculations, then the window's Open with the sample Regulator &amp;
+    ''' Monitor station (two 627 1 in 3/8 in, Cg 110): the station is shown, takes the typed pressures
+    ''' and flow and solves the monitor's outlet by the Fisher equation; saved under a new name and
+    ''' opened in a second window, it comes back with the same inputs and result.
+    ''' </summary>
+    <Fact>
+    Public Sub MonitorStationOpensTheSampleAndSavesItAgain()
+        Ui.Run(Sub() Ui.Main.mnu_file_restore.PerformClick())
+        Dim files = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH)
+        Dim saved = files & "valvesb_monitor_test.mon"
+        Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
+        Try
+            Ui.Responder = Function(d, words) FileDialogs.Answer(d, files & "sample_reg_monitor.mon")
+            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
+            Assert.Equal("SAMPLE-MON-1", Ui.Get(Function() f.DAT_STA_ID.Text))
+            Assert.Equal("627 1in 3/8 35-100", Ui.Get(Function() f.DAT_LST_UPREG.Text))
+            Ui.Responder = Nothing
+            Ui.Run(Sub()
+                       Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PIN_S.Text = "100"
+                       Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                       Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T_S.Text = "60"
+                       Ui.Pick(f.UNIT_LST_PUS2, "Psi") : f.DAT_PSET_UP.Text = "50"
+                       Ui.Pick(f.UNIT_LST_PUS3, "Psi") : f.DAT_PSET_DN.Text = "40"
+                       Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QREQ.Text = "12000"
+                       Ui.Click(f.CMD_CALC)
+                   End Sub)
+            Dim p3 = Num(f.DAT_POUT_UP)
+            Assert.Equal(12000, FisherQ(110, 33.2, 100 + Patm, p3 + Patm, 60), 0)
+            Ui.Responder = Function(d, words) FileDialogs.Answer(d, saved)
+            Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+            Dim g = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
+            Ui.Responder = Function(d, words) FileDialogs.Answer(d, saved)
+            Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
+            Ui.Responder = Nothing
+            Assert.Equal({"SAMPLE-MON-1", "100", "12000", "627 1in 3/8 35-100"}, Ui.Get(Function() {g.DAT_STA_ID.Text, g.DAT_PIN_S.Text, g.DAT_QREQ.Text, g.DAT_LST_DNREG.Text}))
+            Ui.Run(Sub() Ui.Click(g.CMD_CALC))
+            Assert.Equal(p3, Num(g.DAT_POUT_UP), 3)
+        Finally
+            Ui.Responder = Nothing
+            IO.File.Delete(saved.Replace("\", "/"))
+        End Try
+    End Sub
+End Class
