@@ -163,4 +163,70 @@ Public Class StationTests
             IO.File.Delete(saved.Replace("\", "/"))
         End Try
     End Sub
+
+    Private Shared Sub TypeReliefStation(f As CalcRegRlf, mode As String)
+        f.COMP_SUPPLY.Items.Clear() : f.COMP_INT.Items.Clear() : f.COMP_STACK.Items.Clear() : f.COMP_OUT.Items.Clear()
+        Ui.Pick(f.LST_MODE, mode)
+        Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PMAX_SUP.Text = "100" : f.DAT_PMIN_SUP.Text = "80"
+        Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+        Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T_SUP.Text = "60"
+        Ui.Pick(f.UNIT_LST_EUS, "Decimal") : f.DAT_EFF_SUP.Text = "1" : f.DAT_EFF_INT.Text = "1" : f.DAT_EFF_STK.Text = "1"
+        Ui.Pick(f.DAT_LST_REG, "627 1in 1/4 35-100") : Ui.Pick(f.UNIT_LST_PUS2, "Psi") : f.DAT_PSET_REG.Text = "40"
+        Ui.Pick(f.DAT_LST_RLF, "289H 1in 1-75") : Ui.Pick(f.UNIT_LST_PUS3, "Psi") : f.DAT_PSET_RLF.Text = "50"
+        f.DAT_BUILDUP.Text = "0" : Ui.Pick(f.DAT_LST_NV, "1") : f.DAT_PVENT.Text = "0"
+        Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QMAX_OUT.Text = "5000" : f.DAT_QMIN_OUT.Text = "0"
+    End Sub
+
+    ''' <summary>
+    ''' Regulator 40 psig fed at 80 to 100 psig, relief valve set at 50 psig, 5000 cfh. Normal: at the
+    ''' minimum supply the regulator needs the Fisher Cg for 94.73 to 54.73 psia (44.56) and can pass
+    ''' Cg 50's flow (5610 cfh), which is also the maximum station capacity. Failed wide open (Cg 58)
+    ''' at the maximum supply: the relief valve inlet settles where the regulator's flow from 114.73
+    ''' psia equals the relief valve's choked flow to atmosphere at its outlet temperature.
+    ''' </summary>
+    <Fact>
+    Public Sub ReliefStationSizesTheRegulatorAndRelievesItsFailure()
+        Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   TypeReliefStation(f, "Normal - Regulator Controlling Normally, Relief Valve Closed")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(5000 / FisherQ(1, 33.2, 80 + Patm, 40 + Patm, 60), Num(f.DAT_CGCALC), 2)
+        Assert.Equal(FisherQ(50, 33.2, 80 + Patm, 40 + Patm, 60), Num(f.DAT_REGCAP), 0)
+        Assert.Equal("Continuously Closed.", Ui.Get(Function() f.DAT_STATUS.Text))
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Maximum Station Capacity - No Velocity Limit")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(FisherQ(50, 33.2, 80 + Patm, 40 + Patm, 60), Num(f.DAT_Q_OUT), 0)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Failed - Regulator Failed Wide Open, Relief Valve Open")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim pRlf = Num(f.DAT_PIN_RLF), qRlf = Num(f.DAT_Q_RLF)
+        Assert.InRange(pRlf, 50.0, 100.0)
+        Assert.Equal(FisherQ(58, 33.2, 100 + Patm, pRlf + Patm, 60), qRlf, 0)
+        Assert.Equal(FisherQ(90, 35, pRlf + Patm, Patm, Num(f.DAT_T_RLF)), qRlf, 0)
+        Assert.StartsWith("Continuously Open", Ui.Get(Function() f.DAT_STATUS.Text))
+    End Sub
+
+    ''' <summary>The window's own checks: a pipe efficiency of 0 and a maximum flow below the minimum are refused.</summary>
+    <Fact>
+    Public Sub ReliefStationRefusesANilEfficiencyAndAnInvertedFlowRange()
+        Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
+        Dim count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   TypeReliefStation(f, "Normal - Regulator Controlling Normally, Relief Valve Closed")
+                   f.DAT_EFF_SUP.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("Unacceptable Upstream Efficiency Value.", MessagesSince(count))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_EFF_SUP.Text = "1" : f.DAT_QMIN_OUT.Text = "6000"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("Unacceptable Minimum Or Maximum Flow Rate Values.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_POUT_REG.Text))
+    End Sub
 End Class
