@@ -229,4 +229,81 @@ Public Class StationTests
         Assert.EndsWith("Unacceptable Minimum Or Maximum Flow Rate Values.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_POUT_REG.Text))
     End Sub
+
+    Private Shared Sub TypeTwoStageStation(f As CalcRegRlf2Cut, mode As String)
+        For Each l In {f.COMP_SUP1, f.COMP_INT1, f.COMP_STK1, f.COMP_SUP2, f.COMP_INT2, f.COMP_STK2, f.COMP_OUTLET}
+            l.Items.Clear()
+        Next
+        Ui.Pick(f.LST_MODE, mode)
+        Ui.Pick(f.UNIT_LST_PUS_SUP1, "Psi") : f.DAT_MAXP_SUP1.Text = "300" : f.DAT_MINP_SUP1.Text = "200"
+        Ui.Pick(f.UNIT_LST_ZUS_SUP1, "Psi (Abs)") : f.DAT_ELEV_SUP1.Text = "14.73"
+        Ui.Pick(f.UNIT_LST_TUS_SUP1, "Fahrenheit") : f.DAT_TEMP_SUP1.Text = "60"
+        Ui.Pick(f.UNIT_LST_EUS_SUP1, "Decimal")
+        f.DAT_EFF_SUP1.Text = "1" : f.DAT_EFF_INT1.Text = "1" : f.DAT_EFF_STK1.Text = "1" : f.DAT_EFF_INT2.Text = "1"
+        Ui.Pick(f.DAT_LST_REG1, "627 1in 1/4 35-100") : Ui.Pick(f.UNIT_LST_PUS_REG1, "Psi") : f.DAT_SETP_REG1.Text = "100"
+        Ui.Pick(f.DAT_LST_RLF1, "289H 1in 1-75") : Ui.Pick(f.UNIT_LST_PUS_RLF1, "Psi") : f.DAT_SETP_RLF1.Text = "120"
+        f.DAT_BUILD_RLF1.Text = "0" : Ui.Pick(f.DAT_LST_NO_RLF1, "1") : f.DAT_QOUTP_STK1.Text = "0"
+        Ui.Pick(f.DAT_LST_REG2, "627 1in 1/4 35-100") : Ui.Pick(f.UNIT_LST_PUS_REG2, "Psi") : f.DAT_SETP_REG2.Text = "40"
+        Ui.Pick(f.DAT_LST_RLF2, "289H 1in 1-75") : Ui.Pick(f.UNIT_LST_PUS_RLF2, "Psi") : f.DAT_SETP_RLF2.Text = "50"
+        f.DAT_BUILD_RLF2.Text = "0" : Ui.Pick(f.DAT_LST_NO_RLF2, "1") : f.DAT_QOUTP_STK2.Text = "0"
+        Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_MAXQ_DOWN.Text = "5000" : f.DAT_MINQ_DOWN.Text = "0"
+    End Sub
+
+    ''' <summary>
+    ''' Two stages fed at 200 to 300 psig: regulators set at 100 and 40 psig, relief valves at 120 and 50
+    ''' psig. The maximum normal capacity is the second regulator's Fisher flow from 100 to 40 psig
+    ''' (the first stage could pass more from 200 psig). Each regulator failed wide open (Cg 58) in turn
+    ''' at the maximum supply: the first stage's relief valve inlet settles where the failed regulator's
+    ''' flow from 314.73 psia equals the relief valve's choked flow to atmosphere, and so does the
+    ''' second stage's, fed at the first stage's set pressure.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoStageStationFindsItsCapacityAndRelievesEachFailedStage()
+        Dim f = Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   TypeTwoStageStation(f, "Normal Maximum - Maximum Normal Station Capacity")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim q = Num(f.DAT_Q_DOWN)
+        Assert.Equal(1, FisherQ(50, 33.2, 100 + Patm, 40 + Patm, 60) / q, 3)
+        Assert.True(FisherQ(50, 33.2, 200 + Patm, 100 + Patm, 60) > q)
+        Assert.Equal(q, Num(f.DAT_Q_REG1), 3)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Failed Single - Each Regulator Fails Individually")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim p1 = Num(f.DAT_INP_RLF1), q1 = Num(f.DAT_Q_RLF1)
+        Assert.Equal(300, Num(f.DAT_INP_SUP1), 3)
+        Assert.InRange(p1, 120.0, 300.0)
+        Assert.Equal(FisherQ(90, 35, p1 + Patm, Patm, 60), q1, 0)
+        Assert.Equal(1, FisherQ(58, 33.2, Num(f.DAT_INP_REG1) + Patm, p1 + Patm, 60) / q1, 3)
+        Dim p2 = Num(f.DAT_INP_RLF2), q2 = Num(f.DAT_Q_RLF2)
+        Assert.InRange(p2, 50.0, 100.0)
+        Assert.Equal(FisherQ(90, 35, p2 + Patm, Patm, 60), q2, 0)
+        Assert.Equal(1, FisherQ(58, 33.2, Num(f.DAT_INP_REG2) + Patm, p2 + Patm, 60) / q2, 3)
+    End Sub
+
+    ''' <summary>
+    ''' The window's own checks: a first stage set above the minimum supply pressure is refused in normal
+    ''' operation, and a first stage relief valve set below its regulator when the regulator fails.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoStageStationRefusesSetPressuresOutOfOrder()
+        Dim f = Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE)
+        Dim count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   TypeTwoStageStation(f, "Normal - Both Regulators Operating Normally")
+                   f.DAT_SETP_REG1.Text = "250"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MessagesSince(count))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Failed Single - Each Regulator Fails Individually")
+                   f.DAT_SETP_REG1.Text = "100" : f.DAT_SETP_RLF1.Text = "90"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("First Stage Relief Valve Set Pressure Less Than Regulator Set Pressure.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_Q_RLF1.Text))
+    End Sub
 End Class
