@@ -306,4 +306,60 @@ Public Class StationTests
         Assert.EndsWith("First Stage Relief Valve Set Pressure Less Than Regulator Set Pressure.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_Q_RLF1.Text))
     End Sub
+
+    Private Shared Sub TypeReliefSystem(f As CalcRlfSys)
+        f.COMP_UP.Items.Clear() : f.COMP_STACK.Items.Clear()
+        Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+        Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+        Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TEMP_UP.Text = "60"
+        Ui.Pick(f.UNIT_LST_EUS, "Decimal") : f.DAT_EFF_UP.Text = "1" : f.DAT_EFF_STK.Text = "1"
+        Ui.Pick(f.DAT_LST_VALVE, "289H 1in 1-75") : f.DAT_SETP.Text = "50" : f.DAT_MIN_BUILD.Text = "0"
+        Ui.Pick(f.DAT_LST_NO_V, "1") : f.DAT_Q_DN.Text = "0"
+        f.CK_PATM.CheckState = CheckState.Checked
+    End Sub
+
+    ''' <summary>
+    ''' One 289H relief valve set at 50 psig venting to atmosphere. Solving the inlet pressure for 10000
+    ''' cfh (more than it passes at its set pressure) gives the inlet whose choked Fisher flow is 10000
+    ''' cfh, 10000/(√(520/(0.6·519.67))·90) psia; solving the flow at 60 psig gives the choked flow
+    ''' there, with the outlet at half the absolute inlet.
+    ''' </summary>
+    <Fact>
+    Public Sub ReliefSystemSolvesTheInletPressureAndTheFlow()
+        Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   TypeReliefSystem(f)
+                   Ui.Click(f.CALC_LBL_PIN_UP) : f.DAT_Q_UP.Text = "10000"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(10000 / FisherQ(90, 35, 1, 0, 60) - Patm, Num(f.DAT_PIN_UP), 2)
+        Assert.Equal(Num(f.DAT_PIN_UP), Num(f.DAT_INP_V), 3)
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_Q_UP) : f.DAT_PIN_UP.Text = "60"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(1, FisherQ(90, 35, 60 + Patm, Patm, 60) / Num(f.DAT_Q_UP), 3)
+        Assert.Equal((60 + Patm) / 2 - Patm, Num(f.DAT_OUTP_V), 2)
+        Assert.StartsWith("Continuously Open", Ui.Get(Function() f.DAT_STATUS.Text))
+    End Sub
+
+    ''' <summary>The window's own checks: an inlet below the set pressure plus build-up, and a negative build-up, are refused.</summary>
+    <Fact>
+    Public Sub ReliefSystemRefusesAnInletBelowTheSetPressure()
+        Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
+        Dim count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   TypeReliefSystem(f)
+                   Ui.Click(f.CALC_LBL_Q_UP) : f.DAT_PIN_UP.Text = "40"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("Inlet Pressure Less Than Relief Set Pressure Plus Minimum Build-Up Value.", MessagesSince(count))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_PIN_UP.Text = "60" : f.DAT_MIN_BUILD.Text = "-5"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("Unacceptable Minimum Build-Up Pressure Value.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_Q_V.Text))
+    End Sub
 End Class
