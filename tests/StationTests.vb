@@ -55,6 +55,21 @@ Public Class StationTests
         Return True
     End Function
 
+    ''' <summary>Saves a calculated window under a new name with its Save button and opens the file in a second window of the same kind.</summary>
+    Private Shared Function SavedAndReopened(Of T As Form)(f As T, item As Func(Of Global.LantaNia.LantaNia, ToolStripItem), saveButton As Func(Of T, Button), openButton As Func(Of T, Button), baseButton As Func(Of T, Button), file As String) As T
+        Try
+            Ui.Responder = Function(d, words) FileDialogs.Answer(d, file)
+            Ui.Run(Sub() Ui.Click(saveButton(f)))
+            Dim g = Open(Of T)(item, baseButton)
+            Ui.Responder = Function(d, words) FileDialogs.Answer(d, file)
+            Ui.Run(Sub() Ui.Click(openButton(g)))
+            Return g
+        Finally
+            Ui.Responder = Nothing
+            IO.File.Delete(file.Replace("\", "/"))
+        End Try
+    End Function
+
     Private Shared Sub TypeMonitorStation(f As CalcMonitor)
         Ui.Pick(f.LST_CONFIG, "Upstream Passive Monitor - Downstream Control")
         Ui.Pick(f.LST_MODE, "Normal - Controlling Regulator Operating Normally, Monitor Regulator Working/Monitoring")
@@ -130,38 +145,26 @@ Public Class StationTests
     Public Sub MonitorStationOpensTheSampleAndSavesItAgain()
         Ui.Run(Sub() Ui.Main.mnu_file_restore.PerformClick())
         Dim files = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH)
-        Dim saved = files & "valvesb_monitor_test.mon"
         Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
-        Try
-            Ui.Responder = Function(d, words) FileDialogs.Answer(d, files & "sample_reg_monitor.mon")
-            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
-            Assert.Equal("SAMPLE-MON-1", Ui.Get(Function() f.DAT_STA_ID.Text))
-            Assert.Equal("627 1in 3/8 35-100", Ui.Get(Function() f.DAT_LST_UPREG.Text))
-            Ui.Responder = Nothing
-            Ui.Run(Sub()
-                       Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PIN_S.Text = "100"
-                       Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                       Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T_S.Text = "60"
-                       Ui.Pick(f.UNIT_LST_PUS2, "Psi") : f.DAT_PSET_UP.Text = "50"
-                       Ui.Pick(f.UNIT_LST_PUS3, "Psi") : f.DAT_PSET_DN.Text = "40"
-                       Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QREQ.Text = "12000"
-                       Ui.Click(f.CMD_CALC)
-                   End Sub)
-            Dim p3 = Num(f.DAT_POUT_UP)
-            Assert.Equal(12000, FisherQ(110, 33.2, 100 + Patm, p3 + Patm, 60), 0)
-            Ui.Responder = Function(d, words) FileDialogs.Answer(d, saved)
-            Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-            Dim g = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
-            Ui.Responder = Function(d, words) FileDialogs.Answer(d, saved)
-            Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
-            Ui.Responder = Nothing
-            Assert.Equal({"SAMPLE-MON-1", "100", "12000", "627 1in 3/8 35-100"}, Ui.Get(Function() {g.DAT_STA_ID.Text, g.DAT_PIN_S.Text, g.DAT_QREQ.Text, g.DAT_LST_DNREG.Text}))
-            Ui.Run(Sub() Ui.Click(g.CMD_CALC))
-            Assert.Equal(p3, Num(g.DAT_POUT_UP), 3)
-        Finally
-            Ui.Responder = Nothing
-            IO.File.Delete(saved.Replace("\", "/"))
-        End Try
+        Ui.Responder = Function(d, words) FileDialogs.Answer(d, files & "sample_reg_monitor.mon")
+        Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
+        Ui.Responder = Nothing
+        Assert.Equal({"SAMPLE-MON-1", "627 1in 3/8 35-100"}, Ui.Get(Function() {f.DAT_STA_ID.Text, f.DAT_LST_UPREG.Text}))
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PIN_S.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T_S.Text = "60"
+                   Ui.Pick(f.UNIT_LST_PUS2, "Psi") : f.DAT_PSET_UP.Text = "50"
+                   Ui.Pick(f.UNIT_LST_PUS3, "Psi") : f.DAT_PSET_DN.Text = "40"
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QREQ.Text = "12000"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim p3 = Num(f.DAT_POUT_UP)
+        Assert.Equal(12000, FisherQ(110, 33.2, 100 + Patm, p3 + Patm, 60), 0)
+        Dim g = SavedAndReopened(f, Function(m) m.mnu_vf_regmon, Function(w) w.CMD_SAVE, Function(w) w.CMD_OPEN, Function(w) w.CMD_BASE, files & "valvesb_test.mon")
+        Assert.Equal({"SAMPLE-MON-1", "100", "12000", "627 1in 3/8 35-100"}, Ui.Get(Function() {g.DAT_STA_ID.Text, g.DAT_PIN_S.Text, g.DAT_QREQ.Text, g.DAT_LST_DNREG.Text}))
+        Ui.Run(Sub() Ui.Click(g.CMD_CALC))
+        Assert.Equal(p3, Num(g.DAT_POUT_UP), 3)
     End Sub
 
     Private Shared Sub TypeReliefStation(f As CalcRegRlf, mode As String)
@@ -361,5 +364,52 @@ Public Class StationTests
                End Sub)
         Assert.EndsWith("Unacceptable Minimum Build-Up Pressure Value.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_Q_V.Text))
+    End Sub
+
+    ''' <summary>
+    ''' The sample Regulator &amp; Relief station opens in its window; each relief window's station, typed
+    ''' and calculated, is saved with the window's Save, opened in a second window with its Open and
+    ''' calculated again to the same result.
+    ''' </summary>
+    <Fact>
+    Public Sub ReliefWindowsSaveAndReopenTheirStations()
+        Ui.Run(Sub() Ui.Main.mnu_file_restore.PerformClick())
+        Dim files = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH)
+        Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
+        Ui.Responder = Function(d, words) FileDialogs.Answer(d, files & "sample_reg_relief.rrs")
+        Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
+        Ui.Responder = Nothing
+        Assert.Equal({"SAMPLE-RRS-1", "627 1in 3/8 35-100", "289H 1in 1-75"}, Ui.Get(Function() {f.DAT_STA_ID.Text, f.DAT_LST_REG.Text, f.DAT_LST_RLF.Text}))
+        Ui.Run(Sub()
+                   TypeReliefStation(f, "Failed - Regulator Failed Wide Open, Relief Valve Open")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim g = SavedAndReopened(f, Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_SAVE, Function(w) w.CMD_OPEN, Function(w) w.CMD_BASE, files & "valvesb_test.rrs")
+        Assert.Equal({"SAMPLE-RRS-1", "100", "40"}, Ui.Get(Function() {g.DAT_STA_ID.Text, g.DAT_PMAX_SUP.Text, g.DAT_PSET_REG.Text}))
+        Ui.Run(Sub() Ui.Click(g.CMD_CALC))
+        Assert.Equal(Num(f.DAT_Q_RLF), Num(g.DAT_Q_RLF), 3)
+
+        Dim a = Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   TypeTwoStageStation(a, "Failed Single - Each Regulator Fails Individually")
+                   a.DAT_STA_ID.Text = "TWO-STAGE-1"
+                   Ui.Click(a.CMD_CALC)
+               End Sub)
+        Dim b = SavedAndReopened(a, Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_SAVE, Function(w) w.CMD_OPEN, Function(w) w.CMD_BASE, files & "valvesb_test.rr2")
+        Assert.Equal({"TWO-STAGE-1", "300", "120"}, Ui.Get(Function() {b.DAT_STA_ID.Text, b.DAT_MAXP_SUP1.Text, b.DAT_SETP_RLF1.Text}))
+        Ui.Run(Sub() Ui.Click(b.CMD_CALC))
+        Assert.Equal(Num(a.DAT_Q_RLF1), Num(b.DAT_Q_RLF1), 3)
+
+        Dim c = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   TypeReliefSystem(c)
+                   c.DAT_STA_ID.Text = "RELIEF-1"
+                   Ui.Click(c.CALC_LBL_PIN_UP) : c.DAT_Q_UP.Text = "10000"
+                   Ui.Click(c.CMD_CALC)
+               End Sub)
+        Dim e = SavedAndReopened(c, Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_SAVE, Function(w) w.CMD_OPEN, Function(w) w.CMD_BASE, files & "valvesb_test.rss")
+        Assert.Equal({"RELIEF-1", "10000", "50"}, Ui.Get(Function() {e.DAT_STA_ID.Text, e.DAT_Q_UP.Text, e.DAT_SETP.Text}))
+        Ui.Run(Sub() Ui.Click(e.CMD_CALC))
+        Assert.Equal(Num(c.DAT_PIN_UP), Num(e.DAT_PIN_UP), 3)
     End Sub
 End Class
