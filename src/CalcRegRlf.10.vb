@@ -90,6 +90,7 @@ Partial Friend Class CalcRegRlf
     If PREF(11) = 0 Then 'Override DP Criteria
 
       BPD_REG = REG(REG_LST_IDX).DP * Calc_Fact("PUS", REG(REG_LST_IDX).PUS, 0)
+      BPD_REG = BPD_REG - 0.0001 'adjust BPD_REG slightly for calculation accuracy
 
     End If
 

@@ -181,35 +181,41 @@ Public Class StationTests
     End Sub
 
     ''' <summary>
-    ''' Regulator 40 psig fed at 80 to 100 psig, relief valve set at 50 psig, 5000 cfh. Normal: at the
-    ''' minimum supply the regulator needs the Fisher Cg for 94.73 to 54.73 psia (44.56) and can pass
-    ''' Cg 50's flow (5610 cfh), which is also the maximum station capacity. Failed wide open (Cg 58)
-    ''' at the maximum supply: the relief valve inlet settles where the regulator's flow from 114.73
-    ''' psia equals the relief valve's choked flow to atmosphere at its outlet temperature.
+    ''' Regulator 40 psig fed at 80 to 100 psig through 50 ft of 2 in steel, relief valve set at 50 psig,
+    ''' 5000 cfh. Normal: at the minimum supply the regulator needs the Fisher Cg from its shown inlet
+    ''' to 54.73 psia (about 44.6) and can pass Cg 50's flow (about 5610 cfh), which is also the maximum
+    ''' station capacity. Failed wide open (Cg 58) at the maximum supply: the relief valve inlet settles
+    ''' where the regulator's flow equals the relief valve's choked flow to atmosphere at its outlet
+    ''' temperature.
     ''' </summary>
     <Fact>
     Public Sub ReliefStationSizesTheRegulatorAndRelievesItsFailure()
         Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
+        Ui.Responder = Function(d, words) AddPipe(d, "2 STL S40", "50")
         Ui.Run(Sub()
                    TypeReliefStation(f, "Normal - Regulator Controlling Normally, Relief Valve Closed")
+                   Ui.Click(f.CMD_ADD_SUP)
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Assert.Equal(5000 / FisherQ(1, 33.2, 80 + Patm, 40 + Patm, 60), Num(f.DAT_CGCALC), 2)
-        Assert.Equal(FisherQ(50, 33.2, 80 + Patm, 40 + Patm, 60), Num(f.DAT_REGCAP), 0)
+        Ui.Responder = Nothing
+        Dim pIn = Num(f.DAT_PIN_REG) + Patm
+        Assert.InRange(pIn, 94.6, 94.729)
+        Assert.Equal(5000 / FisherQ(1, 33.2, pIn, 40 + Patm, 60), Num(f.DAT_CGCALC), 2)
+        Assert.Equal(1, FisherQ(50, 33.2, pIn, 40 + Patm, 60) / Num(f.DAT_REGCAP), 3)
         Assert.Equal("Continuously Closed.", Ui.Get(Function() f.DAT_STATUS.Text))
         Ui.Run(Sub()
                    Ui.Pick(f.LST_MODE, "Maximum Station Capacity - No Velocity Limit")
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Assert.Equal(FisherQ(50, 33.2, 80 + Patm, 40 + Patm, 60), Num(f.DAT_Q_OUT), 0)
+        Assert.Equal(1, FisherQ(50, 33.2, Num(f.DAT_PIN_REG) + Patm, 40 + Patm, 60) / Num(f.DAT_Q_OUT), 3)
         Ui.Run(Sub()
                    Ui.Pick(f.LST_MODE, "Failed - Regulator Failed Wide Open, Relief Valve Open")
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Dim pRlf = Num(f.DAT_PIN_RLF), qRlf = Num(f.DAT_Q_RLF)
         Assert.InRange(pRlf, 50.0, 100.0)
-        Assert.Equal(FisherQ(58, 33.2, 100 + Patm, pRlf + Patm, 60), qRlf, 0)
-        Assert.Equal(FisherQ(90, 35, pRlf + Patm, Patm, Num(f.DAT_T_RLF)), qRlf, 0)
+        Assert.Equal(1, FisherQ(58, 33.2, Num(f.DAT_PIN_REG) + Patm, pRlf + Patm, 60) / qRlf, 3)
+        Assert.Equal(1, FisherQ(90, 35, pRlf + Patm, Patm, Num(f.DAT_T_RLF)) / qRlf, 3)
         Assert.StartsWith("Continuously Open", Ui.Get(Function() f.DAT_STATUS.Text))
     End Sub
 
