@@ -13,7 +13,7 @@ export MONO_IOMAP=all
 lower_dir() {
   case "$1" in
     *[A-Z]*) local copy="/tmp/lantania-$(printf %s "$1" | md5sum | cut -c1-8)"
-             [ -L "$copy" ] && rm "$copy"; mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
+             rm -rf "$copy"; mkdir -p "$copy" && cp -a "$1"/. "$copy"/ && echo "$copy" ;;
     *) echo "$1" ;;
   esac
 }
@@ -60,4 +60,21 @@ if ! lantania_port_up 2597; then
     "$LANTANIA_STATE/smtp.crt" "$LANTANIA_STATE/smtp.key" "$LANTANIA_MAILDIR" \
     >"$LANTANIA_STATE/smtp.log" 2>&1 </dev/null &
   lantania_wait_port 2597
+fi
+
+# calc.exe (Applications > Calculator) is found on PATH: stubs/bin holds the stand-in that starts xcalc.
+export PATH="$LANTANIA_STUBS/bin:$PATH"
+# The printer: the user's Windows printer is stood in for by Debian's CUPS (cupsd) with a cups-pdf queue
+# named PDF, set as the default printer; each printed page lands as a PDF in $LANTANIA_PDF_DIR.
+# Debian packages: cups, printer-driver-cups-pdf (with Ghostscript), poppler-utils to read the PDFs.
+export LANTANIA_PDF_DIR=/tmp/lantania-pdf
+if command -v cupsd >/dev/null 2>&1 && [ -x /usr/lib/cups/backend/cups-pdf ]; then
+  lpstat -r >/dev/null 2>&1 || cupsd
+  for _ in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
+  mkdir -p "$LANTANIA_PDF_DIR"
+  # Pages keep the orientation they are printed in (the default GSCall lets Ghostscript turn them).
+  grep -qs AutoRotatePages=/None /etc/cups/cups-pdf-PDF.conf || printf 'GSCall %s\nOut %s\n' \
+    '%s -q -dCompatibilityLevel=%s -dNOPAUSE -dBATCH -dSAFER -sDEVICE=pdfwrite -sOutputFile="%s" -dAutoRotatePages=/None -dAutoFilterColorImages=false -dColorImageFilter=/FlateEncode -dPDFSETTINGS=/prepress -c -f %s' "$LANTANIA_PDF_DIR" > /etc/cups/cups-pdf-PDF.conf
+  lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/PDF -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null
+  lpstat -d 2>/dev/null | grep -q ": PDF$" || lpadmin -d PDF
 fi
