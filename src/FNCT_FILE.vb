@@ -136,7 +136,7 @@ L1:
     End Function
 
     ''' <summary>
-    ''' Scans backwards and prepends characters until it reaches a backslash or colon.
+    ''' Scans backwards and prepends characters until it reaches a backslash, slash or colon.
     ''' "C:\calc\pipe.gas" gives "pipe.gas", "C:pipe.gas" gives "pipe.gas", and a name with no
     ''' separator comes back whole.
     ''' </summary>
@@ -154,7 +154,7 @@ L1:
         End If
         For I = Len(SS) To 1 Step -1
             MY_CHAR = Mid(SS, I, 1)
-            If (MY_CHAR = "\" Or MY_CHAR = ":") Then Exit For
+            If (MY_CHAR = "\" Or MY_CHAR = "/" Or MY_CHAR = ":") Then Exit For
             RET_FIL = MY_CHAR & RET_FIL
         Next I
 
@@ -249,7 +249,7 @@ L1:
     End Function
 
     ''' <summary>
-    ''' Returns the text before the last backslash or colon. "C:\calc\pipe.gas" gives "C:\calc",
+    ''' Returns the text before the last backslash, slash or colon. "C:\calc\pipe.gas" gives "C:\calc",
     ''' "C:pipe" gives "C", and input with no separator comes back unchanged.
     ''' </summary>
     Public Function Get_Path(ByRef FILE_NAME As String) As String
@@ -267,7 +267,7 @@ L1:
         On Error Resume Next
         For CharIndex = pathIndex To 1 Step -1
             Select Case Mid(FILE_NAME, CharIndex, 1)
-                Case "\", ":"
+                Case "\", "/", ":"
                     NewPath = Left(FILE_NAME, CharIndex - 1)
                     Exit For
             End Select

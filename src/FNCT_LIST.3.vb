@@ -170,9 +170,7 @@ Partial Module FNCT_LIST
                         ' the stored values: if FTG(2) is hidden, the list holds values 1 and 3.
                         For I = 1 To FTG_CNT
                             If FTG(I).DISPLAY Then
-                                ' The type text is passed through Trim here, while the other
-                                ' tables go through MakeStr.
-                                .Items.Add(New LISTITEM(Trim(FTG(I).TYPE), I))
+                                .Items.Add(New LISTITEM(MakeStr(FTG(I).TYPE), I))
                             End If
                         Next I
                     End With
