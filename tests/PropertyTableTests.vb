@@ -43,12 +43,38 @@ Public Class PropertyTableTests
         GetType(Control).GetMethod("OnKeyPress", Flags).Invoke(box, New Object() {New KeyPressEventArgs(ChrW(13))})
     End Sub
 
+    ''' <summary>
+    ''' Runs an action with BROWSER set to a recorder script (the shell stand-in hands the file to
+    ''' $BROWSER) and returns the path it was handed, or "" if none came.
+    ''' </summary>
+    Private Shared Function Handed(action As Action) As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "props-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim script = Path.Combine(folder, "browser"), handedTo = Path.Combine(folder, "path")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf %s ""$1"" >""" & handedTo & ".part"" && mv """ & handedTo & ".part"" """ & handedTo & """" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        Dim before = Environment.GetEnvironmentVariable("BROWSER")
+        Environment.SetEnvironmentVariable("BROWSER", script)
+        Try
+            Ui.Run(action)
+            Dim limit = DateTime.Now.AddSeconds(10)
+            While Not File.Exists(handedTo) AndAlso DateTime.Now < limit
+                Threading.Thread.Sleep(50)
+            End While
+            Return If(File.Exists(handedTo), File.ReadAllText(handedTo), "")
+        Finally
+            Environment.SetEnvironmentVariable("BROWSER", before)
+            Directory.Delete(folder, True)
+        End Try
+    End Function
+
     Private Shared Function Codes(v As ViewProp) As String()
         Return Ui.Get(Function() v.GRD_PROP.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("ST_CODE").Value)).ToArray())
     End Function
 
     ''' <summary>
-    ''' Utilities > Edit Property Table > Pipe shows the shipped table; a record added at the end
+    ''' Utilities > Edit Property Table > Pipe shows the shipped table, and Spec hands the first
+    ''' record's specification sheet to the desktop's opener; a record added at the end
     ''' (a copy of the last) gets a new code and a 2.5 in OD, whose ID the editor works out as
     ''' 2.5 - 2 x wall. Save over the table and its records reach Pipe > Hoop Stress's pipe list.
     ''' </summary>
@@ -62,6 +88,9 @@ Public Class PropertyTableTests
             Dim rows = Codes(v)
             Assert.Equal("3/4 STL S40", rows(0))
             Assert.Equal(Ui.Get(Function() FNCT_PROP.PID_CNT), rows.Length)
+            Dim sheet = Handed(Sub() Ui.Click(v.IMG_SPEC))
+            Assert.EndsWith("/specifications/pipe/api_5l.pdf", sheet)
+            Assert.True(File.Exists(sheet))
             Ui.Run(Sub()
                        Ui.Click(v.IMG_ADD)
                        Type(v, rows.Length, "ST_CODE", "2-1/2 TEST PIPE")
@@ -81,6 +110,7 @@ Public Class PropertyTableTests
         Finally
             Ui.Responder = Nothing
             File.WriteAllBytes(table, shipped)
+            File.Delete(table & ".bak")
             Ui.Run(Sub() FNCT_PROP.Read_Pipe_Prop())
         End Try
     End Sub
@@ -137,6 +167,129 @@ Public Class PropertyTableTests
                        FNCT_PROP.Read_Fitting_Prop()
                    End Sub)
             File.Delete(copy)
+        End Try
+    End Sub
+
+    Private Shared Function Items(c As ComboBox) As String()
+        Return Ui.Get(Function() c.Items.Cast(Of Object)().Select(Function(i) c.GetItemText(i)).ToArray())
+    End Function
+
+    Private Shared Function Editing(v As ViewProp, row As Integer, column As String) As Boolean
+        Return Ui.Get(Function()
+                          v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(row).Cells(column)
+                          GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, row)})
+                          Dim shown = v.DAT_PROP.Visible OrElse v.LST_PROP.Visible
+                          v.Hide_Edit(0)
+                          Return shown
+                      End Function)
+    End Function
+
+    ''' <summary>
+    ''' Valves &amp; Fittings > Edit Valve Properties: the first record deleted, the table locked and
+    ''' saved under a new name opens again locked, where a click on a cell opens no editor; unlocked
+    ''' (after its question) a click edits again. Made current, Valve Values no longer offers the
+    ''' deleted valve.
+    ''' </summary>
+    <Fact>
+    Public Sub ValveTableWithARecordDeletedIsLockedSavedAndUnlocked()
+        Dim copy = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH) & "valve_locked.vpf"
+        Try
+            Ui.Responder = Function(f, w) Keep(f, "valve_locked")
+            Dim v = OpenTable(Function(m) m.mnu_vf_vlvprop)
+            Dim rows = Codes(v)
+            Ui.Run(Sub()
+                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(0).Cells(2)
+                       Ui.Click(v.IMG_DEL)
+                       Ui.Click(v.IMG_UNLOCK)
+                       Ui.Click(v.IMG_SAVE)
+                       v.GRD_PROP.Rows.Clear()
+                       Ui.Click(v.IMG_OPEN)
+                   End Sub)
+            Assert.Equal(rows.Skip(1).ToArray(), Codes(v))
+            Assert.Equal(1, CInt(Ui.Get(Function() v.GRD_PROP.Rows(0).Cells("REC").Value)))
+            Assert.True(Ui.Get(Function() v.IMG_LOCK.Visible AndAlso Not v.IMG_UNLOCK.Visible))
+            Assert.False(Editing(v, 0, "DESC"))
+            Ui.Run(Sub() Ui.Click(v.IMG_LOCK))
+            Assert.Equal("Really Unlock The Table For Editing.", Ui.LastMessages(1))
+            Assert.True(Ui.Get(Function() v.IMG_UNLOCK.Visible AndAlso Not v.IMG_LOCK.Visible))
+            Assert.True(Editing(v, 0, "DESC"))
+            Ui.Run(Sub()
+                       Ui.Click(v.IMG_CURRENT)
+                       Ui.Click(v.CMD_CLOSE)
+                   End Sub)
+            Ui.Responder = Nothing
+            Dim c = Ui.Open(Of CalcValve)(Function(m) m.mnu_vf_valve)
+            Dim offered = Items(c.DAT_LST_ST)
+            Assert.DoesNotContain(rows(0), offered)
+            Assert.Contains(rows(1), offered)
+            Ui.Run(Sub() c.Close())
+        Finally
+            Ui.Responder = Nothing
+            Ui.Run(Sub()
+                       FNCT_PROP.VALVE_PROP = "valve"
+                       FNCT_PROP.Read_Valve_Prop()
+                   End Sub)
+            File.Delete(copy)
+        End Try
+    End Sub
+
+    ''' <summary>Answers the Find dialog: types each text in turn and presses its button, noting the row found.</summary>
+    Private Shared Function Find(f As Form, v As ViewProp, found As List(Of Integer), ParamArray steps As String()) As Boolean
+        Dim d = TryCast(f, FindValue)
+        If d Is Nothing Then Return False
+        For Each s In steps
+            Dim nextOne = s.StartsWith(">")
+            d.DAT.Text = s.TrimStart(">"c)
+            Ui.Click(If(nextOne, d.CMD_NEXT, d.CMD_FIRST))
+            found.Add(v.GRD_PROP.CurrentRow.Index)
+        Next
+        d.CMD_CLOSE.PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Valves &amp; Fittings > Edit Regulator Properties: Find First finds the capacity-table regulator
+    ''' by its code, "like 627" finds the first 627 and Find Next the one after it, and a code not
+    ''' in the table is reported. The found record's Table (Control) cell offers the capacity
+    ''' tables. Its code changed and kept at the close's question, Regulator Values offers it.
+    ''' </summary>
+    <Fact>
+    Public Sub RegulatorFoundByCodeRenamedAndSavedOnClose()
+        Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.REG_PROP & ".rpf")
+        Dim shipped = File.ReadAllBytes(table)
+        Dim v As ViewProp = Nothing
+        Dim found As New List(Of Integer)
+        Try
+            Ui.Responder = Function(f, w) Find(f, v, found, "627 1in 3/8 TABLE", "like 627", ">like 627", "NO SUCH REGULATOR") OrElse Keep(f, Nothing)
+            v = OpenTable(Function(m) m.mnu_vf_regprop)
+            Dim rows = Codes(v)
+            Ui.Run(Sub() Ui.Click(v.IMG_FIND))
+            Dim table627 = Array.IndexOf(rows, "627 1in 3/8 TABLE")
+            Dim all627 = Enumerable.Range(0, rows.Length).Where(Function(i) rows(i).Contains("627")).ToArray()
+            Assert.Equal({table627, all627(0), all627(1), all627(1)}, found.ToArray())
+            Assert.Equal("No Matching Record Found.", Ui.LastMessages(1))
+            Assert.Equal("f627_1in_38", Ui.Get(Function() CStr(v.GRD_PROP.Rows(table627).Cells("REG_TABLEC").Value)))
+            Ui.Run(Sub()
+                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(table627).Cells("REG_TABLEC")
+                       GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, table627)})
+                   End Sub)
+            Assert.True(Ui.Get(Function() v.LST_PROP.Visible))
+            Assert.Contains("f627_1in_38", Items(v.LST_PROP))
+            Ui.Run(Sub()
+                       v.Hide_Edit(0)
+                       Type(v, table627, "ST_CODE", "627 1in 3/8 TABLE B")
+                       Ui.Click(v.CMD_CLOSE)
+                   End Sub)
+            Assert.Equal("Save Changes To The Property Table.", Ui.LastMessages(1))
+            Ui.Responder = Nothing
+            Dim c = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
+            Assert.Contains("627 1in 3/8 TABLE B", Items(c.DAT_LST_ST))
+            Ui.Run(Sub() c.Close())
+        Finally
+            Ui.Responder = Nothing
+            File.WriteAllBytes(table, shipped)
+            File.Delete(table & ".bak")
+            Ui.Run(Sub() FNCT_PROP.Read_Reg_Prop())
         End Try
     End Sub
 End Class
