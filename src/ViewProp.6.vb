@@ -186,7 +186,7 @@ LN_ANAL:
                 '^ - SAVE THE NEXT DATA STORED IN THE STRING BUFFER TO "TSTR" AND REMOVE IT FROM THE BUFFER
                 TSTR = Left_Str(LINE_STR, STR_LEN - 1)
                 LINE_STR = Mid(LINE_STR, STR_LEN + 2)
-                PNT = 1
+                If Len(LINE_STR) Then PNT = 1 Else PNT = 0
             Else
                 ' Text without a break is taken as the last line. With no text left at all, the
                 ' message is shown and control jumps to CLIP_EXIT.

@@ -11,10 +11,14 @@ Imports LantaNia
 Public Class PropertyTableTests
     Private Shared ReadOnly Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    ''' <summary>Clicks a table's menu item and returns the editor it opened.</summary>
+    ''' <summary>The last editor's menu click, which returns when that editor has closed.</summary>
+    Private Shared Opening As IAsyncResult
+
+    ''' <summary>Clicks a table's menu item, once the last editor has closed, and returns the editor it opened.</summary>
     Private Shared Function OpenTable(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem)) As ViewProp
         Ui.Start()
-        Ui.Main.BeginInvoke(New Action(Sub() item(Ui.Main).PerformClick()))
+        If Opening IsNot Nothing AndAlso Not Opening.AsyncWaitHandle.WaitOne(10000) Then Throw New TimeoutException("the last property table editor did not close")
+        Opening = Ui.Main.BeginInvoke(New Action(Sub() item(Ui.Main).PerformClick()))
         For k = 1 To 100
             Threading.Thread.Sleep(100)
             Dim v = Ui.Get(Function() Application.OpenForms.OfType(Of ViewProp)().FirstOrDefault(Function(x) x.Visible))
@@ -73,7 +77,7 @@ Public Class PropertyTableTests
     End Function
 
     ''' <summary>
-    ''' Utilities > Edit Property Table > Pipe shows the shipped table, and Spec hands the first
+    ''' Pipe > Edit Pipe Properties shows the shipped table, and Spec hands the first
     ''' record's specification sheet to the desktop's opener; a record added at the end
     ''' (a copy of the last) gets a new code and a 2.5 in OD, whose ID the editor works out as
     ''' 2.5 - 2 x wall. Save over the table and its records reach Pipe > Hoop Stress's pipe list.
@@ -84,7 +88,7 @@ Public Class PropertyTableTests
         Dim shipped = File.ReadAllBytes(table)
         Try
             Ui.Responder = Function(f, w) Keep(f, table)
-            Dim v = OpenTable(Function(m) m.mnu_prop_pipe)
+            Dim v = OpenTable(Function(m) m.mnu_pipe_props)
             Dim rows = Codes(v)
             Assert.Equal("3/4 STL S40", rows(0))
             Assert.Equal(Ui.Get(Function() FNCT_PROP.PID_CNT), rows.Length)
@@ -291,5 +295,201 @@ Public Class PropertyTableTests
             File.Delete(table & ".bak")
             Ui.Run(Sub() FNCT_PROP.Read_Reg_Prop())
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Valves &amp; Fittings > Edit Relief Valve Properties: Copy puts the table on the clipboard, a
+    ''' line per record with the record number first and tabs between cells. Pasted back whole its
+    ''' items are one more than the data columns, and No to that warning pastes nothing; a record
+    ''' edited as a spreadsheet line (without its number) pastes in above the current row.
+    ''' </summary>
+    <Fact>
+    Public Sub ReliefValveRecordsCopiedAndPastedThroughTheClipboard()
+        Dim v As ViewProp = Nothing
+        Try
+            Ui.Responder = Function(f, w)
+                               If w.StartsWith("The Number Of Data Items To Be Pasted") Then Return Press(f, 1)
+                               Return Keep(f, Nothing)
+                           End Function
+            v = OpenTable(Function(m) m.mnu_prop_rlf)
+            Dim rows = Codes(v)
+            Ui.Run(Sub() Ui.Click(v.IMG_COPY))
+            Assert.Equal("The Property Table Contents Have Been Saved To The Clipboard.", Ui.LastMessages(1))
+            Dim copied = Ui.Get(Function() Clipboard.GetText()).Split({vbCrLf}, StringSplitOptions.None)
+            Assert.Equal(rows.Length + 1, copied.Length)
+            Assert.Equal({"1", "Yes", rows(0)}, copied(0).Split(vbTab(0)).Take(3).ToArray())
+            Assert.Equal(Ui.Get(Function() v.GRD_PROP.ColumnCount), copied(0).Split(vbTab(0)).Length)
+            Ui.Run(Sub()
+                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(1).Cells(2)
+                       Ui.Click(v.IMG_PASTE)
+                   End Sub)
+            Assert.StartsWith("The Number Of Data Items To Be Pasted (Inserted) Is Different", Ui.LastMessages(1))
+            Assert.Equal(rows, Codes(v))
+            Dim line = String.Join(vbTab, copied(1).Split(vbTab(0)).Skip(1)).Replace(rows(1), "289H TEST")
+            Ui.Run(Sub()
+                       Clipboard.SetText(line & vbCrLf)
+                       Ui.Click(v.IMG_PASTE)
+                   End Sub)
+            Assert.Equal({rows(0), "289H TEST", rows(1)}, Codes(v).Take(3).ToArray())
+            Assert.Equal(copied(1).Split(vbTab(0)).Skip(3).ToArray(), Ui.Get(Function() v.GRD_PROP.Rows(1).Cells.Cast(Of DataGridViewCell)().Skip(3).Select(Function(c) CStr(c.Value)).ToArray()))
+            Assert.Equal(Enumerable.Range(1, rows.Length + 1).ToArray(), Ui.Get(Function() v.GRD_PROP.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("REC").Value)).ToArray()))
+        Finally
+            Ui.Responder = Function(f, w)
+                               If w = "Save Changes To The Property Table." Then Return Press(f, 1)
+                               Return Keep(f, Nothing)
+                           End Function
+            Ui.Run(Sub() v?.CMD_CLOSE.PerformClick())
+            Ui.Responder = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>Answers Set Columns: unticks the named column and presses OK.</summary>
+    Private Shared Function Untick(f As Form, header As String) As Boolean
+        Dim d = TryCast(f, SetColumns)
+        If d Is Nothing Then Return False
+        d.LST_COLS.SetItemChecked(d.LST_COLS.Items.IndexOf(header), False)
+        Ui.Click(d.CMD_OK)
+        Return True
+    End Function
+
+    Private Shared Function Shown(v As ViewProp, column As String) As Boolean
+        Return Ui.Get(Function() v.GRD_PROP.Columns(column).Visible)
+    End Function
+
+    ''' <summary>
+    ''' Meters > Edit Meter Properties: Set Columns hides the Manufacturer column and Set Default
+    ''' Widths shows it again; hidden once more it stays hidden when the table is opened again (the
+    ''' editor keeps its columns at close). A rotary meter's Display flipped to No by a click and
+    ''' saved is no longer offered by Rotary Meter.
+    ''' </summary>
+    <Fact>
+    Public Sub MeterColumnsChosenAndAMeterHiddenFromRotaryMeter()
+        Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.METER_PROP & ".mpf")
+        Dim layout = Ui.Get(Function() FNCT_GLOBAL.INI_PATH) & "ViewProp_meter.ini"
+        Dim shipped = File.ReadAllBytes(table)
+        Try
+            Dim r = Ui.Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary)
+            Dim rotary = Items(r.DAT_LST_METER)
+            Ui.Run(Sub() r.Close())
+            Ui.Responder = Function(f, w) Untick(f, "Manufacturer") OrElse Keep(f, table)
+            Dim v = OpenTable(Function(m) m.mnu_meter_prop)
+            Assert.True(Shown(v, "MAKE"))
+            Ui.Run(Sub() Ui.Click(v.IMG_SETCOLS))
+            Assert.False(Shown(v, "MAKE"))
+            Assert.True(Shown(v, "MODEL"))
+            Ui.Run(Sub() Ui.Click(v.IMG_SETDEFW))
+            Assert.True(Shown(v, "MAKE"))
+            Dim row = Array.IndexOf(Codes(v), rotary(0))
+            Ui.Run(Sub()
+                       Ui.Click(v.IMG_SETCOLS)
+                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(row).Cells("DISPLAY")
+                       GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, row)})
+                   End Sub)
+            Assert.Equal("No", Ui.Get(Function() CStr(v.GRD_PROP.Rows(row).Cells("DISPLAY").Value)))
+            Ui.Run(Sub()
+                       Ui.Click(v.IMG_SAVE)
+                       Ui.Click(v.CMD_CLOSE)
+                   End Sub)
+            v = OpenTable(Function(m) m.mnu_prop_meter)
+            Assert.False(Shown(v, "MAKE"))
+            Assert.Equal("No", Ui.Get(Function() CStr(v.GRD_PROP.Rows(row).Cells("DISPLAY").Value)))
+            Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
+            Ui.Responder = Nothing
+            r = Ui.Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary)
+            Assert.Equal(rotary.Skip(1).ToArray(), Items(r.DAT_LST_METER))
+            Ui.Run(Sub() r.Close())
+        Finally
+            Ui.Responder = Nothing
+            File.WriteAllBytes(table, shipped)
+            File.Delete(table & ".bak")
+            File.Delete(layout)
+            Ui.Run(Sub() FNCT_PROP.Read_Meter_Prop())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Utilities > Edit Property Table > Anodes: the Material cell offers the anode materials; the
+    ''' second anode's weight typed as 20 and saved over the table is what Miscellaneous > Anodes
+    ''' shows for it. A file with another header is refused as no anode table and leaves the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub AnodeWeightSavedReachesTheAnodeCalculation()
+        Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.ANODE_PROP & ".apf")
+        Dim other = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH) & "not_anodes.apf"
+        Dim shipped = File.ReadAllBytes(table)
+        Dim answer = table
+        File.WriteAllText(other, "GC.9.9    0" & vbCrLf)
+        Try
+            Ui.Responder = Function(f, w) Keep(f, answer)
+            Dim v = OpenTable(Function(m) m.mnu_prop_anode)
+            Dim code = Codes(v)(1)
+            Ui.Run(Sub()
+                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(1).Cells("ANO_MTRL")
+                       GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, 1)})
+                   End Sub)
+            Assert.Contains("Zinc Type 1", Items(v.LST_PROP))
+            Ui.Run(Sub()
+                       v.Hide_Edit(0)
+                       Type(v, 1, "WT", "20")
+                       Ui.Click(v.IMG_SAVE)
+                   End Sub)
+            answer = other
+            Ui.Run(Sub() Ui.Click(v.IMG_OPEN))
+            Assert.Equal("Unsupported Anode Property Table Format.", Ui.LastMessages(1))
+            Assert.Equal("20", Ui.Get(Function() CStr(v.GRD_PROP.Rows(1).Cells("WT").Value)))
+            Assert.EndsWith("anode.apf", Ui.Get(Function() v.Text))
+            Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
+            Ui.Responder = Nothing
+            Dim c = Ui.Open(Of CalcAnode)(Function(m) m.mnu_misc_anode)
+            Ui.Run(Sub() Ui.Pick(c.LST_TYPE, code))
+            Assert.Equal("20", Ui.Get(Function() c.DAT_WEIGHT.Text))
+            Ui.Run(Sub() c.Close())
+        Finally
+            Ui.Responder = Nothing
+            File.WriteAllBytes(table, shipped)
+            File.Delete(table & ".bak")
+            File.Delete(other)
+            Ui.Run(Sub() FNCT_PROP.Read_Anode_Prop())
+        End Try
+    End Sub
+
+    ''' <summary>Presses a message box's button (0 is the first) and tells the watcher it is answered.</summary>
+    Private Shared Function Press(f As Form, button As Integer) As Boolean
+        DirectCast(f.GetType().GetField("buttons", Flags).GetValue(f), Button())(button).PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Utilities > Edit Property Table > EFVs: Merge adds a table's records at the end (No) or at the
+    ''' selected row (Yes), numbered again, while the editor stays on its own table. Close asks to
+    ''' save: Cancel stays, No closes without saving, so the table opens again as it shipped.
+    ''' </summary>
+    <Fact>
+    Public Sub EfvTableMergedAtTheEndAndAtARowThenClosedWithoutSaving()
+        Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.EFV_PROP & ".epf")
+        Dim answers As New Queue(Of Integer)({1, 0, 2, 1})
+        Ui.Responder = Function(f, w)
+                           If w.StartsWith("Insert At Currently Selected Row") OrElse w = "Save Changes To The Property Table." Then Return Press(f, answers.Dequeue())
+                           Return Keep(f, table)
+                       End Function
+        Dim v = OpenTable(Function(m) m.mnu_prop_efv)
+        Dim rows = Codes(v)
+        Ui.Run(Sub() Ui.Click(v.IMG_MERGE))
+        Assert.Equal(rows.Concat(rows).ToArray(), Codes(v))
+        Ui.Run(Sub()
+                   v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(1).Cells(2)
+                   Ui.Click(v.IMG_MERGE)
+               End Sub)
+        Assert.Equal({rows(0)}.Concat(rows).Concat(rows.Skip(1)).Concat(rows).ToArray(), Codes(v))
+        Assert.Equal(Enumerable.Range(1, rows.Length * 3).ToArray(), Ui.Get(Function() v.GRD_PROP.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("REC").Value)).ToArray()))
+        Assert.EndsWith("efv.epf", Ui.Get(Function() v.Text))
+        Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
+        Assert.True(Ui.Get(Function() v.Visible))
+        Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
+        Assert.Empty(answers)
+        v = OpenTable(Function(m) m.mnu_prop_efv)
+        Assert.Equal(rows, Codes(v))
+        Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
+        Ui.Responder = Nothing
     End Sub
 End Class
