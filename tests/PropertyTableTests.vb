@@ -492,4 +492,144 @@ Public Class PropertyTableTests
         Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
         Ui.Responder = Nothing
     End Sub
+    Private Shared Function Rows(t As Table_Reg) As String()
+        Return Ui.Get(Function() t.GRD.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value)))).ToArray())
+    End Function
+
+    ''' <summary>Clicks a capacity table cell, types into the editor it shows and presses Enter (the editor moves on).</summary>
+    Private Shared Sub Type(t As Table_Reg, row As Integer, column As Integer, text As String)
+        t.GRD.CurrentCell = t.GRD.Rows(row).Cells(column)
+        GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(t.GRD, New Object() {New DataGridViewCellEventArgs(column, row)})
+        t.DAT_GRD.Text = text
+        GetType(Control).GetMethod("OnKeyPress", Flags).Invoke(t.DAT_GRD, New Object() {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ''' <summary>
+    ''' Utilities > Create/Edit Regulator Capacity Table opens the shipped 627 table (24 rows, psig
+    ''' and Cfh). A row added at the end (a copy of the last) is typed as 600 psig / 61000 Cfh, and
+    ''' Enter in its last cell adds a copy of it, which is deleted; a row inserted at the top copies
+    ''' the first and is deleted again; Move takes the new row up
+    ''' to just above the first 100 psig outlet row. Save refuses the 500 psig maximum inlet while
+    ''' a 600 row is in the table (No stops it); with 600 typed it saves under a new name, and the
+    ''' cleared window opens it again as saved.
+    ''' </summary>
+    <Fact>
+    Public Sub CapacityTableRowsEditedAndSavedUnderANewName()
+        Dim copy = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH) & "f627_test.rtb"
+        Dim answer = "f627_1in_38.rtb"
+        Dim t As Table_Reg = Nothing
+        Try
+            Ui.Responder = Function(f, w)
+                               If w = "Select The New Row Location." Then t.BeginInvoke(New Action(Sub() t.GRD.CurrentCell = t.GRD.Rows(19).Cells(0)))
+                               If w.StartsWith("Invalid Maximum Inlet Pressure") Then Return Press(f, 1)
+                               Return Keep(f, answer)
+                           End Function
+            t = Ui.Open(Of Table_Reg)(Function(m) m.mnu_util_regtbl)
+            Ui.Run(Sub() Ui.Click(t.CMD_OPEN))
+            Dim shipped = Rows(t)
+            Assert.Equal(24, shipped.Length)
+            Assert.Equal("100 35 11090", shipped(1))
+            Assert.StartsWith("Fisher 627 1 in body", Ui.Get(Function() t.DAT_NAME.Text))
+            Assert.Equal({"Inlet Pressure, Psi", "Outlet Pressure, Psi", "Capacity, Cfh"}, Ui.Get(Function() t.GRD.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText).ToArray()))
+            Ui.Run(Sub()
+                       Ui.Click(t.IMG_ADD)
+                       Type(t, 24, 0, "600")
+                       Type(t, 24, 2, "61000")
+                   End Sub)
+            Assert.Equal(shipped.Concat({"600 100 61000", "600 100 61000"}).ToArray(), Rows(t))
+            Assert.Equal(25, Ui.Get(Function() t.GRD.CurrentRow.Index))
+            Ui.Run(Sub()
+                       Ui.Click(t.IMG_DELETE)
+                       t.GRD.CurrentCell = t.GRD.Rows(0).Cells(0)
+                       Ui.Click(t.IMG_INSERT)
+                   End Sub)
+            Assert.Equal({shipped(0), shipped(0), shipped(1)}, Rows(t).Take(3).ToArray())
+            Ui.Run(Sub() Ui.Click(t.IMG_DELETE))
+            Assert.Equal(shipped.Concat({"600 100 61000"}).ToArray(), Rows(t))
+            Ui.Run(Sub()
+                       t.GRD.CurrentCell = t.GRD.Rows(24).Cells(0)
+                       Ui.Click(t.IMG_MOVE)
+                   End Sub)
+            Dim moved = shipped.Take(19).Concat({"600 100 61000"}).Concat(shipped.Skip(19)).ToArray()
+            Assert.Equal(moved, Rows(t))
+            answer = "f627_test"
+            Ui.Run(Sub() Ui.Click(t.CMD_SAVE))
+            Assert.Equal("Invalid Maximum Inlet Pressure Entered - Continue...", Ui.LastMessages(1))
+            Assert.False(File.Exists(copy))
+            Ui.Run(Sub()
+                       t.DAT_PIN_MAX.Text = "600"
+                       Ui.Click(t.CMD_SAVE)
+                   End Sub)
+            Assert.Contains("P1_MAX" & vbTab & "600", File.ReadAllLines(copy))
+            Assert.EndsWith("f627_test.rtb...", Ui.Get(Function() t.Text))
+            Ui.Run(Sub() Ui.Click(t.CMD_CLEAR))
+            Assert.Empty(Rows(t))
+            answer = "f627_test.rtb"
+            Ui.Run(Sub() Ui.Click(t.CMD_OPEN))
+            Assert.Equal(moved, Rows(t))
+            Assert.Equal("600", Ui.Get(Function() t.DAT_PIN_MAX.Text))
+            Ui.Run(Sub() Ui.Click(t.CMD_CANCEL))
+        Finally
+            Ui.Responder = Nothing
+            File.Delete(copy)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' The capacity table's menu button: Graph draws capacity against inlet pressure with a series
+    ''' and one of its points per outlet pressure (35, 50, 75 and 100 psig: 7, 6, 6 and 5 points), and Copy puts the
+    ''' column headings and the rows on the clipboard, tab separated.
+    ''' </summary>
+    <Fact>
+    Public Sub CapacityTableGraphedAndCopied()
+        Ui.Responder = Function(f, w) Keep(f, "f627_1in_38.rtb")
+        Dim t = Ui.Open(Of Table_Reg)(Function(m) m.mnu_util_regtbl)
+        Ui.Run(Sub()
+                   Ui.Click(t.CMD_OPEN)
+                   Ui.Click(t.CMD_CON_MEN)
+                   t.MENU_CALC_GRAPH.PerformClick()
+               End Sub)
+        Ui.Responder = Nothing
+        Dim g = Ui.Get(Function() Application.OpenForms.OfType(Of ShowGraph)().Last())
+        Assert.StartsWith("Graph Of Capacity Table For: Fisher 627", Ui.Get(Function() g.Text))
+        Dim chart As Object = Ui.Get(Function() g.Controls.Find("CHART_GRAPH", True)(0)) ' the chart, late bound
+        Assert.Equal({7, 7, 6, 6, 6, 6, 5, 5}, Ui.Get(Function() Enumerable.Range(0, CInt(chart.Series.Count)).Select(Function(i) CInt(chart.Series(i).Points.Count)).ToArray()))
+        Ui.Run(Sub()
+                   g.Close()
+                   Ui.Click(t.CMD_CON_MEN)
+                   t.MENU_CLIPBOARD.PerformClick()
+               End Sub)
+        Assert.Equal("The Regulator Capacity Table Contents Have Been Copied To The Clipboard.", Ui.LastMessages(1))
+        Dim lines = Ui.Get(Function() Clipboard.GetText()).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal({"Inlet Pressure, Psi" & vbTab & "Outlet Pressure, Psi" & vbTab & "Capacity, Cfh", "60" & vbTab & "35" & vbTab & "6380"}, lines.Take(2).ToArray())
+        Assert.Equal(25, lines.Length)
+        Ui.Run(Sub() Ui.Click(t.CMD_CANCEL))
+    End Sub
+
+    ''' <summary>
+    ''' Valves &amp; Fittings > Regulator Values with "627 1in 3/8 TABLE", whose record names the
+    ''' capacity table f627_1in_38, in normal operation: 125 psig in, 35 psig out, 60 F, entered
+    ''' atmosphere 14.73 psia. The flow is the table's, between its 100 and 150 psig rows at 35 psig
+    ''' (11090 and 16270 Cfh): 13680 Cfh; at 100 psig it is the row's 11090 Cfh.
+    ''' </summary>
+    <Fact>
+    Public Sub RegulatorValuesTakeTheFlowFromTheCapacityTableTheRecordNames()
+        Dim c = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
+        Ui.Run(Sub()
+                   c.OPT_NORMAL.Checked = True
+                   Ui.Pick(c.DAT_LST_ST, "627 1in 3/8 TABLE")
+                   Ui.Pick(c.UNIT_LST_PUS1, "Psi") : Ui.Pick(c.UNIT_LST_PUS2, "Psi") : Ui.Pick(c.UNIT_LST_QUS, "Cfh") : Ui.Pick(c.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(c.UNIT_LST_ZUS, "Psi (Abs)") : c.DAT_Z.Text = "14.73"
+                   c.DAT_PIN.Text = "125" : c.DAT_PSET.Text = "35" : c.DAT_POUT.Text = "35" : c.DAT_TIN.Text = "60"
+                   Ui.Click(c.CALC_LBL_Q)
+                   Ui.Click(c.CMD_CALC)
+               End Sub)
+        Assert.Equal(13680, CDbl(Ui.Get(Function() c.DAT_Q.Text)), 1)
+        Assert.Equal("35", Ui.Get(Function() c.DAT_POUT.Text))
+        Ui.Run(Sub()
+                   c.DAT_PIN.Text = "100"
+                   Ui.Click(c.CMD_CALC)
+               End Sub)
+        Assert.Equal(11090, CDbl(Ui.Get(Function() c.DAT_Q.Text)), 1)
+        Ui.Run(Sub() c.Close())
+    End Sub
 End Class
