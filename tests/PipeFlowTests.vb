@@ -161,15 +161,15 @@ Public Class PipeFlowTests
                            Dim s = TryCast(d, SetComponent)
                            If s Is Nothing Then Return False
                            s.TB.SelectedIndex = 1
-                           Ui.Pick(s.LST_FIT, "3/4 PE ELL 90" & ChrW(0)) : s.DAT_LST_QUANT.Text = "2"
+                           Ui.Pick(s.LST_FIT, "3/4 PE ELL 90") : s.DAT_LST_QUANT.Text = "2"
                            Ui.Click(s.CMD_ADD)
                            Return True
                        End Function
         Ui.Run(Sub() Ui.Click(f.CMD_ADD))
         Ui.Responder = Nothing
         Ui.Run(Sub()
-                   Ui.Pick(f.DAT_LST_TAP, "1 PE TAPPING TEE" & ChrW(0)) : Ui.Pick(f.DAT_LST_EFV, "UMAC 1 CTS 1000")
-                   Ui.Pick(f.DAT_LST_RISER, "1 PE ANODELESS RISER" & ChrW(0))
+                   Ui.Pick(f.DAT_LST_TAP, "1 PE TAPPING TEE") : Ui.Pick(f.DAT_LST_EFV, "UMAC 1 CTS 1000")
+                   Ui.Pick(f.DAT_LST_RISER, "1 PE ANODELESS RISER")
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal({"F: 3/4 PE ELL 90  Qty: 2"}, Ui.Get(Function() f.COMP_FIT.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()))

@@ -163,7 +163,7 @@ Public Class PropertyTableTests
             Ui.Responder = Nothing
             Dim c = Ui.Open(Of CalcFitting)(Function(m) m.mnu_vf_fitting)
             Assert.Contains("2 TEST ELL", Ui.Get(Function() c.LST_FITST.Items.Cast(Of Object)().Select(Function(i) c.LST_FITST.GetItemText(i)).ToArray()))
-            Ui.Run(Sub() c.Close())
+            Ui.Run(Sub() Ui.Click(c.CMD_CANCEL)) ' leaves the window's shipped settings as they were
         Finally
             Ui.Responder = Nothing
             Ui.Run(Sub()
@@ -226,7 +226,7 @@ Public Class PropertyTableTests
             Dim offered = Items(c.DAT_LST_ST)
             Assert.DoesNotContain(rows(0), offered)
             Assert.Contains(rows(1), offered)
-            Ui.Run(Sub() c.Close())
+            Ui.Run(Sub() Ui.Click(c.CMD_CANCEL)) ' leaves the window's shipped settings as they were
         Finally
             Ui.Responder = Nothing
             Ui.Run(Sub()
@@ -288,7 +288,7 @@ Public Class PropertyTableTests
             Ui.Responder = Nothing
             Dim c = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
             Assert.Contains("627 1in 3/8 TABLE B", Items(c.DAT_LST_ST))
-            Ui.Run(Sub() c.Close())
+            Ui.Run(Sub() Ui.Click(c.CMD_CANCEL)) ' leaves the window's shipped settings as they were
         Finally
             Ui.Responder = Nothing
             File.WriteAllBytes(table, shipped)
@@ -443,7 +443,7 @@ Public Class PropertyTableTests
             Dim c = Ui.Open(Of CalcAnode)(Function(m) m.mnu_misc_anode)
             Ui.Run(Sub() Ui.Pick(c.LST_TYPE, code))
             Assert.Equal("20", Ui.Get(Function() c.DAT_WEIGHT.Text))
-            Ui.Run(Sub() c.Close())
+            Ui.Run(Sub() Ui.Click(c.CMD_CANCEL)) ' leaves the window's shipped settings as they were
         Finally
             Ui.Responder = Nothing
             File.WriteAllBytes(table, shipped)
