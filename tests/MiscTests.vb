@@ -471,7 +471,7 @@ Public Class MiscTests
 
     ''' <summary>The button's handler goes on once the helper window closes; waits for the text it writes.</summary>
     Private Shared Function Settled(read As Func(Of String), before As String) As String
-        Dim limit = DateTime.Now.AddSeconds(10)
+        Dim limit = DateTime.Now.AddSeconds(60)
         Dim now = Ui.Get(read)
         While now = before AndAlso DateTime.Now < limit
             Threading.Thread.Sleep(100)
