@@ -441,7 +441,10 @@ Public Class PropertyTableTests
             Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
             Ui.Responder = Nothing
             Dim c = Ui.Open(Of CalcAnode)(Function(m) m.mnu_misc_anode)
-            Ui.Run(Sub() Ui.Pick(c.LST_TYPE, code))
+            Ui.Run(Sub()
+                       c.LST_TYPE.SelectedIndex = If(c.LST_TYPE.GetItemText(c.LST_TYPE.Items(0)) = code, 1, 0) ' a type left chosen earlier is not refilled when picked again
+                       Ui.Pick(c.LST_TYPE, code)
+                   End Sub)
             Assert.Equal("20", Ui.Get(Function() c.DAT_WEIGHT.Text))
             Ui.Run(Sub() Ui.Click(c.CMD_CANCEL)) ' leaves the window's shipped settings as they were
         Finally
