@@ -69,8 +69,9 @@ export PATH="$LANTANIA_STUBS/bin:$PATH"
 # Debian packages: cups, printer-driver-cups-pdf (with Ghostscript), poppler-utils to read the PDFs.
 export LANTANIA_PDF_DIR=/tmp/lantania-pdf
 if command -v cupsd >/dev/null 2>&1 && [ -x /usr/lib/cups/backend/cups-pdf ]; then
-  lpstat -r >/dev/null 2>&1 || cupsd
-  for _ in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
+  # lpstat -r answers 0 either way: its words tell whether the scheduler runs.
+  lpstat -r 2>/dev/null | grep -q "is running" || cupsd
+  for _ in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.1; done
   mkdir -p "$LANTANIA_PDF_DIR"
   # Pages keep the orientation they are printed in (the default GSCall lets Ghostscript turn them).
   grep -qs AutoRotatePages=/None /etc/cups/cups-pdf-PDF.conf || printf 'GSCall %s\nOut %s\n' \
