@@ -58,10 +58,10 @@ Public Class StationTests
     ''' <summary>Saves a calculated window under a new name with its Save button and opens the file in a second window of the same kind.</summary>
     Private Shared Function SavedAndReopened(Of T As Form)(f As T, item As Func(Of Global.LantaNia.LantaNia, ToolStripItem), saveButton As Func(Of T, Button), openButton As Func(Of T, Button), baseButton As Func(Of T, Button), file As String) As T
         Try
-            Ui.Responder = Function(d, words) FileDialogs.Answer(d, file)
+            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
             Ui.Run(Sub() Ui.Click(saveButton(f)))
             Dim g = Open(Of T)(item, baseButton)
-            Ui.Responder = Function(d, words) FileDialogs.Answer(d, file)
+            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
             Ui.Run(Sub() Ui.Click(openButton(g)))
             Return g
         Finally
@@ -146,7 +146,7 @@ Public Class StationTests
         Ui.Run(Sub() Ui.Main.mnu_file_restore.PerformClick())
         Dim files = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH)
         Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
-        Ui.Responder = Function(d, words) FileDialogs.Answer(d, files & "sample_reg_monitor.mon")
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, files & "sample_reg_monitor.mon")
         Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
         Ui.Responder = Nothing
         Assert.Equal({"SAMPLE-MON-1", "627 1in 3/8 35-100"}, Ui.Get(Function() {f.DAT_STA_ID.Text, f.DAT_LST_UPREG.Text}))
@@ -382,7 +382,7 @@ Public Class StationTests
         Ui.Run(Sub() Ui.Main.mnu_file_restore.PerformClick())
         Dim files = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH)
         Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
-        Ui.Responder = Function(d, words) FileDialogs.Answer(d, files & "sample_reg_relief.rrs")
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, files & "sample_reg_relief.rrs")
         Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
         Ui.Responder = Nothing
         Assert.Equal({"SAMPLE-RRS-1", "627 1in 3/8 35-100", "289H 1in 1-75"}, Ui.Get(Function() {f.DAT_STA_ID.Text, f.DAT_LST_REG.Text, f.DAT_LST_RLF.Text}))

@@ -159,15 +159,3 @@ Friend Module Ui
         Return True
     End Function
 End Module
-
-''' <summary>Answers the Open or Save file dialog with a path, typed in its file name box and confirmed with its button.</summary>
-Friend Module FileDialogs
-    Public Function Answer(f As Form, path As String) As Boolean
-        Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim d = TryCast(owner?.GetValue(f), FileDialog)
-        If d Is Nothing Then Return False
-        DirectCast(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), ComboBox).Text = path
-        DirectCast(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), Button).PerformClick()
-        Return True
-    End Function
-End Module
