@@ -851,7 +851,7 @@ Partial Friend Class CalcRegRlf2Cut
                 Else
                     DP_9 = DQ_RLV
                     DP_8 = DP_9
-                    P3 = P3
+                    P3 = DP_8
                 End If
             End If
 

@@ -264,7 +264,9 @@ Public Class StationTests
     ''' (the first stage could pass more from 200 psig). Each regulator failed wide open (Cg 58) in turn
     ''' at the maximum supply: the first stage's relief valve inlet settles where the failed regulator's
     ''' flow from 314.73 psia equals the relief valve's choked flow to atmosphere, and so does the
-    ''' second stage's, fed at the first stage's set pressure.
+    ''' second stage's, fed at the first stage's set pressure. With both failed, the first relief valve
+    ''' pops: the regulator's outlet and the intermediate piping stay at its 120 psig set pressure and
+    ''' the failed flow splits between it and the second stage.
     ''' </summary>
     <Fact>
     Public Sub TwoStageStationFindsItsCapacityAndRelievesEachFailedStage()
@@ -290,6 +292,13 @@ Public Class StationTests
         Assert.InRange(p2, 50.0, 100.0)
         Assert.Equal(FisherQ(90, 35, p2 + Patm, Patm, 60), q2, 0)
         Assert.Equal(1, FisherQ(58, 33.2, Num(f.DAT_INP_REG2) + Patm, p2 + Patm, 60) / q2, 3)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Failed Double - Both Regulators Fail Simultaneously")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.StartsWith("Popping", Ui.Get(Function() f.DAT_OP_RLF1.Text))
+        Assert.Equal({120.0, 120.0, 120.0}, {Num(f.DAT_OUTP_REG1), Num(f.DAT_OUTP_INT1), Num(f.DAT_INP_RLF1)})
+        Assert.Equal(Num(f.DAT_Q_REG1), Num(f.DAT_Q_RLF1) + Num(f.DAT_Q_REG2), 0)
     End Sub
 
     ''' <summary>
