@@ -199,6 +199,7 @@ Public Class ValveTests
     <Fact>
     Public Sub ReliefValveWindowOpensOnATableWithNoValves()
         Ui.Start()
+        Dim settings = FNCT_GLOBAL.INI_DIR & FNCT_MAIN.APP_INI, saved = IO.File.ReadAllBytes(settings)
         Dim empty = FNCT_GLOBAL.PROP_PATH & "norelief.lpf"
         IO.File.WriteAllBytes(empty, IO.File.ReadAllBytes(FNCT_GLOBAL.PROP_PATH & "relief.lpf").Take(Len(FNCT_PROP.RLF(0))).ToArray())
         Dim table = Sub(name As String)
@@ -221,8 +222,12 @@ Public Class ValveTests
             Assert.Equal("Calculation Error - Check Data Values & Dimensional Units.", MessagesSince(before))
             Ui.Run(Sub() f.Close())
         Finally
-            table("relief")
-            IO.File.Delete(empty)
+            Try
+                table("relief")
+            Finally
+                IO.File.Delete(empty)
+                IO.File.WriteAllBytes(settings, saved)
+            End Try
         End Try
         Assert.Equal("relief", FNCT_PROP.RLF_PROP)
     End Sub
