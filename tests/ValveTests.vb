@@ -220,7 +220,7 @@ Public Class ValveTests
                                End Function)
             Assert.Equal("0 False", shown)
             Assert.Equal("Calculation Error - Check Data Values & Dimensional Units.", MessagesSince(before))
-            Ui.Run(Sub() f.Close())
+            Ui.Run(Sub() Ui.Click(f.CMD_CANCEL)) ' leaves the window's shipped settings as they were
         Finally
             Try
                 table("relief")
