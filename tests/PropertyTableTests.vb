@@ -27,7 +27,10 @@ Public Class PropertyTableTests
         Throw New TimeoutException("the property table editor did not open")
     End Function
 
-    ''' <summary>Keeps the editor open; answers a file dialog with the given name, as typed and accepted.</summary>
+    ''' <summary>
+    ''' Keeps the editor open; answers a file dialog with the given name, typed and accepted (with
+    ''' Nothing the watcher accepts the name the dialog proposes).
+    ''' </summary>
     Private Shared Function Keep(f As Form, fileName As String) As Boolean
         If TypeOf f Is ViewProp Then Return True
         Dim owner = TryCast(f.GetType().GetField("owner", Flags)?.GetValue(f), FileDialog)
@@ -37,11 +40,19 @@ Public Class PropertyTableTests
         Return True
     End Function
 
+    ''' <summary>Clicks a grid cell as a user does (it becomes the current cell, then the click arrives).</summary>
+    Private Shared Sub ClickCell(grid As DataGridView, row As Integer, column As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
+    Private Shared Sub ClickCell(v As ViewProp, row As Integer, column As String)
+        ClickCell(v.GRD_PROP, row, v.GRD_PROP.Columns(column).Index)
+    End Sub
+
     ''' <summary>Clicks a cell, types into the editor it shows and presses Enter.</summary>
     Private Shared Sub Type(v As ViewProp, row As Integer, column As String, text As String)
-        Dim c = v.GRD_PROP.Rows(row).Cells(column)
-        v.GRD_PROP.CurrentCell = c
-        GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(c.ColumnIndex, row)})
+        ClickCell(v, row, column)
         Dim box As Control = If(v.DAT_PROP.Visible, CType(v.DAT_PROP, Control), v.LST_PROP)
         box.Text = text
         GetType(Control).GetMethod("OnKeyPress", Flags).Invoke(box, New Object() {New KeyPressEventArgs(ChrW(13))})
@@ -76,6 +87,19 @@ Public Class PropertyTableTests
         Return Ui.Get(Function() v.GRD_PROP.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("ST_CODE").Value)).ToArray())
     End Function
 
+    Private Shared Function Items(c As ListControl) As String()
+        Return Ui.Get(Function() CType(CObj(c).Items, IList).Cast(Of Object)().Select(Function(i) c.GetItemText(i)).ToArray())
+    End Function
+
+    Private Shared Function Editing(v As ViewProp, row As Integer, column As String) As Boolean
+        Return Ui.Get(Function()
+                          ClickCell(v, row, column)
+                          Dim shown = v.DAT_PROP.Visible OrElse v.LST_PROP.Visible
+                          v.Hide_Edit(0)
+                          Return shown
+                      End Function)
+    End Function
+
     ''' <summary>
     ''' Pipe > Edit Pipe Properties shows the shipped table, and Spec hands the first
     ''' record's specification sheet to the desktop's opener; a record added at the end
@@ -87,7 +111,7 @@ Public Class PropertyTableTests
         Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.PIPE_PROP & ".ppf")
         Dim shipped = File.ReadAllBytes(table)
         Try
-            Ui.Responder = Function(f, w) Keep(f, table)
+            Ui.Responder = Function(f, w) Keep(f, Nothing)
             Dim v = OpenTable(Function(m) m.mnu_pipe_props)
             Dim rows = Codes(v)
             Assert.Equal("3/4 STL S40", rows(0))
@@ -109,7 +133,7 @@ Public Class PropertyTableTests
                    End Sub)
             Ui.Responder = Nothing
             Dim h = Ui.Open(Of CalcHoopStress)(Function(m) m.mnu_pipe_hoop)
-            Assert.Contains("2-1/2 TEST PIPE", Ui.Get(Function() h.DAT_LST_OD.Items.Cast(Of Object)().Select(Function(i) h.DAT_LST_OD.GetItemText(i)).ToArray()))
+            Assert.Contains("2-1/2 TEST PIPE", Items(h.DAT_LST_OD))
             Ui.Run(Sub() h.Close())
         Finally
             Ui.Responder = Nothing
@@ -162,7 +186,7 @@ Public Class PropertyTableTests
             Assert.Equal("fitting_moved Set As The Current Fitting Property Table.", Ui.LastMessages(1))
             Ui.Responder = Nothing
             Dim c = Ui.Open(Of CalcFitting)(Function(m) m.mnu_vf_fitting)
-            Assert.Contains("2 TEST ELL", Ui.Get(Function() c.LST_FITST.Items.Cast(Of Object)().Select(Function(i) c.LST_FITST.GetItemText(i)).ToArray()))
+            Assert.Contains("2 TEST ELL", Items(c.LST_FITST))
             Ui.Run(Sub() c.Close())
         Finally
             Ui.Responder = Nothing
@@ -173,20 +197,6 @@ Public Class PropertyTableTests
             File.Delete(copy)
         End Try
     End Sub
-
-    Private Shared Function Items(c As ComboBox) As String()
-        Return Ui.Get(Function() c.Items.Cast(Of Object)().Select(Function(i) c.GetItemText(i)).ToArray())
-    End Function
-
-    Private Shared Function Editing(v As ViewProp, row As Integer, column As String) As Boolean
-        Return Ui.Get(Function()
-                          v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(row).Cells(column)
-                          GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, row)})
-                          Dim shown = v.DAT_PROP.Visible OrElse v.LST_PROP.Visible
-                          v.Hide_Edit(0)
-                          Return shown
-                      End Function)
-    End Function
 
     ''' <summary>
     ''' Valves &amp; Fittings > Edit Valve Properties: the first record deleted, the table locked and
@@ -274,8 +284,7 @@ Public Class PropertyTableTests
             Assert.Equal("No Matching Record Found.", Ui.LastMessages(1))
             Assert.Equal("f627_1in_38", Ui.Get(Function() CStr(v.GRD_PROP.Rows(table627).Cells("REG_TABLEC").Value)))
             Ui.Run(Sub()
-                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(table627).Cells("REG_TABLEC")
-                       GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, table627)})
+                       ClickCell(v, table627, "REG_TABLEC")
                    End Sub)
             Assert.True(Ui.Get(Function() v.LST_PROP.Visible))
             Assert.Contains("f627_1in_38", Items(v.LST_PROP))
@@ -371,7 +380,7 @@ Public Class PropertyTableTests
             Dim r = Ui.Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary)
             Dim rotary = Items(r.DAT_LST_METER)
             Ui.Run(Sub() r.Close())
-            Ui.Responder = Function(f, w) Untick(f, "Manufacturer") OrElse Keep(f, table)
+            Ui.Responder = Function(f, w) Untick(f, "Manufacturer") OrElse Keep(f, Nothing)
             Dim v = OpenTable(Function(m) m.mnu_meter_prop)
             Assert.True(Shown(v, "MAKE"))
             Ui.Run(Sub() Ui.Click(v.IMG_SETCOLS))
@@ -380,10 +389,10 @@ Public Class PropertyTableTests
             Ui.Run(Sub() Ui.Click(v.IMG_SETDEFW))
             Assert.True(Shown(v, "MAKE"))
             Dim row = Array.IndexOf(Codes(v), rotary(0))
+            Threading.Thread.Sleep(500) ' the watcher sees the Set Columns dialog (one instance) hidden before it shows again
             Ui.Run(Sub()
                        Ui.Click(v.IMG_SETCOLS)
-                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(row).Cells("DISPLAY")
-                       GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, row)})
+                       ClickCell(v, row, "DISPLAY")
                    End Sub)
             Assert.Equal("No", Ui.Get(Function() CStr(v.GRD_PROP.Rows(row).Cells("DISPLAY").Value)))
             Ui.Run(Sub()
@@ -423,10 +432,7 @@ Public Class PropertyTableTests
             Ui.Responder = Function(f, w) Keep(f, answer)
             Dim v = OpenTable(Function(m) m.mnu_prop_anode)
             Dim code = Codes(v)(1)
-            Ui.Run(Sub()
-                       v.GRD_PROP.CurrentCell = v.GRD_PROP.Rows(1).Cells("ANO_MTRL")
-                       GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(v.GRD_PROP, New Object() {New DataGridViewCellEventArgs(v.GRD_PROP.CurrentCell.ColumnIndex, 1)})
-                   End Sub)
+            Ui.Run(Sub() ClickCell(v, 1, "ANO_MTRL"))
             Assert.Contains("Zinc Type 1", Items(v.LST_PROP))
             Ui.Run(Sub()
                        v.Hide_Edit(0)
@@ -498,8 +504,7 @@ Public Class PropertyTableTests
 
     ''' <summary>Clicks a capacity table cell, types into the editor it shows and presses Enter (the editor moves on).</summary>
     Private Shared Sub Type(t As Table_Reg, row As Integer, column As Integer, text As String)
-        t.GRD.CurrentCell = t.GRD.Rows(row).Cells(column)
-        GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(t.GRD, New Object() {New DataGridViewCellEventArgs(column, row)})
+        ClickCell(t.GRD, row, column)
         t.DAT_GRD.Text = text
         GetType(Control).GetMethod("OnKeyPress", Flags).Invoke(t.DAT_GRD, New Object() {New KeyPressEventArgs(ChrW(13))})
     End Sub
@@ -631,5 +636,84 @@ Public Class PropertyTableTests
                End Sub)
         Assert.Equal(11090, CDbl(Ui.Get(Function() c.DAT_Q.Text)), 1)
         Ui.Run(Sub() c.Close())
+    End Sub
+
+    ''' <summary>
+    ''' File > Preferences > Property Tables: the pipe table is copied under a new name by the
+    ''' editor's Save (with its first code changed); the Pipe list offers the copy, a name typed
+    ''' that has no table is refused, and the copy chosen is kept in the settings file and is what
+    ''' Hoop Stress's pipe Select screen lists and hands back.
+    ''' </summary>
+    <Fact>
+    Public Sub PropertyTablesPreferencePutsAnotherPipeTableInUse()
+        Dim copy = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH) & "pipe_alt.ppf"
+        Dim settings = Ui.Get(Function() FNCT_GLOBAL.INI_DIR & FNCT_MAIN.APP_INI)
+        Dim before = File.ReadAllBytes(settings)
+        Dim offered As String() = Nothing
+        Try
+            Ui.Responder = Function(f, w) Keep(f, "pipe_alt")
+            Dim v = OpenTable(Function(m) m.mnu_prop_pipe)
+            Ui.Run(Sub()
+                       Type(v, 0, "ST_CODE", "3/4 STL S40 ALT")
+                       Ui.Click(v.IMG_SAVE)
+                       Ui.Click(v.CMD_CLOSE)
+                   End Sub)
+            Ui.Responder = Function(f, w)
+                               Dim d = TryCast(f, SetProp)
+                               If d Is Nothing Then Return False
+                               offered = Items(d.LST_PIPE)
+                               d.LST_PIPE.Text = "no_such_pipe"
+                               Ui.Click(d.CMD_CLOSE)
+                               Ui.Pick(d.LST_PIPE, "pipe_alt")
+                               Ui.Click(d.CMD_CLOSE)
+                               Return True
+                           End Function
+            Ui.Run(Sub() Ui.Main.mnu_pref_prop.PerformClick())
+            Assert.Contains("pipe_alt", offered)
+            Assert.Contains("pipe", offered)
+            Assert.Contains("Selected Pipe Property Table Does Not Exist.", Ui.LastMessages(2))
+            Assert.Contains("pipe_alt", File.ReadAllLines(settings))
+            Dim h = Ui.Open(Of CalcHoopStress)(Function(m) m.mnu_pipe_hoop)
+            Ui.Responder = Function(f, w)
+                               Dim d = TryCast(f, SelectPipe)
+                               If d Is Nothing Then Return False
+                               d.TB.SelectedIndex = 1
+                               offered = Items(d.FULL_LIST)
+                               d.FULL_LIST.SelectedIndex = d.FULL_LIST.FindStringExact("3/4 STL S40 ALT")
+                               Ui.Click(d.CMD_APPLY)
+                               Return True
+                           End Function
+            Ui.Run(Sub() Ui.Click(h.CMD_SEL_PIPE))
+            Assert.Contains("3/4 STL S40 ALT", offered)
+            Assert.DoesNotContain("3/4 STL S40", offered)
+            Assert.Equal("3/4 STL S40 ALT", Ui.Get(Function() h.DAT_LST_OD.Text))
+            Ui.Run(Sub() h.Close())
+        Finally
+            Ui.Responder = Nothing
+            File.WriteAllBytes(settings, before)
+            Ui.Run(Sub()
+                       FNCT_PROP.PIPE_PROP = "pipe"
+                       FNCT_PROP.Read_Pipe_Prop()
+                   End Sub)
+            File.Delete(copy)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' File > Restore Sample Calculations copies every file of the samples folder into the files
+    ''' folder and says how many it copied; a sample changed in the files folder is put back.
+    ''' </summary>
+    <Fact>
+    Public Sub RestoreSampleCalculationsCopiesTheSamplesToTheFilesFolder()
+        Ui.Start()
+        Dim samples = Ui.Get(Function() FNCT_GLOBAL.root_path & "samples/")
+        Dim files = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH)
+        Dim names = Directory.GetFiles(samples).Select(Function(p) Path.GetFileName(p)).ToArray()
+        File.WriteAllText(files & names(0), "changed")
+        Ui.Run(Sub() Ui.Main.mnu_file_restore.PerformClick())
+        Assert.Equal("Original Sample Calculation Files Restored - " & names.Length & " Files Copied.", Ui.LastMessages(1))
+        For Each n In names
+            Assert.Equal(File.ReadAllBytes(samples & n), File.ReadAllBytes(files & n))
+        Next
     End Sub
 End Class
