@@ -462,7 +462,7 @@ Public Class MiscTests
     Private Shared Function Shown(Of T As Form)() As T
         Dim limit = DateTime.Now.AddSeconds(30)
         Do
-            Dim w = Ui.Get(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible))
+            Dim w = Ui.Get(Function() Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible))
             If w IsNot Nothing Then Return w
             Threading.Thread.Sleep(100)
         Loop While DateTime.Now < limit
