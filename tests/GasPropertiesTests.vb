@@ -150,8 +150,8 @@ Public Class GasPropertiesTests
 
     ''' <summary>
     ''' AGA8-2017 and GERG-2008 call the licensed library's CalcTherm directly (no licence check in
-    ''' front); here that call throws (the stand-in has no CalcTherm; Mono could not marshal its ByRef
-    ''' String either) before any result is shown, and with no handler the program itself ends.
+    ''' front). The stand-in's CalcTherm refuses with -99 ("Module Not Enabled Or Licensed."), but Mono 6.8
+    ''' cannot marshal the Declare's ByRef String (AnsiBStr) and throws before any result is shown.
     ''' </summary>
     <Fact>
     Public Sub ThermodynamicAga8AndGergCallTheLicensedLibraryDirectly()
@@ -168,7 +168,8 @@ Public Class GasPropertiesTests
                        Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
                        f.DAT_P.Text = "500" : f.DAT_T.Text = "60"
                    End Sub)
-            Assert.ThrowsAny(Of Exception)(Sub() Ui.Run(Sub() Ui.Click(f.CMD_CALC)))
+            Dim ex = Assert.ThrowsAny(Of Exception)(Sub() Ui.Run(Sub() Ui.Click(f.CMD_CALC)))
+            Assert.IsType(Of Runtime.InteropServices.MarshalDirectiveException)(ex.GetBaseException())
             Assert.Equal("", Ui.Get(Function() f.DAT_CALC.Text))
         Next
     End Sub
