@@ -46,17 +46,21 @@ Public Class GasPropertiesTests
     ''' Makes the gas properties file as a user does: Physical Properties, Clear, the composition typed
     ''' in, GPSA 1998 heating values, Calculate, Save as gas90.prp in the data files folder.
     ''' </summary>
-    Friend Shared Function MakeGasFile() As CalcGasProp
+    Friend Shared Function MakeGasFile(Optional file As String = GAS_FILE, Optional fill As Action(Of CalcGasProp) = Nothing) As CalcGasProp
         Dim f = Ui.Open(Of CalcGasProp)(Function(m) m.mnu_gp_prop)
-        Dim path = FNCT_GLOBAL.FILE_PATH & GAS_FILE
+        Dim path = FNCT_GLOBAL.FILE_PATH & file
         Ui.Responder = Function(d, words) BaseConditions(d, words) OrElse Ui.ChooseFile(d, path)
         Ui.Run(Sub()
                    Ui.Click(f.CMD_BASE)
                    Ui.Click(f.CMD_CLEAR)
                    Ui.Pick(f.LST_METHOD, "Gas Processors Suppliers Association 1998")
                    Ui.Pick(f.UNIT_LST_HVUS, "Btu/cf") : Ui.Pick(f.UNIT_LST_VISUS, "Centipoise")
-                   f.DAT_METHANE.Text = "90" : f.DAT_ETHANE.Text = "5" : f.DAT_PROPANE.Text = "2"
-                   f.DAT_NITROGEN.Text = "2" : f.DAT_CDIOXIDE.Text = "1"
+                   If fill IsNot Nothing Then
+                       fill(f)
+                   Else
+                       f.DAT_METHANE.Text = "90" : f.DAT_ETHANE.Text = "5" : f.DAT_PROPANE.Text = "2"
+                       f.DAT_NITROGEN.Text = "2" : f.DAT_CDIOXIDE.Text = "1"
+                   End If
                    Ui.Click(f.CMD_CALC)
                    Ui.Click(f.CMD_SAVE)
                End Sub)
@@ -270,6 +274,63 @@ Public Class GasPropertiesTests
         Assert.Contains("Requires The Use Of The LantaNia API", Ui.LastMessages(2))
         Assert.Equal("Error Calculating Gas Density.", Ui.LastMessages(1))
         Assert.Equal("", Ui.Get(Function() f.DAT_SONIC.Text))
+    End Sub
+
+    ''' <summary>
+    ''' The 21-component test mixture of NIST's public-domain AGA8 reference code (AGA8 2017 detail and
+    ''' GERG-2008), typed in mole percent and saved as nist21.prp.
+    ''' </summary>
+    Private Shared Function NistGasFile() As String
+        Const NIST As String = "nist21.prp"
+        If IO.File.Exists(FNCT_GLOBAL.FILE_PATH & NIST) Then Return NIST
+        MakeGasFile(NIST, Sub(f)
+                              f.DAT_METHANE.Text = "77.824" : f.DAT_NITROGEN.Text = "2" : f.DAT_CDIOXIDE.Text = "6" : f.DAT_ETHANE.Text = "8"
+                              f.DAT_PROPANE.Text = "3" : f.DAT_IBUTANE.Text = "0.15" : f.DAT_NBUTANE.Text = "0.3" : f.DAT_IPENTANE.Text = "0.05"
+                              f.DAT_NPENTANE.Text = "0.165" : f.DAT_HEXANE.Text = "0.215" : f.DAT_HEPTANE.Text = "0.088" : f.DAT_OCTANE.Text = "0.024"
+                              f.DAT_NONANE.Text = "0.015" : f.DAT_DECANE.Text = "0.009" : f.DAT_HYDROGEN.Text = "0.4" : f.DAT_OXYGEN.Text = "0.5"
+                              f.DAT_CMONOXIDE.Text = "0.2" : f.DAT_WATER.Text = "0.01" : f.DAT_HSULFIDE.Text = "0.25" : f.DAT_HELIUM.Text = "0.7"
+                              f.DAT_ARGON.Text = "0.1"
+                          End Sub)
+        Return NIST
+    End Function
+
+    ''' <summary>Sonic Velocity of the NIST mixture at 400 K and 50000 kPa (Abs) in m/s by the given method.</summary>
+    Private Shared Function SonicOfNistGas(method As String) As CalcSonic
+        Dim gas = NistGasFile()
+        Dim f = Ui.Open(Of CalcSonic)(Function(m) m.mnu_gp_sos)
+        Ui.Responder = BaseConditionsWith(gas, "None")
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BASE)
+                   Ui.Pick(f.LST_METHOD, method)
+                   Ui.Pick(f.UNIT_LST_PUS, "kPa (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Kelvin") : Ui.Pick(f.UNIT_LST_VELUS, "Metres/sec")
+                   f.DAT_P.Text = "50000" : f.DAT_T.Text = "400"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' AGA8 2017 detail (the program's own FNCT_AGA8_17D): NIST AGA8 reference code, DETAIL example
+    ''' output at 400 K, 50000 kPa: Z = 1.173801364147326, speed of sound 712.6393684057903 m/s. The
+    ''' expanded-range questions (pressure, temperature, components) are answered Yes.
+    ''' </summary>
+    <Fact>
+    Public Sub SonicVelocityAga8DetailMatchesTheNistReference()
+        Dim f = SonicOfNistGas("American Gas Association Report No 8 2017 - Detail")
+        Assert.Equal(712.639, Num(f.DAT_SONIC), 2)
+        Assert.Contains("Compressibility Factor = 1.173801", Ui.Get(Function() f.DAT_OTHER.Text))
+    End Sub
+
+    ''' <summary>
+    ''' GERG-2008 (the program's own FNCT_GERG_08): NIST AGA8 reference code, GERG-2008 example output
+    ''' at 400 K, 50000 kPa: Z = 1.174690666383717, speed of sound 714.4248840596024 m/s.
+    ''' </summary>
+    <Fact>
+    Public Sub SonicVelocityGerg2008MatchesTheNistReference()
+        Dim f = SonicOfNistGas("American Gas Association Report No 8 2017 - GERG 2008")
+        Assert.Equal(714.425, Num(f.DAT_SONIC), 2)
+        Assert.Contains("Compressibility Factor = 1.174690", Ui.Get(Function() f.DAT_OTHER.Text))
     End Sub
 
     ''' <summary>
