@@ -49,7 +49,7 @@ Partial Friend Class ViewProp
 
         ' Printed width of the full alphabet in the print font. It is used only to build the scale
         ' ratio on the next line.
-        TAB_LENGTH = PRINT_EVENT.Graphics.MeasureString("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", PRINT_FONT).Width
+        TAB_LENGTH = Print_Text_Size(PRINT_EVENT.Graphics, "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", PRINT_FONT).Width
         ' Ratio of that printed width to Get_Text_Width's result for the same string at the grid's
         ' font size, passed to Grid_Columns as a scale factor.
         TAB_MARG = TAB_LENGTH / Get_Text_Width("ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz", GRD.Font.Size)
@@ -123,7 +123,7 @@ Partial Friend Class ViewProp
                     PRINT_STR = Format(PRINT_CNT, "")
                     ' Centres the row number within column 0: the left margin plus half of the
                     ' column width left over after the text.
-                    WID_POS = CSng(PG_LMARG + (PAGE_COL_WID(0) - PRINT_EVENT.Graphics.MeasureString(PRINT_STR, PRINT_FONT).Width) * 0.5)
+                    WID_POS = CSng(PG_LMARG + (PAGE_COL_WID(0) - Print_Text_Size(PRINT_EVENT.Graphics, PRINT_STR, PRINT_FONT).Width) * 0.5)
                     PRINT_Y = LAST_Y
                     ' COL_WID tracks the left edge of the column being printed. It starts just
                     ' right of the row-number column.
