@@ -310,10 +310,13 @@ Public Class PropertyTableTests
     ''' Valves &amp; Fittings > Edit Relief Valve Properties: Copy puts the table on the clipboard, a
     ''' line per record with the record number first and tabs between cells. Pasted back whole its
     ''' items are one more than the data columns, and No to that warning pastes nothing; a record
-    ''' edited as a spreadsheet line (without its number) pastes in above the current row.
+    ''' edited as a spreadsheet line (without its number) pastes in above the current row; saved over
+    ''' the table, Relief Valve Values offers it.
     ''' </summary>
     <Fact>
-    Public Sub ReliefValveRecordsCopiedAndPastedThroughTheClipboard()
+    Public Sub ReliefValveRecordsCopiedPastedAndSavedReachReliefValveValues()
+        Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.RLF_PROP & ".lpf")
+        Dim shipped = File.ReadAllBytes(table)
         Dim v As ViewProp = Nothing
         Try
             Ui.Responder = Function(f, w)
@@ -342,13 +345,19 @@ Public Class PropertyTableTests
             Assert.Equal({rows(0), "289H TEST", rows(1)}, Codes(v).Take(3).ToArray())
             Assert.Equal(copied(1).Split(vbTab(0)).Skip(3).ToArray(), Ui.Get(Function() v.GRD_PROP.Rows(1).Cells.Cast(Of DataGridViewCell)().Skip(3).Select(Function(c) CStr(c.Value)).ToArray()))
             Assert.Equal(Enumerable.Range(1, rows.Length + 1).ToArray(), Ui.Get(Function() v.GRD_PROP.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("REC").Value)).ToArray()))
-        Finally
-            Ui.Responder = Function(f, w)
-                               If w = "Save Changes To The Property Table." Then Return Press(f, 1)
-                               Return Keep(f, Nothing)
-                           End Function
-            Ui.Run(Sub() v?.CMD_CLOSE.PerformClick())
+            Ui.Run(Sub()
+                       Ui.Click(v.IMG_SAVE)
+                       Ui.Click(v.CMD_CLOSE)
+                   End Sub)
             Ui.Responder = Nothing
+            Dim calc = Ui.Open(Of CalcRelief)(Function(m) m.mnu_vf_rlfvlv)
+            Assert.Contains("289H TEST", Items(calc.LST_ST))
+            Ui.Run(Sub() Ui.Click(calc.CMD_CANCEL)) ' leaves the window's shipped settings as they were
+        Finally
+            Ui.Responder = Nothing
+            File.WriteAllBytes(table, shipped)
+            File.Delete(table & ".bak")
+            Ui.Run(Sub() FNCT_PROP.Read_Rlf_Prop())
         End Try
     End Sub
 
@@ -501,6 +510,68 @@ Public Class PropertyTableTests
         Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
         Ui.Responder = Nothing
     End Sub
+
+    ''' <summary>Answers Print Settings with the PDF printer and Print, and Yes to a table wider than the page.</summary>
+    Private Shared Function PrintToPdf(f As Form, w As String) As Boolean
+        If w.Contains("Than Available Page Width") Then Return Press(f, 0)
+        Dim p = TryCast(f, SetPrint)
+        If p Is Nothing Then Return False
+        Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1"
+        Ui.Click(p.CMD_PRINT)
+        Return True
+    End Function
+
+    ''' <summary>Runs a print and returns the text of the new PDF in the PDF printer's folder that holds the marker ("" if none comes).</summary>
+    Private Shared Function PrintedPdf(print As Action, marker As String) As String
+        Const folder = "/tmp/lantania-pdf"
+        Dim before = Directory.GetFiles(folder)
+        Ui.Run(print)
+        Dim limit = DateTime.Now.AddSeconds(60)
+        Do
+            Threading.Thread.Sleep(1000)
+            For Each pdf In Directory.GetFiles(folder).Except(before)
+                Dim run = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Dim text = run.StandardOutput.ReadToEnd()
+                run.WaitForExit()
+                If text.Contains(marker) Then Return text
+            Next
+        Loop While DateTime.Now < limit
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Utilities > Edit Property Table > EFVs: the second EFV's code changed and saved over the table
+    ''' prints under the table's name, its columns split across sheets (page 1.1, 1.2...) since they are
+    ''' wider than the page; Excess Flow Valve Sizing then offers the new code.
+    ''' </summary>
+    <Fact>
+    Public Sub EfvRecordRenamedSavedPrintedAndOfferedByTheEfvCalculation()
+        Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.EFV_PROP & ".epf")
+        Dim shipped = File.ReadAllBytes(table)
+        Try
+            Ui.Responder = Function(f, w) PrintToPdf(f, w) OrElse Keep(f, Nothing)
+            Dim v = OpenTable(Function(m) m.mnu_prop_efv)
+            Ui.Run(Sub()
+                       Type(v, 1, "ST_CODE", "UMAC 1/2 CTS 500 B")
+                       Ui.Click(v.IMG_SAVE)
+                   End Sub)
+            Dim text = PrintedPdf(Sub() Ui.Click(v.IMG_PRINT), "efv.epf")
+            Assert.Contains("Property Table Editor", text)
+            Assert.Matches("2\s+Yes\s+UMAC 1/2 CTS 500 B", text)
+            Assert.Contains("Page 1.2", text)
+            Ui.Run(Sub() Ui.Click(v.CMD_CLOSE))
+            Ui.Responder = Nothing
+            Dim c = Ui.Open(Of CalcEFV)(Function(m) m.mnu_vf_efv)
+            Assert.Contains("UMAC 1/2 CTS 500 B", Items(c.LST_EFV))
+            Ui.Run(Sub() Ui.Click(c.CMD_CANCEL)) ' leaves the window's shipped settings as they were
+        Finally
+            Ui.Responder = Nothing
+            File.WriteAllBytes(table, shipped)
+            File.Delete(table & ".bak")
+            Ui.Run(Sub() FNCT_PROP.Read_EFV_Prop())
+        End Try
+    End Sub
+
     Private Shared Function Rows(t As Table_Reg) As String()
         Return Ui.Get(Function() t.GRD.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value)))).ToArray())
     End Function
@@ -585,10 +656,10 @@ Public Class PropertyTableTests
     ''' <summary>
     ''' The capacity table's menu button: Graph draws capacity against inlet pressure with a series
     ''' and one of its points per outlet pressure (35, 50, 75 and 100 psig: 7, 6, 6 and 5 points), and Copy puts the
-    ''' column headings and the rows on the clipboard, tab separated.
+    ''' column headings and the rows on the clipboard, tab separated; Print lands the table as a PDF.
     ''' </summary>
     <Fact>
-    Public Sub CapacityTableGraphedAndCopied()
+    Public Sub CapacityTableGraphedCopiedAndPrinted()
         Ui.Responder = Function(f, w) Keep(f, "f627_1in_38.rtb")
         Dim t = Ui.Open(Of Table_Reg)(Function(m) m.mnu_util_regtbl)
         Ui.Run(Sub()
@@ -610,6 +681,11 @@ Public Class PropertyTableTests
         Dim lines = Ui.Get(Function() Clipboard.GetText()).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal({"Inlet Pressure, Psi" & vbTab & "Outlet Pressure, Psi" & vbTab & "Capacity, Cfh", "60" & vbTab & "35" & vbTab & "6380"}, lines.Take(2).ToArray())
         Assert.Equal(25, lines.Length)
+        Ui.Responder = Function(f, w) PrintToPdf(f, w)
+        Dim text = PrintedPdf(Sub() Ui.Click(t.CMD_PRINT), "Fisher 627")
+        Ui.Responder = Nothing
+        Assert.StartsWith("Regulator Capacity Table", text.TrimStart())
+        Assert.Matches("60\s+35\s+6380", text)
         Ui.Run(Sub() Ui.Click(t.CMD_CANCEL))
     End Sub
 
