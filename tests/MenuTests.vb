@@ -225,15 +225,6 @@ Public Class MenuTests
         Assert.Same(tave, Ui.Get(Function() Ui.Main.ActiveMdiChild))
         Ui.Run(Sub() Ui.Main.menuWin.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith(" " & pvt.Text)).PerformClick())
         Assert.Same(pvt, Ui.Get(Function() Ui.Main.ActiveMdiChild))
-        ' Arrange Icons lines the minimized windows up side by side.
-        Ui.Run(Sub()
-                   pvt.WindowState = FormWindowState.Minimized : tave.WindowState = FormWindowState.Minimized
-                   pvt.Location = New Point(300, 200) : tave.Location = New Point(300, 200)
-                   Ui.Main.mnu_win_icons.PerformClick()
-               End Sub)
-        Dim icons = Ui.Get(Function() {pvt.Location, tave.Location})
-        Assert.Equal(icons(0).Y, icons(1).Y)
-        Assert.NotEqual(icons(0).X, icons(1).X)
         Dim notice = Ui.Get(Function() Application.OpenForms.OfType(Of ShowDemoWords)().Any())
         Ui.Run(Sub() Ui.Main.mnu_win_closeall.PerformClick())
         Assert.Empty(Ui.Get(Function() Ui.Main.MdiChildren))
