@@ -318,13 +318,13 @@ Partial Friend Class CalcMonitor
         TXT_FONT = New System.Drawing.Font(PRINT_FONT, System.Drawing.FontStyle.Regular)
         ' The height of the supply text is measured once and used for every label and symbol, so
         ' all are raised by the same amount above their control's top.
-        TXT_HEIGHT = PRINT_EVENT.Graphics.MeasureString(SUP_TXT, TXT_FONT).Height
-        PRINT_EVENT.Graphics.DrawString(SUP_TXT, TXT_FONT, PRINT_BRUSH, LBL_SUPPLY.Left * SCALE + XOFF, LBL_SUPPLY.Top * SCALE + YOFF - TXT_HEIGHT)
-        PRINT_EVENT.Graphics.DrawString(UPR_TXT, TXT_FONT, PRINT_BRUSH, LBL_UPREG.Left * SCALE + XOFF, LBL_UPREG.Top * SCALE + YOFF - TXT_HEIGHT)
-        PRINT_EVENT.Graphics.DrawString(INT_TXT, TXT_FONT, PRINT_BRUSH, LBL_INT.Left * SCALE + XOFF, LBL_INT.Top * SCALE + YOFF - TXT_HEIGHT)
-        PRINT_EVENT.Graphics.DrawString(DNR_TXT, TXT_FONT, PRINT_BRUSH, LBL_DNREG.Left * SCALE + XOFF, LBL_DNREG.Top * SCALE + YOFF - TXT_HEIGHT)
-        PRINT_EVENT.Graphics.DrawString(DWN_TXT, TXT_FONT, PRINT_BRUSH, LBL_DNPIPE.Left * SCALE + XOFF, LBL_DNPIPE.Top * SCALE + YOFF - TXT_HEIGHT)
-        PRINT_EVENT.Graphics.DrawString(OUT_TXT, TXT_FONT, PRINT_BRUSH, LBL_OUTLET.Left * SCALE + XOFF, LBL_OUTLET.Top * SCALE + YOFF - TXT_HEIGHT)
+        TXT_HEIGHT = Print_Text_Size(PRINT_EVENT.Graphics, SUP_TXT, TXT_FONT).Height
+        Print_Text(PRINT_EVENT.Graphics, SUP_TXT, TXT_FONT, PRINT_BRUSH, LBL_SUPPLY.Left * SCALE + XOFF, LBL_SUPPLY.Top * SCALE + YOFF - TXT_HEIGHT)
+        Print_Text(PRINT_EVENT.Graphics, UPR_TXT, TXT_FONT, PRINT_BRUSH, LBL_UPREG.Left * SCALE + XOFF, LBL_UPREG.Top * SCALE + YOFF - TXT_HEIGHT)
+        Print_Text(PRINT_EVENT.Graphics, INT_TXT, TXT_FONT, PRINT_BRUSH, LBL_INT.Left * SCALE + XOFF, LBL_INT.Top * SCALE + YOFF - TXT_HEIGHT)
+        Print_Text(PRINT_EVENT.Graphics, DNR_TXT, TXT_FONT, PRINT_BRUSH, LBL_DNREG.Left * SCALE + XOFF, LBL_DNREG.Top * SCALE + YOFF - TXT_HEIGHT)
+        Print_Text(PRINT_EVENT.Graphics, DWN_TXT, TXT_FONT, PRINT_BRUSH, LBL_DNPIPE.Left * SCALE + XOFF, LBL_DNPIPE.Top * SCALE + YOFF - TXT_HEIGHT)
+        Print_Text(PRINT_EVENT.Graphics, OUT_TXT, TXT_FONT, PRINT_BRUSH, LBL_OUTLET.Left * SCALE + XOFF, LBL_OUTLET.Top * SCALE + YOFF - TXT_HEIGHT)
 
 
         ' The configuration's item data picks which symbol pair is printed; within each, mode 1

@@ -118,14 +118,14 @@ Partial Friend Class CalcRegRlf
         ' The height of one line of the supply label is used to lift every label and image. Text
         ' is therefore drawn one line above its label's top edge, e.g. a label at form top 100
         ' with scale 1.25 and text height 14 prints at VERT_REF + 111.
-        TXT_HT = PRINT_EVENT.Graphics.MeasureString(TXT2, OLDFONT).Height
+        TXT_HT = Print_Text_Size(PRINT_EVENT.Graphics, TXT2, OLDFONT).Height
 
-        PRINT_EVENT.Graphics.DrawString(TXT2, OLDFONT, PRINT_BRUSH, LBL_SUPPLY.Left * SCALE + HOR_REF, LBL_SUPPLY.Top * SCALE + VERT_REF - TXT_HT)
-        PRINT_EVENT.Graphics.DrawString(TXT3, OLDFONT, PRINT_BRUSH, LBL_REG.Left * SCALE + HOR_REF, LBL_REG.Top * SCALE + VERT_REF - TXT_HT)
-        PRINT_EVENT.Graphics.DrawString(TXT4, OLDFONT, PRINT_BRUSH, LBL_INT.Left * SCALE + HOR_REF, LBL_INT.Top * SCALE + VERT_REF - TXT_HT)
-        PRINT_EVENT.Graphics.DrawString(TXT5, OLDFONT, PRINT_BRUSH, LBL_RLF.Left * SCALE + HOR_REF, LBL_RLF.Top * SCALE + VERT_REF - TXT_HT)
-        PRINT_EVENT.Graphics.DrawString(TXT7, OLDFONT, PRINT_BRUSH, LBL_STACK.Left * SCALE + HOR_REF, LBL_STACK.Top * SCALE + VERT_REF - TXT_HT)
-        PRINT_EVENT.Graphics.DrawString(TXT6, OLDFONT, PRINT_BRUSH, LBL_OUTLET.Left * SCALE + HOR_REF, LBL_OUTLET.Top * SCALE + VERT_REF - TXT_HT)
+        Print_Text(PRINT_EVENT.Graphics, TXT2, OLDFONT, PRINT_BRUSH, LBL_SUPPLY.Left * SCALE + HOR_REF, LBL_SUPPLY.Top * SCALE + VERT_REF - TXT_HT)
+        Print_Text(PRINT_EVENT.Graphics, TXT3, OLDFONT, PRINT_BRUSH, LBL_REG.Left * SCALE + HOR_REF, LBL_REG.Top * SCALE + VERT_REF - TXT_HT)
+        Print_Text(PRINT_EVENT.Graphics, TXT4, OLDFONT, PRINT_BRUSH, LBL_INT.Left * SCALE + HOR_REF, LBL_INT.Top * SCALE + VERT_REF - TXT_HT)
+        Print_Text(PRINT_EVENT.Graphics, TXT5, OLDFONT, PRINT_BRUSH, LBL_RLF.Left * SCALE + HOR_REF, LBL_RLF.Top * SCALE + VERT_REF - TXT_HT)
+        Print_Text(PRINT_EVENT.Graphics, TXT7, OLDFONT, PRINT_BRUSH, LBL_STACK.Left * SCALE + HOR_REF, LBL_STACK.Top * SCALE + VERT_REF - TXT_HT)
+        Print_Text(PRINT_EVENT.Graphics, TXT6, OLDFONT, PRINT_BRUSH, LBL_OUTLET.Left * SCALE + HOR_REF, LBL_OUTLET.Top * SCALE + VERT_REF - TXT_HT)
 
         ' Item data 1 of the mode list draws the failed regulator and the open relief valve. Any
         ' other value draws the normal regulator and the closed relief valve.

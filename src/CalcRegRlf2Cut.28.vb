@@ -112,13 +112,13 @@ Partial Class CalcRegRlf2Cut
         Dim FONT As New Font(PRINT_FONT, FontStyle.Regular)
         ' The height of the first caption is used for every caption and image. Each one is raised
         ' by one text height above its control's top.
-        XL_HT = PRINT_EVENT.Graphics.MeasureString(SUP1, FONT).Height
+        XL_HT = Print_Text_Size(PRINT_EVENT.Graphics, SUP1, FONT).Height
 
-        PRINT_EVENT.Graphics.DrawString(SUP1, FONT, PRINT_BRUSH, LBL_SCH_SUP1.Left * FORM_SCALEYF + XOFF, LBL_SCH_SUP1.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(REG1, FONT, PRINT_BRUSH, LBL_SCH_REG1.Left * FORM_SCALEYF + XOFF, LBL_SCH_REG1.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(INT1, FONT, PRINT_BRUSH, LBL_SCH_INT1.Left * FORM_SCALEYF + XOFF, LBL_SCH_INT1.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(RLF1, FONT, PRINT_BRUSH, LBL_SCH_RLF1.Left * FORM_SCALEYF + XOFF, LBL_SCH_RLF1.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(STK1, FONT, PRINT_BRUSH, LBL_SCH_STK1.Left * FORM_SCALEYF + XOFF, LBL_SCH_STK1.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, SUP1, FONT, PRINT_BRUSH, LBL_SCH_SUP1.Left * FORM_SCALEYF + XOFF, LBL_SCH_SUP1.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, REG1, FONT, PRINT_BRUSH, LBL_SCH_REG1.Left * FORM_SCALEYF + XOFF, LBL_SCH_REG1.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, INT1, FONT, PRINT_BRUSH, LBL_SCH_INT1.Left * FORM_SCALEYF + XOFF, LBL_SCH_INT1.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, RLF1, FONT, PRINT_BRUSH, LBL_SCH_RLF1.Left * FORM_SCALEYF + XOFF, LBL_SCH_RLF1.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, STK1, FONT, PRINT_BRUSH, LBL_SCH_STK1.Left * FORM_SCALEYF + XOFF, LBL_SCH_STK1.Top * FORM_SCALEYF + YOFF - XL_HT)
 
         ' The second stage follows the same rules and adds the outlet piping list.
         If DAT_OK Then
@@ -165,12 +165,12 @@ Partial Class CalcRegRlf2Cut
             RLF2 = LBL_SCH_RLF2.Text
 
         End If
-        PRINT_EVENT.Graphics.DrawString(SUP2, FONT, PRINT_BRUSH, LBL_SCH_SUP2.Left * FORM_SCALEYF + XOFF, LBL_SCH_SUP2.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(REG2, FONT, PRINT_BRUSH, LBL_SCH_REG2.Left * FORM_SCALEYF + XOFF, LBL_SCH_REG2.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(INT2, FONT, PRINT_BRUSH, LBL_SCH_INT2.Left * FORM_SCALEYF + XOFF, LBL_SCH_INT2.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(RLF2, FONT, PRINT_BRUSH, LBL_SCH_RLF2.Left * FORM_SCALEYF + XOFF, LBL_SCH_RLF2.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(STK2, FONT, PRINT_BRUSH, LBL_SCH_STK2.Left * FORM_SCALEYF + XOFF, LBL_SCH_STK2.Top * FORM_SCALEYF + YOFF - XL_HT)
-        PRINT_EVENT.Graphics.DrawString(OUT2, FONT, PRINT_BRUSH, LBL_SCH_OUT.Left * FORM_SCALEYF + XOFF, LBL_SCH_OUT.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, SUP2, FONT, PRINT_BRUSH, LBL_SCH_SUP2.Left * FORM_SCALEYF + XOFF, LBL_SCH_SUP2.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, REG2, FONT, PRINT_BRUSH, LBL_SCH_REG2.Left * FORM_SCALEYF + XOFF, LBL_SCH_REG2.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, INT2, FONT, PRINT_BRUSH, LBL_SCH_INT2.Left * FORM_SCALEYF + XOFF, LBL_SCH_INT2.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, RLF2, FONT, PRINT_BRUSH, LBL_SCH_RLF2.Left * FORM_SCALEYF + XOFF, LBL_SCH_RLF2.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, STK2, FONT, PRINT_BRUSH, LBL_SCH_STK2.Left * FORM_SCALEYF + XOFF, LBL_SCH_STK2.Top * FORM_SCALEYF + YOFF - XL_HT)
+        Print_Text(PRINT_EVENT.Graphics, OUT2, FONT, PRINT_BRUSH, LBL_SCH_OUT.Left * FORM_SCALEYF + XOFF, LBL_SCH_OUT.Top * FORM_SCALEYF + YOFF - XL_HT)
 
         ' Modes 0, 1, 6 and 7 draw both regulators failed and both reliefs open. Mode 3 draws only
         ' the first regulator failed and the first relief open. Mode 4 draws only the second pair

@@ -96,13 +96,13 @@ Partial Class CalcRlfSys
             PRT_PEN_FONT = New System.Drawing.Font(PRINT_FONT, FontStyle.Regular)
             ' The height of one text line is subtracted from each label's top below, so every
             ' string prints one line above its label's position.
-            BX_LCH = PRINT_EVENT.Graphics.MeasureString(STR_CLC, PRT_PEN_FONT).Height
+            BX_LCH = Print_Text_Size(PRINT_EVENT.Graphics, STR_CLC, PRT_PEN_FONT).Height
 
             'Top Left
-            PRINT_EVENT.Graphics.DrawString(STR_CLC, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_UPIPE.Left * SCAL + X_MARG, LBL_SCHE_UPIPE.Top * SCAL + Y_MARG - BX_LCH)
-            PRINT_EVENT.Graphics.DrawString(STR_VAL, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_RLFV.Left * SCAL + X_MARG, LBL_SCHE_RLFV.Top * SCAL + Y_MARG - BX_LCH)
+            Print_Text(PRINT_EVENT.Graphics, STR_CLC, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_UPIPE.Left * SCAL + X_MARG, LBL_SCHE_UPIPE.Top * SCAL + Y_MARG - BX_LCH)
+            Print_Text(PRINT_EVENT.Graphics, STR_VAL, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_RLFV.Left * SCAL + X_MARG, LBL_SCHE_RLFV.Top * SCAL + Y_MARG - BX_LCH)
             'Bottom Left
-            PRINT_EVENT.Graphics.DrawString(STR_STK, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_STACK.Left * SCAL + X_MARG, LBL_SCHE_STACK.Top * SCAL + Y_MARG - BX_LCH)
+            Print_Text(PRINT_EVENT.Graphics, STR_STK, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_STACK.Left * SCAL + X_MARG, LBL_SCHE_STACK.Top * SCAL + Y_MARG - BX_LCH)
             'Top Center
             PRINT_EVENT.Graphics.DrawImage(IMG_RLF_NORM.Image, (IMG_RLF_NORM.Left - 4) * SCAL + X_MARG, IMG_RLF_NORM.Top * SCAL + Y_MARG - BX_LCH)
             PRT_PEN.Dispose()

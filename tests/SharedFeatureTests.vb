@@ -50,7 +50,7 @@ Public Class SharedFeatureTests
     End Function
 
     ''' <summary>Answers Print Settings with the PDF printer, one copy, 1 inch margins and portrait, then Print (or Cancel).</summary>
-    Private Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False) As Boolean
+    Friend Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False) As Boolean
         Dim p = TryCast(d, SetPrint)
         If p Is Nothing Then Return False
         Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1" : p.CK_LAND.Checked = False
@@ -60,7 +60,7 @@ Public Class SharedFeatureTests
     End Function
 
     ''' <summary>The text of the first PDF to land in the printer's folder that is not in before, or "" when none comes in time.</summary>
-    Private Shared Function PdfText(before As String(), seconds As Integer) As String
+    Friend Shared Function PdfText(before As String(), seconds As Integer) As String
         Dim limit = DateTime.Now.AddSeconds(seconds)
         Do
             Dim pdf = Directory.GetFiles(PdfDir).Except(before).FirstOrDefault()
@@ -76,10 +76,13 @@ Public Class SharedFeatureTests
         Return ""
     End Function
 
-    ''' <summary>Clicks a window's print button, answers Print Settings and returns the text of the PDF the print lands as.</summary>
-    Private Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False) As String
+    ''' <summary>
+    ''' Clicks a window's print button, answers Print Settings (and any other dialog with <paramref name="other"/>)
+    ''' and returns the text of the PDF the print lands as.
+    ''' </summary>
+    Friend Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False, Optional other As Func(Of Form, Boolean) = Nothing) As String
         Dim before = Directory.GetFiles(PdfDir)
-        Ui.Responder = Function(d, words) PrintSettings(d, cancel)
+        Ui.Responder = Function(d, words) PrintSettings(d, cancel) OrElse (other IsNot Nothing AndAlso other(d))
         Ui.Run(Sub() Ui.Click(button()))
         Ui.Responder = Nothing
         Return PdfText(before, If(cancel, 5, 40))

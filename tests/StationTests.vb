@@ -427,4 +427,57 @@ Public Class StationTests
         Ui.Run(Sub() Ui.Click(e.CMD_CALC))
         Assert.Equal(Num(c.DAT_PIN_UP), Num(e.DAT_PIN_UP), 3)
     End Sub
+
+    ''' <summary>A station window's control by its designer name (the four windows name theirs alike).</summary>
+    Private Shared Function Named(f As Form, name As String) As Control
+        Return Ui.Get(Function() f.Controls.Find(name, True).Single())
+    End Function
+
+    ''' <summary>
+    ''' J2: each station window, given a station identification, prints its standard report through
+    ''' Print Settings and the print options (left at Standard) with its schematic: the piping labels
+    ''' land in it, and its regulator and relief valve symbols are the form's blank placeholder images.
+    ''' </summary>
+    <Fact>
+    Public Sub StationWindowsPrintTheirSchematicAndStation()
+        Dim windows As Form() = {Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE),
+                                 Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE),
+                                 Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE),
+                                 Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)}
+        For Each f In windows
+            Dim id = "PRINTED-" & f.GetType().Name.ToUpper()
+            Ui.Run(Sub() Named(f, "DAT_STA_ID").Text = id)
+            ' A print error is answered with Cancel (its box closed), so a failing print ends instead of retrying.
+            Dim text = SharedFeatureTests.Printed(Function() Named(f, "CMD_PRINT"), other:=Function(d)
+                                                                                       If Not Ui.Text(d).Contains("Print Error") Then Return False
+                                                                                       d.Close()
+                                                                                       Return True
+                                                                                   End Function)
+            Assert.Contains("- Standard Report", text)
+            Assert.Matches("Schematic\.\.\.[\s\S]*(Piping|Supply 1)\.\.\.[\s\S]*General Data\.\.\.", text)
+            Assert.Contains(id, text)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' J9: the print options a station window opens (SetOutput) choose the report: Inspection Form
+    ''' prints the inspection sheet with its field check list and none of the standard report's
+    ''' schematic.
+    ''' </summary>
+    <Fact>
+    Public Sub StationPrintOptionsChooseTheInspectionForm()
+        Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
+        Ui.Run(Sub() f.DAT_STA_ID.Text = "INSPECTED-1")
+        Dim text = SharedFeatureTests.Printed(Function() f.CMD_PRINT, other:=Function(d)
+                                                                              Dim o = TryCast(d, SetOutput)
+                                                                              If o Is Nothing Then Return False
+                                                                              o.OPT_INSPEC.Checked = True
+                                                                              Ui.Click(o.CMD_CONT)
+                                                                              Return True
+                                                                          End Function)
+        Assert.Contains("Relief Valve & Piping System - Inspection", text)
+        Assert.Contains("Field Inspection...", text)
+        Assert.Matches("Station ID:\s+INSPECTED-1", text)
+        Assert.DoesNotContain("Schematic...", text)
+    End Sub
 End Class
