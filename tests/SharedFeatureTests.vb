@@ -50,7 +50,7 @@ Public Class SharedFeatureTests
     End Function
 
     ''' <summary>Answers Print Settings with the PDF printer, one copy, 1 inch margins and portrait, then Print (or Cancel).</summary>
-    Friend Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False) As Boolean
+    Private Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False) As Boolean
         Dim p = TryCast(d, SetPrint)
         If p Is Nothing Then Return False
         Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1" : p.CK_LAND.Checked = False
@@ -60,7 +60,7 @@ Public Class SharedFeatureTests
     End Function
 
     ''' <summary>The text of the first PDF to land in the printer's folder that is not in before, or "" when none comes in time.</summary>
-    Friend Shared Function PdfText(before As String(), seconds As Integer) As String
+    Private Shared Function PdfText(before As String(), seconds As Integer) As String
         Dim limit = DateTime.Now.AddSeconds(seconds)
         Do
             Dim pdf = Directory.GetFiles(PdfDir).Except(before).FirstOrDefault()
