@@ -76,10 +76,13 @@ Public Class SharedFeatureTests
         Return ""
     End Function
 
-    ''' <summary>Clicks a window's print button, answers Print Settings and returns the text of the PDF the print lands as.</summary>
-    Private Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False) As String
+    ''' <summary>
+    ''' Clicks a window's print button, answers Print Settings (and any other dialog with <paramref name="other"/>)
+    ''' and returns the text of the PDF the print lands as.
+    ''' </summary>
+    Friend Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False, Optional other As Func(Of Form, Boolean) = Nothing) As String
         Dim before = Directory.GetFiles(PdfDir)
-        Ui.Responder = Function(d, words) PrintSettings(d, cancel)
+        Ui.Responder = Function(d, words) PrintSettings(d, cancel) OrElse (other IsNot Nothing AndAlso other(d))
         Ui.Run(Sub() Ui.Click(button()))
         Ui.Responder = Nothing
         Return PdfText(before, If(cancel, 5, 40))
