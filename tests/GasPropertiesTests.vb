@@ -247,12 +247,12 @@ Public Class GasPropertiesTests
     End Sub
 
     ''' <summary>
-    ''' gas90 at 500 psia and 60 F: the three composition methods (the program's own AGA 10, AGA8-2017
-    ''' and GERG-2008 code) agree on about 1323 ft/s (403 m/s). AGA 10 takes the entered Z after the
+    ''' gas90 at 500 psia and 60 F: AGA 10 gives about 1323 ft/s (403 m/s), as AGA8-2017 and GERG-2008 do
+    ''' (their own tests below pin them to published figures). AGA 10 takes the entered Z after the
     ''' user ignores its AGA8-92 warning; with AGA8-92 as the Z method it stops at the licence message.
     ''' </summary>
     <Fact>
-    Public Sub SonicVelocityCompositionMethodsAgree()
+    Public Sub SonicVelocityAga10ComputesFromTheComposition()
         Dim gas = GasFile()
         Dim f = Ui.Open(Of CalcSonic)(Function(m) m.mnu_gp_sos)
         Dim calc = Sub(method As String)
@@ -265,10 +265,8 @@ Public Class GasPropertiesTests
                               End Sub)
                    End Sub
         Ui.Responder = BaseConditionsWith(gas, "None - Entered Values")
-        For Each method In {"American Gas Association Report No 10 2003", "American Gas Association Report No 8 2017 - Detail", "American Gas Association Report No 8 2017 - GERG 2008"}
-            calc(method)
-            Assert.InRange(Num(f.DAT_SONIC), 1320.0, 1326.0)
-        Next
+        calc("American Gas Association Report No 10 2003")
+        Assert.InRange(Num(f.DAT_SONIC), 1320.0, 1326.0)
         Ui.Responder = BaseConditionsWith(gas, "AGA8-92-Detailed")
         calc("American Gas Association Report No 10 2003")
         Ui.Responder = Nothing
