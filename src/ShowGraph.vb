@@ -58,7 +58,7 @@ Public Class ShowGraph
 
     End Sub
 
-    Private Sub Chart_Graph_GetToolTipText(sender As Object, e As DataVisualization.Charting.ToolTipEventArgs)
+    Private Sub Chart_Graph_GetToolTipText(sender As Object, e As DataVisualization.Charting.ToolTipEventArgs) Handles CHART_GRAPH.GetToolTipText
 
         Dim res As Object
 
@@ -75,7 +75,7 @@ Public Class ShowGraph
 
     End Sub
 
-    Private Sub Chart_Graph_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Chart_Graph_MouseDown(sender As Object, e As MouseEventArgs) Handles CHART_GRAPH.MouseDown
 
         Dim res As Object
 
