@@ -211,6 +211,7 @@ L1:
     Private Sub Show_Graph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Call Set_ToolTips()
+        Call Show_Graph_Resize(Me, e)
 
     End Sub
 

@@ -516,7 +516,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         ' are zoomable; the box in the plot's corner goes back to the full view.
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
-            If e.Button <> MouseButtons.Left OrElse _painted Is Nothing OrElse ChartAreas.Count = 0 Then Return
+            ' A MouseDown handler that showed a box (the point values) saw the button let go there.
+            If e.Button <> MouseButtons.Left OrElse (Control.MouseButtons And MouseButtons.Left) = 0 OrElse _painted Is Nothing OrElse ChartAreas.Count = 0 Then Return
             Dim a As ChartArea = ChartAreas(0)
             If IsZoomed() AndAlso ResetBox().Contains(e.Location) Then
                 For Each ax As Axis In {a.AxisX, a.AxisY}
