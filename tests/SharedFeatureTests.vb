@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports System.Threading
 Imports LantaNia
 
@@ -212,6 +214,19 @@ Public Class SharedFeatureTests
     ''' </summary>
     <Fact>
     Public Sub CalculationTableRepeatsTheWindowsOwnCalculation()
+        Dim f = Qstd()
+        Dim hot = QstdVolume(f, "50", "80")
+        Assert.Equal(1393.056, QstdVolume(f, "5", "40"), 2)
+        Dim t = QstdTable(f)
+        Dim rows = Ui.Get(Function() t.GRD.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CDbl(c.Value)).ToArray()).ToArray())
+        Assert.Equal(12, rows.Length)
+        Assert.Equal({5.0, 40.0, 1393.056}, rows(0))
+        Assert.Equal({50.0, 80.0}, rows(11).Take(2))
+        Assert.Equal(hot, rows(11)(2), 2)
+    End Sub
+
+    ''' <summary>J5's Standard Volume window with its base conditions applied (14.73 psia, 60 F, entered atmosphere, Z = 1).</summary>
+    Private Shared Function Qstd() As CalcQstd
         Dim f = Ui.Open(Of CalcQstd)(Function(m) m.mnu_meter_qstd)
         Ui.Responder = Function(d, words)
                            Dim b = TryCast(d, SetBaseCond)
@@ -225,33 +240,80 @@ Public Class SharedFeatureTests
                        End Function
         Ui.Run(Sub() Ui.Click(f.CMD_BASE))
         Ui.Responder = Nothing
-        Dim one = Function(pf As String, tf As String) CDbl(Ui.Get(Function()
-                                                                        Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PF.Text = pf
-                                                                        Ui.Pick(f.UNIT_LST_QUS1, "Cf") : f.DAT_VF.Text = "1000"
-                                                                        Ui.Pick(f.UNIT_LST_TUS1, "Fahrenheit") : f.DAT_TF.Text = tf
-                                                                        Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                                                                        f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
-                                                                        Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB.Text = "14.73"
-                                                                        Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB.Text = "60" : Ui.Pick(f.UNIT_LST_QUS2, "Cf")
-                                                                        Ui.Click(f.CALC_LBL_VB)
-                                                                        Ui.Click(f.CMD_CALC)
-                                                                        Return f.DAT_VB.Text
-                                                                    End Function))
-        Dim hot = one("50", "80")
-        Assert.Equal(1393.056, one("5", "40"), 2)
-        Dim rows = Ui.Get(Function()
-                              f.MENU_CALC_TABLE.PerformClick()
-                              Dim t = Ui.Main.MdiChildren.OfType(Of CalcTable)().Last()
-                              Ui.Pick(t.UNIT_LST_XUS, "Psi") : Ui.Pick(t.UNIT_LST_SUS, "Fahrenheit") : Ui.Pick(t.UNIT_LST_YUS, "Cf")
-                              t.DAT_X_MIN.Text = "5" : t.DAT_X_MAX.Text = "50" : t.DAT_X_INC.Text = "15"
-                              t.DAT_S_MIN.Text = "40" : t.DAT_S_MAX.Text = "80" : t.DAT_S_INC.Text = "20"
-                              Ui.Click(t.CMD_CALC)
-                              Return t.GRD.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CDbl(c.Value)).ToArray()).ToArray()
-                          End Function)
-        Assert.Equal(12, rows.Length)
-        Assert.Equal({5.0, 40.0, 1393.056}, rows(0))
-        Assert.Equal({50.0, 80.0}, rows(11).Take(2))
-        Assert.Equal(hot, rows(11)(2), 2)
+        Return f
+    End Function
+
+    ''' <summary>The volume at base conditions the window calculates for 1000 cf at a flowing pressure (psig) and temperature (F).</summary>
+    Private Shared Function QstdVolume(f As CalcQstd, pf As String, tf As String) As Double
+        Return CDbl(Ui.Get(Function()
+                               Ui.Pick(f.UNIT_LST_PUS1, "Psi") : f.DAT_PF.Text = pf
+                               Ui.Pick(f.UNIT_LST_QUS1, "Cf") : f.DAT_VF.Text = "1000"
+                               Ui.Pick(f.UNIT_LST_TUS1, "Fahrenheit") : f.DAT_TF.Text = tf
+                               Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                               f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1"
+                               Ui.Pick(f.UNIT_LST_PUS2, "Psi (Abs)") : f.DAT_PB.Text = "14.73"
+                               Ui.Pick(f.UNIT_LST_TUS2, "Fahrenheit") : f.DAT_TB.Text = "60" : Ui.Pick(f.UNIT_LST_QUS2, "Cf")
+                               Ui.Click(f.CALC_LBL_VB)
+                               Ui.Click(f.CMD_CALC)
+                               Return f.DAT_VB.Text
+                           End Function))
+    End Function
+
+    ''' <summary>The window's calculation table over flowing pressure 5-50 psig by 15 and temperature 40-80 F by 20, calculated.</summary>
+    Private Shared Function QstdTable(f As CalcQstd) As CalcTable
+        Return Ui.Get(Function()
+                          f.MENU_CALC_TABLE.PerformClick()
+                          Dim t = Ui.Main.MdiChildren.OfType(Of CalcTable)().Last()
+                          Ui.Pick(t.UNIT_LST_XUS, "Psi") : Ui.Pick(t.UNIT_LST_SUS, "Fahrenheit") : Ui.Pick(t.UNIT_LST_YUS, "Cf")
+                          t.DAT_X_MIN.Text = "5" : t.DAT_X_MAX.Text = "50" : t.DAT_X_INC.Text = "15"
+                          t.DAT_S_MIN.Text = "40" : t.DAT_S_MAX.Text = "80" : t.DAT_S_INC.Text = "20"
+                          Ui.Click(t.CMD_CALC)
+                          Return t
+                      End Function)
+    End Function
+
+    ''' <summary>
+    ''' J5: the table's graph draws one line per temperature through that temperature's grid rows, with
+    ''' the save (an image file), the copy (an image on the clipboard) and the print (a PDF) it offers.
+    ''' </summary>
+    <Fact>
+    Public Sub TableGraphDrawsEachTemperatureAndSavesCopiesAndPrints()
+        Dim f = Qstd()
+        QstdVolume(f, "5", "40")
+        Dim t = QstdTable(f)
+        Dim g = Ui.Get(Function()
+                           t.MENU_CALC_GRAPH.PerformClick()
+                           Return Ui.Main.MdiChildren.OfType(Of ShowGraph)().Last()
+                       End Function)
+        Assert.True(Ui.Get(Function() g.CMD_CON_MEN.Right <= g.ClientSize.Width)) ' the button to Save and Copy is in reach
+        ' Each line as "temperature: pressure/volume ...", read from the points' tags and from the grid.
+        Dim drawn = Ui.Get(Function() g.CHART_GRAPH.Series.Where(Function(s) s.ChartType = DataVisualization.Charting.SeriesChartType.Line).Select(Function(s) s.Name & ": " & String.Join(" ", s.Points.Select(Function(p) String.Join("/", Regex.Matches(CStr(p.Tag), "= (\S+)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value))))).ToArray())
+        Dim grid = Ui.Get(Function() t.GRD.Rows.Cast(Of DataGridViewRow)().GroupBy(Function(r) CDbl(r.Cells(1).Value)).Select(Function(s) Format(s.Key, "0.000") & ": " & String.Join(" ", s.Select(Function(r) Format(CDbl(r.Cells(0).Value), "0.000") & "/" & Format(CDbl(r.Cells(2).Value), "0.000")))).ToArray())
+        Assert.Equal(3, drawn.Length)
+        Assert.Equal(grid, drawn)
+        ' A click on a point shows its values.
+        Dim count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Dim c = g.CHART_GRAPH
+                   c.Refresh()
+                   Dim at = (From x In Enumerable.Range(0, c.Width) From y In Enumerable.Range(0, c.Height) Where c.HitTest(x, y).PointIndex <> -1 Select New Drawing.Point(x, y)).First()
+                   GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)})
+               End Sub)
+        Assert.Matches("^Flowing Pressure, Psi = [\d.]+\r\nBase Volume, Cf = [\d.]+\r\nRecord: \d+$", MessagesSince(count))
+        ' Save writes the image file the window then names.
+        Dim file = NewFile("wmf")
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
+        Ui.Run(Sub() g.MENU_SAVE.PerformClick())
+        Ui.Responder = Nothing
+        Dim identify = Process.Start(New ProcessStartInfo("identify", "-format %m """ & file & """") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+        Assert.Equal("WMF", identify.StandardOutput.ReadToEnd()) ' ImageMagick reads it as a Windows metafile
+        Assert.Equal("Graph - " & file & "...", Ui.Get(Function() g.Text))
+        count = Ui.Messages.Count
+        Ui.Run(Sub() g.MENU_CLIPBOARD.PerformClick()) ' Mono's X11 clipboard hands on no images, so only the program's word is checked
+        Assert.Equal("The Graph Has Been Copied To The Clipboard.", MessagesSince(count))
+        Dim text = Printed(Function() g.CMD_PRINT)
+        Assert.Contains("Graph - " & file & "...", text)
+        Assert.Contains("Page No 1 (Only)", text)
     End Sub
 
     ''' <summary>
