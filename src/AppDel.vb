@@ -48,6 +48,7 @@ Friend Class AppDel
         Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Call Enable_Help_CMD(Me.Name, CMD_HELP)
         ' Load User App Names
+        LST_APPS.Items.Clear()
         For I = 1 To XAPP_COUNT
             LST_APPS.Items.Add(XAPP_D(I))
         Next I

@@ -176,6 +176,17 @@ Public Class MenuTests
             Assert.Equal({"No Application Selected (Highlighted).", "Really Delete The Marker Program Application."}, Ui.Messages.Skip(seen + 1).Take(2))
             Assert.Equal(fixedItems, Ui.Get(Function() Ui.Main.mnuApp.DropDownItems.Count))
             Assert.DoesNotContain("Marker Program", Ui.Get(Function() XAPP_D.ToList()))
+            ' Opened again, Delete lists only the applications there are now.
+            Dim listed As New List(Of String)
+            Ui.Responder = Function(f, words)
+                               Dim d = TryCast(f, AppDel)
+                               If d Is Nothing Then Return False
+                               listed.AddRange(d.LST_APPS.Items.Cast(Of String)())
+                               Ui.Click(d.CMD_CANCEL)
+                               Return True
+                           End Function
+            Ui.Run(Sub() Ui.Main.mnu_app_del.PerformClick())
+            Assert.Equal(Ui.Get(Function() XAPP_D.Skip(1).Take(XAPP_COUNT).ToList()), listed)
         Finally
             Ui.Responder = Nothing
             Directory.Delete(folder, True)
