@@ -7,7 +7,7 @@ Public Class StartTests
         Assert.True(Ui.Get(Function() Ui.Main.IsMdiContainer AndAlso Ui.Main.MainMenuStrip IsNot Nothing OrElse Ui.Main.Controls.OfType(Of MenuStrip).Any()))
         Assert.Contains(Ui.Messages, Function(m) m.Contains("API License Is Invalid"))
         ' The shipped settings and property tables resolve beside the program: no table or path warning.
-        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("Not Found") OrElse m.Contains("Path"))
+        Assert.DoesNotContain(Ui.Messages.Take(Ui.StartMessages), Function(m) m.Contains("Not Found") OrElse m.Contains("Path"))
         Assert.Equal(CShort(-99), DLL_GCAPI.api_lic_ok)
         Assert.Equal(FNCT_MAIN.APP_DEMO, FNCT_GLOBAL.APP_STYLE)
         Assert.Equal(FNCT_MAIN.APP_OK, FNCT_GLOBAL.CODE_CK)

@@ -8,6 +8,8 @@ Imports System.Threading
 ''' </summary>
 Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>How many of Messages the start itself showed.</summary>
+    Public StartMessages As Integer
     ''' <summary>Called on the UI thread for each modal window; returns True when it handled it.</summary>
     Public Responder As Func(Of Form, String, Boolean)
     Private UiThread As Thread
@@ -33,6 +35,7 @@ Friend Module Ui
         End While
         If Main Is Nothing Then Throw New TimeoutException("the main window did not come up")
         Thread.Sleep(500)
+        StartMessages = Messages.Count
     End Sub
 
     ''' <summary>Runs an action on the UI thread and waits for it.</summary>
