@@ -32,14 +32,15 @@ Partial Friend Class CalcNotes
 
     ''' <summary>
     ''' Title, project, preparer and reviewer pass through MakeStr before being stored, but the
-    ''' notes text is stored exactly as typed.
+    ''' notes text is stored as typed, its lines ending CR+LF as a Windows text box gives them
+    ''' (Mono's gives LF alone), which Do_Print_Notes drops with the line end.
     ''' </summary>
     Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
         G_TITLE = MakeStr((DAT_TITLE.Text))
         G_PROJECT = MakeStr((DAT_PROJECT.Text))
         G_PREPARED = MakeStr((DAT_PREPARER.Text))
         G_REVIEWED = MakeStr((DAT_REVIEWER.Text))
-        G_NOTES = NOTES.Text
+        G_NOTES = Replace(Replace(NOTES.Text, vbCrLf, vbLf), vbLf, vbCrLf)
         APP_CANCEL = True
         Me.Close()
     End Sub

@@ -160,13 +160,13 @@ Public Class SharedFeatureTests
     End Sub
 
     ''' <summary>
-    ''' J3: notes typed for a calculation are saved and opened with it, and printed under Calculation
-    ''' Notes; sixty lines run the report on to a second page.
+    ''' J3: notes typed for a calculation (lines ended by LF, as Mono's text box gives them) are saved and
+    ''' opened with it, and printed whole under Calculation Notes; sixty lines run the report on to a second page.
     ''' </summary>
     <Fact>
     Public Sub NotesTravelWithTheCalculationAndArePrinted()
         Dim f = Pvt()
-        Dim lines = String.Join(vbCrLf, Enumerable.Range(1, 60).Select(Function(i) "note line " & i))
+        Dim lines = String.Join(vbLf, Enumerable.Range(1, 60).Select(Function(i) "note line " & i))
         Ui.Responder = Function(d, words)
                            Dim n = TryCast(d, CalcNotes)
                            If n Is Nothing Then Return False
@@ -190,8 +190,8 @@ Public Class SharedFeatureTests
                        End Function
         Ui.Run(Sub() Ui.Click(g.CMD_NOTE))
         Ui.Responder = Nothing
-        Assert.Equal({"Station 12", "P-7", lines}, shown)
-        Dim text = Printed(Function() g.CMD_PRINT)
+        Assert.Equal({"Station 12", "P-7", lines.Replace(vbLf, vbCrLf)}, shown)
+        Dim text = Printed(Function() f.CMD_PRINT)
         Assert.Contains("Calculation: Station 12", text)
         Assert.Matches("Calculation Notes:\s+note line 1\s", text)
         Assert.Contains("note line 60", text)
