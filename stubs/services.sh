@@ -73,9 +73,12 @@ if command -v cupsd >/dev/null 2>&1 && [ -x /usr/lib/cups/backend/cups-pdf ]; th
   lpstat -r 2>/dev/null | grep -q "is running" || cupsd
   for _ in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.1; done
   mkdir -p "$LANTANIA_PDF_DIR"
-  # Pages keep the orientation they are printed in (the default GSCall lets Ghostscript turn them).
-  grep -qs AutoRotatePages=/None /etc/cups/cups-pdf-PDF.conf || printf 'GSCall %s\nOut %s\n' \
+  # Pages keep the orientation they are printed in (the default GSCall lets Ghostscript turn them);
+  # each file is named by its job number, as the PostScript carries no title.
+  grep -qs "^Label 1" /etc/cups/cups-pdf-PDF.conf || printf 'GSCall %s\nOut %s\nLabel 1\n' \
     '%s -q -dCompatibilityLevel=%s -dNOPAUSE -dBATCH -dSAFER -sDEVICE=pdfwrite -sOutputFile="%s" -dAutoRotatePages=/None -dAutoFilterColorImages=false -dColorImageFilter=/FlateEncode -dPDFSETTINGS=/prepress -c -f %s' "$LANTANIA_PDF_DIR" > /etc/cups/cups-pdf-PDF.conf
-  lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/PDF -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null
+  # A raw queue hands cups-pdf the PostScript as Mono drew it: Mono lays a landscape page out turned
+  # and also asks CUPS for landscape, which CUPS's pstops filter would turn again from page 2 on.
+  lpoptions -p PDF 2>/dev/null | grep -q "Local Raw Printer" || { lpadmin -x PDF 2>/dev/null || true; lpadmin -p PDF -v cups-pdf:/PDF -m raw -E 2>/dev/null; }
   lpstat -d 2>/dev/null | grep -q ": PDF$" || lpadmin -d PDF
 fi
