@@ -51,11 +51,11 @@ Public Class SharedFeatureTests
         End SyncLock
     End Function
 
-    ''' <summary>Answers Print Settings with the PDF printer, one copy, 1 inch margins and portrait, then Print (or Cancel).</summary>
-    Private Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False) As Boolean
+    ''' <summary>Answers Print Settings with the PDF printer, one copy, 1 inch margins and portrait (or landscape), then Print (or Cancel).</summary>
+    Private Shared Function PrintSettings(d As Form, Optional cancel As Boolean = False, Optional landscape As Boolean = False) As Boolean
         Dim p = TryCast(d, SetPrint)
         If p Is Nothing Then Return False
-        Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1" : p.CK_LAND.Checked = False
+        Ui.Pick(p.LST_PRNT, "PDF") : p.DAT_COPY.Text = "1" : p.CK_LAND.Checked = landscape
         p.DAT_TM.Text = "1" : p.DAT_BM.Text = "1" : p.DAT_LM.Text = "1" : p.DAT_RM.Text = "1"
         Ui.Click(If(cancel, p.CMD_CANCEL, p.CMD_PRINT))
         Return True
@@ -82,9 +82,9 @@ Public Class SharedFeatureTests
     ''' Clicks a window's print button, answers Print Settings (and any other dialog with <paramref name="other"/>)
     ''' and returns the text of the PDF the print lands as.
     ''' </summary>
-    Friend Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False, Optional other As Func(Of Form, Boolean) = Nothing) As String
+    Friend Shared Function Printed(button As Func(Of Control), Optional cancel As Boolean = False, Optional other As Func(Of Form, Boolean) = Nothing, Optional landscape As Boolean = False) As String
         Dim before = Directory.GetFiles(PdfDir)
-        Ui.Responder = Function(d, words) PrintSettings(d, cancel) OrElse (other IsNot Nothing AndAlso other(d))
+        Ui.Responder = Function(d, words) PrintSettings(d, cancel, landscape) OrElse (other IsNot Nothing AndAlso other(d))
         Ui.Run(Sub() Ui.Click(button()))
         Ui.Responder = Nothing
         Return PdfText(before, If(cancel, 5, 40))
@@ -161,7 +161,8 @@ Public Class SharedFeatureTests
 
     ''' <summary>
     ''' J3: notes typed for a calculation (lines ended by LF, as Mono's text box gives them) are saved and
-    ''' opened with it, and printed whole under Calculation Notes; sixty lines run the report on to a second page.
+    ''' opened with it, and printed whole under Calculation Notes; sixty lines run the landscape report on to a
+    ''' second and third page, each upright with its footer.
     ''' </summary>
     <Fact>
     Public Sub NotesTravelWithTheCalculationAndArePrinted()
@@ -191,12 +192,13 @@ Public Class SharedFeatureTests
         Ui.Run(Sub() Ui.Click(g.CMD_NOTE))
         Ui.Responder = Nothing
         Assert.Equal({"Station 12", "P-7", lines.Replace(vbLf, vbCrLf)}, shown)
-        Dim text = Printed(Function() f.CMD_PRINT)
+        Dim text = Printed(Function() f.CMD_PRINT, landscape:=True)
         Assert.Contains("Calculation: Station 12", text)
         Assert.Matches("Calculation Notes:\s+note line 1\s", text)
         Assert.Contains("note line 60", text)
         Assert.Contains("Page No 1,", text)
-        Assert.Contains("Page No 2 (Last)", text)
+        Assert.Contains("Page No 2,", text)
+        Assert.Contains("Page No 3 (Last)", text)
     End Sub
 
     ''' <summary>J4: each window's Help button hands its own page on the web site to the browser.</summary>
