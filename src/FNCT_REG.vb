@@ -2326,7 +2326,7 @@ EXIT_DEF:
                 ' includes equality.
                 If (P2 / P1 <= 0.5) Then Up_Stream_Critical_Found = 1
                 If (Up_Stream_Critical_Found <> 0) Then
-                    CG = QCSH / P1 * GI
+                    CG = QCSH / (P1 * GI)
                     FLOW_MODE = 2
                 Else
                     CG = QCSH / (GI * P1 * Math.Sin(59.638 / CV * Xc ^ 0.5))
