@@ -163,7 +163,7 @@ Public Class ValveTests
 
     ''' <summary>
     ''' The Select button offers the shipped relief valves; the Fisher 289H 2 in (Cg 350) relieving 50 psig
-    ''' to atmosphere flows critical, Q = GI * Cg * P1 on the window's base.
+    ''' to atmosphere flows critical, Q = GI * Cg * P1 on the window's base, and that Q gives Cg back.
     ''' </summary>
     <Fact>
     Public Sub ReliefValveFlowIsCriticalToAtmosphere()
@@ -190,6 +190,12 @@ Public Class ValveTests
         Dim q = GI * 350 * 64.73 * PAIR
         Assert.InRange(Num(shown(2)), q * 0.999, q * 1.001)
         Assert.Equal("Sonic - Critical Flow", shown(3))
+        ' Solved the other way, that flow gives back the valve factor, Cg = Q / (GI * P1).
+        Assert.Equal(350, Num(Ui.Get(Function()
+                                          Ui.Click(f.CALC_LBL_CG)
+                                          Ui.Click(f.CMD_CALC)
+                                          Return f.DAT_CGCALC.Text
+                                      End Function)), 0)
     End Sub
 
     ''' <summary>
