@@ -1,6 +1,7 @@
 Imports LantaNia
 
 Public Class GasPropertiesTests
+    Inherits UiTest
     ''' <summary>
     ''' Answers the Base Conditions dialog as a user fills it: 14.73 psia, 60 F, gravity 0.6, no gas
     ''' properties file, atmospheric pressure entered in the window, no compressibility method.

@@ -10,6 +10,7 @@ Imports LantaNia
 ''' sent to the mail stand-in.
 ''' </summary>
 Public Class HelpTests
+    Inherits UiTest
     Private Shared ReadOnly Site As String = Environment.GetEnvironmentVariable("LANTANIA_WWW")
 
     Private Shared Function MessagesSince(count As Integer) As String

@@ -9,6 +9,7 @@ Imports LantaNia
 ''' that make the program save its settings file put the file back as it was, so the next run starts alike.
 ''' </summary>
 Public Class MenuTests
+    Inherits UiTest
     Private Shared Function SettingsFile() As String
         Ui.Start()
         Return FNCT_GLOBAL.INI_DIR & FNCT_MAIN.APP_INI

@@ -8,6 +8,7 @@ Imports LantaNia
 ''' inputs typed, Calculate pressed and the shown result checked against the formula the code names.
 ''' </summary>
 Public Class MeterTests
+    Inherits UiTest
     Private Shared Function Base(f As Form, zMethod As String) As Boolean
         Dim b = TryCast(f, SetBaseCond)
         If b Is Nothing Then Return False

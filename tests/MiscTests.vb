@@ -9,6 +9,7 @@ Imports LantaNia
 ''' (14.73 psia, 60 F, gravity 0.6, k 1.31, atmospheric pressure entered, Z = 1).
 ''' </summary>
 Public Class MiscTests
+    Inherits UiTest
     Private Shared Function Num(s As String) As Double
         Return Double.Parse(s.Trim().Split(" "c)(0), CultureInfo.InvariantCulture)
     End Function

@@ -1,6 +1,7 @@
 Imports LantaNia
 
 Public Class PipeDesignTests
+    Inherits UiTest
     ''' <summary>Customary method: inside diameter = OD - 2 t = 4.5 - 2 * 0.237 = 4.026 in.</summary>
     <Fact>
     Public Sub HydraulicDiameterGivesTheInsideDiameterFromWallAndOutsideDiameter()

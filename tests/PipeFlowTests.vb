@@ -7,6 +7,7 @@ Imports LantaNia
 ''' Pipe 4 STL S40 has an inside diameter of 4.026 in, 2 STL S40 of 2.067 in.
 ''' </summary>
 Public Class PipeFlowTests
+    Inherits UiTest
     Private Const TB As Double = 519.67, PB As Double = 14.73, SG As Double = 0.6
 
     ''' <summary>The code's Weymouth equation: Q (scfh) = 1312.5 Tb/Pb ((P1² - P2²) / (L G Tf Z))^0.5 D^2.667, L in ft, D in in.</summary>

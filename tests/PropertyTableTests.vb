@@ -9,6 +9,7 @@ Imports LantaNia
 ''' it while the click waits. Tables the calculators read are put back as they shipped afterwards.
 ''' </summary>
 Public Class PropertyTableTests
+    Inherits UiTest
     Private Shared ReadOnly Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ''' <summary>The last editor's menu click, which returns when that editor has closed.</summary>

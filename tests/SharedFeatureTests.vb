@@ -11,6 +11,7 @@ Imports LantaNia
 ''' stubs/services.sh sets up: a printed page lands as a PDF in LANTANIA_PDF_DIR.
 ''' </summary>
 Public Class SharedFeatureTests
+    Inherits UiTest
     Private Shared ReadOnly PdfDir As String = Environment.GetEnvironmentVariable("LANTANIA_PDF_DIR")
 
     ''' <summary>A new lower-case file name in the temporary folder (the window title shows it lower-cased).</summary>

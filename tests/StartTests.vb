@@ -1,6 +1,7 @@
 Imports LantaNia
 
 Public Class StartTests
+    Inherits UiTest
     <Fact>
     Public Sub DemonstrationStartRunsStartUpBehindTheLicenceRefusal()
         Ui.Start()

@@ -13,6 +13,7 @@ Imports LantaNia
 ''' 60 F base. Empty piping sections are accepted at the window's own prompt.
 ''' </summary>
 Public Class StationTests
+    Inherits UiTest
     Private Const Patm As Double = 14.73
     Private Shared ReadOnly Pair As Double = 519.67 / 520 * 14.7 / 14.73
 

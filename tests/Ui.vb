@@ -162,3 +162,20 @@ Friend Module Ui
         Return True
     End Function
 End Module
+
+''' <summary>
+''' The test classes' base: after each test the calculation windows it left open are closed, as a
+''' user closes them, so each test starts on an empty desktop whatever order the tests run in.
+''' </summary>
+Public MustInherit Class UiTest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Ui.Main Is Nothing Then Return
+        Ui.Run(Sub()
+                   For Each f In Ui.Main.MdiChildren
+                       f.Close()
+                   Next
+               End Sub)
+    End Sub
+End Class

@@ -5,6 +5,7 @@ Imports LantaNia
 ''' pipe tap, velocity, Reynolds number and container volume windows, each driven from its menu item.
 ''' </summary>
 Public Class UtilitiesTests
+    Inherits UiTest
     ''' <summary>
     ''' Base Conditions as a user fills them: 14.73 psia, 60 F, gravity 0.6, 0.0103 cP, no gas file and no
     ''' compressibility method, with the given atmospheric pressure method.

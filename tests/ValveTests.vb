@@ -6,6 +6,7 @@ Imports LantaNia
 ''' with the shipped base conditions (14.73 psia, 60 F, gravity 0.6, k 1.31, atmospheric pressure entered).
 ''' </summary>
 Public Class ValveTests
+    Inherits UiTest
     ' Gas properties at the shipped base conditions: Rankine temperature and Fisher's gravity factor.
     Private Const TR As Double = 519.67
     Private Shared ReadOnly GI As Double = Math.Sqrt(520 / (0.6 * TR))
