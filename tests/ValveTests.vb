@@ -235,7 +235,7 @@ Public Class ValveTests
     ''' <summary>
     ''' The Select button offers the shipped EFVs; the UMAC EFV-1000 at 50 psig reads its data table
     ''' between the 40 and 60 psig rows: minimum trip 2225, maximum trip 2950, bypass 15.5 cfh. A load
-    ''' above the minimum trip flow is warned of.
+    ''' above the minimum trip flow is warned of, and an inlet pressure of 0 refused.
     ''' </summary>
     <Fact>
     Public Sub EfvTripFlowsComeFromItsDataTable()
@@ -268,6 +268,12 @@ Public Class ValveTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.StartsWith("Warning - The Load Value Is Greater Than The Minimum Trip Flow", MessagesSince(before))
+        before = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_Q.Text = "300" : f.DAT_PIN.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Inlet Pressure Value...", MessagesSince(before))
     End Sub
 
     ''' <summary>
@@ -381,5 +387,98 @@ Public Class ValveTests
         Assert.False(found.ContainsKey("289H 1in 1-75")) ' Cg 90: about 7500 cfh
         Dim q = GI * 350 * 64.73 * PAIR
         Assert.InRange(found("289H 2in 1-75"), q * 0.999, q * 1.001)
+    End Sub
+
+    ''' <summary>
+    ''' The window's own checks, each when its value is not the one solved: a required valve factor of
+    ''' 0 and then a flow rate of 0 are refused while the outlet pressure is solved.
+    ''' </summary>
+    <Fact>
+    Public Sub RegulatorValuesRefuseANilValveFactorAndANilFlow()
+        Dim f = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
+        Ui.Run(Sub()
+                   Ui.Click(f.OPT_FAIL) : Ui.Click(f.CALC_LBL_P)
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS1, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
+                   f.DAT_CGCALC.Text = "0" : f.DAT_Q.Text = "5000" : f.DAT_PIN.Text = "100" : f.DAT_TIN.Text = "60" : f.DAT_Z.Text = "14.73"
+               End Sub)
+        Dim before = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_CALC)
+                   f.DAT_CGCALC.Text = "58" : f.DAT_Q.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Valve Factor / Area Value... | Unacceptable Flow Rate Value...", MessagesSince(before))
+        Assert.Equal("", Ui.Get(Function() f.DAT_DP.Text))
+    End Sub
+
+    ''' <summary>
+    ''' The valve factor a relief valve needs for 20000 cfh from 60 psig to atmosphere: the flow is
+    ''' critical, so Cg = Q / (GI * P1) on the window's base (207.8; GI² times that was shown before).
+    ''' An inlet of 0 psig, no more than the outlet, is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub ReliefValveFactorForACriticalFlowAndAnInletAtTheOutlet()
+        Dim f = Ui.Open(Of CalcRelief)(Function(m) m.mnu_vf_rlfvlv)
+        Dim shown = Ui.Get(Function()
+                               Ui.Pick(f.LST_ST, "289H 1in 1-75") : Ui.Click(f.CALC_LBL_CG)
+                               Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                               Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
+                               f.DAT_Q.Text = "20000" : f.DAT_PIN.Text = "60" : f.DAT_POUT.Text = "0" : f.DAT_TIN.Text = "60" : f.DAT_Z.Text = "14.73"
+                               Ui.Click(f.CMD_CALC)
+                               Return {f.DAT_CGCALC.Text, f.DAT_MODE.Text}
+                           End Function)
+        Assert.Equal(20000 / (GI * 74.73 * PAIR), Num(shown(0)), 2)
+        Assert.Equal("Sonic - Critical Flow", shown(1))
+        Dim before = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_PIN.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Pressure Value - Inlet Pressure Must Be Greater Than Outlet Pressure.", MessagesSince(before))
+    End Sub
+
+    ''' <summary>The window's own checks: a negative flow rate and a temperature below absolute zero are refused.</summary>
+    <Fact>
+    Public Sub FittingValuesRefuseANegativeFlowAndATemperatureBelowAbsoluteZero()
+        Dim f = Ui.Open(Of CalcFitting)(Function(m) m.mnu_vf_fitting)
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_POUT)
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
+                   f.DAT_Q.Text = "-100" : f.DAT_PIN.Text = "10" : f.DAT_TAVG.Text = "60" : f.DAT_Z.Text = "14.73"
+               End Sub)
+        Dim before = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_CALC)
+                   f.DAT_Q.Text = "2000" : f.DAT_TAVG.Text = "-500"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Unacceptable Flow Rate Value. | Unacceptable Flowing Temperature Value.", MessagesSince(before))
+        Assert.Equal("", Ui.Get(Function() f.DAT_DP.Text))
+    End Sub
+
+    ''' <summary>
+    ''' The window's own checks: a set pressure at the minimum inlet pressure, and an upper match limit
+    ''' not above the lower one, are refused before any device is rated.
+    ''' </summary>
+    <Fact>
+    Public Sub DeviceMatchMakerRefusesAnOutletAtTheInletAndCrossedLimits()
+        Dim f = Ui.Open(Of MatchDev)(Function(m) m.mnu_vf_matchdev)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_TYPE, "Regulator") : Ui.Pick(f.LST_MAKE, "Any/All")
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS1, "Psi") : Ui.Pick(f.UNIT_LST_PUS2, "Psi")
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec")
+                   f.DAT_Z.Text = "14.73" : f.DAT_Q.Text = "5000" : f.DAT_PMIN.Text = "100" : f.DAT_PMAX.Text = "150"
+                   f.DAT_PSET.Text = "100" : f.DAT_VEL.Text = "300" : f.DAT_QLO.Text = "50" : f.DAT_QHI.Text = "100"
+               End Sub)
+        Dim before = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_MATCH)
+                   f.DAT_PSET.Text = "50" : f.DAT_QHI.Text = "50"
+                   Ui.Click(f.CMD_MATCH)
+               End Sub)
+        Assert.Equal("Unacceptable Outlet Pressure Value - Must Be Greater Than The Minimum Inlet Pressure. | Unacceptable Upper Flow Limit Value.", MessagesSince(before))
+        Assert.Equal(0, Ui.Get(Function() f.GRD.Rows.Count))
     End Sub
 End Class
