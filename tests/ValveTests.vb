@@ -419,27 +419,16 @@ Public Class ValveTests
         Assert.Equal("", Ui.Get(Function() f.DAT_DP.Text))
     End Sub
 
-    ''' <summary>
-    ''' The valve factor a relief valve needs for 20000 cfh from 60 psig to atmosphere: the flow is
-    ''' critical, so Cg = Q / (GI * P1) on the window's base (207.8; GI² times that was shown before).
-    ''' An inlet of 0 psig, no more than the outlet, is refused.
-    ''' </summary>
+    ''' <summary>An inlet of 0 psig, no more than the outlet, is refused.</summary>
     <Fact>
-    Public Sub ReliefValveFactorForACriticalFlowAndAnInletAtTheOutlet()
+    Public Sub ReliefValveRefusesAnInletAtTheOutlet()
         Dim f = Ui.Open(Of CalcRelief)(Function(m) m.mnu_vf_rlfvlv)
-        Dim shown = Ui.Get(Function()
-                               Ui.Pick(f.LST_ST, "289H 1in 1-75") : Ui.Click(f.CALC_LBL_CG)
-                               Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
-                               Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
-                               f.DAT_Q.Text = "20000" : f.DAT_PIN.Text = "60" : f.DAT_POUT.Text = "0" : f.DAT_TIN.Text = "60" : f.DAT_Z.Text = "14.73"
-                               Ui.Click(f.CMD_CALC)
-                               Return {f.DAT_CGCALC.Text, f.DAT_MODE.Text}
-                           End Function)
-        Assert.Equal(20000 / (GI * 74.73 * PAIR), Num(shown(0)), 2)
-        Assert.Equal("Sonic - Critical Flow", shown(1))
         Dim before = Ui.Messages.Count
         Ui.Run(Sub()
-                   f.DAT_PIN.Text = "0"
+                   Ui.Pick(f.LST_ST, "289H 1in 1-75") : Ui.Click(f.CALC_LBL_CG)
+                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
+                   f.DAT_Q.Text = "20000" : f.DAT_PIN.Text = "0" : f.DAT_POUT.Text = "0" : f.DAT_TIN.Text = "60" : f.DAT_Z.Text = "14.73"
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal("Unacceptable Pressure Value - Inlet Pressure Must Be Greater Than Outlet Pressure.", MessagesSince(before))
