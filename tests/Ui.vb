@@ -14,6 +14,8 @@ Friend Module Ui
     Public Responder As Func(Of Form, String, Boolean)
     Private UiThread As Thread
     Private ReadOnly Answered As New HashSet(Of Form)
+    ''' <summary>The ini folder and its files as the start left them (windows save their entries there on closing).</summary>
+    Private IniFolder As String, IniFiles As Dictionary(Of String, Byte())
 
     Public ReadOnly Property Main As Global.LantaNia.LantaNia
         Get
@@ -36,6 +38,8 @@ Friend Module Ui
         If Main Is Nothing Then Throw New TimeoutException("the main window did not come up")
         Thread.Sleep(500)
         StartMessages = Messages.Count
+        IniFolder = Global.LantaNia.FNCT_GLOBAL.INI_PATH
+        IniFiles = IO.Directory.GetFiles(IniFolder).ToDictionary(Function(f) f, Function(f) IO.File.ReadAllBytes(f))
     End Sub
 
     ''' <summary>Runs an action on the UI thread and waits for it.</summary>
@@ -134,6 +138,16 @@ Friend Module Ui
         End If
     End Sub
 
+    ''' <summary>Puts the ini folder back as the start left it.</summary>
+    Public Sub RestoreIni()
+        For Each f In IO.Directory.GetFiles(IniFolder).Where(Function(n) Not IniFiles.ContainsKey(n))
+            IO.File.Delete(f)
+        Next
+        For Each kept In IniFiles
+            If Not IO.File.Exists(kept.Key) OrElse Not IO.File.ReadAllBytes(kept.Key).SequenceEqual(kept.Value) Then IO.File.WriteAllBytes(kept.Key, kept.Value)
+        Next
+    End Sub
+
     Public Function LastMessages(count As Integer) As String
         SyncLock Messages
             Return String.Join(" | ", Messages.Skip(Math.Max(0, Messages.Count - count)))
@@ -165,7 +179,8 @@ End Module
 
 ''' <summary>
 ''' The test classes' base: after each test the calculation windows it left open are closed, as a
-''' user closes them, so each test starts on an empty desktop whatever order the tests run in.
+''' user closes them, and the entries they saved are put back, so each test starts on an empty desktop
+''' with the shipped entries whatever order the tests run in. The demonstration notice stays.
 ''' </summary>
 Public MustInherit Class UiTest
     Implements IDisposable
@@ -173,9 +188,10 @@ Public MustInherit Class UiTest
     Public Sub Dispose() Implements IDisposable.Dispose
         If Ui.Main Is Nothing Then Return
         Ui.Run(Sub()
-                   For Each f In Ui.Main.MdiChildren
+                   For Each f In Ui.Main.MdiChildren.Where(Function(c) TypeOf c IsNot Global.LantaNia.ShowDemoWords)
                        f.Close()
                    Next
                End Sub)
+        Ui.RestoreIni()
     End Sub
 End Class
