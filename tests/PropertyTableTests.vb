@@ -384,7 +384,6 @@ Public Class PropertyTableTests
     <Fact>
     Public Sub MeterColumnsChosenAndAMeterHiddenFromRotaryMeter()
         Dim table = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH & FNCT_PROP.METER_PROP & ".mpf")
-        Dim layout = Ui.Get(Function() FNCT_GLOBAL.INI_PATH) & "ViewProp_meter.ini"
         Dim shipped = File.ReadAllBytes(table)
         Try
             Dim r = Ui.Open(Of CalcRotary)(Function(m) m.mnu_meter_rotary)
@@ -421,7 +420,6 @@ Public Class PropertyTableTests
             Ui.Responder = Nothing
             File.WriteAllBytes(table, shipped)
             File.Delete(table & ".bak")
-            File.Delete(layout)
             Ui.Run(Sub() FNCT_PROP.Read_Meter_Prop())
         End Try
     End Sub
