@@ -253,9 +253,9 @@ Friend Partial Class CalcPipeVolume
                 Case Eqs.GP_CHOICE0, Eqs.GP_CHOICE11
                     RHO = Calc_Density_No_ZF(P, T, PB, TB, SG, ZF, ZB)
             End Select
-            ' Weight is the physical volume Q times RHO, divided by 32.174. It is formatted
-            ' directly, without dividing by DUS_OUT.
-            MASS = Q * RHO / 32.174
+            ' Weight is the physical volume Q (cf) times RHO (lbm/cf), in pounds, divided by the
+            ' chosen weight unit's factor. It is formatted directly, without dividing by DUS_OUT.
+            MASS = Q * RHO / Calc_Fact("WTUS", UNIT_LST_WTUS.Text, 0)
 
             ' Volumes are held in base units and divided by the selected unit's factor. For
             ' example, 100 base units with a factor of 0.5 shows as 200.

@@ -208,7 +208,11 @@ Public Class PipeFlowTests
         Assert.Equal(Volume(4.026, 5280, 14.73), Num(f.DAT_VOLREM), 0)
     End Sub
 
-    ''' <summary>1 mile of 4.026 in pipe at 100 psig: empty 466.78 cf, filled 466.78 x 114.73/14.73 = 3635.66 cf.</summary>
+    ''' <summary>
+    ''' 1 mile of 4.026 in pipe at 100 psig: empty 466.78 cf, filled 466.78 x 114.73/14.73 = 3635.66 cf.
+    ''' The gas in it weighs its physical volume times its density, 0.6 x 0.07653 lb/cf (air at 14.73
+    ''' psia, 60 F) x 114.73/14.73 = 0.35764 lb/cf: 466.78 x 0.35764 = 166.94 lb = 166.94/2.2046 = 75.72 kg.
+    ''' </summary>
     <Fact>
     Public Sub VolumeGivesTheSegmentVolumeEmptyAndPacked()
         Dim f = Ui.Open(Of CalcPipeVolume)(Function(m) m.mnu_pipe_volume)
@@ -219,11 +223,18 @@ Public Class PipeFlowTests
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T.Text = "60"
                    Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_LUS, "Feet") : Ui.Pick(f.UNIT_LST_VOLUS, "Cf")
+                   Ui.Pick(f.UNIT_LST_WTUS, "Lb - Pounds")
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(Volume(4.026, 5280, 14.73), Num(f.DAT_EMPTYVOL), 1)
         Assert.Equal(Volume(4.026, 5280, 114.73), Num(f.DAT_FULLVOL), 0)
         Assert.Equal("5280.000 Feet of 4.026 Inches Diameter Pipe", Ui.Get(Function() f.DAT_PIPE.Text))
+        Assert.Equal(Volume(4.026, 5280, 114.73) * SG * 0.07653, Num(f.DAT_WEIGHT), 1)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_WTUS, "Kilograms")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(Volume(4.026, 5280, 114.73) * SG * 0.07653 / 2.2046, Num(f.DAT_WEIGHT), 1)
     End Sub
 
     Private Shared Function ProfileShown() As Boolean
