@@ -150,8 +150,8 @@ Partial Friend Class CalcBuoyancy
             ' 62.5. For OD 10: 0.54542 × 62.5 ≈ 34.09 at SG 1 and ≈ 51.13 at SG 1.5.
             AIR_BOY = PIPE_VOL * F_SG * 62.5
             ' UNITFACT is reused here. The dimension factor is no longer needed, so from this
-            ' point it holds the weight-unit multiplier. LBF/FT and any unrecognised unit text
-            ' both leave values unscaled.
+            ' point it holds the weight-unit multiplier. Any other unit of the list takes the
+            ' ratio of the "WT/LUS" factors, LBF/FT over its own: Kip/ft gives 1 / 1000.
             F_WT = UNIT_LST_WTUS.Text
             Select Case UCase(F_WT)
                 Case "KGF/M"
@@ -161,7 +161,7 @@ Partial Friend Class CalcBuoyancy
                 Case "N/M"
                     UNITFACT = 14.5939045
                 Case Else
-                    UNITFACT = 1
+                    UNITFACT = FNCT_CALCFACT.Calc_Fact("WT/LUS", "LBF/FT", 0) / FNCT_CALCFACT.Calc_Fact("WT/LUS", F_WT, 0)
             End Select
             DAT_PWT.Text = Format(PIPE_WT_AIR * UNITFACT, FNCT_DEC.DEC(17).FORMAT_STR)
             ' Net buoyancy is displaced-fluid weight minus pipe weight. With the example above, SG

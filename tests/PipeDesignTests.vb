@@ -297,7 +297,9 @@ Public Class PipeDesignTests
     ''' <summary>
     ''' 12.75 x 0.375 in steel (490 lbf/cf) in fresh water: weight 490 pi (12.75^2 - 12^2) / 576 =
     ''' 49.609 lbf/ft, displaced water 62.5 pi 12.75^2 / 576 = 55.415 lbf/ft, so it floats with
-    ''' 5.806 lbf/ft, 11.348 and 16.889 lbf/ft with 10 and 20 % more lift.
+    ''' 5.806 lbf/ft, 11.348 and 16.889 lbf/ft with 10 and 20 % more lift. In Kip/ft, 5.806 / 1000 =
+    ''' 0.005806, shown to the window's 3 decimals as 0.006 (the table's Lbf/ft over Kip/ft factor,
+    ''' (1 / 12 / 1000) / (1 / 12)); weight 0.050, lifts 0.011 and 0.017 Kip/ft.
     ''' </summary>
     <Fact>
     Public Sub BuoyancyOfAnEmptySteelPipeInFreshWater()
@@ -312,6 +314,14 @@ Public Class PipeDesignTests
         Assert.Equal("5.806 Lbf/ft (floats)", Ui.Get(Function() f.DAT_NETB.Text))
         Assert.StartsWith("11.34", Ui.Get(Function() f.DAT_10B.Text))
         Assert.StartsWith("16.88", Ui.Get(Function() f.DAT_20B.Text))
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_WTUS, "Kip/ft")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("0.050", Ui.Get(Function() f.DAT_PWT.Text))
+        Assert.Equal("0.006 Kip/ft (floats)", Ui.Get(Function() f.DAT_NETB.Text))
+        Assert.Equal("0.011 Kip/ft (in fluid)", Ui.Get(Function() f.DAT_10B.Text))
+        Assert.Equal("0.017 Kip/ft (in fluid)", Ui.Get(Function() f.DAT_20B.Text))
     End Sub
 
     ''' <summary>Fills base conditions, and adds 1000 ft of 2 in IPS PE SDR 11 in the Piping Components dialog.</summary>
