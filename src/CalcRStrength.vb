@@ -1433,8 +1433,8 @@ EH:
 
   ''' <summary>
   ''' Same inputs and outputs as Calc_B31G_2012_Org; only the stress factor differs, using 0.85 × DT
-  ''' and a piecewise E. Same pipe as there: A is 3, E ≈ 1.731, the factor is 0.66 / 0.804 ≈ 0.821,
-  ''' the stress ≈ 46980 and P_MAX ≈ 1305 before the cap at P.
+  ''' and a piecewise E. Same pipe as there: A is 3, E ≈ 1.689, the factor is 0.66 / 0.799 ≈ 0.826,
+  ''' the stress ≈ 47270 and P_MAX ≈ 1313 before the cap at P.
   ''' </summary>
   Function Calc_B31G_2012_Mod(ByVal D As Single, ByVal T As Single, ByVal L As Single, ByVal P As Single, ByVal DOC As Single, ByVal DF As Single, _
                    ByVal SMYS As Single, ByRef L_MAX As Single, ByRef DT As Single, ByRef P_MAX As Single) As Short
@@ -1514,7 +1514,7 @@ EH:
     ' Up to A = 50, E is the square root of a quadratic in A; above 50, a linear expression in A
     ' is used.
     If BIG_A <= 50 Then
-      BIG_E = Math.Sqrt(1 + 0.675 * BIG_A - 0.003375 * (BIG_A ^ 2))
+      BIG_E = Math.Sqrt(1 + 0.6275 * BIG_A - 0.003375 * (BIG_A ^ 2))
     Else
       BIG_E = 0.032 * BIG_A + 3.3 'This as far is this original source gets. Note the curve fit was only to 100 so IF extending out to higher lengths put a max on this expression.
       'I would suggest either use the Mod-Hill which reduces to Spec or the Traditional Mod-Shell  NO DON'T use the shell, it gives strange results for medium span lengths.

@@ -460,6 +460,24 @@ Public Class MiscTests
         Assert.Contains("Unacceptable Depth Of Corrosion Value.", MessagesSince(n))
     End Sub
 
+    ''' <summary>
+    ''' B31G-2012 Modified, 20 x 0.375 in, 0.15 in deep and 5 in long, SMYS 42000 psi, safety factor 1.25:
+    ''' z = 5^2 / (20 x 0.375) = 3.333, M = (1 + 0.6275 z - 0.003375 z^2)^0.5 = 1.7476, flow stress
+    ''' 1.1 x 42000 (1 - 0.85 x 0.4) / (1 - 0.85 x 0.4 / M) = 37857 psi, P = 2 x 37857 x 0.375 / (20 x 1.25)
+    ''' = 1135.71 psi, below the 2000 psi design pressure that caps it.
+    ''' </summary>
+    <Fact>
+    Public Sub RemainingStrengthFollowsB31G2012Modified()
+        Dim f = StrengthWindow()
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "ASME B31G-2012, Modified - Manual For Determining The Remaining Strength Of Corroded Pipelines")
+                   f.DAT_LST_OD.Text = "20" : f.DAT_THICK.Text = "0.375" : f.DAT_LENGTH.Text = "5" : f.DAT_DEPTH.Text = "0.15"
+                   f.DAT_P.Text = "2000" : f.DAT_SMYS.Text = "42000" : Ui.Pick(f.LST_SF, "1.25 (Minimum Recommended)")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(1135.71, Num(Ui.Get(Function() f.DAT_RSTRENGTH.Text)), 1)
+    End Sub
+
     Private Shared Function Shown(Of T As Form)() As T
         Dim limit = DateTime.Now.AddSeconds(30)
         Do
