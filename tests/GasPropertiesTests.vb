@@ -182,20 +182,18 @@ Public Class GasPropertiesTests
     ''' <summary>
     ''' GPSA at 500 psia, 60 F, gravity 0.6: h = 1 + 500 x 344400 x 10^(1.785 x 0.6) / 519.67^3.825
     ''' = 1.0831, Z = 0.923; at base 14.73 psia h = 1 + 0.0002 x 14.73, Zb = 0.997; density
-    ''' 500 x 0.6 x 28.96256 / 10.73164 / (519.67 x 0.9233) = 1.687 Lbm/cf.
+    ''' 500 x 0.6 x 28.96256 / 10.73164 / (519.67 x 0.9233) = 1.687 Lbm/cf. The base conditions are the
+    ''' ones the window's shipped settings hold; none are typed.
     ''' </summary>
     <Fact>
     Public Sub CompressibilityGpsaComputesZAndDensity()
         Dim f = Ui.Open(Of CalcZFactor)(Function(m) m.mnu_gp_zfactor)
-        Ui.Responder = AddressOf BaseConditions
         Ui.Run(Sub()
-                   Ui.Click(f.CMD_BCOND)
                    Ui.Pick(f.LST_METHOD, "Gas Processors Suppliers Association")
                    Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_DUS, "Lbm/cf")
                    f.DAT_PAVE.Text = "500" : f.DAT_TAVE.Text = "60"
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Ui.Responder = Nothing
         Assert.Equal(0.923, Num(f.DAT_ZF), 3)
         Assert.Equal(0.997, Num(f.DAT_ZB), 3)
         Assert.Equal(1.687, Num(f.DAT_RHO), 3)

@@ -24,6 +24,11 @@ Public Class HelpTests
     ''' $BROWSER in a child process) and returns the URL it was handed, or "" if none came.
     ''' </summary>
     Private Shared Function Opened(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem), Optional seconds As Integer = 10) As String
+        Return Opened(Sub() item(Ui.Main).PerformClick(), seconds)
+    End Function
+
+    ''' <summary>Runs a click on the UI thread the same way and returns what the shell stand-in was handed.</summary>
+    Friend Shared Function Opened(click As Action, Optional seconds As Integer = 10) As String
         Dim folder = Path.Combine(Path.GetTempPath(), "help-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim script = Path.Combine(folder, "browser"), url = Path.Combine(folder, "url")
@@ -32,7 +37,7 @@ Public Class HelpTests
         Dim before = Environment.GetEnvironmentVariable("BROWSER")
         Environment.SetEnvironmentVariable("BROWSER", script)
         Try
-            Ui.Run(Sub() item(Ui.Main).PerformClick())
+            Ui.Run(click)
             Dim limit = DateTime.Now.AddSeconds(seconds)
             While Not File.Exists(url) AndAlso DateTime.Now < limit
                 Thread.Sleep(50)

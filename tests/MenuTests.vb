@@ -5,8 +5,9 @@ Imports System.Threading
 Imports LantaNia
 
 ''' <summary>
-''' File > Preferences, Applications, Window and Exit, driven through the main window's menus. The tests
-''' that make the program save its settings file put the file back as it was, so the next run starts alike.
+''' File > Preferences, Applications, Window and Exit, driven through the main window's menus, and the
+''' calculation menus' windows opened on the shipped data. The tests that make the program save its
+''' settings file put the file back as it was, so the next run starts alike.
 ''' </summary>
 Public Class MenuTests
     Inherits UiTest
@@ -242,6 +243,36 @@ Public Class MenuTests
         Assert.Empty(Ui.Get(Function() Ui.Main.MdiChildren))
         ' Close All closed the demonstration notice too; it stays open for the start test.
         If notice Then Ui.Run(Sub() Global.LantaNia.My.MyProject.Forms.ShowDemoWords.Show())
+    End Sub
+
+    ''' <summary>
+    ''' Every window on the calculation menus, opened from its item as a user opens it on the shipped
+    ''' data, finds its settings file: no "Missing Initialization File" message. Hidden and greyed
+    ''' items, the property-table editors (Edit ...) and Set Base Conditions, which are dialogs, are
+    ''' left out.
+    ''' </summary>
+    <Fact>
+    Public Sub EveryCalculationWindowOpensOnItsShippedSettings()
+        Ui.Start()
+        Dim seen = Ui.Messages.Count
+        Dim opened = Ui.Get(Function()
+                                Dim names As New List(Of String)
+                                For Each menu In {Ui.Main.mnuProp, Ui.Main.mnuMeter, Ui.Main.mnuPipe, Ui.Main.mnuFitting, Ui.Main.mnuMiscellaneous, Ui.Main.mnuUTIL}
+                                    For Each item In menu.DropDownItems.OfType(Of ToolStripMenuItem)()
+                                        Dim words = item.Text.Replace("&", "")
+                                        If Not item.Available OrElse Not item.Enabled OrElse item.HasDropDownItems OrElse words.StartsWith("Edit ") OrElse words.StartsWith("Set ") Then Continue For
+                                        Dim before = Ui.Main.MdiChildren
+                                        item.PerformClick()
+                                        For Each f In Ui.Main.MdiChildren.Except(before)
+                                            names.Add(f.Name)
+                                            f.Close()
+                                        Next
+                                    Next
+                                Next
+                                Return names
+                            End Function)
+        Assert.Subset(New HashSet(Of String)(opened), New HashSet(Of String) From {"CalcZFactor", "CalcLowering", "CalcHDD"})
+        Assert.DoesNotContain(Ui.Messages.Skip(seen), Function(m) m.Contains("Missing Initialization File"))
     End Sub
 
     ''' <summary>

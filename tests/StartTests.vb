@@ -15,6 +15,10 @@ Public Class StartTests
         ' The demonstration notice stays open beside the main window until Continue.
         Dim notice = Ui.Get(Function() Application.OpenForms.OfType(Of ShowDemoWords)().FirstOrDefault())
         Assert.NotNull(notice)
+        ' View Demonstration Guide hands the guide shipped beside the program to the shell opener.
+        Dim count = Ui.Messages.Count
+        Assert.Equal(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "docs", "LantaNia_DemoGuide.pdf"), HelpTests.Opened(Sub() Ui.Click(notice.CMD_VIEW)))
+        Assert.Equal(count, Ui.Messages.Count)
         Ui.Run(Sub() Ui.Click(notice.CMD_CONT))
         Assert.False(Ui.Get(Function() Application.OpenForms.OfType(Of ShowDemoWords)().Any()))
     End Sub
