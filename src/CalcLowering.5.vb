@@ -383,7 +383,7 @@ PrintH_Error:
 
         'INPUT NAME OF CALC
         EMAIL = LineInput(S)
-        EMAIL = LineInput(S)
+        Input(S, EMAIL)
         DAT_LST_OD.Text = EMAIL
 
         '   Get input parameters

@@ -391,6 +391,7 @@ Public Class PipeDesignTests
     <Fact>
     Public Sub PipeLoweringUnderAnObstructionFromATypedProfile()
         Dim f = Ui.Open(Of CalcLowering)(Function(m) m.mnu_pipe_lower)
+        Assert.Equal("", Ui.Get(Function() f.DAT_LST_OD.Text))
         Ui.Run(Sub()
                    Ui.Pick(f.LST_METHOD, "American Petroleum Institute Recommended Practice 1117 - In-Service Pipe Movement")
                    Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_SMYS, "Psi") : Ui.Pick(f.UNIT_LST_MODUS, "Psi") : Ui.Pick(f.UNIT_LST_SUS, "Psi")
