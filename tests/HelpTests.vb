@@ -50,6 +50,7 @@ Public Class HelpTests
     End Function
 
     Private Shared Sub AssertOpens(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem), page As String)
+        Ui.Start()
         Dim count = Ui.Messages.Count
         Assert.Equal(Site & page, Opened(item))
         Assert.Equal("", MessagesSince(count))
