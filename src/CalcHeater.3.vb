@@ -541,8 +541,9 @@ Err_Handler:
 
         ZF = Calc_ZF(z_method, P1, PATM, PB, TB, SG, T1, PRP, RHO_FLOW, 1, 0, 1)
         ' A ZF of exactly 0 means the method is unsupported here and a negative value is an error;
-        ' both stop with a message. RHO_FLOW is assigned from Calc_Density only in the ZF = 1
-        ' branch.
+        ' both stop with a message. Calc_ZF fills RHO_FLOW for GERG-88 and the library; for a ZF of
+        ' 1 (None, or the library's unity fallback) and the program's own methods (NX19, GPSA,
+        ' ROT) it is assigned here from Calc_Density.
         Select Case ZF 'use weymouth
             Case 0
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -550,9 +551,10 @@ Err_Handler:
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
                 Exit Function
-            Case 1
-                'assume z = 1 for now
-                RHO_FLOW = Calc_Density(P1_PSIA, P1_PSIA, SG, T1, ZF) 'calc flow density for mass flow and var flow rate
+            Case Else
+                If ZF = 1 Or (CShort(z_method) >= IDX_ZF_AGA_NX19_STD And CShort(z_method) <= IDX_ZF_ROT) Then
+                    RHO_FLOW = Calc_Density(P1_PSIA, P1_PSIA, SG, T1, ZF) 'calc flow density for mass flow and var flow rate
+                End If
         End Select
 
 

@@ -247,10 +247,11 @@ Friend Partial Class CalcPipeVolume
             ' compressibility slots. The result is what the form reports as the physical volume.
             Q = Calc_Vol(DIAMETER, LENGTH, P, T, ZB, P, T, ZB)
 
-            ' Only for these two methods is density recomputed from the ideal-gas ratios.
-            ' Otherwise RHO keeps the value it holds after the flowing Calc_ZF call.
+            ' For None, Entered and the program's own methods (NX19, GPSA, ROT) density is
+            ' computed from the ideal-gas ratios and ZB/ZF. Otherwise (GERG-88 and the library)
+            ' RHO keeps the value it holds after the flowing Calc_ZF call.
             Select Case ZEQ
-                Case Eqs.GP_CHOICE0, Eqs.GP_CHOICE11
+                Case Eqs.GP_CHOICE0, IDX_ZF_AGA_NX19_STD To IDX_ZF_ROT, Eqs.GP_CHOICE11
                     RHO = Calc_Density_No_ZF(P, T, PB, TB, SG, ZF, ZB)
             End Select
             ' Weight is the physical volume Q (cf) times RHO (lbm/cf), in pounds, divided by the

@@ -253,6 +253,7 @@ Public Class MiscTests
     ''' must reach 50 + 0.07 x 500 = 85 F. Mass flow Q Pb 28.9625 G / (10.7316 Tb) = 1912.4 lbm/h, so
     ''' with cp 0.5 Btu/lbm-F the rating is 1912.4 x 0.5 x 45 / 0.75 = 57373 Btu/hr (43030 absorbed),
     ''' 57.37 cfh of 1000 Btu/cf fuel; entered enthalpies 100 and 122.5 Btu/lbm give the same rating.
+    ''' With GPSA in Base Conditions the mass flow is 1/Zb more, Zb = 1/(1 + 0.0002 x 14.73) = 0.99706.
     ''' </summary>
     <Fact>
     Public Sub LineHeaterRatingFromEnteredSpecificHeatAndEnthalpies()
@@ -272,6 +273,11 @@ Public Class MiscTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(1, Num(Ui.Get(Function() f.DAT_HTR.Text)) / 57373, 3)
+        Ui.Responder = GasPropertiesTests.BaseConditionsWith("None", "GPSA")
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub() Ui.Click(f.CMD_CALC))
+        Assert.Equal(1, Num(Ui.Get(Function() f.DAT_HTR.Text)) * 0.99706 / 57373, 3)
     End Sub
 
     ''' <summary>

@@ -212,6 +212,8 @@ Public Class PipeFlowTests
     ''' 1 mile of 4.026 in pipe at 100 psig: empty 466.78 cf, filled 466.78 x 114.73/14.73 = 3635.66 cf.
     ''' The gas in it weighs its physical volume times its density, 0.6 x 0.07653 lb/cf (air at 14.73
     ''' psia, 60 F) x 114.73/14.73 = 0.35764 lb/cf: 466.78 x 0.35764 = 166.94 lb = 166.94/2.2046 = 75.72 kg.
+    ''' With GPSA in Base Conditions it weighs ZB/ZF more: Zb = 1/(1 + 0.0002 x 14.73) = 0.99706 and
+    ''' 1/Z = 1 + 114.73 x 344400 x 10^(1.785 x 0.6) / 519.67^3.825 = 1.019004, so 76.93 kg.
     ''' </summary>
     <Fact>
     Public Sub VolumeGivesTheSegmentVolumeEmptyAndPacked()
@@ -235,6 +237,11 @@ Public Class PipeFlowTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(Volume(4.026, 5280, 114.73) * SG * 0.07653 / 2.2046, Num(f.DAT_WEIGHT), 1)
+        Ui.Responder = GasPropertiesTests.BaseConditionsWith("None", "GPSA")
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub() Ui.Click(f.CMD_CALC))
+        Assert.Equal(Volume(4.026, 5280, 114.73) * SG * 0.07653 / 2.2046 * 0.99706 * 1.019004, Num(f.DAT_WEIGHT), 1)
     End Sub
 
     Private Shared Function ProfileShown() As Boolean
