@@ -80,7 +80,7 @@ Friend Class AppAdd
 		CMND.CMNDOpen.Title = "Application Filename..."
 		CMND.CMNDOpen.Filter = "Executable Files (*.exe;*.com;*.bat)|*.exe;*.com;*.bat|Portable Document Files (*.pdf)|*.pdf|Web Pages (*.htm;*.html)|*.htm;*.html"
 		CMND.CMNDOpen.FilterIndex = 1
-		CMND.CMNDOpen.ShowDialog()
+		If CMND.CMNDOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then GoTo L0
 		'
 		DAT_PATH.Text = CMND.CMNDOpen.FileName
 		
