@@ -13,6 +13,7 @@ Friend Class CalcInterchange
     Dim CHANGED As Short
     Dim FIRST_PAINT As Short
     Dim CALC_OK As Short
+    Dim LOAD_OK As Short
 	
 	Dim ROE As Single
 	Dim PATM As Single
@@ -216,7 +217,7 @@ Friend Class CalcInterchange
 		Dim ANS As Short
 		
 		' The prompt appears only when the form has a file name and CHANGED is nonzero; CHANGED is
-		' set by Clear_Form and reset on every Paint.
+		' set by Clear_Form and reset on the first Paint, after a save and after opening a file.
 		If FILENAME <> "" And CHANGED Then
 			ANS = VB.Interaction.MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore, "LantaNia Message...")
 			' A Cancel answer keeps the form open.
@@ -244,6 +245,7 @@ Friend Class CalcInterchange
 		If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = 0
 			Call Clear_Form()
+			CHANGED = 0
 			Me.Text = "Interchangeability - " & VB.LCase(FILENAME) & "..."
 		End If
 		
@@ -365,9 +367,11 @@ Friend Class CalcInterchange
     End Sub
 
     Private Sub CalcWobbe_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        ' CHANGED returns to 0 on every repaint, so the close prompt depends on whether a repaint
-        ' has followed the last Clear_Form.
-        CHANGED = 0
+        ' CHANGED returns to 0 only on the first repaint, after Load has restored the inputs.
+        If FIRST_PAINT Then
+            CHANGED = 0
+            FIRST_PAINT = 0
+        End If
     End Sub
 
     Private Sub CalcWobbe_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -390,9 +394,8 @@ Friend Class CalcInterchange
 		
         Dim ofile As Short
 		
-		' With Resume Next any I/O error is skipped silently, so a failed save can leave a partial
-		' file and show no message.
-		On Error Resume Next
+		' Any I/O error stops the save, closes the file and shows a message.
+		On Error GoTo SAVE_ERROR
 		
 		ofile = FreeFile
 		FileOpen(ofile, FILE, OpenMode.Output)
@@ -417,6 +420,16 @@ Friend Class CalcInterchange
 		FileClose(ofile)
 		
 		On Error GoTo 0
+		CHANGED = 0
+		Exit Sub
+		
+SAVE_ERROR:
+		Resume SAVE_FAIL
+SAVE_FAIL:
+		On Error Resume Next
+		FileClose(ofile)
+		On Error GoTo 0
+		VB.Interaction.MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 		
 	End Sub
 	
@@ -480,8 +493,8 @@ Friend Class CalcInterchange
         Call Do_One_Line("  " & LBL_SG_A.Text, DAT_SG_A.Text, TEMP_SHORT, 0)
         Call Do_One_Line("  " & LBL_HV_A.Text, DAT_HV_A.Text & " " & UNIT_LST_HVUS_A.Text, TEMP_SHORT, 0)
 
-        ' IGNORE_SUBSTITUTE_GAS keeps whatever list item data was read last, by a list change or
-        ' by Calculate, so it decides whether the substitute block prints.
+        ' IGNORE_SUBSTITUTE_GAS keeps the substitute list item data read last, by a change of that
+        ' list or by Calculate, so it decides whether the substitute block prints.
         If IGNORE_SUBSTITUTE_GAS <> -1 Then
             PRINT_Y = PRINT_Y + PRINT_LSPACE
             Call Do_Print_Notes("Substitute Gas Values...", 0.0#, TEMP_SHORT, 0)
@@ -619,6 +632,7 @@ PRINT_ERROR:
         Dim FILE_UNITS, FILE_LOC As String
 
         Dim typ As Short
+        Dim ITEM_DATA As Long
         Dim GP_FILE As String
         Dim ISO_HV_UNITS As String
 
@@ -627,13 +641,14 @@ PRINT_ERROR:
         ISO_HV_UNITS = ""
         FILE_LOC = ""
 
-        ' This overwrites the field with the adjustment list's item data when that list changes;
-        ' Calculate reads the substitute list again before using it.
-        IGNORE_SUBSTITUTE_GAS = FNCT_LIST.Get_List_Itemdata(LST_PRP)
+        ' Only the substitute list updates the field; the adjustment list's item data is used
+        ' locally.
+        ITEM_DATA = FNCT_LIST.Get_List_Itemdata(LST_PRP)
+        If LST_PRP Is LST_PRP_S Then IGNORE_SUBSTITUTE_GAS = ITEM_DATA
 
         GP_FILE = LST_PRP.Text
 
-        Select Case IGNORE_SUBSTITUTE_GAS
+        Select Case ITEM_DATA
             Case -1
                 ' For "Ignore" the old text is left in the disabled boxes; Calculate skips them.
                 DAT_SG.Enabled = False
@@ -708,9 +723,10 @@ PRINT_ERROR:
         Dim TEMP_SINGLE As Single
 
         save_ver = ""
-        ' Resume Next means a short or malformed file leaves the rest of the controls with their
-        ' previous values and shows no error.
-        On Error Resume Next
+        ' A missing, short or malformed file stops the load with a message and clears the form;
+        ' File_Router then reports nothing loaded.
+        LOAD_OK = 0
+        On Error GoTo LOAD_ERROR
 
         CALC_OK = False
         ifile = FreeFile()
@@ -760,6 +776,17 @@ PRINT_ERROR:
 
         On Error GoTo 0
         Call Clear_Form()
+        LOAD_OK = 1
+        Exit Sub
+
+LOAD_ERROR:
+        Resume LOAD_FAIL
+LOAD_FAIL:
+        On Error Resume Next
+        FileClose(ifile)
+        On Error GoTo 0
+        VB.Interaction.MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
+        Call Clear_All()
     End Sub
 	
     Private Sub LST_PRP_A_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles LST_PRP_A.KeyPress, LST_PRP_S.KeyPress
@@ -774,7 +801,7 @@ PRINT_ERROR:
     ''' </summary>
     Function File_Router(ByVal file_name As String, ByVal ver_str As String) As Short
         ' * Return Values
-        '  0 = Cancel Button Hit
+        '  0 = Cancel Button Hit Or File Read Error
         '  1 = Loaded Data
         ' -1 = No File Version Match
         '------------------------
@@ -786,7 +813,7 @@ PRINT_ERROR:
 
             Case VER_NO
                 Call Get_GC60(file_name)
-                TEMP_SHORT = 1
+                If LOAD_OK Then TEMP_SHORT = 1
 
             Case "CANCEL"
                 Exit Function
