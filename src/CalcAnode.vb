@@ -254,7 +254,7 @@ Partial Friend Class CalcAnode
                 RK = CVal(DAT_SPACE.Text) * I / Calc_Fact("LUS", "CM", 0)
 
                 'Check Anode Spacing Value, Allow Blank If Only One Anode Used.
-                If NANODE > 1 And RK < 0 Then
+                If NANODE > 1 And RK <= 0 Then
                     MsgBox("Unacceptable Spacing Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                     DAT_SPACE.Focus()
                     Exit Sub
@@ -373,10 +373,10 @@ Partial Friend Class CalcAnode
                 If NANODE > 1 Then
                     ' Anodes are spread evenly along the pipe, with LV in meters and RK in
                     ' centimeters. For example, 1000 m with 4 anodes gives RK 25000 cm.
-                    RK = LV / NANODE * 100.0
+                    If ORIENT <> 0 Then RK = LV / NANODE * 100.0
                     ' The search stops once spacing falls below 609.6 cm or the count passes 999.
                     ' The stale count and spacing boxes are cleared before exiting.
-                    If RK < 609.6 Or NANODE > 999 Then
+                    If (ORIENT <> 0 And RK < 609.6) Or NANODE > 999 Then
                         Set_App_Wait(0)
                         MsgBox("The Selected Anode Has Insufficient Driving Potential & " & _
                                "Cannot Provide Adequate Cathodic Protection " & _
@@ -386,7 +386,7 @@ Partial Friend Class CalcAnode
                         DAT_SPACE.Text = ""
                         GoTo CALC_EXIT
                     End If
-                Else
+                ElseIf ORIENT <> 0 Then
                     RK = 0
                 End If
             End If
@@ -427,10 +427,11 @@ Partial Friend Class CalcAnode
                 EN = TW * ISF * (1.0 - SL)
 
                 ' The first count whose output reaches the demand ends the search. That count and
-                ' its spacing, converted back to the UNIT_LST_LUS3 unit, are written to the form.
+                ' its spacing for a linear layout, converted back to the UNIT_LST_LUS3 unit, are
+                ' written to the form.
                 If Not (EN > LZ * 1000.0) Then
                     DAT_LST_NANODE.Text = Format(NANODE, "")
-                    DAT_SPACE.Text = Format(RK * Calc_Fact("LUS", "CM", 0) / I, FNCT_DEC.DEC(9).FORMAT_STR)
+                    If ORIENT <> 0 Then DAT_SPACE.Text = Format(RK * Calc_Fact("LUS", "CM", 0) / I, FNCT_DEC.DEC(9).FORMAT_STR)
                     Exit Do
                 End If
             End If
