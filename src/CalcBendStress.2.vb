@@ -112,9 +112,9 @@ Partial Class CalcBendStress
                 MOM_FACT = 0.008850727!
                 MOM_UNITS = "N-m"
             Case "KGF/M"
-                MOMENT_FACTOR = 2.2046!
-                MOM_FACT = 0.008850727!
-                MOM_UNITS = "kN-m"
+                MOMENT_FACTOR = 0.0022046!
+                MOM_FACT = 0.08679598!
+                MOM_UNITS = "Kgf-m"
         End Select
         ' Get Uniform Load Value & Convert If Needed To Pounds.
         TOTAL_LOAD = FNCT_CVAL.CVal(DAT_LOAD.Text) * WTLUS_FACT
@@ -352,7 +352,7 @@ Partial Class CalcBendStress
             Case "S"
                 DAT_BSTRESS.Text = Format(BEND_STRESS / STRESS_FACT, DEC(33).FORMAT_STR)
             Case "W"
-                DAT_LOAD.Text = Format((TOTAL_LOAD - (PIPE_WEIGHT / 12)) / WTLUS_FACT, DEC(17).FORMAT_STR)
+                DAT_LOAD.Text = Format((TOTAL_LOAD - PIPE_WEIGHT - CONT_WT) / WTLUS_FACT, DEC(17).FORMAT_STR)
 
         End Select
         ' IF SMYS IS CALCULATED DISPLAY AS WELL.
