@@ -239,6 +239,7 @@ Partial Friend Class CalcBendStress
             CALC_OK = 0
             'CLEAR FORM
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
 
@@ -283,6 +284,7 @@ Partial Friend Class CalcBendStress
         ' FILENAME and the title updated.
         If ANS <> "CANCEL" Then
             Save_Data(FILENAME)
+            CHANGED = 0
             'CHANGE FORM TITLE
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
@@ -346,7 +348,7 @@ Partial Friend Class CalcBendStress
     Private Sub Form_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DAT_LOC.Enter, DAT_PTLD.Enter, DAT_LOAD.Enter, DAT_SMYS.Enter, DAT_MOD.Enter, DAT_PSMYS.Enter, DAT_BSTRESS.Enter, DAT_DEN.Enter, DAT_THICK.Enter, DAT_L.Enter
 
         'Set focus and highlight text
-        Form_Got_Focus(DAT_BSTRESS)
+        Form_Got_Focus(eventSender)
 
     End Sub
     ''' <summary>
@@ -590,10 +592,10 @@ Partial Friend Class CalcBendStress
 
             '*SET FIRST PAINT FALSE*
             FIRST_PAINT = False
-        End If
 
-        ' CHANGED goes back to 0 on every paint, not just the first.
-        CHANGED = 0
+            ' CHANGED goes back to 0 on the first paint only (and after opening or saving a file).
+            CHANGED = 0
+        End If
 
     End Sub
     Private Sub CalcBendStress_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
