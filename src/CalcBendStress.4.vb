@@ -4,12 +4,12 @@ Partial Class CalcBendStress
     ''' <summary>
     ''' Each value goes on its own line in a fixed order: the header, ten numeric inputs passed
     ''' through CVal, the combo texts, the two selector codes, the title and the project fields,
-    ''' then the notes. A reader has to take the values back in exactly this order. With On Error
-    ''' Resume Next, a failed open or write is passed over and the sub still returns normally.
+    ''' then the notes. A reader has to take the values back in exactly this order. A failed open
+    ''' or write closes the file and shows a message.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
         ' This routine saves the form data to a file...
-        On Error Resume Next
+        On Error GoTo ERROR_HANDLER
 Rep:
         Dim HAND As Short
         HAND = FreeFile()
@@ -47,8 +47,11 @@ Rep:
         PrintLine(HAND, LOCAL_REVIEWED)
         PrintLine(HAND, LOCAL_NOTES)
         FileClose(HAND)
+        Exit Sub
 ERROR_HANDLER:
         On Error GoTo 0
+        FileClose(HAND)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     ''' <summary>
     ''' Reads an older data file by position and then fills in the values that this format does not
@@ -196,12 +199,19 @@ DEFAULTS:
                 ' is discarded. The allowable fixed-end moment is S·SM.
                 Z = Calc_Stress(D, T, M1, MOI, SM)
                 MMAX = S * SM
+                If SWAP Then
                 I = P * B
                 Z = MMAX - I
                 ' The uniform load gives the moment that remains after the point load: wL²/2 = Z.
                 ' Example: S = 20000 and SM = 2 give MMAX = 40000. P·B = 5000 leaves 35000, and W
                 ' = 7 gives L = √10000 = 100.
                 L = (Z * 2 / W) ^ 0.5
+                Else
+                    ' Here B = L − A grows with L, so wL²/2 + P·L = MMAX + P·A is solved for L.
+                    Z = MMAX + P * A
+                    L = 2 * Z / (P + (P * P + 2 * W * Z) ^ 0.5)
+                    B = L - A
+                End If
             Case "P"
                 ' LOAD AT THE FREE END
                 If B <= 0 Then
