@@ -149,11 +149,13 @@ Partial Class CalcBendStress
             End Select
             Call Do_Print_Notes(LOCAL_STATUS, 0, DEST_SUB, 0)
             LOCAL_STATUS = ""
-            ' The second calculated item is reported only for 9 (SMYS) and 11 (Percent SMYS). A
-            ' value of 10, which Get_GC60 can set, prints an empty status line.
+            ' The second calculated item is reported for 9 (SMYS), 10 (bending stress) and 11
+            ' (Percent SMYS).
             Select Case CALC_ITEM_2
                 Case 9
                     LOCAL_STATUS = "The Specified Minimum Yield Strength value was calculated."
+                Case 10
+                    LOCAL_STATUS = "The Bending Stress value was calculated."
                 Case 11
                     LOCAL_STATUS = "The Percent SMYS value was calculated."
             End Select
