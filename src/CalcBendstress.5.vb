@@ -146,7 +146,7 @@ Gas50:
                 If D2 < W Then W = D2
         End Select
         'Calculate reactions, moments and maximum deflection
-        R1 = P * B / L + W * L * 0.5
+        R1 = P * B * B * (3 * A + B) / L ^ 3 + W * L * 0.5
         R2 = P + W * L - R1
         ' M1 and M2 are the two fixed-end moments, each the point-load share plus W*L^2/12.
         M1 = P * A * B * B / L ^ 2 + W * L * L / 12
@@ -302,7 +302,7 @@ Gas50:
                             End If
                         Next C
                         ' A last check at the fixed end, C = L.
-                        D2 = (-MMAX - W * (0.375 * L * L - 0.5 * L * L)) / (B * B * C * (A + 2 * L) / (2 * (L ^ 3)) - L + A)
+                        D2 = (-MMAX - W * (0.375 * L * L - 0.5 * L * L)) / (B * B * L * (A + 2 * L) / (2 * (L ^ 3)) - L + A)
                         If D2 >= 0 Then
                             If D2 < P Then P = D2
                         End If
@@ -326,7 +326,7 @@ Gas50:
                 MMAX = S * SM
                 ' Two moments from the point load alone must each stay within MMAX + 1 before any
                 ' W is possible.
-                M1 = P * A * B * B * (A + 2 * L) / (L ^ 3)
+                M1 = P * A * B * B * (A + 2 * L) / (2 * (L ^ 3))
                 If M1 > MMAX + 1 Then
                     Calc_Pinned_Fixed = -1
                     Exit Function
