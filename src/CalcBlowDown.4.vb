@@ -153,8 +153,8 @@ Partial Friend Class CalcBlowDown
 		' state runs at this point.
 		CK_D2_CheckStateChanged(CK_D2, New System.EventArgs())
 		
-		'UPGRADE_WARNING: Text property of DAT_PI.Text has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="97AD2C6B-F880-4574-A3CA-01A420C71BEF"'
-		DAT_PI.Text = "0.00"
+		'UPGRADE_WARNING: Text property of DAT_PF.Text has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="97AD2C6B-F880-4574-A3CA-01A420C71BEF"'
+		DAT_PF.Text = "0.00"
 		'UPGRADE_WARNING: Text property of DAT_Z.Text has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="97AD2C6B-F880-4574-A3CA-01A420C71BEF"'
 		DAT_Z.Text = "0"
 		' This format carries no elevation or temperature. They are set to fixed values: 0 Feet
