@@ -3,6 +3,7 @@ Partial Class CalcBlowDown
 
     '#################################################################################
     Private Const VER_NO As String = "GC61_BLD"
+    Private GC60_LOAD_FAILED As Boolean
 
     ''' <summary>
     ''' Switches the shared DAT_Z row by method: 0 disables it, 11 makes it an absolute-pressure
@@ -148,8 +149,7 @@ Partial Class CalcBlowDown
     End Sub
     ''' <summary>
     ''' Reads a saved calculation field by field in a fixed order that must match the writer.
-    ''' Because of On Error Resume Next, a statement that fails is skipped and loading continues
-    ''' with the next field.
+    ''' A statement that fails stops loading, closes the file and sets GC60_LOAD_FAILED.
     ''' </summary>
     Sub Get_GC60(ByRef DATAFILE As String, ByVal verno As Short)
         '----------------------------------------------------------------------
@@ -157,7 +157,8 @@ Partial Class CalcBlowDown
         Dim OPT2 As Single
         Dim FNAME, Temp1, TEMP As String
         FNAME = ""
-        On Error Resume Next
+        GC60_LOAD_FAILED = False
+        On Error GoTo READ_FAIL
         '-----------------------------------------------------------------------
         CALC_OK = 0
         FILENO = FreeFile()
@@ -273,6 +274,13 @@ Partial Class CalcBlowDown
         FNCT_LIST.Set_List(UNIT_LST_ZUS, TEMP)
         ' Results are cleared rather than recalculated, since CALC_OK is now 0.
         Me.Clear_Form()
+        Exit Sub
+READ_FAIL:
+        Resume READ_CLOSE
+READ_CLOSE:
+        On Error Resume Next
+        FileClose(FILENO)
+        GC60_LOAD_FAILED = True
     End Sub
 
     Private Sub CK_D3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles CK_D3.KeyPress
@@ -292,8 +300,8 @@ Partial Class CalcBlowDown
     Function File_Router(ByVal filename As String, ByVal ver_str As String) As Short
         '----------------------------------------------------------------------------------------
         File_Router = 0
-        ' Returns 0 for "CANCEL", -1 for an unknown version string, and 1 after a loader ran; both
-        ' 6.x formats share Get_GC60 and are told apart by the number passed.
+        ' Returns 0 for "CANCEL", -1 for an unknown version string or a failed 6.x read, and 1 after
+        ' a loader ran; both 6.x formats share Get_GC60 and are told apart by the number passed.
         Select Case ver_str
             Case "GC40_BLD"
                 Call Get_GC40(filename)
@@ -301,8 +309,16 @@ Partial Class CalcBlowDown
                 Call Get_GC50(filename)
             Case "GC60_BLD"
                 Call Get_GC60(filename, 60)
+                If GC60_LOAD_FAILED Then
+                    File_Router = -1
+                    Exit Function
+                End If
             Case VER_NO
                 Call Get_GC60(filename, 61)
+                If GC60_LOAD_FAILED Then
+                    File_Router = -1
+                    Exit Function
+                End If
             Case "CANCEL"
                 Exit Function
             Case Else
