@@ -226,7 +226,8 @@ Partial Friend Class CalcBuoyancy
 
         Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
             Dim MSG As Object
-            ' The prompt appears only for a form tied to a file and changed since the last paint.
+            ' The prompt appears only for a form tied to a file and changed since the first paint,
+            ' the last open or the last save.
             ' No saves nothing, and Cancel aborts the close. CANCEL_OK is then cleared so
             ' FormClosed still writes the settings file.
             If CALC_FILENAME <> "" And CHANGED Then
@@ -235,7 +236,12 @@ Partial Friend Class CalcBuoyancy
                     Case MsgBoxResult.Cancel
                         Exit Sub
                     Case MsgBoxResult.Yes
-                        Call Save_Data(CALC_FILENAME)
+                        Try
+                            Call Save_Data(CALC_FILENAME)
+                        Catch ex As Exception
+                            MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                            Exit Sub
+                        End Try
                 End Select
             End If
             CANCEL_OK = False
@@ -256,6 +262,7 @@ Partial Friend Class CalcBuoyancy
             If FNCT_FILE.Get_File(Me, 1, CALC_FILENAME, FILE_EXT, FORM_TITLE) Then
                 CALC_OK = False
                 Call Clear_Form()
+                CHANGED = False
                 Me.Text = "Buoyancy - " & LCase(CALC_FILENAME) & "..."
             End If
         End Sub
@@ -290,8 +297,14 @@ Partial Friend Class CalcBuoyancy
             ' writes to CALC_FILENAME as it stands after the File_IO call, and the title is
             ' updated to match.
             If FNCT_APP.File_IO(2, FILE_EXT, CALC_FILENAME, FORM_TITLE, 1) = "CANCEL" Then Exit Sub
-            Call Save_Data(CALC_FILENAME)
+            Try
+                Call Save_Data(CALC_FILENAME)
+            Catch ex As Exception
+                MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                Exit Sub
+            End Try
             Me.Text = "Buoyancy - " & LCase(CALC_FILENAME) & "..."
+            CHANGED = False
         End Sub
 
         ''' <summary>
@@ -483,18 +496,21 @@ Partial Friend Class CalcBuoyancy
                             End With
                     End Select
                 End If
+                ' Edits made while loading or restoring shared data are not counted as unsaved
+                ' changes.
+                CHANGED = False
                 FIRST_PAINT = False
             End If
-            ' Edits made while loading or restoring shared data are not counted as unsaved
-            ' changes.
-            CHANGED = False
         End Sub
 
         Private Sub CalcBuoyancy_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
             ' Closing by any route other than Cancel saves the current inputs to the per-form
             ' settings file. Form placement is always saved.
             If CANCEL_OK = 0 Then
-                Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
+                Try
+                    Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
+                Catch ex As Exception
+                End Try
             End If
             Call FNCT_FORMS.Save_Form(Me, 15, 0, 1)
         End Sub
@@ -502,12 +518,14 @@ Partial Friend Class CalcBuoyancy
         ''' <summary>
         ''' Layout, one item per line: tag, program version, wall, density, diameter text, SG,
         ''' dimension unit, density unit, weight unit, title, project, prepared, reviewed, notes.
-        ''' Get_GC60 reads it back in exactly this order. With On Error Resume Next, a failed open
-        ''' or write is silently skipped.
+        ''' Get_GC60 reads it back in exactly this order. A failed open or write closes the file and
+        ''' raises the error to the caller.
         ''' </summary>
         Sub Save_Data(ByRef FILE As String)
-            On Error Resume Next
+            On Error GoTo Save_Err
             Dim FILE_NO As Short
+            Dim ERR_NO As Integer
+            Dim ERR_DESC As String
             FILE_NO = FreeFile()
             FileOpen(FILE_NO, FILE, OpenMode.Output)
             PrintLine(FILE_NO, VER_NO)
@@ -533,6 +551,16 @@ Partial Friend Class CalcBuoyancy
             PrintLine(FILE_NO, LOCAL_NOTES)
             FileClose(FILE_NO)
             On Error GoTo 0
+            Exit Sub
+Save_Err:
+            ERR_NO = Err.Number
+            ERR_DESC = Err.Description
+            Resume Save_Fail
+Save_Fail:
+            On Error Resume Next
+            FileClose(FILE_NO)
+            On Error GoTo 0
+            Err.Raise(ERR_NO, , ERR_DESC)
         End Sub
         ''' <summary>
         ''' Reader for files tagged GC40_BOY. It skips the header field and seven numbers, then
