@@ -88,7 +88,7 @@ ExitSub:
 	''' <summary>
 	''' Rotary model with the same calc_var choices and absolute-pressure handling as the isentropic
 	''' solver. P1 and P2 are found by a refining grid search, and -2 is returned when a search
-	''' finds no bracketing point after more than 1000 counted steps.
+	''' finds no bracketing point.
 	''' </summary>
 	Function Calc_Comp_ROT(ByRef CALC_VAR As String, ByRef Q As Double, ByRef P1 As Single, ByRef P2 As Single, ByRef TF As Single, ByRef E As Single, ByRef HP As Single, ByRef PB As Single, ByRef TB As Single, ByRef CPCV As Single, ByRef PATM As Single, ByRef PRP As String) As Short
 		
@@ -171,7 +171,7 @@ LOOPEXIT2:
 					If F2 = - 1 Then
 					Else
 						If F2 = 0 Then
-							If cnt > 1000 Then Calc_Comp_ROT = - 2
+							Calc_Comp_ROT = - 2
 							GoTo LOOPEXIT1
 						Else
 							Exit Do
@@ -211,7 +211,7 @@ LOOPEXIT1:
 							End If
 						Else
 							' cnt counts grid points that fall short of HP across all rounds of
-							' this search, and only that count feeds the -2 check.
+							' this search.
 							cnt = cnt + 1
 						End If
 						If F2 <> 0 Then GoTo LOOPEXIT4
@@ -220,7 +220,7 @@ LOOPEXIT4:
 					If F2 = - 1 Then
 					Else
 						If F2 = 0 Then
-							If cnt > 1000 Then Calc_Comp_ROT = - 2
+							Calc_Comp_ROT = - 2
 							GoTo LOOPEXIT3
 						Else
 							Exit Do
@@ -470,7 +470,7 @@ LOOPEXIT2:
 					If F2 = - 1 Then
 					Else
 						If F2 = 0 Then
-							If ct > 1000 Then Calc_Comp_ROT_old = - 2
+							Calc_Comp_ROT_old = - 2
 							GoTo LOOPEXIT1
 						Else
 							Exit Do
