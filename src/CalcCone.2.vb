@@ -434,6 +434,7 @@ CALC_ERR:
 		If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = 0
 			Call Clear_Form()
+			CHANGED = 0
 			Me.Text = "Cone Meter Values - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -450,6 +451,7 @@ CALC_ERR:
 		' path used for saving and the title.
 		If FNCT_APP.File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
 			Call Save_Data(FILENAME)
+			CHANGED = 0
 			Me.Text = "Cone Meter Values - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -497,6 +499,7 @@ CALC_ERR:
 		SelectData.ShowDialog()
 		If APP_CANCEL = 0 Then
 			DAT_XTUBE.Text = SET_SELECT_VAL
+			Call FNCT_LIST.Set_List(UNIT_LST_XUS, SET_SELECT_UNIT)
 			Call Clear_Form()
 		End If
 	End Sub
