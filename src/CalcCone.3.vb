@@ -178,7 +178,6 @@ Partial Friend Class CalcCone
             End If
             .VELUS = UNIT_LST_VELUS.Text
         End With
-        CHANGED = 0
     End Sub
     Private Sub CalcCone_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CALC_OK = 0
@@ -321,10 +320,10 @@ Partial Friend Class CalcCone
                 End Select
             End If
             FIRST_PAINT = 0
+            ' Setting the pipe text above can fire SelectedIndexChanged and so Clear_Form, which sets
+            ' CHANGED to 1. Resetting it here leaves the freshly loaded form marked as unchanged.
+            CHANGED = 0
         End If
-        ' Setting the pipe text above can fire SelectedIndexChanged and so Clear_Form, which sets
-        ' CHANGED to 1. Resetting it here leaves the freshly loaded form marked as unchanged.
-        CHANGED = 0
 
     End Sub
 
@@ -409,8 +408,8 @@ Partial Friend Class CalcCone
     ''' open table.
     ''' </summary>
     Public Sub Clear_Form()
-        ' CHANGED is set before the loading check, so it is raised even during Load. Paint later
-        ' resets it.
+        ' CHANGED is set before the loading check, so it is raised even during Load. The first
+        ' Paint, opening a file and saving one reset it.
         CHANGED = 1
         If FORM_LOADING Then Exit Sub
         ' These three boxes are never saved or shared, so blanking them loses nothing that
