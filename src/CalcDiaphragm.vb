@@ -272,7 +272,7 @@ Friend Class CalcDiaphragm
             DAT_Z.Focus()
             Exit Sub
 
-        ElseIf CPM_VALUE < CDP_VALUE Then
+        ElseIf CPM_VALUE < CDP_VALUE And CALC_ITEM <> CALC_ITEM_P And CALC_ITEM <> CALC_ITEM_DP Then
             MsgBox("Unacceptable Differential Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Sub
@@ -403,7 +403,8 @@ Friend Class CalcDiaphragm
                         DAT_P.Text = Format(CPM_VALUE / P_CONV, DEC(10).FORMAT_STR)
                         Exit Do
                     ElseIf ITER_COUNTER >= 10 Then
-                        Exit Do
+                        MsgBox("Calculation Error - The Inlet Pressure Calculation Did Not Converge.", MsgBoxStyle.Critical, "LantaNia Error...")
+                        Exit Sub
                     End If
 
                     OLD_GAUGE_PRESSURE = CPM_VALUE
@@ -928,7 +929,8 @@ Input_Data_Error:
                             If .Z <> "" Then
                                 ' Set_Patm runs before the value and unit are placed, because it
                                 ' rebuilds the elevation unit list for the sharer's atmospheric
-                                ' method.
+                                ' method, which this form's base conditions take too.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z
                                 Call Set_List(UNIT_LST_ZUS, .ZUS)
@@ -1004,9 +1006,8 @@ Input_Data_Error:
 
         Dim OUTFILE As Short
 
-        ' With Resume Next, a failed open or write is skipped silently and the caller sees no
-        ' error.
-        On Error Resume Next
+        ' A failed open or write is reported in a message, and the file is closed.
+        On Error GoTo Save_Error
 
         OUTFILE = FreeFile()
 
@@ -1045,6 +1046,19 @@ Input_Data_Error:
 
         FileClose(OUTFILE)
 
+        On Error GoTo 0
+
+        Exit Sub
+
+Save_Error:
+
+        MsgBox("Unable To Save File " & LCase(FILE) & ".", MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume Save_Close
+
+Save_Close:
+
+        On Error Resume Next
+        FileClose(OUTFILE)
         On Error GoTo 0
 
     End Sub
