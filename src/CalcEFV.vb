@@ -46,8 +46,8 @@ Partial Friend Class CalcEFV
     ''' </summary>
     Private FORM_LOADING As Short
     ''' <summary>
-    ''' Every Clear_Form call sets this, and each paint resets it. The Close button asks about
-    ''' saving only when it is nonzero and a file is named.
+    ''' Every Clear_Form call sets this, and the first paint, an Open and a Save reset it. The Close
+    ''' button asks about saving only when it is nonzero and a file is named.
     ''' </summary>
     Private CHANGED As Short
     ''' <summary>
@@ -331,7 +331,7 @@ Partial Friend Class CalcEFV
         ' *** DISPLAY THE CALCULATION RESULTS ***
 
         DAT_POUT.Text = Format((PO / PUS_FACT), FNCT_DEC.DEC(10).FORMAT_STR)
-        DAT_VELOUT.ForeColor = Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_OUT, VEL_LIMIT, 1))
+        DAT_VELOUT.ForeColor = Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_OUT, VEL_LIMIT / VELUS_FACT, 1))
 
         DAT_VELOUT.Text = Format(VEL_OUT, FNCT_DEC.DEC(14).FORMAT_STR)
         ' Pressure drop across the valve. For example, PIN_AS_CALC 60 and PO 58.5 with PUS_FACT 1
@@ -480,6 +480,7 @@ Partial Friend Class CalcEFV
         If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -713,7 +714,8 @@ Partial Friend Class CalcEFV
 
             If (.Z1 <> "") Then
                 ' Set_Patm runs before the Z units are set because it rebuilds UNIT_LST_ZUS for
-                ' the shared method.
+                ' the shared method, which this form's base conditions take too.
+                GP.PATM_METHOD = .PA_METHOD
                 Set_Patm(.PA_METHOD)
                 DAT_Z.Text = .Z1
                 FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)
@@ -729,10 +731,10 @@ Partial Friend Class CalcEFV
         End With
 
 SKIP_PAINT:
-        ' Each control change above ran Clear_Form and set CHANGED, so it is reset here. This line
-        ' runs on every paint, not only the first.
+        ' Each control change above ran Clear_Form and set CHANGED, so it is reset here. This
+        ' reset happens only on the first paint.
+        If FIRST_PAINT <> 0 Then CHANGED = 0
         FIRST_PAINT = 0
-        CHANGED = 0
     End Sub
 
     Private Sub CalcEFV_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -754,13 +756,13 @@ SKIP_PAINT:
     ''' <summary>
     ''' Writes, in order: VER_NO, PRGM_VER, the four numeric inputs, the nine list texts, the gas
     ''' properties, then title, project, prepared, reviewed and notes. Get_GC60 reads in the same
-    ''' order, so both must change together. On Error Resume Next skips any failing statement
-    ''' without a message, which can leave a partial file.
+    ''' order, so both must change together. A failing statement stops the write, closes the file
+    ''' and shows a message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
         Dim H As Short
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERROR
         H = FreeFile()
         FileOpen(H, FILE, OpenMode.Output)
         ' *** VERSION ***
@@ -791,7 +793,16 @@ SKIP_PAINT:
         PrintLine(H, LOCAL_REVIEWED)
         PrintLine(H, LOCAL_NOTES)
         FileClose(H)
+        CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        MsgBox("Unable To Save Calculation File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose(H)
     End Sub
 
     ''' <summary>
