@@ -53,7 +53,8 @@ Partial Friend Class CalcExternal
         FILL1_V = FNCT_CVAL.CVal(DAT_FILL1.Text) * FNCT_CALCFACT.Calc_Fact("DENSITY_WT", (UNIT_LST_FILL1.Text), 0)
 
         ' The FILL2 unit factor also scales NSM, so NSM is taken in whatever unit FILL2 is set to.
-        SF = FNCT_CALCFACT.Calc_Fact("DENSITY_WT", (UNIT_LST_FILL2.Text), 0)
+        ' Both are soil moduli, and Setup_PPI fills that list with pressure units.
+        SF = FNCT_CALCFACT.Calc_Fact("PUS", (UNIT_LST_FILL2.Text), 0)
         FILL2_V = FNCT_CVAL.CVal(DAT_FILL2.Text) * SF
         NSM_V = FNCT_CVAL.CVal(DAT_NSM.Text) * SF
         ' Impact selection from the list's item data; only the below-grade and road routines
@@ -169,7 +170,7 @@ Partial Friend Class CalcExternal
                     Exit Sub
                 End If
         End Select
-        FNCT_APP.Set_App_Wait(0)
+        FNCT_APP.Set_App_Wait(-1)
         ' Live-load pressure for the chosen method; any other method leaves DAT_SN_L at its
         ' default 0.
         Select Case CALC_METHOD
