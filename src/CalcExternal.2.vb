@@ -203,7 +203,7 @@ Partial Friend Class CalcExternal
 			Exit Sub
 		End If
 		
-		FNCT_APP.Set_App_Wait(0)
+		FNCT_APP.Set_App_Wait(-1)
 		
 		Select Case CALC_METHOD
 			Case 0 'GPTC
