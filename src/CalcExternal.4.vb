@@ -4,15 +4,15 @@ Partial Friend Class CalcExternal
     ''' <summary>
     ''' Writes one value per line in a fixed order: numeric inputs, then list and unit texts, then
     ''' the two option flags, then CALC_ITEM and the header strings. Any reader of this layout must
-    ''' consume the values in exactly this order. Because of On Error Resume Next, a failing write
-    ''' is skipped silently, so a bad path or locked file leaves a partial file or none at all.
+    ''' consume the values in exactly this order. A failing open or write closes the file and
+    ''' shows a message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
         ' Purpose: Save Current Data
         Dim FILENO As Short
 
-        On Error Resume Next
+        On Error GoTo SaveError
         FILENO = FreeFile()
         FileOpen(FILENO, FILE, OpenMode.Output)
 
@@ -83,6 +83,11 @@ Partial Friend Class CalcExternal
 
         FileClose(FILENO)
         On Error GoTo 0
+        Exit Sub
+
+SaveError:
+        FileClose(FILENO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
