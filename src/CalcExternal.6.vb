@@ -37,9 +37,8 @@ Partial Friend Class CalcExternal
 
 
         ' This stays in force until error handling is turned off below. A failed read or
-        ' conversion just moves on to the next statement. The target variable then keeps whatever
-        ' it held before, so later boxes can be filled from an earlier value.
-        On Error Resume Next
+        ' conversion jumps to LoadError, which closes the file and shows a message.
+        On Error GoTo LoadError
 
         'Result initally is unknown
         CALC_OK = False
@@ -304,6 +303,12 @@ Partial Friend Class CalcExternal
         Set_Wall_T()
 
         Clear_Form()
+
+        Exit Sub
+
+LoadError:
+        FileClose(LTEMP)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
