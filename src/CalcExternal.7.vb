@@ -238,7 +238,7 @@ Partial Friend Class CalcExternal
                 Call Set_PPI_Static(True)
 
                 CMD_LOAD.Visible = False
-                TT.SetToolTip(DAT_LOAD, "Type A Value Or Click '?' To Display A Selection Screen")
+                TT.SetToolTip(DAT_LOAD, "Type A Value")
                 SET_WHEEL_STYLE = 0
                 CALC_LBL_LOAD.Visible = False
                 LBL_LOAD.Visible = True
@@ -337,8 +337,8 @@ Partial Friend Class CalcExternal
         LOSS = LOSS - CHK_DEPTH
         If LOSS < 0.0 Then LOSS = 0.0
         DENS = FNCT_CVAL.CVal(DAT_FILL1.Text) * FNCT_CALCFACT.Calc_Fact("DENSITY_WT", UNIT_LST_FILL1.Text, 0)
-        SHLOSS = FNCT_CVAL.CVal(DAT_FILL2.Text) * FNCT_CALCFACT.Calc_Fact("DENSITY_WT", UNIT_LST_FILL2.Text, 0)
-        WR = FNCT_CVAL.CVal(DAT_NSM.Text) * FNCT_CALCFACT.Calc_Fact("DENSITY_WT", UNIT_LST_FILL2.Text, 0)
+        SHLOSS = FNCT_CVAL.CVal(DAT_FILL2.Text) * FNCT_CALCFACT.Calc_Fact("PUS", UNIT_LST_FILL2.Text, 0)
+        WR = FNCT_CVAL.CVal(DAT_NSM.Text) * FNCT_CALCFACT.Calc_Fact("PUS", UNIT_LST_FILL2.Text, 0)
         STR_CLASS = FNCT_LIST.Get_List_Itemdata(LST_IMPACT)
         ' For the static-load method, the distance is the offset to the load centre. For the other
         ' methods, "No Vehicle Passing" (OPT_ROAD) sends -1.0, and otherwise half the passing
@@ -447,7 +447,7 @@ Partial Friend Class CalcExternal
                 Case GAS_US_CBORE
                     MsgBox("Unacceptable Contact Width Value - The Value Must Be Greater Than 0.", MsgBoxStyle.Critical, "LantaNia Error...")
                     TB.SelectedIndex = 2
-                    DAT_AREA.Focus()
+                    DAT_PPI_WD.Focus()
                     Exit Sub
             End Select
         End If
