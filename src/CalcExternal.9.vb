@@ -274,9 +274,9 @@ Partial Class CalcExternal
         Dim TMP_PMAOP As Single
         Dim TMP_CLASS_IDX As Short
 
-        ' With Resume Next in force, a failed open, read or conversion goes on with the next
-        ' statement. The field it was meant to fill keeps whatever it held before.
-        On Error Resume Next 'THIS IS TO FIX .NET ERROR WITH DIRECT CAST OF VARIABLE
+        ' A failed open, read or conversion jumps to LOAD_ERROR, which closes the file and
+        ' reports the problem.
+        On Error GoTo LOAD_ERROR
 
         'SET THE DEFAULT OUTPUT STATE
         CALC_OK = 0
@@ -415,8 +415,7 @@ Partial Class CalcExternal
         Set_List(LST_IMPACT, TMP_IMPACT)
         Set_List(UNIT_LST_FILL2, TMP_SUS)
 
-        ' Only these method classes restore percent SMYS. This is still done under Resume Next, so
-        ' a bad value there is skipped quietly.
+        ' Only these method classes restore percent SMYS. This is still covered by LOAD_ERROR.
         Select Case TMP_CLASS_IDX
             Case 2, 3, 4, 6
                 DAT_PSMYS.Text = Format(TMP_PMAOP, "0.##########")
@@ -438,6 +437,11 @@ Partial Class CalcExternal
 
         'CLEAR THE FORM
         Clear_Form()
+        Exit Sub
+
+LOAD_ERROR:
+        FileClose(DAT_IO)
+        MsgBox("Unable to load the calculation file: " & Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
 
