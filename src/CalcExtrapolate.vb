@@ -627,7 +627,7 @@ Friend Class CalcExtrapolate
 		
 		Dim INUM As Short
 		
-		' Any error jumps to EH, which resumes at EH_EXIT and returns without showing a message.
+		' Any error jumps to EH, which resumes at EH_CLOSE to close the file and show a message, then returns.
 		On Error GoTo EH
 		
 		' FreeFile supplies an unused file number so this handle does not clash with other open
@@ -674,7 +674,12 @@ EH_EXIT:
 		Exit Sub
 		
 EH: 
-		Resume EH_EXIT
+		Resume EH_CLOSE
+EH_CLOSE: 
+		On Error Resume Next
+		FileClose(INUM)
+		MsgBox("Unable To Save Calculation File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
+		GoTo EH_EXIT
 		
 	End Sub
 	
@@ -1116,7 +1121,7 @@ ERROR1:
 	Sub Get_GC60(ByRef DATAFILE As String)
 		
 		' This routine reads values saved for the version noted into the form.
-		Dim TDATA As Single
+		Dim TDATA As Double
 		Dim INUM As Short
 		Dim TEMPSTR As String
 		
