@@ -633,6 +633,7 @@ LOCAL_ERR:
                             If .Z1 <> "" Then
                                 ' Set_Patm runs before the value and unit are set because it
                                 ' rebuilds the Z unit list for the method.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Set_List(UNIT_LST_ZUS, .ZUS)
@@ -676,13 +677,13 @@ LOCAL_ERR:
     ''' Writes one calculation in the current format: version token, PRGM_VER, the five inputs
     ''' through CVal, then fitting, flow equation item data, six unit names, pipe size, CALC_ITEM,
     ''' GP, title, project, prepared, reviewed and notes. Get_GC60 reads the same order, so any
-    ''' change must be made in both. Errors do not stop the routine or show a message.
+    ''' change must be made in both. A write error stops the routine and shows a message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
         Dim IO As Short
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
 
         IO = FreeFile()
 
@@ -721,6 +722,19 @@ LOCAL_ERR:
         FileClose(IO)
 
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERR:
+
+        Resume SAVE_FAIL
+
+SAVE_FAIL:
+
+        On Error Resume Next
+        FileClose(IO)
+        On Error GoTo 0
+
+        MsgBox("Unable To Save Calculation File - " & FILE, 16, "LantaNia Error...")
 
     End Sub
 
