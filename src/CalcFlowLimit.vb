@@ -74,8 +74,8 @@ Friend Class CalcFlowLimit
 	Dim FORM_LOADING As Short
 	
     ''' <summary>
-    ''' Set by every Clear_Form and reset to 0 on each Paint. Close asks about saving only when this
-    ''' is nonzero and a file name is set.
+    ''' Set by every Clear_Form and reset to 0 on the first Paint and when a file is opened or
+    ''' saved. Close asks about saving only when this is nonzero and a file name is set.
     ''' </summary>
     Dim CHANGED As Short
     Dim calc_msg As String = ""
@@ -454,7 +454,7 @@ Calc_Error:
 	
 	Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
 		' Asks only when the calculation belongs to a named file and Clear_Form has run since the
-		' last paint.
+		' first paint or the last open.
 		If FILENAME <> "" And CHANGED <> 0 Then
 			Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore, "LantaNia Message...")
 				Case MsgBoxResult.Cancel
@@ -481,6 +481,7 @@ Calc_Error:
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -764,7 +765,9 @@ Calc_Error:
 
                             If .Z <> "" Then
                                 ' Set_Patm runs before the text and unit are set, so the elevation
-                                ' list holds the right family of units when Set_List runs.
+                                ' list holds the right family of units when Set_List runs. The
+                                ' base conditions take the sharer's method with it.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z
                                 Set_List(UNIT_LST_ZUS, .ZUS)
@@ -798,10 +801,10 @@ Calc_Error:
             ' Cleared so that later repaints skip sharing.
             FIRST_PAINT = False
 
-        End If
+            'RESET CHANGED
+            CHANGED = 0
 
-        'RESET CHANGED
-        CHANGED = 0
+        End If
 
     End Sub
 
@@ -829,14 +832,14 @@ Calc_Error:
     ''' Writes the fixed layout that Get_GC60 reads back in the same order: version tag, program
     ''' version, the seven numeric inputs, five unit names, the method item data, CALC_ITEM, the gas
     ''' properties, the title block and the notes. Any reordering here must be mirrored in the
-    ''' readers. Under On Error Resume Next, a failing write is skipped without notice.
+    ''' readers. A failing write shows a message and the file is closed.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
         Dim FILENUM As Short
 
         'ERROR TRAP
-        On Error Resume Next
+        On Error GoTo Save_Error
 
         FILENUM = FreeFile()
 
@@ -891,8 +894,19 @@ Calc_Error:
         PrintLine(FILENUM, LOCAL_NOTES)
 
         FileClose(FILENUM)
+        CHANGED = 0
 
         'CLEAR ADDL ERRORS
+        On Error GoTo 0
+        Exit Sub
+
+Save_Error:
+        MsgBox("Unable To Save File - Check File Path & Access.", vbOKOnly + MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume Save_Close
+
+Save_Close:
+        On Error Resume Next
+        FileClose(FILENUM)
         On Error GoTo 0
 
     End Sub
