@@ -70,7 +70,7 @@ Partial Friend Class CalcGasProp
 		' The prompt appears only when a calculation file is already named and CHANGED is set. An
 		' untitled calculation closes without asking. The ini file is still written below, so its
 		' inputs are kept for next time.
-		If FILENAME <> "" And CHANGED = True Then
+		If FILENAME <> "" And CHANGED <> 0 Then
 			Select Case MsgBox("Save Changes To Calculation File Before Closing.", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, MsgBoxStyle), "LantaNia Message...")
 				' Cancel aborts the close entirely, and CANCEL_OK keeps its current value.
 				Case MsgBoxResult.Cancel
@@ -111,6 +111,7 @@ Partial Friend Class CalcGasProp
 			' until Calculate is pressed.
 			CALC_OK = False
 			Clear_Form()
+			CHANGED = False
 			' The title shows the file name in lower case. For example, Gas1.DAT becomes "Physical
 			' Properties - gas1.dat...".
 			Me.Text = "Physical Properties - " & LCase(FILENAME) & "..."
@@ -147,6 +148,7 @@ Partial Friend Class CalcGasProp
 		' the user answered No above, the result fields are saved as they stand.
 		If FNCT_APP.File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
 			Call Save_Data(FILENAME)
+			CHANGED = False
 			Me.Text = "Physical Properties - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -502,10 +504,12 @@ Partial Friend Class CalcGasProp
 
 	Private Sub CalcGasProp_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 		' FIRST_PAINT is raised at the end of Load and cleared by the first paint.
-		If FIRST_PAINT = True Then FIRST_PAINT = False
-		' CHANGED is cleared on every paint. Edits made during loading and initialization
-		' therefore never count as unsaved when CMD_CLOSE checks.
-		CHANGED = False
+		' CHANGED is cleared on the first paint only. Edits made during loading and
+		' initialization therefore never count as unsaved when CMD_CLOSE checks.
+		If FIRST_PAINT = True Then
+			FIRST_PAINT = False
+			CHANGED = False
+		End If
 	End Sub
 
 	Private Sub CalcGasProp_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
