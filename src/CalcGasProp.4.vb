@@ -21,9 +21,9 @@ Partial Friend Class CalcGasProp
         Dim CT2 As Short
         ch = ""
 
-        ' From here until On Error GoTo 0, a failing open or read does not stop the method; the
-        ' next statement runs and the method still reaches Clear_Over.
-        On Error Resume Next
+        ' From here until On Error GoTo 0, a failing open or read stops the load; the file is
+        ' closed, the failure is reported and Clear_Over is not reached.
+        On Error GoTo Load_Error
 
         CALC_OK = FALSE
 
@@ -167,6 +167,15 @@ Partial Friend Class CalcGasProp
         On Error GoTo 0
 
         Call Clear_Over()
+        Exit Sub
+
+Load_Error:
+        Resume Load_Fail
+Load_Fail:
+        On Error Resume Next
+        FileClose(fnum)
+        On Error GoTo 0
+        MsgBox("Unable to read data file - " & DATAFILE, MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "File Error...")
         Exit Sub
 
     End Sub
