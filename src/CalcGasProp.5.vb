@@ -199,9 +199,8 @@ FORCE_Comp_End:
 
         T1 = ""
 
-        ' With Resume Next active, a failed read or conversion does not stop the load. Later
-        ' fields are still read in sequence and assigned, and the file is still closed.
-        On Error Resume Next
+        ' A failed read or conversion stops the load, tells the user, and still closes the file.
+        On Error GoTo GET_GC54_Err
 
         ' While CALC_OK is 0, CK_Calc takes its Clear_Form branch instead of recalculating. This
         ' keeps the control changes made during the load from triggering calculations.
@@ -294,6 +293,15 @@ FORCE_Comp_End:
         LOCAL_NOTES = CalcNotes.Notes_IO(I)
         FileClose(I)
 
+        On Error GoTo 0
+        Exit Sub
+
+GET_GC54_Err:
+        MsgBox("Unable To Read The File " & FILENAME & LINEFEED & Err.Description, vbCritical, "LantaNia Error...")
+        Resume GET_GC54_Close
+GET_GC54_Close:
+        On Error Resume Next
+        FileClose(I)
         On Error GoTo 0
 
     End Sub
