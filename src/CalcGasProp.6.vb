@@ -20,9 +20,9 @@ Partial Friend Class CalcGasProp
 		Dim LOCAL_DP_UNIT_LIST As String = ""
 
 
-		' With errors suppressed, a short or malformed file still lets the method return normally,
-		' and every field not yet reached keeps whatever it showed before.
-		On Error Resume Next
+		' A failed open or read closes the file and shows a message, so a short
+		' or malformed file does not look like a successful load.
+		On Error GoTo LOAD_ERR
 
 		CALC_OK = 0
 
@@ -304,10 +304,15 @@ Partial Friend Class CalcGasProp
 		' on from the current position in the file.
 		LOCAL_NOTES = CalcNotes.Notes_IO(FILE_NO)
 
-		' If an error happened after FileOpen, this close still runs, because errors are ignored.
+		' Reached only when every read succeeded; a failed read closes the file in LOAD_ERR.
 		FileClose(FILE_NO)
 
 		On Error GoTo 0
+		Exit Sub
+
+LOAD_ERR:
+		FileClose(FILE_NO)
+		MsgBox("Error Reading Calculation File " & FILENAME & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
 	End Sub
 
@@ -345,9 +350,9 @@ Partial Friend Class CalcGasProp
 		Dim FILE_NO, LOOP_B As Short
 		Dim LOCAL_DP_UNIT_LIST As String = ""
 
-		' As in Get_GC53, a failed read does not stop the load. Fields after the failure keep
-		' their earlier contents.
-		On Error Resume Next
+		' As in Get_GC53, a failed open or read closes the file and shows a
+		' message.
+		On Error GoTo LOAD_ERR
 
 		CALC_OK = 0
 
@@ -607,6 +612,11 @@ Partial Friend Class CalcGasProp
 		FileClose(FILE_NO)
 
 		On Error GoTo 0
+		Exit Sub
+
+LOAD_ERR:
+		FileClose(FILE_NO)
+		MsgBox("Error Reading Calculation File " & FILENAME & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
 	End Sub
 
@@ -710,8 +720,8 @@ Partial Friend Class CalcGasProp
 	''' <summary>
 	''' Returns 0 when the user cancels, -1 for a version tag it does not recognise, and 1 after a
 	''' loader has run. Select Case takes the first case that matches, so VER_NO is only used when
-	''' it differs from every earlier tag. Because each loader ignores its own read errors, a result
-	''' of 1 only means a loader was called.
+	''' it differs from every earlier tag. A loader that fails to open or read its file shows a message;
+	''' a result of 1 only means a loader was called.
 	''' </summary>
 	Function File_Router(ByVal filename As String, ByVal ver_str As String) As Short
 		' Open and load file based on version number passed
