@@ -131,22 +131,23 @@ Partial Friend Class CalcHDD
 			DAT_LST_OD.Focus()
 			Return
 		End If
-		' A wall equal to the OD passes this test; only a strictly larger wall is rejected.
-		If PIPE_THICK > OD Then
+		' A wall of half the OD or more leaves no inside diameter and is rejected.
+		If 2 * PIPE_THICK >= OD Then
 			MsgBox("Calculation Error - Wall Thickness Value Cannot Be Larger Than Outside Diameter.", MsgBoxStyle.Critical, "LantaNia Error...")
 			TB.SelectedIndex = 0
 			Return
 		End If
 		
-		' The 0 to 90 bounds are compared against the angle after multiplying by ANG_UNIT_FAC, so
-		' the range applies in the converted unit rather than the one typed.
-		If ENT_ANG_RAD > 90 Or ENT_ANG_RAD < 0 Then
+		' The 0 to 90 degree bounds are compared against the angle after multiplying by ANG_UNIT_FAC, so
+		' the upper bound is expressed in radians as PI / 2, rounded to Single like the angles so
+		' that 90 degrees itself passes.
+		If ENT_ANG_RAD > CSng(Math.PI / 2) Or ENT_ANG_RAD < 0 Then
 			MsgBox("Unacceptable Pipe Entry Angle Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			TB.SelectedIndex = 0
 			DAT_ENTRY_ANGLE.Focus()
 			Return
 		End If
-		If EXT_ANG_RAD > 90 Or EXT_ANG_RAD < 0 Then
+		If EXT_ANG_RAD > CSng(Math.PI / 2) Or EXT_ANG_RAD < 0 Then
 			MsgBox("Unacceptable Pipe Exit Angle Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			TB.SelectedIndex = 0
 			DAT_EXIT_ANGLE.Focus()
