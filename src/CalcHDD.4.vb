@@ -346,9 +346,8 @@ Partial Friend Class CalcHDD
   ''' </summary>
   Public Sub Save_Data(ByRef FILE As String)
     Dim FFN As Short
-    ' Any error from opening or writing is skipped and the remaining lines still run, so a failed
-    ' save raises no message.
-    On Error Resume Next
+    ' Any error from opening or writing stops the save, closes the file and shows a message.
+    On Error GoTo SAVE_ERR
     '-- Get A Valid File Number
     FFN = FreeFile()
     '-- Open File
@@ -387,6 +386,14 @@ Partial Friend Class CalcHDD
     PrintLine(FFN, LOCAL_PREPARED)
     PrintLine(FFN, LOCAL_REVIEWED)
     PrintLine(FFN, LOCAL_NOTES)
+    FileClose(FFN)
+    On Error GoTo 0
+    Exit Sub
+SAVE_ERR:
+    MsgBox("Unable To Save Calculation File." & vbCrLf & Err.Description, MsgBoxStyle.Exclamation, "LantaNia Warning...")
+    Resume SAVE_CLOSE
+SAVE_CLOSE:
+    On Error Resume Next
     FileClose(FFN)
     On Error GoTo 0
   End Sub
