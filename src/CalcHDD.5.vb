@@ -204,6 +204,7 @@ Partial Friend Class CalcHDD
 
                 'Create Image and Draw Image
                 .SaveImage(SAVE_STREAM, System.Drawing.Imaging.ImageFormat.Bmp)
+                SAVE_STREAM.Position = 0
                 ' SaveImage wrote the chart into SAVE_STREAM as a bitmap, and that image is read
                 ' back here so it can be drawn scaled onto the page.
                 GRF_IMAGE = New Bitmap(SAVE_STREAM)
