@@ -99,8 +99,8 @@ Partial Friend Class CalcHDD ' This portion contains calculation modules for the
 
     ''' <summary>
     ''' The chart and legend are turned white for the capture and then set back to the Control
-    ''' colour. The chart is rendered as a JPEG into memory, and the bitmap built from that stream
-    ''' is what goes onto the clipboard.
+    ''' colour. The chart is rendered as a JPEG into memory, and a copy of the bitmap read from that
+    ''' stream is what goes onto the clipboard.
     ''' </summary>
     Private Sub MENU_COPY_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MENU_COPY_GRF.Click
         Dim img As System.Drawing.Bitmap
@@ -109,7 +109,9 @@ Partial Friend Class CalcHDD ' This portion contains calculation modules for the
         GRF_BORE.Legends(0).BackColor = Color.White
         Using ms As New IO.MemoryStream
             GRF_BORE.SaveImage(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-            img = New Drawing.Bitmap(ms)
+            Using src As New Drawing.Bitmap(ms)
+                img = New Drawing.Bitmap(src)
+            End Using
             Clipboard.SetDataObject(img)
         End Using
         GRF_BORE.BackColor = SystemColors.Control
