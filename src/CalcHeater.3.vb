@@ -523,11 +523,12 @@ Err_Handler:
 
 
         'calc zb here cause is function of pb (include patm) (TB = K but is ok)
-        ZB = Calc_ZF(z_method, PB, PATM, PB, TB, SG, T2, PRP, RHO_FLOW, 1, 0, 1)
-        ' A negative ZB counts as a failed calculation. The function returns after the message
+        ZB = Calc_ZF(z_method, PB, PATM, PB, TB, SG, TB, PRP, RHO_FLOW, 1, 0, 1)
+        ' A negative ZB counts as a failed calculation. The function returns -2 after the message
         ' without setting T_OUT or the unknown.
         If ZB < 0 Then
             MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
+            Calc_Heat_With_H = -2
             Exit Function
         End If
 
@@ -541,15 +542,17 @@ Err_Handler:
 
         ZF = Calc_ZF(z_method, P1, PATM, PB, TB, SG, T1, PRP, RHO_FLOW, 1, 0, 1)
         ' A ZF of exactly 0 means the method is unsupported here and a negative value is an error;
-        ' both stop with a message. Calc_ZF fills RHO_FLOW for GERG-88 and the library; for a ZF of
+        ' both stop with a message and -2. Calc_ZF fills RHO_FLOW for GERG-88 and the library; for a ZF of
         ' 1 (None, or the library's unity fallback) and the program's own methods (NX19, GPSA,
         ' ROT) it is assigned here from Calc_Density.
         Select Case ZF 'use weymouth
             Case 0
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Calc_Heat_With_H = -2
                 Exit Function
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Calc_Heat_With_H = -2
                 Exit Function
             Case Else
                 If ZF = 1 Or (CShort(z_method) >= IDX_ZF_AGA_NX19_STD And CShort(z_method) <= IDX_ZF_ROT) Then
