@@ -8,7 +8,8 @@ Partial Friend Class CalcHeater
     Public Function Calc_Heat_Calc_Enthalpy_rev2(ByRef CALC_VAR As String, ByRef QB As Double, ByRef P1 As Single, ByRef P2 As Single, ByRef T1 As Single, ByRef T2 As Single, ByRef E As Single, ByRef HEAT_RATE As Double, ByRef H1 As Single, ByRef H2 As Single, ByRef CP As Single, ByRef PB As Single, ByRef TB As Single, ByRef hv As Single, ByRef SG As Single, ByRef CPCV As Single, ByRef ZF As Single, ByRef ZB As Single, ByRef JT As Single, ByRef T_OUT As Single, ByRef PATM As Single, ByRef PRP As String, ByRef z_method As String) As Short
 
         ' The only place that sets -1 is the pressure check below, which runs just when CALC_VAR
-        ' is "P1" or "P2" and the absolute inlet pressure is zero or negative.
+        ' is "P1" or "P2" and the absolute inlet pressure is zero or negative. Each compressibility
+        ' check sets -2, which the caller reports as a general calculation error.
         Calc_Heat_Calc_Enthalpy_rev2 = 0        'No Error (Assume No Error Has Occured)
 
         ' DEN is passed into every Calc_ZF call and then overwritten by Calc_Density, so the value
@@ -41,12 +42,12 @@ Partial Friend Class CalcHeater
             End If
         End If
 
-        ' This base factor is evaluated at PB and TB but with the outlet temperature T2, because
-        ' it is paired with the outlet state worked out next.
-        ZB = FNCT_ZF.Calc_ZF(z_method, PB, PATM, PB, TB, SG, T2, PRP, DEN, 1, 0, 1)
+        ' This base factor is evaluated at the base conditions PB and TB.
+        ZB = FNCT_ZF.Calc_ZF(z_method, PB, PATM, PB, TB, SG, TB, PRP, DEN, 1, 0, 1)
 
         If ZB < 0 Then
             MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
+            Calc_Heat_Calc_Enthalpy_rev2 = -2
             Exit Function                           'Stop Compressibility Function Error
         End If
 
@@ -67,9 +68,11 @@ Partial Friend Class CalcHeater
         Select Case ZF
             Case 0      'ZF Calc Method Has NOT Been Added To The FNC_ZF Routine!
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy_rev2 = -2
                 Exit Function       'Method Not Supported
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy_rev2 = -2
                 Exit Function  'Compressibility Factor Function Error (Unrecoverable)
             Case 1          'Calculate Z Using The Selected Method
                 DEN = FNCT_CALC.Calc_Density(P2aT2a, P2aT2a, SG, T2, ZF)
@@ -82,12 +85,13 @@ Partial Friend Class CalcHeater
         '****************************
 
         'Calculate Base Compressibility Factor (ZB)
-        ZB = FNCT_ZF.Calc_ZF(z_method, PB, PATM, PB, TB, SG, T1, PRP, DEN, 1, 0, 1)
+        ZB = FNCT_ZF.Calc_ZF(z_method, PB, PATM, PB, TB, SG, TB, PRP, DEN, 1, 0, 1)
 
-        ' ZB is recomputed at the inlet temperature T1 and is not changed again, so this inlet
-        ' value is the one the flow conversions below use.
+        ' ZB is recomputed at the base conditions and is not changed again, so this value is the
+        ' one the flow conversions below use.
         If ZB < 0 Then
             MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
+            Calc_Heat_Calc_Enthalpy_rev2 = -2
             Exit Function                           'Stop Compressibility Function Error
         End If
 
@@ -104,9 +108,11 @@ Partial Friend Class CalcHeater
         Select Case ZF
             Case 0  'ZF Calc Method Has NOT Been Added To The FNC_ZF Routine!
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy_rev2 = -2
                 Exit Function     'Method Not Supported
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy_rev2 = -2
                 Exit Function  'Compressibility Factor Function Error (Unrecoverable)
             Case 1   'Calculate Z Using The Selected Method
                 DEN = FNCT_CALC.Calc_Density(P1aT1a, P1aT1a, SG, T1, ZF)
