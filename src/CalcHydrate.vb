@@ -423,8 +423,8 @@ Friend Class CalcHydrate
         Dim F As Short
         Dim RC As Short
 
-        ' Any file error skips to the next statement, so a failed open or write shows no message.
-        On Error Resume Next
+        ' Any file error stops the write, closes the file and shows a message.
+        Try
         F = FreeFile()
         FileOpen(F, FILE, OpenMode.Output)
         ' Two header lines: VER_NO, which File_Router checks, then the program version, which the
@@ -464,7 +464,10 @@ Friend Class CalcHydrate
         PrintLine(F, LOCAL_REVIEWED) 'Reviewed By
         PrintLine(F, LOCAL_NOTES)   'Technical Notes
         FileClose(F)
-        On Error GoTo 0
+        Catch ex As Exception
+            FileClose(F)
+            MsgBox("Unable To Save File - " & ex.Message, CShort(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical), "LantaNia Error...")
+        End Try
     End Sub
 
     '*** SET PATM VALUES TO THE METHOD ***
