@@ -39,10 +39,14 @@ Partial Friend Class CalcInterpolate
 	''' </summary>
 	Private FORM_LOADING As Short
 	''' <summary>
-	''' Set by every Clear_Form call and cleared on every Paint. Close asks about saving only while
-	''' it is nonzero.
+	''' Set by every Clear_Form call and cleared by the first Paint, an Open and a Save. Close asks
+	''' about saving only while it is nonzero.
 	''' </summary>
 	Private CHANGED As Short
+	''' <summary>
+	''' Set True by Save_Data only when the file was written and closed.
+	''' </summary>
+	Private SAVE_OK As Short
 	
 	''' <summary>
 	''' Written as the first line of every saved file. File_Router compares it with the tag read
@@ -191,7 +195,7 @@ Partial Friend Class CalcInterpolate
 	End Sub
 
 	Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
-		' The prompt appears only for a named file with changes since the last repaint. Yes saves
+		' The prompt appears only for a named file with changes since the first repaint. Yes saves
 		' to that file. No closes without saving it, but FormClosed still writes the .ini state
 		' because CANCEL_OK is False.
 		If FILENAME <> "" And CHANGED Then
@@ -200,6 +204,10 @@ Partial Friend Class CalcInterpolate
 					Exit Sub
 				Case MsgBoxResult.Yes
 					Save_Data(FILENAME)
+					If SAVE_OK = False Then
+						MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
+						Exit Sub
+					End If
 			End Select
 		End If
 		CANCEL_OK = False
@@ -226,6 +234,7 @@ Partial Friend Class CalcInterpolate
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = False
 			Clear_Form()
+			CHANGED = False
 			Me.Text = "Value Interpolation - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -242,6 +251,10 @@ Partial Friend Class CalcInterpolate
 		' to FILENAME.
 		If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
 			Save_Data(FILENAME)
+			If SAVE_OK = False Then
+				MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
+				Exit Sub
+			End If
 			Me.Text = "Value Interpolation - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -380,9 +393,11 @@ Partial Friend Class CalcInterpolate
 	End Sub
 
 	Private Sub CalcInterpolate_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-		' Every paint clears CHANGED, not only the first one.
-		If FIRST_PAINT Then FIRST_PAINT = False
-		CHANGED = False
+		' Only the first paint clears CHANGED.
+		If FIRST_PAINT Then
+			FIRST_PAINT = False
+			CHANGED = False
+		End If
 	End Sub
 
 	Private Sub CalcInterpolate_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -397,10 +412,12 @@ Partial Friend Class CalcInterpolate
 	''' Writes a plain text file. The first line is the VER_NO tag, the second is PRGM_VER, then the
 	''' ten inputs as numbers in the fixed order X1, X, X2, Y1, X1Y1, X2Y1, Y, Y2, X1Y2, X2Y2. After
 	''' those come the style text and the five note fields. Get_GC60 reads the same order, so both
-	''' must change together. Any error ends the save silently without a message.
+	''' must change together. Any error closes the file and ends the save without a message; SAVE_OK
+	''' tells the caller whether the file was written.
 	''' </summary>
 	Sub Save_Data(ByRef FILE As String)
 		On Error GoTo ERROR_HANDLER
+		SAVE_OK = False
 
 		Dim FNO As Short
 		FNO = FreeFile()
@@ -429,11 +446,17 @@ Partial Friend Class CalcInterpolate
 		PrintLine(FNO, LOCAL_NOTES)
 
 		FileClose(FNO)
+		SAVE_OK = True
+		CHANGED = False
 SAVE_END:
 		On Error GoTo 0
 		Exit Sub
 ERROR_HANDLER:
-		Resume SAVE_END
+		Resume SAVE_CLOSE
+SAVE_CLOSE:
+		On Error Resume Next
+		FileClose(FNO)
+		On Error GoTo 0
 	End Sub
 
 	''' <summary>
@@ -794,7 +817,7 @@ PRINT_ERROR:
 
 		DEFAULT_STR = LineInput(RTRN)
 
-		Dim temp As Single
+		Dim temp As Double
 		Input(RTRN, temp)
 		DAT_X1.Text = Format(temp, "0.##########")
 		Input(RTRN, temp)
