@@ -309,6 +309,13 @@ RDLINESP:
 		End If
 	End If
 	
+	If IBRK <> 0 And shape_cor <= 0 Then
+		MsgBox("Unacceptable Shape Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
+		TAB.SelectedIndex = 0
+		DAT_SHAPEFACT.Focus()
+		Exit Sub
+	End If
+	
 	If ICNT <> 0 Then
 		If DIAM2 <= 0 Then
 			MsgBox("Unacceptable Supply 2 Diameter Value.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -471,6 +478,7 @@ CALCAGAIN:
 				'Calc Pipe Flow At Current Pressure
 				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, TZ1, TZ2, TLOW, ZB, ZA, EXPC, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
 				If IFAULT <> 0 Then
+					Call Set_App_Wait(0)
 					MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
 					TAB.SelectedIndex = 1
 					LST_EQ.Focus()
@@ -534,6 +542,7 @@ CALCAGAIN:
 	Else
 		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, TZ1, TZ2, TLOW, ZB, ZA, EXPC, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
 		If IFAULT <> 0 Then
+			Call Set_App_Wait(0)
 			MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
 			TAB.SelectedIndex = 1
 			LST_EQ.Focus()
@@ -615,6 +624,10 @@ Print:
 	DAT_Q2.Text = ""
 	DAT_PBREAK.Text = ""
 	DAT_LOSTVOL.Text = ""
+	DAT_POUT1.Text = ""
+	DAT_POUT2.Text = ""
+	DAT_EQD.Text = ""
+	DAT_VALUE.Text = ""
 	
 L_EXIT: 
 	
