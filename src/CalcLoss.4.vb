@@ -424,7 +424,7 @@ Partial Friend Class CalcLoss
         Input(FNO, VALUE)
         DAT_Z2.Text = Format(VALUE, "0.##########")
         Input(FNO, VALUE)
-        DAT_P2.Text = Format(VALUE, "0.##########")
+        DAT_T2.Text = Format(VALUE, "0.##########")
 
         ' A VERNO of 0 means the file carries no shape factor, so 1.00 is used.
         If VERNO <> 0 Then
