@@ -153,7 +153,7 @@ Partial Class CalcLowering
                     ' Rows with a blank station are skipped, and CNT counts only kept rows, so
                     ' StaStr and ElevStr are filled from index 0 with no gaps. Both are sized
                     ' one larger than the row count, so they cannot overflow.
-                    If Not String.IsNullOrWhiteSpace(ROW.Cells(0).Value.ToString()) Then
+                    If Not String.IsNullOrWhiteSpace(Convert.ToString(ROW.Cells(0).Value)) Then
                         StaStr(CNT) = Station_Format(ROW.Cells(0).Value, 1)
                         ElevStr(CNT) = CStr(ROW.Cells(1).Value)
                         CNT = CNT + 1
@@ -263,12 +263,12 @@ Partial Class CalcLowering
             If CNT_MIN <> 0 Then
                 ' If no point falls on a side, that side's average is set to zero instead of
                 ' dividing by a zero count.
-                DeltaY_Min = DeltaY_Min / CNT_MIN / SF_Z
+                DeltaY_Min = DeltaY_Min / CNT_MIN
             Else
                 DeltaY_Min = 0
             End If
             If CNT_MAX <> 0 Then
-                DeltaY_Max = DeltaY_Max / CNT_MAX / SF_Z
+                DeltaY_Max = DeltaY_Max / CNT_MAX
             Else
                 DeltaY_Max = 0
             End If
@@ -293,7 +293,7 @@ Partial Class CalcLowering
             Else
 
                 ' LOWERING STATION IS MIDWAY ACROSS THE EXISTING PROFILE
-                L_Sta = L_Profile / 2 * Math.Cos(Theetaf)
+                L_Sta = ExS(0) + L_Profile / 2 * Math.Cos(Theetaf)
 
             End If
 
@@ -365,9 +365,9 @@ Partial Class CalcLowering
         End If
 
         ' ENSURE THAT INPUT THICKNESS IS LESS THAN THE OUTSIDE DIAMETER
-        If thk > OD Then
+        If 2 * thk >= OD Then
             ' Thickness and diameter are compared after both were scaled the same way, so
-            ' their units match.
+            ' their units match. A wall of half the OD or more leaves no inside diameter.
             MsgBox("Unacceptable Wall Thickness Value - Cannot Be Larger Than Outside Diameter.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB.SelectedIndex = 0
             DAT_THICK.Focus()
