@@ -120,7 +120,12 @@ Partial Friend Class CalcLowering
 
                 Case MsgBoxResult.Yes
 
-                    Save_Data(FILENAME)
+                    Try
+                        Save_Data(FILENAME)
+                    Catch ex As Exception
+                        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+                        Exit Sub
+                    End Try
 
             End Select
 
@@ -294,7 +299,12 @@ Partial Friend Class CalcLowering
         ' File_IO returns "CANCEL" when the save dialog is abandoned. Any other result writes the
         ' inputs to FILENAME and updates the caption.
         If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
-            Save_Data(FILENAME)
+            Try
+                Save_Data(FILENAME)
+            Catch ex As Exception
+                MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
 
             Me.Text = "Pipe Lowering - " & LCase(FILENAME) & "..."
         End If
@@ -641,7 +651,11 @@ Partial Friend Class CalcLowering
 
             iniFile = FRM_INI_PATH & Me.Name & ".ini"
 
-            Save_Data(iniFile)
+            Try
+                Save_Data(iniFile)
+            Catch ex As Exception
+                MsgBox("Unable To Save Form Settings.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+            End Try
 
         End If
 
@@ -653,9 +667,9 @@ Partial Friend Class CalcLowering
 
     Sub Save_Data(ByRef FILE As String)
 
-        ' With Resume Next, any failing statement, such as an unwritable path, is skipped and the
-        ' routine carries on, so the caller never sees the error.
-        On Error Resume Next
+        ' Any failing statement, such as an unwritable path, jumps to SaveFailed, which closes the
+        ' file and passes the error on to the caller.
+        On Error GoTo SaveFailed
 
         Dim FNO As Short
 
@@ -743,6 +757,15 @@ Partial Friend Class CalcLowering
 
         ' Error trapping is switched off again, so later errors in the caller are raised as usual.
         On Error GoTo 0
+
+        Exit Sub
+
+SaveFailed:
+        Dim SAVE_ERROR As System.Exception = Err.GetException()
+        On Error Resume Next
+        FileClose(FNO)
+        On Error GoTo 0
+        Throw SAVE_ERROR
 
     End Sub
 
