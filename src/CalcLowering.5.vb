@@ -71,7 +71,7 @@ Partial Friend Class CalcLowering
         Do_One_Line("  Pipe Wall Thickness", DAT_THICK.Text & " " & UNIT_LST_DUS.Text, PRT_SEP, 0)
         Do_One_Line("  SMYS", DAT_SMYS.Text & " " & UNIT_LST_SMYS.Text, PRT_SEP, 0)
         Do_One_Line("  Modulus Of Elasticity", DAT_EMOD.Text & " " & UNIT_LST_MODUS.Text, PRT_SEP, 0)
-        Do_One_Line("  Pipe Material Density", DAT_RHOMTRL.Text, PRT_SEP, 0)
+        Do_One_Line("  Pipe Material Density", DAT_RHOMTRL.Text & " " & UNIT_LST_RHOUS.Text, PRT_SEP, 0)
         Do_One_Line("  Poisson's Ratio", DAT_POISSON.Text, PRT_SEP, 0)
         Do_One_Line("  Maximum Operating Pressure", DAT_P.Text & " " & UNIT_LST_PUS.Text, PRT_SEP, 0)
         Do_One_Line("  Temperature At Installation", DAT_TI.Text & " " & UNIT_LST_TUS.Text, PRT_SEP, 0)
@@ -191,6 +191,7 @@ Partial Friend Class CalcLowering
                 ' and the image.
                 Using APP_STREAM As New IO.MemoryStream
                     GRF_PIPE_PROFILE.SaveImage(APP_STREAM, Drawing.Imaging.ImageFormat.Bmp)
+                    APP_STREAM.Position = 0
 
                     Using APP_IMAGE As New Bitmap(APP_STREAM)
                         PRINT_EVENT.Graphics.DrawImage(APP_IMAGE, XMARG, PRINT_Y, GRAPH_WID, GRAPH_LEN)
