@@ -70,13 +70,13 @@ Partial Class CalcLowering
     ''' <summary>
     ''' Adds a blank profile row and opens the cell editor on its first cell. A nonzero STYLE
     ''' inserts at the current row's index, which pushes the current row down, so the new row sits
-    ''' above it; zero appends after the last row. Inserting needs a current row.
+    ''' above it; zero appends after the last row. Without a current row, inserting appends instead.
     ''' </summary>
     Public Sub Add_Record(ByRef STYLE As Short)
         Dim ROW As Short
         Dim can_edit As Short
         With GRD_EXPROFILE
-            If STYLE Then   'insert record
+            If STYLE <> 0 AndAlso .CurrentRow IsNot Nothing Then   'insert record
                 ROW = .CurrentRow.Index
                 .Rows.Insert(ROW, 1)
                 If ROW > 0 Then can_edit = ROW - 1 Else can_edit = 1
@@ -99,10 +99,11 @@ Partial Class CalcLowering
     End Sub
 
     ''' <summary>
-    ''' Removes whichever row is current, so a current row must exist. EDIT_ROW is not adjusted
+    ''' Removes whichever row is current, and does nothing when there is none. EDIT_ROW is not adjusted
     ''' here, which is why IMG_DEL saves and hides the editor first.
     ''' </summary>
     Public Sub Del_Record()
+        If GRD_EXPROFILE.CurrentRow Is Nothing Then Exit Sub
         GRD_EXPROFILE.Rows.RemoveAt(GRD_EXPROFILE.CurrentRow.Index)
         CHANGE_MADE = 1
     End Sub
@@ -119,6 +120,7 @@ Partial Class CalcLowering
         DAT_TO.Visible = True
         UNIT_LST_XUS.Visible = True
         UNIT_LST_TUS.Visible = True
+        UNIT_LST_SUS.Visible = True
         UNITS_TO.Visible = True
         CMD_SEL_XC.Visible = True
         TB_PROFILE.Enabled = True
