@@ -26,8 +26,12 @@ Partial Friend Class CalcLowering
             ' The JPEG is written to an in-memory stream and read back, so the clipboard gets a
             ' Bitmap without any file touching disk.
             GRF_PIPE_PROFILE.SaveImage(mstream, ImageFormat.Jpeg)
-            bmp = New Bitmap(mstream)
-            Clipboard.SetDataObject(bmp)
+            mstream.Position = 0
+            ' The clipboard gets a copy, which does not depend on the stream disposed below.
+            Using SRC As New Bitmap(mstream)
+                bmp = New Bitmap(SRC)
+            End Using
+            Clipboard.SetDataObject(bmp, True)
         End Using
         Me.GRF_PIPE_PROFILE.BackColor = SystemColors.Control
         GRF_PIPE_PROFILE.Legends(0).BackColor = SystemColors.Control
