@@ -43,10 +43,10 @@ Partial Friend Class CalcMAOP
             ' Clearing the flag stops later repaints from overwriting the user's edits with the
             ' shared data.
             FIRST_PAINT = False
+            ' This runs on the first paint only, so a change mark set later by Clear_Form lasts
+            ' through repaints.
+            CHANGED = False
         End If
-        ' This runs on every paint, not only the first, so a change mark set by Clear_Form lasts
-        ' only until the next repaint.
-        CHANGED = False
     End Sub
 
     Private Sub CalcMAOP_FormClosed(eventSender As Object, eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -207,8 +207,8 @@ Partial Friend Class CalcMAOP
 
         Call Do_One_Line("  Maximum Intended Operating Pressure", DAT_MAXIOP.Text & " " & UNIT_LST_PUS5.Text, TMP_Q, False)
         If DAT_HOP.Visible Then Call Do_One_Line("  " & LBL_HOP.Text, DAT_HOP.Text & " " & UNIT_LST_PUS5.Text, TMP_Q, False)
-        ' DAT_MSAOP shares the PUS2 unit with the yield test pressure.
-        If DAT_MSAOP.Visible Then Call Do_One_Line("  " & LBL_MSAOP.Text, DAT_MSAOP.Text & " " & UNIT_LST_PUS2.Text, TMP_Q, False)
+        ' DAT_MSAOP is printed with its own PUS3 unit.
+        If DAT_MSAOP.Visible Then Call Do_One_Line("  " & LBL_MSAOP.Text, DAT_MSAOP.Text & " " & UNIT_LST_PUS3.Text, TMP_Q, False)
         If DAT_MSP.Visible Then Call Do_One_Line("  " & LBL_MSP.Text, DAT_MSP.Text & " " & UNIT_LST_PUS5.Text, TMP_Q, False)
 
         PRINT_Y = PRINT_Y + PRINT_LSPACE
