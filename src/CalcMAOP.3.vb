@@ -5,9 +5,9 @@ Partial Friend Class CalcMAOP
 
     ''' <summary>
     ''' Loads a saved calculation by reading the file strictly in the order it was written, so every
-    ''' value must be consumed, even one that is ignored, to keep later reads aligned. Errors are
-    ''' suppressed while reading, so a short or damaged file leaves the remaining fields at whatever
-    ''' the reads produced. The checked-item list and the test pressure are applied only after the
+    ''' value must be consumed, even one that is ignored, to keep later reads aligned. A read error
+    ''' stops the load, closes the file and tells the user, leaving the fields read so far in
+    ''' place. The checked-item list and the test pressure are applied only after the
     ''' file is closed and all the flags are known.
     ''' </summary>
     Public Sub Get_GC50(ByRef DATAFILE As String)
@@ -21,7 +21,7 @@ Partial Friend Class CalcMAOP
 
 
         ''VB6 had built-in error messages, VBnet has none.
-        On Error Resume Next
+        On Error GoTo LoadFailed
 
         CALC_OK = 0
 
@@ -223,6 +223,11 @@ Partial Friend Class CalcMAOP
         ''For now, just change all subsequent "Shown" fields as if we do it.
 
         Clear_Form()
+        Exit Sub
+
+LoadFailed:
+        FileClose(fileNumber)
+        MsgBox("Unable to load " & DATAFILE & ": " & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     ''' <summary>
