@@ -324,7 +324,7 @@ Partial Friend Class CalcMAOP
         ' appears.
         If (TP <= 0) Then
             If (INST_METHOD = 0) Then
-                If CK_UNK_TP.CheckState = CheckState.Checked Then
+                If CK_UNK_TP.CheckState <> CheckState.Checked Then
                     MsgBox("Unacceptable Test Pressure Value.", vbCritical Or vbOKOnly, "LantaNia Error...")
                     DAT_TP.Focus() : Exit Sub
                 Else
