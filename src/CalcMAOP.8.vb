@@ -143,22 +143,6 @@ Partial Friend Class CalcMAOP
         TEMP_TP = 0
         TP_TEST_TYPE = 0
 
-        Select Case TEMP_TP
-
-            Case 1
-                TOC_DATE = #3/15/2006#
-
-            Case 2
-                TOC_DATE = #3/15/2006#
-
-            Case 3
-                TOC_DATE = #7/1/1976#
-
-            Case Else
-                TOC_DATE = #7/1/1970#
-
-        End Select
-
         ' These are OLE Automation serial dates. A zero input turns into the base date, which
         ' is earlier than every cutoff below, so the IS_DATE > 0 guards keep a missing
         ' in-service date apart from a real one.
@@ -255,6 +239,22 @@ Partial Friend Class CalcMAOP
                 End Select
             Next ITM_IDX
         End With
+
+        Select Case TEMP_TP
+
+            Case 1
+                TOC_DATE = #3/15/2006#
+
+            Case 2
+                TOC_DATE = #3/15/2006#
+
+            Case 3
+                TOC_DATE = #7/1/1976#
+
+            Case Else
+                TOC_DATE = #7/1/1970#
+
+        End Select
 
         ' Material 1 needs an entered design pressure. Material 2 can derive one from yield
         ' data. Material 3 uses design pressure directly and jumps past the test-type and
