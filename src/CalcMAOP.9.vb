@@ -325,10 +325,10 @@ Partial Friend Class CalcMAOP
                 Case 3 : telp = New Date(1971, 7, 1).ToOADate
                 Case Else : telp = New Date(1965, 7, 1).ToOADate
             End Select
-            ' When DP_OK is 0, DP keeps its earlier value, which is either 0 or the low-pressure
-            ' steel value.
-            If DP_OK Then DP = TP / X_FACT
+            ' When DP_OK is 0 or the test is unusable, DP keeps its earlier value, which is either 0
+            ' or the low-pressure steel value.
             If telp > TEST_DATE Then If PCT_SMYS = 0 Then TP_OK = 0   'MUST BE LOGICALLY CONCAT..TO BE FULLY PASSES 2020 VERSION
+            If DP_OK Then If TP_OK Then DP = TP / X_FACT
         Else : TP = 0
         End If
 
