@@ -663,6 +663,7 @@ Partial Friend Class CalcMAOP
 		If Get_File(Me, [ON], FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = 0
 			Clear_Form()
+			CHANGED = False
 			Me.Text = "Maximum (Allowable) Operating Pressure - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -682,6 +683,7 @@ Partial Friend Class CalcMAOP
 		' written and the title stays unchanged.
 		If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, [ON]) <> "CANCEL" Then
 			Save_Data(FILENAME)
+			CHANGED = False
 			Me.Text = "Maximum (Allowable) Operating Pressure - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -717,8 +719,9 @@ Partial Friend Class CalcMAOP
 		' made since the last input change.
 		If CALC_OK Then
 			CMD_CALC_Click(CMD_CALC, New System.EventArgs())
+		Else
+			Clear_Form()
 		End If
-		Clear_Form()
 	End Sub
 	
 	
