@@ -304,7 +304,10 @@ Partial Friend Class CalcMonitor
                 If INT_CNT <> 0 Then
                     ' In "P2" mode the intermediate pipe is carried forward from P3 to its outlet
                     ' P4.
-                    Calc_Pipe(INT_EQ, "P2", D2, L2, T2, F2, Q_OUT, P3, P4, F1, F1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If Calc_Pipe(INT_EQ, "P2", D2, L2, T2, F2, Q_OUT, P3, P4, F1, F1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+                        DCK_PASS = -5
+                        GoTo EXIT_SUB
+                    End If
                 Else
                     'Assume That Intermediate Pressure Equals Regulator 2 Outlet Pressure - No Piping In Between
                     P4 = P3
@@ -395,7 +398,7 @@ Partial Friend Class CalcMonitor
 
         'Calculate Pipe Velocities
         If D1 <> 0 Then
-            ' Each pipe velocity uses the pressure at one fixed point (P2, P4, P5 or P7) and that
+            ' Each pipe velocity uses the pressure at one fixed point (P2, P4, P6 or P7) and that
             ' section's temperature. A zero diameter, meaning no data, gives a velocity of 0.
             VEL_12 = Calc_Velocity(Q_OUT, D1, pb, P2 + PATM, TF12, tb, ZF, P_TOLx, 0)
         Else
@@ -407,7 +410,7 @@ Partial Friend Class CalcMonitor
             VEL_34 = 0
         End If
         If D3 <> 0 Then
-            VEL_56 = Calc_Velocity(Q_OUT, D3, pb, P5 + PATM, TF56, tb, ZF, P_TOLx, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, D3, pb, P6 + PATM, TF56, tb, ZF, P_TOLx, 0)
         Else
             VEL_56 = 0
         End If
