@@ -208,7 +208,7 @@ ERROR_TRAP:
         Call Do_Three_Line("  Outlet", "", "MAOP", DAT_MAOPOUT.Text & " " & UNITS_MAOP4.Text, "Max Value", DAT_ALLOWOUT.Text, LCNT)
 
         ' FIELD INSPECTION
-        Call Do_Print_Section_Title("Field Inspection...", 1, LCNT)
+        Call Do_Print_Section_Title("Field Inspection...", LCNT, 1)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         ' Header row that puts Y, N and X over the two checkbox columns. Every checklist row
