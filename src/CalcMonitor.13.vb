@@ -93,7 +93,7 @@ Partial Friend Class CalcMonitor
         ' pressure always carries UNIT_LST_PUS3.
         Do_Two_Line("Valve Factor", DAT_CGRATE_DN.Text, "Set Pressure", DAT_PSET_DN.Text & " " & UNIT_LST_PUS3.Text, lPageNo)
         Do_Two_Line("Inlet Pressure", DAT_PIN_DN.Text, "Outlet Pressure", DAT_POUT_DN.Text, lPageNo)
-        Do_One_Line("Flow Rate", DAT_Q_UP.Text, lPageNo, 0)
+        Do_One_Line("Flow Rate", DAT_Q_DN.Text, lPageNo, 0)
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         ' Do the Regulator Code Results
