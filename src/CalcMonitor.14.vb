@@ -200,6 +200,8 @@ Partial Friend Class CalcMonitor
 
         '----------------------- Internal Piping ----------------------- 
         STLT = 0.0F
+        PL = 0
+        PR = 0
         For I = 0 To COMP_INT.Items.Count - 1 'get the lowest t to r ratio
             TSTR = COMP_INT.Items(I).ToString
 
@@ -237,10 +239,10 @@ Partial Friend Class CalcMonitor
                 TSTR = Format(P / CalcFact, DEC(33).FORMAT_STR) + " " + UnitStr
             Else
                 GRD_REQS.Rows(ROW).Cells(4).Value = "No Steel Pipe"
-                ' Jumping to SKIP1 also bypasses rows 5 and 6, so when the internal run yields no
-                ' steel pipe only row 11 is updated before the outlet section. When row 4 is
-                ' "N/A", the jump is never reached and rows 5 and 6 are still computed.
-                GoTo SKIP1
+                ' Jumping to SKIP0 bypasses only the rest of row 4, so when the internal run yields
+                ' no steel pipe rows 5, 6 and 11 are still updated before the outlet section. When
+                ' row 4 is "N/A", the jump is never reached and rows 5 and 6 are still computed.
+                GoTo SKIP0
             End If
 
             GRD_REQS.Rows(ROW).Cells(4).Value = TSTR
@@ -261,6 +263,7 @@ Partial Friend Class CalcMonitor
             GRD_REQS.Rows(ROW).Cells(6).Value = TSTR
         End If
 
+SKIP0:
         ' These are factor rows for the internal section, computed like rows 2 and 3 from the
         ' upstream MAP.
         For ROW = 5 To 6
