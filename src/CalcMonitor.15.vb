@@ -186,6 +186,7 @@ Partial Class CalcMonitor
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TAB.SelectedIndex = 1
             DAT_Z.Focus()
+            Calc_Max_No_Vel = -99
             GoTo CLEAN_UP_AND_EXIT
         End If
 
@@ -1093,7 +1094,7 @@ Partial Class CalcMonitor
 
         If L12 <> 0 Then ' UPSTREAM NON REGULATOR
             ' Each pipe's velocity uses the final flow and the absolute pressure at one of its
-            ' ends: P2, P4, P5 and P7 for the four pipes. A zero L value reports 0 for that pipe.
+            ' ends: P2, P4, P6 and P7 for the four pipes. A zero L value reports 0 for that pipe.
             VEL_12 = Calc_Velocity(Q_OUT, L12, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
         Else
             VEL_12 = 0
@@ -1106,7 +1107,7 @@ Partial Class CalcMonitor
         End If
 
         If L3 <> 0 Then ' P 6
-            VEL_56 = Calc_Velocity(Q_OUT, L3, pb, P5 + PATM, TF56, tb, ZF, ZF1, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, L3, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
         Else
             VEL_56 = 0
         End If
