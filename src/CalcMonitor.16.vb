@@ -95,6 +95,7 @@ Partial Friend Class CalcMonitor
                    0 + MsgBoxStyle.Critical, "LantaNia Error...")
             TAB.SelectedIndex = 1
             DAT_Z.Focus()
+            Calc_Max_Vel = -99
             GoTo Vel_Exit
         End If
 
@@ -221,7 +222,7 @@ jn0:
                         If L2 = 0.0! Or Z2 = 0.0! Then P4 = P3 : GoTo jn1
                         FNCT_PIPECALC.Calc_Pipe(fu3, "P2", L2, Z2, D2, pm2_up, Q_OUT, P3, P4,
                                                 dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
+                        VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
                         VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, L2, pb, P4 + PATM, TF34, tb, ZF, fTF67, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
@@ -245,7 +246,7 @@ jn1:
                     ' this line.
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
                     If pm4 <> 0.0! Then
-                        VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
+                        VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
                         VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, pm4, pb, P5 + PATM, TF56, tb, ZF, fTF67, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
@@ -734,7 +735,7 @@ nxt3:
             VEL_34 = 0.0!
         End If
         If F3 <> 0.0! Then
-            VEL_56 = FNCT_CALC.Calc_Velocity(Q_OUT, F3, pb, P5 + PATM, TF56, tb, ZF, fTF67, 0)
+            VEL_56 = FNCT_CALC.Calc_Velocity(Q_OUT, F3, pb, P6 + PATM, TF56, tb, ZF, fTF67, 0)
         Else
             VEL_56 = 0.0!
         End If
