@@ -152,11 +152,12 @@ Sub Hide_Edit(ByRef SAVE_OK As Short)
                 .Value = MakeStr(EDIT_DAT.Text)
                 ' Column 3 is the only column whose list choice also records item data. CVal
                 ' converts it into the PRTG slot for that row.
-                If EDIT_COL = 3 Then
+                If EDIT_COL = 3 AndAlso EDIT_DAT Is LST_REQS Then
                     PRTG(EDIT_ROW) = CVal(Get_List_Itemdata(LST_REQS))
                 End If
             End With
             CHANGE_MADE = True
+            Me.CHANGE_MADE = True
         End If
         EDIT_DAT.Visible = False
     End If
