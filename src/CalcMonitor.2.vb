@@ -93,7 +93,7 @@ Partial Friend Class CalcMonitor
         Dim OPER_MODE_S As String = ""
         Dim [CSTR] As String = ""
 
-        ' Any runtime error jumps to ErrorHandler, which ends the routine silently through
+        ' Any runtime error jumps to ErrorHandler, which shows the error and ends the routine through
         ' EXIT_CALC, so CALC_DONE is not set and result boxes may hold a mix of new and earlier
         ' values.
         On Error GoTo ErrorHandler
@@ -205,8 +205,8 @@ Partial Friend Class CalcMonitor
                     DAT_PIN_S.Focus()
                     FLAG = -99
                     Exit Sub
-                ElseIf PIN_REG < PSET_DN Then
-                    MsgBox("Inlet Pressure Must Be Greater Than The Downstream Regulator Set Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
+                ElseIf PIN_REG < PSET_UP Then
+                    MsgBox("Inlet Pressure Must Be Greater Than The Upstream Regulator Set Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
                     TAB.SelectedIndex = 1
                     DAT_PIN_S.Focus()
                     FLAG = -99
@@ -586,7 +586,11 @@ PROC_OK:
         DAT_CGCALC_UP.Text = Format(CG_CALC_UP, FNCT_DEC.DEC(40).FORMAT_STR)
         ' Ratio of the calculated to the rated coefficient as a percentage; for example 500
         ' against a rated 1000 shows 50 with the DEC(35) format and a percent sign.
-        DAT_RATIO_UP.Text = Format((CG_CALC_UP / FNCT_CVAL.CVal(DAT_CGRATE_UP.Text)) * 100.0R, FNCT_DEC.DEC(35).FORMAT_STR) & "%"
+        If FNCT_CVAL.CVal(DAT_CGRATE_UP.Text) <> 0 Then
+            DAT_RATIO_UP.Text = Format((CG_CALC_UP / FNCT_CVAL.CVal(DAT_CGRATE_UP.Text)) * 100.0R, FNCT_DEC.DEC(35).FORMAT_STR) & "%"
+        Else
+            DAT_RATIO_UP.Text = "N/C"
+        End If
 
         ''CALCULATE INTERMEDIATE REGULATOR DATA
         'INITIAL PRESSURE
@@ -662,7 +666,11 @@ PROC_OK:
         DAT_CGCALC_DN.Text = Format(CG_CALC_DN, FNCT_DEC.DEC(40).FORMAT_STR)
         ' Same percentage as the upstream coefficient ratio, using the downstream rated value from
         ' its text box.
-        DAT_RATIO_DN.Text = Format((CG_CALC_DN / FNCT_CVAL.CVal(DAT_CGRATE_DN.Text)) * 100.0R, FNCT_DEC.DEC(35).FORMAT_STR) & "%"
+        If FNCT_CVAL.CVal(DAT_CGRATE_DN.Text) <> 0 Then
+            DAT_RATIO_DN.Text = Format((CG_CALC_DN / FNCT_CVAL.CVal(DAT_CGRATE_DN.Text)) * 100.0R, FNCT_DEC.DEC(35).FORMAT_STR) & "%"
+        Else
+            DAT_RATIO_DN.Text = "N/C"
+        End If
 
         ''CALCULATE DOWNSTREAM STATION DATA
         'INLET PRESSURE
@@ -930,8 +938,9 @@ EXIT_CALC:
         Exit Sub
 
 ErrorHandler:
-        ' Resume clears the pending error and ends the routine with no message, skipping the
+        ' The error is shown, then Resume clears it and ends the routine, skipping the
         ' completion flag and caption update.
+        MsgBox("Calculation Error - " & Err.Description, MsgBoxStyle.Critical, "LantaNia Error...")
         Resume EXIT_CALC
     End Sub
 End Class
