@@ -151,7 +151,7 @@ Partial Friend Class CalcMonitor
                         Case 18
                             DAT_PIN_O.Text = Format(DATA, "0.##########")
                         Case 19
-                            DAT_Q_I.Text = Format(DATA, "0.##########")
+                            DAT_Q_O.Text = Format(DATA, "0.##########")
                         Case 20
                             DAT_QREQ.Text = Format(DATA, "0.##########")
 
