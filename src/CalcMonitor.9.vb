@@ -169,6 +169,7 @@ Partial Friend Class CalcMonitor
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TAB.SelectedIndex = 1
             DAT_Z.Focus()
+            Calc_Normal = -99
             GoTo Calc_Normal_Exit
         End If
         
@@ -365,8 +366,8 @@ Partial Friend Class CalcMonitor
                 End If
                 
                 'take pressure drop for snubber into account
-                If (P2 < P5 + DP_DN) Then
-                    ' The pressure after the supply pipe must be at least P5 plus the downstream
+                If (P2 < P6 + DP_DN) Then
+                    ' The pressure after the supply pipe must be at least P6 plus the downstream
                     ' minimum drop, or the run ends with -20.
                     Calc_Normal = -20 'unacceptable pressure drop across pipes
                     GoTo Calc_Normal_Exit
@@ -380,7 +381,7 @@ Partial Friend Class CalcMonitor
                 End If
                 PDN_LIM = (PDN_LIM - PATM)
                 
-                If (PDN_LIM < P5 + DP_DN) Then
+                If (PDN_LIM < P6 + DP_DN) Then
                     Calc_Normal = -21 'unacceptable pressure drop across pipes
                     GoTo Calc_Normal_Exit
                 End If
@@ -602,7 +603,7 @@ Partial Friend Class CalcMonitor
         If (OUTLET_PIPE_LENGTH = 0) Then
             VEL_56 = 0
         Else
-            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_LENGTH, pb, (P5 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_LENGTH, pb, (P6 + PATM), TF56, tb, ZF, vel_abs, 0)
         End If
         
         If (DP_OUTLET = 0) Then
