@@ -559,12 +559,12 @@ Partial Friend Class CalcOrifice
   ''' <summary>
   ''' The order of writes is the file format: two header lines, thirteen numeric values, unit texts,
   ''' pipe code, method text, CALC_ITEM, two option codes, the GP block, then the five note fields.
-  ''' On Error Resume Next means no I/O error reaches the caller. A failure skips only the write
-  ''' that failed.
+  ''' No I/O error reaches the caller. A failure stops the save, closes the file and shows a
+  ''' warning.
   ''' </summary>
   Public Sub Save_Data(ByRef FILE As String)
 
-    On Error Resume Next
+    On Error GoTo Save_Error
 
     Dim fnum As Short
 
@@ -624,6 +624,17 @@ Partial Friend Class CalcOrifice
 
     FileClose(fnum)
 
+    On Error GoTo 0
+
+    Exit Sub
+
+Save_Error:
+    MsgBox("Unable To Save Calculation File " & FILE & ".", MsgBoxStyle.Exclamation, "LantaNia Warning...")
+    Resume Save_Close
+
+Save_Close:
+    On Error Resume Next
+    FileClose(fnum)
     On Error GoTo 0
 
   End Sub
