@@ -267,12 +267,12 @@ Partial Friend Class CalcOrifice
                             Case 1
                                 Select Case dpt_c
                                     Case 0
-                                        If orf_size >= 0.7 * d Or orf_size <= 0.15 Then MsgBox("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 15 To 70 Of The Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
+                                        If orf_size >= 0.7 * d Or orf_size <= 0.15 * d Then MsgBox("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 15 To 70 Of The Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
                                     Case Else
-                                        If orf_size >= 0.67 * d Or orf_size <= 0.2 Then MsgBox("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 20 To 67 Of The Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
+                                        If orf_size >= 0.67 * d Or orf_size <= 0.2 * d Then MsgBox("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 20 To 67 Of The Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
                                 End Select
 
-                            Case 2 : If orf_size >= 0.75 * d Or orf_size <= 0.1 Then MsgBox("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 10 To 75 Of The Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
+                            Case 2 : If orf_size >= 0.75 * d Or orf_size <= 0.1 * d Then MsgBox("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 10 To 75 Of The Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
                         End Select
 
                     Case 2
