@@ -48,10 +48,11 @@ Friend Class CalcPArea
 	''' </summary>
 	Private FORM_LOADING As Short
 	''' <summary>
-	''' Set by every Clear_Form call and reset at the end of every Paint. Close asks about saving
-	''' only when this is nonzero and a file name is set.
+	''' Set by every Clear_Form call and reset at the end of the first Paint, after opening and after
+	''' saving. Close asks about saving only when this is nonzero and a file name is set.
 	''' </summary>
 	Private CHANGED As Short
+	Private SAVE_FAILED As Boolean
 	''' <summary>
 	''' Picks Print_Handler's pipe-data layout and reference: 0 cites the Plastics Pipe Institute
 	''' handbook, 1 and 2 the derived method. Nothing in this form sets it, so it stays 0.
@@ -113,7 +114,12 @@ Friend Class CalcPArea
 			Select Case MsgBox("Save Changes To Calculation File Before Closing.", CType(vbQuestion + vbYesNoCancel, MsgBoxStyle), "LantaNia Message...")
 				'Msgbox: Save Changes To Calculation File Before Closing.
 				Case MsgBoxResult.Cancel : Exit Sub
-				Case MsgBoxResult.Yes : Call Save_Data(FILENAME)
+				Case MsgBoxResult.Yes
+					Call Save_Data(FILENAME)
+					If SAVE_FAILED Then
+						MsgBox("Unable To Save Calculation File.", CType(vbExclamation + vbOKOnly, MsgBoxStyle), "LantaNia Warning...")
+						Exit Sub
+					End If
 			End Select
 		End If
 		CANCEL_OK = False
@@ -145,6 +151,7 @@ Friend Class CalcPArea
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = False
 			Call Clear_Form()
+			CHANGED = False
 			Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -163,7 +170,12 @@ Friend Class CalcPArea
 		Dim FILE As String = File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1)
 		If FILE <> "CANCEL" Then
 			Call Save_Data(FILENAME)
-			Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
+			If SAVE_FAILED Then
+				MsgBox("Unable To Save Calculation File.", CType(vbExclamation + vbOKOnly, MsgBoxStyle), "LantaNia Warning...")
+			Else
+				CHANGED = False
+				Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
+			End If
 		End If
 	End Sub
 
@@ -318,7 +330,7 @@ Friend Class CalcPArea
 								Else
 									DAT_LST_OD.Text = .CODE
 									Call Find_D(.CODE, dum_piper, pipethick, piperad, dum_pipewall, 0, 0)
-									DAT_THICK.Text = pipethick
+									DAT_THICK.Text = Format(pipethick / Calc_Fact("DUS", .DUS, 0), DEC(1).FORMAT_STR)
 								End If
 								'
 								Call Set_List(UNIT_LST_DUS, .DUS)
@@ -333,9 +345,8 @@ Friend Class CalcPArea
 			End If
 			'
 			FIRST_PAINT = False
+			CHANGED = False
 		End If
-		'
-		CHANGED = False
 		'
 	End Sub
 
@@ -393,13 +404,14 @@ Friend Class CalcPArea
 	''' The field order here is the file format and must match Get_GC60: version, program version,
 	''' thickness, area, code, diameter units, area units, calculated item, title, project,
 	''' prepared, reviewed, notes. WriteLine fields are read back with Input, and PrintLine lines
-	''' with LineInput. Write errors are skipped silently.
+	''' with LineInput. Write errors are recorded in SAVE_FAILED.
 	''' </summary>
 	Public Sub Save_Data(ByRef FILE As String)
 		Dim FNO As Short
 		'
 		On Error Resume Next
 		'
+		SAVE_FAILED = False
 		FNO = FreeFile()
 		FileOpen(FNO, FILE, OpenMode.Output)
 		PrintLine(FNO, VER_NO)
@@ -416,6 +428,7 @@ Friend Class CalcPArea
 		PrintLine(FNO, LOCAL_REVIEWED)
 		PrintLine(FNO, LOCAL_NOTES)
 		FileClose(FNO)
+		If Err.Number <> 0 Then SAVE_FAILED = True
 		'
 		On Error GoTo 0
 		'
@@ -561,7 +574,7 @@ Friend Class CalcPArea
 						Call Do_One_Line(calcitm, DAT_LST_OD.Text & " " & UNIT_LST_DUS.Text, errnum, 0)
 					End If
 					Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_THICK.Text), DAT_THICK.Text & " " & UNIT_LST_DUS.Text, errnum, 0)
-					Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_AREA.Text), DAT_AREA.Text & " " & UNIT_LST_DUS.Text, errnum, 0)
+					Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_AREA.Text), DAT_AREA.Text & " " & UNIT_LST_AUS.Text, errnum, 0)
 				Case Else
 					If CALC_ITEM Then
 						Call Do_Print_Pipe(DAT_LST_OD.Text, "Pipe Size/Type Code", calcitm, UNIT_LST_DUS.Text, 0, 0, calcitm, errnum)
@@ -569,7 +582,7 @@ Friend Class CalcPArea
 						Call Do_One_Line(calcitm, DAT_LST_OD.Text & " " & UNIT_LST_DUS.Text, errnum)
 					End If
 					Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_THICK.Text), DAT_THICK.Text & " " & UNIT_LST_DUS.Text, errnum)
-					Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_AREA.Text), DAT_AREA.Text & " " & UNIT_LST_DUS.Text, errnum)
+					Call Do_One_Line("  " & Get_Print_Lbl(CALC_LBL_AREA.Text), DAT_AREA.Text & " " & UNIT_LST_AUS.Text, errnum)
 			End Select
 			'
 		End With
