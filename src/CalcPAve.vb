@@ -534,7 +534,7 @@ Partial Friend Class CalcPAve
 
     Sub Save_Data(ByRef FILE As String)
 
-        ' Any error skips to SAVE_END and ends the save with no message.
+        ' Any error closes the file, shows a message and skips to SAVE_END.
         On Error GoTo SAVE_ERR
 
         Dim FP As Short = FreeFile()
@@ -571,6 +571,8 @@ SAVE_END:
         Exit Sub
 
 SAVE_ERR:
+        FileClose(FP)
+        MsgBox("Unable To Save Calculation File.", CType((MsgBoxStyle.OKOnly + MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal), MsgBoxStyle), "LantaNia Error...")
         Resume SAVE_END
     End Sub
 
@@ -796,7 +798,7 @@ PRINT_ERR:
         ' The elevation unit is kept in JUNK_STR and applied only after Set_Patm, because Set_Patm
         ' rebuilds that list.
         Input(FP, JUNK_STR)
-        JUNK_Z = FNCT_UNITS.Convert_Legacy_Units(JUNK_Z)
+        JUNK_STR = FNCT_UNITS.Convert_Legacy_Units(JUNK_STR)
         Input(FP, JUNK_Z)
         JUNK_Z = FNCT_UNITS.Convert_Legacy_Units(JUNK_Z)
 
