@@ -53,11 +53,10 @@ Partial Class CalcPDesign
     ''' Writes the current project in the newest layout. VER_NO goes first so a reader can tell
     ''' formats apart. Then come the method, the three numbers, the three list texts, the three unit
     ''' texts, the solve code, and the title, project, preparer, reviewer and notes, in that fixed
-    ''' order. Because On Error Resume Next is in force, a failed open or write ends quietly with no
-    ''' message.
+    ''' order. A failed open or write closes the file and shows a message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
-        On Error Resume Next
+        On Error GoTo SaveErr
         Dim I As Short
         I = FreeFile()
         FileOpen(I, FILE, OpenMode.Output)
@@ -81,6 +80,10 @@ Partial Class CalcPDesign
         PrintLine(I, LOCAL_NOTES)
         FileClose(I)
         On Error GoTo 0
+        Exit Sub
+SaveErr:
+        MsgBox("Unable To Save File: " & Err.Description, vbOKOnly + vbCritical, "LantaNia Error...")
+        FileClose(I)
     End Sub
     ''' <summary>
     ''' Reads the oldest layout. It skips one string and four numbers, then reads thickness,
