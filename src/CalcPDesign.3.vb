@@ -417,10 +417,10 @@ Partial Friend Class CalcPDesign
 
                 Call Do_One_Line("  " + Get_Print_Lbl(LBL_DF.Text), DAT_LST_DF.Text, PRINT_PG, 0)
 
-                ' Methods 0 and 3 print the on-screen stress label. Methods 5 and 6 always print
+                ' Methods 0, 3 and 6 print the on-screen stress label. Method 5 always prints
                 ' the fixed caption below.
                 Select Case CALC_METHOD
-                    Case 0, 3
+                    Case 0, 3, 6
                         Call Do_One_Line("  " + Get_Print_Lbl(CALC_LBL_HDS.Text), DAT_HDS.Text + " " + UNIT_LST_PUS.Text, PRINT_PG, 0)
 
                     Case Else
