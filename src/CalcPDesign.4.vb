@@ -95,7 +95,7 @@ Partial Friend Class CalcPDesign
 
         ' A wall of half the diameter or more leaves no bore. For example, OD 1.05 with wall 0.6
         ' gives 1.2 >= 1.05 and is rejected.
-        If (2 * WALL_T >= OD) And (Not CALC_ITEM = CalcSel.M_T) Then
+        If (2 * WALL_T >= OD) And (Not CALC_ITEM = CalcSel.M_T) And (Not CALC_ITEM = CalcSel.M_OD) Then
             MsgBox("Unacceptable Wall Thickness Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_THICK.Focus()
             Exit Function
@@ -241,7 +241,7 @@ Partial Friend Class CalcPDesign
             Exit Function
         End If
 
-        If (DP_UNITS = 0) And (Not CALC_ITEM = CalcSel.M_P) Then
+        If (DP_UNITS <= 0) And (Not CALC_ITEM = CalcSel.M_P) Then
             MsgBox("Unacceptable Design Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Function
@@ -356,7 +356,7 @@ Partial Friend Class CalcPDesign
         Dim ODW_DIV As Single
         Dim OD_DIMDIV As Single
 
-        Dim TMIN As Short
+        Dim TMIN As Single
         Dim MAT_T As Short
 
         Calculate_B318 = 0
@@ -387,7 +387,7 @@ Partial Friend Class CalcPDesign
             Exit Function
         End If
 
-        If (DP_UNITS = 0) And (Not CALC_ITEM = CalcSel.M_P) Then
+        If (DP_UNITS <= 0) And (Not CALC_ITEM = CalcSel.M_P) Then
             MsgBox("Unacceptable Design Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Function
@@ -405,7 +405,7 @@ Partial Friend Class CalcPDesign
             Exit Function
         End If
 
-        If (2 * WALL_T >= OD) And (Not CALC_ITEM = CalcSel.M_T) Then
+        If (2 * WALL_T >= OD) And (Not CALC_ITEM = CalcSel.M_T) And (Not CALC_ITEM = CalcSel.M_OD) Then
             MsgBox("Unacceptable Wall Thickness Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_THICK.Focus()
             Exit Function
