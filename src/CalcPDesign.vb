@@ -75,7 +75,7 @@ Partial Friend Class CalcPDesign
             DAT_LST_OD.Focus()
             Exit Function
         End If
-        If P = 0 And CALC_ITEM <> 5 Then
+        If P <= 0 And CALC_ITEM <> 5 Then
             MsgBox("Unacceptable Design Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Function
@@ -91,8 +91,8 @@ Partial Friend Class CalcPDesign
             Exit Function
         End If
         ' The wall must be less than half the diameter. For example, D = 4 with T = 2 gives 4 >=
-        ' 4, which is rejected. The check is skipped only when thickness is the unknown.
-        If 2 * T >= D And CALC_ITEM <> 1 Then
+        ' 4, which is rejected. The check is skipped when thickness or diameter is the unknown.
+        If 2 * T >= D And CALC_ITEM <> 1 And CALC_ITEM <> 0 Then
             MsgBox("Unacceptable Wall Thickness Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_THICK.Focus()
             Exit Function
@@ -251,6 +251,7 @@ Partial Friend Class CalcPDesign
             ' then shows the lower-cased file name.
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -266,6 +267,7 @@ Partial Friend Class CalcPDesign
         ' title is unchanged.
         If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
             Save_Data(FILENAME)
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -447,6 +449,7 @@ Partial Friend Class CalcPDesign
                 Case Else
                     With SHARED_PIPE_DATA
                         If MakeStr(.CODE) <> "" Then
+                            Set_List(UNIT_LST_DUS, .DUS)
                             ' A code with no table entry keeps the shared thickness text. A known
                             ' code takes its thickness from Find_D instead.
                             If Get_Pipe_Idx(.CODE) < 0 Then
@@ -455,9 +458,8 @@ Partial Friend Class CalcPDesign
                             Else
                                 DAT_LST_OD.Text = .CODE
                                 Find_D(.CODE, D, T, DPR, HRR, 0, 0)
-                                DAT_THICK.Text = T
+                                DAT_THICK.Text = Format(T / FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), FNCT_DEC.DEC(1).FORMAT_STR)
                             End If
-                            Set_List(UNIT_LST_DUS, .DUS)
                             ' The unit handler is called directly, so its handling runs for the
                             ' unit just restored.
                             UNIT_LST_DUS_SelectedIndexChanged(UNIT_LST_DUS, New System.EventArgs())
@@ -470,10 +472,9 @@ Partial Friend Class CalcPDesign
             End Select
         End If
         FIRST_PAINT = 0
-EXIT_SUB:
-        ' Every paint ends here, so CHANGED is cleared on each repaint as well as after the
-        ' import.
+        ' CHANGED is cleared only after the one-time import, not on later repaints.
         CHANGED = 0
+EXIT_SUB:
     End Sub
 	Private Sub CalcPDesign_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dim FILE_NAME As String
