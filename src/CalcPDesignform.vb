@@ -177,6 +177,8 @@ Partial Friend Class CalcPDesign
         ' ratio layout hid them.
         CMD_SEL_PIPE.Visible = True
         CMD_INFO.Visible = True
+        LBL_DF.Visible = True
+        DAT_LST_DF.Visible = True
 
         Select Case METHOD
             Case 3, 4 : Setup_API(METHOD)
@@ -429,8 +431,8 @@ Partial Friend Class CalcPDesign
             T_DF = 0.5 * K_TSF
         End If
 
-        ' This diameter check rejects only negative values, so a zero OD passes here.
-        If OD < 0 And CALC_ITEM <> &H0 Then
+        ' This diameter check rejects zero and negative values.
+        If OD <= 0 And CALC_ITEM <> &H0 Then
             MsgBox("Unacceptable Diameter Value.", vbCritical, "LantaNia Error...")
             DAT_LST_OD.Focus()
         ElseIf dp_u <= 0 And CALC_ITEM <> 5 Then
@@ -442,7 +444,7 @@ Partial Friend Class CalcPDesign
         ElseIf THICK <= 0 And CALC_ITEM <> &H1 Then
             MsgBox("Unacceptable Wall Thickness Value.", vbCritical, "LantaNia Error...")
             DAT_THICK.Focus()
-        ElseIf 2 * THICK >= OD And CALC_ITEM <> &H1 Then
+        ElseIf 2 * THICK >= OD And CALC_ITEM <> &H1 And CALC_ITEM <> &H0 Then
             MsgBox("Unacceptable Wall Thickness Value.", vbCritical, "LantaNia Error...")
             DAT_THICK.Focus()
         ElseIf T_DF <= 0 Then
