@@ -157,7 +157,7 @@ Friend Class CalcPFactor
 		' From here on PFF is absolute pressure, and that is the P1 Calc_PF uses.
 		PFF = PFF + PATM
 		
-		If PFF < -PATM Then
+		If PFF <= 0 Then
 			If VERBOSE Then
 				MsgBox("Unacceptable Flowing Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 				DAT_P1.Focus()
@@ -374,6 +374,7 @@ Friend Class CalcPFactor
 			
 			CALC_OK = 0
 			Clear_Form()
+			CHANGED = 0
 			Me.Text = "Fixed Pressure Measurement Factor - " & LCase(FILENAME) & "..."
 			
 		End If
@@ -393,6 +394,7 @@ Friend Class CalcPFactor
 		If FNCT_APP.File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
 			
 			Save_Data(FILENAME)
+			CHANGED = 0
 			Me.Text = "Fixed Pressure Measurement Factor - " & LCase(FILENAME) & "..."
 			
 		End If
@@ -543,9 +545,8 @@ Friend Class CalcPFactor
 	
 	Private Sub CalcPFactor_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
-		' After the first paint, every repaint resets CHANGED and returns.
+		' After the first paint, every repaint returns.
 		If FIRST_PAINT = 0 Then
-			CHANGED = 0
 			Exit Sub
 		End If
 		If PREF(2) <> 0 Then
@@ -611,7 +612,8 @@ Friend Class CalcPFactor
 	''' <summary>
 	''' Layout: version tag, program version, five values, five units, check state, calc item, the
 	''' GP block, then title, project, prepared, reviewed and notes. Get_GC60 reads in this exact
-	''' order, so any change must be made in both. A write error jumps to SAVE_EXIT with no message.
+	''' order, so any change must be made in both. A write error closes the file, shows a message and
+	''' jumps to SAVE_EXIT.
 	''' </summary>
 	Public Sub Save_Data(ByRef FILE As String)
 		
@@ -659,6 +661,8 @@ SAVE_EXIT:
 		Exit Sub
 		
 SAVE_ERROR:
+		If FILENO Then FileClose(FILENO)
+		MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
 		Resume SAVE_EXIT
 		
 	End Sub
