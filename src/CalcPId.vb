@@ -62,8 +62,8 @@ Friend Class CalcPId
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set by every Clear_Form call and reset at the end of each Paint. Close asks to save only
-    ''' when it is nonzero and a file name exists.
+    ''' Set by every Clear_Form call and reset by the first Paint, Open and Save. Close asks to
+    ''' save only when it is nonzero and a file name exists.
     ''' </summary>
     Dim CHANGED As Short
     ''' <summary>
@@ -179,6 +179,7 @@ Friend Class CalcPId
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) = True Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = "Pipe Hydraulic Diameter - " & LCase(FILENAME) & "..."
         End If
 
@@ -203,6 +204,7 @@ Friend Class CalcPId
         End If
 
         Call Save_Data(FILENAME)
+        CHANGED = 0
         Me.Text = "Pipe Hydraulic Diameter - " & LCase(FILENAME) & "..."
 
     End Sub
@@ -356,8 +358,8 @@ Friend Class CalcPId
 
                                 ' A code not in the pipe table is treated as a typed diameter, and
                                 ' the shared thickness text is copied as is. A table code instead
-                                ' fills thickness and inside diameter from Find_D as raw numbers,
-                                ' without the unit factor.
+                                ' fills thickness and inside diameter from Find_D, divided by the
+                                ' factor of the shared unit.
                                 If Get_Pipe_Idx(.CODE) < 0 Then
                                     Me.DAT_LST_OD.Text = .CODE
                                     If .THICK <> "" Then Me.DAT_THICK.Text = .THICK
@@ -366,8 +368,8 @@ Friend Class CalcPId
                                     TEMP_WT = 0
                                     TEMP_VOL = 0
                                     Call Find_D(.CODE, TEMP_OD, TEMP_THICK, TEMP_ID, TEMP_SLEN, TEMP_WT, TEMP_VOL)
-                                    DAT_THICK.Text = CStr(TEMP_THICK)
-                                    DAT_ID.Text = CStr(TEMP_ID)
+                                    DAT_THICK.Text = CStr(TEMP_THICK / Calc_Fact("DUS", .DUS, 0))
+                                    DAT_ID.Text = CStr(TEMP_ID / Calc_Fact("DUS", .DUS, 0))
                                 End If
                                 Call Set_List(Me.UNIT_LST_DUS, .DUS)
                                 ' Calling the unit handler directly refreshes the unit labels and
@@ -381,10 +383,9 @@ Friend Class CalcPId
                 End Select
             End If
             FIRST_PAINT = 0
+            ' The first paint clears CHANGED, and later Clear_Form calls set it again.
+            CHANGED = 0
         End If
-
-        ' Every paint clears CHANGED, and later Clear_Form calls set it again.
-        CHANGED = 0
 
     End Sub
 
@@ -408,13 +409,16 @@ Friend Class CalcPId
     '   filename    The Name Of The File To Save
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' Errors are ignored, so a failing open makes every later write fail in turn without any
-        ' message to the caller.
+        ' Write errors are ignored, but a failing open shows a message and nothing is written.
         On Error Resume Next
 
         Dim FILENO As Short : FILENO = FreeFile()
         'Open The File
         FileOpen(FILENO, FILE, OpenMode.Output)
+        If Err.Number <> 0 Then
+            MsgBox("Unable To Save File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
+            Exit Sub
+        End If
 
         ' Field order must match Get_GC60: version, program version, thickness, inside diameter,
         ' method text, pipe code, unit, CALC_ITEM, then title, project, prepared, reviewed and
