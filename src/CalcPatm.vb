@@ -282,8 +282,8 @@ Friend Class CalcPatm
     ' File closed within function call
     '-----------------------------------------
     Sub Save_Data(ByRef FILE As String)
-        ' Any error in opening or writing is skipped without a message, so a failed save can leave
-        ' a partial or missing file.
+        ' Any error in opening or writing is reported once the file is closed, though a failed save
+        ' can still leave a partial or missing file.
         On Error Resume Next
         Dim FID As Short
         FID = FreeFile()
@@ -310,6 +310,7 @@ Friend Class CalcPatm
         PrintLine(FID, LOCAL_REVIEWED)
         PrintLine(FID, LOCAL_NOTES)
         Call FileClose(FID)
+        If Err.Number <> 0 Then MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
         On Error GoTo 0
     End Sub
 
