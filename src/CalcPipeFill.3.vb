@@ -143,8 +143,8 @@ Partial Friend Class CalcPipeFill
 
     Private Sub CalcPipeFill_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
-        ' FIRST_PAINT is only cleared here, so later repaints skip the restore but still reset
-        ' CHANGED below.
+        ' FIRST_PAINT is only cleared here, so later repaints skip the restore and leave
+        ' CHANGED as it is.
         If FIRST_PAINT Then
             If PREF(2) Then
                 ' Result 0 restores nothing, 2 hands the form to Set_Shared_Form, and any other
@@ -189,6 +189,7 @@ Partial Friend Class CalcPipeFill
                             End If
 
                             If .TIMEUS <> "" Then
+                                DAT_TIME.Text = .TIME
                                 Set_List(UNIT_LST_TIMEUS, .TIMEUS)
                             End If
 
@@ -218,11 +219,11 @@ Partial Friend Class CalcPipeFill
                 End Select
             End If
 
+            ' Runs on the first paint only, so any change flagged by Clear_Form while loading is
+            ' cleared once.
+            CHANGED = 0
             FIRST_PAINT = 0
         End If
-        ' Runs on every paint, so any change flagged by Clear_Form is cleared whenever the form
-        ' repaints.
-        CHANGED = 0
 
     End Sub
 
