@@ -174,7 +174,7 @@ PRINTEXIT:
 PRINTERROR:
         ' Retry resumes at the statement that raised the error; Cancel sets APP_CANCEL to -1 and
         ' ERR_NO to -3 before exiting through PRINTEXIT.
-        If MsgBox("Unknown Print Error.", MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "LantaNia Error...") = MsgBoxResult.Cancel Then
+        If MsgBox("Unknown Print Error.", MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "LantaNia Error...") = MsgBoxResult.Cancel Then
             APP_CANCEL = -1
             ERR_NO = -3
             Resume PRINTEXIT
@@ -387,6 +387,7 @@ PRINTERROR:
                                 'WE NEED TO COVER TIME...
                                 WRITE_FILE = FreeFile()
                                 FileOpen(WRITE_FILE, INI_PATH & FILENAME, OpenMode.Output)
+                                CALC_OK = 0
                                 Continue Do
 
                             Else
