@@ -96,10 +96,6 @@ Partial Class CalcPipeFill
         ' The saved result selector reruns one calculation: 5 recomputes final pressure into
         ' DAT_PF, 8 recomputes fill time into DAT_TIME, and any other value recomputes nothing.
         Input(FILE_NO, CALC_ITEM)
-        Select Case CALC_ITEM
-            Case 5 : Calc_Click(CALC_LBL_PF, DAT_PF)
-            Case 8 : Calc_Click(CALC_LBL_TIME, DAT_TIME)
-        End Select
 
         ' Files tagged as version 61 or later carry the newer gas-property layout, selected by
         ' passing 1.
@@ -128,6 +124,11 @@ Partial Class CalcPipeFill
         CK_SUPP_CheckStateChanged(CK_SUPP, New EventArgs())
         CK_ATMOP_CheckStateChanged(CK_ATMOP, New EventArgs())
         Set_List(UNIT_LST_ZUS, UNIT_WT2)
+
+        Select Case CALC_ITEM
+            Case 5 : Calc_Click(CALC_LBL_PF, DAT_PF)
+            Case 8 : Calc_Click(CALC_LBL_TIME, DAT_TIME)
+        End Select
 
         Clear_Form()
 
