@@ -337,13 +337,13 @@ Partial Friend Class CalcPipeFlow
                     ' Relative roughness above 0.001 only warns. For example, 0.0018 on a 1.0
                     ' diameter asks for confirmation, with No as the default; roughness larger
                     ' than the diameter is refused outright.
-                    If (R_INPUT / D_INPUT > 0.001) Then
+                    If CALC_ITEM <> 0 AndAlso (R_INPUT / D_INPUT > 0.001) Then
                         If MsgBox("The Pipe Wall Roughness Compared To The Diameter Value Appears High - Continue...", vbCritical + vbYesNo + vbDefaultButton2 + vbQuestion, "LantaNia Warning...") <> MsgBoxResult.Yes Then
                             DAT_R.Focus()
                             GoTo EXIT_SUB
                         End If
                     End If
-                    If (R_INPUT > D_INPUT) Then
+                    If CALC_ITEM <> 0 AndAlso (R_INPUT > D_INPUT) Then
                         MsgBox("Invalid Pipe Wall Roughness.", vbCritical + vbOKOnly, "LantaNia Error...")
                         DAT_R.Focus()
                         GoTo EXIT_SUB
@@ -391,7 +391,7 @@ AGA8_D_ENTER:
 
         ' Base compressibility is evaluated at base pressure, with any negative result again
         ' replaced by 1.0.
-        ZB = Calc_ZF(Z_CALCTYPE, Pb, PATM, Pb, Tb, Sg, Tf, ZMESS, DEN_VAL, IGNORED, 0, 1)
+        ZB = Calc_ZF(Z_CALCTYPE, Pb, PATM, Pb, Tb, Sg, Tb, ZMESS, DEN_VAL, IGNORED, 0, 1)
         Select Case ZB
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", vbCritical + vbOKOnly, "LantaNia Error...")
