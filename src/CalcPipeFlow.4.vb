@@ -80,9 +80,8 @@ Get_T_Vars_Exit:
     End Function
 
     Public Sub Save_Data(ByRef FILE As String)
-        ' Any failing write is skipped and the later lines are still written, so an error can
-        ' leave a partial file without any message.
-        On Error Resume Next
+        ' A failing open or write closes the file and shows a message.
+        On Error GoTo Save_Data_Err
         Dim AFILE As Short
         Dim IX As Short
 
@@ -164,6 +163,11 @@ Get_T_Vars_Exit:
 
         FileClose(AFILE)
         On Error GoTo 0
+        Exit Sub
+
+Save_Data_Err:
+        FileClose(AFILE)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     ''' <summary>
@@ -180,9 +184,9 @@ Get_T_Vars_Exit:
 
         TMP_STR = ""
 
-        ' Read errors are ignored until error handling is reset near the end. A field that fails
-        ' to read leaves its control unchanged or takes whatever the read left.
-        On Error Resume Next
+        ' A read error before error handling is reset near the end closes the file and shows a
+        ' message.
+        On Error GoTo Get_GC50_Err
         CALC_OK = 0
         TMP_COMP = ""
 
@@ -361,8 +365,7 @@ Get_T_Vars_Exit:
         UNITS_T.Text = UNIT_LST_TUS.Text
         Set_List(UNIT_LST_12, UNIT_T_LST_12)
         Set_List(UNIT_LST_14, UNIT_T_LST_14)
-        ' Error trapping ends here, so a failure in the remaining steps is raised rather than
-        ' ignored.
+        ' Error trapping ends here, so a failure in the remaining steps is raised directly.
         On Error GoTo 0
         Set_List(UNIT_LST_ZUS, UNIT_Z_LST)
 
@@ -371,6 +374,11 @@ Get_T_Vars_Exit:
         UNITS_Z.Text = UNIT_LST_ZUS.Text
         Call Display_Eq_L()
         Clear_Form()
+        Exit Sub
+
+Get_GC50_Err:
+        FileClose(AFILE)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
