@@ -51,7 +51,7 @@ Friend Class CalcPipePerm
 	''' </summary>
 	Dim FORM_LOADING As Short
 	''' <summary>
-	''' Set by Clear_Form after edits and reset at the end of every Paint; the Close button prompts
+	''' Set by Clear_Form after edits and reset by the first Paint, Open and Save; the Close button prompts
 	''' to save only while it is nonzero.
 	''' </summary>
 	Dim CHANGED As Short
@@ -424,6 +424,7 @@ ERROR_HANDLER:
 		If rc = True Then
 			CALC_OK = 0
 			Clear_Form()
+			CHANGED = 0
 			Me.Text = "Pipe Permeation - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -443,6 +444,7 @@ ERROR_HANDLER:
 		' FILENAME and the caption shows it in lower case.
 		If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) = "CANCEL" Then Exit Sub
 		Save_Data(FILENAME)
+		CHANGED = 0
 		Me.Text = "Pipe Permeation - " & LCase(FILENAME) & "..."
 	End Sub
 	
@@ -571,8 +573,8 @@ ERROR_HANDLER:
 				End Select
 			End If
 			FIRST_PAINT = FALSE
+			CHANGED = FALSE
 		End If
-		CHANGED = FALSE
 	End Sub
 	
 	Private Sub CalcPipePerm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -585,14 +587,14 @@ ERROR_HANDLER:
 	''' <summary>
 	''' Writes the calculation as text in the order Get_GC60 reads it: version tags, pressure and
 	''' permeability, four unit lines with blank separators, list count minus one, the items, base
-	''' properties, title, project, preparer, reviewer, notes. On Error Resume Next means a failed
-	''' write is skipped without a message.
+	''' properties, title, project, preparer, reviewer, notes. A failed write stops the save with a
+	''' message.
 	''' </summary>
 	Sub Save_Data(ByRef FILE As String)
 		Dim OUTFILE As Short
 		Dim TCTR As Short
 		Dim CTR As Short
-		On Error Resume Next
+		On Error GoTo SAVE_ERROR
 		OUTFILE = FreeFile
 		FileOpen(OUTFILE, FILE, OpenMode.Output)
 		PrintLine(OUTFILE, VER_NO)
@@ -619,6 +621,14 @@ ERROR_HANDLER:
 		PrintLine(OUTFILE, LOCAL_PREPARED)
 		PrintLine(OUTFILE, LOCAL_REVIEWED)
 		PrintLine(OUTFILE, LOCAL_NOTES)
+		FileClose(OUTFILE)
+		On Error GoTo 0
+		Exit Sub
+SAVE_ERROR:
+		MsgBox("File Save Error - Calculation Was Not Saved.", MsgBoxStyle.Critical, "LantaNia Error...")
+		Resume SAVE_CLOSE
+SAVE_CLOSE:
+		On Error Resume Next
 		FileClose(OUTFILE)
 		On Error GoTo 0
 	End Sub
@@ -907,8 +917,8 @@ PrintError:
     
     ''' <summary>
     ''' Reads the layout Save_Data writes; verno above 60 makes Read_GP_GC60 read base properties
-    ''' with flag 1, otherwise 0. Under On Error Resume Next a short or damaged file leaves later
-    ''' fields at whatever was last read.
+    ''' with flag 1, otherwise 0. A short or damaged file stops the read with a message and leaves
+    ''' later fields at whatever was last read.
     ''' </summary>
     Sub Get_GC60(ByRef DATAFILE As String, verno As Short)
 		Dim DATA_IN As Short
@@ -920,7 +930,7 @@ PrintError:
         LINE_INPUT = ""
         T_LINE_INPUT = ""
 
-        On Error Resume Next
+        On Error GoTo READ_ERROR
 		CALC_OK = FALSE
 		DATA_IN = FreeFile
 		FileOpen(DATA_IN, DATAFILE, OpenMode.Input)
@@ -962,6 +972,15 @@ PrintError:
 		LOCAL_PREPARED = LineInput(DATA_IN)
 		LOCAL_REVIEWED = LineInput(DATA_IN)
 		LOCAL_NOTES = CalcNotes.Notes_IO(DATA_IN)
+		FileClose(DATA_IN)
+		On Error GoTo 0
+		Clear_Form()
+		Exit Sub
+READ_ERROR:
+		MsgBox("File Read Error - Calculation File Is Incomplete Or Damaged.", MsgBoxStyle.Critical, "LantaNia Error...")
+		Resume READ_CLOSE
+READ_CLOSE:
+		On Error Resume Next
 		FileClose(DATA_IN)
 		On Error GoTo 0
 		Clear_Form()
