@@ -61,10 +61,10 @@ Partial Friend Class CalcPipePurge
 		
 		F = 0
 		' Flame speed stays 0 when both gravities are 1 or 0.967; otherwise it comes from PRP.
-		If (SG1 <> 1) And (SG1 <> 0.967) Then
+		If (SG1 <> 1) And (SG1 <> 0.967F) Then
 			F = Calc_Flame_Speed(PRP)
 		Else
-			If (SG2 <> 1) And (SG2 <> 0.967) Then F = Calc_Flame_Speed(PRP)
+			If (SG2 <> 1) And (SG2 <> 0.967F) Then F = Calc_Flame_Speed(PRP)
 		End If
 		
 		' ZF is not declared in this function, so it is shared state, fixed at 1 for every
@@ -98,7 +98,7 @@ Partial Friend Class CalcPipePurge
 			If COMP < D_VENT_MIN Then D_VENT_MIN = COMP
 		Next J
 		
-		' PREF(1) switches on the sonic-velocity limits inside the search below.
+		' PREF(1) switches on the pipe sonic-velocity limit inside the search below, PREF(12) the stack one.
 		SONICPIPE = PREF(1)
 		SONICSTACK = PREF(12)
 		
@@ -135,6 +135,7 @@ Partial Friend Class CalcPipePurge
 					If ERR_CODE <> 0 Then
 						Calc_Purge_Bean_Set_Pressure = -1
 						IERR = -3
+						Exit For
 					End If
 					
 					' The highest pipe velocity is taken at the smallest segment diameter V and
@@ -156,6 +157,7 @@ Partial Friend Class CalcPipePurge
 					If ERR_CODE <> 0 Then
 						Calc_Purge_Bean_Set_Pressure = -2
 						IERR = -3
+						Exit For
 					End If
 					
 					' Within P_TOL of the target, this flow is the answer.
@@ -174,8 +176,8 @@ Partial Friend Class CalcPipePurge
 					'Check that velocity does not exceed sonic velocity (VS)
 					STACK2_VELMAX = Calc_Velocity(MPB, D_VENT_MIN, PB, P_STACK + PATM, TF, TB, ZF, VB_LOC, 0)
 					' The stack velocity at the smallest vent diameter is checked against VS, but
-					' only when the pipe sonic flag is set.
-					If SONICPIPE Then
+					' only when the stack sonic flag is set.
+					If SONICSTACK Then
 						If STACK2_VELMAX > VS Then
 							IERR = -2
 							Exit For
