@@ -394,7 +394,7 @@ Partial Friend Class CalcPipePurge
 		If (OPT_VOLEX.Checked = True) Then
             Call Do_One_Line(TMP_STR_L & "Number Of Volume Exchanges", DAT_VOLEX.Text, Set_List_End, 0)
         Else
-            Call Do_One_Line(TMP_STR_L & "Extended Time Duration", DAT_VOLEX.Text & " %", Set_List_End, 0)
+            Call Do_One_Line(TMP_STR_L & "Extended Time Duration", DAT_TIME.Text & " %", Set_List_End, 0)
         End If
 
         Call Do_One_Line("  Velocity Safety Factor", DAT_VSF.Text, Set_List_End, 0)
