@@ -258,10 +258,10 @@ Partial Friend Class CalcPipePurge
         VEL_ALL = 0
         ' A flame speed is computed only when one of the gravities is neither 1 nor 0.967.
         ' Otherwise VEL_ALL stays 0 and feeds VMAX as such.
-        If SG1 <> 1 And SG1 <> 0.967 Then
+        If SG1 <> 1 And SG1 <> 0.967! Then
             VEL_ALL = Calc_Flame_Speed(PRP)
         Else
-            If SG2 <> 1 And SG2 <> 0.967 Then
+            If SG2 <> 1 And SG2 <> 0.967! Then
                 VEL_ALL = Calc_Flame_Speed(PRP)
             End If
         End If
@@ -663,6 +663,7 @@ ITS:
 
         ' Ends the wait state set at the start.
         Call FNCT_APP.Set_App_Wait(0)
+        Calc_Purge_Bean_Q = ERR
 
     End Function
 
