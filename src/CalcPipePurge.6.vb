@@ -94,9 +94,9 @@ Partial Friend Class CalcPipePurge
 		FLAME_V = 0
 		' Flame speed is computed only when at least one specific gravity is neither 1 nor
 		' 0.967; otherwise it is reported as 0.
-		If SG1 <> 1 And SG1 <> 0.967 Then
+		If SG1 <> 1 And SG1 <> 0.967F Then
 			FLAME_V = Calc_Flame_Speed(PRP)
-		ElseIf SG2 <> 1 And SG2 <> 0.967 Then
+		ElseIf SG2 <> 1 And SG2 <> 0.967F Then
 			FLAME_V = Calc_Flame_Speed(PRP)
 		End If
 
@@ -119,11 +119,11 @@ Partial Friend Class CalcPipePurge
 			If D_SEG > D_MAX_SEG Then D_MAX_SEG = D_SEG
 		Next
 
-		' Style 0 takes STRAT_V, which holds the value from the last segment in the list;
+		' Style 0 takes VEL_STRAT, the highest stratification velocity over the segments;
 		' styles not listed leave VEL_TARGET at 0.
 		Select Case STYLE
 			Case 0
-				VEL_TARGET = STRAT_V
+				VEL_TARGET = VEL_STRAT
 			Case 2
 				VEL_TARGET = 44
 			Case 4
@@ -194,6 +194,11 @@ Partial Friend Class CalcPipePurge
 			If VEL <> 0 Then ET = ET + L_PIPE / VEL
 		Next
 
+		If VEL_PIPE_MAX > VEL_SONIC Then
+			VEL_PIPE_MAX = VEL_SONIC
+			SONIC_LIM = 1
+		End If
+
 		' Flow is split evenly over the stacks; with no vent items both stack velocities are
 		' reported as 0.
 		If COMP_VENT.Items.Count <> 0 Then
@@ -209,6 +214,10 @@ Partial Friend Class CalcPipePurge
 		Else
 			VEL_STACK_MIN = 0
 			VEL_STACK_MAX = 0
+		End If
+		If VEL_STACK_MAX > VEL_SONIC Then
+			VEL_STACK_MAX = VEL_SONIC
+			SONIC_LIM = SONIC_LIM + 2
 		End If
 
 		' Overwrites D1, L1 and R2 from the segment list, then takes the initial gas volume at
@@ -309,5 +318,6 @@ Partial Friend Class CalcPipePurge
 
 CALC_EXIT:
 		FNCT_APP.Set_App_Wait(0)
+		Calc_Purge_Bean_Vel = ERR_CODE
 	End Function
 End Class
