@@ -62,8 +62,8 @@ Partial Friend Class CalcPipePurge
 		' caller sees the new value.
 		D2 = FNCT_CALC.Equiv_Pipe_D(D2, STACKS, E1, E2, EQ)
 		
-		MsgBox(Str(D1) & Str(L1))
-		MsgBox(Str(D2) & Str(L2))
+		System.Diagnostics.Debug.WriteLine(Str(D1) & Str(L1))
+		System.Diagnostics.Debug.WriteLine(Str(D2) & Str(L2))
 		
 		' The combined length must be in the smaller diameter. For example, with D1 = 12 and D2 =
 		' 6, L1 is restated as an equivalent length at diameter 6 and D becomes 6.
@@ -75,7 +75,7 @@ Partial Friend Class CalcPipePurge
 		End If
 		
 		L = L1 + L2
-		MsgBox(Str(D) & Str(L))
+		System.Diagnostics.Debug.WriteLine(Str(D) & Str(L))
 		Call FNCT_APP.Set_App_Wait(-1)
 		
 		' The lower of the two gases' sonic speeds is kept as the limit.
@@ -89,10 +89,10 @@ Partial Friend Class CalcPipePurge
 		V_WORK = 0
 		' A flame speed is computed only when a gas's SG is neither of the two listed values;
 		' otherwise V_WORK stays 0 and the report shows 0.
-		If (SG1 <> 1#) And (SG1 <> 0.967) Then
+		If (SG1 <> 1#) And (SG1 <> 0.967F) Then
 			V_WORK = Calc_Flame_Speed(PRP)
 		Else
-			If (SG2 <> 1#) And (SG2 <> 0.967) Then
+			If (SG2 <> 1#) And (SG2 <> 0.967F) Then
 				V_WORK = Calc_Flame_Speed(PRP)
 			End If
 		End If
@@ -133,7 +133,7 @@ Partial Friend Class CalcPipePurge
 		' loop, because it depends on the pressure from the previous pass.
 		Select Case STYLE
 			Case 0
-				V_PURGE = V_STRAT
+				V_PURGE = V_STRAT_PIPE
 			Case 2
 				V_PURGE = 44#
 			Case 3
@@ -150,7 +150,7 @@ Partial Friend Class CalcPipePurge
 		' the pass while that pressure still moves by more than P_TOL.
 		Do 
 			V_OLD = 100
-			PIN_PREV = PIN_OLD
+			PIN_PREV = PIN
 			Select Case STYLE
 				Case 1, 6, 7
 					Select Case STYLE
@@ -177,9 +177,10 @@ Partial Friend Class CalcPipePurge
 					V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_PREV + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
 			End Select
 			
-			MsgBox("D" & Str(D) & Str(L) & Str(E1))
+			System.Diagnostics.Debug.WriteLine("D" & Str(D) & Str(L) & Str(E1))
 			
 			cnt = 0
+			V_CRIT = V_PURGE
 			V_PURGE = V_PURGE * VEL_FACT
 			
 			Do 
@@ -187,10 +188,11 @@ Partial Friend Class CalcPipePurge
 				' Each inner pass restarts its scan from PIN_OLD, which the previous pass may have
 				' moved back by one step.
 				PIN = PIN_OLD
-				MsgBox("c" & Str(cnt) & Str(PIN) & Str(V_OLD))
+				System.Diagnostics.Debug.WriteLine("c" & Str(cnt) & Str(PIN) & Str(V_OLD))
 				cnt = cnt + 1
 				
 				PRES_INC_COMP = 0
+				i_TEMP = 0
 				' The scan tries up to 101 inlet pressures spaced V_OLD apart, with the outlet
 				' fixed at POUT. On an overshoot it backs up one step and cuts the step by ten.
 				' For example, from 0 with a step of 100, overshooting at 300 restarts the scan at
@@ -201,7 +203,7 @@ Partial Friend Class CalcPipePurge
 						STATUS = -1
 					End If
 					VEL_COMP = FNCT_CALC.Calc_Velocity(QI, D_MAX, PB, (PIN + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
-					MsgBox("q" & Str((QI / (PIN + PATM))) & Str(PIN))
+					System.Diagnostics.Debug.WriteLine("q" & Str((QI / (PIN + PATM))) & Str(PIN))
 					Select Case STYLE
 						' Style 3 accepts the first point, so PIN stays at PIN_OLD and only the
 						' flow is taken from it.
@@ -227,7 +229,7 @@ Partial Friend Class CalcPipePurge
 					End Select
 				Next J
 				
-				MsgBox(i_TEMP)
+				System.Diagnostics.Debug.WriteLine(Str(i_TEMP))
 				
 				' Outcome 0 sets status -3 and jumps past the report. Outcome 1 may restart the
 				' outer loop through L176 when the pressure has changed. Outcome -1 refines the
@@ -416,5 +418,6 @@ L176:
 ' cleared.
 L222: 
 		Call FNCT_APP.Set_App_Wait(0)
+		Calc_Purge_Bean_OLD = STATUS
 	End Function
 End Class
