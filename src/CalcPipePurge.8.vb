@@ -178,12 +178,12 @@ Partial Friend Class CalcPipePurge
 
         'Set Flame Speed to zero
 
-        If SG1 <> 1 And SG1 <> 0.967 Then
+        If SG1 <> 1 And SG1 <> 0.967F Then
             ' Flame speed stays zero only when both specific gravities are exactly 1 or 0.967;
             ' otherwise Calc_Flame_Speed(PRP) is used.
             R_MIN = Calc_Flame_Speed(PRP)
         Else
-            If SG2 <> 1 And SG2 <> 0.967 Then R_MIN = Calc_Flame_Speed(PRP)
+            If SG2 <> 1 And SG2 <> 0.967F Then R_MIN = Calc_Flame_Speed(PRP)
         End If
 
         'Select the Properties of the Lighter Gas
@@ -207,8 +207,8 @@ Partial Friend Class CalcPipePurge
         'Set the Default Stratification Velocity to zero
 
         For I = 0 To COMP_SEG.Items.Count - 1
-            ' VT_LAMMAX ends as the largest stratification velocity across segments. V_cr is left
-            ' holding the last segment's value, which style 0 uses as its target.
+            ' VT_LAMMAX ends as the largest stratification velocity across segments, which style 0
+            ' uses as its target.
             DUMMY = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
             V_cr = Calc_Strat_Vel(2, DUMMY, SG1, MU1, SG2, MU2, PB, TB)
             If V_cr > VT_LAMMAX Then
@@ -234,7 +234,7 @@ Partial Friend Class CalcPipePurge
         ' pressure. Styles 1, 6 and 7 get their target inside the loop.
         Select Case STYLE
             Case 0
-                VEL_REQ = V_cr
+                VEL_REQ = VT_LAMMAX
             Case 2
                 VEL_REQ = 44
             Case 3          'User Diameter, Length, and Pressure
@@ -288,6 +288,7 @@ INPUT_LP:
                     'Calculate Velocity for Pipe Exit Conditions
                     FLOW = Calc_Re_Q(SG1, RE_MIN, PB, MU1, Intern_Diam, TB)
                     VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, RA_PIPE + PATM, TF, TB, DT, FM_SAVE, 0)
+                    FLM_VEL = VEL_REQ
 
                 Case 3
                     If Calc_Pipe(EQ, "Q", D1, L1, E1, R2, FLOW,
@@ -411,7 +412,7 @@ FLOW_LOOP:
                         LP_FLAG = 1
                         Exit For
                     Case Else
-                        MsgBox(Str(VEL_L_TEMP) + Str(V_PIN) + Str(V_PO))
+                        System.Diagnostics.Debug.WriteLine(Str(VEL_L_TEMP) + Str(V_PIN) + Str(V_PO))
                         '*** Check Range of Calculations - Not for Specific Pipe Calculation
                         If Abs(V_PIN - VEL_REQ) < VEL_TOL Then
                             LP_FLAG = 1
@@ -449,8 +450,10 @@ FLOW_LOOP:
                     Select Case STYLE
                         Case 1, 6, 7
                             '*** Reset Starting and Ending Pressures, and Pressure Increments
-                            If Abs(RA_PIPE - VEL_L_TEMP) > P_TOL Then _
-                                        GoTo INPUT_LP
+                            If Abs(RA_PIPE - VEL_L_TEMP) > P_TOL Then
+                                RA_D = VEL_L_TEMP
+                                GoTo INPUT_LP
+                            End If
                         Case 3
                             '*** Reset Staring and Ending Pressures, and Pressure Increments for Specific Pipe
                             If Abs(RA_PIPE - VEL_L_TEMP) > P_TOL Then GoTo INPUT_LP
