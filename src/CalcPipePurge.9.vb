@@ -34,7 +34,7 @@ Partial Friend Class CalcPipePurge
         BASE_SPEED_FLAME = 0
         ' The flame speed is calculated only when either gravity differs from both listed values;
         ' otherwise a speed of zero is reported.
-        If (SG1 <> 1 And SG1 <> 0.967) Or (SG2 <> 1 And SG2 <> 0.967) Then BASE_SPEED_FLAME = Calc_Flame_Speed(PRP)
+        If (SG1 <> 1 And SG1 <> 0.967F) Or (SG2 <> 1 And SG2 <> 0.967F) Then BASE_SPEED_FLAME = Calc_Flame_Speed(PRP)
         ZF = 1
         V_FACT = 1
 
@@ -106,7 +106,7 @@ Ln35:
             If VOLUME_SAVED <> 0.0# Then
                 ' The narrowest vent at the outlet pressure gives the highest stack velocity.
                 MAX_STACK_D = Calc_Velocity(VOLUME_SAVED, MIN_VENT_BEAN_D, PB, P_STACK + PATM, TF, TB, ZF, V_FACT)
-                If V1_CHOKE Then
+                If V2_CHOKE Then
                     If MAX_STACK_D > SONIC_VEL_STACK Then
                         V_CHK = -2
                         GoTo Ln42
@@ -118,10 +118,12 @@ Ln35:
                 If Calc_Pipe(EQ, "P1", D2, L2, E2, R2, VOLUME_SAVED, P_MID, STACK_PRESSURE, Z1, Z1, PB, TB, TF, SG2, MU2, CPCV2, PATM, PATM, ZF, 0, SEG_VELOCITY) <> 0 Then
                     Calc_Purge_Bean_Set_Velocity = -2
                     V_CHK = -3
+                    GoTo Ln42
                 End If
                 If Calc_Pipe(EQ, "P1", D1, L1, E1, R1, VOLUME_SAVED, P_SUPPLY, P_MID, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF, 0, SEG_VELOCITY) <> 0 Then
                     Calc_Purge_Bean_Set_Velocity = -1
                     V_CHK = -3
+                    GoTo Ln42
                 End If
                 ' The narrowest purge component at the mid pressure gives the highest pipe
                 ' velocity.
