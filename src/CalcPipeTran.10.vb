@@ -130,6 +130,7 @@ Partial Friend Class CalcPipeTran
         ' The bitmap matches the picture box size, and the box's screen graphics supply its
         ' resolution.
         Dim BM_GRAPH As Image = New Bitmap(PICT_0.Width, PICT_0.Height, SRC_GRAPH)
+        SRC_GRAPH.Dispose()
 
         Try
             ' SRC_GRAPH now draws into the bitmap instead of the screen. Later drawing and the
