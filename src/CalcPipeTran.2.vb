@@ -153,7 +153,10 @@ Partial Friend Class CalcPipeTran
 		FT1 = FNCT_CVAL.CVal(DAT_TIME.Text) * TIMEUS1
 		' INC is kept within 1..30000 to fit the Short range; 0 becomes 1. TL_SMAX is likewise at
 		' least 1.
-		INC = FNCT_CVAL.CVal(DAT_LST_TIME_INCR.Text)
+		RN = FNCT_CVAL.CVal(DAT_LST_TIME_INCR.Text)
+		If RN > 30000 Then RN = 30000
+		If RN < 0 Then RN = 0
+		INC = RN
 		If INC <= 0 Then INC = 1
 		If INC > 30000 Then INC = 30000
 		TL_SMAX = FNCT_CVAL.CVal(DAT_LST_TIME_MAX.Text)
