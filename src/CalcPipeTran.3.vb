@@ -200,8 +200,7 @@ Partial Friend Class CalcPipeTran
                     .Rows(X).Cells(Z).Value = S
                     If Z = 3 Then 'PROCESS SPECIAL POINTS FOR FIRST COLUMN
                         If X > 1 Then
-                            X = .CurrentRow.Index
-                            Z = .CurrentCell.ColumnIndex
+                            .CurrentCell = .Rows(X).Cells(Z)
                         End If
                     End If
                 Next Z
