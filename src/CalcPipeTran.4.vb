@@ -175,7 +175,7 @@ Partial Friend Class CalcPipeTran
 
             Print_Base_Props(GP, PROPS_OK, PATM, ZF, PG_OUT, 0)
 
-            If CALC_DONE = 0 Then
+            If CALC_DONE = 0 OrElse IGNORED Then
 
                 Do_Print_Notes_Title(PG_OUT)
 
