@@ -97,9 +97,9 @@ Partial Friend Class CalcPipeTran
 
         With Me.GRD_SEG
 
-            I_MOV_ROW = .CurrentRow.Index
-            ' Index 0, the first row, is rejected the same way as no selection.
-            If I_MOV_ROW <= 0 Then
+            If .CurrentRow Is Nothing Then I_MOV_ROW = -1 Else I_MOV_ROW = .CurrentRow.Index
+            ' No current row is rejected the same way as no selection.
+            If I_MOV_ROW < 0 Then
                 MsgBox("Select The Row To Move, Then Click The Move Icon.", MsgBoxStyle.OkOnly, "LantaNia Message...")
                 Exit Sub
             End If
@@ -151,8 +151,8 @@ Partial Friend Class CalcPipeTran
 
         With Me.GRD_OUTLET
 
-            I_MOV_ROW = .CurrentRow.Index
-            If I_MOV_ROW <= 0 Then
+            If .CurrentRow Is Nothing Then I_MOV_ROW = -1 Else I_MOV_ROW = .CurrentRow.Index
+            If I_MOV_ROW < 0 Then
                 MsgBox("Select The Row To Move, Then Click The Move Icon.", MsgBoxStyle.OkOnly, "LantaNia Message...")
                 Exit Sub
             End If
