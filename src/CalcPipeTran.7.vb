@@ -49,9 +49,13 @@ Partial Class CalcPipeTran
         ' the unpainted area matches the control. All later drawing goes through GRAPH, which
         ' targets this bitmap rather than the screen, so nothing shows until the Refresh at the
         ' end.
+        Dim OLD_IMAGE As Image = PICT_0.BackgroundImage
         PICT_0.BackgroundImage = New Bitmap(PICT_0.Width, PICT_0.Height)
+        If OLD_IMAGE IsNot Nothing Then OLD_IMAGE.Dispose()
         GRAPH = Graphics.FromImage(PICT_0.BackgroundImage)
-        GRAPH.FillRectangle(New SolidBrush(PICT_0.BackColor), PICT_0.ClientRectangle)
+        Using BACK_BRUSH As New SolidBrush(PICT_0.BackColor)
+            GRAPH.FillRectangle(BACK_BRUSH, PICT_0.ClientRectangle)
+        End Using
         ' The vertical world span is fixed at 0 to 100 whatever the data, so pressure, flow and
         ' elevation share one frame and their real ranges appear only as the labels passed to
         ' Draw_Text. X_MAX is cleared here because the segment branch adds into it.
@@ -96,11 +100,13 @@ Partial Class CalcPipeTran
         PLOT_NODE_CNT = PLOT_DAT(0).T
         PLOT_CNT = PLOT_DAT(0).P
         NODE_CNTR = PLOT_DAT(0).Q
-        ' The chart is refused when there are no records, no nodes, or the last record's T is 0.
+        ' The chart is refused when there are no records, no nodes, the last record's T is 0, or
+        ' X_MAX is 0.
         ' This exit comes after the background was cleared, so the box is left blank, Commands(0)
         ' is not called and DRAW_PLOT_OK is not set.
-        If PLOT_CNT = 0 Or PLOT_NODE_CNT = 0 Or PLOT_DAT(PLOT_CNT).T = 0 Then
+        If PLOT_CNT = 0 Or PLOT_NODE_CNT = 0 Or PLOT_DAT(PLOT_CNT).T = 0 Or X_MAX = 0 Then
             MsgBox("No Data To Plot.", MsgBoxStyle.Critical, "LantaNia Error...")
+            GRAPH.Dispose()
             Exit Sub
         End If
         ' Determine y min max values
@@ -178,6 +184,9 @@ Partial Class CalcPipeTran
         ' Plot x, y axis
         PIPE_COLOR = New Pen(Brushes.Black, 0)
         PIPE_COLOR.ScaleTransform(1 / SX, 1 / SY)
+        Dim RED_BRUSH As New SolidBrush(Color.Red)
+        Dim BLUE_BRUSH As New SolidBrush(Color.Blue)
+        Dim GRAY_BRUSH As New SolidBrush(Color.Gray)
 
         ' The frame is the box from (0,0) to (X_MAX, Y_MAX) in world units, and the extra line at
         ' Y_MAX / 2, that is 50, marks the middle that the value labels later align to.
@@ -281,7 +290,7 @@ Partial Class CalcPipeTran
                         ' its unit, the DEC(10) format and a red brush; TEXT_ADJ_X and TEXT_START
                         ' are offsets in the same pixel frame, here YBOT and minus one font
                         ' height.
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         ' Commands(0) follows the time-axis branches except the flow-and-pressure
                         ' entry 1; the length branches never call it.
                         Commands(0)
@@ -318,7 +327,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         Commands(0)
                     ' Identical in code to entry 1.
                     Case 2 ' Time vs pressure plot (not so tall)
@@ -353,7 +362,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         Commands(0)
                     ' Length axis: the end value is X_MAX itself with the DEC(9) format because no
                     ' unit factor was applied, and there is a single row of labels titled with
@@ -379,7 +388,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                     ' Entry 4 adds an elevation scale: the gray elevation call comes first and the
                     ' red pressure call second, and the two differ by one font height in
                     ' TEXT_ADJ_X, TEXT_ADJ_Y and TEXT_START. The elevation range uses the DEC(3)
@@ -408,12 +417,12 @@ Partial Class CalcPipeTran
                         ' -13, with TEXT_ADJ_X -259 against -246.
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 1.5
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Z_HI, Z_LO, ZUS, DEC(3).FORMAT_STR, New SolidBrush(Color.Gray))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Z_HI, Z_LO, ZUS, DEC(3).FORMAT_STR, GRAY_BRUSH)
                         ' Draw press
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                 End Select
             ' Flow-only labels use the same layouts as the pressure branches, with Q_HI, Q_LO,
             ' QUS, the DEC(6) format and a blue brush in place of the pressure values.
@@ -460,7 +469,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                         Commands(0)
                     Case 1 ' Time vs flow plot (not so tall)
                         ' Draw time unit value
@@ -494,7 +503,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                         Commands(0)
                     Case 2 ' Time vs flow plot (shortest tall)
                         ' Draw time unit value
@@ -528,7 +537,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                         Commands(0)
                     ' Length axis with a single flow scale centred on the midline, no legend and
                     ' no second row.
@@ -553,7 +562,7 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                     Case 4 ' length vs elev and flow
                         TEXT_W = Format(X_MAX, DEC(9).FORMAT_STR)
                         GRAPH.DrawString(TEXT_W, Me.Font, Brushes.Black, X_MAX * SX - GRAPH.MeasureString(TEXT_W, Me.Font).Width, 0)
@@ -579,12 +588,12 @@ Partial Class CalcPipeTran
                         ' TEXT_START -26 and -13.
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Z_HI, Z_LO, ZUS, DEC(3).FORMAT_STR, New SolidBrush(Color.Gray))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Z_HI, Z_LO, ZUS, DEC(3).FORMAT_STR, GRAY_BRUSH)
                         ' Draw flow
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 + Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                 End Select
             ' Combined flow and pressure: every entry stacks two scales, red pressure first with
             ' TEXT_START of minus two font heights, then blue flow one font height further in
@@ -632,12 +641,12 @@ Partial Class CalcPipeTran
                         ' apart: -149 and -136 with YBOT -259 and font height 13.
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 1.5
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         ' Draw flow plot
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                         Commands(0)
                     ' Same as entry 0 without the legend; unlike entries 0 and 2, this entry
                     ' returns to the common tail without calling Commands(0).
@@ -673,12 +682,12 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 1.5
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         ' Draw flow plot
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                     ' Same as entry 1, followed by Commands(0).
                     Case 2 ' Time vs flow and pressure plot (shortest tall)
                         ' Draw time unit value
@@ -712,12 +721,12 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 1.5
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         ' Draw flow plot
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                         Commands(0)
                     ' Length axis with the same two-scale offsets as the time entries above and a
                     ' single row of axis labels.
@@ -742,12 +751,12 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 1.5
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         ' Draw flow
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                     ' Three scales, gray elevation, red pressure and blue flow, each one font
                     ' height further in TEXT_ADJ_X and TEXT_ADJ_Y than the last and one less
                     ' negative in TEXT_START: with font height 13 and YBOT -259 the TEXT_ADJ_Y
@@ -773,25 +782,28 @@ Partial Class CalcPipeTran
                         TEXT_ADJ_X = YBOT
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 1.5
                         TEXT_START = -Me.Font.Height * 3
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Z_HI, Z_LO, ZUS, DEC(3).FORMAT_STR, New SolidBrush(Color.Gray))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Z_HI, Z_LO, ZUS, DEC(3).FORMAT_STR, GRAY_BRUSH)
                         ' Draw press
                         TEXT_ADJ_X = YBOT + Me.Font.Height
                         TEXT_ADJ_Y = YBOT * 0.5 - Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 2
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, New SolidBrush(Color.Red))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, P_HI, P_LO, PUS, DEC(10).FORMAT_STR, RED_BRUSH)
                         ' Draw flow
                         TEXT_ADJ_X = YBOT + Me.Font.Height * 2
                         TEXT_ADJ_Y = YBOT * 0.5 + Me.Font.Height * 0.5
                         TEXT_START = -Me.Font.Height * 1
-                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, New SolidBrush(Color.Blue))
+                        Draw_Text(GRAPH, TEXT_ADJ_X, TEXT_ADJ_Y, TEXT_START, Q_HI, Q_LO, QUS, DEC(6).FORMAT_STR, BLUE_BRUSH)
                 End Select
         End Select
         ' Refresh repaints the box so the new background bitmap appears; before this the drawing
         ' exists only in the bitmap.
         PICT_0.Refresh()
-        ' The pen and Graphics are released once drawing is done, while the bitmap itself stays in
-        ' place as BackgroundImage.
+        ' The pen, brushes and Graphics are released once drawing is done, while the bitmap itself
+        ' stays in place as BackgroundImage.
         PIPE_COLOR.Dispose()
+        RED_BRUSH.Dispose()
+        BLUE_BRUSH.Dispose()
+        GRAY_BRUSH.Dispose()
         GRAPH.Dispose()
         ' Reached only on the full drawing path, so the cancel and no-data exits leave
         ' DRAW_PLOT_OK as it was.
