@@ -33,10 +33,14 @@ Partial Friend Class CalcPipeTran
         End Try
         ' Assigning a fresh bitmap each call discards the previous chart, so every branch below
         ' draws onto a blank image.
+        Dim OLD_IMG As Image = PICT_0.Image
         PICT_0.Image = New Bitmap(PICT_0.Width, PICT_0.Height)
+        If OLD_IMG IsNot Nothing Then OLD_IMG.Dispose()
         G = Graphics.FromImage(PICT_0.Image)
         G.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
-        G.FillRectangle(New SolidBrush(Color.Transparent), PICT_0.ClientRectangle)
+        Using CLR_BRUSH As New SolidBrush(Color.Transparent)
+            G.FillRectangle(CLR_BRUSH, PICT_0.ClientRectangle)
+        End Using
         SF.Alignment = StringAlignment.Center
         SF.LineAlignment = StringAlignment.Center
         ' Minimum horizontal gap between labels on one curve. For example, X_MAX = 500 gives XX =
@@ -80,6 +84,8 @@ Partial Friend Class CalcPipeTran
                         ' Passing the data point times SX and SY therefore puts the letter on the
                         ' curve while the font stays unscaled.
                         G.ScaleTransform(1 / SX, 1 / SY)
+                        VAL_X_PREV = PLOT_DAT(1).T
+                        VAL_Y_PREV = (PLOT_DAT(1).P - P_LO) * YY
                         For I = 1 To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).P - P_LO) * YY
@@ -112,6 +118,8 @@ Partial Friend Class CalcPipeTran
                         G.ScaleTransform(1 / SX, 1 / SY)
                         ' Same threshold walk as the inlet labels, restarted at XX, so the O
                         ' letters are spaced on their own curve.
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).P - P_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).P - P_LO) * YY
@@ -146,8 +154,8 @@ Partial Friend Class CalcPipeTran
                         YY = Y_MAX / (P_HI - P_LO)
                         MY_PEN.Color = Color.Red
                         MY_PEN.Width = 3
-                        VAL_X_PREV = PLOT_DAT(1).T
-                        VAL_Y_PREV = (PLOT_DAT(1).P - P_LO) * YY
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).P - P_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).P - P_LO) * YY
@@ -250,6 +258,8 @@ Partial Friend Class CalcPipeTran
                         ' Same unscaled labelling as the pressure inlet curve, using Q values for
                         ' the positions.
                         G.ScaleTransform(1 / SX, 1 / SY)
+                        VAL_X_PREV = PLOT_DAT(1).T
+                        VAL_Y_PREV = (PLOT_DAT(1).Q - Q_LO) * YY
                         For I = 1 To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).Q - Q_LO) * YY
@@ -276,6 +286,8 @@ Partial Friend Class CalcPipeTran
                         G.ScaleTransform(1 / SX, 1 / SY)
                         ' O labels for the outlet flow curve, spaced by the same XX threshold
                         ' walk.
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).Q - Q_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).Q - Q_LO) * YY
@@ -307,8 +319,8 @@ Partial Friend Class CalcPipeTran
                         YY = Y_MAX / (Q_HI - Q_LO)
                         MY_PEN.Color = Color.Blue
                         MY_PEN.Width = 3
-                        VAL_X_PREV = PLOT_DAT(1).T
-                        VAL_Y_PREV = (PLOT_DAT(1).Q - Q_LO) * YY
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).Q - Q_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).Q - Q_LO) * YY
@@ -396,6 +408,8 @@ Partial Friend Class CalcPipeTran
                         Next I
                         X_SPC = XX
                         G.ScaleTransform(1 / SX, 1 / SY)
+                        VAL_X_PREV = PLOT_DAT(1).T
+                        VAL_Y_PREV = (PLOT_DAT(1).P - P_LO) * YY
                         For I = 1 To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).P - P_LO) * YY
@@ -420,6 +434,8 @@ Partial Friend Class CalcPipeTran
                         Next I
                         X_SPC = XX
                         G.ScaleTransform(1 / SX, 1 / SY)
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).P - P_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).P - P_LO) * YY
@@ -450,6 +466,8 @@ Partial Friend Class CalcPipeTran
                         X_SPC = XX
                         ' Flow inlet labels, restarted at XX independently of the pressure labels.
                         G.ScaleTransform(1 / SX, 1 / SY)
+                        VAL_X_PREV = PLOT_DAT(1).T
+                        VAL_Y_PREV = (PLOT_DAT(1).Q - Q_LO) * YY
                         For I = 1 To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).Q - Q_LO) * YY
@@ -474,6 +492,8 @@ Partial Friend Class CalcPipeTran
                         X_SPC = XX
                         ' Outlet flow labels.
                         G.ScaleTransform(1 / SX, 1 / SY)
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).Q - Q_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).Q - Q_LO) * YY
@@ -520,8 +540,8 @@ Partial Friend Class CalcPipeTran
                         YY = Y_MAX / (P_HI - P_LO)
                         MY_PEN.Color = Color.Red
                         MY_PEN.Width = 3
-                        VAL_X_PREV = PLOT_DAT(1).T
-                        VAL_Y_PREV = (PLOT_DAT(1).P - P_LO) * YY
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).P - P_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).P - P_LO) * YY
@@ -533,8 +553,8 @@ Partial Friend Class CalcPipeTran
                         YY = Y_MAX / (Q_HI - Q_LO)
                         MY_PEN.Color = Color.Blue
                         MY_PEN.Width = 3
-                        VAL_X_PREV = PLOT_DAT(1).T
-                        VAL_Y_PREV = (PLOT_DAT(1).Q - Q_LO) * YY
+                        VAL_X_PREV = PLOT_DAT(PLOT_NODE_CNT).T
+                        VAL_Y_PREV = (PLOT_DAT(PLOT_NODE_CNT).Q - Q_LO) * YY
                         For I = PLOT_NODE_CNT To PLOT_CNT Step PLOT_NODE_CNT
                             VAL_X = PLOT_DAT(I).T
                             VAL_Y = (PLOT_DAT(I).Q - Q_LO) * YY
@@ -644,5 +664,8 @@ Partial Friend Class CalcPipeTran
         ' Drawing into the bitmap after it is assigned does not repaint the picture box, so
         ' Refresh is needed to show the new chart.
         PICT_0.Refresh()
+        G.Dispose()
+        MY_PEN.Dispose()
+        BFont.Dispose()
     End Sub
 End Class
