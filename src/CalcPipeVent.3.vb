@@ -3,15 +3,15 @@ Partial Friend Class CalcPipeVent
 
     ''' <summary>
     ''' Writes the inputs, units, lists and notes in a fixed order, which is the file layout, so any
-    ''' reader must take them back in exactly this order. With On Error Resume Next a failed open or
-    ''' write is skipped without notice and the routine goes on to the next line.
+    ''' reader must take them back in exactly this order. A failed open or write closes the file and
+    ''' shows a message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
         'Purpose:       Save data. (.gcz format).
         'Arguments:     FILE - file location and name.
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERROR
 
         Dim IPIPE As Short
         Dim MYFILE As Short
@@ -79,6 +79,13 @@ Partial Friend Class CalcPipeVent
         FileClose(MYFILE)
 
         On Error GoTo 0
+
+        Exit Sub
+
+SAVE_ERROR:
+
+        FileClose(MYFILE)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
