@@ -248,7 +248,7 @@ CALC_VENT_TIME_EXIT:
                 End If
                 ' A zero initial volume returns -3 before any step, since the pressure update
                 ' divides by VA.
-                VI = Calc_Vol(D1, L1, TMP_DOUBLE_1 + PATM, TF, ZF1, PB, TB, ZB)
+                VI = Calc_Vol(D1, L1, TMP_DOUBLE_1 + PATM, TF, ZF, PB, TB, ZB)
                 VA = VI
 
                 If VI = 0 Then
