@@ -66,8 +66,8 @@ Class CalcPulse
     ''' </summary>
     Private FORM_LOADING As Short
     ''' <summary>
-    ''' Set by Clear_Form on any edit and reset on every Paint; Close offers to save only when it is
-    ''' nonzero and a file name exists.
+    ''' Set by Clear_Form on any edit and reset on the first Paint, on Open and by a successful save;
+    ''' Close offers to save only when it is nonzero and a file name exists.
     ''' </summary>
     Private CHANGED As Short
     Private calc_msg As String = ""
@@ -228,7 +228,7 @@ Class CalcPulse
                 MsgBox("Unacceptable Volume Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_VOL.Focus() : Exit Sub
             ElseIf TF <= 0 Then
                 MsgBox("Unacceptable Flowing Temperature Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_TF.Focus() : Exit Sub
-            ElseIf PUS < -PATM Then
+            ElseIf PUS < 0 Then
                 MsgBox("Unacceptable Static Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_SP.Focus() : Exit Sub
             ElseIf ZF <= 0 Then
                 MsgBox("Unacceptable Flowing Compressibility Factor.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_ZF.Focus() : Exit Sub
@@ -260,6 +260,7 @@ L0:
                             ' shows it again in the gauge or absolute unit the user selected.
                             PUS -= PATM
                             DAT_SP.Text = Format(PUS / PC, DEC(10).FORMAT_STR)
+                            PUS += PATM
                         Case Is = 2
                             ' COUNT was rounded to a whole number inside Eq_AGA7_Pulse.
                             DAT_CNT.Text = Format(COUNT, DEC(7).FORMAT_STR)
@@ -367,6 +368,7 @@ L5:
                     Exit Sub
                 Case MsgBoxResult.Yes
                     Save_Data(FILENAME)
+                    If CHANGED <> 0 Then MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
             End Select
         End If
 
@@ -383,7 +385,7 @@ L5:
         ' Get_File fills FILENAME when it succeeds. Auto-recalculation is turned off until
         ' Calculate is clicked again.
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
-            CALC_OK = 0 : Clear_Form()
+            CALC_OK = 0 : Clear_Form() : CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -398,7 +400,7 @@ L5:
         ' as File_IO left it, and the title shows that name.
         If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
             Save_Data(FILENAME)
-            Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
+            If CHANGED = 0 Then Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..." Else MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
         End If
     End Sub
     Private Sub DAT_LST_METER_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LST_METER.SelectedIndexChanged
@@ -584,11 +586,11 @@ L5:
 
             ' Cleared so the import runs only once.
             FIRST_PAINT = 0
-        End If
 
-        ' Every repaint resets the change flag, so only edits made after the last paint make Close
-        ' offer to save.
-        CHANGED = 0
+            ' The first paint resets the change flag, so only edits made after the form is shown
+            ' make Close offer to save.
+            CHANGED = 0
+        End If
     End Sub
     Private Sub CalcPulse_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The last values are stored in the screen's INI file unless the form was cancelled.
@@ -598,8 +600,8 @@ L5:
     ''' <summary>
     ''' Field order: version tag, program version, eight numeric inputs, five unit names, meter,
     ''' method, CALC_ITEM, the GP block and the five note fields. Get_GC60 reads back in this exact
-    ''' order, so changing one means changing the other. On Error Resume Next skips failed writes
-    ''' without any message.
+    ''' order, so changing one means changing the other. On Error Resume Next skips failed writes;
+    ''' any failure leaves CHANGED set, and a clean save resets it.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
         Dim F As Short
@@ -635,6 +637,8 @@ L5:
         PrintLine(F, LOCAL_REVIEWED)
         PrintLine(F, LOCAL_NOTES)
         FileClose(F)
+
+        If Err.Number <> 0 Then CHANGED = 1 Else CHANGED = 0
 
         On Error GoTo 0
     End Sub
