@@ -74,7 +74,8 @@ Friend Class CalcQBase
     ''' </summary>
     Private FORM_LOADING As Short   ' Flags When The Form Is Being Loaded
     ''' <summary>
-    ''' Set by every Clear_Form call and reset to 0 at the end of each Paint; CMD_CLOSE offers to
+    ''' Set by every Clear_Form call and reset to 0 at the end of the first Paint, after a file is
+    ''' opened and by a completed save; CMD_CLOSE offers to
     ''' save only while it is nonzero and a file name exists.
     ''' </summary>
     Private CHANGED As Short        ' Flags When A Text Box Has Been Changed
@@ -187,7 +188,7 @@ Friend Class CalcQBase
         CF_T2 = Calc_T(UNIT_LST_TUS2.Text, "R", CVal(DAT_TB2.Text))
 
         ' *** Check For Errors
-        If P1 < 0 And CALC_ITEM <> 0 Then
+        If P1 <= 0 And CALC_ITEM <> 0 Then
             If VERBOSE Then
                 MsgBox("Unacceptable First Base Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_PB1.Focus()
@@ -528,6 +529,7 @@ Friend Class CalcQBase
             ' lower-cased file name.
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = "Base Conditions Conversion - " & LCase(FILENAME) & "..."
         End If
 
@@ -771,11 +773,11 @@ Friend Class CalcQBase
             End If
 
             FIRST_PAINT = 0
-        End If
 
-        ' Paint ends by clearing CHANGED, so edits made at start-up and by the shared-data copy do
-        ' not count as unsaved changes for CMD_CLOSE.
-        CHANGED = 0
+            ' The first paint ends by clearing CHANGED, so edits made at start-up and by the
+            ' shared-data copy do not count as unsaved changes for CMD_CLOSE.
+            CHANGED = 0
+        End If
 
     End Sub
 
@@ -815,8 +817,7 @@ Friend Class CalcQBase
         ' *******************************************************
 
         Dim RST As Short
-        ' Any I/O error jumps to Save_Err, which resumes at Resume_Save and leaves without a
-        ' message.
+        ' Any I/O error jumps to Save_Err, which shows a message, closes the file and leaves.
         On Error GoTo Save_Err
 
         ' FreeFile supplies an unused file number for the Visual Basic file functions.
@@ -868,13 +869,19 @@ Friend Class CalcQBase
         PrintLine(RST, LOCAL_NOTES)
 
         FileClose(RST)
+        CHANGED = 0
 
 Resume_Save:
         On Error GoTo 0
         Exit Sub
 
 Save_Err:
-        Resume Resume_Save
+        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume Save_Close
+Save_Close:
+        On Error Resume Next
+        FileClose(RST)
+        GoTo Resume_Save
 
     End Sub
 
