@@ -277,7 +277,7 @@ Friend Class CalcQCompare
 
     ''' <summary>
     ''' The save prompt appears only when a file is already open and CHANGED is nonzero; CHANGED is
-    ''' set by Clear_Form and reset on each paint.
+    ''' set by Clear_Form and reset on the first paint, after a file is opened and by a completed save.
     ''' </summary>
     Private Sub CMD_CLOSE_Click(eventSender As Object, eventArgs As EventArgs) Handles CMD_CLOSE.Click
         Dim response As Short
@@ -308,13 +308,14 @@ Friend Class CalcQCompare
 
     ''' <summary>
     ''' Get_File does the choosing and reading; on success the form only resets CALC_OK, clears
-    ''' results and shows the lower-cased file name in the title.
+    ''' results and the change flag and shows the lower-cased file name in the title.
     ''' </summary>
     Private Sub CMD_OPEN_Click(eventSender As Object, eventArgs As EventArgs) Handles CMD_OPEN.Click
         'Open previously saved file
         If FNCT_FL.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase$(FILENAME) & "..."
         End If
 
@@ -491,8 +492,8 @@ Friend Class CalcQCompare
 
     ''' <summary>
     ''' Shared data is pulled in only on the first paint, after the form is visible. CHANGED is
-    ''' reset to 0 on every paint, so values loaded here, and anything changed before a repaint, no
-    ''' longer count as changes for the close prompt.
+    ''' reset to 0 on the first paint, so values loaded here no longer count as changes for the
+    ''' close prompt.
     ''' </summary>
     Private Sub CalcQCompare_Paint(eventSender As Object, eventArgs As PaintEventArgs) Handles Me.Paint
         If FIRST_PAINT Then 'and paint for first time
@@ -544,9 +545,9 @@ Friend Class CalcQCompare
             End If
             ' Cleared so later repaints do not load the shared data again.
             FIRST_PAINT = 0
+            'No changes yet
+            CHANGED = 0
         End If
-        'No changes yet
-        CHANGED = 0
     End Sub
 
     ''' <summary>
@@ -563,8 +564,8 @@ Friend Class CalcQCompare
     ''' <summary>
     ''' Line order is the file format and must match Get_GC60: version tag, program version, the six
     ''' numbers, the six unit names, the two check states, the GP block, then title, project,
-    ''' prepared, reviewed and notes. Any error jumps to save_err and ends the save without a
-    ''' message.
+    ''' prepared, reviewed and notes. Any error jumps to save_err, which reports it, closes the
+    ''' file and ends the save.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
         'Save current data
@@ -601,11 +602,17 @@ Friend Class CalcQCompare
         PrintLine(FN, LOCAL_REVIEWED) 'Write Review By ID
         PrintLine(FN, LOCAL_NOTES) 'print notes
         FileClose(FN)
+        CHANGED = 0
 bye:
         On Error GoTo 0
         Exit Sub
 save_err:
-        Resume bye
+        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+        Resume save_close
+save_close:
+        On Error Resume Next
+        FileClose(FN)
+        GoTo bye
     End Sub
 
     ''' <summary>
