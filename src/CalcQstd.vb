@@ -76,8 +76,8 @@ Friend Class CalcQstd
 	''' </summary>
 	Dim FORM_LOADING As Short
 	''' <summary>
-	''' Set by every Clear_Form and reset by every Paint; Close asks to save only when it is nonzero
-	''' and a file name is set.
+	''' Set by every Clear_Form and reset by the first Paint, by opening a file and by a completed
+	''' save; Close asks to save only when it is nonzero and a file name is set.
 	''' </summary>
 	Dim CHANGED As Short
 	''' <summary>
@@ -364,7 +364,7 @@ Friend Class CalcQstd
 
 				' get local base z
 
-				LOCAL_ZB = Calc_ZF(LOCAL_Z_METHOD, LOCAL_GP_MF, PATM, LOCAL_GP_MF, LOCAL_GP_MW, LOCAL_GP_SG, LOCAL_GP_MW, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
+				LOCAL_ZB = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PB, PATM, LOCAL_GP_MF, LOCAL_GP_MW, LOCAL_GP_SG, LOCAL_TB, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
 
 				' For base Z only a negative return is handled, so a 0 return passes through to
 				' Calc_Qstd unchanged.
@@ -589,7 +589,7 @@ Friend Class CalcQstd
 	Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
 
 		' Asks only when the inputs came from or were saved to a named file and a change was made
-		' since the last Paint.
+		' since the file was opened or saved.
 		If CALC_FILENAME <> "" And CHANGED <> 0 Then
 			Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "LantaNia Message...")
 				Case MsgBoxResult.Cancel
@@ -626,6 +626,7 @@ Friend Class CalcQstd
 			' After a file is opened, Enter does not recalculate until Calculate is pressed.
 			CALC_OK = False
 			Clear_Form()
+			CHANGED = False
 			Me.Text = "Standard Volume - " & LCase(CALC_FILENAME) & "..."
 		End If
 
@@ -887,11 +888,10 @@ Friend Class CalcQstd
 
 			FIRST_PAINT = False
 
-		End If
+			' Changes made while loading and applying shared data are not user edits.
+			CHANGED = False
 
-		' Resetting on every Paint means CHANGED only records edits since the screen was last
-		' drawn.
-		CHANGED = False
+		End If
 
 	End Sub
 	Private Sub CalcQstd_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -922,7 +922,7 @@ Friend Class CalcQstd
 	''' </summary>
 	Sub Save_Data(ByRef FILE As String)
 
-		' Any I/O error jumps to write_done and the sub ends without a message.
+		' Any I/O error closes the file and shows a message.
 		On Error GoTo err_write
 
 		Dim fn As Short = FreeFile()
@@ -963,13 +963,20 @@ Friend Class CalcQstd
 		PrintLine(fn, LOCAL_NOTES)
 
 		FileClose(fn)
+		CHANGED = False
 
 write_done:
 		On Error GoTo 0
 		Exit Sub
 
 err_write:
-		Resume write_done
+		Resume write_failed
+
+write_failed:
+		On Error Resume Next
+		If fn <> 0 Then FileClose(fn)
+		On Error GoTo 0
+		MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
 
 	End Sub
 
