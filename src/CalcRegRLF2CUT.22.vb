@@ -34,7 +34,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_REG1.ForeColor) = 255 Then BAD_FLAG = 1
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG1.ForeColor) = 255 Then BAD_FLAG = 1
         If BAD_FLAG Then
-            BAD_FLAG = 1
+            COM_FLAG = 1
             TB_1ST_BAD(1) = 1
         End If
         BAD_FLAG = 0
@@ -43,7 +43,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_INT1.ForeColor) = 255 Then BAD_FLAG = 1
         If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT1.ForeColor) = 255 Then BAD_FLAG = 1
         If BAD_FLAG Then
-            BAD_FLAG = 1
+            COM_FLAG = 1
             TB_1ST_BAD(2) = 1
         End If
         BAD_FLAG = 0
@@ -51,7 +51,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_RLF1.ForeColor) = 255 Then BAD_FLAG = 1
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF1.ForeColor) = 255 Then BAD_FLAG = 1
         If BAD_FLAG Then
-            BAD_FLAG = 1
+            COM_FLAG = 1
             TB_1ST_BAD(3) = 1
         End If
         BAD_FLAG = 0
