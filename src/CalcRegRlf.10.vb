@@ -28,8 +28,8 @@ Partial Friend Class CalcRegRlf
     '------------------------------------------------------------------------------------------------
     On Error GoTo CALC_ERR
 
-    ' Return codes are 1 for success, -99 for rejected input or a user cancel, -5 for a supply or
-    ' outlet Calc_Pipe failure, -4 for a Calc_Reg failure and -10 for a runtime error caught by
+    ' Return codes are 1 for success, -99 for rejected input or a user cancel, -5 for a supply,
+    ' intermediate or outlet Calc_Pipe failure, -4 for a Calc_Reg failure and -10 for a runtime error caught by
     ' CALC_ERR.
     Calc_Max_Vel = 1
 
@@ -101,6 +101,7 @@ Partial Friend Class CalcRegRlf
 
     '---GET INTERMEDIATE COMPONENT DATA-----------------------------------
     OUT_NC = COMP_INT.Items.Count
+    EQ_TYPE = Get_List_Itemdata(DAT_LST_EQ_INT)
     Get_Comp_Values(COMP_INT, EQ_TYPE, OUT_F, OUT_B, OUT_CL, OUT_MONEL, OUT_PLVO, OUT_RF, OUT_BSPF)
     EFF2 = CVal(DAT_EFF_INT.Text) * E_FACT
 
@@ -131,6 +132,7 @@ Partial Friend Class CalcRegRlf
 
     If PATM < 0 Then
       MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
+      Calc_Max_Vel = -99
       DAT_Z.Focus() : GoTo CALC_EXIT
     End If
 
@@ -345,7 +347,9 @@ Partial Friend Class CalcRegRlf
         '---NOW CHECK OTHER VELOCITIES IF EXIST ALL AT MAX PRESSURE-----------------------------------------------------------------------------------------------------------------------
         If OUT_NC <> 0 Then
           If OUT_F <> 0 And OUT_B <> 0 Then
-            Calc_Pipe(EQ_TYPE, "P2", OUT_F, OUT_B, EFF2, OUT_CL, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+            If Calc_Pipe(EQ_TYPE, "P2", OUT_F, OUT_B, EFF2, OUT_CL, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+              Calc_Max_Vel = -5 : GoTo CALC_EXIT
+            End If
 
             CHOKE = Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
             VEL = Calc_Velocity(Q_OUT, OUT_F, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
