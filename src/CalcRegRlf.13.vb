@@ -146,6 +146,7 @@ Partial Friend Class CalcRegRlf
         ' PRINT_Y advances by the scaled frame height only. The title and line spacing were
         ' already accounted for before drawing.
         PRINT_Y += SCHEMA_HT
+        PREF(4) = ESCAPE
     End Sub
 
     ''' <summary>
