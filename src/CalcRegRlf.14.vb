@@ -212,6 +212,7 @@ Partial Friend Class CalcRegRlf
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_Z.Focus()
+            Calc_Fail = -99
             GoTo CALC_BAD_EXIT
         End If
 
@@ -471,9 +472,9 @@ Partial Friend Class CalcRegRlf
                     Exit For
                 End If
 
-                If VEL_CHK <> 0 And Not (D_VEL = 0) Then
+                If VEL_CHK <> 0 And Not (D_REG = 0) Then
 
-                    If Calc_Velocity(REG_Q, D_VEL, pb, P3X + PATM, TF12, tb, ZF, 1, 0) > VEL_SOS12 Then
+                    If Calc_Velocity(REG_Q, D_REG, pb, P3X + PATM, TF12, tb, ZF, 1, 0) > VEL_SOS12 Then
                         STATUS = -3
                         Exit For
                     End If
@@ -1285,7 +1286,7 @@ NEXT_REG_Q_MAX:
 
                         If Not (D_REG = 0) And VEL_CHK <> 0 Then
 
-                            If Calc_Velocity(Q_IN, D_REG, pb, P3 + PATM, TF34, tb, ZF, 1, 0) > VEL_SOS34 Then
+                            If Calc_Velocity(Q_IN, D_REG, pb, P_REG + PATM, TF34, tb, ZF, 1, 0) > VEL_SOS34 Then
                                 'FLOW THROUGH REGULATOR BODY HAS BEEN CHOKED.
                                 STATUS = -3
                                 Exit For
@@ -1301,7 +1302,7 @@ NEXT_REG_Q_MAX:
 
                                 If VEL_CHK <> 0 Then
 
-                                    If Calc_Velocity(Q_STACK, DIN_STK, pb, P6X + PATM, TF56, tb, ZF, 1, 0) > VEL_MAX Then
+                                    If Calc_Velocity(Q_STACK, DIN_STK, pb, P_VENT + PATM, TF56, tb, ZF, 1, 0) > VEL_MAX Then
 
                                         P_CHOKE = Calc_Velocity_P(Q_STACK, DIN_STK, pb, VEL_MAX, TF56, tb, ZF, 1)
 
