@@ -475,7 +475,7 @@ JMP2:
                     CALC_STRING = "N/C"
                 End If
                 .Rows(2).Cells(5).Value = CALC_STRING
-                .Rows(2).Cells(4).Value = UNIT_LST_PUS3.Text
+                .Rows(2).Cells(4).Value = UNIT_LST_PUS2.Text
             End With
             ' Calc_Design receives pressures and MAOP limits still in internal units, before any
             ' division by the K factors.
