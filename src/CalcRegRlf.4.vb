@@ -410,13 +410,15 @@ Partial Friend Class CalcRegRlf
 
         REG_REF = Get_List_Itemdata(DAT_LST_REG)
 
-        ' The regulator's flow equation reference is chosen by operating mode: POS 0 uses the EQ_C
-        ' entry of the selected regulator, POS 1 uses EQ_F.
+        ' The regulator's flow equation reference is chosen by operating mode: POS 1 uses the EQ_F
+        ' entry of the selected regulator, POS 0, 2 and 3 use EQ_C.
         Select Case POS
             Case 0
                 MSG = Get_Reg_Eq_Ref(REG(REG_REF).EQ_C)
             Case 1
                 MSG = Get_Reg_Eq_Ref(REG(REG_REF).EQ_F)
+            Case Else
+                MSG = Get_Reg_Eq_Ref(REG(REG_REF).EQ_C)
         End Select
 
         Do_Print_Notes("Regulator Flow - " & MSG, 0.1, TITLE_OK, 0)
