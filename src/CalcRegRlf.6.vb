@@ -142,13 +142,13 @@ Partial Friend Class CalcRegRlf
             n_VALVES = 1
         End If
 
+        K_EQ_Q34 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQ_INT)
+
         n_COMP_INT = COMP_INT.Items.Count
         FNCT_COMP.Get_Comp_Values(COMP_INT, K_EQ_Q34, cv_int, p_int, t_int, Q34, mf34, DP34, er_pct34)
 
         ' CONVERT DAT_EFF TO DEC...
         EFF_CALC34 = CVal(DAT_EFF_INT.Text) * fact_eus
-
-        K_EQ_Q34 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQ_INT)
 
         ' Relief valves are looked up in property table 6. As with the regulator, an index of 0
         ' aborts with -99.
