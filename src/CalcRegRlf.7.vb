@@ -167,8 +167,6 @@ Partial Friend Class CalcRegRlf
         ' From here on, errors are raised normally again while the form is adjusted.
         On Error GoTo 0
 
-        COMP_OUT.Items.Clear()
-
         'Set up Outlet Units
         Call Set_List(UNIT_LST_PUS2, UNIT_LST_PUS1.Text)
 
