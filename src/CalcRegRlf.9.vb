@@ -217,6 +217,8 @@ Next_I2:
 Next_I14:
 
         MAX_RATIO = 0
+        MAX_WALL_THICKNESS = 0
+        MAX_DIAMETER = 0
         ' The intermediate segment considers only carbon steel pipe. Plastic and other materials
         ' fall to Case Else and are ignored.
         For k = 0 To COMP_INT.Items.Count - 1
@@ -405,6 +407,12 @@ Next_PIPE_out2:
                 TEMPVAL = ""
             End If
             GRD_REQS.Rows(I).Cells(4).Value = TEMPVAL
+            TEMP_PRESS = PRTG(I)
+            If TEMP_PRESS > 0 Then
+                TEMPVAL = Format(TEMP_PRESS / CONV_FAC, DEC(33).FORMAT_STR) & " " & CONV_TXT
+            Else
+                TEMPVAL = ""
+            End If
             GRD_REQS.Rows(I).Cells(5).Value = TEMPVAL
             If TEMP_PRESS > 0 Then
                 TEMPVAL = Format(PRESSURE / TEMP_PRESS * 100, DEC(35).FORMAT_STR) & " %"
@@ -443,8 +451,10 @@ Next_I9_10:
 
         'STACK max pipe requirement
         MAX_RATIO = 0
-        ' Only carbon steel from the stack components is considered. MAX_RATIO is cleared so any
-        ' stack pipe can win against the earlier candidate.
+        MAX_WALL_THICKNESS = 0
+        MAX_DIAMETER = 0
+        ' Only carbon steel from the stack components is considered. The candidate is cleared so
+        ' no earlier pipe carries over into the stack result.
         For k = 0 To COMP_STACK.Items.Count - 1
             GAS_TYPE = COMP_STACK.Items(k).ToString
             j = Get_Comp_Pipe_IDX(GAS_TYPE)
@@ -512,6 +522,12 @@ Next_I11:
             'convert to gauge/inches
             TEMPVAL = Format(PRESSURE / CONV_FAC, DEC(33).FORMAT_STR) & " " & CONV_TXT
             GRD_REQS.Rows(I).Cells(4).Value = TEMPVAL
+            TEMP_PRESS = PRTG(I)
+            If TEMP_PRESS > 0 Then
+                TEMPVAL = Format(TEMP_PRESS / CONV_FAC, DEC(33).FORMAT_STR) & " " & CONV_TXT
+            Else
+                TEMPVAL = ""
+            End If
             GRD_REQS.Rows(I).Cells(5).Value = TEMPVAL
             If TEMP_PRESS > 0 Then
                 TEMPVAL = Format(PRESSURE / TEMP_PRESS * 100, DEC(35).FORMAT_STR) & " %"
