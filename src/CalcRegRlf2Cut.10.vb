@@ -324,7 +324,7 @@ Partial Friend Class CalcRegRlf2Cut
         Next i
 
         ' Relief buildup values are read as the last two numbers before the whole-line fields.
-        For i = 73 To 74
+        For i = 72 To 74
 
             Input(fnum, ReadValue)
 
