@@ -309,6 +309,7 @@ Partial Friend Class CalcRegRlf2Cut
 GC50_GC5_Read_Err: 
 		' On any read error the user sees a message and OK_A_LIST is restored. Controls filled
 		' before the failure keep their new values.
+		FileClose(FNO)
 		MsgBox("There was an error reading file")
 		On Error GoTo 0
 		OK_A_LIST = True
