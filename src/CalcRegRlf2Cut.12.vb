@@ -166,6 +166,7 @@ Partial Friend Class CalcRegRlf2Cut
         If (PATM < 0) Then
             Call MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_ELEV_SUP1.Focus()
+            Calc_Normal_Normal = -1
             GoTo Exit_Renamed
         End If
         '********************************************************************************
@@ -281,8 +282,8 @@ Partial Friend Class CalcRegRlf2Cut
         If (P_SET1 > P_SUP1) Then
             Call MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
-            DAT_SETP_RLF1.Focus()
+            TB_BOTTOM1.SelectedIndex = 1
+            DAT_SETP_REG1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
         End If
@@ -723,9 +724,9 @@ Partial Friend Class CalcRegRlf2Cut
         CHK1 = FNCT_CVAL.CVal(DAT_INP_INT1.Text)
 
         DAT_INT1_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(CHK, CHK1, 0, REGCODE))
-        DAT_INT1_MAXC.Text = Format(CHK1, FNCT_DEC.DEC(10).FORMAT_STR) & P_UNITS
+        DAT_INT1_MAXC.Text = Format(CHK1, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_INT1_MAXA.ForeColor = DAT_INT1_MAXC.ForeColor
-        DAT_INT1_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_INT1.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_UNITS
+        DAT_INT1_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_INT1.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_INT1_MAOP.ForeColor = DAT_INT1_MAXA.ForeColor
         If (CHK > 0) Then
             DAT_INT1_MAOP.Text = Format(CHK1 / CHK * 100, FNCT_DEC.DEC(35).FORMAT_STR)
@@ -790,9 +791,9 @@ Partial Friend Class CalcRegRlf2Cut
         CHK1 = FNCT_CVAL.CVal(DAT_OUTP_INT1.Text)
 
         DAT_UP2_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(CHK, CHK1, 0, REGCODE))
-        DAT_UP2_MAXC.Text = Format(CHK1, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2
+        DAT_UP2_MAXC.Text = Format(CHK1, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_UP2_MAXA.ForeColor = DAT_UP2_MAXC.ForeColor
-        DAT_UP2_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_UP_SUP2.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2
+        DAT_UP2_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_UP_SUP2.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_UP2_MAOP.ForeColor = DAT_UP2_MAXA.ForeColor
 
         If (CHK > 0) Then
