@@ -156,6 +156,7 @@ Partial Class CalcRegRlf2Cut
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_ELEV_SUP1.Focus()
+            Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
         End If
 
@@ -282,8 +283,8 @@ Partial Class CalcRegRlf2Cut
         If P_SETP_REG1 > P_INLET Then
             MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
-            DAT_SETP_RLF1.Focus()
+            TB_BOTTOM1.SelectedIndex = 1
+            DAT_SETP_REG1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
         End If
@@ -788,9 +789,9 @@ Partial Class CalcRegRlf2Cut
         ' regulator outlet pressure.
         P_CALC = FNCT_CVAL.CVal(DAT_INP_INT1.Text)
         DAT_INT1_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(P_MAOP, P_CALC, 0, REGCODE))
-        DAT_INT1_MAXC.Text = Format(P_CALC, FNCT_DEC.DEC(10).FORMAT_STR) & P_UP1_UNITS
+        DAT_INT1_MAXC.Text = Format(P_CALC, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1_UNITS
         DAT_INT1_MAXA.ForeColor = DAT_INT1_MAXC.ForeColor
-        DAT_INT1_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_INT1.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_UP1_UNITS
+        DAT_INT1_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_INT1.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1_UNITS
         DAT_INT1_MAOP.ForeColor = DAT_INT1_MAXA.ForeColor
         If P_MAOP > 0 Then
             DAT_INT1_MAOP.Text = Format(P_CALC / P_MAOP * 100, FNCT_DEC.DEC(35).FORMAT_STR)
@@ -807,7 +808,7 @@ Partial Class CalcRegRlf2Cut
 
         DAT_INP_SUP2.Text = DAT_OUTP_INT1.Text
         ' The stage two supply pressures are still shown in the first regulator's unit. The second
-        ' regulator's unit is used from the stage two intermediate outlet onward.
+        ' regulator's unit is used from the second regulator outlet onward.
         DAT_OUTP_SUP2.Text = Format(P_OUTP_SUP2 / P_REG1_CF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1_UNITS
         DAT_Q_SUP2.Text = DAT_Q_SUP1.Text
         DAT_MAXVEL_SUP2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_SUP2, VELLIM, 0))
@@ -816,11 +817,11 @@ Partial Class CalcRegRlf2Cut
 
         '*POPULATE REGULATOR *
 
-        DAT_OUTP_REG2.Text = Format(P_OUTP_REG2 / P_REG1_CF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1_UNITS
+        DAT_OUTP_REG2.Text = Format(P_OUTP_REG2 / P_REG2_CF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2_UNITS
         DAT_Q_REG2.Text = DAT_Q_SUP2.Text
         DAT_INP_INT2.Text = DAT_OUTP_REG2.Text
-        ' This division uses P_REG2_CF, while the intermediate inlet on the line above was
-        ' formatted with P_REG1_CF.
+        ' This division uses P_REG2_CF, the same factor as the intermediate inlet on the line
+        ' above.
         DAT_OUTP_INT2.Text = Format(P_OUTP_INT2 / P_REG2_CF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2_UNITS
         DAT_Q_INT2.Text = DAT_Q_SUP2.Text
         DAT_MAXVEL_INT2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_INT2, VELLIM, 0))
@@ -849,9 +850,9 @@ Partial Class CalcRegRlf2Cut
         ' compared against the DAT_UP_SUP2 MAOP.
         P_CALC = FNCT_CVAL.CVal(DAT_OUTP_INT1.Text)
         DAT_UP2_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(P_MAOP, P_CALC, 0, REGCODE))
-        DAT_UP2_MAXC.Text = Format(P_CALC, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2_UNITS
+        DAT_UP2_MAXC.Text = Format(P_CALC, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1_UNITS
         DAT_UP2_MAXA.ForeColor = DAT_UP2_MAXC.ForeColor
-        DAT_UP2_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_UP_SUP2.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2_UNITS
+        DAT_UP2_MAXA.Text = Format(FNCT_CVAL.CVal(DAT_UP_SUP2.Text), FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1_UNITS
         DAT_UP2_MAOP.ForeColor = DAT_UP2_MAXA.ForeColor
 
         '*CALCULATE MAOP *
