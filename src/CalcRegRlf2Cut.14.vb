@@ -194,7 +194,7 @@ Partial Friend Class CalcRegRlf2Cut
         End Select
         'Verify The Atmospheric Pressure
         If PATM < 0 Then
-            MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_ELEV_SUP1.Focus() : GoTo L3
+            MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_ELEV_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify User Has At Least Assigned Supply Components
         If NoComps_SUP1 = 0 Then
@@ -257,7 +257,7 @@ Partial Friend Class CalcRegRlf2Cut
         If P_Reg1_Set > P_Supply Then
             ' A regulator cannot deliver more than its inlet supplies, so a set pressure above the
             ' maximum supply pressure is rejected.
-            MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 3 : DAT_SETP_RLF1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 1 : DAT_SETP_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Validate Gas Property Entries
         If Ck_GP_Values(GP, 1, 1, 0) = 0 Then Calc_UpNorm_DnFail = -1 : GoTo L3
@@ -497,7 +497,7 @@ Partial Friend Class CalcRegRlf2Cut
                     err_no = Calc_Relief("P1", RLF_Idx, RLF_Fact, Q_RLF, P_RLF_In, P_RLF_Out + PATM, Temp_Abs, pb, tb, PATM, sg, cpcv, ZF, Stat_Code, P_RLF_Set, verbose, ignored)
                     ' Code -2367 from the relief routine is handled like a runtime error, through
                     ' the L5 handler.
-                    If err_no = -2367 Then GoTo L5
+                    If err_no = -2367 Then Throw New System.InvalidOperationException()
                     Ck_Verbose(verbose)
                     P_RLF_In -= PATM 'Convert Back To Gage Pressures
                     ' Relief inlet is the pressure the failed-open second stage must deliver to
@@ -693,7 +693,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_REG1.Text = Format(Q_Trial / CF_Flow, DEC(6).FORMAT_STR) & Units_Flow
         DAT_RLFV1.Text = Format(Q_RLF_Max / CF_Flow, DEC(6).FORMAT_STR) & Units_Flow
         MAOP_Val = CVal(DAT_UP_SUP1.Text)
-        Calc_Val = CVal(DAT_MINP_SUP1.Text)
+        Calc_Val = CVal(DAT_MAXP_SUP1.Text)
         'Print The Calculated MAOP Value Text In The Specified Color To The Specified Field
         DAT_UP1_MAXC.ForeColor = Set_VB_Color(Set_MAOP_Color(MAOP_Val, Calc_Val, 0, REGCODE))
         DAT_UP1_MAXC.Text = Format(Calc_Val, DEC(10).FORMAT_STR) & Units_Supply
@@ -713,9 +713,9 @@ Partial Friend Class CalcRegRlf2Cut
         Calc_Val = CVal(DAT_INP_INT1.Text)
         'Print The Calculated MAOP Value Text In The Specified Color To The Specified Field
         DAT_INT1_MAXC.ForeColor = Set_VB_Color(Set_MAOP_Color(MAOP_Val, Calc_Val, 0, REGCODE))
-        DAT_INT1_MAXC.Text = Format(Calc_Val, DEC(10).FORMAT_STR) & Units_Supply
+        DAT_INT1_MAXC.Text = Format(Calc_Val, DEC(10).FORMAT_STR) & Units_Reg1
         DAT_INT1_MAXA.ForeColor = DAT_INT1_MAXC.ForeColor
-        DAT_INT1_MAXA.Text = Format(CVal(DAT_INT1.Text), DEC(10).FORMAT_STR) & Units_Supply
+        DAT_INT1_MAXA.Text = Format(CVal(DAT_INT1.Text), DEC(10).FORMAT_STR) & Units_Reg1
         DAT_INT1_MAOP.ForeColor = DAT_INT1_MAXA.ForeColor
         If MAOP_Val > 0 Then
             DAT_INT1_MAOP.Text = Format(Calc_Val / MAOP_Val * 100, DEC(35).FORMAT_STR)
@@ -769,9 +769,9 @@ Partial Friend Class CalcRegRlf2Cut
         Calc_Val = CVal(DAT_OUTP_INT1.Text)
         'Print The Calculated MAOP Value Text In The Specified Color To The Specified Field
         DAT_UP2_MAXC.ForeColor = Set_VB_Color(Set_MAOP_Color(MAOP_Val, Calc_Val, 0, REGCODE))
-        DAT_UP2_MAXC.Text = Format(Calc_Val, DEC(10).FORMAT_STR) & Units_Reg2
+        DAT_UP2_MAXC.Text = Format(Calc_Val, DEC(10).FORMAT_STR) & Units_Reg1
         DAT_UP2_MAXA.ForeColor = DAT_UP2_MAXC.ForeColor
-        DAT_UP2_MAXA.Text = Format(CVal(DAT_UP_SUP2.Text), DEC(10).FORMAT_STR) & Units_Reg2
+        DAT_UP2_MAXA.Text = Format(CVal(DAT_UP_SUP2.Text), DEC(10).FORMAT_STR) & Units_Reg1
         DAT_UP2_MAOP.ForeColor = DAT_UP2_MAXA.ForeColor
         If MAOP_Val > 0 Then
             DAT_UP2_MAOP.Text = Format(Calc_Val / MAOP_Val * 100, DEC(35).FORMAT_STR)
