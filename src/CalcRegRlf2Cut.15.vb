@@ -1155,11 +1155,11 @@ Success_out:
         Calc_MaxP = Reg1_Pout / Reg1_Fact
 
         DAT_INT1_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(Pipe_MAOP, Calc_MaxP, 1, REGCODE))
-        DAT_INT1_MAXC.Text = Format(Calc_MaxP, DEC(10).FORMAT_STR) & Sup_UNITS
+        DAT_INT1_MAXC.Text = Format(Calc_MaxP, DEC(10).FORMAT_STR) & Int_UNITS
 
 
         DAT_INT1_MAXA.ForeColor = DAT_INT1_MAXC.ForeColor
-        DAT_INT1_MAXA.Text = Format(Pipe_MAOP, DEC(10).FORMAT_STR) & Sup_UNITS
+        DAT_INT1_MAXA.Text = Format(Pipe_MAOP, DEC(10).FORMAT_STR) & Int_UNITS
 
 
         DAT_INT1_MAOP.ForeColor = DAT_INT1_MAXA.ForeColor
@@ -1227,11 +1227,11 @@ Success_out:
         Calc_MaxP = D_L / Reg1_Fact
 
         DAT_UP2_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(Pipe_MAOP, Calc_MaxP, 1, REGCODE))
-        DAT_UP2_MAXC.Text = Format(Calc_MaxP, DEC(10).FORMAT_STR) & Reg2_UNITS
+        DAT_UP2_MAXC.Text = Format(Calc_MaxP, DEC(10).FORMAT_STR) & Int_UNITS
 
         DAT_UP2_MAXA.ForeColor = DAT_UP2_MAXC.ForeColor
         DAT_UP2_MAXA.Text = Format(
-           Pipe_MAOP, DEC(10).FORMAT_STR) & Reg2_UNITS
+           Pipe_MAOP, DEC(10).FORMAT_STR) & Int_UNITS
 
         DAT_UP2_MAOP.ForeColor = DAT_UP2_MAXA.ForeColor
         If Pipe_MAOP > 0 Then
