@@ -68,7 +68,7 @@ Partial Class CalcRegRlf2Cut
         If CV_REG = 0 Then
             MsgBox("Unacceptable Regulator Size/Type Code.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TB_TOP.SelectedIndex = 2
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_BOTTOM2.SelectedIndex = 1
             DAT_LST_REG2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -245,7 +245,7 @@ Partial Class CalcRegRlf2Cut
             If D_STK2 <= 0 Or L_STK2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Stack Components.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
                 TB_TOP.SelectedIndex = 2
-                TB_BOTTOM1.SelectedIndex = 4
+                TB_BOTTOM2.SelectedIndex = 4
                 COMP_STK2.Focus()
                 Calc_Fail_Second = -1
                 GoTo L1010
@@ -275,7 +275,7 @@ Partial Class CalcRegRlf2Cut
         If N34 <= 0 Then
             MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TB_TOP.SelectedIndex = 2
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_BOTTOM2.SelectedIndex = 1
             DAT_WFACT_REG2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -292,7 +292,7 @@ Partial Class CalcRegRlf2Cut
         If N_RLF <= 0 Then
             MsgBox("Unacceptable Relief Valve Factor.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TB_TOP.SelectedIndex = 2
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_BOTTOM2.SelectedIndex = 3
             DAT_FACT_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -321,7 +321,7 @@ Partial Class CalcRegRlf2Cut
         If (B < A) Then
             MsgBox("Second Stage Relief Valve Set Pressure Less Than Regulator Set Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TB_TOP.SelectedIndex = 2
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_BOTTOM2.SelectedIndex = 3
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -330,7 +330,7 @@ Partial Class CalcRegRlf2Cut
         If (B > P3) Then
             MsgBox("Second Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TB_TOP.SelectedIndex = 2
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_BOTTOM2.SelectedIndex = 3
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -339,7 +339,7 @@ Partial Class CalcRegRlf2Cut
         If (A > P3) Then
             MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             TB_TOP.SelectedIndex = 2
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_BOTTOM2.SelectedIndex = 1
             DAT_SETP_REG2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -400,9 +400,14 @@ LOOP_CHECK:
                                   P_STK + PATM, TF, pb, tb, PATM, _
                                   sg, cpcv, ZF, QX, B, verbose, ignored)
 
-                ' Error code -2367 from the relief calculation is sent to the general error
-                ' handler.
-                If err_no = -2367 Then GoTo ERR_HANDLE
+                ' Error code -2367 from the relief calculation is reported as a general
+                ' calculation error.
+                If err_no = -2367 Then
+                    Call Set_App_Wait(False)
+                    MsgBox("Calculation Error - Check Data Values & Dimensional Units.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                    Calc_Fail_Second = -9
+                    GoTo L1010
+                End If
 
                 Call Ck_Verbose(verbose)
                 ' Calc_Relief works in absolute pressure; PG2 is converted back to gauge as the
@@ -660,6 +665,7 @@ L1000:
 
         DAT_REG2.Text = Format(Q_IN / Q_FACT, DEC(6).FORMAT_STR) & QUS
         ' The relief capacity field is coloured by comparing Q2 with the total capacity QE2_MAX.
+        Q2 = F * KX
         DAT_RLFV2.ForeColor = Set_VB_Color(Set_Calc_Color(Q2, QE2_MAX, 0))
         DAT_RLFV2.Text = Format(QE2_MAX / Q_FACT, DEC(6).FORMAT_STR) & QUS
         'CALCULATE DELTA-P OR % OF MAOP - REGULATOR 
@@ -669,9 +675,9 @@ L1000:
         ' dividing.
         R = Z4 / PFACT_3
         DAT_UP2_MAXA.ForeColor = Set_VB_Color(Set_MAOP_Color(U, R, 1, REGCODE))
-        DAT_UP2_MAXA.Text = Format(U, DEC(10).FORMAT_STR) + PUS_A
+        DAT_UP2_MAXA.Text = Format(U, DEC(10).FORMAT_STR) + PUS_3
         DAT_UP2_MAXC.ForeColor = DAT_UP2_MAXA.ForeColor
-        DAT_UP2_MAXC.Text = Format(R, DEC(10).FORMAT_STR) + PUS_A
+        DAT_UP2_MAXC.Text = Format(R, DEC(10).FORMAT_STR) + PUS_3
 
         DAT_UP2_MAOP.ForeColor = DAT_UP2_MAXA.ForeColor
         If U > 0 Then
