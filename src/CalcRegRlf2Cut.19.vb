@@ -261,7 +261,7 @@ Partial Class CalcRegRlf2Cut
         EQ_INT1 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT1)
 
         N_INT1 = COMP_INT1.Items.Count
-        FNCT_COMP.Get_Comp_Values(COMP_INT1, EQ_INT1, G_INT1, T_INT1, TK_INT1, T_INT1_HDR, G_INT1_HDR, T_INT_BR, G_INT_BR)
+        FNCT_COMP.Get_Comp_Values(COMP_INT1, EQ_INT1, G_INT1, T_INT1, TK_INT1, T_INT1_HDR, G_INT1_HDR, T_INT1_BR, G_INT1_BR)
 
         MINQ_DOWN_K = FNCT_CVAL.CVal(DAT_MINQ_DOWN.Text) * FACTOR_Q_K
 
@@ -347,6 +347,7 @@ Partial Class CalcRegRlf2Cut
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", vbCritical, "LantaNia Error...")
             DAT_ELEV_SUP1.Focus()
+            Calc_Fail_Fail_2 = -1
             GoTo ERROR_EXIT1
 
         End If
@@ -643,8 +644,7 @@ Partial Class CalcRegRlf2Cut
 
         N_INT2 = COMP_INT2.Items.Count
         ' This read also returns the header and branch values for the second-stage intermediate
-        ' list. T_INT_BR and G_INT_BR are written by both intermediate reads, so from here on they
-        ' hold the second-stage values.
+        ' list. T_INT_BR and G_INT_BR hold the second-stage branch values.
         FNCT_COMP.Get_Comp_Values(COMP_INT2, EQ_INT2, G_INT2, T_INT2, TK_INT2, T_INT2_HDR, G_INT2_HDR, T_INT_BR, G_INT_BR)
 
         OUTLET_RLF2 = CSng(FNCT_CVAL.CVal(DAT_INT2.Text) * FACTOR_PUS_REG2)
@@ -1028,8 +1028,8 @@ Partial Class CalcRegRlf2Cut
                             Else
                                 P_HDR1 = Z_DOWN1
                             End If
-                            If T_INT2_HDR <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", G_INT2_HDR, T_INT2_HDR, EFF_INT1_K, TK_INT1, Q_RLF1, P_HDR1, INLET_P_RLF1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            If T_INT1_BR <> 0 Then
+                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", G_INT1_BR, T_INT1_BR, EFF_INT1_K, TK_INT1, Q_RLF1, P_HDR1, INLET_P_RLF1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 INLET_P_RLF1 = P_HDR1
                             End If
@@ -1358,7 +1358,7 @@ Partial Class CalcRegRlf2Cut
                     Else
                         P_TEMP2 = P_DOWN_MAX
                     End If
-                    If T_INT_BR <> 0 Then
+                    If T_INT2_HDR <> 0 Then
                         FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", G_INT2_HDR, T_INT2_HDR, EFF_INT2_K, TK_INT2, Q_RLF2 * COUNT_RLF2, P_TEMP1, P_TEMP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_TEMP1 = P_TEMP2
@@ -1449,13 +1449,13 @@ Partial Class CalcRegRlf2Cut
             End If
 
             If G_SUP2 <> 0 Then
-                VEL_SUP2 = FNCT_CALC.Calc_Velocity(Q_TOTAL, G_SUP2, pb, OUT_SUP2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_SUP2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, G_SUP2, pb, OUT_SUP2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_SUP2 = 0
             End If
 
             If G_INT2 <> 0 Then
-                VEL_INT2 = FNCT_CALC.Calc_Velocity(Q_TOTAL, G_INT2, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_INT2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, G_INT2, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_INT2 = 0
             End If
@@ -1464,14 +1464,14 @@ Partial Class CalcRegRlf2Cut
                 VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2 * COUNT_RLF2, G_INT2_HDR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             End If
             If VEL_HDR > VEL_INT2 Then
-                VEL_HDR = VEL_INT2
+                VEL_INT2 = VEL_HDR
             End If
 
             If G_INT_BR <> 0 Then
                 VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2, G_INT_BR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             End If
             If VEL_HDR > VEL_INT2 Then
-                VEL_HDR = VEL_INT2
+                VEL_INT2 = VEL_HDR
             End If
 
             If G_STK2 <> 0 Then
