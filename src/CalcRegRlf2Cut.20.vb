@@ -123,7 +123,7 @@ Err_Handler:
                     Exit For
                 End If
                 ' Now get P1 in the vent.
-                If MAOP_INT - P2 < MIN_DP Then P2 = MAOP_INT - MIN_DP
+                If MAOP_INT <> 0 AndAlso MAOP_INT - P2 < MIN_DP Then P2 = MAOP_INT - MIN_DP
                 ' When D56 is nonzero, Calc_Pipe derives P1 from the capped P2 across the vent
                 ' piping at Q_MAX; otherwise no pipe loss is applied.
                 If D56 Then
