@@ -256,6 +256,7 @@ Partial Class CalcRegRlf2Cut
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_ELEV_SUP1.Focus()
+            Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
         End If
 
@@ -438,8 +439,8 @@ Partial Class CalcRegRlf2Cut
             ' pressure falling below the set pressure marks a flow as too high.
             MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
-            DAT_SETP_RLF1.Focus()
+            TB_BOTTOM1.SelectedIndex = 1
+            DAT_SETP_REG1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
         End If
@@ -781,8 +782,8 @@ Q_VALUE_LOOP_4:
                         ' to ROF_P2_1.
                         ROF_P2_1 = INT_P2_1
                     End If
-                    If INT_ROF_VEL_2 <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_ROF_Q_1, INT_ROF_VEL_2, INT_EFF_1, INT_VEL_1, ORIFICE_Q_STEP, ROF_P2_1, INT_OUT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If INT_ROF_VEL_1 <> 0 Then
+                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_ROF_Q_1, INT_ROF_VEL_1, INT_EFF_1, INT_VEL_1, ORIFICE_Q_STEP, ROF_P2_1, INT_OUT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         INT_OUT_P2_1 = ROF_P2_1
                     End If
