@@ -204,6 +204,8 @@ Fnc_Exit:
         ' The pen and font are created on every call, so they are released here after drawing.
         LN_PEN.Dispose()
         FONT.Dispose()
+        PREF(4) = SAV_SHOW_TRIP 'RESTORE USER PREFERENCE
+        TB_TOP_SelectedIndexChanged(TB_TOP, New System.EventArgs) 'SET SCREEN
         ' PRINT_Y advances by the scaled group height, not by YOFF, so the next section starts
         ' below the schematic.
         PRINT_Y += SCALE_HEIGHT 'INCREMENT THE PRINTING Y POSITION
