@@ -765,6 +765,7 @@ Partial Friend Class CalcBlowDown
             ' clear form & set flags for clear form entries
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = False
             ' The caption shows the file name in lower case.
             Me.Text = "Blowdown Time - " & LCase(FILENAME) & "..."
         End If

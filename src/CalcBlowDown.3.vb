@@ -426,10 +426,9 @@ Partial Friend Class CalcBlowDown
             ' Cleared outside the sharing test, so later paints never import again, even when
             ' sharing was off on the first paint.
             FIRST_PAINT = False
+            CHANGED = False
         End If
 
-        ' CHANGED is set to False on every repaint, not only the first.
-        CHANGED = False
 
     End Sub
 
@@ -511,6 +510,7 @@ Partial Friend Class CalcBlowDown
         PrintLine(FNO, LOCAL_NOTES)
 
         FileClose(FNO)
+        CHANGED = False
         ' Normal error handling is restored before Clear_Form, so errors raised there are not
         ' suppressed.
         On Error GoTo 0

@@ -63,8 +63,8 @@ Friend Class CalcDiaphragm
 	''' </summary>
 	Private FORM_LOADING As Short
 	''' <summary>
-	''' Set by Clear_Form and cleared by every Paint. Close offers to save only when this is set and
-	''' a file name is known.
+	''' Set by Clear_Form; cleared by the first Paint, an open and a save. Close offers to save only
+	''' when this is set and a file name is known.
 	''' </summary>
 	Private CHANGED As Short
 	''' <summary>
@@ -619,6 +619,7 @@ Input_Data_Error:
         If Get_File(Me, 1, CALC_FILE, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = "Diaphragm Meter Values - " & LCase(CALC_FILE) & "..."
         End If
     End Sub
@@ -881,7 +882,7 @@ Input_Data_Error:
 
     ''' <summary>
     ''' Runs on every repaint, but only the first one imports shared values. It also clears CHANGED
-    ''' each time.
+    ''' that one time.
     ''' </summary>
     Private Sub CalcMeter_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
@@ -957,10 +958,10 @@ Input_Data_Error:
 
             FIRST_PAINT = 0
 
+            'Clear The Changed Flag...
+            CHANGED = 0
         End If
 
-        'Clear The Changed Flag...
-        CHANGED = 0
 
     End Sub
 
@@ -1045,6 +1046,7 @@ Input_Data_Error:
         PrintLine(OUTFILE, LOCAL_NOTES)
 
         FileClose(OUTFILE)
+        CHANGED = 0
 
         On Error GoTo 0
 

@@ -61,6 +61,7 @@ Partial Friend Class CalcExternal
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = 0
 			Clear_Form()
+			CHANGED = False
 			Me.Text = "External Loading - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -662,10 +663,9 @@ Partial Friend Class CalcExternal
 			' shared data.
 			FIRST_PAINT = 0
 			
+			CHANGED = False
 		End If
 		
-		' CHANGED is reset on every paint, not only the first.
-		CHANGED = False
 	End Sub
 	
 	Private Sub CalcExternal_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

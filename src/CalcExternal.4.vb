@@ -82,6 +82,7 @@ Partial Friend Class CalcExternal
         PrintLine(FILENO, LOCAL_NOTES)
 
         FileClose(FILENO)
+        CHANGED = False
         On Error GoTo 0
         Exit Sub
 

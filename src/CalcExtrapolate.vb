@@ -55,8 +55,8 @@ Friend Class CalcExtrapolate
 	''' </summary>
 	Private FORM_LOADING As Short
 	''' <summary>
-	''' Raised by every Clear_Form call and lowered on each Paint; CMD_CLOSE_Click reads it to
-	''' decide whether to ask about saving.
+	''' Raised by every Clear_Form call; lowered by the first Paint, an open and a save.
+	''' CMD_CLOSE_Click reads it to decide whether to ask about saving.
 	''' </summary>
 	Private CHANGED As Short
 	
@@ -377,6 +377,7 @@ Friend Class CalcExtrapolate
 		If FNCT_FILE.Get_File(Me, FNCT_GLOBAL.TRUE_, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = FNCT_GLOBAL.FALSE_
 			Clear_Form()
+			CHANGED = FNCT_GLOBAL.FALSE_
 			Me.Text = "Value Extrapolation - " & LCase(FILENAME) & "..."
 		End If
 		
@@ -592,9 +593,11 @@ Friend Class CalcExtrapolate
 
 	Private Sub CalcExtrapolate_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 		
-		If FIRST_PAINT Then FIRST_PAINT = FNCT_GLOBAL.FALSE_
-		' Method Doesn't Change Form
-		CHANGED = FNCT_GLOBAL.FALSE_
+		If FIRST_PAINT Then
+			FIRST_PAINT = FNCT_GLOBAL.FALSE_
+			' Method Doesn't Change Form
+			CHANGED = FNCT_GLOBAL.FALSE_
+		End If
 		
 	End Sub
 
@@ -668,6 +671,7 @@ Friend Class CalcExtrapolate
 		PrintLine(INUM, LOCAL_NOTES)
 		
 		FileClose(INUM)
+		CHANGED = FNCT_GLOBAL.FALSE_
 		
 EH_EXIT: 
 		On Error GoTo 0

@@ -69,8 +69,8 @@ Friend Class CalcFitting
 	''' </summary>
 	Private FORM_LOADING As Short
 	''' <summary>
-	''' Set by every Clear_Form call and cleared on every paint; Close offers to save only when it
-	''' is set and a file is open.
+	''' Set by every Clear_Form call; cleared on the first paint, an open and a save. Close offers
+	''' to save only when it is set and a file is open.
 	''' </summary>
 	Private CHANGED As Short
 	''' <summary>
@@ -404,6 +404,7 @@ LOCAL_ERR:
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = False
             Me.Text = "Fitting Values - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -654,11 +655,9 @@ LOCAL_ERR:
             End If
 
             FIRST_PAINT = False
+            CHANGED = False
         End If
 
-        ' Runs on every paint, so CHANGED clears on any repaint, including after a Clear_Form that
-        ' set it.
-        CHANGED = False
 
     End Sub
 
@@ -720,6 +719,7 @@ LOCAL_ERR:
         PrintLine(IO, LOCAL_NOTES)
 
         FileClose(IO)
+        CHANGED = False
 
         On Error GoTo 0
         Exit Sub

@@ -351,6 +351,7 @@ L8:
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = "Line Heater Values - " & LCase$(FILENAME) & "..."
         End If
     End Sub

@@ -71,12 +71,12 @@ Partial Friend Class CalcHeater
 
     Private Sub CalcHeater_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
-        ' FIRST_PAINT is cleared only on the first paint, while CHANGED goes back to 0 on every
-        ' repaint.
+        ' FIRST_PAINT is cleared only on the first paint, and CHANGED goes back to 0 on that paint
+        ' alone.
         If FIRST_PAINT Then
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        CHANGED = 0
 
     End Sub
 
@@ -146,6 +146,7 @@ Partial Friend Class CalcHeater
         PrintLine(iFile, LOCAL_NOTES)
 
         FileClose(iFile)
+        CHANGED = 0
 
         On Error GoTo 0
     End Sub

@@ -83,8 +83,8 @@ Friend Class CalcHoopStress
     ''' </summary>
     Private FORM_LOADING As Short
     ''' <summary>
-    ''' Every Clear_Form sets it, even during loading, and every Paint sets it back to 0. Close asks
-    ''' about saving only when it is nonzero and a file name exists.
+    ''' Every Clear_Form sets it, even during loading; the first Paint, an open and a save set it
+    ''' back to 0. Close asks about saving only when it is nonzero and a file name exists.
     ''' </summary>
     Private CHANGED As Short
     ''' <summary>
@@ -521,6 +521,7 @@ L1:
         If FNCT_FILE.Get_File(Me, 1, CALC_FILENAME, FILE_EXT, FORM_TITLE) = True Then
             CALC_OK = 0 ' MAKE SURE RESULTS DO NOT PRINT
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(CALC_FILENAME) & "..."
         End If
     End Sub
@@ -802,9 +803,8 @@ L1:
                 End Select
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' CHANGED is reset on every paint, not only on the first.
-        CHANGED = 0
     End Sub
     Private Sub CalcHoopStress_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' A normal close writes the current state to the ini file. Save_Form runs whether or not
@@ -864,6 +864,7 @@ L1:
         PrintLine(FILENUM, LOCAL_REVIEWED)
         PrintLine(FILENUM, LOCAL_NOTES)
         FileClose(FILENUM)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
     ''' <summary>

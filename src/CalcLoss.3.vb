@@ -213,6 +213,7 @@ Partial Friend Class CalcLoss
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = False
 			Clear_Form()
+			CHANGED = 0
 			Me.Text = "Gas Loss From Damage" & " - " & LCase(FILENAME) & "..."
 		End If
 

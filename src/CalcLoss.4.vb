@@ -2,8 +2,8 @@ Partial Friend Class CalcLoss
     Inherits System.Windows.Forms.Form
 #Region "Code"
     ''' <summary>
-    ''' Runs on every paint but does its main work only once, while FIRST_PAINT is still nonzero and
-    ''' preference PREF(2) is on. Ck_Shared_Form is asked about form type 25: a result of 0 leaves
+    ''' Runs on every paint but acts only on the first, which clears CHANGED and, when preference
+    ''' PREF(2) is on, asks Ck_Shared_Form about form type 25: a result of 0 leaves
     ''' the inputs alone, 2 hands this form to Set_Shared_Form, and any other value copies the
     ''' non-empty fields of SHARED_PIPE_DATA into the inputs and unit lists.
     ''' </summary>
@@ -94,10 +94,8 @@ Partial Friend Class CalcLoss
                 End Select
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' Every paint, not only the first, resets CHANGED to 0, including after Clear_Form has set
-        ' it during loading.
-        CHANGED = 0
     End Sub
     ''' <summary>
     ''' On close the inputs are written to FRM_INI_PATH plus the form name plus ".ini", unless
@@ -362,6 +360,7 @@ Partial Friend Class CalcLoss
         PrintLine(FNO, LOCAL_NOTES)
 
         FileClose(FNO)
+        CHANGED = 0
 
         On Error GoTo 0
     End Sub

@@ -216,6 +216,7 @@ End Sub
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = False
             Me.Text = "Regulator & Monitor System - " & LCase(FILENAME) & "..."
         End If
     End Sub

@@ -494,10 +494,8 @@ Partial Friend Class CalcMonitor
 			End If
 			
 			FIRST_PAINT = False
+			CHANGED = False
 		End If
-		' This runs on every repaint, not only the first, so CHANGED is reset each time the form
-		' paints.
-		CHANGED = False
 		
 		
 	End Sub

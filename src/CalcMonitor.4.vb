@@ -156,6 +156,7 @@ Partial Friend Class CalcMonitor
         PrintLine(c1, LOCAL_NOTES)
         '------------------------------------------------------------------
         FileClose(c1)
+        CHANGED = False
         ' Restores normal error handling before returning.
         On Error GoTo 0
     End Sub

@@ -72,8 +72,8 @@ Partial Friend Class CalcPAve
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set by every Clear_Form and reset by every Paint. CMD_CLOSE_Click asks to save only while it
-    ''' is nonzero.
+    ''' Set by every Clear_Form; reset by the first Paint, an open and a save. CMD_CLOSE_Click asks
+    ''' to save only while it is nonzero.
     ''' </summary>
     Dim CHANGED As Short
 
@@ -296,9 +296,9 @@ Partial Friend Class CalcPAve
 
         Dim NRESP As MsgBoxResult
 
-        ' Asks only when a named calculation file exists and something changed since the last
-        ' Paint. Cancelling the prompt keeps the form open, and only a Yes response saves to that
-        ' file.
+        ' Asks only when a named calculation file exists and something changed since the first
+        ' Paint or the last open or save. Cancelling the prompt keeps the form open, and only a Yes
+        ' response saves to that file.
         If FILENAME <> "" And CHANGED <> 0 Then
             NRESP = MsgBox("Save Changes To Calculation File Before Closing.", CType((MsgBoxStyle.OKCancel + MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.DefaultButton1 + MsgBoxStyle.ApplicationModal), MsgBoxStyle), "LantaNia Message...")
             If NRESP = MsgBoxResult.Cancel Then Exit Sub
@@ -332,6 +332,7 @@ Partial Friend Class CalcPAve
         If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = "Average Pressure - " & LCase(FILENAME) & "..."
         End If
 
@@ -513,11 +514,9 @@ Partial Friend Class CalcPAve
 
             FIRST_PAINT = 0
 
+            CHANGED = 0
         End If
 
-        ' Every repaint clears CHANGED, so the close prompt reflects only edits made since the
-        ' form was last painted.
-        CHANGED = 0
 
     End Sub
 
@@ -565,6 +564,7 @@ Partial Friend Class CalcPAve
         PrintLine(FP, LOCAL_NOTES)
 
         FileClose(FP)
+        CHANGED = 0
 
 SAVE_END:
         On Error GoTo 0

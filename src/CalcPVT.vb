@@ -73,8 +73,8 @@ Friend Class CalcPVT
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set by Clear_Form on every edit and reset on every Paint; CMD_CLOSE asks about saving only
-    ''' when it is nonzero and a file name is set.
+    ''' Set by Clear_Form on every edit; reset on the first Paint, an open and a save. CMD_CLOSE
+    ''' asks about saving only when it is nonzero and a file name is set.
     ''' </summary>
     Dim CHANGED As Short
     ''' <summary>
@@ -404,8 +404,8 @@ Friend Class CalcPVT
     Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
 
         ' The prompt appears only for a calculation that already has a file name and has changed
-        ' since the last paint. Only a Cancel result stops the close, and only a Yes result saves
-        ' first.
+        ' since the first paint or the last open or save. Only a Cancel result stops the close, and
+        ' only a Yes result saves first.
         If FILENAME <> "" And CHANGED <> 0 Then
             Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.OkCancel + MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore, "LantaNia Message...")
                 Case MsgBoxResult.Cancel
@@ -442,6 +442,7 @@ Friend Class CalcPVT
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = "Pressure, Volume, Temperature - " & LCase(FILENAME) & "..."
         End If
 
@@ -824,9 +825,8 @@ Calc_Start:
                 End If
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' Runs on every repaint, so CHANGED reflects only edits made since the form last painted.
-        CHANGED = 0
 
     End Sub
 
@@ -889,6 +889,7 @@ Calc_Start:
         PrintLine(MYFILE, LOCAL_REVIEWED)
         PrintLine(MYFILE, LOCAL_NOTES)
         FileClose(MYFILE)
+        CHANGED = 0
 ExitHandler:
         On Error GoTo 0
         Exit Sub

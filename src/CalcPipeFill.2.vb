@@ -455,6 +455,7 @@ L1:
         If (Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE)) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = "Pipe Fill Time - " + LCase(FILENAME) + "..."
         End If
     End Sub

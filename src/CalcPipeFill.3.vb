@@ -302,6 +302,7 @@ Partial Friend Class CalcPipeFill
         PrintLine(FNUM, LOCAL_REVIEWED)
         PrintLine(FNUM, LOCAL_NOTES)
         FileClose(FNUM)
+        CHANGED = 0
         On Error GoTo 0
 
     End Sub

@@ -292,9 +292,9 @@ Partial Friend Class CalcPipeFlow
 
             ' Cleared so later repaints do not reload the shared data over the user's edits.
             FIRST_PAINT = CBool(0)
+            CHANGED = CBool(0)
         End If
 
-        CHANGED = CBool(0)
 
     End Sub
     Private Sub CalcPipeFlow_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

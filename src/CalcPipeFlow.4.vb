@@ -162,6 +162,7 @@ Get_T_Vars_Exit:
         PrintLine(AFILE, LOCAL_NOTES)
 
         FileClose(AFILE)
+        CHANGED = 0
         On Error GoTo 0
         Exit Sub
 

@@ -304,6 +304,7 @@ Friend Partial Class CalcPipeFlow
             CALC_OK = 0
 
             Call Clear_Form()
+            CHANGED = 0
 
             Me.Text = "Pipe Flow - " & LCase(FILENAME) & "..."
 

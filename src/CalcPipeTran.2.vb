@@ -464,9 +464,9 @@ PROC_EXIT:
 			End If
 
 			FIRST_PAINT = 0
+			CHANGED = 0
 		End If
 
-		CHANGED = 0
 
 	End Sub
 	

@@ -78,6 +78,7 @@ Partial Friend Class CalcPipeTran
         PrintLine(F, LOCAL_NOTES)
 
         FileClose(F)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
 

@@ -445,6 +445,7 @@ Partial Class CalcPipeTran
 		If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) = False Then Exit Sub
 		CALC_OK = False
 		Clear_Form()
+		CHANGED = 0
 		Text = "Pipe Transient Flow - " & (LCase(FILENAME) & "...")
 
 	End Sub

@@ -442,10 +442,9 @@ EXIT_SUB:
 
             ' Later repaints skip the import, so user edits are never overwritten again.
             FIRST_PAINT = False
+            CHANGED = False
         End If
 
-        ' Runs on every paint, not only the first.
-        CHANGED = False
     End Sub
 
 

@@ -77,6 +77,7 @@ Partial Friend Class CalcPipeVent
         PrintLine(MYFILE, LOCAL_NOTES)
 
         FileClose(MYFILE)
+        CHANGED = False
 
         On Error GoTo 0
 

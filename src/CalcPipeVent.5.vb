@@ -53,6 +53,7 @@ Partial Friend Class CalcPipeVent
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = 0 'NOT SOLVED YET
 			Call Clear_Form()
+			CHANGED = False
 			Me.Text = "Pipe Vent Time - " & LCase(FILENAME) & "..."
 		End If
 	End Sub

@@ -61,8 +61,8 @@ Friend Partial Class CalcPipeVolume
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set by every Clear_Form and reset by every Paint. CMD_CLOSE reads it when deciding whether
-    ''' to prompt for a save.
+    ''' Set by every Clear_Form; reset by the first Paint, an open and a save. CMD_CLOSE reads it
+    ''' when deciding whether to prompt for a save.
     ''' </summary>
     Dim CHANGED As Short
 
@@ -378,6 +378,7 @@ L4:
             '--- File Opened OK...
             CALC_OK = False
             Call Clear_Form()
+            CHANGED = OFF
             Text = "Pipe Volume - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -567,9 +568,8 @@ L4:
                 End Select
             End If
             FIRST_PAINT = False
+            CHANGED = OFF
 		End If
-        ' Runs on every paint, not only the first.
-        CHANGED = OFF
 	End Sub
 
 	Private Sub CalcPipeVolume_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -633,6 +633,7 @@ L4:
         PrintLine(FNUM, LOCAL_NOTES)
 
         FileClose(FNUM)
+        CHANGED = OFF
         On Error GoTo 0
     End Sub
 

@@ -88,7 +88,7 @@ Friend Class CalcRStrength
   Dim FORM_LOADING As Short
   ''' <summary>
   ''' Nonzero after any edit reaches Clear_Form. CMD_CLOSE_Click offers to save only when it is set
-  ''' and FILENAME is not empty. Every paint resets it.
+  ''' and FILENAME is not empty. The first paint, an open and a save reset it.
   ''' </summary>
   Dim CHANGED As Short
   ''' <summary>
@@ -132,8 +132,8 @@ Friend Class CalcRStrength
 
   Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
     ' The save prompt appears only when a file is open and an edit has reached Clear_Form since
-    ' the last paint. Cancel aborts the close; a Yes answer writes to the current file before
-    ' closing.
+    ' the first paint or the last open or save. Cancel aborts the close; a Yes answer writes to
+    ' the current file before closing.
     If FILENAME <> "" And CHANGED <> 0 Then
       Dim answer As Short = MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "LantaNia Message...")
       Select Case answer
@@ -188,6 +188,7 @@ Friend Class CalcRStrength
     If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
       CALC_OK = 0
       Clear_Form()
+      CHANGED = 0
       Me.Text = "Remaining Strength Of Corroded Pipe - " & LCase(FILENAME) & "..."
     End If
   End Sub
@@ -473,10 +474,8 @@ Friend Class CalcRStrength
       End If
 
       FIRST_PAINT = False
+      CHANGED = 0
     End If
-    ' Reset after every paint, including after the restore above, so values pushed in by the
-    ' restore do not count as unsaved edits for the close prompt.
-    CHANGED = 0
   End Sub
 
   Private Sub CalcRStreng_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -540,6 +539,7 @@ Friend Class CalcRStrength
     PrintLine(FNO, LOCAL_NOTES)
 
     FileClose(FNO)
+    CHANGED = 0
     On Error GoTo 0
   End Sub
 

@@ -417,6 +417,7 @@ Partial Friend Class CalcRegRlf2Cut
             ' a fresh calculation.
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Text = "Regulator & Relief Valve System - 2 Stage - " + LCase(FILENAME) + "..."
         End If
     End Sub

@@ -12,9 +12,9 @@ Partial Friend Class CalcRegRlf2Cut
 	
 	''' <summary>
 	''' Uses Paint as a one-time hook: the first paint after FIRST_PAINT is set copies
-	''' SHARED_STA_DATA into the controls, then clears FIRST_PAINT so later repaints only reset
-	''' CHANGED. Each group of fields is copied only for the STA_TYPE values listed in its Select
-	''' Case.
+	''' SHARED_STA_DATA into the controls, then clears FIRST_PAINT and CHANGED so later repaints
+	''' do nothing. Each group of fields is copied only for the STA_TYPE values listed in its
+	''' Select Case.
 	''' </summary>
 	Private Sub CalcRegRlf2Cut_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 		
@@ -349,10 +349,9 @@ CHECK_SHARED:
 ' Set_Shared_Form, so the one-time fill cannot repeat.
 INITIALIZE: 
 		FIRST_PAINT = 0
+		CHANGED = 0
 EXIT_SUB: 
 		
-		' Runs on every paint, so CHANGED is zero again after each repaint.
-		CHANGED = 0
 	End Sub
 	
 	''' <summary>

@@ -174,6 +174,7 @@ Partial Friend Class CalcRegRlf2Cut
 
         ' Closing flushes the buffered lines and releases the file number obtained from FreeFile.
         FileClose(FL)
+        CHANGED = 0
         ' This restores normal error handling. Because of Resume Next, it runs even when an
         ' earlier statement in this method failed.
         On Error GoTo 0

@@ -10,6 +10,7 @@ Partial Friend Class CalcRegulator
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = 0
 			Call Clear_Form()
+			CHANGED = False
 			Me.Text = "Regulator Values - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -329,9 +330,8 @@ Partial Friend Class CalcRegulator
 				End Select
 			End If
 			FIRST_PAINT = False
+			CHANGED = False
 		End If
-		' Every paint clears CHANGED, including the first one after shared values were loaded.
-		CHANGED = False
 	End Sub
 	
 	Private Sub CalcRegulator_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -394,6 +394,7 @@ Partial Friend Class CalcRegulator
 		PrintLine(I, LOCAL_REVIEWED)
 		PrintLine(I, LOCAL_NOTES)
 		FileClose(I)
+		CHANGED = False
 		On Error GoTo 0
 	End Sub
 	

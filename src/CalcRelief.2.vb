@@ -555,8 +555,7 @@ PROC_ERR:
 
             End If
             FIRST_PAINT = False 'set so it only occurs one time
+            CHANGED = 0
         End If
-        ' CHANGED is reset on every paint, not only the first.
-        CHANGED = 0
     End Sub
 End Class

@@ -154,6 +154,7 @@ Partial Friend Class CalcRelief
         PrintLine(FNUM, LOCAL_REVIEWED)
         PrintLine(FNUM, LOCAL_NOTES)
         FileClose(FNUM)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
 

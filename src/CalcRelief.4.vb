@@ -556,6 +556,7 @@ err_handler:
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = False
             Call Clear_Form()
+            CHANGED = 0
             Text = "Relief Valve Values - " + LCase(FILENAME) + "..."
         End If
         Exit Sub

@@ -81,8 +81,8 @@ Friend Class CalcReynolds
 	''' </summary>
 	Private FORM_LOADING As Short
 	''' <summary>
-	''' Set by Clear_Form on any change and reset by Paint. CMD_CLOSE_Click offers to save only when
-	''' this is nonzero and a file is open.
+	''' Set by Clear_Form on any change; reset by the first Paint, an open and a save.
+	''' CMD_CLOSE_Click offers to save only when this is nonzero and a file is open.
 	''' </summary>
 	Private CHANGED As Short
 	
@@ -466,10 +466,8 @@ CALC_ERR:
             End If
 
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' This runs on every paint and after any shared values are copied, so those copies do not
-        ' count as user changes.
-        CHANGED = 0
 
     End Sub
 
@@ -541,6 +539,7 @@ CALC_ERR:
         PrintLine(FILE_NO, LOCAL_NOTES)
 
         FileClose(FILE_NO)
+        CHANGED = 0
 
         On Error GoTo 0
 
@@ -1145,6 +1144,7 @@ PRINT_ERR:
         If FNCT_FILE.Get_File(Me, 1, CALC_FILE, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = "Reynolds Number - " & LCase(CALC_FILE) & "..."
         End If
 

@@ -60,8 +60,8 @@ Friend Class CalcRotary
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set by every Clear_Form call and reset to 0 on each Paint; CMD_CLOSE only offers to save
-    ''' when it is nonzero and a file name is set.
+    ''' Set by every Clear_Form call; reset to 0 by the first Paint, an open and a save. CMD_CLOSE
+    ''' only offers to save when it is nonzero and a file name is set.
     ''' </summary>
     Dim CHANGED As Short
     ''' <summary>
@@ -464,6 +464,7 @@ CALC_ERROR:
         If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = "Rotary Meter Values - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -692,8 +693,8 @@ CALC_ERROR:
                     End Select
                 End If
                 FIRST_PAINT = 0
+                CHANGED = 0
             End If
-            CHANGED = 0
 
         End With
     End Sub
@@ -751,6 +752,7 @@ CALC_ERROR:
 
 SAVE_DATA_EXIT:
         FileClose(FNO)
+        CHANGED = 0
         On Error GoTo 0
         Exit Sub
 SAVE_DATA_ERROR:

@@ -62,8 +62,8 @@ Friend Class CalcSDesign
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set to 1 by every Clear_Form and back to 0 by Paint. Close offers to save only when it is
-    ''' nonzero.
+    ''' Set to 1 by every Clear_Form and back to 0 by the first Paint, an open and a save. Close
+    ''' offers to save only when it is nonzero.
     ''' </summary>
     Dim CHANGED As Short
 
@@ -393,8 +393,9 @@ Friend Class CalcSDesign
         Dim MSG As Short
 
 
-        ' Prompts only when a file is open and something has changed since the last paint. Cancel
-        ' keeps the form open; Yes saves to the current file before closing continues.
+        ' Prompts only when a file is open and something has changed since the first paint or the
+        ' last open or save. Cancel keeps the form open; Yes saves to the current file before
+        ' closing continues.
         If FILENAME <> "" And CHANGED <> 0 Then
             MSG = MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "LantaNia Message...")
             Select Case MSG
@@ -482,6 +483,7 @@ Friend Class CalcSDesign
         If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) = True Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = "Steel Pipe Design Formula - " & LCase$(FILENAME) & "..."
         End If
 
@@ -826,9 +828,8 @@ Friend Class CalcSDesign
             End If
             ' Cleared so that later repaints skip the shared-data load.
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' Runs on every repaint, so CHANGED only counts edits made since the last paint.
-        CHANGED = 0
 
         Exit Sub
 
@@ -914,6 +915,7 @@ Friend Class CalcSDesign
         PrintLine(POINT, LOCAL_NOTES)
 
         VB.FileClose(POINT)
+        CHANGED = 0
         On Error GoTo 0
         Exit Sub
 

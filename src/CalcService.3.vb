@@ -283,11 +283,9 @@ Partial Friend Class CalcService
                 End Select
             End If
             FIRST_PAINT = False
+            CHANGED = False
         End If
 
-        ' CHANGED is cleared after every paint, so it only reflects input changes made since the
-        ' last repaint.
-        CHANGED = False
 
 	End Sub
 
@@ -373,6 +371,7 @@ Partial Friend Class CalcService
         PrintLine(FNO, LOCAL_NOTES)
 
         FileClose(FNO)
+        CHANGED = False
 
         On Error GoTo 0
 

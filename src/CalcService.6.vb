@@ -222,6 +222,7 @@ Partial Friend Class CalcService
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = False
             Call Clear_Form()
+            CHANGED = False
             Me.Text = "Service Line Sizing - " & LCase(FILENAME) & "..."
         End If
     End Sub

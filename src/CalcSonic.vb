@@ -77,8 +77,8 @@ Friend Class CalcSonic
     ''' </summary>
     Private FORM_LOADING As Short
     ''' <summary>
-    ''' Clear_Form sets it to 1 and every Paint resets it to 0. Close reads it to decide whether to
-    ''' offer a save.
+    ''' Clear_Form sets it to 1; the first Paint, an open and a save reset it to 0. Close reads it
+    ''' to decide whether to offer a save.
     ''' </summary>
     Private CHANGED As Short
     ''' <summary>
@@ -350,6 +350,7 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
         If (FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) = False) Then Exit Sub
         CALC_OK = 0
         Clear_Form()
+        CHANGED = 0
         Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
     End Sub
 
@@ -483,10 +484,8 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
                 End If
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' Reset on every paint, so values restored or shared during load do not count as unsaved
-        ' edits.
-        CHANGED = 0
     End Sub
     Private Sub CalcSonic_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dim INI_FILE As String
@@ -588,12 +587,13 @@ Public Sub Save_Data(ByRef FILE As String)
         PrintLine(FILE_NUM, LOCAL_NOTES)
 
         FileClose(FILE_NUM)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
     '--------------------------------------------------------------------------------
 Public Sub Clear_Form()
         ' CHANGED is set before the loading check, so even load-time changes mark the form as
-        ' changed until the next Paint.
+        ' changed until the first Paint.
         CHANGED = 1
         If FORM_LOADING Then Exit Sub
         DAT_SONIC.Text = ""

@@ -34,8 +34,8 @@ Friend Class CalcTave
     Private FRM_INI_PATH As String 'path for the form initialization file
     Private FORM_LOADING As Short 'form is still loading flag 
     ''' <summary>
-    ''' Clear_Form sets it on every data edit. Each Paint resets it. CMD_CLOSE_Click prompts to save
-    ''' only while it is set.
+    ''' Clear_Form sets it on every data edit. The first Paint, an open and a save reset it.
+    ''' CMD_CLOSE_Click prompts to save only while it is set.
     ''' </summary>
     Private CHANGED As Short    'form data changed flag
 
@@ -174,6 +174,7 @@ Friend Class CalcTave
         If (Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE)) Then
             CALC_OK = False 'calculation not OK, no display after file load
             Call Clear_Form()
+            CHANGED = False
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -253,14 +254,14 @@ Friend Class CalcTave
 
 
     ''' <summary>
-    ''' This handler runs on every repaint. It discards the CHANGED = 1 that Clear_Form records
-    ''' while the form is loading.
+    ''' This handler runs on every repaint. Only the first run discards the CHANGED = 1 that
+    ''' Clear_Form records while the form is loading.
     ''' </summary>
     Private Sub CalcTAve_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If FIRST_PAINT Then
             FIRST_PAINT = False
+            CHANGED = False 'form isn't changed yet
         End If
-        CHANGED = False 'form isn't changed yet
     End Sub
 
 
@@ -304,6 +305,7 @@ Friend Class CalcTave
         PrintLine(FNO, LOCAL_REVIEWED)
         PrintLine(FNO, LOCAL_NOTES)
         FileClose(FNO)
+        CHANGED = False
 SAVE_ERR:
     End Sub
 

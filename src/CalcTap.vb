@@ -380,12 +380,9 @@ L3:     Set_App_Wait(CShort(0))
                     End Select
                 End If
                 FIRST_PAINT = False
+                CHANGED = False
             End If
         End With
-
-		' CHANGED is reset on every paint, so list changes made while loading or prefilling do not
-		' trigger the save prompt in CMD_CLOSE_Click.
-		CHANGED = False
 
 	End Sub
 
@@ -457,6 +454,7 @@ L3:     Set_App_Wait(CShort(0))
 		PrintLine(FNO, LOCAL_NOTES)
 
 		FileClose(FNO)
+		CHANGED = False
 
 		On Error GoTo 0
 
@@ -981,6 +979,7 @@ End Sub
 		' will not recalculate until Calculate is pressed.
 		If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
 			CALC_OK = False : Clear_Form()
+			CHANGED = False
 			Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
 		End If
 	End Sub
@@ -1248,7 +1247,8 @@ End Sub
     Private IGNORED, FORM_LOADING As Short
     Private FRM_INI_PATH As String
     ''' <summary>
-    ''' Set by Clear_Form on any input change and reset on paint; read by CMD_CLOSE_Click.
+    ''' Set by Clear_Form on any input change; reset on first paint, open and save; read by
+    ''' CMD_CLOSE_Click.
     ''' </summary>
     Private CHANGED As Short
 

@@ -67,7 +67,7 @@ Partial Friend Class CalcThermal
 
     ''' <summary>
     ''' Shared pipe data is loaded here rather than in Load, and only on the first paint after Load.
-    ''' CHANGED is cleared on every paint, so edits made before the first paint are no longer
+    ''' CHANGED is cleared on that first paint only, so edits made before it are no longer
     ''' flagged afterwards.
     ''' </summary>
     Private Sub CalcThermal_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
@@ -123,9 +123,9 @@ Partial Friend Class CalcThermal
                 End If
             End With
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
 
-        CHANGED = 0
 
     End Sub
 
@@ -182,6 +182,7 @@ Partial Friend Class CalcThermal
         PrintLine(F, LOCAL_REVIEWED)
         PrintLine(F, LOCAL_NOTES)
         FileClose(F)
+        CHANGED = 0
 
         On Error GoTo 0
 

@@ -639,6 +639,7 @@ PRINT_ERROR:
 
 			CALC_OK = 0
 			Clear_Form()
+			CHANGED = 0
 			Me.Text = "Thermal Expansion - " & LCase(FILENAME) & "..."
 			
 		End If

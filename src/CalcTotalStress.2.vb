@@ -251,9 +251,8 @@ BAD_CALC:
 				End With
 			End If
 			FIRST_PAINT = False
+			CHANGED = False
 		End If
-		' Cleared on every paint, so only edits made after the latest paint leave CHANGED set.
-		CHANGED = False
 	End Sub
 
 	Private Sub CalcTotalStress_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -310,6 +309,7 @@ BAD_CALC:
 
 
 		FileClose(FNO)
+		CHANGED = False
 
 		On Error GoTo 0
 	End Sub

@@ -243,6 +243,7 @@ Partial Friend Class CalcTotalStress
 
             CALC_OK = 0
             Clear_Form()
+            CHANGED = False
             Me.Text = "Total Pipe Stress - " & LCase(FILENAME) & "..."
         End If
     End Sub

@@ -70,8 +70,8 @@ Partial Friend Class CalcTurbine
     ''' </summary>
     Private FORM_LOADING As Short
     ''' <summary>
-    ''' Clear_Form sets it to 1 and every Paint sets it back to 0. Close asks to save only while it
-    ''' is nonzero and a file is attached.
+    ''' Clear_Form sets it to 1; the first Paint, an open and a save set it back to 0. Close asks
+    ''' to save only while it is nonzero and a file is attached.
     ''' </summary>
     Private CHANGED As Short
     ''' <summary>
@@ -499,6 +499,7 @@ L8:     Set_App_Wait(0)
         If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -712,8 +713,8 @@ L8:     Set_App_Wait(0)
                 End Select
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        CHANGED = 0
     End Sub
 
     Private Sub CalcTurbine_FormClosed(ByVal eventSender As Object, ByVal eventArgs As FormClosedEventArgs) Handles Me.FormClosed
@@ -764,6 +765,7 @@ L8:     Set_App_Wait(0)
         PrintLine(T, LOCAL_REVIEWED)
         PrintLine(T, LOCAL_NOTES)
         FileClose(T)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
 

@@ -71,8 +71,8 @@ Partial Friend Class CalcUltraSonic
     ''' </summary>
     Private FORM_LOADING As Short
     ''' <summary>
-    ''' Set by every Clear_Form and cleared by every Paint; CMD_CLOSE offers to save only while it
-    ''' is nonzero and a file name is set.
+    ''' Set by every Clear_Form; cleared by the first Paint, an open and a save. CMD_CLOSE offers to
+    ''' save only while it is nonzero and a file name is set.
     ''' </summary>
     Private CHANGED As Short
     Private calc_msg As String = ""
@@ -484,6 +484,7 @@ L9:
 		If FNCT_FILE.Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -760,10 +761,8 @@ L9:
                 End Select
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        ' Runs on every paint, not only the first, so loading values during the first paint does
-        ' not count as a change.
-        CHANGED = 0
     End Sub
     ''' <summary>
     ''' Unless cancelled, the current inputs are saved to this form's .ini file in the normal file
@@ -823,6 +822,7 @@ L9:
         PrintLine(FILE_NO, LOCAL_REVIEWED)
         PrintLine(FILE_NO, LOCAL_NOTES)
         FileClose(FILE_NO)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
     ''' <summary>

@@ -82,8 +82,8 @@ Friend Class CalcValve
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set by every Clear_Form and reset by every Paint, so the save prompt on Close only sees
-    ''' changes made since the last repaint.
+    ''' Set by every Clear_Form and reset by the first Paint, an open and a save, so the save prompt
+    ''' on Close only sees changes made since the latest of those.
     ''' </summary>
     Dim CHANGED As Short
 
@@ -511,11 +511,9 @@ ERROR_LABEL:
 
 
             FIRST_PAINT = FALSE
+            CHANGED = 0
         End If
 
-        ' Runs on every paint, so loading, imported data or any earlier change no longer counts as
-        ' unsaved.
-        CHANGED = 0
 
     End Sub
 
@@ -585,6 +583,7 @@ ERROR_LABEL:
         PrintLine(OUTFILE, LOCAL_NOTES)
 
         FileClose(OUTFILE)
+        CHANGED = 0
 
         On Error GoTo 0
 
@@ -1462,6 +1461,7 @@ PRINT_LABEL:
 
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
 
             'Set Caption...
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."

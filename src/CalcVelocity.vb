@@ -101,8 +101,8 @@ Friend Class CalcVelocity
     ''' </summary>
     Private FORM_LOADING As Short 'FORM LOADING FLAG
     ''' <summary>
-    ''' Set by every Clear_Form call and reset to 0 by every Paint, so CMD_CLOSE sees only edits
-    ''' made since the last repaint.
+    ''' Set by every Clear_Form call and reset to 0 by the first Paint, an open and a save, so
+    ''' CMD_CLOSE sees only edits made since the latest of those.
     ''' </summary>
     Private CHANGED As Short 'FILE CHANGED FLAG
     ''' <summary>
@@ -743,6 +743,7 @@ L6:
 
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
 
         End If
@@ -1083,7 +1084,7 @@ L6:
 
     ''' <summary>
     ''' On the first paint, when preference 2 is on, this form either publishes itself as the share
-    ''' source or takes values from SHARED_PIPE_DATA. Every paint resets CHANGED, so setting
+    ''' source or takes values from SHARED_PIPE_DATA. The first paint resets CHANGED, so setting
     ''' controls here does not count as a user edit.
     ''' </summary>
     Private Sub CalcVelocity_Paint(ByVal eventSender As Object, ByVal eventArgs As PaintEventArgs) Handles Me.Paint
@@ -1162,11 +1163,11 @@ L6:
             ' Cleared inside the If, so later repaints never repeat the exchange.
             FIRST_PAINT = False
 
+            'ENSURE CHANGE FLAG IS SET TO NO CHANGE
+
+            CHANGED = 0
+
         End If
-
-        'ENSURE CHANGE FLAG IS SET TO NO CHANGE
-
-        CHANGED = 0
 
     End Sub
 
@@ -1244,6 +1245,7 @@ L6:
         PrintLine(FILE_NO, (LOCAL_NOTES))
 
         FileClose(FILE_NO)
+        CHANGED = 0
 
         On Error GoTo 0
 

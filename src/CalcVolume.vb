@@ -308,11 +308,11 @@ Friend Class CalcVolume
                 ' that case the import check repeats on later paints and CHANGED is left
                 ' unchanged.
                 FIRST_PAINT = 0
+
+                '*** RELEASE CHANGED FLAG
+                CHANGED = 0
             End If
         End With
-
-        '*** RELEASE CHANGED FLAG
-        CHANGED = 0
 		
 	End Sub
 	
@@ -571,6 +571,7 @@ Friend Class CalcVolume
 
         '*** CLOSE THE OUTPUT FILE
         FileClose(OUT_FILE)
+        CHANGED = 0
 
 
         '*** DISABLE ERROR TRAPPING
@@ -1624,8 +1625,8 @@ PRINT_SETUP_ERROR:
     End Sub
 
     ''' <summary>
-    ''' Prompts only when a named file exists and CHANGED is nonzero. Paint resets CHANGED, so only
-    ''' edits made since the last repaint count.
+    ''' Prompts only when a named file exists and CHANGED is nonzero. The first Paint, an open and a
+    ''' save reset CHANGED, so only edits made since the latest of those count.
     ''' </summary>
     Private Sub CMD_CLOSE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CLOSE.Click
 
@@ -1712,6 +1713,7 @@ PRINT_SETUP_ERROR:
 
             '*** CLEAR THE OUTPUT VARIABLES
             Clear_Form()
+            CHANGED = 0
             ' The caption shows the file path in lower case.
             Text = "Container Volume - " & LCase(CALC_FILE) & "..."
 
@@ -1765,7 +1767,7 @@ PRINT_SETUP_ERROR:
     Private Sub CMD_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_SAVE.Click
         If File_IO(2, FILE_EXT, CALC_FILE, FORM_TITLE, 1) = "CANCEL" Then Exit Sub
 
-        ' CHANGED is left as it is after saving.
+        ' Save_Data clears CHANGED after writing.
         Save_Data(CALC_FILE)
         Text = "Container Volume - " & LCase(CALC_FILE) & "..."
     End Sub

@@ -49,8 +49,8 @@ Friend Class CalcWellFlow
     Dim FORM_LOADING As Short
 
     ''' <summary>
-    ''' Set by Clear_Form after edits and cleared on every Paint. The Close button prompts to save
-    ''' only while it is nonzero and a file name exists.
+    ''' Set by Clear_Form after edits; cleared on the first Paint, an open and a save. The Close
+    ''' button prompts to save only while it is nonzero and a file name exists.
     ''' </summary>
     Dim CHANGED As Short
     ''' <summary>
@@ -329,16 +329,16 @@ ERROR_HANDLER:
     End Sub
 
     ''' <summary>
-    ''' Clears CHANGED on every repaint, so the close prompt only sees edits made since the last
+    ''' Clears CHANGED on the first paint only, so the close prompt sees edits made after that
     ''' paint.
     ''' </summary>
     Private Sub CalcWellFlow_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
         If FIRST_PAINT <> 0 Then
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
 
-        CHANGED = 0
 
     End Sub
 
@@ -402,6 +402,7 @@ ERROR_HANDLER:
         PrintLine(FILENO, LOCAL_NOTES)
 
         FileClose(FILENO)
+        CHANGED = 0
 
         On Error GoTo 0
 
@@ -984,8 +985,9 @@ PRINT_ERROR:
 
     Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
 
-        ' Asks only for a named calculation with changes since the last paint. Yes writes the
-        ' file, and Cancel keeps the form open. After this, FormClosed still writes the .ini.
+        ' Asks only for a named calculation with changes since the first paint or the last open
+        ' or save. Yes writes the file, and Cancel keeps the form open. After this, FormClosed
+        ' still writes the .ini.
         If FILE_NAME <> "" And CHANGED <> 0 Then
             Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "LantaNia Message...")
                 Case MsgBoxResult.Yes
@@ -1016,6 +1018,7 @@ PRINT_ERROR:
         If Get_File(Me, 1, FILE_NAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILE_NAME) & "..."
         End If
 

@@ -65,8 +65,8 @@ Friend Class CalcZFactor
     Private FORM_LOADING As Short
 
 	''' <summary>
-	''' Set by every Clear_Form call and reset on every Paint, so CMD_CLOSE_Click sees only changes
-	''' made after the most recent paint.
+	''' Set by every Clear_Form call and reset on the first Paint, an open and a save, so
+	''' CMD_CLOSE_Click sees only changes made after the most recent of those.
 	''' </summary>
 	Private CHANGED As Short
     Private form_calc_table As CalcTable
@@ -357,6 +357,7 @@ Friend Class CalcZFactor
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Clear_Form()
+            CHANGED = 0
             Me.Text = "Compressibility Factor - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -498,10 +499,9 @@ Friend Class CalcZFactor
                 End If
             End If
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
 
-        ' Runs on every paint, not only the first.
-        CHANGED = 0
     End Sub
 
 	Private Sub CalcZFactor_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -570,6 +570,7 @@ Friend Class CalcZFactor
         PrintLine(FILENO, LOCAL_REVIEWED)
         PrintLine(FILENO, LOCAL_NOTES)
         FileClose((FILENO))
+        CHANGED = 0
 
         On Error GoTo 0
 

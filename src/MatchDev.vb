@@ -68,7 +68,7 @@ Friend Class MatchDev
     ''' </summary>
     Dim FORM_LOADING As Short
     ''' <summary>
-    ''' Set to 1 by Clear_Form and back to 0 on every Paint.
+    ''' Set to 1 by Clear_Form and back to 0 on the first Paint, an open and a save.
     ''' </summary>
     Dim CHANGED As Short
     Dim HILIT_IDX As Short
@@ -170,8 +170,8 @@ Friend Class MatchDev
 
 
     Private Sub MatchDev_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        ' FIRST_PAINT limits this block to the first paint after Load. Later repaints only reset
-        ' CHANGED.
+        ' FIRST_PAINT limits this block to the first paint after Load. Later repaints do
+        ' nothing.
         If FIRST_PAINT Then
 
             ' A nonzero PREF(2) turns data sharing on. A Ck_Shared_Form result of 0 leaves the
@@ -226,8 +226,8 @@ Friend Class MatchDev
             End If
 
             FIRST_PAINT = 0
+            CHANGED = 0
         End If
-        CHANGED = 0
 
     End Sub
 
@@ -280,6 +280,7 @@ Friend Class MatchDev
         PrintLine(X, LOCAL_NOTES)
 
         FileClose(X)
+        CHANGED = 0
         On Error GoTo 0
     End Sub
 
@@ -1487,6 +1488,7 @@ SKIP_MATCH:
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & VB.LCase(FILENAME) & "..."
         End If
 

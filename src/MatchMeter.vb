@@ -48,7 +48,8 @@ Friend Class MatchMeter
     ''' </summary>
     Private MATCH_STYLE As Short
     ''' <summary>
-    ''' Reset to 0 on every Paint and Deactivate; nothing in this class sets it to anything else.
+    ''' Reset to 0 on the first Paint, an open, a save and Deactivate; nothing in this class sets it
+    ''' to anything else.
     ''' </summary>
     Private CHANGED As Short
     Private EDIT_ROW As Short
@@ -160,6 +161,7 @@ Friend Class MatchMeter
         If Get_File(Me, 1, FILENAME, FILE_EXT, FORM_TITLE) Then
             CALC_OK = 0
             Call Clear_Form()
+            CHANGED = 0
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
         End If
 
@@ -395,9 +397,9 @@ Friend Class MatchMeter
             ' Cleared after the import so later repaints do not overwrite what the user has typed.
             FIRST_PAINT = False
 
+            CHANGED = 0
         End If
 
-        CHANGED = 0
 
     End Sub
 
@@ -466,6 +468,7 @@ Friend Class MatchMeter
         PrintLine(hFile, LOCAL_NOTES)
 
         FileClose(hFile)
+        CHANGED = 0
         On Error GoTo 0
 
     End Sub

@@ -167,11 +167,11 @@ Friend Class MatchStation
 
             FIRST_PAINT = 0
 
+            ' Setting the text boxes above goes through Clear_Form and sets CHANGED to 1; resetting it
+            ' here means values filled in on paint do not count as user edits.
+            CHANGED = 0
         End If
 
-        ' Setting the text boxes above goes through Clear_Form and sets CHANGED to 1; resetting it
-        ' here means values filled in on paint do not count as user edits.
-        CHANGED = 0
 
     End Sub
 
@@ -222,6 +222,7 @@ Friend Class MatchStation
         PrintLine(FNO, LOCAL_NOTES)
 
         FileClose(FNO)
+        CHANGED = 0
 
         On Error GoTo 0
 
@@ -997,6 +998,7 @@ TRAP_ERR:
             CALC_OK = 0
 
             Clear_Form()
+            CHANGED = 0
 
             Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
 
