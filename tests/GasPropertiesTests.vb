@@ -101,6 +101,7 @@ Public Class GasPropertiesTests
     ''' GPSA 1998: (0.90 x 1010.0 + 0.05 x 1769.6 + 0.02 x 2516.1) Btu/cf at 14.696 psia x 14.73 / 14.696
     ''' = 1050.226 Btu/cf; ideal gravity (0.9 x 16.043 + 0.05 x 30.07 + 0.02 x 44.097 + 0.02 x 28.0134
     ''' + 0.01 x 44.01) / 28.9625 = 0.615. The saved file starts with its tag and the methane percent.
+    ''' An edit made after the save still asks to be saved on Close after the window has repainted.
     ''' </summary>
     <Fact>
     Public Sub PhysicalPropertiesComputesFromTheCompositionAndSavesAGasFile()
@@ -110,7 +111,23 @@ Public Class GasPropertiesTests
         Dim lines = IO.File.ReadAllLines(FNCT_GLOBAL.FILE_PATH & GAS_FILE)
         Assert.Equal("GC61_PRP", lines(0))
         Assert.Equal(90.0, CDbl(lines(2)))
+        Dim n = Ui.Messages.Count
+        Ui.Responder = Function(d, words) words.StartsWith("Save Changes") AndAlso Cancel(d) ' keeps the window and the file
+        Ui.Run(Sub()
+                   f.DAT_METHANE.Text = "91" : f.DAT_METHANE.Text = "90"
+                   f.Refresh()
+                   Ui.Click(f.CMD_CLOSE)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal("Save Changes To Calculation File Before Closing.", String.Join(" | ", Ui.Messages.Skip(n)))
     End Sub
+
+    ''' <summary>Presses a message box's Cancel button.</summary>
+    Private Shared Function Cancel(f As Form) As Boolean
+        Dim buttons = DirectCast(f.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Button())
+        buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Contains("Cancel")).PerformClick()
+        Return True
+    End Function
 
     <Fact>
     Public Sub PhysicalPropertiesRefusesACompositionThatIsNot100Percent()

@@ -46,7 +46,10 @@ Public Class MeterTests
         Assert.Equal(1.339, CDbl(Ui.Get(Function() f.DAT_FPM.Text)), 3)
     End Sub
 
-    ''' <summary>5 psig + 14.73 psia at 40 F, 1000 cf, to 14.73 psia and 60 F: 1000 * 19.73 * 519.67 / (14.73 * 499.67) = 1393.056 cf.</summary>
+    ''' <summary>
+    ''' 5 psig + 14.73 psia at 40 F, 1000 cf, to 14.73 psia and 60 F: 1000 * 19.73 * 519.67 / (14.73 * 499.67) = 1393.056 cf.
+    ''' Saved, then a unit changed and the window repainted: Close still offers to save the change.
+    ''' </summary>
     <Fact>
     Public Sub QstdGivesTheStandardVolume()
         Dim f = Open(Of CalcQstd)(Function(m) m.mnu_meter_qstd, Function(w) w.CMD_BASE)
@@ -62,6 +65,19 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(1393.056, CDbl(Ui.Get(Function() f.DAT_VB.Text)), 2)
+        Dim path = FNCT_GLOBAL.FILE_PATH & "stdvolume"
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_TUS1, "Celsius")
+                   f.Refresh()
+                   Ui.Click(f.CMD_CLOSE)
+               End Sub)
+        Assert.Equal("Save Changes To Calculation File Before Closing.", Ui.LastMessages(1))
+        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "stdvolume*")
+            IO.File.Delete(saved)
+        Next
     End Sub
 
     ''' <summary>
@@ -158,6 +174,15 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(2.0, CDbl(Ui.Get(Function() f.DAT_ORF.Text)), 3)
+        ' 5000 cfh needs a bore of about 0.5 in, under 15 % of the 4.026 in tube: the window warns.
+        Dim count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_Q.Text = "5000" : f.DAT_ORF.Text = ""
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.InRange(CDbl(Ui.Get(Function() f.DAT_ORF.Text)), 0.4, 0.6)
+        Assert.Equal(count + 1, Ui.Messages.Count)
+        Assert.Equal("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 15 To 70 Of The Tube Size.", Ui.LastMessages(1))
     End Sub
 
     ''' <summary>Rockwell: AL-425 (425 cfh at 0.5 in H2O, 14.73 psia): 0.5 in H2O at 0.25 psig gives 425 * sqrt(14.98 / 14.73) = 428.591 cfh.</summary>
@@ -241,7 +266,8 @@ Public Class MeterTests
     ''' V-cone, 2.8 in cone in a 4.026 in tube (beta 0.71855), coefficient 0.8, 150 in H2O (5.41 psi, under the
     ''' 114.73 psia inlet) at 100 psig, 60 F: Qa = 6.30024 (D/12)² β² / sqrt(1 - β⁴) Cf Y sqrt(ΔP psf / ρ) =
     ''' 15.4919 ft³/s, Y = 1 - (0.649 + 0.696 β⁴) ΔP / (k P) = 0.96994, ρ = 2.6988 G P / T; base flow
-    ''' Qa * 114.73 / 14.73 * 3600 = 434391.2 cfh.
+    ''' Qa * 114.73 / 14.73 * 3600 = 434391.2 cfh. Saved, then a unit changed and the window repainted:
+    ''' Close still offers to save the change.
     ''' </summary>
     <Fact>
     Public Sub ConeGivesTheFlowOfAVCone()
@@ -261,9 +287,26 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.InRange(CDbl(Ui.Get(Function() f.DAT_Q.Text)), 434390.0, 434393.0)
+        Dim path = FNCT_GLOBAL.FILE_PATH & "vcone"
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_DUS, "Millimetres")
+                   f.Refresh()
+                   Ui.Click(f.CMD_CLOSE)
+               End Sub)
+        Assert.Equal("Save Changes To Calculation File Before Closing.", Ui.LastMessages(1))
+        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "vcone*")
+            IO.File.Delete(saved)
+        Next
     End Sub
 
-    ''' <summary>AGA-7: 1000 pulses at 10 pulses/cf, 5 psig + 14.73, 60 F: 1000 / 10 * 19.73 / 14.73 = 133.944 cf.</summary>
+    ''' <summary>
+    ''' AGA-7: 1000 pulses at 10 pulses/cf, 5 psig + 14.73, 60 F: 1000 / 10 * 19.73 / 14.73 = 133.944 cf.
+    ''' Static pressure, the unknown of a new window, solved from that volume: 5 psig shown, and the
+    ''' factors taken at 19.73 psia, 19.73 / 14.73 = 1.339.
+    ''' </summary>
     <Fact>
     Public Sub PulseGivesTheBaseVolumeOfACount()
         Dim f = Open(Of CalcPulse)(Function(m) m.mnu_meter_pulse, Function(w) w.CMD_BASE)
@@ -271,10 +314,17 @@ Public Class MeterTests
                    Ui.Pick(f.LST_METHOD, "American Gas Association Report No 7 (K-Factor Method)")
                    Ui.Pick(f.LST_METER, "N/A - Entered Values")
                    Ui.Pick(f.UNIT_LST_VOLUS1, "Cf") : f.DAT_MF.Text = "10" : f.DAT_CNT.Text = "1000"
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "5"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi")
                    Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
                    Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
-                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_VOLUS2, "Cf")
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_VOLUS2, "Cf") : f.DAT_VOL.Text = "133.944"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(5, CDbl(Ui.Get(Function() f.DAT_SP.Text)), 2)
+        Assert.Equal("1.339", Ui.Get(Function() f.DAT_CALC1.Text))
+        Assert.Equal("1.339", Ui.Get(Function() f.DAT_CALC2.Text))
+        Ui.Run(Sub()
+                   f.DAT_SP.Text = "5"
                    Ui.Click(f.CALC_LBL_VOL)
                    Ui.Click(f.CMD_CALC)
                End Sub)

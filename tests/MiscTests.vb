@@ -184,7 +184,10 @@ Public Class MiscTests
         Assert.Equal(61.02, Num(Ui.Get(Function() f.DAT_POWER.Text)), 2)
     End Sub
 
-    ''' <summary>The same equation solved for the flow that 59.9 hp moves; reversed pressures are refused.</summary>
+    ''' <summary>
+    ''' The same equation solved for the flow that 59.9 hp moves; reversed pressures are refused. The
+    ''' rule of thumb finds no discharge pressure for 100000 hp below a ratio of 100 and says so.
+    ''' </summary>
     <Fact>
     Public Sub CompressorSolvesFlowAndRefusesADischargeBelowSuction()
         Dim f = CompressorWindow()
@@ -201,6 +204,14 @@ Public Class MiscTests
                End Sub)
         Assert.Contains("Discharge Pressure Must Be Greater Than Suction Pressure", MessagesSince(n))
         Assert.Equal("", Ui.Get(Function() f.DAT_COMPR.Text))
+        n = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Rule of Thumb")
+                   f.DAT_POUT.Text = "300" : f.DAT_POWER.Text = "100000"
+                   Ui.Click(f.CALC_LBL_POUT)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Contains("Calculation Error - Check Data Values & Dimensional Units.", MessagesSince(n))
     End Sub
 
     ''' <summary>
@@ -386,7 +397,8 @@ Public Class MiscTests
     ''' Vertical anodes, count found by the window: demand pi 0.1143 m x 304.8 m x 10.764 mA/m2 x 0.1 =
     ''' 117.81 mA; N anodes spread over the line give R = rho / (2 pi N L) (ln(8 L / d) - 1 + 2 L / S
     ''' ln(0.656 N)), and 4 anodes 250 ft apart are the first to pass, 0.9 V / 6.755 ohm = 133.24 mA. Life
-    ''' 1102.5 A-h/kg x 4 x 14.515 kg x 0.85 / 0.13324 A = 46.58 years.
+    ''' 1102.5 A-h/kg x 4 x 14.515 kg x 0.85 / 0.13324 A = 46.58 years. In amperes the currents are
+    ''' 0.12 and 0.13 A.
     ''' </summary>
     <Fact>
     Public Sub AnodesNeededForAPipeComeFromTheTables()
@@ -404,6 +416,12 @@ Public Class MiscTests
         Assert.Equal(117.81, Num(Ui.Get(Function() f.DAT_IREQ.Text)), 1)
         Assert.Equal(133.24, Num(Ui.Get(Function() f.DAT_IOUT.Text)), 1)
         Assert.Equal(46.58, Num(Ui.Get(Function() f.DAT_LIFE.Text)), 1)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_IUS2, "Amperes")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(0.12, Num(Ui.Get(Function() f.DAT_IREQ.Text)), 2)
+        Assert.Equal(0.13, Num(Ui.Get(Function() f.DAT_IOUT.Text)), 2)
     End Sub
 
     ''' <summary>

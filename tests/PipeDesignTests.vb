@@ -16,7 +16,10 @@ Public Class PipeDesignTests
         Assert.Equal(4.026, CDbl(Ui.Get(Function() f.DAT_ID.Text)), 3)
     End Sub
 
-    ''' <summary>Flow area = pi (OD - 2 t)^2 / 4 = pi * 4.026^2 / 4 = 12.7303 sq in.</summary>
+    ''' <summary>
+    ''' Flow area = pi (OD - 2 t)^2 / 4 = pi * 4.026^2 / 4 = 12.7303 sq in. Saved, then a unit
+    ''' changed and the window repainted: Close still offers to save the change.
+    ''' </summary>
     <Fact>
     Public Sub FlowAreaComesFromTheInsideDiameter()
         Dim f = Ui.Open(Of CalcPArea)(Function(m) m.mnu_pipe_parea)
@@ -27,6 +30,19 @@ Public Class PipeDesignTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(12.7303, CDbl(Ui.Get(Function() f.DAT_AREA.Text)), 3)
+        Dim path = FNCT_GLOBAL.FILE_PATH & "flowarea"
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_DUS, "Millimetres")
+                   f.Refresh()
+                   Ui.Click(f.CMD_CLOSE)
+               End Sub)
+        Assert.Equal("Save Changes To Calculation File Before Closing.", Ui.LastMessages(1))
+        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "flowarea*")
+            IO.File.Delete(saved)
+        Next
     End Sub
 
     ''' <summary>
@@ -73,6 +89,10 @@ Public Class PipeDesignTests
     ''' <summary>
     ''' US DOT 192.121 (2011) wall thickness method, polyethylene (DF 0.32): P = 2 S / (D/t - 1) * DF
     ''' = 2 * 1250 / (4.5 / 0.45 - 1) * 0.32 = 88.889 psi.
+    ''' API 15LE wall thickness method, diameter solved from a blank box: D = t (2 S F / P + 1)
+    ''' = 0.45 * (2 * 1250 * 1.0 / 250 + 1) = 4.95 in.
+    ''' ASME B31.8 thermoplastic, t = D / (2 S 0.32 / P + 1) = 4.5 / (2 * 1600 * 0.32 / 60 + 1)
+    ''' = 0.249 in, below the 0.281 in minimum wall for 4.5 in pipe, so 0.281 in is shown.
     ''' </summary>
     <Fact>
     Public Sub PlasticDesignPressureFollowsDot192121()
@@ -86,12 +106,31 @@ Public Class PipeDesignTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(88.889, CDbl(Ui.Get(Function() f.DAT_DP.Text)), 2)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "API 15LE - Wall Thickness Method")
+                   Ui.Pick(f.DAT_LST_TSF, "1.00 <= 80F / 27C") : f.DAT_LST_DF.Text = "1.0"
+                   f.DAT_LST_OD.Text = "" : f.DAT_THICK.Text = "0.45" : f.DAT_HDS.Text = "1250" : f.DAT_DP.Text = "250"
+                   Ui.Click(f.CALC_LBL_OD)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(4.95, CDbl(Ui.Get(Function() f.DAT_LST_OD.Text)), 2)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "ASME B31.8 - 2007")
+                   Ui.Pick(f.DAT_LST_DF, "Thermoplastic")
+                   f.DAT_LST_OD.Text = "4.5" : f.DAT_HDS.Text = "1600" : f.DAT_DP.Text = "60"
+                   Ui.Click(f.CALC_LBL_THICK)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(0.281, CDbl(Ui.Get(Function() f.DAT_THICK.Text)), 3)
     End Sub
 
     ''' <summary>
     ''' ASME B31.8 845, steel main without services in class 3, picked as the first method of a new
     ''' window: the test pressure divided by the class factor 1.4, 1000 / 1.4 = 714.286 psi, lies
     ''' below the 800 psi design pressure, so it is the MAOP, on the basis of 845.213(b).
+    ''' US DOT 192.619 (2020), same pipe: 1000 / 1.5 = 666.667 psi; marked an onshore gathering line
+    ''' first subject to Part 192 after April 13, 2006, its test of January 2000 is more than five years
+    ''' before March 15, 2006, so the highest actual operating pressure is asked for instead.
     ''' </summary>
     <Fact>
     Public Sub MaopIsTheTestPressureOverTheClassFactor()
@@ -112,14 +151,32 @@ Public Class PipeDesignTests
         Assert.Equal(1.4, CDbl(Ui.Get(Function() f.DAT_ADJF.Text)), 3)
         Assert.Contains("845.213(b)", Ui.Get(Function() f.DAT_BASIS.Text))
         Assert.Empty(Ui.Messages.Skip(n))
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "US DOT 192.619 - 2020 - Maximum Allowable Operating Pressure: Steel Or Plastic Pipelines")
+                   Ui.Pick(f.LST_FAC, "Non-Distribution Pipeline") : Ui.Pick(f.LST_MTRL, "Steel") : Ui.Pick(f.LST_CLASS, "Class 3")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(666.667, CDbl(Ui.Get(Function() f.DAT_MAOP.Text)), 2)
+        Assert.Empty(Ui.Messages.Skip(n))
+        Ui.Run(Sub()
+                   f.CK_LST_OTHER.SetItemChecked(f.CK_LST_OTHER.Items.Cast(Of Object).ToList().FindIndex(Function(i) f.CK_LST_OTHER.GetItemText(i) = "Onshore Gathering Line First Subject To Part 192 After April 13, 2006"), True)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Calculation Not Performed - Highest Actual Operating Pressure Required.", Ui.Messages.Skip(n).Single())
+        Assert.Equal("N/A", Ui.Get(Function() f.DAT_MAOP.Text))
     End Sub
 
     ''' <summary>
     ''' A 40 ft span of 12.75 x 0.375 in steel (490 lbf/cf) pinned at both ends under its own weight:
     ''' w = 490 * pi (12.75^2 - 12^2) / 4 / 144 = 49.609 lbf/ft, M = w L^2 / 8 = 9921.8 ft-lbf,
     ''' S = M / Z with Z = pi (12.75^4 - 12^4) / (32 * 12.75) = 43.817 in^3, so 2717 psi; each
-    ''' reaction w L / 2 = 992.18 lbf, or 4.4135 kN with the load unit kN/m. Free at both ends is
-    ''' refused.
+    ''' reaction w L / 2 = 992.18 lbf, or 4.4135 kN with the load unit kN/m, or 450.05 kgf and
+    ''' 9921.8 x 0.13826 = 1371.7 kgf-m with kgf/m. Deflection 5 w L^4 / (384 E I), I = 279.33 in^4:
+    ''' 0.353 in. Solved for the uniform load that a stress of 8194.6 psi allows (149.61 lbf/ft in all,
+    ''' M = w L^2 / 8 = 29922 ft-lbf): the pipe's own 49.61 lbf/ft is taken back out, 100 lbf/ft.
+    ''' Fixed at both ends with 1000 lbf 10 ft from end A: R1 = P b^2 (3 a + b) / L^3 + w L / 2 =
+    ''' 1000 x 30^2 x 60 / 40^3 + 992.18 = 1835.93 lbf, R2 = 1000 + 1984.36 - 1835.93 = 1148.43 lbf
+    ''' (not the simple-beam share P b / L). Free at both ends is refused.
     ''' </summary>
     <Fact>
     Public Sub BendingStressOfAPinnedSpanUnderItsOwnWeight()
@@ -145,6 +202,32 @@ Public Class PipeDesignTests
         Assert.Equal(2717, CDbl(Ui.Get(Function() f.DAT_BSTRESS.Text)), 0)
         Assert.Equal(4.4134, CDbl(Ui.Get(Function() f.DAT_RA.Text)), 2)
         Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_WTLUS, "kgf/m")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(450.05, CDbl(Ui.Get(Function() f.DAT_RA.Text)), 1)
+        Assert.StartsWith("1371.", Ui.Get(Function() f.DAT_MAXMOM.Text))
+        Assert.EndsWith("Kgf-m", Ui.Get(Function() f.DAT_MAXMOM.Text))
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_WTLUS, "Lbf/ft") : Ui.Pick(f.UNIT_LST_MAXUS, "Inches")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(0.353, CDbl(Ui.Get(Function() f.DAT_MAXDEF.Text)), 2)
+        Ui.Run(Sub()
+                   f.DAT_BSTRESS.Text = "8194.6"
+                   Ui.Click(f.CALC_LBL_LOAD)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(100, CDbl(Ui.Get(Function() f.DAT_LOAD.Text)), 0)
+        Ui.Run(Sub()
+                   Ui.Pick(f.DAT_LST_ENDA, "Fixed - Anchored With No Movement") : Ui.Pick(f.DAT_LST_ENDB, "Fixed - Anchored With No Movement")
+                   f.DAT_LOAD.Text = "0" : f.DAT_PTLD.Text = "1000" : f.DAT_LOC.Text = "10"
+                   Ui.Click(f.CALC_LBL_BSTRESS)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(1835.93, CDbl(Ui.Get(Function() f.DAT_RA.Text)), 1)
+        Assert.Equal(1148.43, CDbl(Ui.Get(Function() f.DAT_RB.Text)), 1)
+        Ui.Run(Sub()
                    Ui.Pick(f.DAT_LST_ENDA, "Free - No Restraint") : Ui.Pick(f.DAT_LST_ENDB, "Free - No Restraint")
                    Ui.Click(f.CMD_CALC)
                End Sub)
@@ -166,7 +249,7 @@ Public Class PipeDesignTests
     ''' selection screens: clay backfill, 2 ft trench, 4 ft cover, open trench support (E 0.108,
     ''' F 0.235), impact 2.0. Hoop P D / 2 t = 12750 psi; external 3 F M 3E7 D t / (3E7 t^3 + 3 E P D^3)
     ''' with M = 0.0833 Cd w B^2 + 0.0104 L D I / (pi H^2) = 12510.9 psi; combined 25260.86 psi,
-    ''' 48.58 % of SMYS.
+    ''' 48.58 % of SMYS. PPI soil moduli give the same deflection in kPa as in psi.
     ''' </summary>
     <Fact>
     Public Sub ExternalLoadingGivesTheCombinedStressOfAGptcCrossing()
@@ -193,6 +276,22 @@ Public Class PipeDesignTests
         Assert.Equal(16000, CDbl(Ui.Get(Function() f.DAT_LOAD.Text)))
         Assert.Equal(25260.86, CDbl(Ui.Get(Function() f.DAT_COMBINE.Text)), 0)
         Assert.Equal(48.58, CDbl(Ui.Get(Function() f.DAT_PSMYS.Text)), 2)
+        ' PPI Method B: backfill and native soil moduli of 1000 psi typed as 6894.757 kPa give the
+        ' same deflection.
+        Dim deflection = Function(unit As String, modulus As String) Ui.Get(Function()
+                                                                                Ui.Pick(f.LST_METHOD, "Plastics Pipe Institute - Roadway, Method B (Highway/High Pressure Tire Load)")
+                                                                                Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_OD.Text = "4.5" : f.DAT_THICK.Text = "0.409"
+                                                                                Ui.Pick(f.UNIT_LST_SMYS, "Psi") : f.DAT_SMYS.Text = "1600" : f.DAT_MOE.Text = "28250" : f.DAT_CYS.Text = "1150" : f.DAT_PSMYS.Text = "2"
+                                                                                Ui.Pick(f.UNIT_LST_WIDTH, "Feet") : f.DAT_WIDTH.Text = "2" : Ui.Pick(f.UNIT_LST_DEPTH, "Feet") : f.DAT_DEPTH.Text = "4" : f.DAT_WATER.Text = "0"
+                                                                                Ui.Pick(f.UNIT_LST_FILL1, "Lbf/cf") : f.DAT_FILL1.Text = "120"
+                                                                                Ui.Pick(f.UNIT_LST_FILL2, unit) : f.DAT_FILL2.Text = modulus : f.DAT_NSM.Text = modulus
+                                                                                Ui.Pick(f.UNIT_LST_LOAD, "Lbf") : f.DAT_LOAD.Text = "16000"
+                                                                                Ui.Click(f.CMD_CALC)
+                                                                                Return CStr(f.GRD.Rows(7).Cells(1).Value)
+                                                                            End Function)
+        Dim inPsi = deflection("Psi", "1000")
+        Assert.False(String.IsNullOrEmpty(inPsi))
+        Assert.Equal(inPsi, deflection("kPa", "6894.757"))
     End Sub
 
     ''' <summary>
@@ -396,7 +495,8 @@ Public Class PipeDesignTests
     ''' 0.72 * 52000 - 0.3 * 500 * 12.75 / (2 * 0.375) = 34890 psi; L = sqrt(E 24 (16 D + 2.67 * 24) / Sa) / 12
     ''' = 192.71 ft, so the trench is 202.71 ft; elongation 2.67 E (2 / L)^2 = 8340 psi. The mid
     ''' point lies 2 ft below the profile (97.000 ft) and the profile view plots the lowered pipe,
-    ''' the 3 existing points and their best fit line.
+    ''' the 3 existing points and their best fit line. The same profile surveyed from station 1000
+    ''' lowers the pipe midway along it, with the same 97.000 ft mid point.
     ''' </summary>
     <Fact>
     Public Sub PipeLoweringUnderAnObstructionFromATypedProfile()
@@ -432,6 +532,17 @@ Public Class PipeDesignTests
         Assert.True(Ui.Get(Function() CInt(view.Series(0).Points.Count) > 20))
         Assert.Equal(3, Ui.Get(Function() CInt(view.Series(1).Points.Count)))
         Assert.Equal(3, Ui.Get(Function() CInt(view.Series(2).Points.Count)))
+        ' The same profile surveyed from station 1000 (1000/100, 1100/99, 1200/98 ft): with no station
+        ' given, the lowering lies midway along the profile, not midway from station 0.
+        Dim n = Ui.Messages.Count
+        Ui.Run(Sub()
+                   For r = 0 To 2
+                       f.GRD_EXPROFILE.Rows(r).Cells(0).Value = CStr(1000 + 100 * r)
+                   Next
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Empty(Ui.Messages.Skip(n))
+        Assert.Equal("97.000", Ui.Get(Function() f.GRD_LOPROFILE.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).EndsWith("Mid Point")).Cells(1).Value))
     End Sub
 
     ''' <summary>

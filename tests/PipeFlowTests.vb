@@ -326,6 +326,7 @@ Public Class PipeFlowTests
     ''' Purging 1 mile of 4.026 in pipe of air with gas at the stratification velocity, one volume
     ''' exchange, 100 % displacement efficiency, venting through 10 ft of 2.067 in to atmosphere: the
     ''' initial content is 466.8 cf, the purge time is the length over the minimum pipe velocity.
+    ''' Purging with nitrogen shows no flame speed; the print shows the extended time entered.
     ''' </summary>
     <Fact>
     Public Sub PurgeGivesTheInitialContentVelocityAndTime()
@@ -353,6 +354,20 @@ Public Class PipeFlowTests
         Dim velocity = value("Calculated Minimum Pipe Velocity")
         Assert.Equal(value("Desired Minimum Pipe Velocity"), velocity, 2)
         Assert.Equal(5280 / velocity / 60, value("Minimum Purge Time"), 0)
+        ' Gas burns, nitrogen (gravity 0.967) purging air does not: no flame speed is estimated.
+        Assert.True(value("Estimated Flame Speed") > 0)
+        Ui.Run(Sub()
+                   f.OPT_NP.Checked = True
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        lines = Ui.Get(Function() f.DAT_CALC.Text).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).ToList()
+        Assert.Equal(0.0, value("Estimated Flame Speed"))
+        ' The printed margin is the extended time the user entered when that option is chosen.
+        Ui.Run(Sub()
+                   f.OPT_TIME.Checked = True : f.DAT_TIME.Text = "150"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Matches("Extended Time Duration: +150 %", SharedFeatureTests.Printed(Function() f.CMD_PRINT))
     End Sub
 
     ''' <summary>The segment windows' own checks: a final pressure above the initial one, no segments, no vents.</summary>

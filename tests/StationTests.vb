@@ -110,6 +110,33 @@ Public Class StationTests
         Dim tUp = Num(f.DAT_T_UP)
         Assert.Equal(5000 / FisherQ(1, 33.2, p3 + Patm, p5 + Patm, tUp), Num(f.DAT_CGCALC_DN), 2)
         Assert.Equal("Sub-Sonic - Normal Flow", Ui.Get(Function() f.DAT_MODE_DN.Text))
+        ' With 1000 ft of the same pipe after the control regulator, that pipe's velocity is shown at
+        ' its outlet end, the 40 psig set pressure, at the gas temperature shown for it, as the supply
+        ' pipe's is at its outlet.
+        Ui.Responder = Function(d, words) AddPipe(d, "2 STL S40", "1000")
+        Ui.Run(Sub()
+                   f.DAT_EFF_D.Text = "1"
+                   Ui.Click(f.CMD_ADD_D)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal(40, Num(f.DAT_POUT_D), 3)
+        Dim tD = Num(f.DAT_TF_D)
+        Assert.Equal(0.05092958 * 5000 * 14.73 * (tD + 459.67) / (2.067 ^ 2 * (40 + Patm) * 519.67), Num(f.DAT_VEL_D), 2)
+        ' Control regulator failed wide open, with 100 ft of outlet pipe: the monitor holds its 50 psig
+        ' and the outlet pipe, solved with the downstream piping's equation, ends a little below it; the
+        ' downstream pipe's velocity is again shown at its outlet end.
+        Dim count = Ui.Messages.Count
+        Ui.Responder = Function(d, words) AddPipe(d, "2 STL S40", "100")
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Failed - Controlling Regulator Failed Wide Open, Monitor Regulator Controlling")
+                   Ui.Click(f.CMD_ADD_O)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.DoesNotContain("Error", MessagesSince(count))
+        Assert.InRange(Num(f.DAT_POUT_O), 49.0, 49.999)
+        Assert.Equal(0.05092958 * 5000 * 14.73 * (Num(f.DAT_TF_D) + 459.67) / (2.067 ^ 2 * (Num(f.DAT_POUT_D) + Patm) * 519.67), Num(f.DAT_VEL_D), 2)
     End Sub
 
     ''' <summary>
@@ -265,7 +292,10 @@ Public Class StationTests
     ''' (the first stage could pass more from 200 psig). Each regulator failed wide open (Cg 58) in turn
     ''' at the maximum supply: the first stage's relief valve inlet settles where the failed regulator's
     ''' flow from 314.73 psia equals the relief valve's choked flow to atmosphere, and so does the
-    ''' second stage's, fed at the first stage's set pressure. With both failed, the first relief valve
+    ''' second stage's, fed at the first stage's set pressure; with no intermediate MAOP entered, each
+    ''' relief valve's capacity is its choked flow from just above its set pressure. With the second
+    ''' stage failed, the first stage's supply is checked against its MAOP at the 300 psig it was
+    ''' calculated at. With both failed, the first relief valve
     ''' pops: the regulator's outlet and the intermediate piping stay at its 120 psig set pressure and
     ''' the failed flow splits between it and the second stage.
     ''' </summary>
@@ -293,6 +323,13 @@ Public Class StationTests
         Assert.InRange(p2, 50.0, 100.0)
         Assert.Equal(FisherQ(90, 35, p2 + Patm, Patm, 60), q2, 0)
         Assert.Equal(1, FisherQ(58, 33.2, Num(f.DAT_INP_REG2) + Patm, p2 + Patm, 60) / q2, 3)
+        Assert.InRange(Num(f.DAT_RLFV1), FisherQ(90, 35, 120 + Patm, Patm, 60), FisherQ(90, 35, 121 + Patm, Patm, 60))
+        Assert.InRange(Num(f.DAT_RLFV2), FisherQ(90, 35, 50 + Patm, Patm, 60), FisherQ(90, 35, 51 + Patm, Patm, 60))
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_MODE, "Failed Downstream - Upstream Normal Operation, Downstream Failure")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(300, Num(f.DAT_UP1_MAXC), 3)
         Ui.Run(Sub()
                    Ui.Pick(f.LST_MODE, "Failed Double - Both Regulators Fail Simultaneously")
                    Ui.Click(f.CMD_CALC)

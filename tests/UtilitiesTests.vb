@@ -140,6 +140,20 @@ Public Class UtilitiesTests
                            End Function)
         ' rows: 0.95..0.90 and 0.97..0.93 at X = 150; columns at Y = 50; centre = mean of 0.960 and 0.915
         Assert.Equal("0.925 0.960 0.938 0.915 0.950 / 0.955", shown)
+        ' A saved point with nine significant digits opens again unrounded.
+        Dim path = FNCT_GLOBAL.FILE_PATH & "interpolation"
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
+        Ui.Run(Sub()
+                   f.DAT_X1.Text = "100.123456"
+                   Ui.Click(f.CMD_SAVE)
+                   f.DAT_X1.Text = "1"
+                   Ui.Click(f.CMD_OPEN)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.Equal("100.123456", Ui.Get(Function() f.DAT_X1.Text))
+        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "interpolation*")
+            IO.File.Delete(saved)
+        Next
     End Sub
 
     <Fact>
