@@ -111,6 +111,7 @@ Partial Class CalcRlfSys
             ' schematic.
             PRINT_Y += PRT_HI
 
+        PREF(4) = APP_TMP 'Restore Array Setting
     End Sub
 
     ''' <summary>
