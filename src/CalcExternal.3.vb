@@ -621,7 +621,7 @@ Partial Friend Class CalcExternal
 									' If the code is in the table, the thickness comes from the
 									' Find_D lookup and the shared THICK value is ignored.
 									Find_D(.CODE, TPOD, TTIP, TWT, TPSI, 0, 0)
-									DAT_THICK.Text = TTIP
+									DAT_THICK.Text = Format(TTIP / Calc_Fact("DUS", .DUS, 0), DEC(1).FORMAT_STR)
 								End If
 								If .DUS <> "" Then
 									Set_List(UNIT_LST_DUS, .DUS)

@@ -774,7 +774,7 @@ L1:
                                     ' returns, the same position Calculate reads as T, and the
                                     ' field is marked as computed.
                                     FNCT_PROP.Find_D(.CODE, DN, D1, OD, ID, 0.0#, 0.0#)
-                                    DAT_THICK.Text = D1
+                                    DAT_THICK.Text = Format(D1 / FNCT_CALCFACT.Calc_Fact("DUS", .DUS, 0.0#), FNCT_DEC.DEC(1).FORMAT_STR)
                                     FNCT_FORMS.Set_Calc(DAT_THICK, 1, 0, TT)
                                 End If
                                 FNCT_LIST.Set_List(UNIT_LST_DUS, .DUS)
