@@ -24,9 +24,10 @@ Partial Friend Class CalcHeater
         P2A = P2 + PATM
         ' The base factor is evaluated at base pressure PB and temperature TB; a negative
         ' result signals a failure and skips the whole calculation.
-        ZB = FNCT_ZF.Calc_ZF(z_method, PB, PATM, PB, TB, SG, T2, PRP, DENS_1, 1, 0, 1)
+        ZB = FNCT_ZF.Calc_ZF(z_method, PB, PATM, PB, TB, SG, TB, PRP, DENS_1, 1, 0, 1)
         If ZB < 0 Then
             MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+            Calc_Heat_With_CP = -2
         Else
 
             ' For these compressibility methods the base factor is forced to 1, whatever
@@ -45,9 +46,11 @@ Partial Friend Class CalcHeater
             Select Case ZF
                 Case 0 'OPTION NOT VALID FOR THIS METHOD
                     MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                    Calc_Heat_With_CP = -2
                     Exit Function
                 Case Is < 0
                     MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                    Calc_Heat_With_CP = -2
                     Exit Function
                 Case Is = 1
                     ' Density is recomputed here only when ZF is exactly 1; any other positive
@@ -517,9 +520,10 @@ Partial Friend Class CalcHeater
 
         ' The outlet state is evaluated first, at T2; the later inlet block overwrites zb, zf
         ' and DENS_1, so those values must not be relied on between the two blocks.
-        zb = FNCT_ZF.Calc_ZF(z_method, pb, patm, pb, tb, sg, t2, prp, DENS_1, 1, 0, 1)
+        zb = FNCT_ZF.Calc_ZF(z_method, pb, patm, pb, tb, sg, tb, prp, DENS_1, 1, 0, 1)
         If zb < 0 Then
             MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+            Calc_Heat_Calc_Enthalpy = -2
             Exit Function
 
         End If
@@ -536,9 +540,11 @@ Partial Friend Class CalcHeater
         Select Case zf
             Case 0 ' OPTION NOT VALID FOR THIS METHOD
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy = -2
                 Exit Function
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy = -2
                 Exit Function
             Case Is = 1
                 'CALCULATE DENSITY **DO NOT REVERT P,L,V UNITS
@@ -559,10 +565,11 @@ Partial Friend Class CalcHeater
 
         'ADDED 2/9/2017
         'DETERMINE THE COMP FACT AT P1
-        zb = FNCT_ZF.Calc_ZF(z_method, pb, patm, pb, tb, sg, t1, prp, DENS_1, 1, 0, 1)
+        zb = FNCT_ZF.Calc_ZF(z_method, pb, patm, pb, tb, sg, tb, prp, DENS_1, 1, 0, 1)
 
         If zb < 0 Then
             MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+            Calc_Heat_Calc_Enthalpy = -2
             Exit Function
         End If
 
@@ -582,11 +589,13 @@ Partial Friend Class CalcHeater
             Case 0 ' OPTION NOT VALID FOR THIS METHOD
 
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy = -2
                 Exit Function
 
             Case Is < 0
 
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
+                Calc_Heat_Calc_Enthalpy = -2
                 Exit Function
 
             Case Is = 1
