@@ -148,7 +148,10 @@ Public Class ShowGraph
             ' The chart is rendered to a BMP in memory and loaded as a Bitmap, so the printed
             ' image comes from the chart's own rendering rather than a screen capture.
             CHART_GRAPH.SaveImage(MS1, ImageFormat.Bmp)
-            CBMP1 = New Bitmap(MS1)
+            MS1.Position = 0
+            Using SRC As New Bitmap(MS1)
+                CBMP1 = New Bitmap(SRC)
+            End Using
         End Using
         PRINT_EVENT.Graphics.DrawImage(CBMP1, PIC_X_OFFSET, PRINT_Y, PIC_WIDTH, PIC_HEIGHT)
 
@@ -243,10 +246,14 @@ L1:
     Private Sub MENU_CLIPBOARD_Click(sender As Object, e As EventArgs) Handles MENU_CLIPBOARD.Click
 
         Using tmpStream As New MemoryStream()
-            ' The chart is rendered as JPEG into a memory stream and placed on the clipboard as a
-            ' Bitmap.
+            ' The chart is rendered as JPEG into a memory stream, and a copy of the Bitmap read from
+            ' it is placed on the clipboard.
             CHART_GRAPH.SaveImage(tmpStream, ImageFormat.Jpeg)
-            Dim bmp As New Bitmap(tmpStream)
+            tmpStream.Position = 0
+            Dim bmp As Bitmap
+            Using SRC As New Bitmap(tmpStream)
+                bmp = New Bitmap(SRC)
+            End Using
             Clipboard.SetDataObject(bmp)
         End Using
         Call Set_App_Wait(0)
