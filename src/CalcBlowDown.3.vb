@@ -395,6 +395,7 @@ Partial Friend Class CalcBlowDown
                                 ' Set_Patm runs before the elevation text is set, so the
                                 ' atmospheric-pressure method from the sharing form applies to the
                                 ' elevation that follows.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Set_List(UNIT_LST_ZUS, .ZUS)

@@ -278,6 +278,7 @@ Partial Friend Class CalcCone
                             If .Z <> "" Then
                                 ' Set_Patm runs before the elevation value is written, using the
                                 ' method shared with it.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z
                                 FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

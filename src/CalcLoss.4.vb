@@ -44,6 +44,7 @@ Partial Friend Class CalcLoss
                                 ' The atmospheric pressure method is applied before the elevation
                                 ' text is set. The same Z1 then fills the break elevation, supply
                                 ' 1 and, when one-way, supply 2.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_ZBREAK.Text = .Z1
                                 DAT_Z1.Text = .Z1

@@ -349,6 +349,7 @@ Partial Friend Class CalcMonitor
 							If .Z1 <> "" Then
 								' The atmospheric-pressure method is applied before the elevation
 								' and its unit are filled in.
+								GP.PATM_METHOD = .PA_METHOD
 								Set_Patm(.PA_METHOD)
 								
 								DAT_Z.Text = .Z1

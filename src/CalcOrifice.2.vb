@@ -492,6 +492,7 @@ Partial Friend Class CalcOrifice
 
       ' The shared atmospheric pressure method is applied before the elevation value is placed.
       If .Z <> "" Then
+        GP.PATM_METHOD = .PA_METHOD
         Set_Patm(.PA_METHOD)
         DAT_Z.Text = .Z
         Set_List(UNIT_LST_ZUS, .ZUS)

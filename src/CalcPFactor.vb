@@ -569,6 +569,7 @@ Friend Class CalcPFactor
 							FNCT_LIST.Set_List(UNIT_LST_VUS1, .QFUS)
 						End If
 						If .Z <> "" Then
+							GP.PATM_METHOD = .PA_METHOD
 							Set_Patm(.PA_METHOD)
 							DAT_Z.Text = .Z
 							FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

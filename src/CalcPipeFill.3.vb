@@ -173,6 +173,7 @@ Partial Friend Class CalcPipeFill
 
                             If .Z1 <> "" Then
                                 ' Set_Patm runs before the elevation text and unit are filled in.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Set_List(UNIT_LST_ZUS, .ZUS)

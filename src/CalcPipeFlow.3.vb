@@ -257,6 +257,7 @@ Partial Friend Class CalcPipeFlow
                             If .Z1 <> "" Then
                                 ' The shared atmospheric pressure method is set through Set_Patm
                                 ' before the elevation text and unit are written.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z1.Text = .Z1
                                 FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

@@ -324,6 +324,7 @@ Partial Friend Class CalcPipePurge
                         If .Z1 <> "" Then
                             ' The pressure method is applied before the elevation text and unit
                             ' are set, and only when an elevation was shared.
+                            GP.PATM_METHOD = .PA_METHOD
                             Set_Patm(.PA_METHOD)
                             DAT_Z.Text = .Z1
                             Set_List(UNIT_LST_ZUS, .ZUS)

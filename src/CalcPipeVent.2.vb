@@ -407,6 +407,7 @@ EXIT_SUB:
                             If .Z1 <> "" Then
                                 ' The atmospheric method is restored before the elevation text,
                                 ' since the meaning of that box depends on the method.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Call Set_List(UNIT_LST_ZUS, .ZUS)

@@ -539,6 +539,7 @@ L4:
                             If .Z1 <> "" Then
                                 ' Set_Patm rebuilds the elevation unit list, so it must run before
                                 ' the saved unit is selected in that list.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Call Set_List(UNIT_LST_ZUS, .ZUS)

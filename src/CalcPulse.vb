@@ -566,6 +566,7 @@ L5:
                             ' Check if from NZ1 Factor...
                             If .Z <> "" Then
                                 ' Set NZ1 Data...
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD) : DAT_Z.Text = .Z : Set_List(UNIT_LST_ZUS, .ZUS)
                             End If
 

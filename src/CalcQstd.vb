@@ -855,6 +855,7 @@ Friend Class CalcQstd
 							If .Z <> "" Then
 								' The atmospheric method is applied before the value, so the unit
 								' list holds the right kind of units when Set_List picks .ZUS.
+								GP.PATM_METHOD = .PA_METHOD
 								Set_Patm(.PA_METHOD)
 								DAT_Z.Text = .Z
 								Set_List(UNIT_LST_ZUS, .ZUS)

@@ -65,6 +65,7 @@ CHECK_SHARED:
 			
 			'標高
 			If .Z1 <> "" Then
+				GP.PATM_METHOD = .PA_METHOD
 				Call Set_Patm(.PA_METHOD)
 				DAT_ELEV_SUP1.Text = .Z1
 				Call Set_List(UNIT_LST_ZUS_SUP1, .ZUS)

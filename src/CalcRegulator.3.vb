@@ -299,6 +299,7 @@ Partial Friend Class CalcRegulator
 							If .Z1 <> "" Then
 								' Set_Patm is called before the elevation is set, using the method
 								' stored with the shared data.
+								GP.PATM_METHOD = .PA_METHOD
 								Call Set_Patm(.PA_METHOD)
 								DAT_Z.Text = .Z1
 								Call Set_List(UNIT_LST_ZUS, .ZUS)

@@ -510,6 +510,7 @@ PROC_ERR:
                             If .Z1 <> "" Then
                                 ' Set_Patm runs before the elevation text is written, so the box
                                 ' is read under the shared method.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Call FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

@@ -450,6 +450,7 @@ CALC_ERR:
                             If .Z1 <> "" Then
                                 ' Set_Patm rebuilds the Z unit list for the shared method first,
                                 ' so the unit is chosen from the list that matches that method.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

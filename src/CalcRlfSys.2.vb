@@ -232,6 +232,7 @@ Partial Friend Class CalcRlfSys
                 End If
                 If .Z1 <> "" Then
                     ' Set_Patm runs before the elevation and its unit are set.
+                    GP.PATM_METHOD = .PA_METHOD
                     Call Set_Patm(.PA_METHOD) : DAT_Z.Text = .Z1 : Call Set_List(UNIT_LST_ZUS, .ZUS)
                 End If
                 ' In a single-line If, every statement joined by colons is conditional, so the

@@ -674,6 +674,7 @@ CALC_ERROR:
                             If .Z <> "" Then
                                 ' Set_Patm runs before the value and unit are filled in because it
                                 ' rebuilds the ZUS unit list for the shared atmospheric method.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = (.Z)
                                 Call FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

@@ -238,6 +238,7 @@ Partial Friend Class CalcService
                                 ' and the elevation unit handler, and only when a suction
                                 ' elevation was shared. Z2 falls back to Z1 the same way P2 falls
                                 ' back to P1.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_ZS.Text = .Z1
                                 Call FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

@@ -361,6 +361,7 @@ L3:     Set_App_Wait(CShort(0))
                                 ' Set_Patm runs before the elevation unit is set because it
                                 ' rebuilds UNIT_LST_ZUS for the shared method; a unit set first
                                 ' would be lost.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Set_List(UNIT_LST_ZUS, .ZUS)

@@ -694,6 +694,7 @@ L8:     Set_App_Wait(0)
                             If .Z <> "" Then
                                 ' Set_Patm runs before the value is set, so the label and unit
                                 ' list match the shared atmospheric method.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z
                                 Set_List(UNIT_LST_ZUS, .ZUS)

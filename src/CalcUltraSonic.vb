@@ -738,6 +738,7 @@ L9:
                                 FNCT_LIST.Set_List(UNIT_LST_QUS, .QUS)
                             End If
                             If .Z <> "" Then
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z
                                 FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)

@@ -1138,6 +1138,7 @@ L6:
 
                                 'CHECK FOR ATMOSPHERIC PRESSURE METHOD CONFLICT
 
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
 
                                 DAT_Z.Text = .Z1

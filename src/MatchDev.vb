@@ -201,6 +201,7 @@ Friend Class MatchDev
                             If .Z1 <> "" Then
                                 ' Set_Patm rebuilds the elevation unit list for the shared method
                                 ' before the unit is chosen from it.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z1
                                 Set_List(UNIT_LST_ZUS, .ZUS)

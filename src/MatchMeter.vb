@@ -386,6 +386,7 @@ Friend Class MatchMeter
                                 ' Set_Patm must run before the Z unit is chosen, because it
                                 ' rebuilds UNIT_LST_ZUS as either an elevation or an absolute
                                 ' pressure list.
+                                GP.PATM_METHOD = .PA_METHOD
                                 Call Set_Patm(.PA_METHOD)
                                 DAT_Z.Text = .Z
                                 Call FNCT_LIST.Set_List(UNIT_LST_ZUS, .ZUS)
