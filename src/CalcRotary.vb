@@ -318,13 +318,13 @@ Friend Class CalcRotary
                         Exit Do
                     Else
                         ' KOUNT counts passes that did not converge, so Calc_Rotary runs at most
-                        ' 11 times; on the final exit PF is not converted back and DAT_P keeps its
-                        ' entered text.
+                        ' 11 times; after the last one the calculation stops with a message.
                         If KOUNT < 10 Then
                             PF_OLD = PF
                             KOUNT = KOUNT + 1
                         Else
-                            Exit Do
+                            MsgBox("Calculation Error - The Inlet Pressure Calculation Did Not Converge.", MsgBoxStyle.Critical, "LantaNia Error...")
+                            Exit Sub
                         End If
                     End If
                 Case CALC_ITEM_Q

@@ -340,9 +340,9 @@ Partial Friend Class CalcTurbine
                             P_INIT = P_CVT
                             P_IT += 1
                         Else
-                            ' After ten retries the last pass's results are shown, but DAT_P keeps
-                            ' its previous text.
-                            GoTo L5
+                            ' After ten retries the calculation stops with a message.
+                            MsgBox("Calculation Error - The Inlet Pressure Calculation Did Not Converge.", MsgBoxStyle.Critical, "LantaNia Error...")
+                            Exit Sub
                         End If
                     Case CALC_ITEM_Q 'FLOW RATE
                         GoTo L4

@@ -325,10 +325,11 @@ Partial Friend Class CalcUltraSonic
                                 DAT_P.Text = Format((PR_P - PATM) / mus, FNCT_DEC.DEC(10).FORMAT_STR)
                                 Exit Do
                             Else
-                                ' The cap stops after 11 meter calls (CK_EMF runs 0 to 10);
-                                ' leaving here does not write DAT_P.
+                                ' The cap stops after 11 meter calls (CK_EMF runs 0 to 10) with a
+                                ' message.
                                 If CK_EMF >= 10 Then
-                                    Exit Do
+                                    MsgBox("Calculation Error - The Inlet Pressure Calculation Did Not Converge.", MsgBoxStyle.Critical, "LantaNia Error...")
+                                    Exit Sub
                                 Else
                                     MP_OK = PR_P
                                     CK_EMF = CK_EMF + 1
