@@ -159,11 +159,11 @@ Partial Friend Class CalcPipePurge
         ' The displacement efficiency is entered as a percentage; an entry of 80 gives DEFF = 0.8.
         DEFF = CVal(DAT_DEFF.Text) / 100.0#
 
-        ' The VOLEX field holds one of two inputs depending on the option chosen: a count of
-        ' volume exchanges used as entered, or a time given as a percentage, where 150 becomes
+        ' VOLEX takes one of two inputs depending on the option chosen: DAT_VOLEX's count of
+        ' volume exchanges used as entered, or DAT_TIME's time percentage, where 150 becomes
         ' 1.5. If neither option is checked, VOLEX stays 0.
         If (OPT_VOLEX.Checked = True) Then VOLEX = CVal(DAT_VOLEX.Text)
-        If (OPT_TIME.Checked = True) Then VOLEX = CVal(DAT_VOLEX.Text) / 100.0# ' Use % time in calc
+        If (OPT_TIME.Checked = True) Then VOLEX = CVal(DAT_TIME.Text) / 100.0# ' Use % time in calc
 
         SLUG = CVal(DAT_SLUG.Text) * Calc_Fact("LUS", UNIT_LST_LUS.Text, 0)
 
@@ -331,7 +331,7 @@ Partial Friend Class CalcPipePurge
 
                 MsgBox("Unacceptable Extended Time Duration Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 
-                DAT_VOLEX.Focus()
+                DAT_TIME.Focus()
 
                 Exit Sub
 
