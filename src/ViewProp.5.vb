@@ -577,7 +577,7 @@ PRINT_TABLE_ERR:
         Dim COL_NAME As String
         Dim GRD As DataGridView
         GRD = GRD_PROP
-        CUR_ROW = GRD.CurrentRow.Index
+        If GRD.CurrentRow Is Nothing Then CUR_ROW = -1 Else CUR_ROW = GRD.CurrentRow.Index
         If CUR_ROW < 0 Then
             MsgBox("Select The Row To Move - Then Click The Move Icon.", MsgBoxStyle.OkOnly, "LantaNia Message...")
             Exit Sub

@@ -842,7 +842,7 @@ VAL_ERROR:
 		Dim COL_NO As Short
 		'
 		With GRD
-			CURR_ROW = .CurrentRow.Index
+			If .CurrentRow Is Nothing Then CURR_ROW = -1 Else CURR_ROW = .CurrentRow.Index
 			If Not CURR_ROW > 0 Then
 				MsgBox("Select The Row To Move, Then Click The Move Icon.", MsgBoxStyle.OkOnly, "LantaNia Message...")
 				Exit Sub
