@@ -65,19 +65,8 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(1393.056, CDbl(Ui.Get(Function() f.DAT_VB.Text)), 2)
-        Dim path = FNCT_GLOBAL.FILE_PATH & "stdvolume"
-        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
-        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-        Ui.Responder = Nothing
-        Ui.Run(Sub()
-                   Ui.Pick(f.UNIT_LST_TUS1, "Celsius")
-                   f.Refresh()
-                   Ui.Click(f.CMD_CLOSE)
-               End Sub)
-        Assert.Equal("Save Changes To Calculation File Before Closing.", Ui.LastMessages(1))
-        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "stdvolume*")
-            IO.File.Delete(saved)
-        Next
+        Assert.Equal("Save Changes To Calculation File Before Closing.",
+                     Ui.CloseAfterSaveAndRepaint(f, f.CMD_SAVE, f.CMD_CLOSE, "stdvolume", Sub() Ui.Pick(f.UNIT_LST_TUS1, "Celsius")))
     End Sub
 
     ''' <summary>
@@ -287,19 +276,8 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.InRange(CDbl(Ui.Get(Function() f.DAT_Q.Text)), 434390.0, 434393.0)
-        Dim path = FNCT_GLOBAL.FILE_PATH & "vcone"
-        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
-        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-        Ui.Responder = Nothing
-        Ui.Run(Sub()
-                   Ui.Pick(f.UNIT_LST_DUS, "Millimetres")
-                   f.Refresh()
-                   Ui.Click(f.CMD_CLOSE)
-               End Sub)
-        Assert.Equal("Save Changes To Calculation File Before Closing.", Ui.LastMessages(1))
-        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "vcone*")
-            IO.File.Delete(saved)
-        Next
+        Assert.Equal("Save Changes To Calculation File Before Closing.",
+                     Ui.CloseAfterSaveAndRepaint(f, f.CMD_SAVE, f.CMD_CLOSE, "vcone", Sub() Ui.Pick(f.UNIT_LST_DUS, "Millimetres")))
     End Sub
 
     ''' <summary>

@@ -30,19 +30,8 @@ Public Class PipeDesignTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(12.7303, CDbl(Ui.Get(Function() f.DAT_AREA.Text)), 3)
-        Dim path = FNCT_GLOBAL.FILE_PATH & "flowarea"
-        Ui.Responder = Function(d, words) Ui.ChooseFile(d, path)
-        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-        Ui.Responder = Nothing
-        Ui.Run(Sub()
-                   Ui.Pick(f.UNIT_LST_DUS, "Millimetres")
-                   f.Refresh()
-                   Ui.Click(f.CMD_CLOSE)
-               End Sub)
-        Assert.Equal("Save Changes To Calculation File Before Closing.", Ui.LastMessages(1))
-        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, "flowarea*")
-            IO.File.Delete(saved)
-        Next
+        Assert.Equal("Save Changes To Calculation File Before Closing.",
+                     Ui.CloseAfterSaveAndRepaint(f, f.CMD_SAVE, f.CMD_CLOSE, "flowarea", Sub() Ui.Pick(f.UNIT_LST_DUS, "Millimetres")))
     End Sub
 
     ''' <summary>

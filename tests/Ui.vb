@@ -175,6 +175,26 @@ Friend Module Ui
         f.AcceptButton.PerformClick()
         Return True
     End Function
+    ''' <summary>
+    ''' Saves f under FILE_PATH and name, makes change, repaints f and presses Close; returns the last
+    ''' message shown, after deleting the saved files.
+    ''' </summary>
+    Public Function CloseAfterSaveAndRepaint(f As Form, save As Control, close As Control, name As String, change As Action) As String
+        Dim path = FNCT_GLOBAL.FILE_PATH & name
+        Responder = Function(d, words) ChooseFile(d, path)
+        Run(Sub() Click(save))
+        Responder = Nothing
+        Run(Sub()
+                change()
+                f.Refresh()
+                Click(close)
+            End Sub)
+        Dim last = LastMessages(1)
+        For Each saved In IO.Directory.GetFiles(FNCT_GLOBAL.FILE_PATH, name & "*")
+            IO.File.Delete(saved)
+        Next
+        Return last
+    End Function
 End Module
 
 ''' <summary>
