@@ -57,7 +57,7 @@ CHECK_SHARED:
 			If .P1_MAX <> "" Then
 				DAT_MAXP_SUP1.Text = .P1_MAX
 				Call Set_List(UNIT_LST_PUS_SUP1, .PUS)
-				UNIT_LST_EUS_SUP1_SelectedIndexChanged(UNIT_LST_EUS_SUP1, New System.EventArgs())
+				UNIT_LST_PUS_SUP1_SelectedIndexChanged(UNIT_LST_PUS_SUP1, New System.EventArgs())
 				If .P1_MIN <> "" Then
 					DAT_MINP_SUP1.Text = .P1_MIN
 				End If
