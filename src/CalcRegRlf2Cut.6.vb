@@ -4,10 +4,9 @@ Partial Friend Class CalcRegRlf2Cut
 
 ' Saves the data from the form
     Sub Save_Data(ByRef FILE As String)
-        ' From here on, any runtime error is skipped and execution goes on with the next
-        ' statement. This covers an open that fails or a value that cannot be converted. The
-        ' caller is never told whether the file was written in full.
-        On Error Resume Next
+        ' From here on, any runtime error jumps to SaveErr. This covers an open that fails or a
+        ' value that cannot be converted. The file is closed and the error is reported.
+        On Error GoTo SaveErr
         Dim FL As Short
         Dim I As Short
         Dim N As Short
@@ -175,9 +174,14 @@ Partial Friend Class CalcRegRlf2Cut
         ' Closing flushes the buffered lines and releases the file number obtained from FreeFile.
         FileClose(FL)
         CHANGED = 0
-        ' This restores normal error handling. Because of Resume Next, it runs even when an
-        ' earlier statement in this method failed.
+        ' This restores normal error handling. It runs only when every earlier statement in this
+        ' method succeeded.
         On Error GoTo 0
+        Exit Sub
+
+SaveErr:
+        FileClose(FL)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
 ' Clears the calculated data in the form
