@@ -161,7 +161,7 @@ Partial Friend Class CalcRegRlf2Cut
             Case Else : Temp_MSG1 = "Normal Controlling"
         End Select
 
-        Do_One_Line("Operating Mode", Temp_MSG1, PRINT_LANDSCAPE, 0)
+        Do_One_Line("Operating Status", Temp_MSG1, PRINT_LANDSCAPE, 0)
 
         Do_Print_Section_Title("First Stage >> Intermediate Piping 1 Data/Results...", PRINT_LANDSCAPE, 1)
 		
@@ -242,7 +242,7 @@ Partial Friend Class CalcRegRlf2Cut
 			Temp_MSG1 = ""
 		End If
 		
-		Do_One_Line("  Outlet Pressure", DAT_OUTP_STK1.Text, PRINT_LANDSCAPE, 0)
+		Do_One_Line("  Outlet Pressure", DAT_OUTP_STK1.Text & Temp_MSG1, PRINT_LANDSCAPE, 0)
 		Do_One_Line("  Flow Rate", DAT_Q_STK1.Text, PRINT_LANDSCAPE, 0)
 		Do_One_Line("  Maximum Velocity", DAT_MAXVEL_STK1.Text, PRINT_LANDSCAPE, 0)
 		
@@ -367,7 +367,7 @@ Partial Friend Class CalcRegRlf2Cut
 			Temp_MSG1 = ""
 		End If
 		
-		Do_One_Line("  Outlet Pressure", DAT_OUTP_STK2.Text, PRINT_LANDSCAPE, 0)
+		Do_One_Line("  Outlet Pressure", DAT_OUTP_STK2.Text & Temp_MSG1, PRINT_LANDSCAPE, 0)
 		Do_One_Line("  Flow Rate", DAT_Q_STK2.Text, PRINT_LANDSCAPE, 0)
 		Do_One_Line("  Maximum Velocity", DAT_MAXVEL_STK2.Text, PRINT_LANDSCAPE, 0)
 		
@@ -537,11 +537,11 @@ Partial Friend Class CalcRegRlf2Cut
         I = Get_List_Itemdata(DAT_LST_REG1)
 
         ' Modes 2, 4 and 5 are exactly those in which regulator 1 was printed as Normal
-        ' Controlling, so they cite the controlling equation EQ_C. Mode 1 cites the wide-open
-        ' equation EQ_F.
+        ' Controlling, so they cite the controlling equation EQ_C. Modes 0, 1, 3, 6 and 7 cite
+        ' the wide-open equation EQ_F.
         Select Case Local_MODE
 			Case 2, 4, 5 : Temp_MSG1 = Get_Reg_Eq_Ref(REG(I).EQ_C)
-			Case 1 : Temp_MSG1 = Get_Reg_Eq_Ref(REG(I).EQ_F)
+			Case 0, 1, 3, 6, 7 : Temp_MSG1 = Get_Reg_Eq_Ref(REG(I).EQ_F)
 		End Select
 		
 		Do_Print_Notes("Regulator 1 Flow - " & Temp_MSG1, 0.1, PRINT_LANDSCAPE, 0)
@@ -555,10 +555,10 @@ Partial Friend Class CalcRegRlf2Cut
 		J = Get_List_Itemdata(DAT_LST_REG2)
 		
 		' Modes 2, 3 and 5 are those in which regulator 2 was printed as Normal Controlling, so
-		' they cite EQ_C; mode 1 cites EQ_F.
+		' they cite EQ_C; modes 0, 1, 4, 6 and 7 cite EQ_F.
 		Select Case Local_MODE
 			Case 2, 3, 5 : Temp_MSG1 = Get_Reg_Eq_Ref(REG(J).EQ_C)
-			Case 1 : Temp_MSG1 = Get_Reg_Eq_Ref(REG(J).EQ_F)
+			Case 0, 1, 4, 6, 7 : Temp_MSG1 = Get_Reg_Eq_Ref(REG(J).EQ_F)
 		End Select
 		
 		Do_Print_Notes("Regulator 2 Flow - " & Temp_MSG1, 0.1, PRINT_LANDSCAPE, 0)
