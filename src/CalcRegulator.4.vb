@@ -234,16 +234,16 @@ Partial Friend Class CalcRegulator
         Call Do_Print_Notes("References:", 0, page_no, 0)
         Call Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, page_no, 0)
         Call Do_Print_Notes("Compressibility Factor Method - " & Get_Z_Eq_Ref(GP.Z_METHOD), 0.1, page_no, 0)
-        Call Do_Print_Notes("Flow Equation/Table - " & Get_Reg_Eq_Ref(REG(prty).EQ_C), 0.1, page_no, 0)
+        If prty > -1 Then Call Do_Print_Notes("Flow Equation/Table - " & Get_Reg_Eq_Ref(REG(prty).EQ_C), 0.1, page_no, 0)
         If prty > -1 Then Call Do_Print_Notes("Regulator Data - " & MakeStr(REG(prty).REF), 0.1, page_no, 0)
 
         '  print notes
         PRINT_Y = PRINT_Y + PRINT_LSPACE
         Call Do_Print_Notes("Calculation Notes:", 0, page_no, 0)
 
-        ' The regulator description is printed for any nonzero index, and only if MakeStr yields a
+        ' The regulator description is printed for any non-negative index, and only if MakeStr yields a
         ' non-empty string.
-        If prty Then
+        If prty > -1 Then
             Dim S As String
             S = MakeStr(REG(prty).DESC)
             If S <> "" Then Call Do_Print_Notes("Regulator Description - " & S, 0.1, page_no, 0)
