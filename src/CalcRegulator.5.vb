@@ -28,6 +28,7 @@ Partial Friend Class CalcRegulator
         ' notes has been read.
         Local_Filenumber = FreeFile()
         FileOpen(Local_Filenumber, DATAFILE, OpenMode.Input)
+        On Error GoTo Close_On_Error
         ' The first field is a type tag. The value is read only to advance the file position and
         ' is not used afterwards.
         Input(Local_Filenumber, LOCAL_STRING) '= "GC51" (Saved As Type 51, 41, 25 Calcs)
@@ -188,6 +189,10 @@ Partial Friend Class CalcRegulator
 
         Call Clear_Form()
         On Error GoTo 0
+        Exit Sub
+Close_On_Error:
+        FileClose(Local_Filenumber)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     ''' <summary>
@@ -273,7 +278,7 @@ Partial Friend Class CalcRegulator
                     End If
                 End If
             Case 4, 7
-                If CALC_ITEM = 4 Then Exit Sub
+                If CALC_ITEM = 0 Then Exit Sub
                 Call Set_Font_Underline(CALC_LBL_POUT, 0)
                 Call Set_Font_Underline(CALC_LBL_PSET, 0)
                 Call Set_Calc_Tip_(CALC_LBL_PSET, 0, TT)
