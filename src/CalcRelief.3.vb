@@ -295,7 +295,7 @@ Partial Friend Class CalcRelief
         Dim LAST_ID As Short
         Dim SKIP_CNT As Short
         Dim ZUS_STR As String
-        On Error Resume Next
+        On Error GoTo GC50_ERR
         CALC_OK = 0
         FNUM = FreeFile()
         FileOpen(FNUM, DATAFILE, OpenMode.Input)
@@ -367,9 +367,13 @@ Partial Friend Class CalcRelief
         LOCAL_NOTES = My.Forms.CalcNotes.Notes_IO(FNUM)
         FileClose(FNUM)
         On Error GoTo 0
-        ' Done outside the error-ignoring block, so a failure here is not silently skipped.
+        ' Done after the read handler is turned off, so a failure here is not caught by it.
         Call FNCT_LIST.Set_List(UNIT_LST_ZUS, ZUS_STR)
         DAT_LST_SelectedIndexChanged(LST_ST, New System.EventArgs())
+        Exit Sub
+GC50_ERR:
+        FileClose(FNUM)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     Public Sub Clear_All()
