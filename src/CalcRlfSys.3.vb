@@ -156,6 +156,7 @@ Partial Class CalcRlfSys
 
         FileOpen(J, DATAFILE, OpenMode.Input)
 
+        On Error GoTo GC40_ERR
         Input(J, LINE_INPT)
         ' GC41 files carry one extra leading value and a minimum-build field. An unrecognised tag
         ' leaves VER_COMP and LEN_COMP at 0, so only one value is skipped.
@@ -323,7 +324,11 @@ Partial Class CalcRlfSys
         End If
         ' Runs last so the loaded inputs mark CHANGED and any earlier results are blanked.
         Clear_Form()
+        Exit Sub
 
+GC40_ERR:
+        FileClose(J)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     Public Sub Clear_Form()
