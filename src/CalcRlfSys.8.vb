@@ -515,7 +515,7 @@ PRINTOUT:
             With RLF(CODE)
 
                 Select Case RLF(CODE).EQ
-                    Case 12, 13, 14, 20
+                    Case 12, 13, 14, 19, 20
                         ' If the area-unit list is already enabled, its handler converts A to the
                         ' chosen unit; otherwise the list is set to the table's own unit and A is
                         ' shown unconverted before the list is shown and enabled.
