@@ -104,12 +104,12 @@ Partial Class CalcRlfSys
             'Bottom Left
             Print_Text(PRINT_EVENT.Graphics, STR_STK, PRT_PEN_FONT, PRINT_BRUSH, LBL_SCHE_STACK.Left * SCAL + X_MARG, LBL_SCHE_STACK.Top * SCAL + Y_MARG - BX_LCH)
             'Top Center
-            PRINT_EVENT.Graphics.DrawImage(IMG_RLF_NORM.Image, (IMG_RLF_NORM.Left - 4) * SCAL + X_MARG, IMG_RLF_NORM.Top * SCAL + Y_MARG - BX_LCH)
+            PRINT_EVENT.Graphics.DrawImage(IMG_RLF_NORM.Image, (IMG_RLF_NORM.Left - 4) * SCAL + X_MARG, IMG_RLF_NORM.Top * SCAL + Y_MARG - BX_LCH, IMG_RLF_NORM.Width * SCAL, IMG_RLF_NORM.Height * SCAL)
             PRT_PEN.Dispose()
             PRT_PEN_FONT.Dispose()
-            ' Advancing PRINT_Y by the scaled frame height puts the next printed section below the
-            ' schematic.
-            PRINT_Y += PRT_HI
+            ' Advancing PRINT_Y by the scaled frame height and the line offset puts the next printed
+            ' section below the schematic.
+            PRINT_Y += PRT_HI + PRINT_LSPACE
 
         PREF(4) = APP_TMP 'Restore Array Setting
     End Sub
