@@ -119,7 +119,8 @@ Partial Friend Class CalcService
             D = CVal(X) * DFact
         End If
         ' DPIPE is the diameter used later for the velocity and severed-flow checks. In
-        ' constant-velocity diameter mode it is replaced by the sized value D2.
+        ' diameter mode it is replaced by the sized value D2, unless a constant-velocity
+        ' run finds a negative pressure.
         Dim DPIPE As Single = D
 
         ' EVAL CHARACTERISTICS
@@ -513,6 +514,8 @@ Partial Friend Class CalcService
                         MsgBox("Unable To Calculate Velocity Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                     End If
                     VEL = VEL / VELF
+                Else
+                    DPIPE = D2
                 End If
 
 
@@ -576,7 +579,7 @@ Partial Friend Class CalcService
         Dim QMIN_EFV As Single
         Dim QMAX_EFV, MINSEV_EFV As Double
         Dim CALCULATED_EFV_Length As Single
-        Dim TOT_USECOMP, TOT_USECOMPL As Single
+        Dim TOT_USECOMP, TOT_USECOMPL, TOT_USECOMPV As Single
         Dim EQV As Single
         ' The EFV data file path is PROP_PATH, then the EFV pipe size name, then ".efv". When
         ' File_Ck returns 0, every EFV output is set to -1, so each field shows "*Not
@@ -603,7 +606,7 @@ Partial Friend Class CalcService
 
             ' CALCULATE CUBIC FEET OF FREE STATE VOLUME NOMINAL SERVICE LINE
             ' REPRESENTS THE FREE STATE VOLUME IN ft3 or Sm3
-            Call Get_Comp_Values(COMP_FIT, 97, TOT_USECOMP, TOT_USECOMPL, TAPVAL, 0, 0, 0, 0)
+            Call Get_Comp_Values(COMP_FIT, 97, TOT_USECOMP, TOT_USECOMPL, TOT_USECOMPV, 0, 0, 0, 0)
             ' The free-state volume adds three parts. The first is the DTMP pipe over LVAL at
             ' base conditions. The second is the D2 termination pipe over CALCLEN. The third
             ' is the component volume at supply absolute pressure P1 + P1A, using the diameter
