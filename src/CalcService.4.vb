@@ -17,9 +17,9 @@ Partial Class CalcService
         x0 = ""
         TMP = ""
         P = ""
-        ' From here until On Error GoTo 0, any failing read or assignment is skipped and execution
-        ' goes on with the next statement.
-        On Error Resume Next
+        ' From here until On Error GoTo 0, any failing read or assignment closes the file and
+        ' reports the error.
+        On Error GoTo Load_Error
         CALC_OK = 0
         e = FreeFile()
         FileOpen(e, DATAFILE, OpenMode.Input)
@@ -159,11 +159,16 @@ Partial Class CalcService
         LOCAL_NOTES = CalcNotes.Notes_IO(e)
 
         FileClose(e)
-        ' Errors are no longer skipped after this point, so a failure in the last two calls is
-        ' raised.
+        ' Errors are no longer handled after this point, so a failure in the last two calls is
+        ' raised directly.
         On Error GoTo 0
         Call Set_List(UNIT_LST_ZUS, x0)
         Clear_Form()
+        Exit Sub
+
+Load_Error:
+        FileClose(e)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
