@@ -18,10 +18,8 @@ Partial Friend Class CalcService
         Dim X As Single
         Dim UNITS As String = ""
 
-        ' With Resume Next, a failed read leaves the target variable unchanged and execution
-        ' carries on. For example, if one numeric Input fails, X keeps the previous value and that
-        ' value is written into the next text box.
-        On Error Resume Next
+        ' A failed open or read jumps to READ_ERR, which closes the file and reports the error.
+        On Error GoTo READ_ERR
         CALC_OK = 0
         ' FreeFile supplies an unused file number, and every read below must use that same number
         ' until FileClose.
@@ -151,12 +149,17 @@ Partial Friend Class CalcService
         ' before FileClose.
         LOCAL_NOTES = CalcNotes.Notes_IO(UNU)
         FileClose(UNU)
-        ' Normal error raising resumes from here, so an error in the lines below is no longer
-        ' skipped.
+        ' Normal error raising resumes from here, so an error in the lines below does not go to
+        ' READ_ERR.
         On Error GoTo 0
         '===============================================================
         FNCT_LIST.Set_List(UNIT_LST_ZUS, UNITS)
         Call Clear_Form()
+        Exit Sub
+
+READ_ERR:
+        FileClose(UNU)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
