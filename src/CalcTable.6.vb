@@ -22,7 +22,7 @@ Partial Class CalcTable
       Try
         ' E.g. 0 to 10 by 3 gives 10/3+1 = 4.33, rounded up to 5 series; if CInt overflows, the
         ' message shows and s_cnt stays 0.
-        s_cnt = CInt(Ceiling((s_max - s_min) / s_inc + 1))
+        s_cnt = CInt(Ceiling(Round((s_max - s_min) / s_inc, 9) + 1))
       Catch ex As Exception
         MsgBox("Error Calculating Series Count.", MsgBoxStyle.Critical, "LantaNia Error...")
       End Try
@@ -32,7 +32,7 @@ Partial Class CalcTable
     End If
     If x_inc <> 0 Then
       Try
-        x_cnt = CInt(Ceiling((x_max - x_min) / x_inc + 1))
+        x_cnt = CInt(Ceiling(Round((x_max - x_min) / x_inc, 9) + 1))
       Catch ex As Exception
         MsgBox("Error Calculating X-Axis Count.", MsgBoxStyle.Critical, "LantaNia Error...")
       End Try
