@@ -117,7 +117,7 @@ Partial Class CalcTable
         y_len = y_max - y_min '(Find The Length Of The Range, Then Divide The Range By 5)
         int_part = (y_len / 5)
         ' If y_max is below y_min the length is negative, and both values are returned unchanged.
-        If int_part < 0 Then Exit Sub
+        If int_part <= 0 Then Exit Sub
 
         ' A step under 1 is rounded up at its own leading decimal digit: 0.076 uses a multiplier
         ' of 0.01 and becomes 0.08, so 0.12 to 0.5 ends as 0.12 to 0.52.
