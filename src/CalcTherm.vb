@@ -122,6 +122,7 @@ Friend Class CalcTherm
 	''' Printed under "Calculation Not Completed" when a calculation failed with a message.
 	''' </summary>
 	Private calc_msg As String = ""
+	Private save_failed As Boolean = False ' Last Save_Data call did not complete.
 	''' <summary>
 	''' Written as the first line of every saved file and matched in File_Router to pick the reader,
 	''' so it must change together with Save_Data's layout.
@@ -224,7 +225,7 @@ Friend Class CalcTherm
 		' the save target and is shown in the caption.
 		If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, YES) <> "CANCEL" Then
 			Call Save_Data(FILENAME)
-			Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
+			If Not save_failed Then Me.Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
 		End If
     End Sub
 
@@ -453,9 +454,9 @@ Friend Class CalcTherm
 
         Dim FILENUM As Short ' The file number.
 
-        ' With Resume Next, an open or write failure is not reported, and the file may be missing
-        ' or only partly written.
-        On Error Resume Next
+        ' An open or write failure is reported, the file is closed and save_failed is set.
+        save_failed = False
+        On Error GoTo SAVE_ERR
         FILENUM = FreeFile()
         Call FileOpen(FILENUM, FILE, OpenMode.Output)
 
@@ -497,6 +498,15 @@ Friend Class CalcTherm
         Call PrintLine(FILENUM, LOCAL_PREPARED)
         Call PrintLine(FILENUM, LOCAL_REVIEWED)
         Call PrintLine(FILENUM, LOCAL_NOTES)
+        Call FileClose(FILENUM)
+        On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        save_failed = True
+        MsgBox("Unable To Save Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_END
+SAVE_END:
+        On Error Resume Next
         Call FileClose(FILENUM)
         On Error GoTo 0
     End Sub
