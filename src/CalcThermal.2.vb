@@ -156,7 +156,7 @@ Partial Friend Class CalcThermal
             End If
         End If
 
-        If T1 > Max_T Then
+        If T1 > Max_T Or (T1 = Max_T And CALC_VARIABLE = "L") Then
             If CALC_VARIABLE <> "T1" AndAlso CALC_VARIABLE <> "T2" Then
                 MsgBox("Maximum Check Temperature Must Be Greater Than Minimum Temperature.", vbCritical + vbOKOnly, "LantaNia Error...")
                 DAT_TMAX.Focus()
