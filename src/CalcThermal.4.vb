@@ -365,9 +365,8 @@ PRINT_ERROR:
 		
 		DATAFILE_BAD = ""
 		
-		' Any open or read error is passed over, and the remaining statements still run with
-		' whatever the variables hold.
-		On Error Resume Next
+		' Any open or read error stops the load, closes the file and tells the user.
+		On Error GoTo LOAD_ERROR
 		
 		' Cleared so the form is not taken as calculated until the loaded inputs are worked out
 		' again.
@@ -472,6 +471,16 @@ PRINT_ERROR:
 		DAT_TMAX.Text = Format(TEMP_VAL, DEC(33).FORMAT_STR)
 
 		Clear_Form()
+		Exit Sub
+
+LOAD_ERROR:
+		Resume LOAD_FAIL
+LOAD_FAIL:
+		On Error Resume Next
+		FileClose(DATA_FILE)
+		On Error GoTo 0
+		MsgBox("Unable To Read Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
+		Clear_Form()
 
 	End Sub
 
@@ -489,7 +498,7 @@ PRINT_ERROR:
 		
 		DATAFILE_BAD = ""
 		
-		On Error Resume Next
+		On Error GoTo LOAD_ERROR
 		
 		CALC_OK = 0
 		
@@ -578,6 +587,16 @@ PRINT_ERROR:
 		
 		On Error GoTo 0
 		
+		Clear_Form()
+		Exit Sub
+
+LOAD_ERROR:
+		Resume LOAD_FAIL
+LOAD_FAIL:
+		On Error Resume Next
+		FileClose(DATA_FILE)
+		On Error GoTo 0
+		MsgBox("Unable To Read Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
 		Clear_Form()
 		
 	End Sub
