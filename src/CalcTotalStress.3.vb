@@ -228,6 +228,7 @@ PRINT_ERROR:
         DAT_BEND.Text = ""
         DAT_HOOP.Text = ""
         DAT_IFIN.Text = ""
+        DAT_IFOUT.Text = ""
         DAT_INPLANE.Text = ""
         DAT_OUTPLANE.Text = ""
         DAT_PI.Text = ""
