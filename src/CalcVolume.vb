@@ -520,12 +520,12 @@ Friend Class CalcVolume
     Public Sub Save_Data(ByRef FILE As String)
 		
 		' Writes every input in the exact order Get_GC60 reads it back. Inserting or moving a
-		' field here breaks older files unless the readers change as well. On Error Resume Next
-		' makes any failed write silently skip to the next statement.
+		' field here breaks older files unless the readers change as well. A failed write stops
+		' the save, is reported to the user and the file is closed.
 		Dim OUT_FILE As Short
 		
         '*** ENABLE FOR ERROR TRAPPING
-        On Error Resume Next
+        On Error GoTo SAVE_ERROR
 
         '*** GET A FREE FILE NUMBER
         OUT_FILE = FreeFile()
@@ -575,6 +575,16 @@ Friend Class CalcVolume
 
 
         '*** DISABLE ERROR TRAPPING
+        On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_ABORT
+
+SAVE_ABORT:
+        On Error Resume Next
+        FileClose(OUT_FILE)
         On Error GoTo 0
 
     End Sub
@@ -995,9 +1005,9 @@ Friend Class CalcVolume
                         ZF = 1
                 End Select
 
-                ' The base factor is obtained from the same routine with PRS in place of P_Z. Here
-                ' only a negative result is handled; it falls back to 1.
-                ZB = Calc_ZF(Z_METHOD, PRS, PATM, PRS, TMP, DEN, Z_Z, DOUT_MSG, GSG, GAS_TYPE, 0, 1)
+                ' The base factor is obtained from the same routine at base conditions, PRS and
+                ' TMP. Here only a negative result is handled; it falls back to 1.
+                ZB = Calc_ZF(Z_METHOD, PRS, PATM, PRS, TMP, DEN, TMP, DOUT_MSG, GSG, GAS_TYPE, 0, 1)
 
                 Select Case (ZB)
                     Case Is < 0
@@ -1647,10 +1657,10 @@ PRINT_SETUP_ERROR:
 
         '*** STORE SHARED DATA
         If CMD_CLOSE.Text = "&Apply..." Then
-            ' In "&Apply..." mode, DAT_T and its unit are copied into the DESIGN_ globals and
+            ' In "&Apply..." mode, DAT_P and its unit are copied into the DESIGN_ globals and
             ' DESIGN_P_OPEN is cleared.
-            DESIGN_P = CVal(DAT_T.Text)
-            DESIGN_PUS = UNIT_LST_TUS.Text
+            DESIGN_P = CVal(DAT_P.Text)
+            DESIGN_PUS = UNIT_LST_PUS.Text
             DESIGN_P_OPEN = 0
         End If
 
