@@ -145,6 +145,7 @@ Partial Friend Class CalcGasProp
         L_Value(10, 2) = 9
         L_Value(11, 2) = 10
         L_Value(12, 2) = 11
+        L_Value(13, 2) = 1
         L_Value(15, 2) = 1
         L_Value(1, 3) = 1
         L_Value(2, 3) = 2
