@@ -470,7 +470,7 @@ Module FNCT_AGA10_03
 
         IT0 = 10000
         ' The step is the density divided by 10000. For example, D = 5 gives ID = 0.0005, and the
-        ' nodes are 0.0005, 0.001 and so on up to 5.
+        ' interior nodes are 0.0005, 0.001 and so on up to 4.9995.
         ID = D / IT0
 
         IT1 = 0
@@ -479,16 +479,16 @@ Module FNCT_AGA10_03
         ' rewrites its density when it is negative, so IT1 stays as set here.
         Dim Z_DZDT As Double
 
-        For I = 1 To IT0
+        For I = 1 To IT0 - 1
 
-            ' IT1 is accumulated by repeated addition, so the last node lands at D up to
-            ' floating-point rounding.
+            ' IT1 is accumulated by repeated addition, so the last interior node lands one step
+            ' below D up to floating-point rounding.
             IT1 = IT1 + ID
 
             Z_DZDT = Calc_AGA10_Z_Partial_T_1(PMPA, TK, B1, IT1, B, KM3, X, E, F, G, K, Q, S, W, E_STAR, G_STAR, C_STAR, K_IJ, U_IJ, AN, BN, CN, FN, GN, KN, QN, SN, WN, UN)
 
-            ' HR temporarily holds the sum of the integrand (dZ/dT)/ρ over all 10000 nodes, the
-            ' last of which is D itself.
+            ' HR temporarily holds the sum of the integrand (dZ/dT)/ρ over the 9999 interior
+            ' nodes; D itself is taken as an endpoint below.
             HR = HR + (Z_DZDT / IT1)
 
         Next I
@@ -1018,10 +1018,10 @@ Module FNCT_AGA10_03
 
         D_RESS = 0
 
-        For KK = 1 To IT0
+        For KK = 1 To IT0 - 1
 
-            ' D_RESS runs 0.0005, 0.001 and so on up to 5 for D = 5, including D itself as the
-            ' last node.
+            ' D_RESS runs 0.0005, 0.001 and so on up to 4.9995 for D = 5; D itself is taken as an
+            ' endpoint below.
             D_RESS = D_RESS + D_RES
 
             ' Calculate Z Partial T
@@ -1171,7 +1171,7 @@ Module FNCT_AGA10_03
             ' that reset.
             Set_App_Wait(-1)
 
-            For I = 1 To 23
+            For I = 0 To 23
                 ' The limit checks below are written for fractions such as 0.45, so each entry is
                 ' divided by 100; a stored 95 becomes 0.95.
                 X(I) = X(I) / 100
@@ -1301,9 +1301,9 @@ Module FNCT_AGA10_03
                 ' CARBON DIOXIDE
                 '--------------------------------------------------------------------------------
                 GEN_STR = "Carbon Dioxide"
-                ' Slot 9 is checked against 0.3 for a silent pass and against 1 as the upper end
+                ' Slot 3 is checked against 0.3 for a silent pass and against 1 as the upper end
                 ' of the warning range.
-                Select Case X_NAME(9)
+                Select Case X_NAME(3)
                     Case 0 To 0.3F
                     Case 0.3F To 1
                         If (verbose <> 0) Then
@@ -1430,9 +1430,9 @@ Module FNCT_AGA10_03
                 '--------------------------------------------------------------------------------
                 GEN_STR = "Hexane + "
 
-                ' The Hexane+ total sums slots 8, 9, 17, 18 and 19 and has no hard upper limit.
+                ' The Hexane+ total sums slots 15 to 19 and has no hard upper limit.
                 ' Anything above 0.002 only asks whether to continue.
-                XCOMP = X_NAME(8) + X_NAME(9) + X_NAME(17) + X_NAME(18) + X_NAME(19)
+                XCOMP = X_NAME(15) + X_NAME(16) + X_NAME(17) + X_NAME(18) + X_NAME(19)
                 Select Case (XCOMP)
                     Case 0 To 0.002F
                     Case Else
@@ -1475,8 +1475,7 @@ Module FNCT_AGA10_03
                 ' HYDROGEN -- AGA 10 (2003) Pg. 41 GPA 2145 (92) Pg. 3 Comp. Ranges For Hydrogen(0.1) Are The Same
                 '--------------------------------------------------------------------------------
                 GEN_STR = "Hydrogen"
-                ' Slot 8 is checked on its own here, even though it is also part of the Hexane+
-                ' total above.
+                ' Slot 8 is checked on its own here.
                 Select Case X_NAME(8)
                     Case 0 To 0.1F
                     Case 0.1F To 1
@@ -1859,9 +1858,9 @@ END_SUB:
         ' END_SUB.
         Set_App_Wait(-1)
 
-        ' The nodes run from ID up to D itself, and each is passed to both Z-derivative routines
-        ' with the stored B, KM3 and C_STAR.
-        For I = 1 To IT0
+        ' The interior nodes run from ID up to one step below D, and each is passed to both
+        ' Z-derivative routines with the stored B, KM3 and C_STAR.
+        For I = 1 To IT0 - 1
 
             IT1 = IT1 + ID
 
@@ -1887,7 +1886,7 @@ END_SUB:
         DZDT_2D = (((TK * D2Z_PDT_CD) + (2 * DZDT)) / D)
 
         ' The trapezoid combines the low and high endpoint values with twice the node sum. Here
-        ' the node sum already includes the value at D.
+        ' the node sum holds only the interior nodes.
         DMOLARINT = (DZDT_0 + DZDT_2D + (2 * DMOLARINT)) * ID / 2
         ' For example, TK = 288.7 and an integral of 0.0004 give 8.31451 * (1 + 0.11548) = 9.2747
         ' J/mol-K to subtract from Cp0.
@@ -2109,7 +2108,7 @@ END_SUB:
         ' CARBON DIOXIDE
         '--------------------------------------------------------------------------------
         GEN_STR = "Carbon Dioxide"
-        Select Case X(9)
+        Select Case X(3)
             Case 0 To 0.3F
             Case 0.3F To 1
                 If (verbose <> 0) Then
@@ -2228,8 +2227,8 @@ END_SUB:
         '--------------------------------------------------------------------------------
         GEN_STR = "Hexane + "
 
-        ' The Hexane+ total covers slots 8, 9, 17, 18 and 19 and never causes a hard stop.
-        XCOMP = X(8) + X(9) + X(17) + X(18) + X(19)
+        ' The Hexane+ total covers slots 15 to 19 and never causes a hard stop.
+        XCOMP = X(15) + X(16) + X(17) + X(18) + X(19)
         Select Case (XCOMP)
             Case 0 To 0.002F
             Case Else
