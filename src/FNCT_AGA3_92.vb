@@ -267,10 +267,12 @@ Z_FACTOR_DONE:
                     'CALCULATE REYNOLD'S NUMBER
                     RE = Calc_AGA3_92_RE(Q, PB, G, MU, D, TB, 0.99959)
                     'CALCULATE C FACTOR INDEPENDENT OF DIFFERENTIAL
-                    FC = Calc_AGA3_92_FC(B, D, RE)
-                    ' FC and FSL use the beta from the design bore and a Reynolds number from Q,
-                    ' so the coefficient stays fixed during the loop below.
-                    FSL = Calc_AGA3_92_FSL(B, D, RE)
+                    If DPTAP <> 1 Then
+                        FC = Calc_AGA3_92_FC(B, D, RE)
+                        ' FC and FSL use the beta from the design bore and a Reynolds number from Q,
+                        ' so the coefficient stays fixed during the loop below.
+                        FSL = Calc_AGA3_92_FSL(B, D, RE)
+                    End If
                     ' E gathers every factor except the expansion factor and the differential, so
                     ' Q = E * Y * sqrt(DP).
                     E = FA1 * (FC + FSL) * FPB * FTB * FTF * FR * FPV * ((PF1) ^ 0.5)
