@@ -304,7 +304,7 @@ Module FNCT_AGA8_17G
             T_BASE = 519.6700000000001
             If CK_OK <> 0 Then
                 '   CHECK THE LIMITS OF THE INPUT VALUES
-                Calc_AGA_8_17_Gross = Ck_Values_AGA8_17_Gross(TF, PF, X_17, HV, G, verbose, IGNORED, METHOD)
+                Calc_AGA_8_17_Gross = Ck_Values_AGA8_17_Gross(TF, PF, X_17, HV, G, verbose, IGNORED, METHOD + FNCT_ZF.IDX_ZF_AGA8_17_G_0)
                 If Calc_AGA_8_17_Gross = -1 Then GoTo AGA8_17_GROSS_ERROR
             End If
             '   CONVERT THE HEATING VALUE TO THE REFERENCE CONDITIONS
