@@ -39,8 +39,8 @@ Module FNCT_API_1102
         ' These receive the factor and stress-change outputs of the most recent
         ' Calc_API_1102_S_EFF call; NL_DUMMY and NH_DUMMY are written there only when CALC_METHOD
         ' is 1.
-        Dim NL_DUMMY As Single
-        Dim NH_DUMMY As Single
+        Dim NL_DUMMY As Single = 1
+        Dim NH_DUMMY As Single = 1
         Dim DELTA_SH_DUMMY As Single
         Dim DELTA_SL_DUMMY As Single
         Dim DUMMY_WL As Single
