@@ -147,8 +147,8 @@ Module FNCT_API_1117
             sta_mid_x = ((base_sta - Math.Floor(base_sta / st_intrvl) * st_intrvl) / c_t)
             sta_mid_y = st_intrvl / c_t
             ' u ensures the obstruction midpoint (type 3) is inserted once, at the first grid
-            ' point at or past the half. If that grid point falls exactly on the half, Continue
-            ' skips a duplicate.
+            ' point at or past the half, or after the loop when no such grid point exists. If
+            ' that grid point falls exactly on the half, Continue skips a duplicate.
             u = 1
             For i = 0 To itot
                 uniform_length_sta = i * sta_mid_y - sta_mid_x
@@ -170,6 +170,13 @@ Module FNCT_API_1117
                 delta_x(cntr) = Calc_API_1117_Y(theta, delta, L, uniform_length_sta, uniform_length_sta + 0.5 * L, crit_elev, 1)
                 sta_type(cntr) = 0
             Next i
+            If u <> 0 Then
+                end_x = obst_length * 0.5
+                cntr += 1
+                x(cntr) = end_x * c_t + base_sta
+                delta_x(cntr) = Calc_API_1117_Y(theta, delta, L, end_x, end_x + 0.5 * L, crit_elev, 1)
+                sta_type(cntr) = 3 'Station type is defined as pipe end between pipe lengths
+            End If
             'Add station for end of pipe between pipe lengths
             uniform_length_sta = obst_length
             cntr += 1
@@ -416,6 +423,13 @@ Module FNCT_API_1117
                 delta_x(cntr) = Calc_API_1117_Y(theta, delta, L, uniform_length_sta, uniform_length_sta + 0.5 * L, crit_elev, 1)
                 sta_type(cntr) = 0
             Next i
+            If u <> 0 Then
+                end_x = obst_length * 0.5
+                cntr += 1
+                x(cntr) = end_x * c_t + base_sta
+                delta_x(cntr) = Calc_API_1117_Y(theta, delta, L, end_x, end_x + 0.5 * L, crit_elev, 1)
+                sta_type(cntr) = 3 'Station type is defined as pipe end between pipe lengths
+            End If
             'Add station for end of pipe between pipe lengths
             uniform_length_sta = obst_length
             cntr += 1
