@@ -214,6 +214,7 @@ ERROR_TAG:
     Public Function Text_Width(ByVal STR_VAL As String) As Short
         Dim TEXT_SIZE As Size, FNT As New Font("ARIAL", 10)
         TEXT_SIZE = TextRenderer.MeasureText(STR_VAL, FNT)
+        FNT.Dispose()
         Text_Width = TEXT_SIZE.Width
     End Function
     ''' <summary>
@@ -430,7 +431,7 @@ END_FUNCT:
                 On Error Resume Next
                 RTN = Shell(APP_PATH, AppWinStyle.NormalFocus, False)
                 On Error GoTo 0
-                If RTN = 99 Then
+                If RTN = 0 Then
                     Dim O As MsgBoxStyle
                     O = MsgBoxStyle.Critical
                     MsgBox("An Error Occurred While Trying To Execute The Selected File (" & APP_PATH & ").", O, "LantaNia Error...")
@@ -448,7 +449,7 @@ END_FUNCT:
                     MsgBox("An Error Occurred While Trying To Display The Selected File (" & APP_PATH & ").", O, "LantaNia Error...")
                 End If
             Case Else
-                If InStr(1, UCase(APP_PATH), "HTTP://") Then
+                If InStr(1, UCase(APP_PATH), "HTTP://") > 0 OrElse InStr(1, UCase(APP_PATH), "HTTPS://") > 0 Then
                     On Error Resume Next
                     RTN = DLL_WIN_API.ShellExecute(LantaNia.Handle.ToInt32, "OPEN", APP_PATH, "", "", vbNormalFocus)
                     On Error GoTo 0
