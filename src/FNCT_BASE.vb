@@ -215,13 +215,14 @@ Module FNCT_BASE
         End If
     End Function
     ''' <summary>
-    ''' Clears PATM_METHOD, HV, HVUS and SG_REAL first, because the GC40 reader never sets them.
+    ''' Clears PATM_METHOD, Z_METHOD, HV, HVUS and SG_REAL first, because the GC40 reader never sets them.
     ''' Without this, values from an earlier call would carry over.
     ''' </summary>
     Public Function Get_Base_Vars(ByRef CONVERT As Short, ByRef GP As FNCT_PROP.BASE_PROP) As Short
         Dim DATAFILE As String, D As String = ""
         On Error Resume Next
         GP.PATM_METHOD = 0
+        GP.Z_METHOD = 0
         GP.HV = 0
         GP.HVUS = ""
         GP.SG_REAL = 0
@@ -316,8 +317,7 @@ Module FNCT_BASE
     End Sub
     ''' <summary>
     ''' Fills display strings straight from the GC60 file; any other version tag shows an error and
-    ''' returns 0. Each number is divided by its unit factor, and temperature is turned from "R"
-    ''' into TBUS. This is the reverse of the conversion in Get_Base_Vars, and the unit name is then
+    ''' returns 0. Each number is printed as stored, in its own units, and the unit name is then
     ''' added after the number.
     ''' </summary>
     Public Function Get_Base_Vars_For_Printing(ByRef PB_STR As String, ByRef TB_STR As String, ByRef V_STR As String,
@@ -327,7 +327,7 @@ Module FNCT_BASE
         Dim GP As BASE_PROP
         Dim DEC(4) As Short
 
-        On Error Resume Next
+        On Error GoTo filerr
         Get_Base_Vars_For_Printing = 0
         DATAFILE = "SetBaseCond"
         Select Case Get_INI(DATAFILE)
@@ -348,10 +348,10 @@ Module FNCT_BASE
         If (GP.SG_REAL <> 0) Then G_STR = G_STR & "   ** Real Gas Value"
         CPCV_STR = Format(GP.CPCV, FDec(DEC(4)))
 
-        PB_STR = Format(GP.PB / Calc_Fact("PUS", GP.PBUS, 0), FDec(DEC(0))) & " " & GP.PBUS
-        TB_STR = Format(Calc_T("R", GP.TBUS, GP.TB), FDec(DEC(1))) & " " & GP.TBUS
-        V_STR = Format(GP.V / Calc_Fact("VUS", GP.VUS, 0), FDec(DEC(2))) & " " & GP.VUS
-        HV_STR = Format(GP.HV / Calc_Fact("HVUS", GP.HVUS, 0), FDec(DEC(2))) & " " & GP.HVUS
+        PB_STR = Format(GP.PB, FDec(DEC(0))) & " " & GP.PBUS
+        TB_STR = Format(GP.TB, FDec(DEC(1))) & " " & GP.TBUS
+        V_STR = Format(GP.V, FDec(DEC(2))) & " " & GP.VUS
+        HV_STR = Format(GP.HV, FDec(DEC(2))) & " " & GP.HVUS
         prp = GP.PRP
         PATM_METHOD_STR = Get_Patm_Method(GP.PATM_METHOD)
         Z_METHOD_STR = Get_Z_Method(GP.Z_METHOD)
