@@ -347,11 +347,13 @@ Module FNCT_CALC
                     ' failure that ends the sizing.
                     If Calc_Pipe(EQ, "P2", MP1, TL, E, R, Q, P1, P2_1, Z1, BZ2, PB, TB, TF, SG, V, CPCV, P1A, P2A_1, ZF, CALC_TEMP, 0, 0, T1, T2_1, Nothing) <> 0 Then
                         Calc_Pipe_Sizes_rev2 = "N/A - Error Calculating Composite Sizes." 'Hopefully This Doesn't Come Up
+                        Set_App_Wait(0)
                         GoTo exit_function
                     End If
 
                     If Calc_Pipe(EQ, "P2", MC_OPTR, BL + BL_COMP, E, R, Q, P2_1, CP2, BZ2, Z2, PB, TB, TF, SG, V, CPCV, P2A_1, P2A, ZF, CALC_TEMP, 0, 0, T2_1, T2, Nothing) <> 0 Then
                         Calc_Pipe_Sizes_rev2 = "N/A - Error Calculating Composite Sizes." 'Hopefully This Doesn't Come Up
+                        Set_App_Wait(0)
                         GoTo exit_function
                     End If
 
@@ -396,6 +398,7 @@ Module FNCT_CALC
                 ' (RFLAG 0).
                 If BL < 0.001 Then
                     BL = 0
+                    TL = L
                     MC_OPTR = 0
                     RFLAG = 0
                 End If
