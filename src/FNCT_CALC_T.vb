@@ -111,6 +111,7 @@ Module FNCT_CALC_T
             'Add in JT effect if defined
             T_CH_JT = 0.0#
             If CALC_JT <> 0 Then T_CH_JT = Calc_T_JT(P1, P2, P1A, P2A)
+            If CALC_END <> 0 Then T_CH_JT = -T_CH_JT
             T_CH = T_CH + T_CH_JT
 
             'Adjust Downstream Pipe Temperature
