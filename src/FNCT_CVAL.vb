@@ -10,7 +10,7 @@ Module FNCT_CVAL
             ByVal lpKeyName$, _
             ByVal lpDefault$, _
             ByVal lpReturnedString$, _
-            ByVal nSize& _
+            ByVal nSize% _
             )
     ''' <summary>
     ''' True only when Set_Intl finds a thousands separator other than "," or a decimal separator
