@@ -409,9 +409,9 @@ Module FNCT_COMP
                         EQ_FTG_TYPE = MakeStr(FTG(CNT).TYPE)
                         If COMP_TYPE = EQ_FTG_TYPE Then
                             EQ_D_RSLT = CSng(FTG(CNT).EQ_D * Calc_Fact("DUS", FTG(CNT).DUS))
-                            ' A fitting sets D_EQ if it is the first component. R_EQ, though, is
-                            ' copied from EQ_R_RSLT only in the pipe path, so a list of fittings
-                            ' alone leaves R_EQ for the 0.0007 default after the loop.
+                            ' A fitting sets D_EQ if it is the first component. R_EQ is copied
+                            ' from a pipe first; a list of fittings alone takes the fitting
+                            ' roughness kept in EQ_R_RSLT after the loop.
                             If D_EQ = 0 Then D_EQ = EQ_D_RSLT
 
                             Select Case COMP_BRANCH
@@ -438,14 +438,13 @@ Module FNCT_COMP
         Next IDX
 
         'see if a valid pipe roughness is defined
+        If R_EQ = 0.0# Then R_EQ = EQ_R_RSLT
         If R_EQ = 0.0# Then R_EQ = 0.0007
 
         'Size shortest segment as the diameter of the pipeline
         L_EQ = Equiv_Pipe_L(COMP_TEST, D_EQ, L_EQ, EQ)
-        ' The L_EQ conversion above must come before this overwrite, because it converts from the
-        ' first-component D_EQ. The branch conversions below then receive COMP_TEST as their
-        ' second argument.
-        D_EQ = COMP_TEST
+        ' The L_EQ conversion above and the branch conversions below must come before D_EQ is
+        ' overwritten, because they convert from the first-component D_EQ.
 
         'Size by the smallest size set in the loop
         If COMP_B1_FLAG <> 0 Then
@@ -465,6 +464,8 @@ Module FNCT_COMP
             L_B2 = 0.0#
             D_B2 = 0.0#
         End If
+
+        D_EQ = COMP_TEST
 
     End Sub
 	'****************************************************************
