@@ -111,6 +111,7 @@ Module FNCT_EFV
         HANDLE = FreeFile()
 
         FileOpen(HANDLE, PROP_PATH & FILENAME & ".efv", OpenMode.Input)
+        Try
 
         ' The header order is fixed. One field comes first, and the rest of its line is discarded
         ' into S. Then come the units, the table's base pressure and temperature, the divisor Q_U
@@ -225,7 +226,9 @@ Module FNCT_EFV
                 End If
         End Select
 
-        FileClose(HANDLE)
+        Finally
+            FileClose(HANDLE)
+        End Try
 
     End Function
 
