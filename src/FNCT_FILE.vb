@@ -319,8 +319,8 @@ END_INI:
 
     ''' <summary>
     ''' Each pass asks for confirmation. N is 1 only on the first pass, so the second, stronger
-    ''' prompt appears from the second pass on. The loop ends only when APP_CANCEL is set at the top
-    ''' of a pass.
+    ''' prompt appears from the second pass on. The loop ends when APP_CANCEL is set at the top
+    ''' of a pass or when either prompt is answered No.
     ''' </summary>
     Public Sub File_Del()
         Dim NEW_FILE_ARR(100) As String
@@ -333,10 +333,10 @@ END_INI:
             If APP_CANCEL Then Exit Sub
             LDRIVE = "*.*"
             If (VB.MsgBox("Really Delete " & LDRIVE & ".", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Message...") = MsgBoxResult.No) Then _
-                GoTo END_DO
+                Exit Sub
             If (N = 0) Then
                 If (VB.MsgBox("Are You Absolutely Sure You Want To Delete " & LDRIVE & ".", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Message...") = MsgBoxResult.No) Then _
-                    GoTo END_DO
+                    Exit Sub
             End If
             On Error GoTo 0
             VB.MsgBox("Deletion Completed - The Deleted Files Were Placed In The Recycle Bin.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "LantaNia Warning...")
@@ -464,7 +464,9 @@ END_DO:
         ' DIR_NAME SUPPLIED
         If (FNCT_APP.MakeStr(T) = "") Then
             T = root_path & DIR_NAME & "\"
+            On Error Resume Next
             If Not My.Computer.FileSystem.DirectoryExists(T) Then My.Computer.FileSystem.CreateDirectory(T)
+            On Error GoTo 0
         End If
         If Not My.Computer.FileSystem.DirectoryExists(T) Then
             ' Picks the label for the warning; a DIR_NAME not listed leaves W as "".
@@ -523,7 +525,7 @@ END_DO:
         CMND.CMNDOpen.Filter = LS_FILTER
         ' Index 1 makes the PDF filter the default.
         CMND.CMNDOpen.FilterIndex = 1
-        CMND.CMNDOpen.ShowDialog()
+        If (CMND.CMNDOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK) Then APP_CANCEL = True : GoTo get_dwg_exit
         DWG_FILES = CMND.CMNDOpen.FileName
         DWG_FILES = Get_Filename(DWG_FILES)
 get_dwg_exit:
