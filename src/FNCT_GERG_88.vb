@@ -27,7 +27,7 @@ Module FNCT_GERG_88
 
     ''' <summary>
     ''' Returns the compressibility factor on success and writes the mixture density to ROE. On
-    ''' failure it returns -1 (a failed gas property read with verbose set, or no convergence) or a
+    ''' failure it returns -1 (a failed gas property read, or no convergence) or a
     ''' code from -100 to -114 from the range checks, and ROE stays 0. CK_OK nonzero turns the range
     ''' checks on. verbose is ByRef and can be set to -1.
     ''' </summary>
@@ -63,8 +63,9 @@ Module FNCT_GERG_88
                 ' already reported to the user.
                 MW = -1
                 verbose = -1
-                GoTo Clean_Up
             End If
+            MW = -1
+            GoTo Clean_Up
         End If
 
         ' Paired with Set_App_Wait(0) after Clean_Up, which every exit path past this point
