@@ -1098,14 +1098,14 @@ BYPASS_1:
                 ' the name.
                 If Dir(FILE_PATH + GP.PRP) <> "" Then
 
-                    ' The sum covers PP(1) through PP(23); PP(0) is not included.
-                    For II = 1 To 23
+                    ' The sum covers PP(0) through PP(23).
+                    For II = 0 To 23
                         PROP_SUM = PROP_SUM + GP.PP(II)
                     Next II
 
-                    ' The comparison is exact on Single values, so a composition summing to 99.99
-                    ' or 100.01 is rejected.
-                    If PROP_SUM <> 100 Then
+                    ' The comparison allows only for single-precision rounding, so a composition
+                    ' summing to 99.99 or 100.01 is rejected.
+                    If Math.Abs(PROP_SUM - 100) > 0.001 Then
 
                         If VERBOSE Then
                             MsgBox("Unacceptable Gas Composition Values.", MsgBoxStyle.Critical, "LantaNia Error...")
