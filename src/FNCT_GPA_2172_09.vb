@@ -62,10 +62,10 @@ Module FNCT_GPA_2172_09
         If Get_GP(1, PRP, E, MM, COMMENTS, MIX, SRCE, COMP, N2, UHV, 0) = 0 Then
             If verbose Then
                 MsgBox("Error Reading Gas Properties File " + PRP + ".", MsgBoxStyle.Critical, "LantaNia Error...")
-                Z = -1
                 verbose = -1
-                Return Z
             End If
+            Z = -1
+            Return Z
         End If
 
         ' Only the table the chosen method needs is built; the other keeps its placeholder size.
