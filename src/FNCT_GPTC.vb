@@ -153,9 +153,9 @@ Module FNCT_GPTC
                 S_HOOP = P * D / (2 * T)
 
                 ' If hoop stress alone reaches ST, no trench width can satisfy it; the routine
-                ' returns with H set to 0 and BD unchanged.
+                ' returns with BD set to 0.
                 If S_HOOP >= ST Then
-                    H = 0
+                    BD = 0
                     Exit Sub
                 Else
                     B = D / 12
