@@ -56,6 +56,7 @@ Module FNCT_HTTP
 
         'initialize variables
         Dim property_chk As Long = 0
+        Dim chk_err As Long = 0
 
         Dim update_chk As Short = 0
         Dim file_name As String = "prop_ask.zip"
@@ -66,10 +67,12 @@ Module FNCT_HTTP
         'check if the property file has been modified
         property_chk = Await (Ck_HTTP_Date(http_path & file_name))
         If property_chk > 0 Then update_chk += 1
+        If property_chk < 0 Then chk_err = property_chk
 
         'check if the property override file has been modified
         property_chk = Await (Ck_HTTP_Date(http_path & file_over))
         If property_chk > 0 Then update_chk += 2
+        If property_chk < 0 Then chk_err = property_chk
 
         If update_chk > 0 Then
 
@@ -88,10 +91,15 @@ Module FNCT_HTTP
 
                     Case 3
                         'update the "fractions_ovride.prp" file to the newest version
-                        property_chk = Await (Prop_File_Update(http_path, prop_dir, file_over))
+                        ret_val = Await (Prop_File_Update(http_path, prop_dir, file_over))
 
                         'update the "fractions.prp" file to the newest version
                         property_chk = Await (Prop_File_Update(http_path, prop_dir, file_name, 1))
+                        If ret_val < 0 OrElse property_chk < 0 Then
+                            property_chk = Math.Min(ret_val, property_chk)
+                        Else
+                            property_chk += ret_val
+                        End If
 
                 End Select
 
@@ -107,6 +115,7 @@ Module FNCT_HTTP
         End If
 
         'set the return value
+        If property_chk = 0 AndAlso chk_err < 0 Then property_chk = chk_err
         ret_val = property_chk
 
         'Verbose...
@@ -201,6 +210,8 @@ NextItem:
                 zip_part1 = -1
             End Try
 
+        Else
+            zip_part1 = -1
         End If
 
         'return the value
@@ -250,8 +261,8 @@ NextItem:
 
         'return the number of days since the file was updated
         Try
-            'set ret_val to the difference in days between the local and web file dates
-            ret_val = DateDiff(DateInterval.Day, CDate(my_date), CDate(http_date))
+            'set ret_val to the difference in days between the local and web file dates (0 when the web file is not newer, as negatives are errors)
+            ret_val = Math.Max(0L, DateDiff(DateInterval.Day, Date.ParseExact(my_date, "MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture), Date.Parse(http_date, Globalization.CultureInfo.InvariantCulture)))
         Catch ex As Exception
             ret_val = -3
         End Try
