@@ -108,9 +108,9 @@ Module FNCT_ISO
         '...Constants Calculations...
         If L1 >= 0.4333 Then
             ' As in the ISO 5167 discharge equation, an L1 of 0.4333 or more uses the fixed 0.039
-            ' in place of β⁴/(1 − β⁴). The expansibility factor that follows uses the input DP and
-            ' is the value the Q case keeps.
-            BETA4 = 0.039
+            ' in place of 0.09·L1 as the coefficient of β⁴/(1 − β⁴). The expansibility factor that
+            ' follows uses the input DP and is the value the Q case keeps.
+            BETA4 = 0.039 * BETA ^ 4 / (1.0 - BETA ^ 4) / (0.09 * L1)
         Else
             BETA4 = BETA ^ 4 / (1.0 - BETA ^ 4)
         End If
@@ -208,7 +208,7 @@ Module FNCT_ISO
                         ReynoldsD = 4 * V2 / (3.141592654 * V_US * D)
 
                         If L1 >= 0.4333 Then
-                            BETA4 = 0.039
+                            BETA4 = 0.039 * BETA ^ 4 / (1.0 - BETA ^ 4) / (0.09 * L1)
                         Else
                             BETA4 = BETA ^ 4 / (1.0 - BETA ^ 4)
                         End If
