@@ -1602,6 +1602,7 @@ RECALC:
                             ' when temperatures are calculated.
                             If Calc_Pipe(EQ, "P2", D1, L1, E, R, Q, P1, P2_MID, Z1, Z_MID, PB, TB, TF, SG, V, CPCV, P1A, PA_MID, ZF, CALC_TEMP, 0, 0, T1, T_MID, Nothing) <> 0 Then
                                 RESULT = "N/A - Error Calculating Composite Sizes."
+                                FNCT_APP.Set_App_Wait(0)
                                 GoTo SIZES_DONE
                             End If
 
@@ -1610,6 +1611,7 @@ RECALC:
                             ' P2_END.
                             If Calc_Pipe(EQ, "P2", D2, L2 + L_ADD, E, R, Q, P2_MID, P2_END, Z_MID, Z2, PB, TB, TF, SG, V, CPCV, PA_MID, P2A, ZF, CALC_TEMP, 0, 0, T_MID, T2, Nothing) <> 0 Then
                                 RESULT = "N/A - Error Calculating Composite Sizes."
+                                FNCT_APP.Set_App_Wait(0)
                                 GoTo SIZES_DONE
                             End If
 
@@ -1640,9 +1642,9 @@ RECALC:
                                 Exit For
                             End If
 
-                            ' The joint elevation is interpolated by the fraction L2/L. For
-                            ' example, Z1 = 0, Z2 = 100 and L2/L = 0.25 give 25.
-                            Z_MID = Z1 + L2 / L * (Z2 - Z1)
+                            ' The joint elevation is interpolated by the fraction L1/L. For
+                            ' example, Z1 = 0, Z2 = 100 and L1/L = 0.25 give 25.
+                            Z_MID = Z1 + L1 / L * (Z2 - Z1)
 
                             ' PA_METHOD 11 interpolates the joint's atmospheric pressure
                             ' between the end values. Other methods compute it from the joint
