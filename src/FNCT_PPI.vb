@@ -1293,7 +1293,7 @@ Module FNCT_PPI
                         F = Calc_Interpolate(R, 0.6, 0.7, 0.143, 0.157)
                         F2 = Calc_Interpolate(R, 0.6, 0.7, 0.149, 0.164)
                     Case Is <= 0.8
-                        F = Calc_Interpolate(R, 0.7, 0.8, 0.149, 0.16)
+                        F = Calc_Interpolate(R, 0.7, 0.8, 0.157, 0.168)
                         F2 = Calc_Interpolate(R, 0.7, 0.8, 0.164, 0.176)
                     Case Is <= 0.9
                         F = Calc_Interpolate(R, 0.8, 0.9, 0.168, 0.178)
