@@ -152,6 +152,12 @@ Module FNCT_PRINT
 
 
     End Sub
+    Private Sub Set_Print_Font_Style(ByVal STYLE As FontStyle)
+        Dim OLD_FONT As Font
+        OLD_FONT = PRINT_FONT
+        PRINT_FONT = New Font(OLD_FONT, STYLE)
+        OLD_FONT.Dispose()
+    End Sub
     Public Function Get_Reg_Eq_Ref_(ByRef EQ As Short) As String
         Get_Reg_Eq_Ref_ = ""
 
@@ -355,9 +361,9 @@ L1:
 
         'START PRINT POINT IN X RANGE
         PRINT_Y = PG_TMARG
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Bold)
+        Set_Print_Font_Style(FontStyle.Bold)
         Do_Print_Fit(PG_LMARG, CK_RIGHT, TITLE_LINE, FIT_WID, PG_CNT, FIT_X)
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Regular)
+        Set_Print_Font_Style(FontStyle.Regular)
 
         If CVal(ROPT(6)) = 1 Then
             PRINT_PEN.Width = PRINT_PEN_3
@@ -554,13 +560,13 @@ L1:
         Else
             PRINT_Y = PRINT_Y + PRINT_LSPACE
         End If
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Bold)
+        Set_Print_Font_Style(FontStyle.Bold)
         If TITLE <> "" Then
             Do_Print_Fit(TLINE, CK_RIGHT, TITLE, FIT_WID, PG_CNT, FIT_X)
         Else
             Do_Print_Fit(TLINE, CK_RIGHT, "Calculation Data/Results...", FIT_WID, PG_CNT, FIT_X)
         End If
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Regular)
+        Set_Print_Font_Style(FontStyle.Regular)
         ' No page-length check is made here, so callers needing one must make it first.
         PRINT_EVENT.Graphics.DrawLine(PRINT_PEN, PG_LMARG, PRINT_Y, PG_LMARG + PG_WID, PRINT_Y)
 
@@ -591,9 +597,9 @@ L1:
         If PRINT_Y >= CKLEN Then
             Call Do_New_Page(PG_CNT)
         End If
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Bold)
+        Set_Print_Font_Style(FontStyle.Bold)
         Call Do_Print_Fit(TLINE, CK_RIGHT, "Notes...", FIT_WID, PG_CNT, FIT_X)
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Regular)
+        Set_Print_Font_Style(FontStyle.Regular)
         PRINT_EVENT.Graphics.DrawLine(PRINT_PEN, PG_LMARG, PRINT_Y, PG_LMARG + PG_WID, PRINT_Y)
 
 
@@ -711,6 +717,9 @@ L1:
                 'SET NEW STRING TO NOT INCLUDE LINES ALREADY DONE
                 If HGT < Len(OUTSTR) Then
                     OUTSTR = Mid(OUTSTR, HGT + 1)
+                    If PRINT_Y >= CKLEN Then
+                        Call Do_New_Page(PG_CNT)
+                    End If
                 Else
                     'REACHED THE END OF THE NOTE LINE DATA RECORD
                     Exit While
@@ -824,9 +833,9 @@ L1:
         If PRINT_Y >= CKLEN Then
             Call Do_New_Page(PG_CNT)
         End If
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Bold)
+        Set_Print_Font_Style(FontStyle.Bold)
         Do_Print_Fit(TLINE, CK_RIGHT, TITLE, FIT_WID, PG_CNT, FIT_X)
-        PRINT_FONT = New Font(PRINT_FONT, FontStyle.Regular)
+        Set_Print_Font_Style(FontStyle.Regular)
         PRINT_EVENT.Graphics.DrawLine(PRINT_PEN, PG_LMARG, PRINT_Y, PG_LMARG + PG_WID, PRINT_Y)
 
 
@@ -898,7 +907,7 @@ L1:
                     ID_P = ID
                 Case 2
                     'INTERNAL ROUNDNESS
-                    CVal(SIZE)
+                    ID_P = CVal(SIZE)
                 Case 3
                     ID_P = OD - WALL
                 Case Else
@@ -1769,7 +1778,7 @@ L1:
                     ID_P = ID
                 Case 2
                     'INTERNAL ROUNDNESS
-                    CVal(SIZE)
+                    ID_P = CVal(SIZE)
                 Case 3
                     ID_P = OD - WALL
                 Case Else
@@ -1847,14 +1856,15 @@ L1:
             If LF = 0 Then
                 Exit While
             End If
-            ' The two-space indent is counted inside the LF - 1 characters kept, so the piece ends
-            ' two characters short of the linefeed.
-            TL = Left("  " & W, LF - 1)
+            ' The two-space indent is put in front of the LF - 1 characters kept, so the piece ends
+            ' at the linefeed.
+            TL = "  " & Left(W, LF - 1)
 
             Call Do_Print_Notes(TL, 0, PG_CNT)
-            ' Stops when the linefeed lies in the last two characters of the original text, which
-            ' leaves W as it is for the final print.
+            ' Stops when the linefeed lies in the last two characters of the original text, after
+            ' dropping the printed piece from W for the final print.
             If LF > LISTLEN - 2 Then
+                W = Mid(W, LF + 2)
                 Exit While
             End If
             ' Skips two characters after each linefeed position before searching again.
