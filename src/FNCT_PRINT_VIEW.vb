@@ -63,8 +63,11 @@ Module FNCT_PRINT_VIEW
         Dim COL_WID As Single
         Dim I As Short
         Dim WHERE_STR As String
+        Dim OLD_FONT As System.Drawing.Font
         '
-        PRINT_FONT = New System.Drawing.Font(PRINT_FONT, FontStyle.Bold)
+        OLD_FONT = PRINT_FONT
+        PRINT_FONT = New System.Drawing.Font(OLD_FONT, FontStyle.Bold)
+        OLD_FONT.Dispose()
         '
         PRINT_X = PG_LMARG + X_BUF
         ' Despite its name, GRID_X holds the vertical start of the header row; PRINT_Y is reset to
@@ -103,7 +106,9 @@ Module FNCT_PRINT_VIEW
 LOOP_BTM:
         Next I
         '
-        PRINT_FONT = New System.Drawing.Font(PRINT_FONT, System.Drawing.FontStyle.Regular)
+        OLD_FONT = PRINT_FONT
+        PRINT_FONT = New System.Drawing.Font(OLD_FONT, System.Drawing.FontStyle.Regular)
+        OLD_FONT.Dispose()
         '
     End Sub
     '
@@ -262,16 +267,21 @@ LOOP_BTM:
     Public Sub Print_Page_Title(ByRef TITLE As String, ByRef LINES As Short)
         '
         Dim I As Short
+        Dim OLD_FONT As System.Drawing.Font
         '
         PRINT_DOC.DocumentName = TITLE
         '
         PRINT_Y = PG_TMARG
         '
-        PRINT_FONT = New System.Drawing.Font(PRINT_FONT, FontStyle.Bold)
+        OLD_FONT = PRINT_FONT
+        PRINT_FONT = New System.Drawing.Font(OLD_FONT, FontStyle.Bold)
+        OLD_FONT.Dispose()
         ' The title is bold and fitted to the whole page width. The font goes back to regular
         ' afterward, and then LINES blank lines are skipped.
         Call Do_Print_Fit(PG_LMARG, PG_WID, TITLE, False, False, 0)
-        PRINT_FONT = New System.Drawing.Font(PRINT_FONT, System.Drawing.FontStyle.Regular)
+        OLD_FONT = PRINT_FONT
+        PRINT_FONT = New System.Drawing.Font(OLD_FONT, System.Drawing.FontStyle.Regular)
+        OLD_FONT.Dispose()
         For I = 1 To LINES
             PRINT_Y = PRINT_Y + PRINT_LSPACE
         Next I
