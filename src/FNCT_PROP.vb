@@ -282,6 +282,14 @@ Module FNCT_PROP
         FILENO = FreeFile()
         On Error Resume Next
         FileOpen(FILENO, FILENAME, OpenMode.Random, , , Len(PIPE(0)))
+        If Err.Number <> 0 Then
+            On Error GoTo 0
+            PLUT_OK = 0
+            PID_CNT = 0
+            MsgBox("The Pipe Property Table " & PIPE_PROP & " Could Not Be Read. Calculations Which Require Pipe Properties Will Not Be Allowed.", MsgBoxStyle.Exclamation, "LantaNia Warning...")
+            Call Set_App_Wait(0)
+            Exit Sub
+        End If
         ' MAX_REC counts the header as well, e.g. a 5-record file gives MAX_REC 5 and PID_CNT 4.
         MAX_REC = LOF(FILENO) / Len(PIPE(0))
         PID_CNT = MAX_REC - 1
@@ -1301,7 +1309,7 @@ Module FNCT_PROP
                 maxc2 = RLF_CNT
                 ReDim RLF_MDL(maxc1, maxc2)
 
-                For j = 1 To RLF_CNT
+                For j = 1 To RLF_CNT - 1
                     k = 0
                     For i = 1 To max1
                         If CStr(RLF_MAN(i)) = MakeStr(RLF(j).MAKE) Then
@@ -2091,6 +2099,7 @@ Module FNCT_PROP
         On Error Resume Next
         ' Records are read with the current RLF record size; only the equation codes are changed
         ' after each read.
+        ReDim RLF(1)
         FileOpen(FILENO, FILENAME, OpenMode.Random, , , Len(RLF(0)))
         RLF_CNT = LOF(FILENO) / Len(RLF(0))
         ReDim Preserve RLF(RLF_CNT)
@@ -2466,6 +2475,7 @@ Module FNCT_PROP
     Sub Put_Plut(ByVal FILENO As Short, ByVal REC_NO As Integer, ByRef PIPE As DATA_PROP_GC60.PLUT_DATA)
         Dim NEXT_POS As Integer
 
+        NEXT_POS = (REC_NO - 1) * 348 + 1
         FilePut(FILENO, PIPE.TYPE, NEXT_POS, False)
         NEXT_POS = NEXT_POS + 20
         FilePut(FILENO, PIPE.MTRL, NEXT_POS, False)
