@@ -34,6 +34,7 @@ Module FNCT_STA
         ' the outputs keep whatever values were read before a failure.
         On Error Resume Next        'bypass error -- do not save to the datafile
         FileOpen(FF, FILE_NAME, OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
 
         ' The first comma-delimited field goes into INST_CK, which later decides whether base
         ' pressure and temperature are converted. The LineInput that follows discards the rest of
@@ -148,6 +149,7 @@ Module FNCT_STA
         FF = FreeFile() 'get a free file handle from the OS
         On Error Resume Next        'bypass error -- do not save to the datafile
         FileOpen(FF, FILE_NAME, OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
 
         Input(FF, TMP_LINE_OUT)
         TMP_LINE_OUT = LineInput(FF)
