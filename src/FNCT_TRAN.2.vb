@@ -160,7 +160,7 @@ Partial Module FNCT_TRAN
             NDS_PER_PIPE = NDS_PER_PIPE + N(X)
             For I_NODE = NODE_BEG To NDS_PER_PIPE
                 'INTERPOLATE ON ELEVATION AT EACH CALCULATION NODE ALONG THE PIPE SEGMENT...
-                Z_PATM(I_NODE + 1) = Z1(X) + ZINC
+                Z_PATM(I_NODE + 1) = Z1(X) - ZINC * (I_NODE - NODE_BEG + 1)
                 PATM(I_NODE + 1) = Calc_Patm(Z_PATM(I_NODE + 1), Z_PATM(I_NODE + 1), PATM_METHOD)
             Next I_NODE
         Next X
@@ -551,7 +551,7 @@ TIME_LOOP_TOP:
                         Exit For
                     End If
                 Next Y
-                MsgBox(Str(ITER_CNT) + Str(X) + " " + Format(Q_REAL(N_REAL_NODE), "0") + " " + Format(Q_REAL(X), "0"))
+                System.Diagnostics.Debug.WriteLine(Str(ITER_CNT) + Str(X) + " " + Format(Q_REAL(N_REAL_NODE), "0") + " " + Format(Q_REAL(X), "0"))
                 If CONVERGED = 0 Then
                     MsgBox("Q" + Str(DT) + Str(X) + Str(Q_REAL(X)) + Str(EPSQ_USE))
                     ERR_CODE = -6
@@ -566,8 +566,8 @@ TIME_LOOP_TOP:
         GoTo TIME_LOOP_TOP
 
 CALC_END:
-        ' D is passed ByRef, so erasing it here also erases the caller's diameter array.
-        Erase PATM, Z_PATM, Q_REAL_OLD, Q_REAL, Q_REAL_OLD_NR, P_REAL_OLD, P_REAL, XFT, Q_TINC, QP_INC, S_ELEV, EXP_S, R, C, D
+        ' D is passed ByRef and belongs to the caller, so it is not erased here.
+        Erase PATM, Z_PATM, Q_REAL_OLD, Q_REAL, Q_REAL_OLD_NR, P_REAL_OLD, P_REAL, XFT, Q_TINC, QP_INC, S_ELEV, EXP_S, R, C
 
         ' The header record holds the plot record count, the snapshot count and the total length.
         PLOT_DAT(0).P = TRAN_CNT
