@@ -156,7 +156,7 @@ Partial Friend Module FNCT_TRAN
             NOD_LOC = NOD_LOC + N(PIPE)
 
             For J = NODE_CNT1 To NOD_LOC
-                ZP(J + 1) = Z1(PIPE) + Z_INC
+                ZP(J + 1) = Z1(PIPE) - Z_INC * (J - NODE_CNT1 + 1)
                 ATM_PSF(J + 1) = Calc_Patm(ZP(J + 1), ZP(J + 1), PATM_METHOD)
             Next J
         Next PIPE
@@ -695,8 +695,8 @@ PA_0:
 ' Reached either after the final step or by GoTo on a failure status; App_Stat chooses the closing
 ' message.
 PW_END:
-        ' D is passed ByRef, so erasing it also clears the caller's array reference.
-        Erase ATM_PSF, ZP, TM1, TM2, REYN_INIT, QM1, QM2, C_NUM, Q1, TV1_INC, FSTAR, PSI, A1, A2, D
+        ' D is passed ByRef and belongs to the caller, so it is left intact.
+        Erase ATM_PSF, ZP, TM1, TM2, REYN_INIT, QM1, QM2, C_NUM, Q1, TV1_INC, FSTAR, PSI, A1, A2
 
         'SET THE CONSTANTS FOR THE PLOTTING METHODS
         PLOT_DAT(0).P = Act_ct
