@@ -137,7 +137,7 @@ Partial Module FNCT_TRAN
             SEG_ST = SEG_END + 1
             SEG_END = SEG_END + N(I)
             For JI = SEG_ST To SEG_END
-                ELEV(JI + 1) = Z1(I) + DZ_SEG
+                ELEV(JI + 1) = Z1(I) - DZ_SEG * (JI - SEG_ST + 1)
                 P_ATM(JI + 1) = Calc_Patm(ELEV(JI + 1), ELEV(JI + 1), PATM_METHOD)
             Next JI
         Next I
@@ -458,6 +458,7 @@ START_CALC:
                 ' Newton solve on inlet flow with inlet pressure held: FN_1 is segment 1's
                 ' residual and DFN_1 its derivative in Q_INC_N(1). It stops when a step is within
                 ' TO_RND, or after ITS = 50 iterations.
+                CNT = 0
                 For SGN = 1 To ITS
                     B_TERM = B_MULT(1) * R_MT(1)
                     LAM_TERM = 0.5 * B_MULT(1) * (1 / R_MT(1) - R_MT(1)) * LAM_INC
@@ -524,7 +525,7 @@ START_CALC:
                         LAM_TERM = 0.5 * (1 / R_MT(I - 1) - R_MT(I - 1)) * B_MULT(I - 1) * LAM_INC
                         LAM_Q = LAM_TERM * (Q_INC_C(I - 1) - Q_INC_R(I - 1) + Q_INC_N(I) - Q_INC_R(I))
                         SGT = EXP_S(I - 1)
-                        DEL_P = B_TERM - LAM_Q
+                        DEL_P = B_TERM + LAM_Q
                         DEL_Q = B_TERM * P_INC_R(I - 1) - P_INC_R(I - 1) ^ 2 + R(I - 1) * EXP_S_F(I - 1) * (0.5 * Math.Abs(Q_INC_N(I) + Q_INC_R(I - 1))) ^ G + LAM_Q * P_INC_R(I - 1)
                         Z = DEL_P ^ 2 - 4 * SGT * DEL_Q
                         If Z >= 0 Then
@@ -587,7 +588,6 @@ END_CALC:
         Erase EXP_S
         Erase R
         Erase B_MULT
-        Erase D
         ' Header record: P holds the last filled row index, Q the number of printed blocks, and L
         ' the total length; T was set to the node count earlier.
         PLOT_DAT(0).P = J
@@ -601,6 +601,7 @@ END_CALC:
         Else
             OUT_TXT = OUT_TXT & "***Solution Incomplete - " & Format(PERIOD) & " Time Steps Completed..." & LINEFEED
         End If
+        Calc_Wylie_Tran_5 = ERR
         Set_App_Wait(0)
     End Function
 
