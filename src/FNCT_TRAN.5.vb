@@ -147,7 +147,7 @@ Partial Module FNCT_TRAN
             SUM_SEG = SUM_SEG + N(I)
 
             For T = W To SUM_SEG
-                Z_BEG(T + 1) = Z1(I) + ZP
+                Z_BEG(T + 1) = Z1(I) - ZP * (T - W + 1)
                 PATM_BEG(T + 1) = Calc_Patm(Z_BEG(T + 1), Z_BEG(T + 1), PATM_METHOD)
             Next T
 
@@ -263,7 +263,7 @@ Partial Module FNCT_TRAN
                 FRIC(T) = L(I) / N(I)
 
                 'RESISTANCE FACTOR
-                R_X_SECTOR(T) = Calc_R(EQ, TB, PB, U, D(I), E(I), SG, TF, FRIC(I), AEXP)
+                R_X_SECTOR(T) = Calc_R(EQ, TB, PB, U, D(I), E(I), SG, TF, FRIC(T), AEXP)
 
 
                 ' Flow coefficient: B divided by pipe cross-section area (0.7854*D^2), scaled by
@@ -572,6 +572,7 @@ CALC_SS:
                 End If
 
                 'NEWTON-RAPHSON ITERATIONS
+                CONVER = 0
 
                 For K = 1 To W_INT
 
@@ -719,6 +720,7 @@ CALC_SS:
                             QUAD_ROOT = (-B_QUAD + DISC ^ 0.5) / (2 * A_QUAD)
                         End If
 
+                        If (CONVER = 0) Then IERR = -6 : GoTo FINISH
                         PSQ(I) = QUAD_ROOT
 
                         SUM_Q = A_NR_FLO(I - 1) * (ZS_CALC(I - 1) * (Q2SQ(I) - Q2SQ_PREV(I - 1)))
