@@ -174,7 +174,7 @@ Partial Module FNCT_TRAN
         ReDim PS(JNTS)
 
         'Set up the plot data array
-        P_Total = JNTS * T_CNT * 10
+        P_Total = CInt(JNTS) * T_CNT * 10
         I_Total = P_Total
         ' Index 0 of PLOT_DAT is a header, so node records start at index 1. Its T holds the node
         ' count, and its P, Q and L are filled when the run ends. P_Total is kept as the growth
@@ -196,7 +196,7 @@ Partial Module FNCT_TRAN
             CNT1 = K + 1
             K = K + N(I)
             For J = CNT1 To K
-                PS(J + 1) = Z1(I) + Z_INC
+                PS(J + 1) = Z1(I) - Z_INC * (J - CNT1 + 1)
                 H(J + 1) = Calc_Patm(PS(J + 1), PS(J + 1), PATM_METHOD)
             Next J
         Next I
@@ -756,8 +756,6 @@ BAD_SOL:
         Erase NODE_ADJ
         Erase QO
 
-        Erase D
-
         'Insert the data information
         PLOT_DAT(0).P = JC
         PLOT_DAT(0).Q = C_CNT
@@ -770,6 +768,7 @@ BAD_SOL:
         Else
             OUT_TXT = OUT_TXT & "***Solution Incomplete - " & Format(T_ET, "") & " Time Steps Completed..." & LINEFEED
         End If
+        Calc_Wylie_Tran_3B = FC
         Set_App_Wait(0)
 
     End Function
