@@ -218,7 +218,7 @@ SS_CALC_TH:
 				CX(NM) = L(IZ) / N(IZ)
 				' ITRM is passed into Calc_R and then used as the exponent on flow in every
 				' friction term below.
-				CR(NM) = Calc_R(EQ, TB, PB, U, D(IZ), E(IZ), SG, TF, CX(IZ), ITRM)
+				CR(NM) = Calc_R(EQ, TB, PB, U, D(IZ), E(IZ), SG, TF, CX(NM), ITRM)
 				'COEFFICIENT OF QP
 				CU(NM) = WAVE_C / (0.7854 * D(IZ) ^ 2) * CM / 144
 				CP(NM + 1) = CP(1)
@@ -441,6 +441,8 @@ CALC_TH:
 					BX = 0.0
 				End If
 
+				ERR_P = 0
+				ERR_Q = 0
 				For IZ = 1 To N_NODE
 					CQ0(IZ) = CQ(IZ)
 				Next IZ
