@@ -349,11 +349,11 @@ TIME_MARCH:   'Point to return to when updating TIME...
         If T_ELAPSED >= T_MAX Then
             GoTo CALC_DONE
         End If
-        ' There are three cases: past the last period, do nothing; the next step stays within the
-        ' current period, do nothing; otherwise advance the period and recompute T_STEP. If
+        ' There are three cases: past the last period, do nothing; the next step ends within half a
+        ' step of the current period, do nothing; otherwise advance the period and recompute T_STEP. If
         ' T_INC(1) is 0, the first pass advances to TIME_CNT = 2 and sizes the steps for period 1.
         If TIME_CNT > T_CNT Then
-        ElseIf T_ELAPSED + T_STEP <= T_INC(TIME_CNT) Then
+        ElseIf T_ELAPSED + 0.5 * T_STEP <= T_INC(TIME_CNT) Then
         Else
             TIME_CNT = TIME_CNT + 1
             ' C3 is floored at 0.001 below. It uses pipe 1, the inlet pressure and the flow at the
@@ -573,9 +573,9 @@ TIME_MARCH:   'Point to return to when updating TIME...
         Next ITER
 
         If TIME_CNT < T_CNT Then
-            ' Exact equality holds only when the steps divide the period exactly, as the rounding
-            ' above arranges unless MAX_STEP capped T_STEP.
-            If T_ELAPSED = T_INC(TIME_CNT) Then GoTo PRINT_DAT
+            ' The step ending within half a step of the period boundary is taken as the boundary
+            ' step, since accumulated time carries rounding error.
+            If Math.Abs(T_ELAPSED - T_INC(TIME_CNT)) < 0.5 * T_STEP Then GoTo PRINT_DAT
         End If
         If Get_Is_Whole(STEP_CNT, DSPLY_INC) Then GoTo PRINT_DAT
         GoTo TIME_MARCH
