@@ -221,7 +221,6 @@ START_SOLUTION: 'START OF SOLUTION TO THE PROBLEM
                 ' M_AVG is passed to Calc_R and then serves as the flow exponent in every friction
                 ' term.
                 HPR(J) = Calc_R(EQ, TB, PB, U, D(I), E(I), SG, TF, LIP(J), M_AVG)
-                MsgBox(Str(J) + Str(HPR(J)))
                 ' 0.7854 * D^2 is the pipe area. TIJ weights flow changes in the time-step
                 ' equations.
                 TIJ(J) = WCF / (0.7854 * D(I) ^ 2) * DRAG / 144.0
@@ -490,6 +489,7 @@ STOP_TT:
             End If
 
             'INTERIOR NODES CALCULATIONS
+            ERR_H = 0 : ERR_Q = 0
             For I = 2 To SN - 1
                 HIJ_OLD = HIJ(I)
                 QQ_OLD = QQ(I)
@@ -540,7 +540,7 @@ STOP_TT:
 DONE_UNSTADY:
         ' The header gets sample count, printed step count and total length, so the caller knows
         ' how many PLOT_DAT entries hold data.
-        Erase LFT, HD_ACT, AA2, QQ, JJT, FIJ, HIJ, B, QD, D_INC, AIJ, DFIJ, HPR, TIJ, D
+        Erase LFT, HD_ACT, AA2, QQ, JJT, FIJ, HIJ, B, QD, D_INC, AIJ, DFIJ, HPR, TIJ
 
         PLOT_DAT(0).P = M_PRNT_CNT
         PLOT_DAT(0).Q = M_CNT
