@@ -105,8 +105,8 @@ Partial Module FNCT_TRAN
         ' T_FCT is multiplied into T only when time is displayed; it is the reciprocal of the
         ' factor returned for the chosen time unit.
         T_FCT = 1.0 / FNCT_CALCFACT.Calc_Fact("TIMESUS", TIMEUS, 0)
-        ' Paired with Set_App_Wait(0) at CALC_DONE; every exit path, including solver failures,
-        ' jumps there.
+        ' Paired with Set_App_Wait(0) on exit; once the output file is open, every path,
+        ' including solver failures and exceptions, resets it.
         FNCT_APP.Set_App_Wait(-1)
         NODE_CNT = SEG_CNT + 1
         ReDim PATM(NODE_CNT)
@@ -139,9 +139,10 @@ Partial Module FNCT_TRAN
         OUT_DIR = "\CFILES\WYLIE\"
         OUT_FILE = OUT_DIR & "GC_TEST.OUT"
         ' Output mode creates or truncates the file, and the directory must already exist or
-        ' FileOpen throws. The handle is closed at CALC_DONE.
+        ' FileOpen throws. The handle is closed when the function exits.
         FNUM = FreeFile()
         FileOpen(FNUM, OUT_FILE, OpenMode.Output)
+        Try
         ReDim DIA(SEG_CNT)
         ReDim NSUB(SEG_CNT)
         ReDim FF(SEG_CNT)
@@ -196,6 +197,7 @@ Partial Module FNCT_TRAN
 ' The code also jumps back here when every node is found steady.
 RESTART:
         N_CNT = 0
+        L_TOT = 0
         For J = 1 To SEG_CNT
             L_TOT = L_TOT + L(J)
             If Calc_Z <> 0 Then
@@ -339,7 +341,7 @@ NEXT_STEP:
                     ' period shortness rise. H_TRM needs 1 - 2·FLD·V_RAT² ≥ 0, or the result is
                     ' NaN.
                     H_TRM = (1 - 2.0 * FLD * V_RAT ^ 2) ^ 0.5
-                    CN = (1 - (FLD * V_RAT / N_CNT) ^ 2 / (3.0 * H_TRM) + EPS * (H_TRM * (1 + (FLD * V_RAT * T_RAT) ^ 2)) ^ 0.5 / (V_RAT * T_RAT * Q_RAT)) ^ 0.5
+                    CN = (1 - (FLD * V_RAT / (N_NODE - 1)) ^ 2 / (3.0 * H_TRM) + EPS * (H_TRM * (1 + (FLD * V_RAT * T_RAT) ^ 2)) ^ 0.5 / (V_RAT * T_RAT * Q_RAT)) ^ 0.5
                     If CN > CN_MAX Then CN = CN_MAX
                     T_PER = T_IDX - 1
                     If T_PER < T_CNT Then
@@ -353,7 +355,7 @@ NEXT_STEP:
                     ' number of steps. For example, L(1) = 10000, CN = 10 and C = 1219.5 give 82.0
                     ' s; 3600/82 ≈ 43.9 rounds to 44, so DT becomes 81.82 s.
                     DT = L(1) / NSUB(1) * CN / C
-                    DT = T_PRD / CShort(T_PRD / DT)
+                    DT = T_PRD / Max(CShort(1), CShort(T_PRD / DT))
                     OUT_TXT = OUT_TXT & FNCT_PRINT.LINEFEED
                     OUT_TXT = OUT_TXT & "Time Step For Period " & Format(T_PER) & " = " & Format(DT * T_FCT, "0.0") & " " & TIMEUS & FNCT_PRINT.LINEFEED
                     For J = 1 To SEG_CNT
@@ -412,8 +414,8 @@ NEXT_STEP:
                 'Inlet node...
                 CONV = 0
                 ' Inlet pressure is fixed, so Newton iteration solves only for Q_NEW(1) against
-                ' the old state at node 2. F1_Q includes 2·A3 because A3 itself holds |Q|. With
-                ' Q_RT(T_PER) at 0, the tolerance is 0.
+                ' the old state at node 2. F1_Q includes 2·A3 because A3 itself holds |Q|. The
+                ' flow tolerance is Q_TOL.
                 For K = 1 To MAX_ITER
                     A1 = B_CF(1) * (CN_SEG(1) * (Q_NEW(1) - Q_OLD(2)))
                     A2 = 0.5 * (CN_SEG(1) - 1.0 / CN_SEG(1)) * B_CF(1) * CORR
@@ -422,7 +424,7 @@ NEXT_STEP:
                     F1_Q = B_CF(1) * CN_SEG(1) * (P_NEW(1) + P_OLD(2)) + 2.0 * A3 - A2 * (P_NEW(1) + P_OLD(2))
                     DQ = -F1 / F1_Q
                     Q_NEW(1) = Q_NEW(1) + DQ
-                    If Abs(DQ) <= Q_RT(T_PER) * 0.001 Then
+                    If Abs(DQ) <= Q_TOL Then
                         CONV = 1
                         Exit For
                     End If
@@ -444,7 +446,7 @@ NEXT_STEP:
                 ' iteration adjusts only P_NEW(N_NODE).
                 A1 = B_CF(SEG_CNT) * CN_SEG(SEG_CNT) * (Q_NEW(N_NODE) - Q_OLD(N_NODE - 1))
                 A2 = 0.5 * (CN_SEG(SEG_CNT) - 1.0 / CN_SEG(SEG_CNT)) * B_CF(SEG_CNT) * CORR
-                MsgBox(Str(A1) & Str(B_CF(SEG_CNT)) & Str(CN_SEG(SEG_CNT)) & Str(Q_NEW(N_NODE) - Q_OLD(N_NODE - 1)))
+                System.Diagnostics.Debug.WriteLine(Str(A1) & Str(B_CF(SEG_CNT)) & Str(CN_SEG(SEG_CNT)) & Str(Q_NEW(N_NODE) - Q_OLD(N_NODE - 1)))
                 CONV = 0
                 For K = 1 To MAX_ITER
                     F2 = A1 * (P_NEW(N_NODE) + P_OLD(N_NODE - 1)) + E_S(SEG_CNT) * P_NEW(N_NODE) ^ 2 - P_OLD(N_NODE - 1) ^ 2 + R_FR(SEG_CNT) * (Q_NEW(N_NODE) + Q_OLD(N_NODE - 1)) * Abs(Q_NEW(N_NODE) + Q_OLD(N_NODE - 1)) - A2 * (Q_NEW(N_NODE) - Q_OLD(N_NODE) + Q_PRD(N_NODE - 1) - Q_OLD(N_NODE - 1)) * (P_NEW(N_NODE) + P_OLD(N_NODE - 1))
@@ -491,7 +493,7 @@ NEXT_STEP:
                             DQ = -(F2 + F2_P * DP) / F2_Q
                             P_NEW(I) = P_NEW(I) + DP
                             Q_NEW(I) = Q_NEW(I) + DQ
-                            If Abs(DP) <= P_TOL And Abs(DQ) <= Q_RT(T_PER) * 0.001 Then
+                            If Abs(DP) <= P_TOL And Abs(DQ) <= Q_TOL Then
                                 CONV = 1
                                 Exit For
                             End If
@@ -510,7 +512,7 @@ NEXT_STEP:
         Loop
 
 ' Reached when the loop ends or on any convergence failure (-1 inlet, -2 outlet, -3 interior).
-' ERR_CD changes only the final message line. PLOT_DAT keeps its points.
+' ERR_CD changes the final message line and is returned. PLOT_DAT keeps its points.
 CALC_DONE:
         Erase PATM
         Erase ELEV
@@ -529,7 +531,6 @@ CALC_DONE:
         Erase R_FR
         Erase B_CF
         Array.Clear(DIA, 0, DIA.Length)
-        FileClose(FNUM)
         ' The header with the steady results comes first, followed by the per-period DT lines and
         ' step blocks in the order they were generated.
         OUT_TXT = HDR_TXT & OUT_TXT & FNCT_PRINT.LINEFEED
@@ -538,7 +539,11 @@ CALC_DONE:
         Else
             OUT_TXT = OUT_TXT & "***Solution Incomplete - " & Format(STEP_CNT) & " Time Steps Completed..." & FNCT_PRINT.LINEFEED
         End If
-        FNCT_APP.Set_App_Wait(0)
+        Calc_Wylie_Tran_Org = ERR_CD
+        Finally
+            FileClose(FNUM)
+            FNCT_APP.Set_App_Wait(0)
+        End Try
 
     End Function
 
