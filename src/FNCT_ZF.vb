@@ -347,6 +347,7 @@ Module FNCT_ZF
                 'CH4_GRAV CORRELATION ***************************************************************************************************************
                 p0 = GAS_COMPOSITION(4)
                 x0 = GAS_COMPOSITION(12)
+                ch4 = GAS_COMPOSITION(11)
                 ' Method 4 demands the opposite gravity range to methods 1 and 3. SG below 0.75 is
                 ' a hard stop, and exactly 0.75 passes.
                 If SG < CDbl(0.75) Then
@@ -484,7 +485,7 @@ Module FNCT_ZF
             pseudo_pressure_0_2 = CALC_NX19_Y(TEMP_REDUCED, PRES_REDUCED, pseudo_pressure0)
             ' Covers reduced pressure 2 to 5 at reduced temperature 1.09 to 1.32, using the first
             ' branch's formula at pressure 2. Temperatures between 1.32 and 1.4 above pressure 2
-            ' match no branch and fall to the error below.
+            ' are handled by the next branch.
             If PRES_REDUCED > CDbl(2.0) Then
                 pseudo_pressure0 = CDbl(2.0)
             Else
@@ -492,7 +493,7 @@ Module FNCT_ZF
             End If
             zio = CDbl(1.0) - 0.00075 * pseudo_pressure0 ^ CDbl(2.3) * Math.Exp(-20.0 * (TEMP_REDUCED - 1.09)) - 0.0011 * (TEMP_REDUCED - 1.09) ^ 0.5 * pseudo_pressure0 ^ 2.0 * (CDbl(2.17) + CDbl(1.4) * (TEMP_REDUCED - 1.09) ^ 0.5 - pseudo_pressure0) ^ 2.0
             zio -= pseudo_pressure_0_2
-        ElseIf PRES_REDUCED >= CDbl(2.0) And PRES_REDUCED <= CDbl(5.0) And TEMP_REDUCED >= CDbl(1.09) And TEMP_REDUCED <= CDbl(1.32) Then
+        ElseIf PRES_REDUCED >= CDbl(2.0) And PRES_REDUCED <= CDbl(5.0) And TEMP_REDUCED >= CDbl(1.32) And TEMP_REDUCED <= CDbl(1.4) Then
             pseudo_temp_0_2 = (TEMP_REDUCED - CDbl(1.32)) ^ CDbl(2.0) * (PRES_REDUCED - CDbl(2.0)) * (3 - 1.483 * (PRES_REDUCED - 2) - 0.1 * (PRES_REDUCED - 2) ^ 2.0 + 0.0833 * (PRES_REDUCED - 2) ^ 3.0)
             ' INTERPOLATION OF COMPRESSIBILITY FACTORS VALUES
             pseudo_pressure_0_2 = CALC_NX19_Y(TEMP_REDUCED, PRES_REDUCED, pseudo_pressure0)
