@@ -43,7 +43,7 @@ Friend Class FindValue
     End Sub
 
     '-------------------------------------------------------------------------------
-    Private Sub TXT_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TXT_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DAT.TextChanged
 
         ' Find Next is enabled only while DAT still holds the text that Find_Val last stored in
         ' SEARCH_VAL.
@@ -91,6 +91,7 @@ Friend Class FindValue
         End If
         '
         SEARCH_VAL = MakeStr(DAT.Text)
+        Call TXT_TextChanged(DAT, System.EventArgs.Empty)
         ' Upper-casing both sides makes every comparison case-insensitive, including the "LIKE "
         ' prefix test.
         WHERE_STR = UCase(SEARCH_VAL)
