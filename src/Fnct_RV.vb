@@ -498,6 +498,14 @@ Module FNCT_RV
                 P2 = P1
                 TEMP = Calc_RV_GPSA_R(A, Q, P1, P2, TF, SG, CPCV, Z, PB, TB)
         End Select
+        'Critical flow coefficient and back-pressure correction, as in Calc_RV_GPSA_R
+        FCN = 520 * (CPCV * (2 / (CPCV + 1)) ^ ((CPCV + 1) / (CPCV - 1))) ^ 0.5
+        If TEMP > 0.5 Then
+            Y = 2.130434782608696 * (CPCV / (CPCV - 1) * TEMP ^ (2 / CPCV) *
+                (1 - TEMP ^ ((CPCV - 1) / CPCV)) / (1 - TEMP)) ^ 0.5 * (1 - TEMP) ^ 0.5
+        Else
+            Y = 1
+        End If
         ' Only the CG and Q modes compute a value here; the P1 and P2 modes leave the pressures as
         ' set above.
         Select Case CALC_VAR
@@ -843,7 +851,6 @@ Module FNCT_RV
         '
         FCN = 520 * (CPCV * (2 / (CPCV + 1)) ^ ((CPCV + 1) / (CPCV - 1))) ^ 0.5
         '
-        Z = 1
         Calc_RV_GPSA_R = X
     End Function '
     ''' <summary>
