@@ -691,7 +691,7 @@ Friend Class MatchMeter
         Dim PUF As Single
         Dim PU As String, ZU As String
 
-        ZU = ""
+        ZU = UNIT_LST_ZUS.Text
 
         Get_Calc_Vars = 0
         ' Any runtime error jumps to L2, which resumes at L1 and returns with the result still 0.
@@ -708,7 +708,8 @@ Friend Class MatchMeter
             Case 11
                 LOC_PATM = CVal(DAT_Z.Text) * FNCT_CALCFACT.Calc_Fact("PUS", ZU, 0)
             Case Else
-                LOC_PATM = FNCT_PATM.Calc_Patm(PUF, PUF, GP.PATM_METHOD)
+                LOC_PATM = CVal(DAT_Z.Text) * FNCT_CALCFACT.Calc_Fact("LUS", ZU, 0)
+                LOC_PATM = FNCT_PATM.Calc_Patm(LOC_PATM, LOC_PATM, GP.PATM_METHOD)
         End Select
 
         ' Absolute units already include atmosphere, so PATM is forced to 0 and nothing is added;
@@ -1660,7 +1661,7 @@ PRINT_ERROR:
     Private Sub GRD_KeyPress(sender As Object, e As KeyPressEventArgs) Handles GRD.KeyPress
 
         Dim m_KeyChar As Integer = Asc(e.KeyChar)
-        If m_KeyChar = Keys.Return Then
+        If m_KeyChar = Keys.Return AndAlso GRD.CurrentCell IsNot Nothing Then
             ' Enter in the grid opens the same device window as a click on the current row.
             GRD_CellClick(GRD, New DataGridViewCellEventArgs(GRD.CurrentCell.ColumnIndex, GRD.CurrentCell.RowIndex))
             e.Handled = True
