@@ -191,12 +191,11 @@ Friend Class MatchStation
     ''' <summary>
     ''' Writes the file layout that Get_GC60 reads: the version tag, the program version, the four
     ''' numbers, the station type item data, three unit names, the GP block, and then the title,
-    ''' project, prepared-by, reviewed-by and notes lines. Errors are ignored, so a failed write
-    ''' gives no message.
+    ''' project, prepared-by, reviewed-by and notes lines. A failed write shows an error message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
 
         Dim FNO As Short = FreeFile()
 
@@ -225,6 +224,16 @@ Friend Class MatchStation
         CHANGED = 0
 
         On Error GoTo 0
+
+        Exit Sub
+
+SAVE_ERR:
+
+        MsgBox("Unable To Save The File (" & FILE & ").", MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose(FNO)
 
     End Sub
 
@@ -591,6 +600,7 @@ Friend Class MatchStation
         Dim lResult As Short = 0
 
         With GRD_STA
+            If .CurrentCell Is Nothing Then Exit Sub
             Select Case .CurrentCell.ColumnIndex
 
                 Case 7 'FILENAME
@@ -921,7 +931,8 @@ TRAP_ERR:
     End Sub
 
     ''' <summary>
-    ''' Reads the layout written by Save_Data up to the GP block. verno 61 passes 1 to Read_GP_GC60
+    ''' Reads the layout written by Save_Data; for verno 61 the text lines after the GP block are
+    ''' read too. verno 61 passes 1 to Read_GP_GC60
     ''' and verno 60 passes 0. Errors are ignored, so an unreadable file leaves the remaining fields
     ''' unchanged.
     ''' </summary>
@@ -965,6 +976,11 @@ TRAP_ERR:
 
         If verno > 60 Then
             Read_GP_GC60(FNO, GP, 1)
+            LOCAL_TITLE = LineInput(FNO)
+            LOCAL_PROJECT = LineInput(FNO)
+            LOCAL_PREPARED = LineInput(FNO)
+            LOCAL_REVIEWED = LineInput(FNO)
+            LOCAL_NOTES = CalcNotes.Notes_IO(FNO)
         Else
             Read_GP_GC60(FNO, GP, 0)
         End If
