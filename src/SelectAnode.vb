@@ -216,7 +216,7 @@ Friend Class SelectAnode
             If ANODE(I).DISPLAY Then
                 If MakeStr(ANODE(I).MAKE) = TMP_MAN Then
                     If MakeStr(ANODE(I).MTRL) = TMP_MTRL Then
-                        WTSTR = Format(ANODE(I).WT, "0") & " " & MakeStr(ANODE(I).WTUS)
+                        WTSTR = Format(ANODE(I).WT, "") & " " & MakeStr(ANODE(I).WTUS)
                         LST_WT.Items.Add(WTSTR)
                     End If
                 End If
