@@ -250,6 +250,7 @@ Friend Class SelectBackfillModulus
                         Exit For
                     End If
                 Next
+                If ROW_MATCH > 0 Then Exit For
             Next
             If ROW_MATCH > 0 And COL_MATCH > 0 Then
                 ' Routes through the click handler so highlighting and EDIT_ROW/EDIT_COL are set
