@@ -27,7 +27,7 @@ Partial Class SelectData
         ' configure Data Grid
         With GRD
 
-            .ColumnCount = 5
+            .ColumnCount = 4
             ' Clearing the rows lets the form be rebuilt without duplicating the three material
             ' rows.
             .RowCount = 0
