@@ -209,7 +209,7 @@ Partial Friend Class SelectData
             .Rows(MAT_Cnt).Cells(2).Value = "ERW, S"
             .Rows(MAT_Cnt).Cells(3).Value = "ASME B31.8, Gas Transmission and Distribution Piping Systems, 2007."
 
-            ' A106 rows carry the note "S" only. Grades B and C are both written with 35000.
+            ' A106 rows carry the note "S" only. Grade C is the highest of the three, at 40000.
             MATL = "ASTM A106 (A)" : MyVAL = 30000
             MAT_Cnt = .RowCount : .RowCount += 1
             .Rows(MAT_Cnt).Cells(0).Value = MATL
@@ -224,7 +224,7 @@ Partial Friend Class SelectData
             .Rows(MAT_Cnt).Cells(2).Value = "S"
             .Rows(MAT_Cnt).Cells(3).Value = "ASME B31.8, Gas Transmission and Distribution Piping Systems, 2007."
 
-            MATL = "ASTM A106 (C)" : MyVAL = 35000
+            MATL = "ASTM A106 (C)" : MyVAL = 40000
             MAT_Cnt = .RowCount : .RowCount += 1
             .Rows(MAT_Cnt).Cells(0).Value = MATL
             .Rows(MAT_Cnt).Cells(1).Value = Format(MyVAL, X_FRMT)
