@@ -444,6 +444,7 @@ Partial Friend Class SelectData
             .Rows(XROW).Cells(0).Value = XNAME
             .Rows(XROW).Cells(1).Value = Format(XVAL, X_FRMT)
             .Rows(XROW).Cells(2).Value = ""
+            .Rows(XROW).Cells(3).Value = "McGraw Hill, Heat Transfer, 4th Ed."
 
             XNAME = "Asbestos Wool" : XVAL = 0.058
             XROW = .RowCount : .RowCount = .RowCount + 1
