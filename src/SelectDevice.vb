@@ -135,6 +135,7 @@ Friend Class SelectDevice
                     MAX_DX = RLF_CNT
                     For IDX = 1 To MAX_DX
                         'Find the Item Number(Active) for the passed in Code(DevCode_tab) from Property
+                        If RLF(IDX).DISPLAY Then 'this record is available for viewing
                         If MakeStr(RLF(IDX).TYPE) = MakeINP Then
                             'Put the Manufacturer(MAKE), Body(BODY), and Size Type(TYPE) fields into
                             'LST_MAKE,LST_MODEL, LST_ST, LST_BODY, and LST_ORF(Lists) to coorespond with
@@ -145,6 +146,7 @@ Friend Class SelectDevice
                             Set_List(LST_ORF, MakeStr(RLF(IDX).ORIFICE))
                             Set_List(LST_ST, MakeStr(RLF(IDX).TYPE))
                             Exit For 'only need to find 1 instance
+                        End If
                         End If
                     Next IDX
             End Select
