@@ -237,7 +237,9 @@ Friend Class SelectFitting
       End If
     Next
 
-    LST_STC.SelectedIndex = 0
+    If LST_STC.Items.Count > 0 Then
+      LST_STC.SelectedIndex = 0
+    End If
 
     Call Set_App_Wait(0)
 
