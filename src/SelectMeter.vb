@@ -95,9 +95,9 @@ Friend Class SelectMeter
             TEMP_STRING = LineInput(LOAD_IDX)
             Call FNCT_LIST.Set_List(LST_MODEL, TEMP_STRING)
             TEMP_STRING = LineInput(LOAD_IDX)
-            ' The third line is LST_SIZE item data, converted back to a number in the same order
+            ' The third line is LST_STYLE item data, converted back to a number in the same order
             ' in which Apply wrote it.
-            Call FNCT_LIST.Set_List_Itemdata(LST_SIZE, FNCT_CVAL.CVal(TEMP_STRING))
+            Call FNCT_LIST.Set_List_Itemdata(LST_STYLE, FNCT_CVAL.CVal(TEMP_STRING))
             TEMP_STRING = LineInput(LOAD_IDX)
             Call FNCT_LIST.Set_List(LST_CODE, TEMP_STRING)
 
@@ -197,12 +197,12 @@ Friend Class SelectMeter
         ' and close.
         On Error Resume Next
         LOAD_IDX = FreeFile()
-        ' The four lines are always the first tab's manufacturer, model, size item data and code,
+        ' The four lines are always the first tab's manufacturer, model, style item data and code,
         ' even when the choice came from FULL_LIST; Load reads them back in this order.
         FileOpen(LOAD_IDX, INI_PATH & Me.Name & ".ini", OpenMode.Output)
         PrintLine(LOAD_IDX, LST_MAN.Text)
         PrintLine(LOAD_IDX, LST_MODEL.Text)
-        PrintLine(LOAD_IDX, FNCT_LIST.Get_List_Itemdata(LST_SIZE))
+        PrintLine(LOAD_IDX, FNCT_LIST.Get_List_Itemdata(LST_STYLE))
         PrintLine(LOAD_IDX, LST_CODE.Text)
         FileClose(LOAD_IDX)
         On Error GoTo 0
