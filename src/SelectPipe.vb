@@ -141,7 +141,9 @@ Friend Class SelectPipe
                 End If
             End If
         Next I
-        LST_CODE.SelectedIndex = 0
+        If LST_CODE.Items.Count > 0 Then
+            LST_CODE.SelectedIndex = 0
+        End If
         Call Set_App_Wait(0)
     End Sub
 
