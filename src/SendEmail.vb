@@ -284,6 +284,10 @@ Partial Friend Class SendEmail
 
         End With
 
+        'RELEASE THE MESSAGE, ATTACHMENT AND CONNECTION
+        LetterEmail.Dispose()
+        EmailClient.Dispose()
+
         'SET CURSOR BACK TO NORMAL
         Set_App_Wait(False)
 
@@ -303,7 +307,7 @@ Partial Friend Class SendEmail
         Else
 
             'GET REGULAR EXPRESSION FOR EMAIL ADDRESS
-            PATTEMP = "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,4}|[0-9]{1,3})(\]?)$"
+            PATTEMP = "^([a-zA-Z0-9_\-\.\+]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,}|[0-9]{1,3})(\]?)$"
 
             'CHECK EMAIL ADDRESS SYNTAX
             Try
