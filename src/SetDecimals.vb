@@ -73,10 +73,14 @@ Friend Class SetDecimals
 	
 	
 	Private Sub CMD_APPLY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_APPLY.Click
-		' Above 10 the dialog stays open with focus back in the list, so APP_CANCEL and DEC keep
-		' their old values.
+		' Above 10 or below 0 the dialog stays open with focus back in the list, so APP_CANCEL and
+		' DEC keep their old values.
 		If CVal(LST.Text) > 10 Then
 			MsgBox("The Maximum Number Of Decimals Is Ten (10) - Try Again.", 16, "LantaNia Error...")
+			LST.Focus()
+            Exit Sub
+		ElseIf CVal(LST.Text) < 0 Then
+			MsgBox("The Minimum Number Of Decimals Is Zero (0) - Try Again.", 16, "LantaNia Error...")
 			LST.Focus()
             Exit Sub
         Else
