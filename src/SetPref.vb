@@ -387,6 +387,7 @@ Friend Class SetPref
             ' row, focus goes to Cancel, which raises LostFocus on the combo.
             Case 13
                 LST_DEC_SelectedIndexChanged(sender, New System.EventArgs())
+                Call Save_Edit()
                 Call Next_Cell(EDIT_ROW, EDIT_COL)
 
             ' Escape asks Hide_Edit not to save the combo's text into the cell.
@@ -446,13 +447,14 @@ Friend Class SetPref
 
     End Sub
     ''' <summary>
-    ''' A nonzero SAVE first writes the combo text into the cell at EDIT_ROW. EDIT_ROW is not reset
-    ''' here, so later saving calls rewrite that same cell with the combo's current text.
+    ''' A nonzero SAVE first writes the combo text into the cell at EDIT_ROW. EDIT_ROW is then reset,
+    ''' so later saving calls leave the cells alone until Place_Edit picks a row again.
     ''' </summary>
     Public Sub Hide_Edit(ByRef SAVE As Short)
 
         'CHECK FOR SAVING
         If (SAVE) Then Call Save_Edit()
+        EDIT_ROW = -1
         'HIDE EDIT BOX & INDICATE NO SPECIAL EDIT OPERATION BUTTON IS ACTIVE
         LST_DEC.Visible = False
 
