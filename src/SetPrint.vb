@@ -109,7 +109,7 @@ Friend Class SetPrint
 		DAT_SIZE.BackColor = Set_VB_Color(&H80FFFF)
 		
 		'SET CANCEL FLAG
-		APP_CANCEL = 0
+		APP_CANCEL = -1
 		' Focus set here may not take before the form is visible, so SetPrint_Shown sets it again.
 		Me.ActiveControl = DAT_TM
 		DAT_TM.Focus()
