@@ -407,7 +407,7 @@ Partial Class SetProp
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton = Me.CMD_PATH
+        Me.CancelButton = Me.CMD_CANCEL
         Me.ClientSize = New System.Drawing.Size(470, 365)
         Me.Controls.Add(Me.CMD_HELP)
         Me.Controls.Add(Me.CMD_PATH)

@@ -96,8 +96,8 @@ Friend Class SetProp
     ''' </summary>
     Private Sub Lbl_path_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LBL_PATH.Click
         SetPath.ShowDialog(Me) 'LET USER SELECT A PATH
-        ' CMD_PATH carries DialogResult Cancel and is the form's CancelButton, so resetting
-        ' DialogResult to None keeps this dialog open after the nested path dialog returns.
+        ' CMD_PATH carries DialogResult Cancel, so resetting DialogResult to None keeps this
+        ' dialog open after the nested path dialog returns.
         DialogResult = System.Windows.Forms.DialogResult.None
 
         '---PUT PATH & NAME ON SCREEN----------------------------------------------------
@@ -212,8 +212,7 @@ Friend Class SetProp
     End Sub
 
     ''' <summary>
-    ''' Also reached by Escape, because this button is the CancelButton. After the folder changes,
-    ''' the label and lists are refreshed from the new PROP_PATH.
+    ''' After the folder changes, the label and lists are refreshed from the new PROP_PATH.
     ''' </summary>
     Private Sub Cmd_paths_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PATH.Click
         SetPath.ShowDialog(Me)
