@@ -109,13 +109,14 @@ Friend Class SetProp
     ''' <summary>
     ''' Checks the tables in a fixed order: fitting, pipe, regulator, valve, relief, meter, EFV,
     ''' anode. Each global is assigned as soon as its file is found. If a later check fails, the
-    ''' earlier globals keep their new names, but Read_Prop is not called and the form stays open.
+    ''' earlier globals are set back to their previous names, Read_Prop is not called and the form stays open.
     ''' </summary>
     Private Sub Cmd_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CLOSE.Click
 
         '---SAVE PROPERTY DATA-----------------------------------------------------------
 
         Dim PROP_TEMP As String 'TEMP PROPERTY STRING, I.E. NAME, PATH ETC.
+        Dim OLD_PROP() As String = {FITTING_PROP, PIPE_PROP, REG_PROP, VALVE_PROP, RLF_PROP, METER_PROP, EFV_PROP, ANODE_PROP}
 
         '---CHECK TO SEE IF PROP FILE EXIST IN CURRENT PROP PATH------------------------
 
@@ -139,6 +140,7 @@ Friend Class SetProp
             PIPE_PROP = MakeStr(LST_PIPE.Text)
         Else
             MsgBox("Selected Pipe Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -148,6 +150,7 @@ Friend Class SetProp
             REG_PROP = MakeStr(LST_REG.Text)
         Else
             MsgBox("Selected Regulator Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -157,6 +160,7 @@ Friend Class SetProp
             VALVE_PROP = MakeStr(LST_VALVE.Text)
         Else
             MsgBox("Selected Valve Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -166,6 +170,7 @@ Friend Class SetProp
             RLF_PROP = MakeStr(LST_RLFV.Text)
         Else
             MsgBox("Selected Relief Valve Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -175,6 +180,7 @@ Friend Class SetProp
             METER_PROP = MakeStr(LST_METER.Text)
         Else
             MsgBox("Selected Meter Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -184,6 +190,7 @@ Friend Class SetProp
             EFV_PROP = MakeStr(LST_EFV.Text)
         Else
             MsgBox("Selected EFV Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -193,6 +200,7 @@ Friend Class SetProp
             ANODE_PROP = MakeStr(LST_ANODE.Text)
         Else
             MsgBox("Selected Anode Property Table Does Not Exist.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
+            Call Restore_Props(OLD_PROP)
             Exit Sub
         End If
 
@@ -226,9 +234,18 @@ Friend Class SetProp
         Call Show_Help_PDF(Me.Name)
     End Sub
     Private Sub Cmd_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CANCEL.Click
-        ' Leaves the globals as they are, apart from any names already assigned by a Close attempt
-        ' that failed partway.
+        ' Leaves the globals as they are.
         Me.Close()
+    End Sub
+    Private Sub Restore_Props(ByVal OLD_PROP() As String)
+        FITTING_PROP = OLD_PROP(0)
+        PIPE_PROP = OLD_PROP(1)
+        REG_PROP = OLD_PROP(2)
+        VALVE_PROP = OLD_PROP(3)
+        RLF_PROP = OLD_PROP(4)
+        METER_PROP = OLD_PROP(5)
+        EFV_PROP = OLD_PROP(6)
+        ANODE_PROP = OLD_PROP(7)
     End Sub
     Private Sub Set_ToolTips()
         ' A zero in PREF(3) turns tooltips off for this screen.
