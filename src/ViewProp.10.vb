@@ -316,9 +316,8 @@ EXIT1:
         RVER_STR = "GC.6.0"
         SLK_STR = FNCT_APP.Init_Str(4)
 
-        ' Write errors are skipped, so a failed open or put gives no message and the save may be
-        ' incomplete.
-        On Error Resume Next
+        ' A failed open or put stops the save, closes the file and shows a message.
+        On Error GoTo WRITE_FAIL
 
         F = FreeFile()
         FileOpen(F, FILENAME, OpenMode.Random, , , Len(RLF_REC)) 'create the table file
@@ -380,6 +379,12 @@ EXIT1:
         On Error GoTo 0
 
         Exit Sub
+
+WRITE_FAIL:
+        On Error Resume Next
+        FileClose(F)
+        On Error GoTo 0
+        MsgBox("Relief Valve Property Table File Could Not Be Saved.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
     End Sub
 
     ''' <summary>
