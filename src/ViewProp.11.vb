@@ -357,7 +357,7 @@ Partial Friend Class ViewProp
         '----------------------------------------------------------
         'OPEN THE FILE
         '----------------------------------------------------------
-        On Error Resume Next
+        On Error GoTo Write_Meter_Error
         NEWFILE = FreeFile()
         FileOpen(NEWFILE, FILENAME, OpenMode.Random, , , Len(MTR_DATA))
         ' Format with an empty pattern gives the plain text of LOCKED; for example, 1 gives "1".
@@ -467,6 +467,10 @@ Partial Friend Class ViewProp
         ' here line up with the readers' FileGet positions.
         FileClose(NEWFILE)
         On Error GoTo 0
+        Exit Sub
+Write_Meter_Error:
+        MsgBox("Meter Property Table Could Not Be Saved.", MsgBoxStyle.Critical, "LantaNia Error...")
+        FileClose(NEWFILE)
     End Sub
         
     ''' <summary>
