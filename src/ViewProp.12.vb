@@ -259,9 +259,9 @@ Partial Friend Class ViewProp
         With GRD_PROP
             UNITS = FNCT_APP.Init_Str(4)
 
-            ' Errors are skipped from here on, so a file that cannot be opened gives no message
-            ' and the method returns normally.
-            On Error Resume Next
+            ' From here on, a file that cannot be opened or written is reported by the handler at
+            ' the end of the method.
+            On Error GoTo WRITE_FAILED
 
             FN = FreeFile()
             FileOpen(FN, FILENAME, OpenMode.Random, , , Len(EFV_RECORD))
@@ -313,6 +313,11 @@ Partial Friend Class ViewProp
 
             On Error GoTo 0
         End With
+        Exit Sub
+
+WRITE_FAILED:
+        If (FN <> 0) Then FileClose(FN)
+        MsgBox("EFV Property Table File Could Not Be Saved.", 16, "LantaNia Error...")
     End Sub
 
     ''' <summary>
@@ -379,8 +384,8 @@ Partial Friend Class ViewProp
 
     ''' <summary>
     ''' Compressor counterpart of Read_EFV_GC60. It uses CLUT_DATA records with the same rules:
-    ''' header at record 1, insert or append, and renumbering at the end. No On Error Resume Next is
-    ''' active here, so a failing file operation raises to the caller.
+    ''' header at record 1, insert or append, and renumbering at the end. A failing file operation
+    ''' closes the file and is reported with a message.
     ''' </summary>
     Public Sub Read_Comp_GC60(ByRef START_ROW As Short, Optional ByRef FILE_NAME As String = "")
 
@@ -402,6 +407,7 @@ Partial Friend Class ViewProp
         DISP_STR = ""
 
         FN = FreeFile()
+        On Error GoTo READ_FAILED
         FileOpen(FN, FILE_NAME, OpenMode.Random, , , Len(RECORD))
         ' Example: a header plus three compressor records gives REC_COUNT 4, so records 2 to 4
         ' fill three rows.
@@ -469,6 +475,12 @@ Partial Friend Class ViewProp
             Next
         End If
 
+        Exit Sub
+
+READ_FAILED:
+        FileClose(FN)
+        MsgBox("Compressor Property Table File Could Not Be Read.", 16, "LantaNia Error...")
+
     End Sub
 
     ''' <summary>
@@ -492,8 +504,8 @@ Partial Friend Class ViewProp
 
             UNITS = FNCT_APP.Init_Str(4)
 
-            ' Errors are skipped from here on; an open or write failure gives no message.
-            On Error Resume Next
+            ' From here on, an open or write failure is reported by the handler at the end.
+            On Error GoTo WRITE_FAILED
 
             FN = FreeFile()
             FileOpen(FN, FILENAME, OpenMode.Random, , , Len(RECORD))
@@ -536,6 +548,11 @@ Partial Friend Class ViewProp
 
             On Error GoTo 0
         End With
+        Exit Sub
+
+WRITE_FAILED:
+        If (FN <> 0) Then FileClose(FN)
+        MsgBox("Compressor Property Table File Could Not Be Saved.", 16, "LantaNia Error...")
     End Sub
 
 End Class
