@@ -252,8 +252,8 @@ ExitForm:
             LEN_UNLK = 4
             STAT_STR = Init_Str(4)
 
-            ' Errors from opening or writing are skipped from here on, so a failed save shows no
-            ' message.
+            ' Errors from opening or writing are skipped from here on and reported once the file
+            ' is closed.
             On Error Resume Next
             WRECORD = FreeFile()
             FileOpen(WRECORD, FILENAME, OpenMode.Random, , , Len(DATA))
@@ -304,6 +304,7 @@ ExitForm:
             Next I
 
             FileClose(WRECORD)
+            If Err.Number <> 0 Then MsgBox("Well Property Table Could Not Be Saved.", MsgBoxStyle.Critical, "LantaNia Error...")
             On Error GoTo 0
         End With
 
@@ -460,7 +461,7 @@ ExitForm:
 
     ''' <summary>
     ''' Saves the anode grid in the GC.6.0 layout: a header carrying the signature and lock digit,
-    ''' then one ALUT_DATA record per grid row. Errors are skipped after On Error Resume Next.
+    ''' then one ALUT_DATA record per grid row. Errors after On Error Resume Next are reported once the file is closed.
     ''' </summary>
     Public Sub Write_Anode(ByRef FILENAME As String)
 
@@ -548,6 +549,7 @@ ExitForm:
             Next I
 
             FileClose(WRECORD)
+            If Err.Number <> 0 Then MsgBox("Anode Property Table Could Not Be Saved.", MsgBoxStyle.Critical, "LantaNia Error...")
             On Error GoTo 0
         End With
 
