@@ -97,9 +97,8 @@ Partial Friend Class ViewProp
     '===========================================================================================================================
     Sub Read_Fit_GC40(ByRef START_ROW As Short, Optional ByRef FILE_NAME As String = "")
 
-        ' Uses the same load and insert scheme as Read_Pipe_GC40 for fitting records. Errors
-        ' raised while reading are skipped under On Error Resume Next until the handler is reset
-        ' after the file closes.
+        ' Uses the same load and insert scheme as Read_Pipe_GC40 for fitting records. An error
+        ' raised while reading closes the file and is reported with a message.
         Dim X, Row As Short
         Dim MAX_REC As Short
         Dim FLUT As DATA_PROP_GC40.FLUT_DATA_40
@@ -109,7 +108,7 @@ Partial Friend Class ViewProp
 
         'LOAD VARIABLES
 
-        On Error Resume Next
+        On Error GoTo READ_FAILED
 
         ITM = FreeFile()
         FileOpen(ITM, FILE_NAME, OpenMode.Random, , , Len(FLUT))
@@ -165,6 +164,12 @@ Partial Friend Class ViewProp
                 GRD_PROP.Rows(X).Cells(0).Value = X + 1
             Next
         End If
+
+        Exit Sub
+
+READ_FAILED:
+        FileClose(ITM)
+        MsgBox("Fitting Property Table File Could Not Be Read.", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
@@ -256,7 +261,7 @@ Partial Friend Class ViewProp
 
         'LOAD VARIABLES
 
-        On Error Resume Next
+        On Error GoTo READ_FAILED
 
         ITM = FreeFile()
         FileOpen(ITM, FILE_NAME, OpenMode.Binary, , , Len(RLUT))
@@ -324,6 +329,12 @@ Partial Friend Class ViewProp
                 GRD_PROP.Rows(X).Cells(0).Value = X + 1
             Next
         End If
+
+        Exit Sub
+
+READ_FAILED:
+        FileClose(ITM)
+        MsgBox("Regulator Property Table File Could Not Be Read.", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
