@@ -273,10 +273,9 @@ Partial Class ViewProp
             ' TYPE field.
             STR1 = Init_Str(4)
 
-            ' From here on, any statement that raises an error is skipped and execution continues
-            ' with the next one, so the loop and FileClose are still reached; a failed cell read
-            ' leaves that field holding its previous value.
-            On Error Resume Next
+            ' From here on, any statement that raises an error jumps to WRITE_ERR, which closes the
+            ' file and reports that the table was not saved.
+            On Error GoTo WRITE_ERR
 
             ' FreeFile returns an unused file number, so this open does not clash with files
             ' already open elsewhere.
@@ -378,13 +377,16 @@ Partial Class ViewProp
                 ' after the header record for the first row.
                 FilePut(RET, SAVEDATA)
             Next
-            ' Closing here flushes the records to disk; FileClose is reached even when earlier
-            ' statements failed.
+            ' Closing here flushes the records to disk; when an earlier statement fails, WRITE_ERR
+            ' closes the file instead.
             FileClose(RET)
-            ' Restores normal error raising, so errors after the save are no longer silently
-            ' skipped.
+            ' Restores normal error raising once the save is complete.
             On Error GoTo 0
         End With
+        Exit Sub
+WRITE_ERR:
+        FileClose(RET)
+        MsgBox("Fitting Property Table Could Not Be Saved.", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     ''' <summary>
     ''' Builds the meter layout with rated capacity, velocity, meter factor, differential and
