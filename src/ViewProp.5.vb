@@ -141,9 +141,8 @@ Partial Friend Class ViewProp
                             CUR_WID = PAGE_COL_WID(COL)
                             WID_POS = COL_WID + COL_MARG
                             PRINT_Y = LAST_Y
-                            ' The cell must hold a value; ToString on an empty cell raises an
-                            ' error, which goes to the retry/cancel prompt.
-                            PRINT_STR = GRD.Rows(ROW_NUM).Cells(COL).Value.ToString
+                            ' An empty cell prints as blank text.
+                            PRINT_STR = Convert.ToString(GRD.Rows(ROW_NUM).Cells(COL).Value)
                             WID_POS = COL_WID + COL_MARG
                             Do_Print_Fit(WID_POS, PAGE_COL_WID(COL), PRINT_STR, 1, 0, 0)
                         End If
@@ -364,7 +363,7 @@ PRINT_TABLE_ERR:
 
         Select Case ACTION
             Case 0, 2
-                If UCase(Right_Str(APP_PATH, 4)) <> UCase(Right_Str(EXTENSION, 4)) Then APP_PATH = APP_PATH & EXTENSION
+                If UCase(Right_Str(APP_PATH, 4)) <> UCase(Right_Str(EXTENSION, 4)) Then APP_PATH = APP_PATH & Right_Str(EXTENSION, 4)
                 ' Stops before File_BackUp and Kill_File, so a read-only target is left untouched.
                 If Ck_Readonly(APP_PATH) = True Then
                     MsgBox("The File Named " & APP_PATH & " Is Read-Only & Cannot Be Saved.", vbCritical, "LantaNia Error...")
