@@ -100,7 +100,7 @@ Partial Class ViewProp
                 Case 8 : SPEC_FILE = SPEC_PATH & "efv\" & SPEC_NAME
                 Case 9
             End Select
-            If SPEC_NAME = "" Then MsgBox("No Specification Assigned.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
+            If SPEC_FILE = "" Then MsgBox("No Specification Assigned.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
             '^ - CHECK EXISTENCE AND DISPLAY SPECIFICATION
             FLAG = 0
             ' File_Ck decides whether the path exists before the shell is asked to open it.
@@ -146,7 +146,7 @@ Partial Class ViewProp
                     LINE_STR = LINE_STR & LINEFEED
                 End If
             Next I
-            My.Computer.Clipboard.SetText(LINE_STR)
+            If Len(LINE_STR) Then My.Computer.Clipboard.SetText(LINE_STR)
             Set_App_Wait(0)
             MsgBox("The Property Table Contents Have Been Saved To The Clipboard.", MsgBoxStyle.Information, "LantaNia Message...")
         End With
