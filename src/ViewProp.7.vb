@@ -161,9 +161,9 @@ EXIT_FIT:
         On Error Resume Next
         FILE_NUM = FreeFile()
         FileOpen(FILE_NUM, FILE_NAME, OpenMode.Random, , , Len(FD))
-        ' The division result is rounded into a Short. For example, a file of 5 record lengths
-        ' gives NR = 5, which means one header record and data records 2 to 5.
-        NR = LOF(FILE_NUM) / Len(FD)
+        ' Integer division drops any trailing partial record. For example, a file of 5 record
+        ' lengths gives NR = 5, which means one header record and data records 2 to 5.
+        NR = LOF(FILE_NUM) \ Len(FD)
 
         If START_ROW = -1 Then
             GRD_PROP.Rows.Clear()
@@ -181,7 +181,12 @@ EXIT_FIT:
 
         For N2 = 2 To NR
 
+            Err.Clear()
             FileGet(FILE_NUM, FD, N2)
+            If Err.Number <> 0 Then
+                MsgBox("Fitting Property Table Record Could Not Be Read.", MsgBoxStyle.Critical, "LantaNia Error...")
+                Exit For
+            End If
 
             If INS_FLAG Then
                 GRD_PROP.Rows.Insert(SR)
