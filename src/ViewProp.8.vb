@@ -236,7 +236,8 @@ Partial Friend Class ViewProp
   ''' <summary>
   ''' Opens a valve table file, picks a reader from its extension and header, fills GRD_PROP from
   ''' START_ROW, and then applies the lock flag from the header. Returns 0 on success and -1 for an
-  ''' unknown header; a missing file also returns 0 and leaves the grid untouched.
+  ''' unknown header or a GC.6.0 file that cannot be read; a missing file also returns 0 and leaves
+  ''' the grid untouched.
   ''' </summary>
   Public Function Read_Valve(ByRef START_ROW As Short, ByRef FILE_NAME As String) As Short
     '------------------------------------------------------------------------------------------------------------
@@ -301,7 +302,13 @@ Partial Friend Class ViewProp
       Select Case VSN_NO
         Case "GC.6.0"
           Set_App_Wait(True)
-          Read_Vlv_GC60(START_ROW, FILE_NAME)
+          Try
+            Read_Vlv_GC60(START_ROW, FILE_NAME)
+          Catch ex As Exception
+            MsgBox("Valve Property Table File Could Not Be Read.", MsgBoxStyle.Critical, "LantaNia Error...")
+            ERR_STAT = -1
+            GoTo FNCT_EXIT
+          End Try
         Case "GC.5.3"
           Set_App_Wait(True)
           Read_Vlv_GC53(START_ROW, FILE_NAME)
@@ -372,7 +379,7 @@ FNCT_EXIT:
     DAT = VLV(0)
 
     ' OPEN THE FILE ***************************************************************
-    On Error Resume Next
+    On Error GoTo READ_FAIL
     DISP_FL = FreeFile()
     FileOpen(DISP_FL, FILE_NAME, OpenMode.Random, , , Len(DAT))
     ' Record count is file length over record length, rounded; for example, a 1,200-byte file with
@@ -462,6 +469,12 @@ FNCT_EXIT:
         GRD_PROP.Rows(CNT).Cells(0).Value = CNT + 1
       Next
     End If
+    Exit Sub
+
+READ_FAIL:
+    ' Close the file and pass the error on to the caller.
+    FileClose(DISP_FL)
+    Err.Raise(Err.Number, Err.Source, Err.Description)
 
   End Sub
 
