@@ -22,9 +22,9 @@ Partial Friend Class ViewProp
             'GET THE DEFAULT CODE and CV ASSIGNMENT BLOCK
             STR3 = FNCT_APP.Init_Str(4)
 
-            ' From here on, errors are ignored, so a file that cannot be opened or written gives
-            ' no message and the method just returns. On Error GoTo 0 restores normal handling
-            ' after the file is closed.
+            ' From here on, errors are ignored until the file is closed, and a file that could not
+            ' be opened or written is then reported with a message. On Error GoTo 0 restores normal
+            ' handling after the file is closed.
             On Error Resume Next
 
             FNBR = FreeFile()
@@ -72,6 +72,10 @@ Partial Friend Class ViewProp
             Next
 
             FileClose(FNBR)
+
+            If Err.Number <> 0 Then
+                MsgBox("Valve Property Table Could Not Be Written.", MsgBoxStyle.Critical, "LantaNia Error...")
+            End If
 
             On Error GoTo 0
 
@@ -447,8 +451,8 @@ Partial Friend Class ViewProp
             'GET THE DEFAULT CODE and CV ASSIGNMENT BLOCK
             STR3 = FNCT_APP.Init_Str(4)
 
-            ' Errors are ignored until the file is closed, so a failed open or write ends
-            ' silently.
+            ' Errors are ignored until the file is closed, and a failed open or write is then
+            ' reported with a message.
             On Error Resume Next
 
             FNBR = FreeFile()
@@ -508,6 +512,10 @@ Partial Friend Class ViewProp
             Next
 
             FileClose(FNBR)
+
+            If Err.Number <> 0 Then
+                MsgBox("Regulator Property Table Could Not Be Written.", MsgBoxStyle.Critical, "LantaNia Error...")
+            End If
 
             On Error GoTo 0
 
