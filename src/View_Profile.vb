@@ -229,8 +229,8 @@ Friend Class View_Profile
     TB_2.Text = "Fill Rate"
     TB_3.Text = "Fill Velocity"
 
-    ' The fill log is read into a fixed capacity of 10000 records; unlike the vent reader, this
-    ' reader does not grow the arrays.
+    ' The fill log starts at a capacity of 10000 records; like the vent reader, this reader grows
+    ' the arrays as needed.
     REC_MAX = 10000
     COMBO_TXT = 0
 
@@ -248,7 +248,7 @@ Friend Class View_Profile
     ' Each record holds time, pressure, flow, volume and velocity. A time of -99 marks the end of
     ' the records, and EOF ends short files early; REC_CNT counts only records whose time was not
     ' the sentinel.
-    For I = 1 To REC_MAX
+    For I = 1 To Integer.MaxValue
       If EOF(F_NO) Then
         Exit For
         'Small files will give EOF
@@ -256,6 +256,14 @@ Friend Class View_Profile
       Input(F_NO, DUMMY_D)
       If DUMMY_D = -99 Then Exit For
       REC_CNT = I
+      If I > REC_MAX Then
+        REC_MAX = I + REC_MAX
+        ReDim Preserve X(REC_MAX)
+        ReDim Preserve P(REC_MAX)
+        ReDim Preserve Q(REC_MAX)
+        ReDim Preserve V(REC_MAX)
+        ReDim Preserve VEL(REC_MAX)
+      End If
       X(I) = CSng(DUMMY_D)
       Input(F_NO, P(I))
       Input(F_NO, Q(I))
@@ -326,11 +334,21 @@ Friend Class View_Profile
       TB.TabPages(TAB_IDX).Show()
     Next TAB_IDX
 
-    PICT_0.CreateGraphics.Clear(PICT_0.BackColor)
-    PICT_1.CreateGraphics.Clear(PICT_1.BackColor)
-    PICT_2.CreateGraphics.Clear(PICT_2.BackColor)
-    PICT_3.CreateGraphics.Clear(PICT_3.BackColor)
-    PICT_4.CreateGraphics.Clear(PICT_4.BackColor)
+    Using G As Graphics = PICT_0.CreateGraphics
+      G.Clear(PICT_0.BackColor)
+    End Using
+    Using G As Graphics = PICT_1.CreateGraphics
+      G.Clear(PICT_1.BackColor)
+    End Using
+    Using G As Graphics = PICT_2.CreateGraphics
+      G.Clear(PICT_2.BackColor)
+    End Using
+    Using G As Graphics = PICT_3.CreateGraphics
+      G.Clear(PICT_3.BackColor)
+    End Using
+    Using G As Graphics = PICT_4.CreateGraphics
+      G.Clear(PICT_4.BackColor)
+    End Using
 
   End Sub
 
@@ -809,15 +827,20 @@ Friend Class View_Profile
 
     Call Set_App_Wait(-1)
 
-    ' Clipboard failures are ignored here and execution continues to the wait reset and the
-    ' message.
+    ' Clipboard failures are caught here; execution continues to the wait reset and the user is
+    ' told whether the copy succeeded.
     On Error Resume Next
     My.Computer.Clipboard.Clear()
     ' The image copied is the bitmap built by the tab handler, so it matches what is displayed.
     My.Computer.Clipboard.SetImage(PICT_FILE.Image)
+    Dim COPY_ERR As Integer = Err.Number
     On Error GoTo 0
 
     Call Set_App_Wait(0)
+    If COPY_ERR <> 0 Then
+      MsgBox("Displayed Profile Could Not Be Saved To Clipboard.", vbExclamation, "LantaNia Message...")
+      Exit Sub
+    End If
     MsgBox("Displayed Profile Saved To Clipboard.", vbInformation, "LantaNia Message...")
 
   End Sub
@@ -1211,9 +1234,13 @@ PRINT_ERROR:
     'Clear the current PictureBox for graphics:
     If PICT_FILE.Height > 0 And PICT_FILE.Width > 0 Then
       ' A zero-size box is skipped, because a bitmap needs positive dimensions.
+      Dim OLD_IMG As Image = PICT_FILE.Image
       PICT_FILE.Image = New Bitmap(PICT_FILE.Width, PICT_FILE.Height)
+      If OLD_IMG IsNot Nothing Then OLD_IMG.Dispose()
       Dim GRAPH As Graphics = Graphics.FromImage(PICT_FILE.Image)
-      GRAPH.FillRectangle(New SolidBrush(PICT_FILE.BackColor), PICT_FILE.ClientRectangle)
+      Using FILL_BRUSH As New SolidBrush(PICT_FILE.BackColor)
+        GRAPH.FillRectangle(FILL_BRUSH, PICT_FILE.ClientRectangle)
+      End Using
       Call Draw_Profile(GRAPH, Me.Font)
       GRAPH.Dispose()
     End If
