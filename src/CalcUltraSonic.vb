@@ -785,9 +785,8 @@ L9:
     ''' reading of saved files.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
-        ' Errors are ignored, so a failed open or write leaves a partial file or none, with no
-        ' message.
-        On Error Resume Next
+        ' A failed open or write shows a message, and the file is closed.
+        On Error GoTo L9
         Dim FILE_NO As Short
         FILE_NO = VB.FreeFile
         FileOpen(FILE_NO, FILE, OpenMode.Output)
@@ -826,6 +825,13 @@ L9:
         FileClose(FILE_NO)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+L9:
+        VB.MsgBox("Unable To Save Calculation File - " & FILE, VB.MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume L8
+L8:
+        On Error Resume Next
+        FileClose(FILE_NO)
     End Sub
     ''' <summary>
     ''' Marks the results stale after any input change: CALC_DONE goes to 0 and the button shows
@@ -1251,6 +1257,7 @@ L1:
                     End If
                 End If
                 Call CK_Calc()
+                Exit Sub
             End If
         End If
         ' Also runs during loading; there Clear_Form sets CHANGED but leaves the button alone.
@@ -1297,6 +1304,7 @@ L1:
                     End If
                 End If
                 Call CK_Calc()
+                Exit Sub
             End If
         End If
         Call Clear_Form()
