@@ -544,14 +544,14 @@ ERROR_LABEL:
     ''' <summary>
     ''' Line order here is the file format that Get_GC60 reads back: header, program version, six
     ''' numbers, six list texts, CALC_ITEM, the base property block, four text fields and the notes.
-    ''' Reordering any line breaks loading. With Resume Next, a failing write is skipped and the
-    ''' rest continue.
+    ''' Reordering any line breaks loading. A failing open or write shows a message and the file
+    ''' is closed.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
 
         Dim OUTFILE As Short
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERROR
         OUTFILE = FreeFile()
         FileOpen(OUTFILE, FILE, OpenMode.Output)
 
@@ -586,6 +586,14 @@ ERROR_LABEL:
         CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        MsgBox("Unable To Save Calculation File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose(OUTFILE)
 
     End Sub
 
@@ -1331,6 +1339,8 @@ PRINT_LABEL:
         LOCAL_PROJECT = LineInput(OUTFILE)
         LOCAL_PREPARED = LineInput(OUTFILE)
         LOCAL_REVIEWED = LineInput(OUTFILE)
+        ' A missing or short file fails at the latest on the line above.
+        If Err.Number <> 0 Then MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
         LOCAL_NOTES = My.Forms.CalcNotes.Notes_IO(OUTFILE)
 
         FileClose(OUTFILE)
