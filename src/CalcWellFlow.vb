@@ -53,6 +53,7 @@ Friend Class CalcWellFlow
     ''' button prompts to save only while it is nonzero and a file name exists.
     ''' </summary>
     Dim CHANGED As Short
+    Dim SAVE_ERR As Short
     ''' <summary>
     ''' Base conditions shared by the base-conditions dialog, the file readers and writers,
     ''' Calculate and the printout. Its PATM_METHOD decides whether the Z row is disabled, holds an
@@ -362,13 +363,14 @@ ERROR_HANDLER:
     ''' Writes the layout that Get_GC60 reads. The order is: version tag; eight numbers (flow,
     ''' shut-in, flowing, Z, factor, coefficient, exponent, well count); unit texts for Q, P, E and
     ''' Z; the calc item; GP; then title, project, prepared, reviewed and notes. Any change in order
-    ''' must be matched in Get_GC60. Under Resume Next a failed open or write is not reported.
+    ''' must be matched in Get_GC60. A failed open or write is reported and the file is closed.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
 
         Dim FILENO As Short
 
-        On Error Resume Next
+        SAVE_ERR = 0
+        On Error GoTo SAVE_ERROR
 
         FILENO = FreeFile()
         FileOpen(FILENO, FILE, OpenMode.Output)
@@ -404,6 +406,17 @@ ERROR_HANDLER:
         FileClose(FILENO)
         CHANGED = 0
 
+        On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        SAVE_ERR = 1
+        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose(FILENO)
         On Error GoTo 0
 
     End Sub
@@ -1042,12 +1055,12 @@ PRINT_ERROR:
         Dim RESPONSE As String
 
         ' Any response other than "CANCEL" saves to FILE_NAME as it stands after File_IO, and the
-        ' caption is updated.
+        ' caption is updated when the save succeeds.
         RESPONSE = File_IO(2, FILE_EXT, FILE_NAME, FORM_TITLE, 1)
 
         If RESPONSE <> "CANCEL" Then
             Call Save_Data(FILE_NAME)
-            Me.Text = FORM_TITLE & " - " & LCase(FILE_NAME) & "..."
+            If SAVE_ERR = 0 Then Me.Text = FORM_TITLE & " - " & LCase(FILE_NAME) & "..."
         End If
 
     End Sub
