@@ -209,10 +209,10 @@ Friend Class CalcZFactor
 
         Select Case ZCALC
             ' A result of exactly 0 means Calc_ZF does not handle this method; negative results
-            ' mean a calculation error.
+            ' other than the out-of-range codes -116 to -100 mean a calculation error.
             Case 0
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
-            Case Is < 0
+            Case Is < -116, -99.5 To 0
                 MsgBox("An Error Occurred Calculating The Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
             Case Else
                 ' Base compressibility uses base pressure and base temperature for both the
@@ -539,12 +539,12 @@ Friend Class CalcZFactor
 	''' <summary>
 	''' Field order here must match Get_GC60: tag, program version, three numbers, four unit texts,
 	''' method item data, GP block, then title, project, prepared, reviewed and notes. Any I/O error
-	''' is skipped by On Error Resume Next, so a failed save shows no message.
+	''' stops the save with a message, and the file is closed.
 	''' </summary>
 	Public Sub Save_Data(ByRef FILE As String)
 		Dim FILENO As Short
 		
-		On Error Resume Next
+		On Error GoTo SAVE_ERROR
 		
 		FILENO = FreeFile
         FileOpen(FILENO, FILE, OpenMode.Output)
@@ -573,6 +573,14 @@ Friend Class CalcZFactor
         CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        MsgBox("Unable To Save Calculation File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose((FILENO))
 
     End Sub
 
