@@ -243,11 +243,11 @@ Friend Class MatchDev
     ''' <summary>
     ''' Writes the layout that Get_GC60 reads back in the same order: version tag, program version,
     ''' the eight numbers, type item data, maker, five unit texts, base properties, then title,
-    ''' project, prepared, reviewed and notes. On Error Resume Next lets a write failure pass
-    ''' without any message.
+    ''' project, prepared, reviewed and notes. A write failure shows a message and the file is
+    ''' closed.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
-        On Error Resume Next
+        On Error GoTo SAVE_ERROR
 
         Dim X As Short
         X = FreeFile()
@@ -283,6 +283,14 @@ Friend Class MatchDev
         FileClose(X)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        MsgBox("Unable To Save File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose(X)
     End Sub
 
     Sub Turn_Off_Match()
@@ -540,7 +548,7 @@ Friend Class MatchDev
             Case 11
                 PATM_U = UNIT_LST_ZUS.Text
                 PATM_FACT = Calc_Fact("PUS", PATM_U, 0)
-                PATM = PATM_FACT
+                PATM = CVal(DAT_Z.Text) * PATM_FACT
             Case Else
                 PATM = Calc_Patm(ZF, ZF, GP.PATM_METHOD)
         End Select
@@ -814,9 +822,9 @@ L2:
                         For I = 0 To .RowCount - 1
                             COLHDR1 = "   " & .Rows(I).Cells(0).Value
                             COLHDR2 = .Rows(I).Cells(1).Value & "/" & .Rows(I).Cells(2).Value
-                            COLHDR3 = .Rows(I).Cells(3).Value
-                            COLHDR4 = .Rows(I).Cells(4).Value & "/" & .Rows(I).Cells(5).Value
-                            COLHDR5 = .Rows(I).Cells(6).Value
+                            COLHDR3 = .Rows(I).Cells(4).Value
+                            COLHDR4 = .Rows(I).Cells(5).Value & "/" & .Rows(I).Cells(6).Value
+                            COLHDR5 = .Rows(I).Cells(7).Value
                             Do_Print_Five_Line("", COLHDR1, "", COLHDR2, "", COLHDR3, "", COLHDR4, "", COLHDR5, PRINT_DATA_FORMAT, 20, 15, 10, 15, 40)
                         Next I
                     End With
@@ -1566,7 +1574,7 @@ SKIP_MATCH:
         Select Case KeyAscii
             ' Enter opens the current row's device, just as a click would.
             Case Keys.Return
-                GRD_CellClick(GRD, New DataGridViewCellEventArgs(GRD.CurrentCell.ColumnIndex, GRD.CurrentCell.RowIndex))
+                If GRD.CurrentCell IsNot Nothing Then GRD_CellClick(GRD, New DataGridViewCellEventArgs(GRD.CurrentCell.ColumnIndex, GRD.CurrentCell.RowIndex))
                 e.Handled = True
             Case Else
         End Select
