@@ -349,6 +349,31 @@ Public Class ValveTests
         Assert.Equal("No Matches Found. | Unacceptable Outlet Pressure Value - Must Be Less Than The Minimum Inlet Pressure.", MessagesSince(before))
     End Sub
 
+    ''' <summary>Notes typed in the station matchmaker are saved with its specifications and opened with them.</summary>
+    <Fact>
+    Public Sub StationMatchMakerKeepsItsNotesInItsFile()
+        Dim f = Ui.Open(Of MatchStation)(Function(m) m.mnu_vf_matchsta)
+        Ui.Responder = Answer(Of CalcNotes)(Sub(n)
+                                                n.DAT_TITLE.Text = "Station 12" : n.NOTES.Text = "check the relief"
+                                                Ui.Click(n.CMD_CLOSE)
+                                            End Sub)
+        Ui.Run(Sub() Ui.Click(f.CMD_NOTE))
+        Dim file = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH) & "notes_test.mms"
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Dim g = Ui.Open(Of MatchStation)(Function(m) m.mnu_vf_matchsta)
+        Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
+        Dim shown As String() = Nothing
+        Ui.Responder = Answer(Of CalcNotes)(Sub(n)
+                                                shown = {n.DAT_TITLE.Text, n.NOTES.Text}
+                                                Ui.Click(n.CMD_CANCEL)
+                                            End Sub)
+        Ui.Run(Sub() Ui.Click(g.CMD_NOTE))
+        Ui.Responder = Nothing
+        IO.File.Delete(file)
+        Assert.Equal({"Station 12", "check the relief"}, shown)
+    End Sub
+
     ''' <summary>
     ''' Regulators for 5000 cfh from 100 to 150 psig to 50 psig: the table regulator is rated from its
     ''' table at 100 psig in, 50 psig out (10530 cfh); the HSR service regulator (set 0.16 to 0.31 psig)
