@@ -229,6 +229,30 @@ Public Class MeterTests
     End Sub
 
     ''' <summary>
+    ''' The table's USM 4in (3.826 in bore) at 20 ft/s: 20 * 3.826² * 114.73 / (0.05092958 * 14.73) = 44773.813
+    ''' cfh; shown in millimetres (its bore reset to the listed value), the flow is calculated again and stays current.
+    ''' </summary>
+    <Fact>
+    Public Sub UltrasonicStaysCurrentWhenATableMetersUnitChanges()
+        Dim f = Open(Of CalcUltraSonic)(Function(m) m.mnu_meter_sos, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "Generic Ultrasonic Meter Flow")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec") : f.DAT_VEL.Text = "20"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Pick(f.DAT_LST_METER, "USM 4in")
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim q = Ui.Get(Function() f.DAT_Q.Text)
+        Assert.Equal(44773.813, CDbl(q), 1)
+        Ui.Run(Sub() Ui.Pick(f.UNIT_LST_DUS, "Millimetres"))
+        Assert.Equal({q, "Ca&lculate"}, Ui.Get(Function() {f.DAT_Q.Text, f.CMD_CALC.Text}))
+    End Sub
+
+    ''' <summary>
     ''' T-18 (18000 acfh, 900 min, 1.5 in H2O) at 100 psig: 18000 * 114.73 / 14.73 = 140199.589 cfh, minimum
     ''' 900 * sqrt(114.73 / 14.73) = 2511.769 cfh, differential 1.5 * 114.73 / 14.73 = 11.683 in H2O.
     ''' </summary>
