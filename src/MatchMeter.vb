@@ -425,9 +425,8 @@ Friend Class MatchMeter
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
 
-        ' With Resume Next, a failure on open or on any write is skipped silently and the file may
-        ' end up partly written.
-        On Error Resume Next
+        ' A failure on open or on any write shows a message and the file is closed.
+        On Error GoTo SAVE_ERROR
         Dim hFile As Short
         hFile = FreeFile()
         FileOpen(hFile, FILE, OpenMode.Output)
@@ -471,6 +470,14 @@ Friend Class MatchMeter
         FileClose(hFile)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERROR:
+        MsgBox("Unable To Save File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
+        Resume SAVE_CLOSE
+SAVE_CLOSE:
+        On Error Resume Next
+        FileClose(hFile)
 
     End Sub
 
