@@ -218,7 +218,7 @@ Module FNCT_AGA8_17G
         Dim Z_GAS, Z_AIR As Double                              ' Set Double Variable.
         Dim CalcGood As Short                                   ' Set Integer Variable.
         Dim TOT_TRACE As Decimal                                ' Set Decimal Variable.
-        ' PRES holds the analysis in percent at indexes 1 to 23 until it is scaled to fractions
+        ' PRES holds the analysis in percent at indexes 0 to 23 until it is scaled to fractions
         ' below.
         Dim PRES(23) As Single                                  ' Set An Array. Stores Original Percent Volume Values.
         Dim X_17(21) As Decimal                                 ' Set An Array. Stores X 17 Components.
@@ -282,7 +282,7 @@ Module FNCT_AGA8_17G
             ' calculation; the cleanup block passes 0 to leave it.
             FNCT_APP.Set_App_Wait(CalcGood)
             '   CONVERT % VALUES TO DECIMAL VALUES
-            For I = 1 To 23
+            For I = 0 To 23
                 ' Turns percent into a fraction: 85.5 becomes 0.855.
                 PRES(I) = PRES(I) / 100#
             Next I
