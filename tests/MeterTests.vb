@@ -138,7 +138,7 @@ Public Class MeterTests
     <Fact>
     Public Sub OrificeAga3Of1985AgreesWithThe1992Method()
         Dim f = Open(Of CalcOrifice)(Function(m) m.mnu_meter_orifice, Function(w) w.CMD_BASE)
-        Dim flow = Function(method As String) Ui.Get(Function()
+        Dim flow = Function(method As String, taps As RadioButton) Ui.Get(Function()
                                                            Ui.Pick(f.LST_METHOD, method)
                                                            Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_ORF.Text = "2"
                                                            Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "50"
@@ -148,13 +148,13 @@ Public Class MeterTests
                                                            Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_RT_ORF.Text = "60" : f.DAT_RT_TUBE.Text = "60"
                                                            Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XORF.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
                                                            f.DAT_ZF.Text = "1" : f.DAT_ZB.Text = "1" : f.DAT_ZS.Text = "1"
-                                                           f.OPT_FLANGE.Checked = True : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                                                           taps.Checked = True : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
                                                            Ui.Click(f.CALC_LBL_Q)
                                                            Ui.Click(f.CMD_CALC)
                                                            Return CDbl(f.DAT_Q.Text)
                                                        End Function)
-        Dim q1992 = flow("American Gas Association Report No 3 1992")
-        Dim q1985 = flow("American Gas Association Report No 3 1985")
+        Dim q1992 = flow("American Gas Association Report No 3 1992", f.OPT_FLANGE)
+        Dim q1985 = flow("American Gas Association Report No 3 1985", f.OPT_FLANGE)
         Assert.InRange(q1985, 81959.0, 81965.0)
         Assert.InRange(q1985 / q1992, 0.999, 1.001)
         Ui.Run(Sub()
@@ -172,6 +172,15 @@ Public Class MeterTests
         Assert.InRange(CDbl(Ui.Get(Function() f.DAT_ORF.Text)), 0.4, 0.6)
         Assert.Equal(count + 1, Ui.Messages.Count)
         Assert.Equal("Flow Out-Of-Range. The Required Orifice Size Is Outside The Range Of 15 To 70 Of The Tube Size.", Ui.LastMessages(1))
+        ' With pipe taps (1992) the differential solved from the flow that 50 in H2O gives is 50 in H2O again:
+        ' the pipe-tap coefficient is in the numeric factor and is not counted a second time.
+        Dim q = flow("American Gas Association Report No 3 1992", f.OPT_PIPE)
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_DP)
+                   f.DAT_Q.Text = q.ToString()
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.InRange(CDbl(Ui.Get(Function() f.DAT_DP.Text)), 49.5, 50.5)
     End Sub
 
     ''' <summary>Rockwell: AL-425 (425 cfh at 0.5 in H2O, 14.73 psia): 0.5 in H2O at 0.25 psig gives 425 * sqrt(14.98 / 14.73) = 428.591 cfh.</summary>
