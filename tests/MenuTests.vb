@@ -158,12 +158,17 @@ Public Class MenuTests
             Assert.Contains("Unacceptable Description Value.", Ui.Messages.Skip(seen))
             Dim item = Ui.Get(Function() Ui.Main.mnuApp.DropDownItems(fixedItems))
             Assert.Equal("Marker Program", item.Text)
+            seen = Ui.Messages.Count
             Ui.Run(Sub() item.PerformClick())
             Dim limit = DateTime.Now.AddSeconds(10)
             While Not IO.File.Exists(folder & "ran") AndAlso DateTime.Now < limit
                 Thread.Sleep(100)
             End While
             Assert.True(IO.File.Exists(folder & "ran"))
+            ' Once its program is gone, the item says so; the launch above said nothing.
+            IO.File.Delete(program)
+            Ui.Run(Sub() item.PerformClick())
+            Assert.Equal({"An Error Occurred While Trying To Execute The Selected File (" & program & ")."}, Ui.Messages.Skip(seen))
             ' Delete refuses without a selection, then asks and takes it off the menu.
             Ui.Responder = Function(f, words)
                                Dim d = TryCast(f, AppDel)
