@@ -88,11 +88,13 @@ Public Class PipeFlowTests
         Ui.Run(Sub() Ui.Click(f.CMD_INS))
         Ui.Responder = Nothing
         Assert.Equal({"P: 3 STL S40  L: 10 Feet", "P: 2 STL S40  L: 100 Feet"}, Ui.Get(Function() f.COMP.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()))
+        Assert.Equal("Other Data (2)", Ui.Get(Function() f.TB_OTHER.Text))
         Ui.Run(Sub()
                    f.COMP.SelectedIndex = 1
                    Ui.Click(f.CMD_DEL)
                End Sub)
         Assert.Equal({"P: 3 STL S40  L: 10 Feet"}, Ui.Get(Function() f.COMP.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()))
+        Assert.Equal("Other Data (1)", Ui.Get(Function() f.TB_OTHER.Text))
         Ui.Run(Sub() Ui.Click(f.CMD_CLR))
         Assert.Equal(0, Ui.Get(Function() f.COMP.Items.Count))
         Assert.Equal("Other Data", Ui.Get(Function() f.TB_OTHER.Text))
