@@ -4,7 +4,7 @@ Partial Class ViewProp
     ''' <summary>
     ''' Output is a random-access file of fixed-length records: record 1 is a header and record n+1
     ''' holds grid row n. Both reading routines expect this layout when they skip record 1. Errors
-    ''' while opening or writing are ignored until the file is closed.
+    ''' while opening or writing are ignored until the file is closed, and then reported.
     ''' </summary>
     Public Sub Write_Pipe(ByRef FILENAME As String)
         '^ - REWRITE ALL RECORDS - DISPLAY FLAGS - PIPE PROPERTIES
@@ -71,6 +71,7 @@ Partial Class ViewProp
             Next I
             '^ - CLOSE RANDOM FILE
             FileClose(TFILE)
+            If Err.Number <> 0 Then MsgBox("Pipe Property Table Could Not Be Saved.", MsgBoxStyle.Critical, "LantaNia Error...")
             On Error GoTo 0
         End With
     End Sub
