@@ -112,7 +112,7 @@ Partial Friend Class ViewProp
 
         ITM = FreeFile()
         FileOpen(ITM, FILE_NAME, OpenMode.Random, , , Len(FLUT))
-        MAX_REC = LOF(ITM) / Len(FLUT)
+        MAX_REC = LOF(ITM) \ Len(FLUT)
 
         If START_ROW = -1 Then
             GRD_PROP.Rows.Clear()

@@ -281,7 +281,7 @@ EXIT_FIT:
         On Error Resume Next
         FILE_NUM = FreeFile()
         FileOpen(FILE_NUM, FILE_NAME, OpenMode.Random, , , Len(FD))
-        NR = LOF(FILE_NUM) / Len(FD)
+        NR = LOF(FILE_NUM) \ Len(FD)
 
         If START_ROW = -1 Then
             GRD_PROP.Rows.Clear()
