@@ -32,6 +32,28 @@ Public Class PipeFlowTests
                End Function
     End Function
 
+    ''' <summary>Pipe Fill of miles of 4 STL S40 from 0 to 90 psig through feet of the service from a 100 psig
+    ''' supply at 60 F, Weymouth, solved for the time in seconds.</summary>
+    Private Shared Function FillFor90Psig(miles As String, service As String, feet As String) As CalcPipeFill
+        Dim f = Ui.Open(Of CalcPipeFill)(Function(m) m.mnu_pipe_fill)
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_CLR1) : Ui.Click(f.CMD_CLR2)
+                   f.CK_ATMOP.Checked = False : f.CK_SUPP.Checked = False
+               End Sub)
+        AddPiping(f.CMD_ADD1, "4 STL S40", miles, "Miles")
+        AddPiping(f.CMD_ADD2, service, feet, "Feet")
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "100" : f.DAT_PI.Text = "0" : f.DAT_PF.Text = "90"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T.Text = "60"
+                   Ui.Pick(f.LST_EQ, "Weymouth") : Ui.Pick(f.UNIT_LST_EUS, "Decimal") : f.DAT_EFF.Text = "1"
+                   Ui.Pick(f.UNIT_LST_TIMEUS, "Seconds") : Ui.Pick(f.UNIT_LST_VOLUS, "Cf")
+                   Ui.Click(f.CALC_LBL_TIME)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Return f
+    End Function
+
     Private Shared Sub AddPiping(add As Button, code As String, length As String, units As String)
         Ui.Responder = Piping(code, length, units)
         Ui.Run(Sub() Ui.Click(add))
@@ -262,22 +284,7 @@ Public Class PipeFlowTests
     ''' </summary>
     <Fact>
     Public Sub FillTimeFillsTheSegmentAndPlotsIt()
-        Dim f = Ui.Open(Of CalcPipeFill)(Function(m) m.mnu_pipe_fill)
-        Ui.Run(Sub()
-                   Ui.Click(f.CMD_CLR1) : Ui.Click(f.CMD_CLR2)
-                   f.CK_ATMOP.Checked = False : f.CK_SUPP.Checked = False
-               End Sub)
-        AddPiping(f.CMD_ADD1, "4 STL S40", "1", "Miles")
-        AddPiping(f.CMD_ADD2, "2 STL S40", "10", "Feet")
-        Ui.Run(Sub()
-                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_P.Text = "100" : f.DAT_PI.Text = "0" : f.DAT_PF.Text = "90"
-                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
-                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_T.Text = "60"
-                   Ui.Pick(f.LST_EQ, "Weymouth") : Ui.Pick(f.UNIT_LST_EUS, "Decimal") : f.DAT_EFF.Text = "1"
-                   Ui.Pick(f.UNIT_LST_TIMEUS, "Seconds") : Ui.Pick(f.UNIT_LST_VOLUS, "Cf")
-                   Ui.Click(f.CALC_LBL_TIME)
-                   Ui.Click(f.CMD_CALC)
-               End Sub)
+        Dim f = FillFor90Psig("1", "2 STL S40", "10")
         Assert.Equal(Volume(4.026, 5280, 14.73), Num(f.DAT_VI), 0)
         Assert.Equal(Volume(4.026, 5280, 104.73), Num(f.DAT_VF), 0)
         Assert.True(Num(f.DAT_TIME) > 0)
@@ -288,6 +295,26 @@ Public Class PipeFlowTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(90, Num(f.DAT_PF), 0)
+    End Sub
+
+    ''' <summary>
+    ''' 20 miles of 4.026 in pipe filled from 0 to 90 psig through 100 ft of 0.824 in (3/4 STL S40) takes
+    ''' more than 10000 one-second steps: the plot still covers the whole fill, up to the time found, in
+    ''' seconds and psi.
+    ''' </summary>
+    <Fact>
+    Public Sub FillTimePlotCoversAFillOfMoreThanTenThousandSteps()
+        Dim f = FillFor90Psig("20", "3/4 STL S40", "100")
+        Ui.Run(Sub() Ui.Click(f.CMD_PLOT))
+        Assert.True(Num(f.DAT_TIME) > 10000)
+        Dim plot = Ui.Get(Function()
+                              Dim p = Application.OpenForms.OfType(Of View_Profile)().First()
+                              Dim shown = Function(name As String) Convert.ToString(GetType(View_Profile).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p))
+                              Dim axes = {shown("X_MAX"), shown("TXT_XUS"), shown("TXT_PUS")}
+                              p.Close()
+                              Return axes
+                          End Function)
+        Assert.Equal({Num(f.DAT_TIME).ToString(), "Seconds", "Psi"}, plot)
     End Sub
 
     ''' <summary>
