@@ -571,6 +571,34 @@ Public Class PropertyTableTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Utilities > Edit Property Table > EFVs: a spreadsheet line of only a display flag and a code, pasted
+    ''' in (Yes to the item-count warning), leaves the record's other cells empty; the whole table still
+    ''' prints, the new record first.
+    ''' </summary>
+    <Fact>
+    Public Sub EfvTableWithEmptyCellsPrints()
+        Ui.Responder = Function(f, w)
+                           If w.StartsWith("The Number Of Data Items To Be Pasted") Then Return Press(f, 0)
+                           If w.StartsWith("Print Error") OrElse w = "Save Changes To The Property Table." Then Return Press(f, 1)
+                           Return PrintToPdf(f, w) OrElse Keep(f, Nothing)
+                       End Function
+        Dim v = OpenTable(Function(m) m.mnu_prop_efv)
+        Try
+            Ui.Run(Sub()
+                       Clipboard.SetText("Yes" & vbTab & "EFV BLANKS" & vbCrLf)
+                       Ui.Click(v.IMG_PASTE)
+                   End Sub)
+            Assert.Null(Ui.Get(Function() v.GRD_PROP.Rows(0).Cells("DESC").Value))
+            Dim text = PrintedPdf(Sub() Ui.Click(v.IMG_PRINT), "EFV BLANKS")
+            Assert.Matches("1\s+Yes\s+EFV BLANKS", text)
+            Assert.Contains("Page 1.2", text)
+        Finally
+            Ui.Run(Sub() Ui.Click(v.CMD_CLOSE)) ' No to saving the pasted record
+            Ui.Responder = Nothing
+        End Try
+    End Sub
+
     Private Shared Function Rows(t As Table_Reg) As String()
         Return Ui.Get(Function() t.GRD.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value)))).ToArray())
     End Function
