@@ -396,7 +396,10 @@ Public Class PipeFlowTests
                    f.OPT_TIME.Checked = True : f.DAT_TIME.Text = "150"
                    Ui.Click(f.CMD_CALC)
                End Sub)
-        Assert.Matches("Extended Time Duration: +150 %", SharedFeatureTests.Printed(Function() f.CMD_PRINT))
+        Dim printed = SharedFeatureTests.Printed(Function() f.CMD_PRINT)
+        Assert.Matches("Extended Time Duration: +150 %", printed)
+        ' The results print whole, line by line.
+        Assert.Matches("Minimum Purge Time = [\d.]+ Minutes", printed)
     End Sub
 
     ''' <summary>The segment windows' own checks: a final pressure above the initial one, no segments, no vents.</summary>

@@ -202,6 +202,24 @@ Public Class SharedFeatureTests
         Assert.Contains("Page No 3 (Last)", text)
     End Sub
 
+    ''' <summary>J3: a notes paragraph typed without a linefeed and too long for the first page wraps on to a second page.</summary>
+    <Fact>
+    Public Sub LongNotesParagraphWrapsOnToTheNextPage()
+        Dim f = Pvt()
+        Dim words = String.Join(" ", Enumerable.Range(1, 300).Select(Function(i) "word" & i))
+        Ui.Responder = Function(d, w)
+                           Dim n = TryCast(d, CalcNotes)
+                           If n Is Nothing Then Return False
+                           n.NOTES.Text = words
+                           Ui.Click(n.CMD_CLOSE)
+                           Return True
+                       End Function
+        Ui.Run(Sub() Ui.Click(f.CMD_NOTE))
+        Dim text = Printed(Function() f.CMD_PRINT)
+        Assert.Contains("word300", text)
+        Assert.Contains("Page No 2", text)
+    End Sub
+
     ''' <summary>J4: each window's Help button hands its own page on the web site to the browser.</summary>
     <Fact>
     Public Sub HelpButtonOpensTheWindowsOwnPage()
