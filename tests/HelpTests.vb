@@ -148,7 +148,7 @@ Public Class HelpTests
     <Fact>
     Public Sub PropertyTableUpdateUnpacksNewerTablesThenFindsNone()
         Ui.Start()
-        Dim props = FNCT_GLOBAL.PROP_PATH, saved = FNCT_GLOBAL.last_update
+        Dim props = FNCT_GLOBAL.PROP_PATH, saved = FNCT_GLOBAL.last_update, updates = FNCT_GLOBAL.update_path
         Dim pipe = File.ReadAllBytes(props & "pipe.ppf"), started = DateTime.Now
         Try
             Dim first = CheckForUpdate()
@@ -168,8 +168,14 @@ Public Class HelpTests
             Assert.Equal(DateTime.Today.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture), FNCT_GLOBAL.last_update)
 
             Assert.Equal("Your Files Are Up To Date.", CheckForUpdate())
+            ' Archives older than the last update are not newer; archives the site cannot date are an error.
+            FNCT_GLOBAL.last_update = DateTime.Today.AddDays(2).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+            Assert.Equal("Your Files Are Up To Date.", CheckForUpdate())
+            FNCT_GLOBAL.update_path = "/app_support/gc60/none/"
+            Assert.Equal("An Error Occurred During The Update Process - Try Again Later.", CheckForUpdate())
         Finally
             FNCT_GLOBAL.last_update = saved
+            FNCT_GLOBAL.update_path = updates
         End Try
     End Sub
 
