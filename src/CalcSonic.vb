@@ -550,10 +550,10 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
 
     '--------------------------------------------------------------------------------
 Public Sub Save_Data(ByRef FILE As String)
-        ' Any I/O error is skipped and later writes continue. The order of writes must match
+        ' Any I/O error closes the file and is reported. The order of writes must match
         ' Get_GC60's reads: version, program version, four numbers, four unit names, method code,
         ' GP block, four header lines, notes.
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
         Dim FILE_NUM As Short
 
         FILE_NUM = FreeFile()
@@ -589,6 +589,10 @@ Public Sub Save_Data(ByRef FILE As String)
         FileClose(FILE_NUM)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FILE_NUM)
+        VB.MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     '--------------------------------------------------------------------------------
 Public Sub Clear_Form()
