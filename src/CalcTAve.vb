@@ -284,8 +284,8 @@ Friend Class CalcTave
     ''' <summary>
     ''' Writes, one item per line: the version tag, the program version, both temperatures, the unit
     ''' text, title, project, preparer, reviewer and notes. Get_GC60 reads back in exactly this
-    ''' order, so any change must be made in both. Any error jumps to the end label, so the caller
-    ''' gets no signal of failure.
+    ''' order, so any change must be made in both. Any error jumps to the end label, which closes
+    ''' the file and reports the failure.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
         Dim FNO As Short
@@ -306,7 +306,10 @@ Friend Class CalcTave
         PrintLine(FNO, LOCAL_NOTES)
         FileClose(FNO)
         CHANGED = False
+        Exit Sub
 SAVE_ERR:
+        FileClose(FNO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
 
