@@ -415,9 +415,8 @@ L3:     Set_App_Wait(CShort(0))
 
 		Dim FNO As Short
 
-		' Errors are suppressed for the whole write, so a failed open or write shows no message
-		' and may leave a partial file.
-		On Error Resume Next
+		' A failed open or write closes the file and shows a message.
+		On Error GoTo SAVE_ERR
 
 		FNO = FreeFile()
 		FileOpen(FNO, FILE, OpenMode.Output)
@@ -458,6 +457,11 @@ L3:     Set_App_Wait(CShort(0))
 		CHANGED = False
 
 		On Error GoTo 0
+		Exit Sub
+
+SAVE_ERR:
+		FileClose(FNO)
+		MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
 	End Sub
 
