@@ -136,9 +136,9 @@ Partial Friend Class CalcThermal
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' Any failure, such as a bad path or an unconvertible text, is skipped silently, so the
-        ' file can end up partly written.
-        On Error Resume Next
+        ' Any failure, such as a bad path or an unconvertible text, closes the file and is
+        ' reported.
+        On Error GoTo SAVE_ERR
         Dim F As Short
 
         F = FreeFile()
@@ -185,6 +185,11 @@ Partial Friend Class CalcThermal
         CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+
+SAVE_ERR:
+        FileClose(F)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
