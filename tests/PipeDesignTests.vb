@@ -286,7 +286,7 @@ Public Class PipeDesignTests
     ''' <summary>
     ''' 1000 ft installed at 60 F, alpha 6.5E-6 /F: at 40 F dL = alpha (40 - 60) L = -0.13 ft = -1.56 in,
     ''' at 120 F +4.68 in, 6.24 in in all; stress E dL / L = 3770 and 11310 psi. A maximum check
-    ''' temperature below the minimum is refused.
+    ''' temperature below the minimum is refused, and so is one equal to it when the length is solved.
     ''' </summary>
     <Fact>
     Public Sub ThermalExpansionOfARestrainedLength()
@@ -309,6 +309,14 @@ Public Class PipeDesignTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal("Maximum Check Temperature Must Be Greater Than Minimum Temperature.", Ui.LastMessages(1))
+        Dim n = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_OL)
+                   f.DAT_TMAX.Text = "40" : f.DAT_DLMIN.Text = "1" : f.DAT_DLMAX.Text = "1"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal({"Maximum Check Temperature Must Be Greater Than Minimum Temperature."}, Ui.Messages.Skip(n).ToArray())
+        Assert.Equal("1000", Ui.Get(Function() f.DAT_OL.Text))
     End Sub
 
     ''' <summary>

@@ -174,6 +174,29 @@ Public Class PipeFlowTests
     End Sub
 
     ''' <summary>
+    ''' Solved for the diameter (sized by the 100 ft/s velocity) over a 0.5 in left in its box, the
+    ''' minimum severed-line load is the one of the sized line, as when that size is typed and the
+    ''' load solved.
+    ''' </summary>
+    <Fact>
+    Public Sub ServiceLineSolvedForTheDiameterGivesTheSeveredLoadOfTheSizedLine()
+        Dim f = Ui.Open(Of CalcService)(Function(m) m.mnu_pipe_service)
+        FillService(f)
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_CALC)
+                   Ui.Click(f.CALC_LBL_D) : f.DAT_LST_D.Text = "0.5"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim sized = Ui.Get(Function() f.DAT_LST_D.Text), severed = Num(f.DAT_QMIN_SEV)
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_Q) : f.DAT_LST_D.Text = sized
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim load = Num(f.DAT_QMIN_SEV)
+        Assert.Equal(load, severed, load * 0.005)
+    End Sub
+
+    ''' <summary>
     ''' A tap, an EFV (UMAC 1 CTS 1000, whose table trips between 750 and 3200 cfh), a riser and two
     ''' elbows from the fittings list add equivalent length and lower the load, and the EFV's trip
     ''' points, reset time and protected length are shown.
