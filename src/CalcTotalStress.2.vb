@@ -267,11 +267,11 @@ BAD_CALC:
 	''' <summary>
 	''' Writes the header, then the twelve numeric inputs, the four unit names, the duration and
 	''' method item data, CALC_ITEM and the title block. Get_GC50 reads these values back in the
-	''' same order, so both must change together. Errors are ignored, so a failed write leaves no
+	''' same order, so both must change together. A failed write closes the file and shows a
 	''' message.
 	''' </summary>
 	Public Sub Save_Data(ByRef FILE As String)
-		On Error Resume Next
+		On Error GoTo SAVE_ERR
 		Dim FNO As Short
 
 		FNO = FreeFile
@@ -312,6 +312,11 @@ BAD_CALC:
 		CHANGED = False
 
 		On Error GoTo 0
+		Exit Sub
+
+SAVE_ERR:
+		FileClose(FNO)
+		MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 	End Sub
 
 	''' <summary>
