@@ -266,7 +266,7 @@ BAD_CALC:
 
 	''' <summary>
 	''' Writes the header, then the twelve numeric inputs, the four unit names, the duration and
-	''' method item data, CALC_ITEM and the title block. Get_GC50 reads these values back in the
+	''' method item data, CALC_ITEM and the title block. Get_GC60 reads these values back in the
 	''' same order, so both must change together. A failed write closes the file and shows a
 	''' message.
 	''' </summary>
