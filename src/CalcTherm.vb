@@ -628,9 +628,8 @@ SAVE_END:
         Dim tp_ver As String = ""
         Dim PRP As String = ""
 
-        ' With Resume Next, a short or damaged file does not stop loading; controls after the
-        ' failing read keep their earlier values.
-        On Error Resume Next
+        ' A short or damaged file stops the load, closes the file and is reported.
+        On Error GoTo LOAD_ERR
 
         CALC_OK = NO
 
@@ -729,6 +728,10 @@ SAVE_END:
         ' result area is cleared.
         Call Calc_Comp_Total()
         Call Clear_Form()
+        Exit Sub
+LOAD_ERR:
+        FileClose(FILENUM)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     ''' <summary>
