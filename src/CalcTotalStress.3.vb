@@ -499,9 +499,8 @@ PRINT_ERROR:
         Dim DUR         As Short
         Dim MUS         As String = ""
 
-        ' Any read error is skipped and loading goes on, so a short or damaged file leaves the
-        ' remaining fields at the values from earlier reads instead of stopping the load.
-        On Error Resume Next
+        ' Any read error stops the load, closes the file and is reported.
+        On Error GoTo LOAD_ERR
 
         CALC_OK = 0
 
@@ -612,6 +611,10 @@ PRINT_ERROR:
 
         ' The form is cleared last, leaving the loaded inputs in place for a fresh calculation.
         Call Clear_Form()
+        Exit Sub
+LOAD_ERR:
+        FileClose(DATA_ID)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
 #Region "Event Procs"
