@@ -948,7 +948,7 @@ Public Sub Clear_All()
 
         str_luS = ""
         T = ""
-        On Error Resume Next
+        On Error GoTo LOAD_ERR
         CALC_OK = 0
 
 
@@ -1017,6 +1017,10 @@ Public Sub Clear_All()
         FNCT_LIST.Set_List(UNIT_LST_ZUS, str_luS)
 
         Clear_Form()
+        Exit Sub
+LOAD_ERR:
+        FileClose(FILE_NO)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     Private Sub CalcSonic_Shown(sender As Object, e As EventArgs) Handles Me.Shown
