@@ -520,7 +520,7 @@ PROC_ERR:
         Dim ROW As Short
         Dim V1 As Single
         IDUM = "" 'init empty dummy string
-        On Error Resume Next
+        On Error GoTo LOAD_ERR
         'set faulty calculation to true in case of error
         CALC_OK = False
         'read in the data from the path provided
@@ -547,6 +547,10 @@ PROC_ERR:
         On Error GoTo 0
         'clear form if not clear already
         Call Clear_Form()
+        Exit Sub
+LOAD_ERR:
+        FileClose(ROW)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     ''' <summary>
