@@ -787,7 +787,7 @@ End Sub
 		Dim TSTR As String = ""
 		Dim TEMPSTR As String = ""
 
-		On Error Resume Next
+		On Error GoTo LOAD_ERR
 		CALC_OK = False
 
 		FNO = FreeFile()
@@ -868,6 +868,10 @@ End Sub
 
         ' Done last so the unit matches the list Set_Patm built for the loaded method.
         Set_List(UNIT_LST_ZUS, TEMPSTR)
+        Exit Sub
+LOAD_ERR:
+        FileClose(FNO)
+        MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
