@@ -154,6 +154,7 @@ Public Class ShowGraph
             End Using
         End Using
         PRINT_EVENT.Graphics.DrawImage(CBMP1, PIC_X_OFFSET, PRINT_Y, PIC_WIDTH, PIC_HEIGHT)
+        CBMP1.Dispose()
 
         ' - Print The Program Notes
         Call Do_Print_Prgm(-lne)
@@ -401,6 +402,7 @@ L1:
         y_inc = y_diff / 5
         ' A negative span, where max is below min, leaves both values unchanged.
         If y_inc < 0 Then Exit Sub
+        If y_inc = 0 Then y_inc = 1
 
         If y_inc < 1 Then
             ' - Round Fractions To Nearest 10
