@@ -213,6 +213,7 @@ Friend Class Table_Reg
 			Case 1
 			Case 2
 				Save_Data_Tbl(CUR_FILENAME)
+				If CHANGE_MADE Then Exit Sub
 		End Select
 		'
 		CHANGE_MADE = 0
@@ -648,15 +649,15 @@ VAL_ERROR:
 	''' Writes the GC.6.0 layout, which Get_GC60_Tbl reads back strictly by position. These lines
 	''' must therefore stay in step with that reader; the keys are only labels. Atmospheric
 	''' pressure, base pressure and base temperature are normalised through CVal and Format; the
-	''' other fields are written as typed. On Error Resume Next lets a failing write pass silently,
-	''' and CHANGE_MADE is cleared regardless.
+	''' other fields are written as typed. A failing write closes the file, shows an error and
+	''' leaves CHANGE_MADE set; otherwise CHANGE_MADE is cleared.
 	''' </summary>
 	Public Sub Save_Data_Tbl(ByRef DATAFILE As String)
 		Dim I As Short
 		Dim INT_FILE As Short
 		Dim P1_STR, P2_STR, CAP_STR As String
 		'
-		On Error Resume Next
+		On Error GoTo SAVE_ERROR
 		With GRD
 			INT_FILE = FreeFile()
 			FileOpen(INT_FILE, DATAFILE, OpenMode.Output)
@@ -691,6 +692,15 @@ VAL_ERROR:
 		FileClose(INT_FILE)
 		On Error GoTo 0
 		CHANGE_MADE = 0
+		Exit Sub
+SAVE_ERROR: 
+		Resume SAVE_FAIL
+SAVE_FAIL: 
+		On Error Resume Next
+		FileClose(INT_FILE)
+		On Error GoTo 0
+		CHANGE_MADE = 1
+		MsgBox("Unable To Save File - Check File Path & Access.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "LantaNia Error...")
 	End Sub
 
 	''' <summary>
@@ -744,8 +754,8 @@ VAL_ERROR:
 
 	''' <summary>
 	''' When SAVE_OK is set, writes the editor text, passed through MakeStr, into the cell at
-	''' EDIT_ROW and EDIT_COL. It then hides the editor. CHANGE_MADE becomes 1 after a write and 0
-	''' after a discard.
+	''' EDIT_ROW and EDIT_COL. It then hides the editor. CHANGE_MADE becomes 1 after a write and is
+	''' left as it was after a discard.
 	''' </summary>
 	Public Sub Hide_Edit_Table(ByRef SAVE_OK As Short)
 		Dim EDIT_CHANGED, COL_NO As Short
@@ -766,7 +776,7 @@ VAL_ERROR:
 			System.Windows.Forms.Application.DoEvents()
 		End If
 		TMP_CELL.visible = False
-		CHANGE_MADE = EDIT_CHANGED
+		If EDIT_CHANGED Then CHANGE_MADE = 1
 		On Error GoTo 0
 	End Sub
 
@@ -1060,10 +1070,9 @@ RECORD_ERROR:
 			.Enabled = True
 		End With
 		'
-		FileClose(LINE_INT)
-		'
 RECORD_ERROR: 
 		On Error GoTo 0
+		FileClose(LINE_INT)
 	End Sub
 
 	''' <summary>
@@ -1106,13 +1115,13 @@ LINE_ERROR:
     End Sub
 
 	Private Sub CMD_CLOSE_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CMD_CLOSE.Click
-		' Yes saves first, and the close is abandoned if APP_CANCEL is True after the save. No
+		' Yes saves first, and the close is abandoned if the save did not complete or APP_CANCEL is True. No
 		' drops the changes, and Cancel keeps the form open.
 		If CHANGE_MADE Then
 			Select Case MsgBox("Save Changes To The Table Values.", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "LantaNia Message...")
 				Case MsgBoxResult.Yes
 					Call CMD_SAVE_Click(sender, New System.EventArgs())
-					If APP_CANCEL = True Then Exit Sub
+					If APP_CANCEL = True Or CHANGE_MADE Then Exit Sub
 					CHANGE_MADE = 0
 				Case MsgBoxResult.Cancel
 					Exit Sub
@@ -1134,7 +1143,7 @@ LINE_ERROR:
 			Select Case MsgBox("Save Changes To The Table Values.", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "LantaNia Message...")
 				Case MsgBoxResult.Yes
 					Call CMD_SAVE_Click(CMD_SAVE, New System.EventArgs())
-					CHANGE_MADE = 0
+					If CHANGE_MADE Then Exit Sub
 				Case MsgBoxResult.Cancel
 					Exit Sub
 			End Select
@@ -1159,7 +1168,7 @@ LINE_ERROR:
 		FILE_TYPE = 2
 		If File_IO(FILE_TYPE, FILE_EXT, CUR_FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
 			Save_Data_Tbl(CUR_FILENAME)
-			Me.Text = FORM_TITLE & " - " & LCase(CUR_FILENAME) & "..."
+			If CHANGE_MADE = 0 Then Me.Text = FORM_TITLE & " - " & LCase(CUR_FILENAME) & "..."
 		End If
 	End Sub
 
@@ -1245,7 +1254,7 @@ LINE_ERROR:
 	''' <summary>
 	''' Enter commits the edit and moves the editor to the next cell; Escape hides it without
 	''' writing. KeyChar codes 13 and 27 compare equal to Keys.Enter and Keys.Escape. For those two
-	''' keys, Hide_Edit_Table overwrites the CHANGE_MADE set first.
+	''' keys, the CHANGE_MADE set first stays set after Hide_Edit_Table.
 	''' </summary>
 	Private Sub DAT_GRD_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles DAT_GRD.KeyPress
 		Dim FORM_OK As Short
