@@ -274,12 +274,12 @@ Public Class HelpTests
     Public Sub ValidEmailAcceptsAddressesAndRefusesOthers()
         Dim results = Ui.Get(Function()
                                  Using m As New SendEmail()
-                                     Return {"ann@example.com", "ann.b-c_d@mail.example.org", "ANN@EXAMPLE.COM", "ann@[192.168.0.1]",
+                                     Return {"ann@example.com", "ann.b-c_d@mail.example.org", "ANN@EXAMPLE.COM", "ann@[192.168.0.1]", "ann+help@example.travel",
                                              "", "ann", "ann@example", "ann@.com", "ann smith@example.com", "ann@example.c"}.
                                              Select(Function(a) a & "=" & m.Valid_Email(a)).ToArray()
                                  End Using
                              End Function)
-        Assert.Equal({"ann@example.com=True", "ann.b-c_d@mail.example.org=True", "ANN@EXAMPLE.COM=True", "ann@[192.168.0.1]=True",
+        Assert.Equal({"ann@example.com=True", "ann.b-c_d@mail.example.org=True", "ANN@EXAMPLE.COM=True", "ann@[192.168.0.1]=True", "ann+help@example.travel=True",
                       "=False", "ann=False", "ann@example=False", "ann@.com=False", "ann smith@example.com=False", "ann@example.c=False"}, results)
     End Sub
 End Class

@@ -282,7 +282,7 @@ Public Class MenuTests
 
     ''' <summary>
     ''' Fixed Pressure Factor: 5 psig + 14.73 psia over a 14.73 psia base gives 19.73 / 14.73 = 1.339443; a
-    ''' double-click on the factor asks for its decimals (at most ten) and shows it again with them.
+    ''' double-click on the factor asks for its decimals (zero to ten) and shows it again with them.
     ''' </summary>
     <Fact>
     Public Sub FactorDecimalsAreChosenUpToTenAndShown()
@@ -292,6 +292,8 @@ Public Class MenuTests
                            Dim d = TryCast(form, SetDecimals)
                            If d Is Nothing Then Return GasPropertiesTests.BaseConditions(form, words)
                            d.LST.Text = "11"
+                           Ui.Click(d.CMD_APPLY)
+                           d.LST.Text = "-1"
                            Ui.Click(d.CMD_APPLY)
                            d.LST.Text = "5"
                            Ui.Click(d.CMD_APPLY)
@@ -311,6 +313,7 @@ Public Class MenuTests
             Dim seen = Ui.Messages.Count
             Ui.Run(Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DAT_FPM, New Object() {EventArgs.Empty}))
             Assert.Contains("The Maximum Number Of Decimals Is Ten (10) - Try Again.", Ui.Messages.Skip(seen))
+            Assert.Contains("The Minimum Number Of Decimals Is Zero (0) - Try Again.", Ui.Messages.Skip(seen))
             Assert.Equal("1.33944", Ui.Get(Function() f.DAT_FPM.Text))
         Finally
             Ui.Responder = Nothing

@@ -616,18 +616,20 @@ Public Class PropertyTableTests
     ''' Enter in its last cell adds a copy of it, which is deleted; a row inserted at the top copies
     ''' the first and is deleted again; Move takes the new row up
     ''' to just above the first 100 psig outlet row. Save refuses the 500 psig maximum inlet while
-    ''' a 600 row is in the table (No stops it); with 600 typed it saves under a new name, and the
-    ''' cleared window opens it again as saved.
+    ''' a 600 row is in the table (No stops it, and Close after Yes to saving then stays open); with
+    ''' 600 typed it saves under a new name, and the cleared window, not saved, opens it again as saved.
     ''' </summary>
     <Fact>
     Public Sub CapacityTableRowsEditedAndSavedUnderANewName()
         Dim copy = Ui.Get(Function() FNCT_GLOBAL.PROP_PATH) & "f627_test.rtb"
         Dim answer = "f627_1in_38.rtb"
+        Dim save = 0
         Dim t As Table_Reg = Nothing
         Try
             Ui.Responder = Function(f, w)
                                If w = "Select The New Row Location." Then t.BeginInvoke(New Action(Sub() t.GRD.CurrentCell = t.GRD.Rows(19).Cells(0)))
                                If w.StartsWith("Invalid Maximum Inlet Pressure") Then Return Press(f, 1)
+                               If w = "Save Changes To The Table Values." Then Return Press(f, save)
                                Return Keep(f, answer)
                            End Function
             t = Ui.Open(Of Table_Reg)(Function(m) m.mnu_util_regtbl)
@@ -662,6 +664,9 @@ Public Class PropertyTableTests
             Ui.Run(Sub() Ui.Click(t.CMD_SAVE))
             Assert.Equal("Invalid Maximum Inlet Pressure Entered - Continue...", Ui.LastMessages(1))
             Assert.False(File.Exists(copy))
+            Ui.Run(Sub() Ui.Click(t.CMD_CLOSE)) ' Yes to saving, No at the same refusal: the table stays open
+            Assert.Equal("Invalid Maximum Inlet Pressure Entered - Continue...", Ui.LastMessages(1))
+            Assert.False(Ui.Get(Function() t.IsDisposed))
             Ui.Run(Sub()
                        t.DAT_PIN_MAX.Text = "600"
                        Ui.Click(t.CMD_SAVE)
@@ -670,7 +675,7 @@ Public Class PropertyTableTests
             Assert.EndsWith("f627_test.rtb...", Ui.Get(Function() t.Text))
             Ui.Run(Sub() Ui.Click(t.CMD_CLEAR))
             Assert.Empty(Rows(t))
-            answer = "f627_test.rtb"
+            answer = "f627_test.rtb" : save = 1 ' No: the cleared table is not kept
             Ui.Run(Sub() Ui.Click(t.CMD_OPEN))
             Assert.Equal(moved, Rows(t))
             Assert.Equal("600", Ui.Get(Function() t.DAT_PIN_MAX.Text))
