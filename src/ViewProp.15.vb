@@ -134,7 +134,7 @@ Partial Friend Class ViewProp
 		
 		LUN = FreeFile
 		FileOpen(LUN, FILE_NAME, OpenMode.Random, , , Len(REC))
-		MAX_REC = CShort(LOF(LUN) / Len(REC))
+		MAX_REC = CShort(LOF(LUN) \ Len(REC))
 		
 		If START_ROW = -1 Then
 			GRD_PROP.Rows.Clear()
