@@ -139,7 +139,7 @@ Partial Module FNCT_TRAN
 
         ' The plot buffer starts at ten records per node per period and grows on demand: 6 nodes
         ' and 4 periods give 240.
-        DAT_INC = N_REAL_NODE * T_CNT * 10
+        DAT_INC = CInt(N_REAL_NODE) * T_CNT * 10
         COUNT_MAX = DAT_INC
 
         ReDim PLOT_DAT(COUNT_MAX)

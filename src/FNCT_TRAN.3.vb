@@ -127,7 +127,7 @@ Partial Friend Module FNCT_TRAN
 
         '********************************************************************************
 
-        IF_loop_cnt = NODE_CNT * T_CNT * 10
+        IF_loop_cnt = CInt(NODE_CNT) * T_CNT * 10
 
         ' The initial plot capacity is room for ten snapshots per period, for example 11 nodes × 3
         ' periods × 10 = 330 rows. It grows later if needed.

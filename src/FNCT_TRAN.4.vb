@@ -124,7 +124,7 @@ Partial Module FNCT_TRAN
         ' The starting plot capacity is ten rows per node per period, for example 6 nodes and 4
         ' periods give 240; entry 0 is a header record, and its T field carries the node count so
         ' a reader can split rows into time blocks.
-        TMDV = NODE * T_CNT * 10
+        TMDV = CInt(NODE) * T_CNT * 10
         E_CNT = TMDV
         ReDim PLOT_DAT(E_CNT)
         PLOT_DAT(0).T = NODE

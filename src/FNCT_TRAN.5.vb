@@ -117,7 +117,7 @@ Partial Module FNCT_TRAN
 
 
         ' Starting plot capacity is ten rows per node per demand period; it grows when filled.
-        DSPLY_CNT = SUM_NODE * T_CNT * 10
+        DSPLY_CNT = CInt(SUM_NODE) * T_CNT * 10
 
         DISP_CNT = DSPLY_CNT
 

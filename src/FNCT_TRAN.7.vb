@@ -85,7 +85,7 @@ Partial Module FNCT_TRAN
 		ReDim Z(N_NODE)
 		'=============================================================
 
-		IP_INC = N_NODE * T_CNT * 10
+		IP_INC = CInt(N_NODE) * T_CNT * 10
 		IP_CNT = IP_INC
 
 		ReDim PLOT_DAT(IP_CNT)

@@ -123,7 +123,7 @@ Partial Module FNCT_TRAN
         ReDim LFT(SN)
         ReDim HD_ACT(SN)
         ' Initial plot capacity, e.g. SN = 11 and T_CNT = 3 give 330 entries.
-        TM = SN * T_CNT * 10
+        TM = CInt(SN) * T_CNT * 10
         TIME_INC = TM 'Steady State Qube Time Increment
         ReDim PLOT_DAT(TIME_INC)
         ' Header element: T holds the node count here; P, Q and L are filled at DONE_UNSTADY.

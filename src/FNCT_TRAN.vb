@@ -113,7 +113,7 @@ Partial Module FNCT_TRAN
         ReDim ELEV(NODE_CNT)
         ' Initial plot capacity. For example, 3 segments and 5 periods give 4 * 5 * 10 = 200
         ' points. The capacity grows when the index reaches PLOT_MAX.
-        PLOT_INC = NODE_CNT * T_CNT * 10
+        PLOT_INC = CInt(NODE_CNT) * T_CNT * 10
         PLOT_MAX = PLOT_INC
         ReDim PLOT_DAT(PLOT_MAX)
         ' Each node gets the atmospheric pressure at its own elevation. Node 1 uses the upstream
