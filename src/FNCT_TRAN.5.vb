@@ -783,8 +783,8 @@ CALC_SS:
 
 FINISH:
 
-        ' D is passed ByRef, so the caller's diameter array is released here as well.
-        Erase PATM_BEG, Z_BEG, Q2SQ_PREV, Q2SQ, Q2SQ_CALC, PSQ_INTRA, PSQ, ZS_CALC, DTX, SS_AVG_FLOW_DIFF, B_CALC, B_EXP, R_X_SECTOR, A_NR_FLO, D
+        ' D is passed ByRef and belongs to the caller, so it is not erased here.
+        Erase PATM_BEG, Z_BEG, Q2SQ_PREV, Q2SQ, Q2SQ_CALC, PSQ_INTRA, PSQ, ZS_CALC, DTX, SS_AVG_FLOW_DIFF, B_CALC, B_EXP, R_X_SECTOR, A_NR_FLO
 
         ' Completes the header row so readers of PLOT_DAT know how many rows and printed blocks
         ' follow.

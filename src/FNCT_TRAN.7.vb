@@ -589,8 +589,6 @@ EXIT_Calc_Wylie_Tran_3D:
 		Erase CU
 
 		'=============================================================
-		Erase D
-		'=============================================================
 
 		PLOT_DAT(0).P = SUM_NODE_CNT
 		' PLOT_DAT(0) is the header record. .T holds the node count, set earlier, and this adds
