@@ -801,6 +801,7 @@ FINISH:
         Else
             OUT_TXT = OUT_TXT + "***Solution Incomplete - " & Format(Q_CNT) & " Time Steps Completed..." & LINEFEED
         End If
+        Calc_Wylie_Tran_6 = IERR
 
         Set_App_Wait(0)
 

@@ -608,6 +608,7 @@ EXIT_Calc_Wylie_Tran_3D:
 			DAT.Text = "***Solution Incomplete..."
 			OUT_TXT = OUT_TXT & "***Solution Incomplete - " & Format$(ITRP) & " Time Steps Completed..." & LINEFEED
 		End If
+		Calc_Wylie_Tran_3D = IER
 
 		'End Wait Message...
 		Call Set_App_Wait(0)

@@ -554,6 +554,7 @@ DONE_UNSTADY:
             DAT.Text = "***Solution Incomplete..."
             OUT_TXT = OUT_TXT + "***Solution Incomplete - " + Format(IJ, "") + " Time Steps Completed..." + LINEFEED
         End If
+        Calc_Wylie_Tran_PRE141024 = ITR_ERR
         Call Set_App_Wait(0)
 
     End Function
