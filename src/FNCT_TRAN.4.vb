@@ -532,6 +532,7 @@ START_CALC:
                             CNT = 1
                             P_ROOT = (-DEL_P + Z ^ 0.5) / (2 * SGT)
                         End If
+                        If CNT = 0 Then ERR = -6 : GoTo END_CALC
                         P_INC_N(I) = P_ROOT
                         B_TERM = B_MULT(I - 1) * (R_MT(I - 1) * (Q_INC_N(I) - Q_INC_R(I - 1)))
                         LAM_TERM = 0.5 * (R_MT(I - 1) - 1 / R_MT(I - 1)) * B_MULT(I - 1) * LAM_INC
