@@ -2537,6 +2537,14 @@ Module FNCT_PROP
         FILENO = FreeFile()
         On Error Resume Next
         FileOpen(FILENO, FILENAME, OpenMode.Random, , , Len(PIPE(0)))
+        If Err.Number <> 0 Then
+            On Error GoTo 0
+            PLUT_OK = 0
+            PID_CNT = 0
+            MsgBox("The Pipe Property Table " & PIPE_PROP & " Could Not Be Read. Calculations Which Require Pipe Properties Will Not Be Allowed.", MsgBoxStyle.Exclamation, "LantaNia Warning...")
+            Call Set_App_Wait(0)
+            Exit Sub
+        End If
         MAX_REC = LOF(FILENO) / Len(PIPE(0))
 
         PID_CNT = MAX_REC - 1
