@@ -246,6 +246,26 @@ Public Class GasPropertiesTests
         Assert.Equal(1.0, Num(f.DAT_ZF))
     End Sub
 
+    ''' <summary>
+    ''' NX19 Standard on gas90 (1% CO2, 2% N2) at 2500 psia and 210 F: reduced pressure about 2.5 and
+    ''' reduced temperature about 1.35 lie on the method's 2 to 5 / 1.32 to 1.4 range, so a Z is computed.
+    ''' </summary>
+    <Fact>
+    Public Sub CompressibilityNx19CoversHighPressureAtReducedTemperatureUpTo1Point4()
+        Dim gas = GasFile()
+        Dim f = Ui.Open(Of CalcZFactor)(Function(m) m.mnu_gp_zfactor)
+        Ui.Responder = BaseConditionsWith(gas, "None")
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_BCOND)
+                   Ui.Pick(f.LST_METHOD, "American Gas Association NX19 - Standard")
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi (Abs)") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   f.DAT_PAVE.Text = "2500" : f.DAT_TAVE.Text = "210"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Ui.Responder = Nothing
+        Assert.InRange(Num(f.DAT_ZF), 0.85, 0.95)
+    End Sub
+
     ''' <summary>GPSA: 223 x (1.31 x 519.67 / (0.6 x 28.96256))^0.5 = 1395.758 ft/s.</summary>
     <Fact>
     Public Sub SonicVelocityGpsaComputesFromTheBaseGravity()
