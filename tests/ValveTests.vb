@@ -169,15 +169,16 @@ Public Class ValveTests
     <Fact>
     Public Sub ReliefValveFlowIsCriticalToAtmosphere()
         Dim f = Ui.Open(Of CalcRelief)(Function(m) m.mnu_vf_rlfvlv)
-        Dim offered As List(Of String) = Nothing
+        Dim offered As List(Of String) = Nothing, makers As List(Of String) = Nothing
         Ui.Responder = Answer(Of SelectDevice)(Sub(d)
-                                                   offered = Items(d.FULL_LIST) : d.TB.SelectedIndex = 0
+                                                   offered = Items(d.FULL_LIST) : d.TB.SelectedIndex = 0 : makers = Items(d.LST_MAKE)
                                                    Ui.Pick(d.LST_MAKE, "Fisher") : Ui.Pick(d.LST_MODEL, "289H") : Ui.Pick(d.LST_BODY, "2") : Ui.Pick(d.LST_ORF, "2")
                                                    Ui.Click(d.CMD_APPLY)
                                                End Sub)
         Ui.Run(Sub() Ui.Click(f.CMD_SEL_RV))
         Ui.Responder = Nothing
         Assert.Equal({"289H 1in 1-75", "289H 2in 1-75", "API D 1x2", "API F 1.5x2", "API G 1.5x3"}, offered)
+        Assert.DoesNotContain("", makers) ' no blank maker from the table's unfilled last slot
         Dim shown = Ui.Get(Function()
                                Ui.Click(f.CALC_LBL_Q)
                                Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
