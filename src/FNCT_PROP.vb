@@ -629,8 +629,8 @@ Module FNCT_PROP
         FILENO = FreeFile()
         On Error Resume Next
         FileOpen(FILENO, FILENAME, OpenMode.Random, , , Len(FTG(0)))
-        ' Rounded record count as in the other readers; FTG_CNT is one less because of the header.
-        MAX_REC = LOF(FILENO) / Len(FTG(0))
+        ' Whole records only, as in the table editor; FTG_CNT is one less because of the header.
+        MAX_REC = LOF(FILENO) \ Len(FTG(0))
         FTG_CNT = MAX_REC - 1
         ReDim Preserve FTG(FTG_CNT)
 
