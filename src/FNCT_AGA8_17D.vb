@@ -302,7 +302,7 @@ Module FNCT_AGA8_17D
             Calc_AGA8_17_Speed_Of_Sound = 0.0#
             Call Set_App_Wait(-1)
 
-            For i = 1 To 23
+            For i = 0 To 23
                 GC(i) = GC(i) / 100.0#
             Next i
 

@@ -63,9 +63,9 @@ Partial Module FNCT_GERG_08
             ' runs on both the success and the failure path.
             Call Set_App_Wait(ALL_ROWS)
 
-            ' Converts mole percent to mole fraction for entries 1 to 23, so an entry of 85.0
+            ' Converts mole percent to mole fraction for entries 0 to 23, so an entry of 85.0
             ' becomes 0.85.
-            For i = 1 To 23
+            For i = 0 To 23
                 GC(i) = CSng(GC(i) / 100.0#)
             Next i
 

@@ -111,8 +111,8 @@ Partial Module FNCT_GERG_08
             ' The wait state set here is cleared after the If block, so the clearing call also
             ' runs on the error branch, where it was never set.
             Call FNCT_APP.Set_App_Wait(-1)
-            ' Scales all 23 entries by 1/100 before conversion, so an entry of 85 becomes 0.85.
-            For I = 1 To 23
+            ' Scales all 24 entries by 1/100 before conversion, so an entry of 85 becomes 0.85.
+            For I = 0 To 23
                 M_GAS(I) = M_GAS(I) / 100.0#
             Next I
             ' X_GAS, filled from the scaled M_GAS, supplies the composition for the reducing
