@@ -313,10 +313,11 @@ Public Class GasPropertiesTests
 
     ''' <summary>
     ''' The 21-component test mixture of NIST's public-domain AGA8 reference code (AGA8 2017 detail and
-    ''' GERG-2008), typed in mole percent and saved as nist21.prp.
+    ''' GERG-2008), typed in mole percent and saved as nist21.prp; with air, its 2% nitrogen is typed as air
+    ''' (counted as nitrogen) and saved as nist21air.prp.
     ''' </summary>
-    Private Shared Function NistGasFile() As String
-        Const NIST As String = "nist21.prp"
+    Private Shared Function NistGasFile(Optional air As Boolean = False) As String
+        Dim NIST As String = If(air, "nist21air.prp", "nist21.prp")
         If IO.File.Exists(FNCT_GLOBAL.FILE_PATH & NIST) Then Return NIST
         MakeGasFile(NIST, Sub(f)
                               f.DAT_METHANE.Text = "77.824" : f.DAT_NITROGEN.Text = "2" : f.DAT_CDIOXIDE.Text = "6" : f.DAT_ETHANE.Text = "8"
@@ -325,13 +326,14 @@ Public Class GasPropertiesTests
                               f.DAT_NONANE.Text = "0.015" : f.DAT_DECANE.Text = "0.009" : f.DAT_HYDROGEN.Text = "0.4" : f.DAT_OXYGEN.Text = "0.5"
                               f.DAT_CMONOXIDE.Text = "0.2" : f.DAT_WATER.Text = "0.01" : f.DAT_HSULFIDE.Text = "0.25" : f.DAT_HELIUM.Text = "0.7"
                               f.DAT_ARGON.Text = "0.1"
+                              If air Then f.DAT_NITROGEN.Text = "0" : f.DAT_AIR.Text = "2"
                           End Sub)
         Return NIST
     End Function
 
     ''' <summary>Sonic Velocity of the NIST mixture at 400 K and 50000 kPa (Abs) in m/s by the given method.</summary>
-    Private Shared Function SonicOfNistGas(method As String) As CalcSonic
-        Dim gas = NistGasFile()
+    Private Shared Function SonicOfNistGas(method As String, Optional air As Boolean = False) As CalcSonic
+        Dim gas = NistGasFile(air)
         Dim f = Ui.Open(Of CalcSonic)(Function(m) m.mnu_gp_sos)
         Ui.Responder = BaseConditionsWith(gas, "None")
         Ui.Run(Sub()
@@ -348,24 +350,28 @@ Public Class GasPropertiesTests
     ''' <summary>
     ''' AGA8 2017 detail (the program's own FNCT_AGA8_17D): NIST AGA8 reference code, DETAIL example
     ''' output at 400 K, 50000 kPa: Z = 1.173801364147326, speed of sound 712.6393684057903 m/s. The
-    ''' expanded-range questions (pressure, temperature, components) are answered Yes.
+    ''' expanded-range questions (pressure, temperature, components) are answered Yes. With the nitrogen typed
+    ''' as air (counted as nitrogen) the figure is the same.
     ''' </summary>
     <Fact>
     Public Sub SonicVelocityAga8DetailMatchesTheNistReference()
         Dim f = SonicOfNistGas("American Gas Association Report No 8 2017 - Detail")
         Assert.Equal(712.639, Num(f.DAT_SONIC), 2)
         Assert.Contains("Compressibility Factor = 1.173801", Ui.Get(Function() f.DAT_OTHER.Text))
+        Assert.Equal(712.639, Num(SonicOfNistGas("American Gas Association Report No 8 2017 - Detail", True).DAT_SONIC), 2)
     End Sub
 
     ''' <summary>
     ''' GERG-2008 (the program's own FNCT_GERG_08): NIST AGA8 reference code, GERG-2008 example output
     ''' at 400 K, 50000 kPa: Z = 1.174690666383717, speed of sound 714.4248840596024 m/s.
+    ''' With the nitrogen typed as air (counted as nitrogen) the figure is the same.
     ''' </summary>
     <Fact>
     Public Sub SonicVelocityGerg2008MatchesTheNistReference()
         Dim f = SonicOfNistGas("American Gas Association Report No 8 2017 - GERG 2008")
         Assert.Equal(714.425, Num(f.DAT_SONIC), 2)
         Assert.Contains("Compressibility Factor = 1.174690", Ui.Get(Function() f.DAT_OTHER.Text))
+        Assert.Equal(714.425, Num(SonicOfNistGas("American Gas Association Report No 8 2017 - GERG 2008", True).DAT_SONIC), 2)
     End Sub
 
     ''' <summary>
