@@ -342,9 +342,9 @@ Module FNCT_ISO_6976_2016
             ZERO = -1
             Call FNCT_APP.Set_App_Wait(ZERO)
 
-            ' Each of the 23 GP entries is divided by 100 before mapping, so the sums below work
+            ' Each of the 24 GP entries is divided by 100 before mapping, so the sums below work
             ' on fractions.
-            For LOOP2 = 1 To 23
+            For LOOP2 = 0 To 23
                 GP(LOOP2) = GP(LOOP2) / 100.0
             Next
 
