@@ -100,9 +100,8 @@ Partial Friend Class CalcHeater
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' A failed open or write is skipped and the routine still reaches FileClose; the caller
-        ' gets no sign of failure.
-        On Error Resume Next
+        ' A failed open or write closes the file and shows the program's error message.
+        On Error GoTo SAVE_ERR
 
         Dim iFile As Short
         iFile = FreeFile()
@@ -149,6 +148,10 @@ Partial Friend Class CalcHeater
         CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(iFile)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     'Reset boxes
