@@ -826,7 +826,7 @@ L1:
         ' Save State Variables to DISK
         '=================================================
         Dim FILENUM As Short
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
         FILENUM = FreeFile()
         FileOpen(FILENUM, FILE, OpenMode.Output)
         ' File_Router matches the first line, VER_NO, to choose a reader. Get_GC60 skips the
@@ -866,6 +866,10 @@ L1:
         FileClose(FILENUM)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FILENUM)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     ''' <summary>
     ''' Reads the oldest layout: a type field, five numbers that are skipped, then hoop stress,
