@@ -267,13 +267,13 @@ Partial Friend Class CalcLoss
     ''' <summary>
     ''' Writes the inputs as a flat sequential file: two version lines, eighteen numeric values,
     ''' twelve unit names, then codes, lists, GP and the title block. A file read back must consume
-    ''' the records in exactly this order. Errors are ignored, so a failed write can leave a partial
-    ''' file.
+    ''' the records in exactly this order. A failed open or write closes the file and shows the
+    ''' program's error message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
         Dim FNO As Short
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
 
         FNO = FreeFile()
         FileOpen(FNO, FILE, OpenMode.Output)
@@ -364,6 +364,10 @@ Partial Friend Class CalcLoss
         CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FNO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     ''' <summary>
     ''' Loads a file in the older layout. It skips the id line and the next 25 fields, then reads
