@@ -57,11 +57,11 @@ Partial Friend Class CalcMAOP
 
     ''' <summary>
     ''' Writes a sequential text file in a fixed line order that any loader must read back in
-    ''' exactly this order. On Error Resume Next means a failed open or write raises no message and
-    ''' can leave a partial file.
+    ''' exactly this order. A failed open or write closes the file and shows the program's error
+    ''' message.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
         Dim t As Short, T1 As Short
 
         ' FreeFile returns an unused file number, so this handle does not clash with other open
@@ -128,6 +128,10 @@ Partial Friend Class CalcMAOP
 
         FileClose(t)
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(t)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     ''' <summary>
