@@ -409,16 +409,12 @@ Friend Class CalcPId
     '   filename    The Name Of The File To Save
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' Write errors are ignored, but a failing open shows a message and nothing is written.
-        On Error Resume Next
+        ' A failed open or write closes the file and shows the program's error message.
+        On Error GoTo SAVE_ERR
 
         Dim FILENO As Short : FILENO = FreeFile()
         'Open The File
         FileOpen(FILENO, FILE, OpenMode.Output)
-        If Err.Number <> 0 Then
-            MsgBox("Unable To Save File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
-            Exit Sub
-        End If
 
         ' Field order must match Get_GC60: version, program version, thickness, inside diameter,
         ' method text, pipe code, unit, CALC_ITEM, then title, project, prepared, reviewed and
@@ -448,6 +444,10 @@ Friend Class CalcPId
         FileClose(FILENO)
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FILENO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
