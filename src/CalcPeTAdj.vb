@@ -224,14 +224,14 @@ Friend Class CalcPeTAdj
     End Sub
     ''' <summary>
     ''' Writes a version line, then three numbers, then three unit names, and Get_GC60 reads them
-    ''' back in exactly this order. Because of On Error Resume Next, a failed write shows no
-    ''' message.
+    ''' back in exactly this order. A failed open or write closes the file and shows the program's
+    ''' error message.
     ''' </summary>
     Private Sub Save_Data(ByRef FILENAME As String)
         '
         Dim FNUM As Short
         '
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
         '
         FNUM = FreeFile
         FileOpen(FNUM, FILENAME, OpenMode.Output)
@@ -250,6 +250,10 @@ Friend Class CalcPeTAdj
         FileClose(FNUM)
         '
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FNUM)
+        MsgBox("Error Saving Calculation File " & FILENAME & ".", MsgBoxStyle.Critical, "LantaNia Error...")
         '
     End Sub
 
