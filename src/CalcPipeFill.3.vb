@@ -243,9 +243,8 @@ Partial Friend Class CalcPipeFill
     '	4/23/2022
     '********************************************************************************
     Public Sub Save_Data(ByRef FILE As String)
-        ' With Resume Next a failed write is skipped and the remaining writes still run, so a bad
-        ' path raises no error and can leave a partial file.
-        On Error Resume Next
+        ' A failed open or write closes the file and shows the program's error message.
+        On Error GoTo SAVE_ERR
 
         Dim FNUM As Short
         FNUM = FreeFile()
@@ -305,6 +304,10 @@ Partial Friend Class CalcPipeFill
         FileClose(FNUM)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FNUM)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
