@@ -120,12 +120,7 @@ Partial Friend Class CalcLowering
 
                 Case MsgBoxResult.Yes
 
-                    Try
-                        Save_Data(FILENAME)
-                    Catch ex As Exception
-                        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
-                        Exit Sub
-                    End Try
+                    If Not Save_Data(FILENAME) Then Exit Sub
 
             End Select
 
@@ -299,12 +294,7 @@ Partial Friend Class CalcLowering
         ' File_IO returns "CANCEL" when the save dialog is abandoned. Any other result writes the
         ' inputs to FILENAME and updates the caption.
         If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
-            Try
-                Save_Data(FILENAME)
-            Catch ex As Exception
-                MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
-                Exit Sub
-            End Try
+            If Not Save_Data(FILENAME) Then Exit Sub
 
             Me.Text = "Pipe Lowering - " & LCase(FILENAME) & "..."
         End If
@@ -651,11 +641,7 @@ Partial Friend Class CalcLowering
 
             iniFile = FRM_INI_PATH & Me.Name & ".ini"
 
-            Try
-                Save_Data(iniFile)
-            Catch ex As Exception
-                MsgBox("Unable To Save Form Settings.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
-            End Try
+            Save_Data(iniFile)
 
         End If
 
@@ -665,10 +651,10 @@ Partial Friend Class CalcLowering
 
     End Sub
 
-    Sub Save_Data(ByRef FILE As String)
+    Function Save_Data(ByRef FILE As String) As Boolean
 
         ' Any failing statement, such as an unwritable path, jumps to SaveFailed, which closes the
-        ' file and passes the error on to the caller.
+        ' file and shows the program's error message; the result tells the caller whether it saved.
         On Error GoTo SaveFailed
 
         Dim FNO As Short
@@ -757,17 +743,15 @@ Partial Friend Class CalcLowering
 
         ' Error trapping is switched off again, so later errors in the caller are raised as usual.
         On Error GoTo 0
+        Save_Data = True
 
-        Exit Sub
+        Exit Function
 
 SaveFailed:
-        Dim SAVE_ERROR As System.Exception = Err.GetException()
-        On Error Resume Next
         FileClose(FNO)
-        On Error GoTo 0
-        Throw SAVE_ERROR
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
-    End Sub
+    End Function
 
     Sub Clear_Form()
 
