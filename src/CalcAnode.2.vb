@@ -166,9 +166,8 @@ Partial Friend Class CalcAnode
 
     End Sub
     Sub Save_Data(ByRef FILE As String)
-        ' Any failing open or write is skipped silently, so a bad path leaves a partial or missing
-        ' file with no message.
-        On Error Resume Next
+        ' Any failing open or write closes the file and is reported.
+        On Error GoTo SAVE_ERR
 
         Dim FN As Short
         FN = FreeFile()
@@ -230,6 +229,10 @@ Partial Friend Class CalcAnode
 
         FileClose(FN)
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FN)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     Sub Clear_Form()
         ' Set before the loading check so that edits made during setup are still recorded.
