@@ -460,9 +460,8 @@ Partial Friend Class CalcBlowDown
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' With Resume Next, a failed open or write is passed over and the following lines still
-        ' run.
-        On Error Resume Next
+        ' A failed open or write closes the file and is reported.
+        On Error GoTo SAVE_ERR
         Dim FNO As Short
         Dim X As Short
         ' FreeFile supplies an unused file number, so this write does not collide with files that
@@ -518,6 +517,10 @@ Partial Friend Class CalcBlowDown
 
         ' Clear_Form runs after every save, including the save in FormClosed.
         Clear_Form()
+        Exit Sub
+SAVE_ERR:
+        FileClose(FNO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
