@@ -74,6 +74,7 @@ Partial Friend Class CalcBuoyancy
         ''' a save.
         ''' </summary>
         Private CHANGED As Short
+        Private SAVE_FAILED As Boolean ' Set when the last Save_Data could not write its file.
 
 
         ''' <summary>
@@ -236,12 +237,8 @@ Partial Friend Class CalcBuoyancy
                     Case MsgBoxResult.Cancel
                         Exit Sub
                     Case MsgBoxResult.Yes
-                        Try
-                            Call Save_Data(CALC_FILENAME)
-                        Catch ex As Exception
-                            MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-                            Exit Sub
-                        End Try
+                        Call Save_Data(CALC_FILENAME)
+                        If SAVE_FAILED Then Exit Sub
                 End Select
             End If
             CANCEL_OK = False
@@ -297,12 +294,8 @@ Partial Friend Class CalcBuoyancy
             ' writes to CALC_FILENAME as it stands after the File_IO call, and the title is
             ' updated to match.
             If FNCT_APP.File_IO(2, FILE_EXT, CALC_FILENAME, FORM_TITLE, 1) = "CANCEL" Then Exit Sub
-            Try
-                Call Save_Data(CALC_FILENAME)
-            Catch ex As Exception
-                MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-                Exit Sub
-            End Try
+            Call Save_Data(CALC_FILENAME)
+            If SAVE_FAILED Then Exit Sub
             Me.Text = "Buoyancy - " & LCase(CALC_FILENAME) & "..."
             CHANGED = False
         End Sub
@@ -507,10 +500,7 @@ Partial Friend Class CalcBuoyancy
             ' Closing by any route other than Cancel saves the current inputs to the per-form
             ' settings file. Form placement is always saved.
             If CANCEL_OK = 0 Then
-                Try
-                    Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-                Catch ex As Exception
-                End Try
+                Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
             End If
             Call FNCT_FORMS.Save_Form(Me, 15, 0, 1)
         End Sub
@@ -518,14 +508,13 @@ Partial Friend Class CalcBuoyancy
         ''' <summary>
         ''' Layout, one item per line: tag, program version, wall, density, diameter text, SG,
         ''' dimension unit, density unit, weight unit, title, project, prepared, reviewed, notes.
-        ''' Get_GC60 reads it back in exactly this order. A failed open or write closes the file and
-        ''' raises the error to the caller.
+        ''' Get_GC60 reads it back in exactly this order. A failed open or write closes the file,
+        ''' shows the program's message and sets SAVE_FAILED.
         ''' </summary>
         Sub Save_Data(ByRef FILE As String)
+            SAVE_FAILED = False
             On Error GoTo Save_Err
             Dim FILE_NO As Short
-            Dim ERR_NO As Integer
-            Dim ERR_DESC As String
             FILE_NO = FreeFile()
             FileOpen(FILE_NO, FILE, OpenMode.Output)
             PrintLine(FILE_NO, VER_NO)
@@ -553,14 +542,9 @@ Partial Friend Class CalcBuoyancy
             On Error GoTo 0
             Exit Sub
 Save_Err:
-            ERR_NO = Err.Number
-            ERR_DESC = Err.Description
-            Resume Save_Fail
-Save_Fail:
-            On Error Resume Next
+            SAVE_FAILED = True
             FileClose(FILE_NO)
-            On Error GoTo 0
-            Err.Raise(ERR_NO, , ERR_DESC)
+            MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
         End Sub
         ''' <summary>
         ''' Reader for files tagged GC40_BOY. It skips the header field and seven numbers, then
