@@ -334,9 +334,8 @@ Partial Friend Class CalcCone
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' Any failing step, including open, write or close, is skipped and the rest still runs, so
-        ' errors never reach the caller.
-        On Error Resume Next
+        ' Any failing step, including open, write or close, closes the file and is reported.
+        On Error GoTo SAVE_ERR
 
         ' FreeFile supplies a file number not already in use, and that number is used by every
         ' later write and the final close.
@@ -401,6 +400,10 @@ Partial Friend Class CalcCone
         FileClose(FF)
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FF)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     ''' <summary>
