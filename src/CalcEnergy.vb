@@ -170,11 +170,9 @@ Friend Class CalcEnergy
     '------------------------------------------------------------------------------------
     Sub Save_Data(ByRef FILE As String)
 
-        ' Any failure, such as a missing folder, skips the remaining steps instead of raising an
-        ' error, and Err.Number is checked once at the end.
-        On Error Resume Next
+        ' Any failure, such as a missing folder, stops the save, closes the file and is reported.
+        On Error GoTo SAVE_ERR
 
-        Err.Clear()
         Dim FILENO As Short = FreeFile()
 
         FileOpen(CShort(FILENO), FILE, OpenMode.Output)
@@ -190,11 +188,11 @@ Friend Class CalcEnergy
         PrintLine(FILENO, UNIT_LST_CONV.Text)
         FileClose(FILENO)
 
-        ' On any error during the save, a message box shows the file path, with the program name
-        ' and revision (PRGM_VER) as its title.
-        If Err.Number Then Call MsgBox(FILE, MsgBoxStyle.Exclamation + MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Information + MsgBoxStyle.OKOnly, PRGM_VER)
-
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FILENO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
