@@ -532,10 +532,9 @@ Partial Friend Class CalcGasProp
 	Public Sub Save_Data(ByRef FILENAME As String)
 		Dim FNO As Short
 		Call FNCT_APP.Set_App_Wait(True)
-		' With On Error Resume Next, a failed open or write is skipped without any message. The
-		' remaining writes, the close and the reset of the wait state still run, so a bad path
-		' yields a missing or partial file.
-		On Error Resume Next
+		' A failed open or write stops the save, closes the file, resets the wait state and is
+		' reported.
+		On Error GoTo SAVE_ERR
 		' FreeFile returns a file number not currently in use, so this save cannot collide with
 		' another open file.
 		FNO = FreeFile
@@ -605,6 +604,11 @@ Partial Friend Class CalcGasProp
 		FileClose(FNO)
 		Call FNCT_APP.Set_App_Wait(False)
 		On Error GoTo 0
+		Exit Sub
+SAVE_ERR:
+		FileClose(FNO)
+		Call FNCT_APP.Set_App_Wait(False)
+		MsgBox("Error Saving Calculation File " & FILENAME & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 	End Sub
 
 	''' <summary>
