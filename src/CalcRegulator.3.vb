@@ -352,8 +352,8 @@ Partial Friend Class CalcRegulator
 	Public Sub Save_Data(ByRef FILE As String)
 		Dim I As Short
 		
-		' With On Error Resume Next, a failing step is skipped and the rest still run, and no
-		' error reaches the caller.
+		' With On Error Resume Next, a failing step is skipped and the rest still run; a failure is
+		' reported once the file is closed.
 		On Error Resume Next
 		I = FreeFile()
 		FileOpen(I, FILE, OpenMode.Output)
@@ -395,6 +395,7 @@ Partial Friend Class CalcRegulator
 		PrintLine(I, LOCAL_REVIEWED)
 		PrintLine(I, LOCAL_NOTES)
 		FileClose(I)
+		If Err.Number <> 0 Then MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 		CHANGED = False
 		On Error GoTo 0
 	End Sub
