@@ -495,7 +495,7 @@ CALC_ERR:
     ''' Writes one value per line in the fixed order that Get_GC60 reads back. The order is: version
     ''' tag, the five numbers (flow, pressure, Z, temperature, Reynolds), the six unit names, the
     ''' pipe code, CALC_ITEM, the GP block, then title, project, prepared, reviewed and notes.
-    ''' Errors are ignored, so a failed open or write gives no message.
+    ''' Errors are skipped; a failed open or write is reported once the file is closed.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
@@ -540,6 +540,7 @@ CALC_ERR:
         PrintLine(FILE_NO, LOCAL_NOTES)
 
         FileClose(FILE_NO)
+        If Err.Number <> 0 Then MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
         CHANGED = 0
 
         On Error GoTo 0
