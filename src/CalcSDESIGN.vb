@@ -860,8 +860,9 @@ Friend Class CalcSDesign
     '       Save the locally stored data to a datafile.
     '*********************************************************************************************
     Public Sub Save_Data(ByRef FILE As String)
-        ' On Error Resume Next means a failed open or write is skipped silently and the remaining
-        ' writes are still attempted. The field order here must match Get_GC60 line for line.
+        ' On Error Resume Next means a failed open or write is skipped and the remaining writes are
+        ' still attempted; the failure is reported once the file is closed. The field order here
+        ' must match Get_GC60 line for line.
         On Error Resume Next
         Dim POINT As Short
         Dim SKIP_RC As Short
@@ -915,6 +916,7 @@ Friend Class CalcSDesign
         PrintLine(POINT, LOCAL_NOTES)
 
         VB.FileClose(POINT)
+        If Err.Number <> 0 Then MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
         CHANGED = 0
         On Error GoTo 0
         Exit Sub
@@ -1682,6 +1684,7 @@ PRINT_ERROR:
         ' The lists are rebuilt for that method first, and the stored exception indices then point
         ' into the right list.
         FNCT_LIST.Set_List_Itemdata(LST_METHOD, CShort(INPUT_VALUE))
+        LST_METHOD_SelectedIndexChanged(LST_METHOD, New System.EventArgs())
         INPUT_DROP = LineInput(POINT)
         FNCT_LIST.Set_List(LST_LOC, INPUT_DROP)
         INPUT_DROP = LineInput(POINT)
