@@ -120,8 +120,8 @@ Partial Friend Class CalcRelief
 
     Public Sub Save_Data(ByRef FILE As String)
         Dim FNUM As Short
-        ' Any failure (a file that can't be opened, a failed write) is skipped silently, and the
-        ' file may be left partly written.
+        ' Any failure (a file that can't be opened, a failed write) is skipped, and the file may be
+        ' left partly written; the failure is reported once the file is closed.
         On Error Resume Next
         FNUM = FreeFile()
         FileOpen(FNUM, FILE, OpenMode.Output)
@@ -154,6 +154,7 @@ Partial Friend Class CalcRelief
         PrintLine(FNUM, LOCAL_REVIEWED)
         PrintLine(FNUM, LOCAL_NOTES)
         FileClose(FNUM)
+        If Err.Number <> 0 Then MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
         CHANGED = 0
         On Error GoTo 0
     End Sub

@@ -30,7 +30,7 @@ Partial Class CalcRlfSys
     ''' <summary>
     ''' The write order here is the file layout, so any reader must consume the fields in exactly
     ''' this sequence. Under On Error Resume Next a failing statement is skipped and the remaining
-    ''' writes still run.
+    ''' writes still run; the failure is reported once the file is closed.
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
@@ -130,6 +130,7 @@ Partial Class CalcRlfSys
         PrintLine(J, LOCAL_NOTES)
 
         FileClose(J)
+        If Err.Number <> 0 Then MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
 
         On Error GoTo 0
