@@ -73,6 +73,20 @@ Public Class PipeDesignTests
                End Sub)
         Assert.Equal(0.72, CDbl(Ui.Get(Function() f.DAT_DF.Text)), 3)
         Assert.Equal(1468.24, CDbl(Ui.Get(Function() f.DAT_P.Text)), 1)
+        ' Saved, a road crossing then checked, and the saved file opened again in the same window: the
+        ' file's exceptions replace the checked ones, so the factor is 0.72 again.
+        Dim file = FNCT_GLOBAL.FILE_PATH & "sdesign_test.spd"
+        Try
+            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
+            Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+            Ui.Run(Sub() f.CK_LST_EXCEP.SetItemChecked(f.CK_LST_EXCEP.Items.Cast(Of Object)().ToList().FindIndex(Function(i) i.ToString().Trim() = "Uncased Crossing - Hard Surfaced Road"), True))
+            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
+        Finally
+            Ui.Responder = Nothing
+            IO.File.Delete(file.Replace("\", "/"))
+        End Try
+        Ui.Run(Sub() Ui.Click(f.CMD_CALC))
+        Assert.Equal(0.72, CDbl(Ui.Get(Function() f.DAT_DF.Text)), 3)
     End Sub
 
     ''' <summary>
