@@ -337,20 +337,20 @@ Partial Friend Class CalcMonitor
                     Case 1
                         ' Symbols are shifted 4 form units left before scaling and raised by the
                         ' text height like the labels.
-                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_CMON.Image, (IMG_UP_CMON.Left - 4) * SCALE + XOFF, (IMG_UP_CMON.Top) * SCALE + YOFF - TXT_HEIGHT)
-                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_FAIL.Image, (IMG_DN_FAIL.Left - 4) * SCALE + XOFF, (IMG_DN_FAIL.Top) * SCALE + YOFF - TXT_HEIGHT)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_CMON.Image, (IMG_UP_CMON.Left - 4) * SCALE + XOFF, (IMG_UP_CMON.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_UP_CMON.Width * SCALE, IMG_UP_CMON.Height * SCALE)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_FAIL.Image, (IMG_DN_FAIL.Left - 4) * SCALE + XOFF, (IMG_DN_FAIL.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_DN_FAIL.Width * SCALE, IMG_DN_FAIL.Height * SCALE)
                     Case Else
-                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_PMON.Image, (IMG_UP_PMON.Left - 4) * SCALE + XOFF, (IMG_UP_PMON.Top) * SCALE + YOFF - TXT_HEIGHT)
-                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_CTRL.Image, (IMG_DN_CTRL.Left - 4) * SCALE + XOFF, (IMG_DN_CTRL.Top) * SCALE + YOFF - TXT_HEIGHT)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_PMON.Image, (IMG_UP_PMON.Left - 4) * SCALE + XOFF, (IMG_UP_PMON.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_UP_PMON.Width * SCALE, IMG_UP_PMON.Height * SCALE)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_CTRL.Image, (IMG_DN_CTRL.Left - 4) * SCALE + XOFF, (IMG_DN_CTRL.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_DN_CTRL.Width * SCALE, IMG_DN_CTRL.Height * SCALE)
                 End Select
             Case 1
                 Select Case Get_List_Itemdata(LST_MODE)
                     Case 1
-                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_FAIL.Image, (IMG_UP_FAIL.Left - 4) * SCALE + XOFF, (IMG_UP_FAIL.Top) * SCALE + YOFF - TXT_HEIGHT)
-                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_CMON.Image, (IMG_DN_CMON.Left - 4) * SCALE + XOFF, (IMG_DN_CMON.Top) * SCALE + YOFF - TXT_HEIGHT)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_FAIL.Image, (IMG_UP_FAIL.Left - 4) * SCALE + XOFF, (IMG_UP_FAIL.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_UP_FAIL.Width * SCALE, IMG_UP_FAIL.Height * SCALE)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_CMON.Image, (IMG_DN_CMON.Left - 4) * SCALE + XOFF, (IMG_DN_CMON.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_DN_CMON.Width * SCALE, IMG_DN_CMON.Height * SCALE)
                     Case Else
-                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_CTRL.Image, (IMG_UP_CTRL.Left - 4) * SCALE + XOFF, (IMG_UP_CTRL.Top) * SCALE + YOFF - TXT_HEIGHT)
-                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_PMON.Image, (IMG_DN_PMON.Left - 4) * SCALE + XOFF, (IMG_DN_PMON.Top) * SCALE + YOFF - TXT_HEIGHT)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_CTRL.Image, (IMG_UP_CTRL.Left - 4) * SCALE + XOFF, (IMG_UP_CTRL.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_UP_CTRL.Width * SCALE, IMG_UP_CTRL.Height * SCALE)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_PMON.Image, (IMG_DN_PMON.Left - 4) * SCALE + XOFF, (IMG_DN_PMON.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_DN_PMON.Width * SCALE, IMG_DN_PMON.Height * SCALE)
                 End Select
             Case 2
                 ' Configuration 2 also draws two extra sensing lines with the thin pen before its
@@ -359,11 +359,11 @@ Partial Friend Class CalcMonitor
                 PRINT_EVENT.Graphics.DrawLine(PEN, LN_SNS_WK2.X1 * SCALE + XOFF, LN_SNS_WK2.Y1 * SCALE + YOFF, LN_SNS_WK2.X2 * SCALE + XOFF, LN_SNS_WK2.Y2 * SCALE + YOFF)
                 Select Case Get_List_Itemdata(LST_MODE)
                     Case 1
-                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_CMON.Image, (IMG_UP_CMON.Left - 4) * SCALE + XOFF, (IMG_UP_CMON.Top) * SCALE + YOFF - TXT_HEIGHT)
-                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_FAIL.Image, (IMG_DN_FAIL.Left - 4) * SCALE + XOFF, (IMG_DN_FAIL.Top) * SCALE + YOFF - TXT_HEIGHT)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_CMON.Image, (IMG_UP_CMON.Left - 4) * SCALE + XOFF, (IMG_UP_CMON.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_UP_CMON.Width * SCALE, IMG_UP_CMON.Height * SCALE)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_FAIL.Image, (IMG_DN_FAIL.Left - 4) * SCALE + XOFF, (IMG_DN_FAIL.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_DN_FAIL.Width * SCALE, IMG_DN_FAIL.Height * SCALE)
                     Case Else
-                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_WMON.Image, (IMG_UP_WMON.Left - 4) * SCALE + XOFF, (IMG_UP_WMON.Top) * SCALE + YOFF - TXT_HEIGHT)
-                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_CTRL.Image, (IMG_DN_CTRL.Left - 4) * SCALE + XOFF, (IMG_DN_CTRL.Top) * SCALE + YOFF - TXT_HEIGHT)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_UP_WMON.Image, (IMG_UP_WMON.Left - 4) * SCALE + XOFF, (IMG_UP_WMON.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_UP_WMON.Width * SCALE, IMG_UP_WMON.Height * SCALE)
+                        PRINT_EVENT.Graphics.DrawImage(IMG_DN_CTRL.Image, (IMG_DN_CTRL.Left - 4) * SCALE + XOFF, (IMG_DN_CTRL.Top) * SCALE + YOFF - TXT_HEIGHT, IMG_DN_CTRL.Width * SCALE, IMG_DN_CTRL.Height * SCALE)
                 End Select
         End Select
 

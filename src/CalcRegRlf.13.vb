@@ -133,11 +133,11 @@ Partial Friend Class CalcRegRlf
             Case 1
                 ' Images are shifted 4 form pixels left before scaling, and up by the same text
                 ' height as the labels, so they stay aligned with the printed text.
-                PRINT_EVENT.Graphics.DrawImage(IMG_REGFAIL.Image, (IMG_REGFAIL.Left - 4) * SCALE + HOR_REF, IMG_REGFAIL.Top * SCALE + VERT_REF - TXT_HT)
-                PRINT_EVENT.Graphics.DrawImage(IMG_RLFOPEN.Image, (IMG_RLFOPEN.Left - 4) * SCALE + HOR_REF, IMG_RLFOPEN.Top * SCALE + VERT_REF - TXT_HT)
+                PRINT_EVENT.Graphics.DrawImage(IMG_REGFAIL.Image, (IMG_REGFAIL.Left - 4) * SCALE + HOR_REF, IMG_REGFAIL.Top * SCALE + VERT_REF - TXT_HT, IMG_REGFAIL.Width * SCALE, IMG_REGFAIL.Height * SCALE)
+                PRINT_EVENT.Graphics.DrawImage(IMG_RLFOPEN.Image, (IMG_RLFOPEN.Left - 4) * SCALE + HOR_REF, IMG_RLFOPEN.Top * SCALE + VERT_REF - TXT_HT, IMG_RLFOPEN.Width * SCALE, IMG_RLFOPEN.Height * SCALE)
             Case Else
-                PRINT_EVENT.Graphics.DrawImage(IMG_REGNORM.Image, (IMG_REGNORM.Left - 4) * SCALE + HOR_REF, IMG_REGNORM.Top * SCALE + VERT_REF - TXT_HT)
-                PRINT_EVENT.Graphics.DrawImage(IMG_RLFCLOSED.Image, (IMG_RLFCLOSED.Left - 4) * SCALE + HOR_REF, IMG_RLFCLOSED.Top * SCALE + VERT_REF - TXT_HT)
+                PRINT_EVENT.Graphics.DrawImage(IMG_REGNORM.Image, (IMG_REGNORM.Left - 4) * SCALE + HOR_REF, IMG_REGNORM.Top * SCALE + VERT_REF - TXT_HT, IMG_REGNORM.Width * SCALE, IMG_REGNORM.Height * SCALE)
+                PRINT_EVENT.Graphics.DrawImage(IMG_RLFCLOSED.Image, (IMG_RLFCLOSED.Left - 4) * SCALE + HOR_REF, IMG_RLFCLOSED.Top * SCALE + VERT_REF - TXT_HT, IMG_RLFCLOSED.Width * SCALE, IMG_RLFCLOSED.Height * SCALE)
         End Select
 
         PEN.Dispose()
