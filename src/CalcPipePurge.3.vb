@@ -409,9 +409,8 @@ Partial Friend Class CalcPipePurge
 
         Dim V As Short
         Dim X As Single
-        ' With Resume Next, any failing open or write is skipped silently, so the form closes even
-        ' when the file cannot be written.
-        On Error Resume Next
+        ' Any failing open or write closes the file and is reported.
+        On Error GoTo SAVE_ERR
 
         ' FreeFile supplies an unused file number, which every following call uses until
         ' FileClose.
@@ -484,6 +483,10 @@ Partial Friend Class CalcPipePurge
 
         FileClose(V)
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(V)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
     ''' <summary>
