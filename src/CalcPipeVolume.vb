@@ -591,8 +591,8 @@ L4:
         Dim FNUM As Short
         Dim CI As Short
 
-        ' Any I/O error is skipped silently, which can leave a partial file.
-        On Error Resume Next
+        ' Any I/O error closes the file and is reported.
+        On Error GoTo SAVE_ERR
         FNUM = FreeFile()
 
         FileOpen(FNUM, FILE, OpenMode.Output)
@@ -636,6 +636,10 @@ L4:
         FileClose(FNUM)
         CHANGED = OFF
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FNUM)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     Sub Clear_Form()
