@@ -601,13 +601,13 @@ L5:
     ''' <summary>
     ''' Field order: version tag, program version, eight numeric inputs, five unit names, meter,
     ''' method, CALC_ITEM, the GP block and the five note fields. Get_GC60 reads back in this exact
-    ''' order, so changing one means changing the other. On Error Resume Next skips failed writes;
-    ''' any failure leaves CHANGED set, and a clean save resets it.
+    ''' order, so changing one means changing the other. A failed open or write closes the file, is
+    ''' reported and leaves CHANGED set; a clean save resets it.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
         Dim F As Short
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
 
         F = FreeFile()
 
@@ -639,9 +639,14 @@ L5:
         PrintLine(F, LOCAL_NOTES)
         FileClose(F)
 
-        If Err.Number <> 0 Then CHANGED = 1 Else CHANGED = 0
+        CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(F)
+        CHANGED = 1
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
     ''' <summary>
     ''' Marks the data as changed even during loading, but only outside loading does it clear the
