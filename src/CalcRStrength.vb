@@ -494,8 +494,8 @@ Friend Class CalcRStrength
   ''' Writes one calculation in a fixed order: version id, program version, method code, six numbers
   ''' (thickness, length, depth, pressure, MAOP, SMYS), the pipe code and four unit names, the joint
   ''' and safety-factor texts, four note header lines, then the notes. Get_GC60 reads the fields
-  ''' back in the same order, so a field added or moved here must be matched there. With On Error
-  ''' Resume Next, a failing statement is skipped.
+  ''' back in the same order, so a field added or moved here must be matched there. A failing open
+  ''' or write closes the file and is reported.
   ''' </summary>
   Sub Save_Data(ByRef FILE As String)
     '
@@ -504,7 +504,7 @@ Friend Class CalcRStrength
     '
     Dim FNO As Short
 
-    On Error Resume Next
+    On Error GoTo SAVE_ERR
 
     FNO = FreeFile()
 
@@ -541,6 +541,10 @@ Friend Class CalcRStrength
     FileClose(FNO)
     CHANGED = 0
     On Error GoTo 0
+    Exit Sub
+SAVE_ERR:
+    FileClose(FNO)
+    MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
   End Sub
 
   Sub Clear_Form()
