@@ -310,9 +310,8 @@ Partial Friend Class CalcService
     ''' </summary>
     Public Sub Save_Data(ByRef FILE As String)
 
-        ' With errors resumed, a failed open or write does not stop the sub, and the remaining
-        ' statements still run.
-        On Error Resume Next
+        ' A failed open or write closes the file and is reported.
+        On Error GoTo SAVE_ERR
 
         Dim FNO As Short = FreeFile()
 
@@ -375,6 +374,10 @@ Partial Friend Class CalcService
         CHANGED = False
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FNO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
