@@ -734,12 +734,12 @@ L8:     Set_App_Wait(0)
     ''' Writes the file format the readers expect, in this fixed order: VER_NO line, PRGM_VER line,
     ''' P, Q, Z, TF, ZB, ZF numbers, then the unit texts PUS, DPUS, QUS, ZUS, TUS, then meter,
     ''' method, CALC_ITEM, the GP block, then title, project, prepared, reviewed and notes. Get_GC60
-    ''' reads the same sequence, so any change must be made in both. Write errors are skipped
-    ''' silently.
+    ''' reads the same sequence, so any change must be made in both. A write error closes the file
+    ''' and is reported.
     ''' </summary>
     Sub Save_Data(ByRef FILENAME As String)
         Dim T As Short
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
         T = FreeFile()
         FileOpen(T, FILENAME, OpenMode.Output)
         PrintLine(T, VER_NO) 'VERSION NUMBER
@@ -768,6 +768,10 @@ L8:     Set_App_Wait(0)
         FileClose(T)
         CHANGED = 0
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(T)
+        MsgBox("Error Saving Calculation File " & FILENAME & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     Sub Clear_Form()
