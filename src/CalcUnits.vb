@@ -371,12 +371,11 @@ Friend Class CalcUnits
 	
 	''' <summary>
 	''' Writes five lines in the order Get_GC60 reads them: the format tag, the program version, the
-	''' input value, the known unit name and the target unit name. Under On Error Resume Next a
-	''' failed open or write is silently skipped, and the file can end up partial or not written at
-	''' all.
+	''' input value, the known unit name and the target unit name. A failed open or write closes the
+	''' file and is reported.
 	''' </summary>
 	Public Sub Save_Data(ByRef FILE As String)
-		On Error Resume Next
+		On Error GoTo SAVE_ERR
 		Dim FILE_NO As Short
 		
 		FILE_NO = FreeFile
@@ -398,6 +397,10 @@ Friend Class CalcUnits
 		
 		FileClose((FILE_NO))
 		On Error GoTo 0
+		Exit Sub
+SAVE_ERR:
+		FileClose(FILE_NO)
+		MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 	End Sub
 	''' <summary>
 	''' Reads the oldest layout with Input, which splits on commas as well as line ends. One leading
