@@ -1197,7 +1197,7 @@ L6:
     ''' Writes the line-ordered layout that Get_GC60 reads back: version tag, eight numeric inputs,
     ''' method, four units, size unit, elevation unit, size code, calculated item, gas properties,
     ''' then title, project, prepared, reviewed and notes. Adding or moving a line requires the same
-    ''' change in Get_GC60. With On Error Resume Next, a failed write is skipped silently.
+    ''' change in Get_GC60. A failed open or write closes the file and is reported.
     ''' </summary>
     Sub Save_Data(ByRef FILE As String)
 
@@ -1205,7 +1205,7 @@ L6:
 
         Dim FILE_NO As Short
 
-        On Error Resume Next
+        On Error GoTo SAVE_ERR
 
         ' FreeFile gives an unused file number, so this file does not collide with other open
         ' files.
@@ -1249,6 +1249,10 @@ L6:
         CHANGED = 0
 
         On Error GoTo 0
+        Exit Sub
+SAVE_ERR:
+        FileClose(FILE_NO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
