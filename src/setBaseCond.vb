@@ -320,9 +320,10 @@ Friend Class SetBaseCond
     Private Sub Save_Data(ByRef FILE As String)
         Dim FID As Short
 
-        ' Errors are suppressed, so a failed open or write shows no message, and PREF(9) is still
-        ' updated afterwards.
-        On Error Resume Next
+        ' PREF(9) is updated first, so it holds even when the file cannot be written; a failed open
+        ' or write closes the file and is reported.
+        PREF(9) = CK_APPLY.CheckState
+        On Error GoTo SAVE_ERR
         FID = FreeFile()
 
         FileOpen(FID, FILE, OpenMode.Output)
@@ -352,7 +353,10 @@ Friend Class SetBaseCond
 
         FileClose(FID)
         On Error GoTo 0
-        PREF(9) = CK_APPLY.CheckState
+        Exit Sub
+SAVE_ERR:
+        FileClose(FID)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
