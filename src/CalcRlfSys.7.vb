@@ -100,9 +100,9 @@ Partial Friend Class CalcRlfSys
         ' Get The Tranditional Valve Size and Units Value From The Text Box and Convert To inches, if Necessary.
         l3_vin_vlv = CVal(DAT_SIZEF.Text)
         ' The DAT_SIZEF value is scaled by the area unit factor only for valves whose RLF equation
-        ' code is 12 to 14 or 20. For all other codes it is used as typed.
+        ' code is 12 to 14, 19 or 20. For all other codes it is used as typed.
         Select Case (FNCT_PROP.RLF(calc_code).EQ)
-            Case 12 To 14, 20
+            Case 12 To 14, 19, 20
                 l3_vin_vlv = l3_vin_vlv * Calc_Fact("AUS", UNIT_LST_AUS.Text, 0)
         End Select
         ' Get Value For The Relief Valve Set Pressure. 
