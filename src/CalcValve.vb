@@ -589,11 +589,8 @@ ERROR_LABEL:
         Exit Sub
 
 SAVE_ERROR:
-        MsgBox("Unable To Save Calculation File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
-        Resume SAVE_CLOSE
-SAVE_CLOSE:
-        On Error Resume Next
         FileClose(OUTFILE)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 

@@ -411,13 +411,8 @@ ERROR_HANDLER:
 
 SAVE_ERROR:
         SAVE_ERR = 1
-        MsgBox("Unable To Save Calculation File.", MsgBoxStyle.Critical, "LantaNia Error...")
-        Resume SAVE_CLOSE
-
-SAVE_CLOSE:
-        On Error Resume Next
         FileClose(FILENO)
-        On Error GoTo 0
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
     ''' <summary>

@@ -576,11 +576,8 @@ Friend Class CalcZFactor
         Exit Sub
 
 SAVE_ERROR:
-        MsgBox("Unable To Save Calculation File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
-        Resume SAVE_CLOSE
-SAVE_CLOSE:
-        On Error Resume Next
-        FileClose((FILENO))
+        FileClose(FILENO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 

@@ -286,11 +286,8 @@ Friend Class MatchDev
         Exit Sub
 
 SAVE_ERROR:
-        MsgBox("Unable To Save File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
-        Resume SAVE_CLOSE
-SAVE_CLOSE:
-        On Error Resume Next
         FileClose(X)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
     End Sub
 
     Sub Turn_Off_Match()

@@ -473,11 +473,8 @@ Friend Class MatchMeter
         Exit Sub
 
 SAVE_ERROR:
-        MsgBox("Unable To Save File - " & FILE, MsgBoxStyle.Critical, "LantaNia Error...")
-        Resume SAVE_CLOSE
-SAVE_CLOSE:
-        On Error Resume Next
         FileClose(hFile)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 

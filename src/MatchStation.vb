@@ -228,12 +228,8 @@ Friend Class MatchStation
         Exit Sub
 
 SAVE_ERR:
-
-        MsgBox("Unable To Save The File (" & FILE & ").", MsgBoxStyle.Critical, "LantaNia Error...")
-        Resume SAVE_CLOSE
-SAVE_CLOSE:
-        On Error Resume Next
         FileClose(FNO)
+        MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
     End Sub
 
