@@ -199,7 +199,7 @@ Module FNCT_AGA8_17D
         Set_AGA8_State_Parm(AN, BN, CN, FN, GN, KN, QN, SN, UN, WN)
 
         For I = 1 To 21
-            M_MOL = M_MOL + Convert.ToDouble(X_17(I)) * M(IDX_92(I))
+            M_MOL = M_MOL + X_17(I) * M(IDX_92(I))
         Next I
 
         ' Second virial coefficient and its first two temperature derivatives.
@@ -422,7 +422,7 @@ Module FNCT_AGA8_17D
 
         If ITEM = 99 Then
             DETAIL2 = DETAIL2 & "Joule-Thomson Coefficient = " & Format(JT, "0.000") & " K/MPa" & LINEFEED
-            DETAIL2 = DETAIL2 & "Joule-Thomson Coefficient = " & Format(CDbl(JT * 1.8 * 0.006894757), "0.000") & " F/Psi" & LINEFEED
+            DETAIL2 = DETAIL2 & "Joule-Thomson Coefficient = " & Format(JT * 1.8 * 0.006894757, "0.000") & " F/Psi" & LINEFEED
             DETAIL2 = DETAIL2 & LINEFEED
         End If
 
