@@ -278,7 +278,7 @@ Close_On_Error:
                     End If
                 End If
             Case 4, 7
-                If CALC_ITEM = 0 Then Exit Sub
+                If CALC_ITEM = CALC_ITEM_P2 Then Exit Sub
                 Call Set_Font_Underline(CALC_LBL_POUT, 0)
                 Call Set_Font_Underline(CALC_LBL_PSET, 0)
                 Call Set_Calc_Tip_(CALC_LBL_PSET, 0, TT)
