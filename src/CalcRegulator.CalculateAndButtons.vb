@@ -56,10 +56,10 @@ Partial Friend Class CalcRegulator
         If PREF(11) = 0 Then base_delta_p = CDbl(REG(calc_val).DP) * FNCT_CALCFACT.Calc_Fact("PUS", REG(calc_val).PUS, 0)
 
         ' convert coefficient factor
-        Dim cval As Single
-        ' cval is the rated factor from DAT_CGRATE and is used only for the ratio display near the
+        Dim rated_cval As Single
+        ' rated_cval is the rated factor from DAT_CGRATE and is used only for the ratio display near the
         ' end.
-        cval = FNCT_CVAL.CVal(DAT_CGRATE.Text)
+        rated_cval = FNCT_CVAL.CVal(DAT_CGRATE.Text)
 
         ' convert calc factor
         Dim calc_cval As Single
@@ -72,11 +72,11 @@ Partial Friend Class CalcRegulator
 
         ' get droop units
 
-        Dim Cg_sytle As Short
-        ' Cg_sytle is 0 for the normal option and 2 otherwise. Only style 0 applies droop and
+        Dim cg_style As Short
+        ' cg_style is 0 for the normal option and 2 otherwise. Only style 0 applies droop and
         ' writes a setpoint, and the value also picks TABLE_C or TABLE_F and is passed to
         ' Calc_Reg.
-        If OPT_NORMAL.Checked = True Then Cg_sytle = 0 Else Cg_sytle = 2
+        If OPT_NORMAL.Checked = True Then cg_style = 0 Else cg_style = 2
 
         ' convert flow rate
         Dim q As Double
@@ -90,23 +90,23 @@ Partial Friend Class CalcRegulator
 
         ' convert pressures
         Dim pin As Single
-        Dim pb As Single
+        Dim pin_fact As Single
         Dim pus1_units As String = UNIT_LST_PUS1.Text
-        ' pb converts the inlet pressure. It is reused to show a solved P1 and the pressure drop,
+        ' pin_fact converts the inlet pressure. It is reused to show a solved P1 and the pressure drop,
         ' so both appear in the inlet unit.
-        pb = FNCT_CALCFACT.Calc_Fact("PUS", pus1_units, 0)
-        pin = FNCT_CVAL.CVal(DAT_PIN.Text) * pb
+        pin_fact = FNCT_CALCFACT.Calc_Fact("PUS", pus1_units, 0)
+        pin = FNCT_CVAL.CVal(DAT_PIN.Text) * pin_fact
 
-        Dim pbase As Single
+        Dim pout_fact As Single
         Dim pus2_units As String = UNIT_LST_PUS2.Text
-        ' Outlet and setpoint share one unit list, so pbase converts both gauge entries and turns
+        ' Outlet and setpoint share one unit list, so pout_fact converts both gauge entries and turns
         ' both back for display.
-        pbase = FNCT_CALCFACT.Calc_Fact("PUS", pus2_units, 0)
+        pout_fact = FNCT_CALCFACT.Calc_Fact("PUS", pus2_units, 0)
         Dim pout_base As Single
-        pout_base = FNCT_CVAL.CVal(DAT_POUT.Text) * pbase
+        pout_base = FNCT_CVAL.CVal(DAT_POUT.Text) * pout_fact
 
         Dim pset_base As Single
-        pset_base = FNCT_CVAL.CVal(DAT_PSET.Text) * pbase
+        pset_base = FNCT_CVAL.CVal(DAT_PSET.Text) * pout_fact
 
         ' convert temperature
         Dim tf As Single
@@ -176,7 +176,7 @@ Partial Friend Class CalcRegulator
         droop_val = FNCT_CVAL.CVal(DAT_LST_DROOP.Text) * droop_fact
 
         ' convert calculation value into pressure or insert into combo list
-        If Cg_sytle = 0 Then
+        If cg_style = 0 Then
             ' Normal style only. CALC_ITEM_2 4 derives the outlet from the setpoint, and 7 derives
             ' the setpoint from the outlet, both before the pressures are made absolute.
             Select Case CALC_ITEM_2
@@ -311,7 +311,7 @@ Partial Friend Class CalcRegulator
                 If calc_type = 1 Then
                     ' calculate a series of values for the calculation table
 
-                    If Cg_sytle = 0 Then
+                    If cg_style = 0 Then
                         ' A non-empty TABLE_C string (normal style) or TABLE_F string (other
                         ' style) on the selected model blocks the table function.
                         If FNCT_APP.MakeStr(REG(calc_val).TABLE_C) <> "" Then
@@ -337,7 +337,7 @@ Partial Friend Class CalcRegulator
                     calc_tbl_sg = base_sg
                     calc_tbl_tf = tf
                     calc_tbl_cpcv = base_exp
-                    calc_tbl_reg_cg_style = Cg_sytle
+                    calc_tbl_reg_cg_style = cg_style
                     calc_tbl_reg_size_type = DAT_LST_ST.Text
                     calc_tbl_gp = GP
 
@@ -353,7 +353,7 @@ Partial Friend Class CalcRegulator
 
                 ' check calculation flag for errors
                 Select Case FNCT_REG.Calc_Reg(z, calc_val, calc_cval, q, pin, pout, PATM, base_press, base_temp, _
-                        base_sg, tf, base_exp, 1, calc_reg_flag, Cg_sytle, 0)
+                        base_sg, tf, base_exp, 1, calc_reg_flag, cg_style, 0)
 
                     ' Return 2 only warns and the run continues to the display steps. Any return
                     ' not listed here also continues, and every other listed code stops the run.
@@ -428,8 +428,8 @@ Partial Friend Class CalcRegulator
                 If z = "P1" Then
                     If pin > 0 Then
                         ' The absolute result is shown as gauge. Example: pin 114.7 with PATM 14.7
-                        ' and pb 1 shows 100.
-                        DAT_PIN.Text = Format((pin - PATM) / pb, DEC(10).FORMAT_STR)
+                        ' and pin_fact 1 shows 100.
+                        DAT_PIN.Text = Format((pin - PATM) / pin_fact, DEC(10).FORMAT_STR)
                     Else
                         DAT_PIN.Text = "Error"
                     End If
@@ -439,8 +439,8 @@ Partial Friend Class CalcRegulator
                         ' Once the outlet is solved, the setpoint is rebuilt from it by inverting
                         ' the chosen droop form. Here pout is still absolute, so each case removes
                         ' PATM.
-                        DAT_POUT.Text = Format((pout - PATM) / pbase, DEC(10).FORMAT_STR)
-                        If Cg_sytle = 0 Then
+                        DAT_POUT.Text = Format((pout - PATM) / pout_fact, DEC(10).FORMAT_STR)
+                        If cg_style = 0 Then
                             Select Case droop_idx
                                 Case 0
                                     pset_base = ((pout - PATM) / (1 - droop_val))
@@ -452,7 +452,7 @@ Partial Friend Class CalcRegulator
                                     pset_base = pout + droop_val - PATM
                             End Select
 
-                            DAT_PSET.Text = Format(pset_base / pbase, DEC(10).FORMAT_STR)
+                            DAT_PSET.Text = Format(pset_base / pout_fact, DEC(10).FORMAT_STR)
                         Else
                             ' The non-normal style has no setpoint relation, so *N/C* is shown.
                             DAT_PSET.Text = "*N/C*"
@@ -470,9 +470,9 @@ Partial Friend Class CalcRegulator
                     If z <> "P2" Then
                         Select Case CALC_ITEM_2
                             Case 4
-                                DAT_POUT.Text = Format((pout - PATM) / pbase, DEC(10).FORMAT_STR)
+                                DAT_POUT.Text = Format((pout - PATM) / pout_fact, DEC(10).FORMAT_STR)
                             Case 7
-                                DAT_PSET.Text = Format((pset_base / pbase), DEC(10).FORMAT_STR)
+                                DAT_PSET.Text = Format((pset_base / pout_fact), DEC(10).FORMAT_STR)
                         End Select
                     End If
                 End If
@@ -487,13 +487,13 @@ Partial Friend Class CalcRegulator
                 ' is coloured against base_delta_p and shown in the inlet unit.
                 delta_p = pin - pout
                 DAT_DP.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(base_delta_p, delta_p, 0))
-                DAT_DP.Text = Format((delta_p / pb), DEC(10).FORMAT_STR) & " " & pus1_units
+                DAT_DP.Text = Format((delta_p / pin_fact), DEC(10).FORMAT_STR) & " " & pus1_units
 
                 ' display cg ratio
-                If cval > 0 Then
+                If rated_cval > 0 Then
                     ' Example: a calculated factor of 5 against a rated factor of 10 shows 50%.
-                    ' The cval > 0 test avoids dividing by zero.
-                    DAT_RATIO.Text = Format(calc_cval / cval * 100, DEC(35).FORMAT_STR) & "%"
+                    ' The rated_cval > 0 test avoids dividing by zero.
+                    DAT_RATIO.Text = Format(calc_cval / rated_cval * 100, DEC(35).FORMAT_STR) & "%"
                 Else
                     DAT_RATIO.Text = "N/A"
                 End If
