@@ -7,7 +7,7 @@ Partial Friend Class CalcCompressor
 
     Friend WithEvents FRM_METHOD As System.Windows.Forms.GroupBox
     ''' <summary>
-    ''' The item data of the selected entry becomes PPSIA in Calculate and picks the method routine:
+    ''' The item data of the selected entry becomes METHOD_NO in Calculate and picks the method routine:
     ''' 0 is theoretic isentropic, 1 is rotary vane and 3 is theoretic polytropic. Any other value
     ''' matches no case, so X stays 0 and no method routine runs.
     ''' </summary>
@@ -26,16 +26,16 @@ Partial Friend Class CalcCompressor
 	''' run-time error jumps to ERROR_FLAG.
 	''' </summary>
 	Private Sub Calculate()
-		Dim TSUS, RHOSUS, MUSUS, KSUS, ZSUS As Single
+		Dim TSUS, RHOSUS, MUSUS, KSUS, E_FAC As Single
 		Dim POUT, PIN, PDELTA As Single
 		Dim X As Short
-		Dim POUTUS As String
+		Dim QUS As String
 		Dim PINUS As String
 		Dim TINUS As String
 		Dim ZUS As String
         Dim Z As Single
 		Dim MolWT As Single
-		Dim PPSIA As Short
+		Dim METHOD_NO As Short
 		Dim QSUS As Double, EUS As Single
 		Dim POWER As Single
 		Dim FUEL As String
@@ -51,9 +51,9 @@ Partial Friend Class CalcCompressor
         Dim CALC_CASE As String = ""
 	'Error Check For Calculation
 	On Error GoTo ERROR_FLAG
-		PPSIA = Get_List_Itemdata(LST_METHOD)
-		POUTUS = UNIT_LST_QUS.Text
-        QSUS = CVal(DAT_Q.Text) * CALC_FACT(("QUS"), POUTUS)
+		METHOD_NO = Get_List_Itemdata(LST_METHOD)
+		QUS = UNIT_LST_QUS.Text
+        QSUS = CVal(DAT_Q.Text) * CALC_FACT(("QUS"), QUS)
 		PINUS = UNIT_LST_PUS.Text
         PIN = CVal(DAT_PIN.Text) * CALC_FACT(("PUS"), PINUS)
         POUT = CVal(DAT_POUT.Text) * CALC_FACT(("PUS"), PINUS)
@@ -87,8 +87,8 @@ Partial Friend Class CalcCompressor
             DAT_Z.Focus()
 			Exit Sub
 		End If
-        ZSUS = CALC_FACT(("EUS"), (UNIT_LST_EUS.Text))
-        EUS = CVal(DAT_E.Text) * ZSUS
+        E_FAC = CALC_FACT(("EUS"), (UNIT_LST_EUS.Text))
+        EUS = CVal(DAT_E.Text) * E_FAC
         POWER_FAC = CALC_FACT(("POWER"), (UNIT_LST_POWER.Text))
 		POWER = CVal(DAT_POWER.Text) * POWER_FAC
 		FUEL = UNIT_LST_FUEL.Text
@@ -181,7 +181,7 @@ Partial Friend Class CalcCompressor
         Else
             ZF = 1
         End If
-		Select Case PPSIA
+		Select Case METHOD_NO
 			Case 0 'Theoretic - Isentropic
                 X = Calc_Comp_Theoretic_Isentropic(YF, QSUS, PIN, POUT, TSUS, EUS, POWER, ZF, _
                 TSTND, PSTND, KSUS, RHOSUS, PATM, MTX, CALC_CASE)
@@ -206,13 +206,13 @@ Partial Friend Class CalcCompressor
 		' read in. The DEC entries choose the display format.
 		Select Case YF
 			Case "Q"
-				DAT_Q.Text = Format(QSUS / CALC_FACT(("QUS"), POUTUS), DEC(6).FORMAT_STR)
+				DAT_Q.Text = Format(QSUS / CALC_FACT(("QUS"), QUS), DEC(6).FORMAT_STR)
 			Case "P1"
 				DAT_PIN.Text = Format(PIN / CALC_FACT(("PUS"), PINUS), DEC(10).FORMAT_STR)
 			Case "P2"
 				DAT_POUT.Text = Format(POUT / CALC_FACT(("PUS"), PINUS), DEC(10).FORMAT_STR)
 			Case "E"
-				DAT_E.Text = Format(EUS / ZSUS, DEC(2).FORMAT_STR)
+				DAT_E.Text = Format(EUS / E_FAC, DEC(2).FORMAT_STR)
 			Case "HP"
 				DAT_POWER.Text = Format(POWER / POWER_FAC, DEC(7).FORMAT_STR)
 		End Select
@@ -242,7 +242,7 @@ Partial Friend Class CalcCompressor
 		' EUS was forced to 1 just above when it was not positive. Rotary vane uses fixed
 		' arguments 1 and 1, while the other methods pass the efficiency and 0.9. The function's
 		' result is added to the inlet temperature.
-		If PPSIA = 1 Then
+		If METHOD_NO = 1 Then
             TSUS = TSUS + CALC_T_COMP(TSUS, v, RHOSUS, 1, 1)
 		Else
             TSUS = TSUS + CALC_T_COMP(TSUS, v, RHOSUS, EUS, 0.9)

@@ -1,7 +1,7 @@
 Partial Friend Class CalcCompressor
     Inherits System.Windows.Forms.Form
 
-    ' LST_METHOD item data, the PPSIA codes Calculate switches on: 0 theoretic isentropic
+    ' LST_METHOD item data, the METHOD_NO codes Calculate switches on: 0 theoretic isentropic
     ' (adiabatic), 1 rule of thumb (Calc_Comp_ROT), 3 theoretic polytropic.
     Private Enum CALC_METHOD_COMP As Short
         COMP_TH = 0
