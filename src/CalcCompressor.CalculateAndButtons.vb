@@ -182,13 +182,13 @@ Partial Friend Class CalcCompressor
             ZF = 1
         End If
 		Select Case METHOD_NO
-			Case 0 'Theoretic - Isentropic
+			Case CALC_METHOD_COMP.COMP_TH 'Theoretic - Isentropic
                 X = Calc_Comp_Theoretic_Isentropic(YF, QSUS, PIN, POUT, TSUS, EUS, POWER, ZF, _
                 TSTND, PSTND, KSUS, RHOSUS, PATM, MTX, CALC_CASE)
-            Case 1 'Rotary Vane
+            Case CALC_METHOD_COMP.COMP_RT 'Rotary Vane
                 X = Calc_Comp_ROT(YF, QSUS, PIN, POUT, TSUS, EUS, POWER, TSTND, _
                 PSTND, RHOSUS, PATM, CALC_CASE)
-            Case 3 'Theoretic - Polytropic
+            Case CALC_METHOD_COMP.COMP_POLY 'Theoretic - Polytropic
                 X = Calc_Comp_Theoretic_Polytropic(YF, QSUS, PIN, POUT, TSUS, EUS, POWER, ZF, _
                 TSTND, PSTND, KSUS, RHOSUS, PATM, MTX, CALC_CASE)
 		End Select
@@ -242,7 +242,7 @@ Partial Friend Class CalcCompressor
 		' EUS was forced to 1 just above when it was not positive. Rotary vane uses fixed
 		' arguments 1 and 1, while the other methods pass the efficiency and 0.9. The function's
 		' result is added to the inlet temperature.
-		If METHOD_NO = 1 Then
+		If METHOD_NO = CALC_METHOD_COMP.COMP_RT Then
             TSUS = TSUS + CALC_T_COMP(TSUS, v, RHOSUS, 1, 1)
 		Else
             TSUS = TSUS + CALC_T_COMP(TSUS, v, RHOSUS, EUS, 0.9)
