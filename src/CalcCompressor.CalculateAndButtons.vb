@@ -8,7 +8,7 @@ Partial Friend Class CalcCompressor
     Friend WithEvents FRM_METHOD As System.Windows.Forms.GroupBox
     ''' <summary>
     ''' The item data of the selected entry becomes METHOD_NO in Calculate and picks the method routine:
-    ''' 0 is theoretic isentropic, 1 is rotary vane and 3 is theoretic polytropic. Any other value
+    ''' 0 is theoretic isentropic, 1 is rule of thumb and 3 is theoretic polytropic. Any other value
     ''' matches no case, so X stays 0 and no method routine runs.
     ''' </summary>
     Public WithEvents LST_METHOD As System.Windows.Forms.ComboBox
@@ -185,7 +185,7 @@ Partial Friend Class CalcCompressor
 			Case CALC_METHOD_COMP.COMP_TH 'Theoretic - Isentropic
                 X = Calc_Comp_Theoretic_Isentropic(YF, QSUS, PIN, POUT, TSUS, EUS, POWER, ZF, _
                 TSTND, PSTND, KSUS, RHOSUS, PATM, MTX, CALC_CASE)
-            Case CALC_METHOD_COMP.COMP_RT 'Rotary Vane
+            Case CALC_METHOD_COMP.COMP_RT 'Rule of Thumb
                 X = Calc_Comp_ROT(YF, QSUS, PIN, POUT, TSUS, EUS, POWER, TSTND, _
                 PSTND, RHOSUS, PATM, CALC_CASE)
             Case CALC_METHOD_COMP.COMP_POLY 'Theoretic - Polytropic
@@ -239,7 +239,7 @@ Partial Friend Class CalcCompressor
         DAT_FUELC.Text = Format(c, DEC(16).FORMAT_STR) & " " & FUEL
         'Calculate Outlet Temperature From Efficiency
         If EUS <= 0 Then EUS = 1
-		' EUS was forced to 1 just above when it was not positive. Rotary vane uses fixed
+		' EUS was forced to 1 just above when it was not positive. Rule of thumb uses fixed
 		' arguments 1 and 1, while the other methods pass the efficiency and 0.9. The function's
 		' result is added to the inlet temperature.
 		If METHOD_NO = CALC_METHOD_COMP.COMP_RT Then

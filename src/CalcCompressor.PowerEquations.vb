@@ -86,7 +86,7 @@ ExitSub:
 	
 	
 	''' <summary>
-	''' Rotary model with the same calc_var choices and absolute-pressure handling as the isentropic
+	''' Rule-of-thumb model with the same calc_var choices and absolute-pressure handling as the isentropic
 	''' solver. P1 and P2 are found by a refining grid search, and -2 is returned when a search
 	''' finds no bracketing point.
 	''' </summary>
@@ -404,7 +404,7 @@ ExitSub:
 	End Sub
 	
 	''' <summary>
-	''' Earlier rotary variant that also takes ZF. Its suction search recomputes ZF at every grid
+	''' Earlier rule-of-thumb variant that also takes ZF. Its suction search recomputes ZF at every grid
 	''' point, while its discharge search uses the ZF passed in; return codes match Calc_Comp_ROT.
 	''' </summary>
 	Function Calc_Comp_ROT_old(ByRef CALC_VAR As String, ByRef Q As Double, ByRef P1 As Single, ByRef P2 As Single, ByRef TF As Single, ByRef E As Single, ByRef HP As Single, ByRef ZF As Single, ByRef PB As Single, ByRef TB As Single, ByRef CPCV As Single, ByRef PATM As Single, ByRef Calc_Z As Short, ByRef PRP As String) As Short
