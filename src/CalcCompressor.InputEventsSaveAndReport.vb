@@ -223,19 +223,19 @@ On Error Resume Next
 		FileOpen(FN, FILE, OpenMode.Output)
 		PrintLine(FN, VER_NO) 'Save Version Number
 
-		' Each value goes through CVal and then CDbl, so the file holds numbers rather than the
+		' Each value goes through CVal, so the file holds numbers rather than the
 		' text shown in the boxes.
-		WriteLine(FN, CDbl(CVal(DAT_Q.Text)))
-		WriteLine(FN, CDbl(CVal(DAT_PIN.Text)))
-		WriteLine(FN, CDbl(CVal(DAT_POUT.Text)))
-		WriteLine(FN, CDbl(CVal(DAT_TIN.Text)))
-		WriteLine(FN, CDbl(CVal(DAT_Z.Text)))
-		WriteLine(FN, CDbl(CVal(DAT_E.Text)))
-        WriteLine(FN, CDbl(CVal(DAT_POWER.Text)))
-		WriteLine(FN, CDbl(CVal(DAT_FR.Text)))
-        WriteLine(FN, CDbl(CVal(DAT_C1.Text)))
-        WriteLine(FN, CDbl(CVal(DAT_C2.Text)))
-        WriteLine(FN, CDbl(CVal(DAT_C3.Text)))
+		WriteLine(FN, CVal(DAT_Q.Text))
+		WriteLine(FN, CVal(DAT_PIN.Text))
+		WriteLine(FN, CVal(DAT_POUT.Text))
+		WriteLine(FN, CVal(DAT_TIN.Text))
+		WriteLine(FN, CVal(DAT_Z.Text))
+		WriteLine(FN, CVal(DAT_E.Text))
+        WriteLine(FN, CVal(DAT_POWER.Text))
+		WriteLine(FN, CVal(DAT_FR.Text))
+        WriteLine(FN, CVal(DAT_C1.Text))
+        WriteLine(FN, CVal(DAT_C2.Text))
+        WriteLine(FN, CVal(DAT_C3.Text))
 
 		PrintLine(FN, UNIT_LST_QUS.Text)
 		PrintLine(FN, UNIT_LST_PUS.Text)

@@ -122,7 +122,7 @@ ExitSub:
 				' reaches zero at a ratio of about 32.3 and turns negative above it.
 				HP = CSng(0.000024 * Q * (PB * TF) / (14.73 * TB) * (ratio / (ratio + ratio * epsd)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E)
 			Case "Q"
-				Q = CDbl(HP / (0.000024 * (PB * TF) / (14.73 * TB) * (ratio / (ratio + ratio * epsd)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E))
+				Q = HP / (0.000024 * (PB * TF) / (14.73 * TB) * (ratio / (ratio + ratio * epsd)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E)
 			Case "E"
 				E = CSng(0.000024 * Q * (PB * TF) / (14.73 * TB) * (ratio / (ratio + ratio * epsd)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / HP)
 				
@@ -433,7 +433,7 @@ ExitSub:
 			Case "HP"
 				HP = CSng(0.000024 * Q * (PB * TF * ZF) / (14.73 * TB) * (ratio / (ratio + ratio * ert)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E)
 			Case "Q"
-				Q = CDbl(HP / (0.000024 * (PB * TF * ZF) / (14.73 * TB) * (ratio / (ratio + ratio * ert)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E))
+				Q = HP / (0.000024 * (PB * TF * ZF) / (14.73 * TB) * (ratio / (ratio + ratio * ert)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E)
 			Case "E"
 				E = CSng(0.000024 * Q * (PB * TF * ZF) / (14.73 * TB) * (ratio / (ratio + ratio * ert)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / HP)
 			Case "P1" 'go down
