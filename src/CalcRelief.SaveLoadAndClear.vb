@@ -250,15 +250,15 @@ Partial Friend Class CalcRelief
                 FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(37).STYLE)
                 With SHARED_STA_DATA
                     .STA_TYPE = 5
-                    .Q_MAX = CStr(DAT_Q.Text)
-                    .QUS = CStr(UNIT_LST_QUS.Text) : .P1_MIN = CStr(DAT_PIN.Text) : .PUS = CStr(UNIT_LST_PUS.Text)
+                    .Q_MAX = DAT_Q.Text
+                    .QUS = UNIT_LST_QUS.Text : .P1_MIN = DAT_PIN.Text : .PUS = UNIT_LST_PUS.Text
                     ' The outlet pressure becomes the downstream set pressure and uses the same
                     ' pressure unit as the inlet.
-                    .SET_P_DN = CStr(DAT_POUT.Text) : .SET_PUS_DN = UNIT_LST_PUS.Text
-                    .T1 = DAT_TIN.Text : .TUS = UNIT_LST_TUS.Text : .Z1 = CStr(DAT_Z.Text) : .ZUS = UNIT_LST_ZUS.Text
+                    .SET_P_DN = DAT_POUT.Text : .SET_PUS_DN = UNIT_LST_PUS.Text
+                    .T1 = DAT_TIN.Text : .TUS = UNIT_LST_TUS.Text : .Z1 = DAT_Z.Text : .ZUS = UNIT_LST_ZUS.Text
                     .PA_METHOD = GP.PATM_METHOD
                     .VELUS = UNIT_LST_VELUS.Text
-                    .DEV_CODE_DN = CStr(LST_ST.Text)
+                    .DEV_CODE_DN = LST_ST.Text
                     .DEV_DN_AUS = UNIT_LST_AUS.Text
                 End With
             End If
