@@ -19,7 +19,7 @@ Partial Friend Module FNCT_TRAN
         '*           PIPE_CNT           I           PIPE SEGMENT COUNT.
         '*           D()                I           ARRAY OF SEGMENT INTERNAL DIAMETERS.
         '*           L()                I           ARRAY OF SEGMENT LENGTHS.
-        '*           E()                I           ARRAY OF SEGMENT WALL ROUGHNESS FACTORS.
+        '*           E()                I           ARRAY OF SEGMENT FLOW EFFICIENCY FACTORS.
         '*           N()                I           ARRAY OF SEGMENT INCREMENT COUNTS.
         '*           Z1()               I           ARRAY OF ENTRANCE SEGMENT ELEVATIONS.
         '*           Z2()               I           ARRAY OF EXIT SEGMENT ELEVATIONS.

@@ -23,7 +23,7 @@ Partial Module FNCT_TRAN
         'ST() - Array that holds the alphanumeric pipe segment IDs
         'D() - Array holding pipe diameters
         'L() - Array holding pipe lengths
-        'E() - Array holding pipe roughnesses
+        'E() - Array holding pipe flow efficiencies
         'N() - Array holding the number of pipe segments per pipe
         'Z1(), Z2() - Arrays that hold the elevations at the ends of each pipe
         'P1 - Starting pressure of network, at the supply node
