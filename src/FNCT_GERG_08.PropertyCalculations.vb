@@ -104,7 +104,7 @@ Partial Module FNCT_GERG_08
             TR = Calc_Reducing_T(XG_17)
 
             'Calculate Dimensionless Temperature
-            TAU = CDbl(TR / T)
+            TAU = TR / T
 
             'Calculate Molar Density - Moles/dm^3
             DM = Calc_GERG_08_Molar_D(P, T, XG_17, TR, DR)
@@ -161,7 +161,7 @@ Partial Module FNCT_GERG_08
         ' non-negative results, so the -1 marker is kept.
         VS_FACT = Calc_Fact("VELUS", "METRES/SEC", 0.0!)
         If Calc_GERG_08_Speed_Of_Sound >= 0.0# Then
-            Calc_GERG_08_Speed_Of_Sound = CDbl(VS * VS_FACT)
+            Calc_GERG_08_Speed_Of_Sound = VS * VS_FACT
         End If
 
     End Function
@@ -255,12 +255,12 @@ Partial Module FNCT_GERG_08
         TR = Calc_Reducing_T(XG_17)
 
         'Calculate Dimensionless Temperature
-        TAU = CDbl(TR / TTMP)
+        TAU = TR / TTMP
 
         'Calculate Molar Density - Moles/dm^3
         MOL_DEN = Calc_GERG_08_Molar_D(P, TTMP, XG_17, TR, DR)
         'Calculate Dimensionless Molar Density
-        DELTA = CDbl(MOL_DEN * DR)
+        DELTA = MOL_DEN * DR
         'Calculate Compressibility Factor
         ZA = P / (MOL_DEN * R_UNIV * TTMP)
 
@@ -344,7 +344,7 @@ Partial Module FNCT_GERG_08
             DETAIL2 = DETAIL2 & "Joule-Thomson Coefficient = " & Format(JT, "0.000") & " K/MPa" & LINEFEED
             ' Multiplying by 1.8 converts the degree size and by 0.006894757 converts MPa to psi.
             ' For example, 5 K/MPa becomes about 0.0621 F/psi.
-            DETAIL2 = DETAIL2 & "Joule-Thomson Coefficient = " & Format(CDbl(JT * 1.8 * 0.006894757), "0.000") & " F/Psi" & LINEFEED
+            DETAIL2 = DETAIL2 & "Joule-Thomson Coefficient = " & Format(JT * 1.8 * 0.006894757, "0.000") & " F/Psi" & LINEFEED
             DETAIL2 = DETAIL2 & LINEFEED
         End If
 
