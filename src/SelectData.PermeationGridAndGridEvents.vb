@@ -174,8 +174,8 @@ Partial Friend Class SelectData
 		APP_CANCEL = 0
 		' The caller reads these shared values after the form closes. APP_CANCEL = 0 marks the
 		' pick as accepted.
-		SET_SELECT_VAL = CStr(DAT.Text)
-		SET_SELECT_UNIT = CStr(UNIT_LST.Text)
+		SET_SELECT_VAL = DAT.Text
+		SET_SELECT_UNIT = UNIT_LST.Text
 		Me.Close()
 	End Sub
 	Private Sub GRD_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GRD.KeyDown
@@ -220,7 +220,7 @@ Partial Friend Class SelectData
 		' This is the inverse of Match_Value: the table value times X_FACT, divided by the factor
 		' of the chosen unit. In the table unit, 0.00792 shows as "0.00792".
 		DAT.Text = Format((SELECT_VAL * X_FACT) / Calc_Fact(X_UNITS, UNIT_LST.Text, 0), X_FRMT)
-		SET_SELECT_UNIT = CStr(UNIT_LST.Text)
+		SET_SELECT_UNIT = UNIT_LST.Text
 
 	End Sub
 
