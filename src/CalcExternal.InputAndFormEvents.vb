@@ -493,11 +493,11 @@ Partial Friend Class CalcExternal
 		' When PREF(2) is on, leaving this form publishes its pipe data as form 7 so other
 		' calculators can pick it up on their first paint.
 		If PREF(2) Then
-			SHARED_FORMNO = 7
+			SHARED_FORMNO = FORMNO
 			SHARED_FORM = Me
 			' Clear_Share is passed this form's STYLE, set to 1 in Load, before the pipe fields
 			' are filled.
-			Clear_Share(APPFORM(7).STYLE)
+			Clear_Share(APPFORM(FORMNO).STYLE)
 			With SHARED_PIPE_DATA
 				.CODE = DAT_LST_OD.Text
 				.THICK = DAT_THICK.Text
@@ -528,12 +528,12 @@ Partial Friend Class CalcExternal
 		CALC_DONE = 0
 		CMD_CALC.Text = "*** Ca&lculate ***"
 		
-		Place_Form(Me, 7, 0.5!, 0.5!, 1, 0)
+		Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 		Enable_Help_CMD(Me.Name, CMD_HELP)
 		
 		' This form is slot 7 in APPFORM. The same number goes to Place_Form, Save_Form,
 		' SHARED_FORMNO and Ck_Shared_Form.
-		APPFORM(7).STYLE = 1
+		APPFORM(FORMNO).STYLE = 1
 		'SET CUSTOM DECIMAL FORMATTING
 		DEC(33).FORMAT_STR = Set_Dec(0)
 		DEC(32).FORMAT_STR = Set_Dec(3)
@@ -601,10 +601,10 @@ Partial Friend Class CalcExternal
 			
 			If PREF(2) Then
 				
-				' Ck_Shared_Form(7) classes the shared data: 0 means nothing is shared, and 2
+				' Ck_Shared_Form(FORMNO) classes the shared data: 0 means nothing is shared, and 2
 				' means this form published it, so Set_Shared_Form restores it. Any other value
 				' means another calculator published it, and its fields are copied in.
-				Select Case Ck_Shared_Form(7)
+				Select Case Ck_Shared_Form(FORMNO)
 					Case 0 '-- not set
 					Case 2 '-- same form
 						Set_Shared_Form(Me)
@@ -678,7 +678,7 @@ Partial Friend Class CalcExternal
 			Save_Data(TMP_INI_FILE)
 		End If
 		
-		Save_Form(Me, 7, TB.SelectedIndex, 1)
+		Save_Form(Me, FORMNO, TB.SelectedIndex, 1)
 		
 	End Sub
 	

@@ -474,7 +474,7 @@ Partial Friend Class CalcGasProp
 		FORM_LOADING = True
 		CALC_DONE = False
 		CMD_CALC.Text = "*** Ca&lculate ***"
-		Call FNCT_FORMS.Place_Form(Me, 11, 0.5, 0.5, 1, 0)
+		Call FNCT_FORMS.Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 		Call FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
 		' The two unit lists are filled before Form_Initialize runs, so it has entries to select
 		' when it sets the lists.
@@ -519,7 +519,7 @@ Partial Friend Class CalcGasProp
 		If CANCEL_OK = False Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
 		' Save_Form runs on every close, including a cancel, so the form's placement is kept even
 		' when its inputs are not.
-		Call FNCT_FORMS.Save_Form(Me, 11, 0, 1)
+		Call FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
 		' Clearing BASE_BLOCK undoes the flag that Load raised.
 		BASE_BLOCK = False
 	End Sub

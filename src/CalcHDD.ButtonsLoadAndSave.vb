@@ -230,10 +230,10 @@ Partial Friend Class CalcHDD
     Me.CMD_CALC.Text = "*** Ca&lculate ***"
 
     '-- Place FORM
-    Call FNCT_FORMS.Place_Form(Me, 117, 0.5, 0.5, 1, 0)
+    Call FNCT_FORMS.Place_Form(Me, CALC_FORMNO, 0.5, 0.5, 1, 0)
     Call FNCT_HELP.Enable_Help_CMD(Me.Name, Me.CMD_HELP)
 
-    APPFORM(117).STYLE = 1
+    APPFORM(CALC_FORMNO).STYLE = 1
 
     ' DEC(33) formats with no decimals and DEC(32) with three.
     DEC(33).FORMAT_STR = Set_Dec(0)
@@ -334,7 +334,7 @@ Partial Friend Class CalcHDD
     If CANCEL_OK = 0 Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
 
     'Save Active Tab
-    Call FNCT_FORMS.Save_Form(Me, 117, TB.SelectedIndex, 1)
+    Call FNCT_FORMS.Save_Form(Me, CALC_FORMNO, TB.SelectedIndex, 1)
 
   End Sub
 

@@ -26,7 +26,7 @@ Partial Friend Class CalcHeater
         ' The ampersand makes L the button's access key. Clear_Form restores this same text
         ' whenever an input changes, marking the results as stale.
         CMD_CALC.Text = "*** Ca&lculate ***"
-        Place_Form(Me, 105, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Enable_Help_CMD(Name, CMD_HELP)
 
@@ -87,7 +87,7 @@ Partial Friend Class CalcHeater
         If CANCEL_OK = 0 Then
             Save_Data(FRM_INI_PATH & Name & ".ini")
         End If
-        Save_Form(Me, 105, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
 
         BASE_BLOCK = 0
     End Sub

@@ -686,12 +686,12 @@ Partial Friend Class CalcLoss
         'Save Preferences For Current Form, return on cancel (No prefences stored under abort option)
         If PREF(2) = 0 Then Exit Sub
 
-		' 25 is the same form index used for APPFORM and Place_Form in CalcLoss_Load.
-		SHARED_FORMNO = 25
+		' FORMNO (25) is the same form index used for APPFORM and Place_Form in CalcLoss_Load.
+		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
 
 		' Clear_Share receives the style that CalcLoss_Load sets to 1.
-		Clear_Share(APPFORM(25).STYLE)
+		Clear_Share(APPFORM(FORMNO).STYLE)
 		With SHARED_PIPE_DATA
 			' The volume unit is taken from the second volume list, UNIT_LST_VOLUS2, not
 			' UNIT_LST_VOLUS1.
@@ -741,13 +741,13 @@ Partial Friend Class CalcLoss
         CMD_CALC.Text = "*** Ca" & "&" & "lculate ***"
 
 		'Place and size form
-		Place_Form(Me, 25, 0.5, 0.5, 1, 0)
+		Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
 		' The form name controls the help button; CMD_HELP_Click passes the same name to
 		' Show_Help_PDF.
 		Enable_Help_CMD(Me.Name, CMD_HELP)
 
-		APPFORM(25).STYLE = 1 '1 window style (No changes), 0 form style (Close on calculate)
+		APPFORM(FORMNO).STYLE = 1 '1 window style (No changes), 0 form style (Close on calculate)
 
 		'Make Units List Boxes
 		Make_List_Units(UNIT_LST_DUS, "DUS", True)
@@ -791,7 +791,7 @@ Partial Friend Class CalcLoss
 		DAT_VALUE.BackColor = Set_VB_Color(8454143)
 
 		'Set the tab for the form
-		TAB.SelectedIndex = APPFORM(25).TAB_IDX
+		TAB.SelectedIndex = APPFORM(FORMNO).TAB_IDX
 		' FIRST_PAINT and FORM_LOADING are changed last, after every list, colour and the restored
 		' tab are in place.
 		FIRST_PAINT = True

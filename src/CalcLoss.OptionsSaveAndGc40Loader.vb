@@ -16,7 +16,7 @@ Partial Friend Class CalcLoss
         ' the user has typed with shared data again.
         If FIRST_PAINT <> 0 Then
             If PREF(2) <> 0 Then
-                P_TYPE = 25
+                P_TYPE = FORMNO
                 Select Case Ck_Shared_Form(P_TYPE)
                     Case 0
 
@@ -110,7 +110,7 @@ Partial Friend Class CalcLoss
             Save_Data(FILE)
         End If
         FORM_NAME = Me
-        Save_Form(FORM_NAME, 25, CShort(TAB.SelectedIndex), 1)
+        Save_Form(FORM_NAME, FORMNO, CShort(TAB.SelectedIndex), 1)
         BASE_BLOCK = 0
     End Sub
     Private Sub LBL_BREAK_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles LBL_BREAK.Click
