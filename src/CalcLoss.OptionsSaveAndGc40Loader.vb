@@ -9,20 +9,16 @@ Partial Friend Class CalcLoss
     ''' </summary>
     Private Sub CalcLoss_Paint(eventSender As System.Object, eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim I As Single
-        Dim FORM_NAME As System.Windows.Forms.Form
-        Dim P_TYPE As Short
 
         ' FIRST_PAINT is cleared at the end of this block, so later repaints never overwrite what
         ' the user has typed with shared data again.
         If FIRST_PAINT <> 0 Then
             If PREF(2) <> 0 Then
-                P_TYPE = FORMNO
-                Select Case Ck_Shared_Form(P_TYPE)
+                Select Case Ck_Shared_Form(FORMNO)
                     Case 0
 
                     Case 2
-                        FORM_NAME = Me
-                        Set_Shared_Form(FORM_NAME)
+                        Set_Shared_Form(Me)
 
                     Case Else
                         With SHARED_PIPE_DATA
@@ -104,13 +100,12 @@ Partial Friend Class CalcLoss
     ''' index, whatever CANCEL_OK holds.
     ''' </summary>
     Private Sub CalcLoss_FormClosed(eventSender As System.Object, eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        Dim FILE As String, FORM_NAME As System.Windows.Forms.Form
+        Dim FILE As String
         If CANCEL_OK = 0 Then
             FILE = FRM_INI_PATH & Name & ".ini"
             Save_Data(FILE)
         End If
-        FORM_NAME = Me
-        Save_Form(FORM_NAME, FORMNO, CShort(TAB.SelectedIndex), 1)
+        Save_Form(Me, FORMNO, CShort(TAB.SelectedIndex), 1)
         BASE_BLOCK = 0
     End Sub
     Private Sub LBL_BREAK_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles LBL_BREAK.Click
