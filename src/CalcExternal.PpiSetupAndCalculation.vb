@@ -3,10 +3,10 @@ Partial Friend Class CalcExternal
 
     ' Item data of the Plastics Pipe Institute methods in LST_METHOD (CALC_METHOD), as Calc_PPI_Ext
     ' numbers them: roadway method B, roadway method T, railway, static load.
-    Private Const GAS_RD As Short = 2
-    Private Const GAS_RR As Short = 3
-    Private Const GAS_WF As Short = 4
-    Private Const GAS_US_CBORE As Short = 6
+    Private Const PPI_ROADWAY_B As Short = 2
+    Private Const PPI_ROADWAY_T As Short = 3
+    Private Const PPI_RAILWAY As Short = 4
+    Private Const PPI_STATIC_LOAD As Short = 6
 
 #Region "Private Setup Code"
     ''' <summary>
@@ -100,7 +100,7 @@ Partial Friend Class CalcExternal
         ' because the calculation reads DAT_AREA, DAT_DIST and DAT_LOAD differently for each
         ' method.
         Select Case CALC_METHOD
-            Case GAS_RD
+            Case PPI_ROADWAY_B
                 LBL_CRTYPE.Visible = True
                 FRM_CRTYPE.Visible = True
                 OPT_ROAD.Text = "No Vehicle Passing"
@@ -147,7 +147,7 @@ Partial Friend Class CalcExternal
                 Call FNCT_LIST.Make_List_Units(UNIT_LST_LOAD, "WTUS", 1)
                 Call FNCT_LIST.Set_List(UNIT_LST_LOAD, PP1)
 
-            Case GAS_RR
+            Case PPI_ROADWAY_T
                 LBL_CRTYPE.Visible = False
                 FRM_CRTYPE.Visible = False
                 LBL_DIST.Visible = False
@@ -190,7 +190,7 @@ Partial Friend Class CalcExternal
                 Call FNCT_LIST.Make_List_Units(UNIT_LST_LOAD, "WTUS", 1)
                 Call FNCT_LIST.Set_List(UNIT_LST_LOAD, PP1)
 
-            Case GAS_WF
+            Case PPI_RAILWAY
                 LBL_CRTYPE.Visible = False
                 FRM_CRTYPE.Visible = False
                 LBL_DIST.Visible = False
@@ -219,7 +219,7 @@ Partial Friend Class CalcExternal
                 Call FNCT_LIST.Make_List_Units(UNIT_LST_LOAD, "WTUS", 1)
                 Call FNCT_LIST.Set_List(UNIT_LST_LOAD, PP1)
 
-            Case GAS_US_CBORE
+            Case PPI_STATIC_LOAD
 
                 LBL_CRTYPE.Visible = False
                 FRM_CRTYPE.Visible = False
@@ -344,7 +344,7 @@ Partial Friend Class CalcExternal
         ' methods, "No Vehicle Passing" (OPT_ROAD) sends -1.0, and otherwise half the passing
         ' separation is sent. For example, a separation of 4 gives 2.0.
         Select Case CALC_METHOD
-            Case GAS_US_CBORE
+            Case PPI_STATIC_LOAD
                 SHLOAD = FNCT_CVAL.CVal(DAT_DIST.Text) * DEPTH_FACT
             Case Else
                 If OPT_ROAD.Checked Then
@@ -358,9 +358,9 @@ Partial Friend Class CalcExternal
         ' 144 base area units gives 1.0.
         CONTACT = FNCT_CVAL.CVal(DAT_AREA.Text)
         Select Case CALC_METHOD
-            Case GAS_WF
+            Case PPI_RAILWAY
                 CONTACT = CONTACT * FNCT_CALCFACT.Calc_Fact("LUS", UNIT_LST_AREA.Text, 0)   '' Tie Length, ft
-            Case GAS_US_CBORE
+            Case PPI_STATIC_LOAD
                 CONTACT = CONTACT * FNCT_CALCFACT.Calc_Fact("LUS", UNITS_PPI_LEN.Text, 0)
             Case Else
                 CONTACT = CONTACT * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AREA.Text, 0) / 144.0 '' Contact Area, sq in
@@ -425,8 +425,8 @@ Partial Friend Class CalcExternal
         ' reads "Tie Length:" or "Contact Area:".
         If CONTACT <= 0.0 Then
             Select Case CALC_METHOD
-                Case GAS_RD
-                Case GAS_US_CBORE
+                Case PPI_ROADWAY_B
+                Case PPI_STATIC_LOAD
                     MsgBox("Unacceptable Contact Length Value - The Value Must Be Greater Than 0.", MsgBoxStyle.Critical, "LantaNia Error...")
                     TB.SelectedIndex = 2
                     DAT_AREA.Focus()
@@ -444,7 +444,7 @@ Partial Friend Class CalcExternal
         ' WPSTEEL to FNCT_PPI.
         If WPSTEEL <= 0.0 Then
             Select Case CALC_METHOD
-                Case GAS_US_CBORE
+                Case PPI_STATIC_LOAD
                     MsgBox("Unacceptable Contact Width Value - The Value Must Be Greater Than 0.", MsgBoxStyle.Critical, "LantaNia Error...")
                     TB.SelectedIndex = 2
                     DAT_PPI_WD.Focus()
@@ -456,16 +456,16 @@ Partial Friend Class CalcExternal
         ' cursor reset at L1 or L2.
         Call FNCT_APP.Set_App_Wait(0) '' Set Mouse Icon To Wait State
         Select Case CALC_METHOD
-            Case GAS_RD
+            Case PPI_ROADWAY_B
                 PPI = FNCT_PPI.Calc_PPI_B(SHLOAD, CHK_DEPTH, LOAD, STR_CLASS)    '' Calc. PPI Due to Super. Load
-            Case GAS_RR
+            Case PPI_ROADWAY_T
                 PPI = FNCT_PPI.Calc_PPI_T(CONTACT, CHK_DEPTH, LOAD, STR_CLASS)
-            Case GAS_WF
+            Case PPI_RAILWAY
                 ' The tie-load pressure adds the result at offset 0 to twice the result at offset
                 ' 5.0, both with width 2.0 and the tie length as the length.
                 PPI = FNCT_PPI.Calc_PPI_S(2.0, CONTACT, 0.0, CHK_DEPTH, LOAD)   '' Rev 2.0.36
                 PPI = PPI + (FNCT_PPI.Calc_PPI_S(2.0, CONTACT, 5.0, CHK_DEPTH, LOAD) * 2.0)
-            Case GAS_US_CBORE
+            Case PPI_STATIC_LOAD
                 PPI = FNCT_PPI.Calc_PPI_S(WPSTEEL, CONTACT, SHLOAD, CHK_DEPTH, LOAD)
         End Select
 
@@ -488,7 +488,7 @@ Partial Friend Class CalcExternal
         DAT_COMBINE.Text = Format((PMAX - ENT_PRESS) / STR_LOAD_FACT, FNCT_DEC.DEC(33).FORMAT_STR)
 
         Select Case CALC_METHOD
-            Case GAS_RD, GAS_RR, GAS_WF, GAS_US_CBORE
+            Case PPI_ROADWAY_B, PPI_ROADWAY_T, PPI_RAILWAY, PPI_STATIC_LOAD
                 ' GRD column 1 holds the computed value and column 2 holds the limit with an OK or
                 ' Excessive verdict. The verdict text colour is set from one of two colour values.
                 With GRD
