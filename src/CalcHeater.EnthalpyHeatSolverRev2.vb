@@ -9,7 +9,8 @@ Partial Friend Class CalcHeater
 
         ' The only place that sets -1 is the pressure check below, which runs just when CALC_VAR
         ' is "P1" or "P2" and the absolute inlet pressure is zero or negative. Each compressibility
-        ' check sets -2, which the caller reports as a general calculation error.
+        ' check sets -2, the code Calculate reports as a general calculation error for the other
+        ' heat solvers; nothing calls this one.
         Calc_Heat_Calc_Enthalpy_rev2 = 0        'No Error (Assume No Error Has Occured)
 
         ' DEN is passed into every Calc_ZF call and then overwritten by Calc_Density, so the value
