@@ -5,12 +5,12 @@ Partial Friend Class CalcGasProp
 	Inherits System.Windows.Forms.Form
 
 	''' <summary>
-	''' Handles key presses on the CK_CPCV check box, whatever the handler's name says. It passes
+	''' Handles key presses on the CK_CPCV check box. It passes
 	''' True as the third argument to Form_Key_Press_Clear, as CK_REAL and LST_METHOD do. The
 	''' composition boxes pass False instead. The return value is ignored here, so Enter on this box
 	''' never reaches CK_Calc.
 	''' </summary>
-	Private Sub CK_OR4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_CPCV.KeyPress
+	Private Sub CK_CPCV_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_CPCV.KeyPress
 		FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, True)
 	End Sub
 

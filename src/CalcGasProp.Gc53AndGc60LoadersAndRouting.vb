@@ -265,25 +265,25 @@ Partial Friend Class CalcGasProp
 		If HOLD_SINGLE = 0 Then
 			' The handler is called directly when the box is unchecked. Its unchecked handling
 			' then runs even if the box was already clear and setting CheckState raised no event.
-			CK_OR1_CheckStateChanged(CK_HV, New System.EventArgs())
+			CK_HV_CheckStateChanged(CK_HV, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_VIS.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR2_CheckStateChanged(CK_VIS, New System.EventArgs())
+			CK_VIS_CheckStateChanged(CK_VIS, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_SG.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR3_CheckStateChanged(CK_SG, New System.EventArgs())
+			CK_SG_CheckStateChanged(CK_SG, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_CPCV.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR4_CheckStateChanged(CK_CPCV, New System.EventArgs())
+			CK_CPCV_CheckStateChanged(CK_CPCV, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
@@ -566,25 +566,25 @@ LOAD_ERR:
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_HV.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR1_CheckStateChanged(CK_HV, New System.EventArgs())
+			CK_HV_CheckStateChanged(CK_HV, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_VIS.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR2_CheckStateChanged(CK_VIS, New System.EventArgs())
+			CK_VIS_CheckStateChanged(CK_VIS, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_SG.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR3_CheckStateChanged(CK_SG, New System.EventArgs())
+			CK_SG_CheckStateChanged(CK_SG, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)
 		CK_CPCV.CheckState = CInt(HOLD_SINGLE)
 		If HOLD_SINGLE = 0 Then
-			CK_OR4_CheckStateChanged(CK_CPCV, New System.EventArgs())
+			CK_CPCV_CheckStateChanged(CK_CPCV, New System.EventArgs())
 		End If
 
 		Input(FILE_NO, HOLD_SINGLE)

@@ -274,10 +274,10 @@ FORCE_Comp_End:
 
         ' The check state is stored as a number. For a 0 state the handler is called directly, so
         ' it runs even when the box was already unchecked and no change event fires.
-        Input(I, VAL1) : CK_HV.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_OR1_CheckStateChanged(CK_HV, New System.EventArgs())
-        Input(I, VAL1) : CK_VIS.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_OR2_CheckStateChanged(CK_VIS, New System.EventArgs())
-        Input(I, VAL1) : CK_SG.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_OR3_CheckStateChanged(CK_SG, New System.EventArgs())
-        Input(I, VAL1) : CK_CPCV.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_OR4_CheckStateChanged(CK_CPCV, New System.EventArgs())
+        Input(I, VAL1) : CK_HV.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_HV_CheckStateChanged(CK_HV, New System.EventArgs())
+        Input(I, VAL1) : CK_VIS.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_VIS_CheckStateChanged(CK_VIS, New System.EventArgs())
+        Input(I, VAL1) : CK_SG.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_SG_CheckStateChanged(CK_SG, New System.EventArgs())
+        Input(I, VAL1) : CK_CPCV.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_CPCV_CheckStateChanged(CK_CPCV, New System.EventArgs())
 
         Input(I, VAL1) : CK_REAL.CheckState = CInt(VAL1) : If VAL1 = 0 Then Call CK_REAL_CheckStateChanged(CK_REAL, New System.EventArgs())
 

@@ -737,29 +737,29 @@ CTDC_SKIP:
     ''' <summary>
     ''' Each override box's state change is routed, together with its value box, to CK_Click.
     ''' </summary>
-    Private Sub CK_OR1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_HV.CheckStateChanged
+    Private Sub CK_HV_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_HV.CheckStateChanged
         CK_Click(CK_HV, DAT_HV)
     End Sub
     ''' <summary>
     ''' Key presses on an override box are passed to the shared form key handler with its flag set
     ''' to True.
     ''' </summary>
-    Private Sub CK_OR1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_HV.KeyPress
+    Private Sub CK_HV_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_HV.KeyPress
         FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, True)
     End Sub
-    Private Sub CK_OR2_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_VIS.CheckStateChanged
+    Private Sub CK_VIS_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_VIS.CheckStateChanged
         CK_Click(CK_VIS, DAT_VIS)
     End Sub
-    Private Sub CK_OR2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_VIS.KeyPress
+    Private Sub CK_VIS_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_VIS.KeyPress
         FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, True)
     End Sub
-    Private Sub CK_OR3_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_SG.CheckStateChanged
+    Private Sub CK_SG_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_SG.CheckStateChanged
         CK_Click(CK_SG, DAT_SG)
     End Sub
-    Private Sub CK_OR3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_SG.KeyPress
+    Private Sub CK_SG_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles CK_SG.KeyPress
         FNCT_FORMS.Form_Key_Press_Clear(Me, eventArgs, True)
     End Sub
-    Private Sub CK_OR4_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_CPCV.CheckStateChanged
+    Private Sub CK_CPCV_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CK_CPCV.CheckStateChanged
         CK_Click(CK_CPCV, DAT_CPCV)
     End Sub
 End Class
