@@ -221,7 +221,7 @@ Partial Friend Class CalcHDD
   ''' FORM_LOADING stays 1 until the last line, so change events raised while lists are filled and
   ''' saved values restored do not clear outputs.
   ''' </summary>
-  Private Sub CalcExternal_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+  Private Sub CalcHDD_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
     Dim ICTL As Integer
 
     CALC_OK = 0
@@ -329,7 +329,7 @@ Partial Friend Class CalcHDD
   ''' The .ini write reuses the Save_Data layout, so the form's last inputs are kept in the same
   ''' format as a calculation file.
   ''' </summary>
-  Private Sub CalcExternal_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+  Private Sub CalcHDD_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     'Save Form Active Tab Info
     If CANCEL_OK = 0 Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
 
