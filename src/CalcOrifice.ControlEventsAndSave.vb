@@ -594,17 +594,17 @@ Partial Friend Class CalcOrifice
     WriteLine(fnum, CVal(DAT_ZS.Text))
 
     ' Unit names, the pipe code and the method text are written as plain lines.
-    PrintLine(fnum, CStr(UNIT_LST_DUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_DPUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_QUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_PUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_ZUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_TUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_TRUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_XUS.Text))
-    PrintLine(fnum, CStr(UNIT_LST_VELUS.Text))
-    PrintLine(fnum, CStr(DAT_LST_TUBE.Text))
-    PrintLine(fnum, CStr(LST_METHOD.Text))
+    PrintLine(fnum, UNIT_LST_DUS.Text)
+    PrintLine(fnum, UNIT_LST_DPUS.Text)
+    PrintLine(fnum, UNIT_LST_QUS.Text)
+    PrintLine(fnum, UNIT_LST_PUS.Text)
+    PrintLine(fnum, UNIT_LST_ZUS.Text)
+    PrintLine(fnum, UNIT_LST_TUS.Text)
+    PrintLine(fnum, UNIT_LST_TRUS.Text)
+    PrintLine(fnum, UNIT_LST_XUS.Text)
+    PrintLine(fnum, UNIT_LST_VELUS.Text)
+    PrintLine(fnum, DAT_LST_TUBE.Text)
+    PrintLine(fnum, LST_METHOD.Text)
 
     PrintLine(fnum, CALC_ITEM)
     ' The tap code is 1 when OPT_PIPE is checked, 2 when OPT_CORNER is checked, and 0 when neither
