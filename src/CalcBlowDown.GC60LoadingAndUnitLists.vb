@@ -269,7 +269,7 @@ Partial Class CalcBlowDown
         LOCAL_NOTES = CalcNotes.Notes_IO(FILENO)
         FileClose(FILENO)
         ' Error trapping is restored before the final unit selection and Clear_Form, so failures
-        ' there are no longer skipped.
+        ' there reach the caller instead of READ_FAIL.
         On Error GoTo 0
         FNCT_LIST.Set_List(UNIT_LST_ZUS, TEMP)
         ' Results are cleared rather than recalculated, since CALC_OK is now 0.
