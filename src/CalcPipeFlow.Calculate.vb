@@ -317,7 +317,7 @@ Partial Friend Class CalcPipeFlow
             ' Any component whose diameter reads as zero stops the calculation before its
             ' equivalent length is used.
             For i = 0 To COMP.Items.Count - 1
-                COMP_D_CHK = Get_Comp_D(CStr(COMP.Items(i).ToString))
+                COMP_D_CHK = Get_Comp_D(COMP.Items(i).ToString)
                 If (COMP_D_CHK = 0) Then
                     MsgBox("Unacceptable Pipe Components.", vbCritical + vbOKOnly, "LantaNia Error...")
                     COMP.Focus()
@@ -573,7 +573,7 @@ CALC_COMPZ:
         '--------------------------------------------------------------------------
         If CK_COMP.CheckState = CheckState.Unchecked Then
             For i = 0 To COMP.Items.Count - 1
-                COMP_D_VEL = Get_Comp_D(CStr(COMP.Items(i).ToString))
+                COMP_D_VEL = Get_Comp_D(COMP.Items(i).ToString)
                 ' Component velocities use inlet absolute pressure, and the smallest is kept as
                 ' the minimum.
                 AVE_VEL = Calc_Velocity(AGA_Q_INPUT, COMP_D_VEL, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)

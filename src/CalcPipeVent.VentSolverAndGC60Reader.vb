@@ -150,7 +150,7 @@ Partial Friend Class CalcPipeVent
                             ' Once the remaining volume is at or below the target volume, the step
                             ' ends the search; the row logs FILEOK, so the last logged volume
                             ' equals the target exactly.
-                            If CBool(QT2 <= FILEOK) Then
+                            If QT2 <= FILEOK Then
                                 Calc_Vent = 1
                                 PrintLine(ITER, QT1, TMP_DOUBLE_1, Q1, FILEOK, VENT_DIST, MF)
                                 GoTo CALC_VENT_TIME_EXIT
@@ -164,7 +164,7 @@ Partial Friend Class CalcPipeVent
                                 VA = QT2
                                 ' Below the bottom pressure no further flow to PC is possible, so
                                 ' the current QT1 is taken as the end time.
-                                If CBool(TMP_DOUBLE_1 < PC) Then ' IF FINAL TIME EXCEEDED VESSEL BLOW DOWN TO ATM.
+                                If TMP_DOUBLE_1 < PC Then ' IF FINAL TIME EXCEEDED VESSEL BLOW DOWN TO ATM.
                                     Calc_Vent = 1
                                     GoTo CALC_VENT_TIME_EXIT
                                 End If
@@ -188,7 +188,7 @@ CALC_VENT_TIME_EXIT:
                             ' state with TA = 0.1 up to QT1 + 1. The log is reopened so the coarse
                             ' rows are discarded. Because TMP_COUNT no longer equals MAXTIME
                             ' afterwards, the next success is accepted instead of refining again.
-                            If CBool(QT1 < 60 And TMP_COUNT = MAXTIME) Then
+                            If QT1 < 60 And TMP_COUNT = MAXTIME Then
                                 TMP_COUNT = QT1 + 1
                                 TA = 0.1
                                 TMP_DOUBLE_1 = PI
@@ -409,7 +409,7 @@ PIPE_EXIT:
         Input(FILENO, ITEMS)
         ' ITEMS is the highest index, so ITEMS + 1 lines are consumed. Example: ITEMS = 2 reads
         ' three lines. Blank lines are consumed but not added, and a negative count reads none.
-        If CBool(ITEMS >= 0) Then
+        If ITEMS >= 0 Then
             For PNT = 0 To ITEMS
                 LINE1 = LineInput(FILENO)
                 If LINE1 = vbNullString Then
@@ -420,7 +420,7 @@ PIPE_EXIT:
         End If
         COMP_VENT.Items.Clear()
         Input(FILENO, ITEMS)
-        If CBool(ITEMS >= 0) Then
+        If ITEMS >= 0 Then
             For PNT = 0 To ITEMS
                 LINE1 = LineInput(FILENO)
                 If LINE1 = "" Then
