@@ -16,19 +16,19 @@ Partial Friend Class CalcPipeVent
         ' Arguments        : CALC_VAR -> The Calculation Type To Perform, Either ET (Vent
         '                        Duration Time) Or PF (Final Pressure).
         '                    EQ -> The Flow Equation To Use.
-        '                    D1 -> The Storage Vessel, Tank Diameter Value (inches).
-        '                    L1 -> The Storage Vessel, Tank Length Value (inches).
-        '                    TF -> Temperature Value In Deg-F (at Base Conditions).
-        '                    Z1 -> Vessel Z-Factor (if tank height would be zero (0) then
-        '                        tank is spherical).
-        '                    D2 -> Segment Inside Diameter Value (inches).
-        '                    L2 -> Segment Length Value (feet).
-        '                    E2 -> Segment Roughness Height Value (inches).
-        '                    R2 -> Segment Bend Radius Value (inches).
+        '                    D1 -> Diameter Of The Pipe Segment Being Vented (inches).
+        '                    L1 -> Length Of The Pipe Segment Being Vented (feet).
+        '                    TF -> Flowing Temperature Value (deg-R).
+        '                    Z1 -> Elevation, Passed To Calc_Pipe For Both Ends Of The
+        '                        Vent Pipe.
+        '                    D2 -> Vent Pipe Inside Diameter Value (inches).
+        '                    L2 -> Vent Pipe Length Value (feet).
+        '                    E2 -> Vent Efficiency Value.
+        '                    R2 -> Vent Pipe Roughness Value (inches).
         '                    PB -> Base (Reference) Pressure Value (psia).
         '                    TB -> Base (Reference) Temperature Value (deg-F).
         '                    SG -> Gas Specific Gravity Value (0.07<=SG<=1.52).
-        '                    V -> Flowing Fluid Velocity Value (ft/sec).
+        '                    V -> Gas Viscosity Value.
         '                    CPCV -> Heat Capacity Ratio Value.
         '                    PATM -> Atmospheric (Gage) Pressure.
         '                    Calc_Z -> The User Selected Z-Factor Method Value (0 thru 4).
@@ -41,7 +41,7 @@ Partial Friend Class CalcPipeVent
         '                    VF -> The Vessel Final Volume (cu-ft).
         '                    ET -> The Vent Time Duration (min).
         '                    IGNORED -> IGNORED Or Not (0=No, 1=Yes) Option.
-        '                    VENTS -> Number Of Vessels To Vent (1 thru 99).
+        '                    VENTS -> Number Of Vents (1 thru 99).
         ' ********************************************************************************
         Dim ZF, TMP_FLOAT As Single
         ' VA is the gas volume left in the vessel after the latest step and carries over between
@@ -66,7 +66,7 @@ Partial Friend Class CalcPipeVent
 
         Calc_Vent = 0
         SOS = Calc_Sonic_GPSA(CPCV, TF, SG)
-        ' A zero vessel count is treated as one, so each step still removes Q1*TA/3600 of volume.
+        ' A zero vent count is treated as one, so each step still removes Q1*TA/3600 of volume.
         If VENTS = 0 Then VENTS = 1
         ' The ET branch never changes ZF, so every Calc_Pipe call there receives 1; the PF branch
         ' replaces it with computed values.
