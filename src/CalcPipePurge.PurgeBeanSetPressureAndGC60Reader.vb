@@ -13,37 +13,37 @@ Partial Friend Class CalcPipePurge
 	Function Calc_Purge_Bean_Set_Pressure(ByRef STYLE As Short, ByRef EQ As Short, ByRef D1 As Single, ByRef L1 As Single, ByRef E1 As Single, ByRef R1 As Single, ByRef TF As Single, ByRef Z1 As Single, ByRef D2 As Single, ByRef L2 As Single, ByRef E2 As Single, ByRef R2 As Single, ByRef PB As Single, ByRef TB As Single, ByRef SG1 As Single, ByRef MU1 As Single, ByRef CPCV1 As Single, ByRef SG2 As Single, ByRef MU2 As Single, ByRef CPCV2 As Single, ByRef PATM As Single, ByRef Calc_Z As Short, ByRef PRP As String, ByRef P_STACK As Single, ByRef VI As Double, ByRef VF As Double, ByRef ET As Single, ByRef IGNORED As Short, ByRef STACKS As Short, ByRef DISP_EFF As Single, ByRef MARGIN_VAL As Single, ByRef SLUG_L As Single, ByRef VEL_FACT As Single, ByRef P1 As Single) As Short
 		
 		Dim VST As Single
-		Dim D As Single
-		Dim V As Single
+		Dim D_SEG_MAX As Single
+		Dim D_SEG_MIN As Single
 		Dim D_VENT_MAX As Single
 		Dim D_VENT_MIN As Single
-		Dim LC As Single
+		Dim L_COMP As Single
 		Dim P2_I As Single
 		Dim P2_O As Single
 		Dim VEL As Single
 		Dim J As Double
 		Dim ITS As Short
-		Dim COMP As Single
-		Dim VBT As Single
-		Dim VS As Single
-		Dim RN As Double
-		Dim VO As String
-		Dim F As Single
+		Dim D_COMP As Single
+		Dim SONIC_VEL_PIPE As Single
+		Dim SONIC_VEL_STACK As Single
+		Dim RE_SEG As Double
+		Dim UNIT_NAME As String
+		Dim FLAME_SPEED As Single
 		Dim VB_LOC As Single
 		Dim FACT As Single
-		Dim MPB As Double
-		Dim MTB As Double
+		Dim Q_TRIAL As Double
+		Dim Q_STEP As Double
 		Dim Q_MIN As Double
 		Dim Q_MAX As Double
 		Dim IERR As Short
 		Dim MIN_VEL As Single
 		Dim MAX_VEL As Single
-		Dim STACK1_VELMAX As Single
-		Dim STACK2_VELMAX As Single
+		Dim VEL_STACK_MIN As Single
+		Dim VEL_STACK_MAX As Single
 		Dim SONICPIPE As Short
 		Dim SONICSTACK As Short
 		Dim ERR_CODE As Short
-		Dim msg As String
+		Dim REPORT_TXT As String
 		Dim MIN_FLOW As Double
 		Dim VOL_INIT As Double
 		Dim VOL_SLUG As Double
@@ -59,12 +59,12 @@ Partial Friend Class CalcPipePurge
 		' that label rather than returning directly.
 		Call FNCT_APP.Set_App_Wait(res_dummy_ck)
 		
-		F = 0
+		FLAME_SPEED = 0
 		' Flame speed stays 0 when both gravities are 1 or 0.967; otherwise it comes from PRP.
 		If (SG1 <> 1) And (SG1 <> 0.967F) Then
-			F = Calc_Flame_Speed(PRP)
+			FLAME_SPEED = Calc_Flame_Speed(PRP)
 		Else
-			If (SG2 <> 1) And (SG2 <> 0.967F) Then F = Calc_Flame_Speed(PRP)
+			If (SG2 <> 1) And (SG2 <> 0.967F) Then FLAME_SPEED = Calc_Flame_Speed(PRP)
 		End If
 		
 		' ZF is not declared in this function, so it is shared state, fixed at 1 for every
@@ -76,15 +76,15 @@ Partial Friend Class CalcPipePurge
 		'CALC Stratification Velocity
 		Dim STRAT_VEL As Single
 		STRAT_VEL = 0
-		' D collects the largest segment diameter and V the smallest, both starting from
-		' sentinels; the stratification velocity kept is the highest over all segments.
-		D = 0
-		V = 100000000
+		' D_SEG_MAX collects the largest segment diameter and D_SEG_MIN the smallest, both starting
+		' from sentinels; the stratification velocity kept is the highest over all segments.
+		D_SEG_MAX = 0
+		D_SEG_MIN = 100000000
 		For J = 0 To COMP_SEG.Items.Count() - 1
-			COMP = FNCT_COMP.Get_Comp_D(COMP_SEG.Items(J).ToString())
-			If COMP > D Then D = COMP
-			If COMP < V Then V = COMP
-			VST = Calc_Strat_Vel(2, COMP, SG1, MU1, SG2, MU2, PB, TB)
+			D_COMP = FNCT_COMP.Get_Comp_D(COMP_SEG.Items(J).ToString())
+			If D_COMP > D_SEG_MAX Then D_SEG_MAX = D_COMP
+			If D_COMP < D_SEG_MIN Then D_SEG_MIN = D_COMP
+			VST = Calc_Strat_Vel(2, D_COMP, SG1, MU1, SG2, MU2, PB, TB)
 			If VST > STRAT_VEL Then STRAT_VEL = VST
 		Next J
 		
@@ -93,19 +93,19 @@ Partial Friend Class CalcPipePurge
 		D_VENT_MAX = 0
 		D_VENT_MIN = 100000000
 		For J = 0 To COMP_VENT.Items.Count() - 1
-			COMP = FNCT_COMP.Get_Comp_D(COMP_VENT.Items(J).ToString())
-			If COMP > D_VENT_MAX Then D_VENT_MAX = COMP
-			If COMP < D_VENT_MIN Then D_VENT_MIN = COMP
+			D_COMP = FNCT_COMP.Get_Comp_D(COMP_VENT.Items(J).ToString())
+			If D_COMP > D_VENT_MAX Then D_VENT_MAX = D_COMP
+			If D_COMP < D_VENT_MIN Then D_VENT_MIN = D_COMP
 		Next J
 		
 		' PREF(1) switches on the pipe sonic-velocity limit inside the search below, PREF(12) the stack one.
 		SONICPIPE = PREF(1)
 		SONICSTACK = PREF(12)
 		
-		' VBT is the sonic speed from gas 1 properties and VS from gas 2; both are used as limits
-		' in the search and in the choke flags.
-		VBT = Calc_Sonic_GPSA(CPCV1, TF, SG1)
-		VS = Calc_Sonic_GPSA(CPCV2, TF, SG2)
+		' SONIC_VEL_PIPE is the sonic speed from gas 1 properties and SONIC_VEL_STACK from gas 2;
+		' both are used as limits in the search and in the choke flags.
+		SONIC_VEL_PIPE = Calc_Sonic_GPSA(CPCV1, TF, SG1)
+		SONIC_VEL_STACK = Calc_Sonic_GPSA(CPCV2, TF, SG2)
 		
 		' The search keeps an interval [Q_MIN, Q_MAX], tests 11 evenly spaced flows across it, and
 		' shrinks it around the first flow that overshoots.
@@ -120,32 +120,32 @@ Partial Friend Class CalcPipePurge
 			End If
 			' Each pass tests Q_MIN plus 0 to 10 steps of a tenth of the interval; on the first
 			' pass the step is 99999999.9 and the trial flows run from 0 to 999999999.
-			MTB = (Q_MAX - Q_MIN) * 0.1
+			Q_STEP = (Q_MAX - Q_MIN) * 0.1
 			IERR = 0
 			For J = 0 To 10
-				MPB = (Q_MIN + (CSng(J) * MTB))
+				Q_TRIAL = (Q_MIN + (CSng(J) * Q_STEP))
 				
 				' A zero trial flow is skipped, so IERR keeps whatever an earlier trial left in
 				' it.
-				If MPB = 0 Then
+				If Q_TRIAL = 0 Then
 				Else
 					' Pipe stage: outlet pressure P2_I is solved from inlet P1 and then becomes
 					' the inlet pressure of the stack stage.
-					ERR_CODE = Calc_Pipe(EQ, "P2", D1, L1, E1, R1, MPB, P1, P2_I, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF, 0, VEL, 0, 0, 0, Nothing)
+					ERR_CODE = Calc_Pipe(EQ, "P2", D1, L1, E1, R1, Q_TRIAL, P1, P2_I, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF, 0, VEL, 0, 0, 0, Nothing)
 					If ERR_CODE <> 0 Then
 						Calc_Purge_Bean_Set_Pressure = -1
 						IERR = -3
 						Exit For
 					End If
 					
-					' The highest pipe velocity is taken at the smallest segment diameter V and
-					' the absolute pipe outlet pressure.
-					MAX_VEL = Calc_Velocity(MPB, V, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
+					' The highest pipe velocity is taken at the smallest segment diameter D_SEG_MIN
+					' and the absolute pipe outlet pressure.
+					MAX_VEL = Calc_Velocity(Q_TRIAL, D_SEG_MIN, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
 					'Check that velocity does not exceed sonic velocity
 					If SONICPIPE Then
 						' Going above sonic speed counts as overshoot, so the next interval lies
 						' below this flow.
-						If MAX_VEL > VBT Then
+						If MAX_VEL > SONIC_VEL_PIPE Then
 							IERR = -2
 							Exit For
 						End If
@@ -153,7 +153,7 @@ Partial Friend Class CalcPipePurge
 					
 					' Stack stage: P2_O is the stack outlet pressure for the same flow, compared
 					' with the target P_STACK next.
-					ERR_CODE = Calc_Pipe(EQ, "P2", D2, L2, E2, R2, MPB, P2_I, P2_O, Z1, Z1, PB, TB, TF, SG2, MU2, CPCV2, PATM, PATM, ZF, 0, VEL, 0, 0, 0, Nothing)
+					ERR_CODE = Calc_Pipe(EQ, "P2", D2, L2, E2, R2, Q_TRIAL, P2_I, P2_O, Z1, Z1, PB, TB, TF, SG2, MU2, CPCV2, PATM, PATM, ZF, 0, VEL, 0, 0, 0, Nothing)
 					If ERR_CODE <> 0 Then
 						Calc_Purge_Bean_Set_Pressure = -2
 						IERR = -3
@@ -173,12 +173,12 @@ Partial Friend Class CalcPipePurge
 						Exit For
 					End If
 					
-					'Check that velocity does not exceed sonic velocity (VS)
-					STACK2_VELMAX = Calc_Velocity(MPB, D_VENT_MIN, PB, P_STACK + PATM, TF, TB, ZF, VB_LOC, 0)
-					' The stack velocity at the smallest vent diameter is checked against VS, but
-					' only when the stack sonic flag is set.
+					'Check that velocity does not exceed sonic velocity (SONIC_VEL_STACK)
+					VEL_STACK_MAX = Calc_Velocity(Q_TRIAL, D_VENT_MIN, PB, P_STACK + PATM, TF, TB, ZF, VB_LOC, 0)
+					' The stack velocity at the smallest vent diameter is checked against
+					' SONIC_VEL_STACK, but only when the stack sonic flag is set.
 					If SONICSTACK Then
-						If STACK2_VELMAX > VS Then
+						If VEL_STACK_MAX > SONIC_VEL_STACK Then
 							IERR = -2
 							Exit For
 						End If
@@ -195,7 +195,7 @@ Partial Friend Class CalcPipePurge
 					Calc_Purge_Bean_Set_Pressure = -10
 					GoTo CALC_EXIT
 				Case 1
-					MIN_FLOW = MPB
+					MIN_FLOW = Q_TRIAL
 					Exit Do
 				Case -2
 				Case -1
@@ -204,45 +204,45 @@ Partial Friend Class CalcPipePurge
 			End Select
 			' When one step is already below Q_TOL, the overshooting flow is accepted as the
 			' minimum and the result is 2.
-			If MTB < Q_TOL Then
+			If Q_STEP < Q_TOL Then
 				Calc_Purge_Bean_Set_Pressure = 2
-				MIN_FLOW = MPB
+				MIN_FLOW = Q_TRIAL
 				IERR = 2
 				Exit Do
 			End If
 			' The new interval spans from the last passing flow to the overshooting one: with
 			' Q_MIN 0, step 100 and overshoot at J=3 (flow 300) it becomes [200, 300] with a step
 			' of 10 on the next pass.
-			Q_MIN = MPB - MTB
-			Q_MAX = MPB
+			Q_MIN = Q_TRIAL - Q_STEP
+			Q_MAX = Q_TRIAL
 			' A negative lower bound is clamped to zero and the upper bound set to one step; if
 			' the first trial point already overshot, the lower bound restarts from zero.
 			If Q_MIN < 0 Then
 				Q_MIN = 0
-				Q_MAX = MTB
+				Q_MAX = Q_STEP
 			Else
 				If J = 0 Then Q_MIN = 0
 			End If
 		Loop 
 		
 		'Final Velocity Check
-		MIN_VEL = Calc_Velocity(MIN_FLOW, D, PB, P1 + PATM, TF, TB, ZF, VB_LOC, 0)
+		MIN_VEL = Calc_Velocity(MIN_FLOW, D_SEG_MAX, PB, P1 + PATM, TF, TB, ZF, VB_LOC, 0)
 		' Pipe velocities for the report: minimum at the largest segment diameter and inlet
 		' pressure, maximum at the smallest diameter and pipe outlet pressure.
-		MAX_VEL = Calc_Velocity(MIN_FLOW, V, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
+		MAX_VEL = Calc_Velocity(MIN_FLOW, D_SEG_MIN, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
 		
 		' The stack minimum uses the largest vent diameter at P2_I and the maximum uses the
 		' smallest vent diameter at P2_O.
-		STACK1_VELMAX = Calc_Velocity(MIN_FLOW, D_VENT_MAX, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
-		STACK2_VELMAX = Calc_Velocity(MIN_FLOW, D_VENT_MIN, PB, P2_O + PATM, TF, TB, ZF, VB_LOC, 0)
+		VEL_STACK_MIN = Calc_Velocity(MIN_FLOW, D_VENT_MAX, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
+		VEL_STACK_MAX = Calc_Velocity(MIN_FLOW, D_VENT_MIN, PB, P2_O + PATM, TF, TB, ZF, VB_LOC, 0)
 		
-		Dim VELMAX_CHOKED, V2MAX_CHOKED As Short
-		VELMAX_CHOKED = 0
+		Dim PIPE_CHOKED, STACK_CHOKED As Short
+		PIPE_CHOKED = 0
 		' The choke flags use >=, while the search rejected only velocities strictly above sonic
 		' speed.
-		If MAX_VEL >= VBT Then VELMAX_CHOKED = 1
-		V2MAX_CHOKED = 0
-		If STACK2_VELMAX >= VS Then V2MAX_CHOKED = 1
+		If MAX_VEL >= SONIC_VEL_PIPE Then PIPE_CHOKED = 1
+		STACK_CHOKED = 0
+		If VEL_STACK_MAX >= SONIC_VEL_STACK Then STACK_CHOKED = 1
 		
 		'Calculate possible Reynolds number in pipe
 		Dim RE_MIN, RE_MAX As Double
@@ -255,13 +255,13 @@ Partial Friend Class CalcPipePurge
 		' of inlet and pipe outlet pressures; segments with zero velocity add nothing.
 		ET = 0
 		For J = 0 To COMP_SEG.Items.Count() - 1
-			COMP = FNCT_COMP.Get_Comp_D(COMP_SEG.Items(J).ToString())
-			VEL = Calc_Velocity(MIN_FLOW, COMP, PB, Calc_Pave(P1 + PATM, P2_I + PATM), TF, TB, ZF, VB_LOC, 0)
-			LC = FNCT_COMP.Get_Comp_L(COMP_SEG.Items(J).ToString())
-			If Not VEL = 0 Then ET = ET + LC / VEL
-			RN = Calc_Re(SG1, MIN_FLOW, PB, MU1, COMP, TB)
-			If RN < RE_MIN Then RE_MIN = RN
-			If RN > RE_MAX Then RE_MAX = RN
+			D_COMP = FNCT_COMP.Get_Comp_D(COMP_SEG.Items(J).ToString())
+			VEL = Calc_Velocity(MIN_FLOW, D_COMP, PB, Calc_Pave(P1 + PATM, P2_I + PATM), TF, TB, ZF, VB_LOC, 0)
+			L_COMP = FNCT_COMP.Get_Comp_L(COMP_SEG.Items(J).ToString())
+			If Not VEL = 0 Then ET = ET + L_COMP / VEL
+			RE_SEG = Calc_Re(SG1, MIN_FLOW, PB, MU1, D_COMP, TB)
+			If RE_SEG < RE_MIN Then RE_MIN = RE_SEG
+			If RE_SEG > RE_MAX Then RE_MAX = RE_SEG
 		Next J 
 		' Scaled up by the margin and down by displacement efficiency, so DISP_EFF must be
 		' nonzero; for example 10 time units of residence with margin 2 and efficiency 0.5 gives
@@ -272,8 +272,8 @@ Partial Friend Class CalcPipePurge
 		' Without vent components the stack velocities would rest on the sentinel diameters, so
 		' they are reported as zero.
 		If COMP_VENT.Items.Count() = 0 Then
-			STACK1_VELMAX = 0
-			STACK2_VELMAX = 0
+			VEL_STACK_MIN = 0
+			VEL_STACK_MAX = 0
 		End If
 		
 		' D1, L1 and R2 go to Get_Comp_Values by reference, with code 97, before D1 and L1 are
@@ -283,57 +283,57 @@ Partial Friend Class CalcPipePurge
 		' Initial content volume is taken at stack outlet pressure; slug volume uses the largest
 		' segment diameter, the slug length and the inlet pressure.
 		VOL_INIT = Calc_Vol(D1, L1, P_STACK + PATM, TF, ZF, PB, TB, VB_LOC)
-		VOL_SLUG = Calc_Vol(D, SLUG_L, P1 + PATM, TF, ZF, PB, TB, VB_LOC)
-		VO = UNIT_LST_VOLUS.Text
+		VOL_SLUG = Calc_Vol(D_SEG_MAX, SLUG_L, P1 + PATM, TF, ZF, PB, TB, VB_LOC)
+		UNIT_NAME = UNIT_LST_VOLUS.Text
 		' Each reported value is divided by Calc_Fact for the unit picked in the matching list.
-		FACT = Calc_Fact("VOLUS", VO, 0)
-		msg = "  Volume Of Initial Content In The Pipe Segment = " & Format(VOL_INIT / FACT, ".0") & " " & VO & LINEFEED
+		FACT = Calc_Fact("VOLUS", UNIT_NAME, 0)
+		REPORT_TXT = "  Volume Of Initial Content In The Pipe Segment = " & Format(VOL_INIT / FACT, ".0") & " " & UNIT_NAME & LINEFEED
 		' Purge volume is purge time times minimum flow divided by 3600; for example ET 360 and
 		' flow 1000 give 100 before unit conversion.
-		msg = msg & "  Volume Of Purge Medium Used = " & Format((ET * MIN_FLOW / 3600) / FACT, ".0") & " " & VO & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Volume Of Purge Medium Used = " & Format((ET * MIN_FLOW / 3600) / FACT, ".0") & " " & UNIT_NAME & LINEFEED
 		
-		VO = UNIT_LST_QUS.Text
-		FACT = Calc_Fact("QUS", VO, 0)
-		msg = msg & "  Calculated Minimum Flow Rate = " & Format(MIN_FLOW / FACT, "0.000") & " " & VO & LINEFEED
+		UNIT_NAME = UNIT_LST_QUS.Text
+		FACT = Calc_Fact("QUS", UNIT_NAME, 0)
+		REPORT_TXT = REPORT_TXT & "  Calculated Minimum Flow Rate = " & Format(MIN_FLOW / FACT, "0.000") & " " & UNIT_NAME & LINEFEED
 		
-		VO = UNIT_LST_VELUS.Text
-		FACT = Calc_Fact("VELUS", VO, 0) 'Vel
-		msg = msg & "  Estimated Stratification Velocity = " & Format(STRAT_VEL / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & "  Estimated Sonic Velocity For Pipe Section (Based On Purge Medium) = " & Format(VBT / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & "  Estimated Sonic Velocity For Stack Section (Based On Initial Contents) = " & Format(VS / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & "  Calculated Minimum Pipe Velocity = " & Format(MIN_VEL / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & "  Calculated Maximum Pipe Velocity = " & Format(MAX_VEL / FACT, "0.00") & " " & VO & LINEFEED
-		If VELMAX_CHOKED Then msg = msg & "*** Pipe Flow Is Choked - Velocity Limited To Sonic Velocity" & LINEFEED
-		msg = msg & "  Minimum Pipe Reynolds Number = " & Format(RE_MIN, "0") & LINEFEED
-		msg = msg & "  Maximum Pipe Reynolds Number = " & Format(RE_MAX, "0") & LINEFEED
+		UNIT_NAME = UNIT_LST_VELUS.Text
+		FACT = Calc_Fact("VELUS", UNIT_NAME, 0) 'Vel
+		REPORT_TXT = REPORT_TXT & "  Estimated Stratification Velocity = " & Format(STRAT_VEL / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Estimated Sonic Velocity For Pipe Section (Based On Purge Medium) = " & Format(SONIC_VEL_PIPE / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Estimated Sonic Velocity For Stack Section (Based On Initial Contents) = " & Format(SONIC_VEL_STACK / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Calculated Minimum Pipe Velocity = " & Format(MIN_VEL / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Calculated Maximum Pipe Velocity = " & Format(MAX_VEL / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		If PIPE_CHOKED Then REPORT_TXT = REPORT_TXT & "*** Pipe Flow Is Choked - Velocity Limited To Sonic Velocity" & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Minimum Pipe Reynolds Number = " & Format(RE_MIN, "0") & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Maximum Pipe Reynolds Number = " & Format(RE_MAX, "0") & LINEFEED
 		' Flame speed is shown in the velocity unit, reusing the velocity factor still held in
 		' FACT.
-		msg = msg & "  Estimated Flame Speed = " & Format(F / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & "  Minimum Stack Velocity = " & Format(STACK1_VELMAX / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & "  Maximum Stack Velocity = " & Format(STACK2_VELMAX / FACT, "0.00") & " " & VO & LINEFEED
-		If V2MAX_CHOKED Then msg = msg & "*** Stack Flow Is Choked - Velocity Limited To Sonic Velocity" & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Estimated Flame Speed = " & Format(FLAME_SPEED / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Minimum Stack Velocity = " & Format(VEL_STACK_MIN / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & "  Maximum Stack Velocity = " & Format(VEL_STACK_MAX / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		If STACK_CHOKED Then REPORT_TXT = REPORT_TXT & "*** Stack Flow Is Choked - Velocity Limited To Sonic Velocity" & LINEFEED
 		
-		VO = UNIT_LST_PUS.Text
-		FACT = Calc_Fact("PUS", VO, 0) 'Pres
-		msg = msg & "  Vent Outlet Pressure = " & Format(P_STACK / FACT, "0.00") & " " & VO & LINEFEED
-		msg = msg & LINEFEED
+		UNIT_NAME = UNIT_LST_PUS.Text
+		FACT = Calc_Fact("PUS", UNIT_NAME, 0) 'Pres
+		REPORT_TXT = REPORT_TXT & "  Vent Outlet Pressure = " & Format(P_STACK / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
+		REPORT_TXT = REPORT_TXT & LINEFEED
 		
-		VO = UNIT_LST_TIMEUS.Text
-		FACT = Calc_Fact("TIMESUS", VO, 0) 'time
-		msg = msg & "  Minimum Purge Time = " & Format(ET / FACT, "0.00") & " " & VO & LINEFEED
+		UNIT_NAME = UNIT_LST_TIMEUS.Text
+		FACT = Calc_Fact("TIMESUS", UNIT_NAME, 0) 'time
+		REPORT_TXT = REPORT_TXT & "  Minimum Purge Time = " & Format(ET / FACT, "0.00") & " " & UNIT_NAME & LINEFEED
 		
 		' The slug line is added only when a slug length was given.
 		If SLUG_L <> 0 Then
-			VO = UNIT_LST_VOLUS.Text
-			FACT = Calc_Fact("VOLUS", VO, 0)
-			msg = msg & "  Required Inert Slug Volume = " & Format(VOL_SLUG / FACT, ".0") & " " & VO
+			UNIT_NAME = UNIT_LST_VOLUS.Text
+			FACT = Calc_Fact("VOLUS", UNIT_NAME, 0)
+			REPORT_TXT = REPORT_TXT & "  Required Inert Slug Volume = " & Format(VOL_SLUG / FACT, ".0") & " " & UNIT_NAME
 		End If
-		DAT_CALC.Text = msg
+		DAT_CALC.Text = REPORT_TXT
 		
 		' Choke codes replace 0 or 2; when both apply, the stack code -5 wins because it is set
 		' last.
-		If VELMAX_CHOKED Then Calc_Purge_Bean_Set_Pressure = -4
-		If V2MAX_CHOKED Then Calc_Purge_Bean_Set_Pressure = -5
+		If PIPE_CHOKED Then Calc_Purge_Bean_Set_Pressure = -4
+		If STACK_CHOKED Then Calc_Purge_Bean_Set_Pressure = -5
 		
 CALC_EXIT:
 		' Clears the wait state set at entry on every path through the function.
