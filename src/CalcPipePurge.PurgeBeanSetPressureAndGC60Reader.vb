@@ -47,17 +47,15 @@ Partial Friend Class CalcPipePurge
 		Dim MIN_FLOW As Double
 		Dim VOL_INIT As Double
 		Dim VOL_SLUG As Double
-		Dim res_dummy_ck As Short
 		Calc_Purge_Bean_Set_Pressure = 0
 		
 		' A zero stack count is treated as one; the caller's variable changes too, since it is
 		' passed ByRef.
 		If STACKS = 0 Then STACKS = 1
 		
-		res_dummy_ck = -1
 		' The wait state set here is cleared at CALC_EXIT, so every early exit must leave through
 		' that label rather than returning directly.
-		Call FNCT_APP.Set_App_Wait(res_dummy_ck)
+		Call FNCT_APP.Set_App_Wait(-1)
 		
 		FLAME_SPEED = 0
 		' Flame speed stays 0 when both gravities are 1 or 0.967; otherwise it comes from PRP.
@@ -337,8 +335,7 @@ Partial Friend Class CalcPipePurge
 		
 CALC_EXIT:
 		' Clears the wait state set at entry on every path through the function.
-		res_dummy_ck = 0
-		Call FNCT_APP.Set_App_Wait(res_dummy_ck)
+		Call FNCT_APP.Set_App_Wait(0)
 	End Function
 	
 	''' <summary>
