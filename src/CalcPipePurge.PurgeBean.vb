@@ -45,22 +45,22 @@ Partial Friend Class CalcPipePurge
                          ByRef VEL_FACT As Single,
                          ByRef VEL_MIN As Single) As Short
 
-        ' FLOW is a scratch flow used while setting the target velocity; V_PO holds the solved
+        ' FLOW is a scratch flow used while setting the target velocity; Q_PURGE holds the solved
         ' purge flow used in every later velocity, volume and report line.
         Dim FLOW As Double,
-            V_PO As Double
+            Q_PURGE As Double
 
         Dim count As Short
 
-        ' PO_SAVE keeps the vent outlet pressure fixed, because the pipe calls and the V_PO = 0
+        ' PO_SAVE keeps the vent outlet pressure fixed, because the pipe calls and the Q_PURGE = 0
         ' test compare against it.
         Dim PO_SAVE As Single,
             PO_MAX As Single,
             PS_SAVE As Single
 
-        Dim MD_VEL As Single,                 'Maximum Pipe Velocity
-            PD_VEL As Single,                 'Minimum Pipe Velocity
-            STK_VEL As Single,                'Minimum Stack Velocity
+        Dim VEL_PIPE_MAX As Single,                 'Maximum Pipe Velocity
+            VEL_PIPE_MIN As Single,                 'Minimum Pipe Velocity
+            STK_VEL_MIN As Single,                'Minimum Stack Velocity
             STK_VEL_Max As Single        'Maximum Stack Velocity
 
         Dim V_temp As Single,
@@ -69,16 +69,16 @@ Partial Friend Class CalcPipePurge
 
         Dim SLUG_VOL As Double       'Inert Slug Volume
 
-        Dim Unit_temp As String
+        Dim UNIT_NAME As String
         Dim Unit_Fact As Single
 
         Dim I As Double,
             ITS As Short
         Dim Intern_Diam As Single
 
-        Dim DT As Single
+        Dim ZF_LOC As Single
 
-        Dim FM_SAVE As Single,
+        Dim ZB_LOC As Single,
             RE_MIN As Double,
             RE_MAX As Double
 
@@ -88,17 +88,17 @@ Partial Friend Class CalcPipePurge
 
         Dim THRT_AREA As Single
 
-        Dim SLUG_L_TEMP As Single
+        Dim L_COMP As Single
 
-        Dim VOL_TEMP As Double
+        Dim VOL_INIT As Double
 
-        Dim NOMINAL As Single
+        Dim D_COMP As Single
 
-        Dim RA_D As Single
+        Dim P_START As Single
 
         Dim IDIAM_MAX As Single
 
-        Dim DUMMY As Single
+        Dim D_SEG As Single
 
         Dim REP_FLAG As Short                   'Sonic Pipe Velocity Flags
 
@@ -106,16 +106,16 @@ Partial Friend Class CalcPipePurge
 
         Dim LOOPA As Short
 
-        ' INCR_P is the supply-pressure step, RB_MIN and RB_Max bracket the trial flow RB, and
-        ' P1_DIAM and P2_DIAM are the junction pressures seen from the segment side and the vent
-        ' side.
+        ' INCR_P is the supply-pressure step, Q_MIN and Q_MAX bracket the trial flow Q_TRIAL, and
+        ' P_JUNCT_PIPE and P_JUNCT_VENT are the junction pressures seen from the segment side and
+        ' the vent side.
         Dim INCR_P As Single,
-            FLOW_SPACE As Double,
-            RB As Double,
-            RB_MIN As Double,
-            RB_Max As Double,
-            P2_DIAM As Single,
-            P1_DIAM As Single,
+            Q_STEP As Double,
+            Q_TRIAL As Double,
+            Q_MIN As Double,
+            Q_MAX As Double,
+            P_JUNCT_VENT As Single,
+            P_JUNCT_PIPE As Single,
             LP_CALC As Short,
             LP_FLAG As Short		'Calculation Flow Flags
 
@@ -123,20 +123,20 @@ Partial Friend Class CalcPipePurge
             PT_DROP As Single,
             P_INLET As Single
 
-        Dim L_NOTES As String
+        Dim REPORT_TXT As String
 
-        Dim VEL_L_TEMP As Single,
+        Dim P_SUPPLY As Single,
             VEL_REQ As Single
 
         Dim RE_PIPE As Double
 
-        Dim VEL_STRAT As Single, V_Max As Single
+        Dim SG_LIGHT As Single, MU_LIGHT As Single
         Dim VT_LAMMAX As Single
-        Dim RA_PIPE As Single
+        Dim P_PASS_START As Single
 
-        FM_SAVE = 1
+        ZB_LOC = 1
 
-        ' Forcing at least one stack prevents a division by zero when the flow is split as V_PO /
+        ' Forcing at least one stack prevents a division by zero when the flow is split as Q_PURGE /
         ' STACKS. The caller's value also changes, because STACKS is ByRef.
         If STACKS = 0 Then STACKS = 1
 
@@ -147,15 +147,15 @@ Partial Friend Class CalcPipePurge
         PO_MAX = PO_SAVE
 
         ' Style 3 takes VEL_MIN as the starting supply pressure and ignores the velocity factor.
-        ' Other styles leave RA_D at 0 below, so the pressure search starts from zero gauge.
+        ' Other styles leave P_START at 0 below, so the pressure search starts from zero gauge.
         Select Case STYLE
             Case 3
-                VEL_L_TEMP = VEL_MIN
+                P_SUPPLY = VEL_MIN
                 VEL_FACT = 1
                 PS_SAVE = PO_MAX
             Case Else
-                VEL_L_TEMP = PO_MAX
-                PS_SAVE = VEL_L_TEMP
+                P_SUPPLY = PO_MAX
+                PS_SAVE = P_SUPPLY
         End Select
 
         LP_FLAG = 0
@@ -188,19 +188,19 @@ Partial Friend Class CalcPipePurge
 
         'Select the Properties of the Lighter Gas
         If SG1 < SG2 Then
-            ' The lighter gas's gravity and viscosity are kept in VEL_STRAT and V_Max, and are
+            ' The lighter gas's gravity and viscosity are kept in SG_LIGHT and MU_LIGHT, and are
             ' used for every Reynolds number in the report.
-            VEL_STRAT = SG1
-            V_Max = MU1
+            SG_LIGHT = SG1
+            MU_LIGHT = MU1
         Else
-            VEL_STRAT = SG2
-            V_Max = MU2
+            SG_LIGHT = SG2
+            MU_LIGHT = MU2
         End If
 
-        DT = 1
+        ZF_LOC = 1
 
-        'Set Fire Multiplier to One
-        FM_SAVE = 1
+        'Set Base Z-Factor to One
+        ZB_LOC = 1
 
         VT_LAMMAX = 0
 
@@ -209,8 +209,8 @@ Partial Friend Class CalcPipePurge
         For I = 0 To COMP_SEG.Items.Count - 1
             ' VT_LAMMAX ends as the largest stratification velocity across segments, which style 0
             ' uses as its target.
-            DUMMY = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
-            V_cr = Calc_Strat_Vel(2, DUMMY, SG1, MU1, SG2, MU2, PB, TB)
+            D_SEG = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
+            V_cr = Calc_Strat_Vel(2, D_SEG, SG1, MU1, SG2, MU2, PB, TB)
             If V_cr > VT_LAMMAX Then
                 VT_LAMMAX = V_cr
             End If
@@ -222,12 +222,12 @@ Partial Friend Class CalcPipePurge
         For I = 0 To COMP_SEG.Items.Count - 1
             ' Intern_Diam becomes the largest segment diameter and is the reference diameter for
             ' the target and inlet velocities.
-            DUMMY = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
-            If DUMMY > Intern_Diam Then Intern_Diam = DUMMY
+            D_SEG = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
+            If D_SEG > Intern_Diam Then Intern_Diam = D_SEG
         Next I
 
         'Set the Pipeline Velocity
-        RA_D = 0
+        P_START = 0
 
         ' Sets the target pipe velocity. Styles 2 and 5 use fixed values, style 4 uses VEL_MIN,
         ' and style 3 uses the velocity of the flow that the given pipe passes at the starting
@@ -238,14 +238,14 @@ Partial Friend Class CalcPipePurge
             Case 2
                 VEL_REQ = 44
             Case 3          'User Diameter, Length, and Pressure
-                RA_D = VEL_L_TEMP
-                ' Solves for the flow ("Q") through the segment between RA_D and the outlet
+                P_START = P_SUPPLY
+                ' Solves for the flow ("Q") through the segment between P_START and the outlet
                 ' pressure. On failure the return code is marked -7, but the calculation
                 ' continues.
                 If Calc_Pipe(EQ, "Q", D1, L1, E1, R2, FLOW,
-                     RA_D, PO_MAX, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
-                     DT, 0, 0, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -7
-                VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, RA_D + PATM, TF, TB, DT, FM_SAVE, 0)
+                     P_START, PO_MAX, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
+                     ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -7
+                VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, P_START + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
 
             Case 4          'Minimum Velocity for Pipeline
                 VEL_REQ = VEL_MIN
@@ -258,9 +258,9 @@ INPUT_LP:
         Do
             'Reset Increment Variable
             INCR_P = 100
-            ' RA_PIPE records the start pressure of this pass, so that the result can be compared
-            ' against it afterwards.
-            RA_PIPE = RA_D
+            ' P_PASS_START records the start pressure of this pass, so that the result can be
+            ' compared against it afterwards.
+            P_PASS_START = P_START
 
             '*** Set Pipeline State of Velocity
             Select Case STYLE
@@ -287,14 +287,14 @@ INPUT_LP:
 
                     'Calculate Velocity for Pipe Exit Conditions
                     FLOW = Calc_Re_Q(SG1, RE_MIN, PB, MU1, Intern_Diam, TB)
-                    VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, RA_PIPE + PATM, TF, TB, DT, FM_SAVE, 0)
+                    VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, P_PASS_START + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                     FLM_VEL = VEL_REQ
 
                 Case 3
                     If Calc_Pipe(EQ, "Q", D1, L1, E1, R2, FLOW,
-                           RA_PIPE, PO_MAX, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
-                           DT, 0, 0, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -7
-                    VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, RA_PIPE + PATM, TF, TB, DT, FM_SAVE, 0)
+                           P_PASS_START, PO_MAX, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
+                           ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -7
+                    VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, P_PASS_START + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
 
             End Select
 
@@ -304,23 +304,23 @@ INPUT_LP:
             VEL_REQ *= VEL_FACT
 
 FIND_DELTA_P:
-            VEL_L_TEMP = RA_D
+            P_SUPPLY = P_START
             ITERATION += 1
-            ' Steps the supply pressure in 11 steps of INCR_P from RA_D. For example, RA_D = 0 and
-            ' INCR_P = 100 test 0, 100, …, 1000.
+            ' Steps the supply pressure in 11 steps of INCR_P from P_START. For example, P_START = 0
+            ' and INCR_P = 100 test 0, 100, …, 1000.
             For I = 0 To 10
-                VEL_L_TEMP = RA_D + I * INCR_P
+                P_SUPPLY = P_START + I * INCR_P
                 ' A supply pressure equal to the outlet pressure gives no driving pressure
                 ' difference, so the flow is taken as zero.
-                If VEL_L_TEMP = PO_SAVE Then
-                    V_PO = 0
+                If P_SUPPLY = PO_SAVE Then
+                    Q_PURGE = 0
                 Else
 
                     LOOPA = 0
                     ' Starts a wide flow bracket. Each pass splits it into ten steps, for example
                     ' a first step of about 1e8.
-                    RB_Max = 999999999
-                    RB_MIN = 0
+                    Q_MAX = 999999999
+                    Q_MIN = 0
                     LP_CALC = 0
                     Do
                         LOOPA = LOOPA + 1
@@ -329,64 +329,64 @@ FIND_DELTA_P:
                             GoTo CLEAN_UP
                         End If
 
-                        FLOW_SPACE = (RB_Max - RB_MIN) * 0.1
+                        Q_STEP = (Q_MAX - Q_MIN) * 0.1
                         For count = 0 To 10
-                            RB = RB_MIN + count * FLOW_SPACE
+                            Q_TRIAL = Q_MIN + count * Q_STEP
 
-                            If RB <> 0 Then
+                            If Q_TRIAL <> 0 Then
 
-                                ' Segment pipe: given the supply pressure and trial flow RB,
-                                ' returns the downstream junction pressure P1_DIAM.
-                                If Calc_Pipe(EQ, "P2", D1, L1, E1, R1, RB,
-                                VEL_L_TEMP, P1_DIAM, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
-                                DT, 0, PT_DROP, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
+                                ' Segment pipe: given the supply pressure and trial flow Q_TRIAL,
+                                ' returns the downstream junction pressure P_JUNCT_PIPE.
+                                If Calc_Pipe(EQ, "P2", D1, L1, E1, R1, Q_TRIAL,
+                                P_SUPPLY, P_JUNCT_PIPE, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
+                                ZF_LOC, 0, PT_DROP, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
 
-                                ' Vent pipe: returns the upstream pressure P2_DIAM needed to push
-                                ' the same RB out at the outlet pressure.
-                                If Calc_Pipe(EQ, "P1", D2, L2, E2, R2, RB, P2_DIAM, PO_SAVE, Z1, Z1, PB,
-                                        TB, TF, SG1, MU1, CPCV1, PATM, PATM, DT, 0, PDROP_VAL, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
+                                ' Vent pipe: returns the upstream pressure P_JUNCT_VENT needed to
+                                ' push the same Q_TRIAL out at the outlet pressure.
+                                If Calc_Pipe(EQ, "P1", D2, L2, E2, R2, Q_TRIAL, P_JUNCT_VENT, PO_SAVE, Z1, Z1, PB,
+                                        TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, PDROP_VAL, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
 
-                                If RB <> 0 Then
-                                    ' When the two junction pressures agree within P_TOL, RB is
+                                If Q_TRIAL <> 0 Then
+                                    ' When the two junction pressures agree within P_TOL, Q_TRIAL is
                                     ' the flow that balances both pipes.
-                                    If Abs(P1_DIAM - P2_DIAM) < P_TOL Then
+                                    If Abs(P_JUNCT_PIPE - P_JUNCT_VENT) < P_TOL Then
                                         LP_CALC = 1
                                         Exit For
                                     End If
                                 End If
-                                ' When the vent needs more pressure than the segment delivers, RB
-                                ' is too large, so the crossing lies in the previous step.
-                                If P2_DIAM > P1_DIAM Then LP_CALC = -2 : Exit For
+                                ' When the vent needs more pressure than the segment delivers,
+                                ' Q_TRIAL is too large, so the crossing lies in the previous step.
+                                If P_JUNCT_VENT > P_JUNCT_PIPE Then LP_CALC = -2 : Exit For
 
                             End If
                         Next count
                         ' LP_CALC 0 means no step crossed over. 1 means converged. -2 narrows the
-                        ' bracket to the step just before the crossing: if RB = 1e8 overshoots,
+                        ' bracket to the step just before the crossing: if Q_TRIAL = 1e8 overshoots,
                         ' the next pass searches 0 to 1e8 in steps of 1e7.
                         Select Case LP_CALC
                             Case 0          'No solution
                                 GoTo EXIT_NO_SOLUTION
                             Case 1
-                                V_PO = RB
-                                P_INLET = P1_DIAM
+                                Q_PURGE = Q_TRIAL
+                                P_INLET = P_JUNCT_PIPE
                                 'Release the Procedure
                                 GoTo FLOW_LOOP
                             Case -2
-                                If FLOW_SPACE < Q_TOL Then
+                                If Q_STEP < Q_TOL Then
                                     Calc_Purge_Bean = -10
                                     GoTo CLEAN_UP
                                 End If
 
-                                RB_MIN = RB - FLOW_SPACE
-                                RB_Max = RB
+                                Q_MIN = Q_TRIAL - Q_STEP
+                                Q_MAX = Q_TRIAL
 
-                                If RB_MIN < 0 Then
-                                    RB_MIN = 0
-                                    RB_Max = FLOW_SPACE
+                                If Q_MIN < 0 Then
+                                    Q_MIN = 0
+                                    Q_MAX = Q_STEP
                                 Else
                                     ' A crossing at the first step leaves no lower step, so the
                                     ' bracket restarts from zero flow.
-                                    If count = 0 Then RB_MIN = 0
+                                    If count = 0 Then Q_MIN = 0
 
                                 End If
                             Case Else
@@ -404,7 +404,7 @@ EXIT_NO_SOLUTION:
 FLOW_LOOP:
                 ' Inlet velocity of the solved flow at the trial supply pressure, in the largest
                 ' segment.
-                V_PIN = Calc_Velocity(V_PO, Intern_Diam, PB, VEL_L_TEMP + PATM, TF, TB, DT, FM_SAVE, 0)
+                V_PIN = Calc_Velocity(Q_PURGE, Intern_Diam, PB, P_SUPPLY + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
 
                 '*** Set Unit Conditions for all Applications
                 Select Case STYLE
@@ -412,7 +412,7 @@ FLOW_LOOP:
                         LP_FLAG = 1
                         Exit For
                     Case Else
-                        System.Diagnostics.Debug.WriteLine(Str(VEL_L_TEMP) + Str(V_PIN) + Str(V_PO))
+                        System.Diagnostics.Debug.WriteLine(Str(P_SUPPLY) + Str(V_PIN) + Str(Q_PURGE))
                         '*** Check Range of Calculations - Not for Specific Pipe Calculation
                         If Abs(V_PIN - VEL_REQ) < VEL_TOL Then
                             LP_FLAG = 1
@@ -427,7 +427,7 @@ FLOW_LOOP:
                             If INCR_P < P_TOL Then
                                 LP_FLAG = 2
                             Else
-                                RA_D = VEL_L_TEMP - INCR_P
+                                P_START = P_SUPPLY - INCR_P
                                 INCR_P = INCR_P / 10
                                 LP_FLAG = -1
                                 Exit For
@@ -450,13 +450,13 @@ FLOW_LOOP:
                     Select Case STYLE
                         Case 1, 6, 7
                             '*** Reset Starting and Ending Pressures, and Pressure Increments
-                            If Abs(RA_PIPE - VEL_L_TEMP) > P_TOL Then
-                                RA_D = VEL_L_TEMP
+                            If Abs(P_PASS_START - P_SUPPLY) > P_TOL Then
+                                P_START = P_SUPPLY
                                 GoTo INPUT_LP
                             End If
                         Case 3
                             '*** Reset Staring and Ending Pressures, and Pressure Increments for Specific Pipe
-                            If Abs(RA_PIPE - VEL_L_TEMP) > P_TOL Then GoTo INPUT_LP
+                            If Abs(P_PASS_START - P_SUPPLY) > P_TOL Then GoTo INPUT_LP
                     End Select
 
 
@@ -471,8 +471,8 @@ FLOW_LOOP:
 VOL_CALCS:
         '****************************************
         'Calculate the Minimum and Maximum Pipe Velocities
-        MD_VEL = 0
-        PD_VEL = 9999999
+        VEL_PIPE_MAX = 0
+        VEL_PIPE_MIN = 9999999
         RE_MIN = 1.0E+16
         RE_MAX = 0
 
@@ -481,62 +481,62 @@ VOL_CALCS:
         ' pressure P_INLET, because the same standard flow occupies more volume at lower absolute
         ' pressure.
         For I = 0 To COMP_SEG.Items.Count - 1
-            NOMINAL = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
+            D_COMP = Get_Comp_D(COMP_SEG.Items.Item(I).ToString)
 
             '*** Calculate the Minimum Pipe Velocity
-            V_temp = Calc_Velocity(V_PO, NOMINAL, PB, VEL_L_TEMP + PATM, TF, TB, DT, FM_SAVE, 0)
-            If V_temp < PD_VEL Then PD_VEL = V_temp
+            V_temp = Calc_Velocity(Q_PURGE, D_COMP, PB, P_SUPPLY + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
+            If V_temp < VEL_PIPE_MIN Then VEL_PIPE_MIN = V_temp
 
             '*** Calculate the Maximum Pipe Velocity
-            V_temp = Calc_Velocity(V_PO, NOMINAL, PB, P_INLET + PATM, TF, TB, DT, FM_SAVE, 0)
-            If V_temp > MD_VEL Then MD_VEL = V_temp
+            V_temp = Calc_Velocity(Q_PURGE, D_COMP, PB, P_INLET + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
+            If V_temp > VEL_PIPE_MAX Then VEL_PIPE_MAX = V_temp
 
             '*** Calculate Pipe Purge Time
-            V_temp = Calc_Velocity(V_PO, NOMINAL, PB, Calc_Pave(VEL_L_TEMP + PATM, P_INLET + PATM), TF, TB, DT, FM_SAVE, 0)
+            V_temp = Calc_Velocity(Q_PURGE, D_COMP, PB, Calc_Pave(P_SUPPLY + PATM, P_INLET + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 
             ' Purge time sums length over velocity at the average of the two absolute pressures. A
             ' segment with zero velocity adds nothing.
-            SLUG_L_TEMP = Get_Comp_L(COMP_SEG.Items.Item(I).ToString)
+            L_COMP = Get_Comp_L(COMP_SEG.Items.Item(I).ToString)
 
             'Kazakov Equation
-            If V_temp <> 0 Then ET = ET + SLUG_L_TEMP / V_temp
+            If V_temp <> 0 Then ET = ET + L_COMP / V_temp
 
             '*** Calculate the Minimum and Maximum Reynolds Number in the Pipe
-            RE_PIPE = Calc_Re(VEL_STRAT, V_PO, PB, V_Max, NOMINAL, TB)
+            RE_PIPE = Calc_Re(SG_LIGHT, Q_PURGE, PB, MU_LIGHT, D_COMP, TB)
 
             If RE_PIPE < RE_MIN Then RE_MIN = RE_PIPE
             If RE_PIPE > RE_MAX Then RE_MAX = RE_PIPE
         Next I
 
-        ' Each stack carries V_PO / STACKS. Stack velocity is lowest at P_INLET and highest at the
-        ' outlet pressure. The Reynolds numbers still use the full flow.
+        ' Each stack carries Q_PURGE / STACKS. Stack velocity is lowest at P_INLET and highest at
+        ' the outlet pressure. The Reynolds numbers still use the full flow.
         If COMP_VENT.Items.Count <> 0 Then
             '****************************************
             'Calculate the Minimum and Maximum Stack Velocities
-            STK_VEL = 9999999
+            STK_VEL_MIN = 9999999
             STK_VEL_Max = 0
 
             For I = 0 To COMP_VENT.Items.Count - 1
-                NOMINAL = Get_Comp_D(COMP_VENT.Items.Item(I).ToString)
+                D_COMP = Get_Comp_D(COMP_VENT.Items.Item(I).ToString)
 
                 '*** Calculate the Minimum Stack Velocity
-                V_temp = Calc_Velocity(V_PO / STACKS, NOMINAL, PB, P_INLET + PATM, TF, TB, DT, FM_SAVE, 0)
-                ' STK_VEL starts at 9999999 so that the first stack sets the minimum.
-                If V_temp < STK_VEL Then STK_VEL = V_temp
+                V_temp = Calc_Velocity(Q_PURGE / STACKS, D_COMP, PB, P_INLET + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
+                ' STK_VEL_MIN starts at 9999999 so that the first stack sets the minimum.
+                If V_temp < STK_VEL_MIN Then STK_VEL_MIN = V_temp
 
-                V_temp = Calc_Velocity(V_PO / STACKS, NOMINAL, PB, PO_SAVE + PATM, TF, TB, DT, FM_SAVE, 0)
+                V_temp = Calc_Velocity(Q_PURGE / STACKS, D_COMP, PB, PO_SAVE + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                 If V_temp > STK_VEL_Max Then STK_VEL_Max = V_temp
 
 
                 '*** Calculate the Minimum and Maximum Reynolds Number in the Pipe
-                RE_PIPE = Calc_Re(VEL_STRAT, V_PO, PB, V_Max, NOMINAL, TB)
+                RE_PIPE = Calc_Re(SG_LIGHT, Q_PURGE, PB, MU_LIGHT, D_COMP, TB)
 
                 If RE_PIPE < RE_MIN Then RE_MIN = RE_PIPE
                 If RE_PIPE > RE_MAX Then RE_MAX = RE_PIPE
             Next I
         Else
             'Vent considered to be open
-            STK_VEL = 0
+            STK_VEL_MIN = 0
             STK_VEL_Max = 0
         End If
 
@@ -544,7 +544,7 @@ VOL_CALCS:
         ' outlet pressure.
         Call Get_Comp_Values(COMP_SEG, 97, D1, L1, R2, 0, 0, 0, 0)
         '*** Calculate the Segment Initial Volume
-        VOL_TEMP = Calc_Vol(D1, L1, PO_SAVE + PATM, TF, DT, PB, TB, FM_SAVE)
+        VOL_INIT = Calc_Vol(D1, L1, PO_SAVE + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
 
         '*** Calculate the Purge Time
         '*** Modified from Kazakov Equation by Adding Safety Margin
@@ -562,111 +562,111 @@ VOL_CALCS:
             If D1 > IDIAM_MAX Then IDIAM_MAX = D1
         Next
         '*** Calculate the Size of the Slug
-        SLUG_VOL = Calc_Vol(IDIAM_MAX, SLUG_L, VEL_L_TEMP + PATM, TF, DT, PB, TB, FM_SAVE)
+        SLUG_VOL = Calc_Vol(IDIAM_MAX, SLUG_L, P_SUPPLY + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
 
         ' Each report value is divided by the factor for the unit chosen in its combo box.
-        Unit_temp = UNIT_LST_VOLUS.Text
-        Unit_Fact = Calc_Fact(("VOLUS"), Unit_temp, 0)
+        UNIT_NAME = UNIT_LST_VOLUS.Text
+        Unit_Fact = Calc_Fact(("VOLUS"), UNIT_NAME, 0)
 
-        ' Purge medium volume is ET·V_PO/3600 before unit conversion. For example, ET = 240 and
-        ' V_PO = 9000 give 600.
-        L_NOTES = "" & "  Volume Of Initial Content In The Pipe Segment = " & Format((VOL_TEMP / Unit_Fact), ".0") & Chr(32) & (Unit_temp) & LINEFEED & "  Volume Of Purge Medium Used = " & Format(((ET * V_PO) / 3600) / Unit_Fact, ".0") & Chr(32) & (Unit_temp) & LINEFEED & LINEFEED
+        ' Purge medium volume is ET·Q_PURGE/3600 before unit conversion. For example, ET = 240 and
+        ' Q_PURGE = 9000 give 600.
+        REPORT_TXT = "" & "  Volume Of Initial Content In The Pipe Segment = " & Format((VOL_INIT / Unit_Fact), ".0") & Chr(32) & (UNIT_NAME) & LINEFEED & "  Volume Of Purge Medium Used = " & Format(((ET * Q_PURGE) / 3600) / Unit_Fact, ".0") & Chr(32) & (UNIT_NAME) & LINEFEED & LINEFEED
 
-        Unit_temp = UNIT_LST_QUS.Text
-        Unit_Fact = Calc_Fact("QUS", Unit_temp, 0)
+        UNIT_NAME = UNIT_LST_QUS.Text
+        Unit_Fact = Calc_Fact("QUS", UNIT_NAME, 0)
 
         ' Styles 3 and 4 report the flow as calculated; the others report it as the minimum
         ' required.
         Select Case STYLE
             Case 3, 4
-                L_NOTES += "  Calculated Flow Rate = " & Format((V_PO) / Unit_Fact, "0.000") & " " & (Unit_temp) & LINEFEED & LINEFEED
+                REPORT_TXT += "  Calculated Flow Rate = " & Format((Q_PURGE) / Unit_Fact, "0.000") & " " & (UNIT_NAME) & LINEFEED & LINEFEED
             Case Else
-                L_NOTES += "  Required Minimum Flow Rate = " & Format((V_PO) / Unit_Fact, "0.000") & " " & (Unit_temp) & LINEFEED & LINEFEED
+                REPORT_TXT += "  Required Minimum Flow Rate = " & Format((Q_PURGE) / Unit_Fact, "0.000") & " " & (UNIT_NAME) & LINEFEED & LINEFEED
         End Select
 
-        Unit_temp = UNIT_LST_VELUS.Text
+        UNIT_NAME = UNIT_LST_VELUS.Text
 
         'Find Minimum Pipe Velocity Depending Upon Application
-        Unit_Fact = Calc_Fact(("VELUS"), Unit_temp, 0)
+        Unit_Fact = Calc_Fact(("VELUS"), UNIT_NAME, 0)
         ' The velocity label depends on how the target was chosen. Styles 1 and 7 print FLM_VEL,
         ' while the others print the target VEL_REQ.
         Select Case STYLE
             Case 1, 7
-                L_NOTES += "  Minimum Velocity For Critical Reynolds Number = " & Format((FLM_VEL) / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
+                REPORT_TXT += "  Minimum Velocity For Critical Reynolds Number = " & Format((FLM_VEL) / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
             Case 2
-                L_NOTES += "  Minimum Allowed Velocity = " & Format((VEL_REQ) / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
+                REPORT_TXT += "  Minimum Allowed Velocity = " & Format((VEL_REQ) / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
             Case Else
-                L_NOTES += "  Desired Minimum Velocity = " & Format((VEL_REQ) / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
+                REPORT_TXT += "  Desired Minimum Velocity = " & Format((VEL_REQ) / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
         End Select
 
-        L_NOTES += LINEFEED
-        L_NOTES += "  Estimated Stratification Velocity = " & Format((VT_LAMMAX) / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
-        L_NOTES += "  Estimated Sonic Velocity = " & Format((V_sonic) / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED & LINEFEED
+        REPORT_TXT += LINEFEED
+        REPORT_TXT += "  Estimated Stratification Velocity = " & Format((VT_LAMMAX) / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
+        REPORT_TXT += "  Estimated Sonic Velocity = " & Format((V_sonic) / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED & LINEFEED
 
         'Calculate Pipe Velocities
-        L_NOTES += "  Minimum Pipe Velocity = " & Format(PD_VEL / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
-        L_NOTES += "  Maximum Pipe Velocity = " & Format(MD_VEL / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
+        REPORT_TXT += "  Minimum Pipe Velocity = " & Format(VEL_PIPE_MIN / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
+        REPORT_TXT += "  Maximum Pipe Velocity = " & Format(VEL_PIPE_MAX / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
 
         Select Case REP_FLAG
             Case 1, 3
-                L_NOTES += "*** Pipe Velocity Limited To Sonic Velocity" & LINEFEED
+                REPORT_TXT += "*** Pipe Velocity Limited To Sonic Velocity" & LINEFEED
         End Select
 
-        L_NOTES += LINEFEED
+        REPORT_TXT += LINEFEED
 
-        L_NOTES += "  Minimum Reynolds Number = " & Format(RE_MIN, "0") & LINEFEED
-        L_NOTES += "  Maximum Reynolds Number = " & Format(RE_MAX, "0") & LINEFEED
-        L_NOTES += LINEFEED
+        REPORT_TXT += "  Minimum Reynolds Number = " & Format(RE_MIN, "0") & LINEFEED
+        REPORT_TXT += "  Maximum Reynolds Number = " & Format(RE_MAX, "0") & LINEFEED
+        REPORT_TXT += LINEFEED
 
 
-        L_NOTES += "  Estimated Flame Speed = " & Format(R_MIN / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
+        REPORT_TXT += "  Estimated Flame Speed = " & Format(R_MIN / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
 
         'Calculate Stack Velocities
-        L_NOTES += "  Minimum Stack Velocity = " & Format(STK_VEL / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
-        L_NOTES += "  Maximum Stack Velocity = " & Format(STK_VEL_Max / Unit_Fact, "0.0") & " " & (Unit_temp) & LINEFEED
-        If REP_FLAG > 1 Then L_NOTES += "*** Stack Velocity Limited To Sonic Velocity" & LINEFEED
+        REPORT_TXT += "  Minimum Stack Velocity = " & Format(STK_VEL_MIN / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
+        REPORT_TXT += "  Maximum Stack Velocity = " & Format(STK_VEL_Max / Unit_Fact, "0.0") & " " & (UNIT_NAME) & LINEFEED
+        If REP_FLAG > 1 Then REPORT_TXT += "*** Stack Velocity Limited To Sonic Velocity" & LINEFEED
 
 PRESSURE_CALCS:
-        Unit_temp = UNIT_LST_PUS.Text
-        Unit_Fact = Calc_Fact(("PUS"), Unit_temp, 0)
+        UNIT_NAME = UNIT_LST_PUS.Text
+        Unit_Fact = Calc_Fact(("PUS"), UNIT_NAME, 0)
 
-        L_NOTES += LINEFEED & "  Vent Outlet Pressure = " & Format((PO_SAVE) / Unit_Fact, "0.00") & " " & (Unit_temp) & LINEFEED
+        REPORT_TXT += LINEFEED & "  Vent Outlet Pressure = " & Format((PO_SAVE) / Unit_Fact, "0.00") & " " & (UNIT_NAME) & LINEFEED
 
-        L_NOTES += LINEFEED
+        REPORT_TXT += LINEFEED
 
-        Unit_temp = UNIT_LST_PUS.Text
-        Unit_Fact = Calc_Fact(("PUS"), Unit_temp, 0)
+        UNIT_NAME = UNIT_LST_PUS.Text
+        Unit_Fact = Calc_Fact(("PUS"), UNIT_NAME, 0)
 
         ' The reported supply pressure is held to at least 1 in pressure units before conversion.
-        If VEL_L_TEMP < 1 Then
-            VEL_L_TEMP = 1
+        If P_SUPPLY < 1 Then
+            P_SUPPLY = 1
         End If
 
         ' Style 3 omits the supply-pressure line, because that pressure was an input.
         Select Case STYLE
             Case 3
             Case Else
-                L_NOTES += "  Minimum Pipe Purge Supply Pressure = " & Format((VEL_L_TEMP) / Unit_Fact, "0.00") & " " & (Unit_temp) & LINEFEED & LINEFEED
+                REPORT_TXT += "  Minimum Pipe Purge Supply Pressure = " & Format((P_SUPPLY) / Unit_Fact, "0.00") & " " & (UNIT_NAME) & LINEFEED & LINEFEED
         End Select
 
 
         '***Print Estimated Time to Purge the Pipe Segments
-        Unit_temp = UNIT_LST_TIMEUS.Text
-        Unit_Fact = Calc_Fact(("TIMESUS"), Unit_temp, 0)
+        UNIT_NAME = UNIT_LST_TIMEUS.Text
+        Unit_Fact = Calc_Fact(("TIMESUS"), UNIT_NAME, 0)
 
-        L_NOTES += "  Minimum Purge Time = " & Format((ET) / Unit_Fact, "0.00") & " " & (Unit_temp) & LINEFEED & LINEFEED
+        REPORT_TXT += "  Minimum Purge Time = " & Format((ET) / Unit_Fact, "0.00") & " " & (UNIT_NAME) & LINEFEED & LINEFEED
 
         'Calculate Required Inert Slug Volume (No Slug Volume Used = 0.0)
         If SLUG_L <> 0.0# Then
-            Unit_temp = UNIT_LST_VOLUS.Text
-            Unit_Fact = Calc_Fact(("VOLUS"), Unit_temp, 0)
+            UNIT_NAME = UNIT_LST_VOLUS.Text
+            Unit_Fact = Calc_Fact(("VOLUS"), UNIT_NAME, 0)
 
-            L_NOTES += "  Required Inert Slug Volume = " & Format((SLUG_VOL) / Unit_Fact, ".0") & " " & (Unit_temp)
+            REPORT_TXT += "  Required Inert Slug Volume = " & Format((SLUG_VOL) / Unit_Fact, ".0") & " " & (UNIT_NAME)
         End If
 
         ' The full report replaces the text box contents in one assignment, after all the lines
         ' have been built.
-        DAT_CALC.Text = L_NOTES
+        DAT_CALC.Text = REPORT_TXT
 
         Select Case REP_FLAG
             Case 1
