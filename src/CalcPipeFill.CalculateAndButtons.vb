@@ -20,90 +20,91 @@ Partial Friend Class CalcPipeFill
 	''' </summary>
 	Private Sub Calculate()
 		
-		' E and H receive the pipe segment diameter and length from Get_Comp_Values. X and Y
-		' receive the fill connection diameter and length, and Z is passed on to Calc_Fill.
-		Dim E As Single
-		Dim H As Single
-		Dim P As Single
-		Dim X As Single
-		Dim Y As Single
-		Dim Z As Single
-		Dim CF As Double
-		Dim CG As Double
+		' D_SEG and L_SEG receive the pipe segment diameter and length from Get_Comp_Values. D_FILL
+		' and L_FILL receive the fill connection diameter and length, and R_FILL is passed on to
+		' Calc_Fill.
+		Dim D_SEG As Single
+		Dim L_SEG As Single
+		Dim R_SEG As Single
+		Dim D_FILL As Single
+		Dim L_FILL As Single
+		Dim R_FILL As Single
+		Dim VOL_INIT As Double
+		Dim VOL_FINAL As Double
 
-        Dim CMU As Single
-        Dim VAPPR As Single
-        Dim N As Single
-        Dim LT As Single
-        Dim LV As Single
-        Dim EX As Single
-        Dim FP_METHOD As Short
-        Dim DP_METHOD As Short
+        Dim PB As Single
+        Dim TB As Single
+        Dim SG As Single
+        Dim MU As Single
+        Dim CPCV As Single
+        Dim HV As Single
+        Dim PA_METHOD As Short
+        Dim Z_METHOD As Short
 		
-		' S3 and S4 hold the initial and final pressures in base units, and S1 and S2 are scratch
-		' values for the per-item list checks. FP holds the elevation converted as a length, and
-		' FP1 holds the supply pressure.
-		Dim S1 As Single
-		Dim S2 As Single
-		Dim S3 As Single
-		Dim S4 As Single
-		Dim FP As Single
-		Dim FP1 As Single
-        Dim ZV As Single
+		' P_INIT and P_FINAL hold the initial and final pressures in base units, and D_PIPE_COMP and
+		' D_FILL_COMP are scratch values for the per-item list checks. ELEV holds the elevation
+		' converted as a length, and P_SUPPLY holds the supply pressure.
+		Dim D_PIPE_COMP As Single
+		Dim D_FILL_COMP As Single
+		Dim P_INIT As Single
+		Dim P_FINAL As Single
+		Dim ELEV As Single
+		Dim P_SUPPLY As Single
+        Dim Z_ENTRY As Single
 		
-		' ET is the elapsed time, FT the absolute temperature and EFT the efficiency. VOL is only
-		' the volume unit factor; the Double values CF and CG come back from Calc_Fill as the
-		' initial and final volumes and are divided by VOL for display.
+		' ET is the elapsed time, TF the absolute temperature and EFF the efficiency. VOL_FACT is
+		' only the volume unit factor; the Double values VOL_INIT and VOL_FINAL come back from
+		' Calc_Fill as the initial and final volumes and are divided by VOL_FACT for display.
 		Dim ET As Single
-		Dim FT As Single
-		Dim EFT As Single
-        Dim VOL As Single
-        Dim FV_EQ As Short
+		Dim TF As Single
+		Dim EFF As Single
+        Dim VOL_FACT As Single
+        Dim EQ As Short
 		Dim JJ As Short
-		Dim WHAT As String
-		Dim ERR_MSG As String
+		Dim CALC_VAR As String
+		Dim PRP_FILE As String
 
-        ' ERR_MSG is cleared before it is handed to Get_GP_Calc_Values and Calc_Fill.
-        ERR_MSG = ""
+        ' PRP_FILE is cleared before it is handed to Get_GP_Calc_Values and Calc_Fill.
+        PRP_FILE = ""
 		' - IGNORE FLOW RATE MESSAGE.
 		IGNORED = 0
 		
 		' - LOAD PIPE COMPONENT PROPERTIES.
-        Call FNCT_COMP.Get_Comp_Values(COMP_PIPE, 97, E, H, P, 0.0#, 0.0#, 0.0#, 0.0#)
+        Call FNCT_COMP.Get_Comp_Values(COMP_PIPE, 97, D_SEG, L_SEG, R_SEG, 0.0#, 0.0#, 0.0#, 0.0#)
 
         ' - LOAD PRESSURE.
-        FP1 = CVal(DAT_P.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
-        ' The raw elevation entry is kept in ZV because it is reused below when FP_METHOD is 11,
-        ' where it is converted as a pressure in the ZUS unit.
-        ZV = CVal(DAT_Z.Text)
-        FP = ZV * Calc_Fact("LUS", UNIT_LST_ZUS.Text, 0.0#)
+        P_SUPPLY = CVal(DAT_P.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
+        ' The raw elevation entry is kept in Z_ENTRY because it is reused below when PA_METHOD is
+        ' 11, where it is converted as a pressure in the ZUS unit.
+        Z_ENTRY = CVal(DAT_Z.Text)
+        ELEV = Z_ENTRY * Calc_Fact("LUS", UNIT_LST_ZUS.Text, 0.0#)
 
         ' - LOAD TEMPERATURE.
-        FT = Calc_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
+        TF = Calc_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
 
         ' - LOAD INITIAL AND FINAL PRESSURE.
-        S3 = CVal(DAT_PI.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
-        ' All three pressures use the one PUS unit list. In final-pressure mode S4 is displayed
+        P_INIT = CVal(DAT_PI.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
+        ' All three pressures use the one PUS unit list. In final-pressure mode P_FINAL is displayed
         ' after Calc_Fill returns, so its entered value is not validated.
-        S4 = CVal(DAT_PF.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
+        P_FINAL = CVal(DAT_PF.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
 		
 		' - LOAD EQUIPMENT TYPE DATA.
-        FV_EQ = Get_List_Itemdata(LST_EQ)
+        EQ = Get_List_Itemdata(LST_EQ)
 		
         ' - LOAD VENT COMPONENT PROPERTIES.
-        Call FNCT_COMP.Get_Comp_Values(COMP_FILL, FV_EQ, X, Y, Z, 0.0#, 0.0#, 0.0#, 0.0#)
+        Call FNCT_COMP.Get_Comp_Values(COMP_FILL, EQ, D_FILL, L_FILL, R_FILL, 0.0#, 0.0#, 0.0#, 0.0#)
 
         ' - LOAD EFFICIENCY.
-        EFT = CVal(DAT_EFF.Text) * Calc_Fact("EUS", UNIT_LST_EUS.Text, 0.0#)
+        EFF = CVal(DAT_EFF.Text) * Calc_Fact("EUS", UNIT_LST_EUS.Text, 0.0#)
 		
 		' - LOAD TIME AND VOLUME.
         ET = CVal(DAT_TIME.Text) * Calc_Fact("TIMESUS", UNIT_LST_TIMEUS.Text, 0.0#)
-        ' Only the factor is loaded here. For example, with a factor of 2 and CG of 10 base units,
-        ' DAT_VF shows 10 / 2 = 5.
-        VOL = Calc_Fact("VOLUS", UNIT_LST_VOLUS.Text, 0.0#)
+        ' Only the factor is loaded here. For example, with a factor of 2 and VOL_FINAL of 10 base
+        ' units, DAT_VF shows 10 / 2 = 5.
+        VOL_FACT = Calc_Fact("VOLUS", UNIT_LST_VOLUS.Text, 0.0#)
 
-        ' - CALCULATE EX VALUE.
-        If (FNCT_GP.Get_GP_Calc_Values(GP, CMU, VAPPR, N, LT, LV, EX, ERR_MSG, FP_METHOD, DP_METHOD, 0) < 0) Then
+        ' - LOAD BASE GAS PROPERTIES.
+        If (FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0) Then
             ' A negative return means the gas properties cannot be evaluated from the base
             ' conditions. Focus moves to the base conditions button, and no other check runs.
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -113,10 +114,10 @@ Partial Friend Class CalcPipeFill
 
         ' - LOAD CALCULATION ITEM CODE.
         Select Case CALC_ITEM
-            ' WHAT tells Calc_Fill which value to solve for: "PF" when CALC_ITEM is 5 and "ET"
+            ' CALC_VAR tells Calc_Fill which value to solve for: "PF" when CALC_ITEM is 5 and "ET"
             ' when it is 8. CALC_ITEM comes from the clicked label's Tag in Calc_Click.
-            Case 5 : WHAT = "PF"
-            Case 8 : WHAT = "ET"
+            Case 5 : CALC_VAR = "PF"
+            Case 8 : CALC_VAR = "ET"
             Case Else
                 ' Any other CALC_ITEM means no unknown has been chosen, so nothing is computed.
                 MsgBox("No Item Selected For Calculation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -127,14 +128,14 @@ Partial Friend Class CalcPipeFill
 		' - ERROR CHECKING.
 		
 		' - INITIAL PRESSURE.
-	    If (S3 < 0.0#) Then
+	    If (P_INIT < 0.0#) Then
             ' Zero pressures are accepted, and only negative ones are rejected.
             MsgBox("Unacceptable Initial Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_PI.Focus()
             Exit Sub
 		End If
 		' - FINAL PRESSURE.
-        If ((S4 < 0.0#) And (CALC_ITEM <> 5)) Then
+        If ((P_FINAL < 0.0#) And (CALC_ITEM <> 5)) Then
             ' The final pressure is an input only when solving for time, so a negative value is
             ' ignored when CALC_ITEM is 5.
             MsgBox("Unacceptable Final Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -142,19 +143,19 @@ Partial Friend Class CalcPipeFill
             Exit Sub
         End If
 		' - SUPPLY PRESSURE.
-		If (FP1 < 0.0#) Then
+		If (P_SUPPLY < 0.0#) Then
             MsgBox("Unacceptable Supply Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_P.Focus()
             Exit Sub
 		End If
 		' - TEMPERATURE.
-		If (FT < 0.0#) Then
+		If (TF < 0.0#) Then
             MsgBox("Unacceptable Temperature Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_T.Focus()
             Exit Sub
 		End If
 		' - EFFICIENCY.
-        If (EFT < 0.0#) Then
+        If (EFF < 0.0#) Then
             MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_EFF.Focus()
             Exit Sub
@@ -168,7 +169,7 @@ Partial Friend Class CalcPipeFill
             Exit Sub
         End If
         ' - SEGMENT DIAMETER.
-        If (E <= 0.0#) Then
+        If (D_SEG <= 0.0#) Then
             ' Unlike the pressures, the geometry values must be strictly positive, so zero is also
             ' rejected.
             MsgBox("Unacceptable Segment Diameter Value.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -176,19 +177,19 @@ Partial Friend Class CalcPipeFill
             Exit Sub
         End If
         ' - SEGMENT LENGTH.
-        If (H <= 0.0#) Then
+        If (L_SEG <= 0.0#) Then
             MsgBox("Unacceptable Segment Length Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             COMP_PIPE.Focus()
             Exit Sub
         End If
         ' - FILL CONNECTION DIAMETER.
-        If (X <= 0.0#) Then
+        If (D_FILL <= 0.0#) Then
             MsgBox("Unacceptable Fill Connection Diameter Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             COMP_FILL.Focus()
             Exit Sub
         End If
         ' - FILL CONNECTION LENGTH.
-        If (Y <= 0.0#) Then
+        If (L_FILL <= 0.0#) Then
             MsgBox("Unacceptable Fill Connection Length Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             COMP_FILL.Focus()
             Exit Sub
@@ -200,8 +201,8 @@ Partial Friend Class CalcPipeFill
             ' Get_Comp_D is applied to the text of every entry, and a zero for any one entry
             ' rejects the whole list. For an empty list, Count - 1 is -1 and the loop body never
             ' runs.
-            S1 = Get_Comp_D(COMP_PIPE.Items(JJ).ToString())
-            If (S1 = 0.0#) Then
+            D_PIPE_COMP = Get_Comp_D(COMP_PIPE.Items(JJ).ToString())
+            If (D_PIPE_COMP = 0.0#) Then
                 MsgBox("Unacceptable Pipe Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 COMP_PIPE.Focus()
                 Exit Sub
@@ -210,8 +211,8 @@ Partial Friend Class CalcPipeFill
 		' - CHECK VENT PROPERTIES.
         For JJ = 0 To COMP_FILL.Items.Count - 1
             ' This applies the same per-entry rule to the fill connection list.
-            S2 = Get_Comp_D(COMP_FILL.Items(JJ).ToString())
-            If (S2 = 0.0#) Then
+            D_FILL_COMP = Get_Comp_D(COMP_FILL.Items(JJ).ToString())
+            If (D_FILL_COMP = 0.0#) Then
                 MsgBox("Unacceptable Vent Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 COMP_FILL.Focus()
                 Exit Sub
@@ -220,18 +221,18 @@ Partial Friend Class CalcPipeFill
 		
 		
 		' - CALCULATE ATMOSPHERIC PRESSURE.
-		If (FP_METHOD = 11) Then
-            ' With FP_METHOD 11 the elevation field is read directly as atmospheric pressure.
-            ' Otherwise Calc_Patm derives PATM from the elevation FP. PATM is form-level, so its
+		If (PA_METHOD = 11) Then
+            ' With PA_METHOD 11 the elevation field is read directly as atmospheric pressure.
+            ' Otherwise Calc_Patm derives PATM from the elevation ELEV. PATM is form-level, so its
             ' value outlives this call.
-            PATM = ZV * Calc_Fact("PUS", UNIT_LST_ZUS.Text, 0.0#)
+            PATM = Z_ENTRY * Calc_Fact("PUS", UNIT_LST_ZUS.Text, 0.0#)
 		Else
-            PATM = Calc_Patm(FP, FP, FP_METHOD)
+            PATM = Calc_Patm(ELEV, ELEV, PA_METHOD)
 		End If
 		
 		
         ' - CALCULATE VALUE.
-		Select Case Calc_Fill(WHAT, FV_EQ, E, H, FT, FP, X, Y, EFT, Z, CMU, VAPPR, N, LT, LV, PATM, DP_METHOD, ERR_MSG, FP1, S3, S4, CF, CG, ET, IGNORED)
+		Select Case Calc_Fill(CALC_VAR, EQ, D_SEG, L_SEG, TF, ELEV, D_FILL, L_FILL, EFF, R_FILL, PB, TB, SG, MU, CPCV, PATM, Z_METHOD, PRP_FILE, P_SUPPLY, P_INIT, P_FINAL, VOL_INIT, VOL_FINAL, ET, IGNORED)
 			' Calc_Fill returns 0 on success. It returns -1, -2 or -3 for flow rate, elapsed time
 			' and initial volume failures, and any other value shows nothing.
 			Case 0
@@ -240,18 +241,18 @@ Partial Friend Class CalcPipeFill
 				
 				Select Case CALC_ITEM
 					Case 5 ' - PRESSURE FINAL
-                        ' Each result is divided by the same factor used on input, which returns
-                        ' it to the chosen display unit. For example, a factor of 2 and S4 of 100
+                        ' Each result is divided by the same factor used on input, which returns it
+                        ' to the chosen display unit. For example, a factor of 2 and P_FINAL of 100
                         ' shows 50.
-                        DAT_PF.Text = Format$(S4 / Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#), DEC(10).FORMAT_STR)
+                        DAT_PF.Text = Format$(P_FINAL / Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#), DEC(10).FORMAT_STR)
 					Case 8 ' - TIME
                         DAT_TIME.Text = Format$(ET / Calc_Fact("TIMESUS", UNIT_LST_TIMEUS.Text, 0.0#), DEC(34).FORMAT_STR)
 				End Select
-                ' The added volume is the difference of the two results. For example, CF 40 and CG
-                ' 100 with VOL 1 show 40, 100 and 60.
-                DAT_VI.Text = Format$(CF / VOL, DEC(16).FORMAT_STR)
-                DAT_VF.Text = Format$(CG / VOL, DEC(16).FORMAT_STR)
-                DAT_VOL.Text = Format$((CG - CF) / VOL, DEC(16).FORMAT_STR)
+                ' The added volume is the difference of the two results. For example, VOL_INIT 40
+                ' and VOL_FINAL 100 with VOL_FACT 1 show 40, 100 and 60.
+                DAT_VI.Text = Format$(VOL_INIT / VOL_FACT, DEC(16).FORMAT_STR)
+                DAT_VF.Text = Format$(VOL_FINAL / VOL_FACT, DEC(16).FORMAT_STR)
+                DAT_VOL.Text = Format$((VOL_FINAL - VOL_INIT) / VOL_FACT, DEC(16).FORMAT_STR)
 				CALC_DONE = 1 ' - TABLE HAS BEEN BUILD.
                 CMD_CALC.Text = "Ca&lculate"
 			Case - 1
