@@ -27,22 +27,22 @@ Partial Friend Class CalcPipeVent
     ''' </summary>
     Private Sub Calculate()
 
-        Dim D As Single, L As Single, EN As Single
-        Dim TMP_D As Single, TMP_L As Single, TMP_EN As Single
-        Dim VF As Single, VP As Single, MF As Single, MP As Single, RHOF1 As Single, RHOF2 As Single
-        Dim PA_METHOD As Short, ZMETH As Short
+        Dim D_SEG As Single, L_SEG As Single, R_SEG As Single
+        Dim D_VENT As Single, L_VENT As Single, R_VENT As Single
+        Dim PB As Single, TB As Single, SG As Single, MU As Single, CPCV As Single, HV As Single
+        Dim PA_METHOD As Short, Z_METHOD As Short
         Dim VOL_IN As Double, VOL_FIN As Double
-        Dim POUT As Single, VOL_UNITS As Single, T As Single, Z As Single, PIN As Single, PF As Single
-        Dim VEQ As Short
+        Dim POUT As Single, VOL_FACT As Single, TF As Single, ELEV As Single, PIN As Single, PF As Single
+        Dim EQ As Short
         Dim E As Single, ETIME As Single
-        Dim TMP_STR As String
+        Dim CALC_VAR As String
         Dim NVENTS As Short
-        Dim TMP_ZUS As String, ZVAL As Single, TMP_PUS As String
+        Dim Z_UNIT_NAME As String, Z_ENTRY As Single, P_UNIT_NAME As String
         Dim P_UNITS As Single, COMP_D As Single
-        Dim ZVAL_ST As String
+        Dim PRP_FILE As String
 
         ' Starts empty so Get_GP_Calc_Values fills it and Calc_Vent receives it.
-        ZVAL_ST = ""
+        PRP_FILE = ""
 
         'SET IGNORED VALUES FLAG TO FALSE
         IGNORED = 0
@@ -51,25 +51,25 @@ Partial Friend Class CalcPipeVent
         On Error GoTo CALC_ERR
 
         'UPDATE PIPE COMP NAME STRING
-        Call GET_COMP_VALUES(COMP_PIPE, 97, D, L, EN, 0, 0, 0, 0)
+        Call GET_COMP_VALUES(COMP_PIPE, 97, D_SEG, L_SEG, R_SEG, 0, 0, 0, 0)
 
-        TMP_PUS = UNIT_LST_PUS.Text
+        P_UNIT_NAME = UNIT_LST_PUS.Text
         ' One factor serves all three pressures: POUT, PIN and PF are typed in the same unit list,
         ' so they share it.
-        P_UNITS = CALC_FACT("PUS", TMP_PUS, 0)
+        P_UNITS = CALC_FACT("PUS", P_UNIT_NAME, 0)
 
         'GET POUT INTO DEFAULT UNITS
         POUT = CVal(DAT_POUT.Text) * P_UNITS
 
         'GET ZIN INTO DEFAULT UNITS
-        ZVAL = CVal(DAT_Z.Text)
-        TMP_ZUS = UNIT_LST_ZUS.Text
-        ' Elevation uses the length factor for the unit chosen in the elevation list, giving Z in
+        Z_ENTRY = CVal(DAT_Z.Text)
+        Z_UNIT_NAME = UNIT_LST_ZUS.Text
+        ' Elevation uses the length factor for the unit chosen in the elevation list, giving ELEV in
         ' default length units.
-        Z = ZVAL * CALC_FACT("LUS", TMP_ZUS, 0)
+        ELEV = Z_ENTRY * CALC_FACT("LUS", Z_UNIT_NAME, 0)
 
         'GET TIN INTO DEFAULT UNITS
-        T = CALC_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
+        TF = CALC_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
 
         'GET PIN INTO DEFAULT UNITS
         PIN = CVal(DAT_PIN.Text) * P_UNITS
@@ -79,10 +79,10 @@ Partial Friend Class CalcPipeVent
 
         ' The selected equation's item data also picks which values GET_COMP_VALUES reads from the
         ' vent components.
-        VEQ = Get_List_Itemdata(DAT_LST_EQ)
+        EQ = Get_List_Itemdata(DAT_LST_EQ)
 
         'UPDATE VENT COMP NAME STRING
-        Call GET_COMP_VALUES(COMP_VENT, VEQ, TMP_D, TMP_L, TMP_EN, 0, 0, 0, 0)
+        Call GET_COMP_VALUES(COMP_VENT, EQ, D_VENT, L_VENT, R_VENT, 0, 0, 0, 0)
 
         'CALCULATE VENT EFFICIENCY UNITS CALCULATION FACTOR
         E = CVal(DAT_E.Text) * CALC_FACT("EUS", UNIT_LST_EUS.Text, 0)
@@ -95,23 +95,23 @@ Partial Friend Class CalcPipeVent
         ETIME = CVal(DAT_TIME.Text) * CALC_FACT("TIMESUS", UNIT_LST_TIMEUS.Text, 0)
 
         'CALCULATE DISPLAY UNITS CONVERSION FACTOR
-        VOL_UNITS = CALC_FACT("VOLUS", UNIT_LST_VOLUS.Text, 0)
+        VOL_FACT = CALC_FACT("VOLUS", UNIT_LST_VOLUS.Text, 0)
 
         ' A negative return means the base gas conditions could not produce properties, so the
         ' user is sent to the base button before any flow math runs.
-        If Get_GP_Calc_Values(GP, VF, VP, MF, MP, RHOF1, RHOF2, ZVAL_ST, PA_METHOD, ZMETH, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
         End If
 
-        ' The target is fixed here, before the inputs are checked, so TMP_STR tells Calc_Vent
+        ' The target is fixed here, before the inputs are checked, so CALC_VAR tells Calc_Vent
         ' which value to solve for.
         Select Case CALC_ITEM
             Case 5
-                TMP_STR = "PF"
+                CALC_VAR = "PF"
             Case 8
-                TMP_STR = "ET"
+                CALC_VAR = "ET"
             Case Else
                 MsgBox("No Item Selected For Calculation.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
                 Exit Sub
@@ -122,10 +122,10 @@ Partial Friend Class CalcPipeVent
             ' With atmospheric method 11, the number in the elevation box is taken as the
             ' atmospheric pressure itself, scaled by the pressure factor for the unit shown in the
             ' elevation list.
-            PATM = ZVAL * CALC_FACT("PUS", TMP_ZUS, 0)
+            PATM = Z_ENTRY * CALC_FACT("PUS", Z_UNIT_NAME, 0)
         Else
-            ' Otherwise atmospheric pressure is derived from the converted elevation Z.
-            PATM = Calc_Patm(Z, Z, PA_METHOD)
+            ' Otherwise atmospheric pressure is derived from the converted elevation ELEV.
+            PATM = Calc_Patm(ELEV, ELEV, PA_METHOD)
         End If
 
         ' Checks run in order and stop at the first failure, focusing the offending box. PF is
@@ -151,7 +151,7 @@ Partial Friend Class CalcPipeVent
             MsgBox("Unacceptable Final Pressure Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             DAT_PF.Focus()
             Exit Sub
-        ElseIf T <= 0 Then
+        ElseIf TF <= 0 Then
             MsgBox("Unacceptable Temperature Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             DAT_T.Focus()
             Exit Sub
@@ -167,30 +167,30 @@ Partial Friend Class CalcPipeVent
             MsgBox("Unacceptable Elapsed Time Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             DAT_TIME.Focus()
             Exit Sub
-        ElseIf D <= 0 Then
+        ElseIf D_SEG <= 0 Then
             MsgBox("Unacceptable Segment Diameter Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             COMP_PIPE.Focus()
             Exit Sub
-        ElseIf L <= 0 Then
+        ElseIf L_SEG <= 0 Then
             MsgBox("Unacceptable Segment Length Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             COMP_PIPE.Focus()
             Exit Sub
-        ElseIf TMP_D <= 0 Then
+        ElseIf D_VENT <= 0 Then
             MsgBox("Unacceptable Vent Diameter Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             COMP_VENT.Focus()
             Exit Sub
-        ElseIf TMP_L <= 0 Then
+        ElseIf L_VENT <= 0 Then
             MsgBox("Unacceptable Vent Length Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             COMP_VENT.Focus()
             Exit Sub
-        ElseIf ZMETH = 11 Then
+        ElseIf Z_METHOD = 11 Then
             MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation" & " Routine - Select Another & Try Again.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             Exit Sub
         End If
 
         Dim I As Short
         ' Every pipe component string must yield a nonzero diameter, not only the one summarised
-        ' by GET_COMP_VALUES; an empty list skips the loop, but D was already checked above.
+        ' by GET_COMP_VALUES; an empty list skips the loop, but D_SEG was already checked above.
         For I = 0 To COMP_PIPE.Items.Count - 1
             COMP_D = GET_COMP_D(COMP_PIPE.Items(I).ToString)
             If COMP_D = 0 Then
@@ -210,10 +210,10 @@ Partial Friend Class CalcPipeVent
             End If
         Next I
 
-        ' Calc_Vent fills PF or ETIME, depending on TMP_STR, along with VOL_IN and VOL_FIN. It
+        ' Calc_Vent fills PF or ETIME, depending on CALC_VAR, along with VOL_IN and VOL_FIN. It
         ' returns 0 on success and -1, -2 or -3 for flow, time or volume failures; any other code
         ' falls through silently and leaves the display unchanged.
-        Select Case Calc_Vent(TMP_STR, VEQ, D, L, T, Z, TMP_D, TMP_L, E, TMP_EN, VF, VP, MF, MP, RHOF1, PATM, ZMETH, ZVAL_ST, POUT, PIN, PF, VOL_IN, VOL_FIN, ETIME, IGNORED, NVENTS)
+        Select Case Calc_Vent(CALC_VAR, EQ, D_SEG, L_SEG, TF, ELEV, D_VENT, L_VENT, E, R_VENT, PB, TB, SG, MU, CPCV, PATM, Z_METHOD, PRP_FILE, POUT, PIN, PF, VOL_IN, VOL_FIN, ETIME, IGNORED, NVENTS)
             Case 0
                 'DISPLAY CALCULATED PIPE VENT VALUES
                 Select Case CALC_ITEM
@@ -225,12 +225,12 @@ Partial Friend Class CalcPipeVent
                         DAT_TIME.Text = Format(ETIME / CALC_FACT("TIMESUS", UNIT_LST_TIMEUS.Text, 0), DEC(34).FORMAT_STR)
                 End Select
                 ' Volumes are divided by the display factor. For example, VOL_IN 1000 with
-                ' VOL_UNITS 10 shows 100.
-                DAT_VOLIN.Text = Format(VOL_IN / VOL_UNITS, DEC(16).FORMAT_STR)
-                DAT_VOLF.Text = Format(VOL_FIN / VOL_UNITS, DEC(16).FORMAT_STR)
+                ' VOL_FACT 10 shows 100.
+                DAT_VOLIN.Text = Format(VOL_IN / VOL_FACT, DEC(16).FORMAT_STR)
+                DAT_VOLF.Text = Format(VOL_FIN / VOL_FACT, DEC(16).FORMAT_STR)
                 ' Released volume is initial minus final, converted in the same way; for example,
                 ' 1000 and 400 with factor 10 shows 60.
-                DAT_DVOL.Text = Format((VOL_IN - VOL_FIN) / VOL_UNITS, DEC(16).FORMAT_STR)
+                DAT_DVOL.Text = Format((VOL_IN - VOL_FIN) / VOL_FACT, DEC(16).FORMAT_STR)
                 CALC_DONE = 1 'SET VALUES CALCULATED FLAG
                 ' Dropping the asterisks that Load added marks the results as current.
                 CMD_CALC.Text = "Ca&lculate"
