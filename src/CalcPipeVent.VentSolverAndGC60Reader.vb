@@ -47,18 +47,18 @@ Partial Friend Class CalcPipeVent
         ' VA is the gas volume left in the vessel after the latest step and carries over between
         ' steps and windows; TA is the time step (1, or 0.1 for short vents).
         Dim VA, TA As Double
-        ' In the ET branch FILEOK holds the vessel gas volume at the target pressure PF, and the
+        ' In the ET branch VOL_END holds the vessel gas volume at the target pressure PF, and the
         ' stepping stops once the remaining volume reaches it.
-        Dim FILEOK As Double
-        Dim QT1, QT2, Q1 As Double
-        Dim PC, MF As Single
-        Dim STR As String
-        Dim ITER, MODE, M_IN_OK As Short
-        Dim TMP_COUNT, ZERO, MAXTIME As Double
-        Dim TMP_DOUBLE_1, TMP_DOUBLE_2 As Single
+        Dim VOL_END As Double
+        Dim T_ELAPSED, VOL_NEXT, Q1 As Double
+        Dim PC, P2_CALC As Single
+        Dim UNIT_TXT As String
+        Dim LOG_FILE, WINDOW_NO, PIPE_ERR As Short
+        Dim T_END, T_START, T_WINDOW As Double
+        Dim P_NOW, P_NOW_ABS As Single
         Dim PMIN As Double
-        Dim SOS, VENT_DIST As Single
-        Dim FUNCTION_NAME As String = "calcpipevent.log"
+        Dim SOS, VEL As Single
+        Dim LOG_NAME As String = "calcpipevent.log"
 
         ' Pressure tolerance for accepting that the stepped pressure has reached PF, one tenth of
         ' P_TOL.
@@ -75,24 +75,24 @@ Partial Friend Class CalcPipeVent
         ' Paired with Set_App_Wait(0) at the end; every branch, including each early GoTo, reaches
         ' PIPE_EXIT, so the wait state is always cleared.
         Call Set_App_Wait(-1)
-        ITER = FreeFile()
+        LOG_FILE = FreeFile()
         ' Output mode truncates any previous log, so the file only ever holds the curve of the
         ' latest run; PIPE_EXIT writes the trailer and closes it.
-        FileOpen(ITER, INI_PATH & FUNCTION_NAME, OpenMode.Output)
+        FileOpen(LOG_FILE, INI_PATH & LOG_NAME, OpenMode.Output)
 
         ' A CALC_VAR other than "ET" or "PF" skips all stepping and only writes the trailer,
         ' returning 0.
         Select Case CALC_VAR
             Case Is = "ET" ' CALC. VENT DURATION TIME (Et) (mins)
-                TMP_DOUBLE_1 = PI          ' INITIAL VESSEL PRESSURE
+                P_NOW = PI          ' INITIAL VESSEL PRESSURE
                 PC = PO   ' BOTTOM LINE PRESSURE
-                MODE = 0
-                ZERO = 0
+                WINDOW_NO = 0
+                T_START = 0
 
                 ' Z-factor at the initial absolute pressure. Zero means the method is unsupported:
                 ' the routine leaves with Calc_Vent still 0 and ET and VF untouched. A negative
                 ' value is replaced by 1 after the message.
-                ZF1 = CSng(Calc_ZF(Calc_Z, TMP_DOUBLE_1 + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                ZF1 = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
                 If ZF1 = 0 Then
                     Call MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
                     GoTo PIPE_EXIT
@@ -107,7 +107,7 @@ Partial Friend Class CalcPipeVent
                     ZF2 = 1
                 End If
 
-                VI = Calc_Vol(D1, L1, TMP_DOUBLE_1 + PATM, TF, ZF1, PB, TB, ZB)
+                VI = Calc_Vol(D1, L1, P_NOW + PATM, TF, ZF1, PB, TB, ZB)
                 VA = VI
 
                 If VI = 0 Then
@@ -116,61 +116,61 @@ Partial Friend Class CalcPipeVent
                 End If
                 ' Volume the gas would occupy at the target pressure PF, the stopping volume for
                 ' the loop below.
-                FILEOK = Calc_Vol(D1, L1, PF + PATM, TF, ZF2, PB, TB, ZB)
+                VOL_END = Calc_Vol(D1, L1, PF + PATM, TF, ZF2, PB, TB, ZB)
 
                 ' ITERATE FOR FINAL TIME
 
-                TMP_COUNT = 10000
-                ' MAXTIME keeps the window length of 10000 so that the test TMP_COUNT = MAXTIME
+                T_END = 10000
+                ' T_WINDOW keeps the window length of 10000 so that the test T_END = T_WINDOW
                 ' can tell the first coarse pass apart from the refined rerun.
-                MAXTIME = TMP_COUNT
+                T_WINDOW = T_END
                 TA = 1
 
-                ' Each pass of the Do scans one time window [ZERO, TMP_COUNT]. The loop repeats to
+                ' Each pass of the Do scans one time window [T_START, T_END]. The loop repeats to
                 ' rerun a short vent with a finer step, or to extend into the next window when no
                 ' end point was found.
                 Do
 
-                    ' QT1 is elapsed vent time. The For includes both ends, so the boundary value
-                    ' of one window is stepped again at the start of the next.
-                    For QT1 = ZERO To TMP_COUNT Step TA
+                    ' T_ELAPSED is elapsed vent time. The For includes both ends, so the boundary
+                    ' value of one window is stepped again at the start of the next.
+                    For T_ELAPSED = T_START To T_END Step TA
 
                         ' Calc_Pipe in "Q" mode fills Q1 with the flow from the current pressure
-                        ' TMP_DOUBLE_1 to PC and also returns VENT_DIST and MF for the log; a
+                        ' P_NOW to PC and also returns VEL and P2_CALC for the log; a
                         ' nonzero return aborts with -1.
-                        M_IN_OK = Calc_Pipe(EQ, "Q", D2, L2, E2, R2, Q1, TMP_DOUBLE_1, PC, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ZF, 0, VENT_DIST, MF, 0, 0, Nothing)
+                        PIPE_ERR = Calc_Pipe(EQ, "Q", D2, L2, E2, R2, Q1, P_NOW, PC, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ZF, 0, VEL, P2_CALC, 0, 0, Nothing)
 
-                        If CBool(M_IN_OK) Then
+                        If CBool(PIPE_ERR) Then
                             Calc_Vent = -1
                             GoTo PIPE_EXIT
                         Else
                             ' Example: VA = 1000, Q1 = 36000, TA = 1, VENTS = 2 gives
-                            ' 36000*1/3600*2 = 20 removed, so QT2 = 980.
-                            QT2 = VA - Q1 * TA / 3600 * VENTS
+                            ' 36000*1/3600*2 = 20 removed, so VOL_NEXT = 980.
+                            VOL_NEXT = VA - Q1 * TA / 3600 * VENTS
                             ' Once the remaining volume is at or below the target volume, the step
-                            ' ends the search; the row logs FILEOK, so the last logged volume
+                            ' ends the search; the row logs VOL_END, so the last logged volume
                             ' equals the target exactly.
-                            If QT2 <= FILEOK Then
+                            If VOL_NEXT <= VOL_END Then
                                 Calc_Vent = 1
-                                PrintLine(ITER, QT1, TMP_DOUBLE_1, Q1, FILEOK, VENT_DIST, MF)
+                                PrintLine(LOG_FILE, T_ELAPSED, P_NOW, Q1, VOL_END, VEL, P2_CALC)
                                 GoTo CALC_VENT_TIME_EXIT
                             Else
-                                PrintLine(ITER, QT1, TMP_DOUBLE_1, Q1, QT2, VENT_DIST, MF)
-                                TMP_DOUBLE_2 = TMP_DOUBLE_1 + PATM
+                                PrintLine(LOG_FILE, T_ELAPSED, P_NOW, Q1, VOL_NEXT, VEL, P2_CALC)
+                                P_NOW_ABS = P_NOW + PATM
                                 ' Absolute pressure scales with the volume ratio. Example: P =
-                                ' 100, PATM = 14.7, QT2/VA = 980/1000 gives 114.7*0.98 - 14.7 =
+                                ' 100, PATM = 14.7, VOL_NEXT/VA = 980/1000 gives 114.7*0.98 - 14.7 =
                                 ' 97.706.
-                                TMP_DOUBLE_1 = (TMP_DOUBLE_2 * QT2 / VA) - PATM
-                                VA = QT2
+                                P_NOW = (P_NOW_ABS * VOL_NEXT / VA) - PATM
+                                VA = VOL_NEXT
                                 ' Below the bottom pressure no further flow to PC is possible, so
-                                ' the current QT1 is taken as the end time.
-                                If TMP_DOUBLE_1 < PC Then ' IF FINAL TIME EXCEEDED VESSEL BLOW DOWN TO ATM.
+                                ' the current T_ELAPSED is taken as the end time.
+                                If P_NOW < PC Then ' IF FINAL TIME EXCEEDED VESSEL BLOW DOWN TO ATM.
                                     Calc_Vent = 1
                                     GoTo CALC_VENT_TIME_EXIT
                                 End If
                                 ' Also ends when the stepped pressure lands within PMIN of PF
                                 ' before the volume test triggers.
-                                If Math.Abs(TMP_DOUBLE_1 - PF) < PMIN Then
+                                If Math.Abs(P_NOW - PF) < PMIN Then
                                     Calc_Vent = 1
                                     GoTo CALC_VENT_TIME_EXIT
                                 End If
@@ -185,24 +185,24 @@ CALC_VENT_TIME_EXIT:
                     Select Case Calc_Vent
                         Case Is = 1
                             ' A coarse pass that ended under 60 minutes is rerun from the initial
-                            ' state with TA = 0.1 up to QT1 + 1. The log is reopened so the coarse
-                            ' rows are discarded. Because TMP_COUNT no longer equals MAXTIME
+                            ' state with TA = 0.1 up to T_ELAPSED + 1. The log is reopened so the
+                            ' coarse rows are discarded. Because T_END no longer equals T_WINDOW
                             ' afterwards, the next success is accepted instead of refining again.
-                            If QT1 < 60 And TMP_COUNT = MAXTIME Then
-                                TMP_COUNT = QT1 + 1
+                            If T_ELAPSED < 60 And T_END = T_WINDOW Then
+                                T_END = T_ELAPSED + 1
                                 TA = 0.1
-                                TMP_DOUBLE_1 = PI
+                                P_NOW = PI
                                 PC = PO
                                 VA = VI
-                                FileClose(ITER)
-                                ITER = FreeFile()
-                                FileOpen(ITER, INI_PATH & FUNCTION_NAME, OpenMode.Output)
+                                FileClose(LOG_FILE)
+                                LOG_FILE = FreeFile()
+                                FileOpen(LOG_FILE, INI_PATH & LOG_NAME, OpenMode.Output)
                                 Continue Do
                             Else
-                                ' VF always gets the target volume FILEOK, even when the stop came
+                                ' VF always gets the target volume VOL_END, even when the stop came
                                 ' from the PC or PMIN test.
-                                ET = QT1
-                                VF = FILEOK
+                                ET = T_ELAPSED
+                                VF = VOL_END
                                 Calc_Vent = 0
                                 Exit Do
                             End If
@@ -211,12 +211,12 @@ CALC_VENT_TIME_EXIT:
                     End Select
                     ' No end point found in this window: the next window starts where this one
                     ' ended, with pressure and VA carried over. Example: windows 0–10000,
-                    ' 10000–20000 and so on. After the eleventh window (MODE = 10) the routine
+                    ' 10000–20000 and so on. After the eleventh window (WINDOW_NO = 10) the routine
                     ' gives up with -2.
-                    If MODE < 10 Then
-                        MODE += 1
-                        ZERO = TMP_COUNT
-                        TMP_COUNT = TMP_COUNT + MAXTIME
+                    If WINDOW_NO < 10 Then
+                        WINDOW_NO += 1
+                        T_START = T_END
+                        T_END = T_END + T_WINDOW
                     Else
                         Calc_Vent = -2
                         GoTo PIPE_EXIT
@@ -225,12 +225,12 @@ CALC_VENT_TIME_EXIT:
             ' Steps for exactly ET time units, or until the pressure reaches PC, and reports the
             ' pressure reached.
             Case Is = "PF" ' CALC. FINAL PRESSURE (PF) (psig)
-                TMP_DOUBLE_1 = PI ' INITIAL OUTLET PRESSURE
+                P_NOW = PI ' INITIAL OUTLET PRESSURE
                 PC = PO   ' BOTTOM PRESSURE
-                TMP_COUNT = ET
+                T_END = ET
                 ' Vents shorter than 60 use a 0.1 step, matching the refinement rule of the ET
                 ' branch.
-                If TMP_COUNT < 60 Then
+                If T_END < 60 Then
                     TA = 0.1
                 Else
                     TA = 1
@@ -238,7 +238,7 @@ CALC_VENT_TIME_EXIT:
 
                 ' Same handling as in the ET branch: zero leaves with Calc_Vent 0 and PF and VF
                 ' untouched, and a negative value becomes 1.
-                ZF = CSng(Calc_ZF(Calc_Z, TMP_DOUBLE_1 + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                ZF = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
                 If ZF = 0 Then
                     Call MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
                     GoTo PIPE_EXIT
@@ -248,7 +248,7 @@ CALC_VENT_TIME_EXIT:
                 End If
                 ' A zero initial volume returns -3 before any step, since the pressure update
                 ' divides by VA.
-                VI = Calc_Vol(D1, L1, TMP_DOUBLE_1 + PATM, TF, ZF, PB, TB, ZB)
+                VI = Calc_Vol(D1, L1, P_NOW + PATM, TF, ZF, PB, TB, ZB)
                 VA = VI
 
                 If VI = 0 Then
@@ -258,35 +258,35 @@ CALC_VENT_TIME_EXIT:
 
                 ' ITERATE FOR FINAL PRESSURE
 
-                For QT1 = 0 To TMP_COUNT Step TA
+                For T_ELAPSED = 0 To T_END Step TA
                     ' ZF here is the value computed at the end of the previous step, so Z follows
                     ' the falling pressure one step behind.
-                    M_IN_OK = Calc_Pipe(EQ, "Q", D2, L2, E2, R2, Q1, TMP_DOUBLE_1, PC, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ZF, 0, VENT_DIST, MF, 0, 0, Nothing)
+                    PIPE_ERR = Calc_Pipe(EQ, "Q", D2, L2, E2, R2, Q1, P_NOW, PC, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ZF, 0, VEL, P2_CALC, 0, 0, Nothing)
 
-                    If CBool(M_IN_OK) Then
+                    If CBool(PIPE_ERR) Then
                         Calc_Vent = -1
                         Exit For
                     End If
-                    QT2 = VA - Q1 * TA / 3600 * VENTS
-                    TMP_DOUBLE_2 = TMP_DOUBLE_1 + PATM
-                    TMP_DOUBLE_1 = (TMP_DOUBLE_2 * QT2 / VA) - PATM
+                    VOL_NEXT = VA - Q1 * TA / 3600 * VENTS
+                    P_NOW_ABS = P_NOW + PATM
+                    P_NOW = (P_NOW_ABS * VOL_NEXT / VA) - PATM
 
                     ' Recomputed at the new pressure for the next step; a zero or negative result
                     ' is set to 1 without any message.
-                    ZF = CSng(Calc_ZF(Calc_Z, TMP_DOUBLE_1 + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                    ZF = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
                     If ZF <= 0 Then
                         ZF = 1
                     End If
-                    PrintLine(ITER, QT1, TMP_DOUBLE_1, Q1, QT2, VENT_DIST, MF)
-                    VA = QT2
+                    PrintLine(LOG_FILE, T_ELAPSED, P_NOW, Q1, VOL_NEXT, VEL, P2_CALC)
+                    VA = VOL_NEXT
                     ' The test runs after the pressure update, so the reported PF can lie below PC
                     ' by up to one step's drop.
-                    If TMP_DOUBLE_1 <= PC Then Exit For
+                    If P_NOW <= PC Then Exit For
                 Next
                 ' Also reached after a Calc_Pipe failure (-1); PF and VF then hold the state of
                 ' the last completed step.
-                PF = TMP_DOUBLE_1
-                VF = QT2
+                PF = P_NOW
+                VF = VOL_NEXT
             Case Else
         End Select
 
@@ -294,29 +294,29 @@ CALC_VENT_TIME_EXIT:
 ' time, pressure, flow, volume and velocity follow in that order.
 PIPE_EXIT:
 
-        PrintLine(ITER, -99)
-        PrintLine(ITER, TA)
+        PrintLine(LOG_FILE, -99)
+        PrintLine(LOG_FILE, TA)
 
-        PrintLine(ITER, UNIT_LST_TIMEUS.Text)
-        PrintLine(ITER, UNIT_LST_PUS.Text)
+        PrintLine(LOG_FILE, UNIT_LST_TIMEUS.Text)
+        PrintLine(LOG_FILE, UNIT_LST_PUS.Text)
         Select Case UCase(UNIT_LST_VOLUS.Text)
             Case Is = "M3"
-                STR = "M3h"
+                UNIT_TXT = "M3h"
             Case Else
-                STR = "Mcfh"
+                UNIT_TXT = "Mcfh"
         End Select
 
-        PrintLine(ITER, STR)
-        PrintLine(ITER, UNIT_LST_VOLUS.Text)
+        PrintLine(LOG_FILE, UNIT_TXT)
+        PrintLine(LOG_FILE, UNIT_LST_VOLUS.Text)
         Select Case UCase(UNIT_LST_VOLUS.Text)
             Case Is = "M3"
-                STR = "Mps"
+                UNIT_TXT = "Mps"
             Case Else
-                STR = "Fps"
+                UNIT_TXT = "Fps"
         End Select
 
-        PrintLine(ITER, STR)
-        FileClose(ITER)
+        PrintLine(LOG_FILE, UNIT_TXT)
+        FileClose(LOG_FILE)
 
         Call Set_App_Wait(0)
     End Function
