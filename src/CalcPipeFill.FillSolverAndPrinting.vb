@@ -229,25 +229,25 @@ PRINTERROR:
     ''' </summary>
     Function Calc_Fill(ByRef CALC_VAR As String, ByRef EQ As Short, ByRef D1 As Single, ByRef L1 As Single, ByRef TF As Single, ByRef Z1 As Single, ByRef D2 As Single, ByRef L2 As Single, ByRef E2 As Single, ByRef R2 As Single, ByRef PB As Single, ByRef TB As Single, ByRef SG As Single, ByRef V As Single, ByRef CPCV As Single, ByRef PATM As Single, ByRef Calc_Z As Short, ByRef PRP As String, ByRef PS As Single, ByRef PI As Single, ByRef PF As Single, ByRef VI As Double, ByRef VF As Double, ByRef ET As Single, ByRef IGNORED As Short) As Short
         Dim FILENAME As String
-        Dim EQ_QP As Double
-        Dim EQ_VP1 As Double
-        Dim EQ_VP2 As Double
+        Dim Q_FILL As Double
+        Dim VOL_NOW As Double
+        Dim VOL_NEXT As Double
         Dim P1 As Single
         Dim PRESS As Single
         Dim CALC_OK As Short
-        Dim PCT As Double
+        Dim T_STEP As Double
         Dim TOL_P As Double
         Dim T_END As Double
-        Dim TI As Double
-        Dim T_VOL As Double
-        Dim J As Short
-        Dim I As Double
-        Dim VPS As Double
+        Dim T_START As Double
+        Dim T_WINDOW As Double
+        Dim WINDOW_NO As Short
+        Dim T_ELAPSED As Double
+        Dim VOL_FULL As Double
         Dim NA_STR As String
-        Dim ATMP As Single
-        Dim FULL_FLOW As Single
-        Dim WRITE_FILE As Short
-        Dim P2, VO, V_SONIC As Single
+        Dim ZF_LOC As Single
+        Dim ZB_LOC As Single
+        Dim LOG_FILE As Short
+        Dim P2, VEL, V_SONIC As Single
 
         '****************************** NOTE ******************************
         'THIS ROUTINE DOES THE INITIAL FILL CALCULATION AS WELL AS THE COMPLETE
@@ -264,17 +264,17 @@ PRINTERROR:
 
         CALC_OK = 0
         V_SONIC = Calc_Sonic_GPSA(CPCV, TF, SG)
-        FULL_FLOW = 1 'FULL FLOWING...
-        WRITE_FILE = 0
+        ZB_LOC = 1 'FULL FLOWING...
+        LOG_FILE = 0
 
         'TURN OFF MOUSE...
         Set_App_Wait(True)
 
         'ALWAYS DO AN OPEN FOR OUTPUT TO CLEAR IT...
-        WRITE_FILE = FreeFile()
+        LOG_FILE = FreeFile()
         ' Opening for Output empties the scratch log in INI_PATH, so it holds only the steps of
         ' this run.
-        FileOpen(WRITE_FILE, INI_PATH & FILENAME, OpenMode.Output)
+        FileOpen(LOG_FILE, INI_PATH & FILENAME, OpenMode.Output)
 
         'DO WHAT CALC...
         Select Case CALC_VAR
@@ -293,72 +293,72 @@ PRINTERROR:
                 End If
 
                 'NOW GO DO CALCS...
-                J = 0
-                ' TI is the start of the current time range; False converts to 0.
-                TI = False
-                ATMP = 1
+                WINDOW_NO = 0
+                ' T_START is the start of the current time range; False converts to 0.
+                T_START = False
+                ZF_LOC = 1
 
                 'DO INITIAL FILL...
-                VI = Calc_Vol(D1, L1, PI + PATM, TF, ATMP, PB, TB, FULL_FLOW)
-                EQ_VP1 = VI
+                VI = Calc_Vol(D1, L1, PI + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
+                VOL_NOW = VI
 
                 'CHECK FOR ERROR...
-                If EQ_VP1 = 0 Then
+                If VOL_NOW = 0 Then
                     CALC_OK = -3
                     GoTo LENGTH_ERROR
                 End If
 
                 'GET FULL FILL VOLUME...
-                VPS = Calc_Vol(D1, L1, PF + PATM, TF, ATMP, PB, TB, FULL_FLOW)
+                VOL_FULL = Calc_Vol(D1, L1, PF + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
 
-                ' The first search covers times 0 to 10000 in steps of 1, and T_VOL keeps that
+                ' The first search covers times 0 to 10000 in steps of 1, and T_WINDOW keeps that
                 ' range width for the extensions that follow.
                 T_END = 10000
-                T_VOL = T_END
-                PCT = 1
+                T_WINDOW = T_END
+                T_STEP = 1
 
                 'GO DO CALCS...
                 Do While True
 
-                    For I = TI To T_END Step PCT 'CHECK ALL TIMES...
+                    For T_ELAPSED = T_START To T_END Step T_STEP 'CHECK ALL TIMES...
 
                         'CALC FLOW...
                         'CHECK ERROR...
-                        If Calc_Pipe(EQ, "Q", D2, L2, E2, R2, EQ_QP, P1, PRESS, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ATMP, False, VO, 0, 0, 0, Nothing) Then
+                        If Calc_Pipe(EQ, "Q", D2, L2, E2, R2, Q_FILL, P1, PRESS, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ZF_LOC, False, VEL, 0, 0, 0, Nothing) Then
                             CALC_OK = -1
                             Exit For
                         End If
 
-                        ' Dividing by 3600 turns an hourly flow into the amount for one PCT-second
-                        ' step: for example, 720 per hour over a 1-second step adds 0.2 to the
-                        ' volume.
-                        EQ_VP2 = EQ_VP1 + EQ_QP * PCT / 3600
+                        ' Dividing by 3600 turns an hourly flow into the amount for one
+                        ' T_STEP-second step: for example, 720 per hour over a 1-second step adds
+                        ' 0.2 to the volume.
+                        VOL_NEXT = VOL_NOW + Q_FILL * T_STEP / 3600
 
                         'CHECK TO SEE IF WE ARE DONE...
-                        If EQ_VP2 >= VPS Then
+                        If VOL_NEXT >= VOL_FULL Then
 
                             'WE ARE DONE...
                             CALC_OK = 1
 
                             'SAVE POINT...
-                            PrintLine(WRITE_FILE, I, PRESS, EQ_QP, VPS, VO)
+                            PrintLine(LOG_FILE, T_ELAPSED, PRESS, Q_FILL, VOL_FULL, VEL)
 
                             Exit For 'WE ARE DONE...
 
                         End If
 
                         ' Log columns are time, pipe gauge pressure, flow, volume after the step,
-                        ' and VO as returned by Calc_Pipe.
-                        PrintLine(WRITE_FILE, I, PRESS, EQ_QP, EQ_VP2, VO)
+                        ' and VEL as returned by Calc_Pipe.
+                        PrintLine(LOG_FILE, T_ELAPSED, PRESS, Q_FILL, VOL_NEXT, VEL)
 
                         'CALC PRESSURE...
                         P2 = PRESS + PATM
                         ' Absolute pressure scales with the volume ratio: with PRESS 0, PATM 14.7
-                        ' and EQ_VP2/EQ_VP1 equal to 1.1, P2 is 14.7 and PRESS becomes 16.17 -
+                        ' and VOL_NEXT/VOL_NOW equal to 1.1, P2 is 14.7 and PRESS becomes 16.17 -
                         ' 14.7 = 1.47.
-                        PRESS = (P2 * EQ_VP2 / EQ_VP1) - PATM
-                        ATMP = 1 'FULL FLOWING...
-                        EQ_VP1 = EQ_VP2 'RESET START VOLUME...
+                        PRESS = (P2 * VOL_NEXT / VOL_NOW) - PATM
+                        ZF_LOC = 1 'FULL FLOWING...
+                        VOL_NOW = VOL_NEXT 'RESET START VOLUME...
                         ' Ends the search on pressure as well as on volume, whichever target is
                         ' reached first.
                         If Abs(PRESS - PF) < TOL_P Then
@@ -373,39 +373,39 @@ PRINTERROR:
                     Select Case CALC_OK
 
                         Case 1
-                            If I < 60 And T_END = T_VOL Then
+                            If T_ELAPSED < 60 And T_END = T_WINDOW Then
                                 'NEED TO ADJUST RANGE TO GET ANSWER...
-                                T_END = I + 1
-                                PCT = 0.1
+                                T_END = T_ELAPSED + 1
+                                T_STEP = 0.1
                                 P1 = PS
                                 PRESS = PI
-                                EQ_VP1 = VI
+                                VOL_NOW = VI
 
                                 'FIRST CLOSE THE FILE...
-                                FileClose(WRITE_FILE)
+                                FileClose(LOG_FILE)
 
                                 'WE NEED TO COVER TIME...
-                                WRITE_FILE = FreeFile()
-                                FileOpen(WRITE_FILE, INI_PATH & FILENAME, OpenMode.Output)
+                                LOG_FILE = FreeFile()
+                                FileOpen(LOG_FILE, INI_PATH & FILENAME, OpenMode.Output)
                                 CALC_OK = 0
                                 Continue Do
 
                             Else
 
                                 'WE HAVE TIME...RETURN IT...
-                                ET = I
+                                ET = T_ELAPSED
 
                                 'TELL PT THE PRESSURE AT CALC TIME...
                                 PF = PRESS
 
                                 'CALCED VF AT TIME...
-                                VF = VPS
+                                VF = VOL_FULL
                                 CALC_OK = 0
                                 Exit Do
 
                             End If
 
-                        ' PRESS and EQ_VP1 are not reset here, so the next range carries on from
+                        ' PRESS and VOL_NOW are not reset here, so the next range carries on from
                         ' the state at the end of this one.
                         Case 0
                             'NOT FOUND IN THIS RANGE...
@@ -415,17 +415,17 @@ PRINTERROR:
                             Exit Do
                     End Select
 
-                    ' Passes run with J from 0 through 10, so the search gives up with -2 after
-                    ' eleven ranges, at time 110000.
-                    If J >= 10 Then 'CARE NOT TO 'DO LOOP' FOREVER...
+                    ' Passes run with WINDOW_NO from 0 through 10, so the search gives up with -2
+                    ' after eleven ranges, at time 110000.
+                    If WINDOW_NO >= 10 Then 'CARE NOT TO 'DO LOOP' FOREVER...
                         'GET ERROR...
                         CALC_OK = -2
                         Exit Do
                     End If
-                    J = J + 1 'COUNT LOOP...
-                    ' The next range starts where this one ended and is T_VOL wide.
-                    TI = T_END 'SET OLD TO NEW...
-                    T_END = T_END + T_VOL 'COVER NEXT RANGE...
+                    WINDOW_NO = WINDOW_NO + 1 'COUNT LOOP...
+                    ' The next range starts where this one ended and is T_WINDOW wide.
+                    T_START = T_END 'SET OLD TO NEW...
+                    T_END = T_END + T_WINDOW 'COVER NEXT RANGE...
                 Loop 'DO LOOP...
 
             ' Steps from time 0 to the given ET and reports the pressure and volume reached, with
@@ -440,45 +440,45 @@ PRINTERROR:
                 If T_END < 60 Then
                     ' Times under 60 use 0.1-second steps so that short fills still have many
                     ' steps; longer ones use 1-second steps.
-                    PCT = 0.1
+                    T_STEP = 0.1
                 Else
-                    PCT = 1
+                    T_STEP = 1
                 End If
 
-                ATMP = 1
+                ZF_LOC = 1
                 ' Same starting volume and zero check as in ET mode.
-                VI = Calc_Vol(D1, L1, PI + PATM, TF, ATMP, PB, TB, FULL_FLOW)
-                EQ_VP1 = VI
+                VI = Calc_Vol(D1, L1, PI + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
+                VOL_NOW = VI
                 'CHECK FOR ERROR...
-                If EQ_VP1 = 0 Then
+                If VOL_NOW = 0 Then
                     CALC_OK = -3
                     GoTo LENGTH_ERROR
                 End If
 
                 'NOW GO DO CALCS...
-                For I = 0 To T_END Step PCT 'CHECK ALL TIMES...
+                For T_ELAPSED = 0 To T_END Step T_STEP 'CHECK ALL TIMES...
 
                     'CALC FLOW...
                     'CHECK ERROR...
-                    If Calc_Pipe(EQ, "Q", D2, L2, E2, R2, EQ_QP, P1, PRESS, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ATMP, False, VO, 0, 0, 0, Nothing) Then
+                    If Calc_Pipe(EQ, "Q", D2, L2, E2, R2, Q_FILL, P1, PRESS, Z1, Z1, PB, TB, TF, SG, V, CPCV, PATM, PATM, ZF_LOC, False, VEL, 0, 0, 0, Nothing) Then
                         CALC_OK = -1
                         Exit For
                     End If
 
-                    ' Same flow-to-volume step as in ET mode: flow times PCT divided by 3600.
-                    EQ_VP2 = EQ_VP1 + EQ_QP * PCT / 3600
+                    ' Same flow-to-volume step as in ET mode: flow times T_STEP divided by 3600.
+                    VOL_NEXT = VOL_NOW + Q_FILL * T_STEP / 3600
 
                     'CALC PRESSURE...
                     P2 = PRESS + PATM
 
                     ' Same volume-ratio pressure update as in ET mode, done before the record is
                     ' logged, so each log line shows the state after its step.
-                    PRESS = (P2 * EQ_VP2 / EQ_VP1) - PATM
-                    ATMP = 1 'FULL FLOWING...
+                    PRESS = (P2 * VOL_NEXT / VOL_NOW) - PATM
+                    ZF_LOC = 1 'FULL FLOWING...
 
                     'SAVE RECORD...
-                    PrintLine(WRITE_FILE, I, PRESS, EQ_QP, EQ_VP2, VO)
-                    EQ_VP1 = EQ_VP2 'RESET START VOLUME...
+                    PrintLine(LOG_FILE, T_ELAPSED, PRESS, Q_FILL, VOL_NEXT, VEL)
+                    VOL_NOW = VOL_NEXT 'RESET START VOLUME...
                     ' The stepping stops once pipe pressure has reached or passed supply pressure,
                     ' even if the requested time has not run out.
                     If P1 <= PRESS Then
@@ -487,7 +487,7 @@ PRINTERROR:
                 Next
                 ' The results come from the last completed step.
                 PF = PRESS
-                VF = EQ_VP2
+                VF = VOL_NEXT
 
         End Select
 
@@ -496,18 +496,18 @@ PRINTERROR:
 LENGTH_ERROR: 'BYPASS CALC...
 
         'CLOSE FILE IF OPEN...
-        If WRITE_FILE Then
+        If LOG_FILE Then
 
             'MARK EOF...
-            PrintLine(WRITE_FILE, -99)
+            PrintLine(LOG_FILE, -99)
 
             'SAVE UNITS...LEFT TO RIGHT...
             'TIME...
-            PrintLine(WRITE_FILE, PCT)
+            PrintLine(LOG_FILE, T_STEP)
             ' After the -99 marker and the step size, one unit label is written for each log
             ' column, left to right: time, pressure, flow, volume, velocity.
-            PrintLine(WRITE_FILE, UNIT_LST_TIMEUS.Text)
-            PrintLine(WRITE_FILE, UNIT_LST_PUS.Text)
+            PrintLine(LOG_FILE, UNIT_LST_TIMEUS.Text)
+            PrintLine(LOG_FILE, UNIT_LST_PUS.Text)
             ' The flow unit follows the volume unit: M3 gives M3h, and anything else gives Mcfh.
             Select Case UCase(UNIT_LST_VOLUS.Text)
                 Case "M3"
@@ -515,9 +515,9 @@ LENGTH_ERROR: 'BYPASS CALC...
                 Case Else
                     NA_STR = "Mcfh"
             End Select
-            PrintLine(WRITE_FILE, NA_STR)
-            PrintLine(WRITE_FILE, UNIT_LST_VOLUS.Text)
-            ' The velocity unit for the VO column also follows the volume unit: Mps for M3, Fps
+            PrintLine(LOG_FILE, NA_STR)
+            PrintLine(LOG_FILE, UNIT_LST_VOLUS.Text)
+            ' The velocity unit for the VEL column also follows the volume unit: Mps for M3, Fps
             ' otherwise.
             Select Case UCase(UNIT_LST_VOLUS.Text)
                 Case "M3"
@@ -525,10 +525,10 @@ LENGTH_ERROR: 'BYPASS CALC...
                 Case Else
                     NA_STR = "Fps"
             End Select
-            PrintLine(WRITE_FILE, NA_STR)
+            PrintLine(LOG_FILE, NA_STR)
 
             'CLOSE FILE...
-            FileClose(WRITE_FILE)
+            FileClose(LOG_FILE)
         End If
 
         'TURN OFF HOURGLASS...
