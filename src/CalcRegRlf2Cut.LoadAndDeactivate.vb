@@ -14,12 +14,12 @@ Partial Friend Class CalcRegRlf2Cut
         ' The copy only happens when PREF(2) is nonzero.
         If PREF(2) = 0 Then Exit Sub
 
-        SHARED_FORMNO = 47
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
 
-        ' Clear_Share is called with the style that Load set on APPFORM(47), and it runs before
+        ' Clear_Share is called with the style that Load set on APPFORM(FORMNO), and it runs before
         ' any field below is written.
-        Call Clear_Share(APPFORM(47).STYLE)
+        Call Clear_Share(APPFORM(FORMNO).STYLE)
 
         Dim I As Short
 
@@ -151,13 +151,13 @@ Partial Friend Class CalcRegRlf2Cut
         Next X
 
 
-        ' Form number 47 is the same index used for APPFORM and SHARED_FORMNO elsewhere in this
+        ' FORMNO is the same form number used for APPFORM and SHARED_FORMNO elsewhere in this
         ' class.
-        Call Place_Form(Me, 47, 0.5, 0.5, 1, 0)
+        Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
         ' Deactivate later passes this style value to Clear_Share.
-        APPFORM(47).STYLE = 2
+        APPFORM(FORMNO).STYLE = 2
         OK_A_LIST = 0
 
         ' Each unit list is filled from its own unit-group code; the supply, both regulators and
@@ -233,8 +233,8 @@ Partial Friend Class CalcRegRlf2Cut
         FORM_LOADING = 0
         OK_A_LIST = 1
         ' The top tab is selected last, after FORM_LOADING is cleared and the lists are marked
-        ' ready, using the index stored in APPFORM(47).TAB_IDX.
-        TB_TOP.SelectedIndex = APPFORM(47).TAB_IDX
+        ' ready, using the index stored in APPFORM(FORMNO).TAB_IDX.
+        TB_TOP.SelectedIndex = APPFORM(FORMNO).TAB_IDX
 
     End Sub
 

@@ -38,7 +38,7 @@ Partial Friend Class CalcRegRlf2Cut
 		'
 		'##### プレファレンスでシェアがＯＮの場合 #####
 		'
-		FORM_INDEX = 47
+		FORM_INDEX = FORMNO
 CHECK_SHARED: 
 		'シェアされているフォームかチェック
 		Select Case Ck_Shared_Form(FORM_INDEX)
@@ -364,9 +364,9 @@ EXIT_SUB:
 			Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
 		End If
 		
-		' 47 is the same form index Paint passes to Ck_Shared_Form, and the fourth argument is
+		' FORMNO is the same form index Paint passes to Ck_Shared_Form, and the fourth argument is
 		' always 1 here.
-		Call Save_Form(Me, 47, TB_TOP.SelectedIndex, 1)
+		Call Save_Form(Me, FORMNO, TB_TOP.SelectedIndex, 1)
 		
 		' Cleared on every close, after both saves, whatever CANCEL_OK holds.
 		BASE_BLOCK = 0 'ベースブロックのタスク実行を許可
