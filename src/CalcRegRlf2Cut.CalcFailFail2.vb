@@ -219,8 +219,8 @@ Partial Class CalcRegRlf2Cut
 
             ' Each rejection selects the tab pair holding the bad entry and focuses it before
             ' jumping to ERROR_EXIT1, so the user lands on the field to correct.
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
 
             DAT_TEMP_SUP1.Focus()
 
@@ -234,8 +234,8 @@ Partial Class CalcRegRlf2Cut
         If REG_CODE1 = 0 Then
             MsgBox("Unacceptable Upstream Regulator Size/Type Code.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
 
             DAT_LST_REG1.Focus()
 
@@ -275,8 +275,8 @@ Partial Class CalcRegRlf2Cut
         If RELF_CODE1 = 0 Then
             MsgBox("Unacceptable Relief Valve Size/Type Code.", vbCritical, "LantaNia Error...")
 
-            TB_BOTTOM1.SelectedIndex = 3
-            TB_TOP.SelectedIndex = 1
+            TB_BOTTOM1.SelectedIndex = TB_RLF
+            TB_TOP.SelectedIndex = TB_1ST
 
             DAT_LST_RLF1.Focus()
 
@@ -354,8 +354,8 @@ Partial Class CalcRegRlf2Cut
 
         If COUNT_RLF1 <= 0 Then
             MsgBox("Unacceptable First Stage Relief Valve Count.", vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
 
             DAT_LST_NO_RLF1.Focus()
 
@@ -370,8 +370,8 @@ Partial Class CalcRegRlf2Cut
 
             MsgBox("Unacceptable First Stage Stack Outlet Pressure Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
 
             DAT_QOUTP_STK1.Focus()
 
@@ -386,8 +386,8 @@ Partial Class CalcRegRlf2Cut
         If N_SUP1 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_SUP
 
                     COMP_SUP1.Focus()
 
@@ -407,8 +407,8 @@ Partial Class CalcRegRlf2Cut
             If G_SUP1 <= 0 Or T_SUP1 <= 0 Then
                 MsgBox("Unacceptable First Stage Supply Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
 
                 COMP_SUP1.Focus()
 
@@ -420,8 +420,8 @@ Partial Class CalcRegRlf2Cut
             If EFF_SUP1_K <= 0 Then
                 MsgBox("Unacceptable Efficiency Value.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
 
                 DAT_EFF_SUP1.Focus()
 
@@ -435,8 +435,8 @@ Partial Class CalcRegRlf2Cut
         If N_INT1 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_INT
 
                     COMP_INT1.Focus()
 
@@ -453,8 +453,8 @@ Partial Class CalcRegRlf2Cut
             If G_INT1 <= 0 Or T_INT1 <= 0 Then
                 MsgBox("Unacceptable First Stage Intermediate Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_INT
 
                 COMP_INT1.Focus()
 
@@ -468,8 +468,8 @@ Partial Class CalcRegRlf2Cut
         If N_STK1 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Stack Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 4
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_STK
 
                     COMP_STK1.Focus()
 
@@ -487,8 +487,8 @@ Partial Class CalcRegRlf2Cut
 
                 MsgBox("Unacceptable First Stage Stack Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_STK
 
                 COMP_STK1.Focus()
 
@@ -503,8 +503,8 @@ Partial Class CalcRegRlf2Cut
         If EFF_INT1_K <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_INT
 
             DAT_EFF_INT1.Focus()
 
@@ -516,8 +516,8 @@ Partial Class CalcRegRlf2Cut
 
             MsgBox("Unacceptable Stack Efficiency Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
 
             DAT_EFF_STK1.Focus()
 
@@ -529,8 +529,8 @@ Partial Class CalcRegRlf2Cut
         If UP_PRESS < -PATM Then
             MsgBox("Unacceptable Inlet Pressure Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
 
             DAT_MAXP_SUP1.Focus()
 
@@ -542,8 +542,8 @@ Partial Class CalcRegRlf2Cut
         If CG_REG1 <= 0 Then
             MsgBox("Unacceptable Regulator Factor.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
 
             DAT_WFACT_REG1.Focus()
 
@@ -555,7 +555,7 @@ Partial Class CalcRegRlf2Cut
         If MINQ_DOWN_K < 0 Then
             MsgBox("Unacceptable Minimum Downstream Flow Rate Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
 
             DAT_MINQ_DOWN.Focus()
 
@@ -567,8 +567,8 @@ Partial Class CalcRegRlf2Cut
         If SETP_RLF1_K < -PATM Then
             MsgBox("Unacceptable First Stage Relief Valve Set Pressure.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
 
             DAT_SETP_RLF1.Focus()
 
@@ -582,8 +582,8 @@ Partial Class CalcRegRlf2Cut
         If SETP_REG1_K > UP_PRESS Then
             MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
 
             DAT_SETP_REG1.Focus()
 
@@ -601,8 +601,8 @@ Partial Class CalcRegRlf2Cut
 
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
 
             DAT_ELEV_SUP1.Focus()
 
@@ -621,8 +621,8 @@ Partial Class CalcRegRlf2Cut
         If REG_CODE2 = 0 Then
             MsgBox("Unacceptable Downstream Regulator Size/Type Code.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
 
             DAT_LST_REG2.Focus()
 
@@ -654,8 +654,8 @@ Partial Class CalcRegRlf2Cut
         If RELF_CODE2 = 0 Then
             MsgBox("Unacceptable Relief Valve Size/Type Code.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
 
             DAT_LST_RLF2.Focus()
 
@@ -716,8 +716,8 @@ Partial Class CalcRegRlf2Cut
 
             MsgBox("Unacceptable Second Stage Stack Outlet Pressure Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_STK
 
             DAT_QOUTP_STK2.Focus()
 
@@ -729,8 +729,8 @@ Partial Class CalcRegRlf2Cut
         If COUNT_RLF2 <= 0 Then
             MsgBox("Unacceptable Second Stage Relief Valve Count.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
 
             DAT_LST_NO_RLF2.Focus()
 
@@ -742,8 +742,8 @@ Partial Class CalcRegRlf2Cut
         If N_SUP2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Supply Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_SUP
 
                     COMP_SUP2.Focus()
 
@@ -760,8 +760,8 @@ Partial Class CalcRegRlf2Cut
             If G_SUP2 <= 0 Or T_SUP2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Supply Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_SUP
 
                 COMP_SUP2.Focus()
 
@@ -775,8 +775,8 @@ Partial Class CalcRegRlf2Cut
         If N_INT2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Intermdeiate Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_INT
 
                     COMP_INT2.Focus()
 
@@ -793,8 +793,8 @@ Partial Class CalcRegRlf2Cut
             If G_INT2 <= 0 Or T_INT2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Intermediate Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_INT
 
                 COMP_INT2.Focus()
 
@@ -808,8 +808,8 @@ Partial Class CalcRegRlf2Cut
         If EFF_INT2_K <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_INT
 
             DAT_EFF_INT2.Focus()
 
@@ -821,7 +821,7 @@ Partial Class CalcRegRlf2Cut
         If N_OUTLET = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 3
+                    TB_TOP.SelectedIndex = TB_OUT
 
                     COMP_OUTLET.Focus()
 
@@ -838,7 +838,7 @@ Partial Class CalcRegRlf2Cut
             If G_OUTLET <= 0 Or T_OUTLET <= 0 Then
                 MsgBox("Unacceptable Outlet Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 3
+                TB_TOP.SelectedIndex = TB_OUT
 
                 COMP_OUTLET.Focus()
 
@@ -851,8 +851,8 @@ Partial Class CalcRegRlf2Cut
         If N_STK2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 4
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_STK
 
                     COMP_STK2.Focus()
 
@@ -868,8 +868,8 @@ Partial Class CalcRegRlf2Cut
             If G_STK2 <= 0 Or T_STK2 <= 0 Then
                 MsgBox("Unacceptable Second Cut Stack Components.", vbCritical, "LantaNia Error...")
 
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_STK
 
                 COMP_STK2.Focus()
 
@@ -883,8 +883,8 @@ Partial Class CalcRegRlf2Cut
         If CG_REG2 <= 0 Then
             MsgBox("Unacceptable Second Stage Regulator Factor.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
 
             DAT_LST_REG2.Focus()
 
@@ -895,8 +895,8 @@ Partial Class CalcRegRlf2Cut
         If SETP_RLF2_K < -PATM Then
             MsgBox("Unacceptable Second Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Value.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
 
             DAT_SETP_RLF2.Focus()
 
@@ -911,8 +911,8 @@ Partial Class CalcRegRlf2Cut
         If SETP_REG2_K > setp_down1 Then
             MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", vbCritical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
 
             DAT_SETP_REG2.Focus()
 

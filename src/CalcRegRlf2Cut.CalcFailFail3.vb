@@ -162,8 +162,8 @@ Partial Class CalcRegRlf2Cut
             MsgBox("Unacceptable Average Temperature.", MsgBoxStyle.Critical, "LantaNia Error...")
             ' On each rejected input the code selects the tab pages that hold the field and
             ' focuses it, so the user lands on the value to correct.
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_TEMP_SUP1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -173,8 +173,8 @@ Partial Class CalcRegRlf2Cut
         REG_IDX = FNCT_PROP.Find_Prop_IDX(1, DAT_LST_REG1.Text)
         If REG_IDX = 0 Then
             MsgBox("Unacceptable Upstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_LST_REG1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -204,8 +204,8 @@ Partial Class CalcRegRlf2Cut
         RLF_IDX = FNCT_PROP.Find_Prop_IDX(6, DAT_LST_RLF1.Text)
         If RLF_IDX = 0 Then
             MsgBox("Unacceptable Relief Valve Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_BOTTOM1.SelectedIndex = 3
-            TB_TOP.SelectedIndex = 1
+            TB_BOTTOM1.SelectedIndex = TB_RLF
+            TB_TOP.SelectedIndex = TB_1ST
             DAT_LST_RLF1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -264,8 +264,8 @@ Partial Class CalcRegRlf2Cut
         ' negative count would give negative per-valve flows.
         If RLF_COUNT_1 <= 0 Then
             MsgBox("Unacceptable First Stage Relief Valve Count.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_LST_NO_RLF1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -273,8 +273,8 @@ Partial Class CalcRegRlf2Cut
 
         If STK_OUTP_1 < -PATM Then
             MsgBox("Unacceptable Stack Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
             DAT_QOUTP_STK1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -289,8 +289,8 @@ Partial Class CalcRegRlf2Cut
                 ' with -99 rather than -1. Callers can use this to tell a user cancel from bad
                 ' data.
                 If MsgBox("No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_SUP
                     COMP_SUP1.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -301,8 +301,8 @@ Partial Class CalcRegRlf2Cut
             ' flow value; zero or negative totals are treated as unusable component data.
             If SUP_DP_1 <= 0 Or SUP_QOUTP_1 <= 0 Then
                 MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 COMP_SUP1.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -311,8 +311,8 @@ Partial Class CalcRegRlf2Cut
                 ' is used only in the supply Calc_Pipe call.
                 If KVA <= 0 Then
                     MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_SUP
                     DAT_EFF_SUP1.Focus()
                     Calc_Fail_Fail_3 = -1
                     GoTo CalcFinished
@@ -324,8 +324,8 @@ Partial Class CalcRegRlf2Cut
         If INT_COMPS_1 = 0 Then
             If Not CBool(ALLOW_EMPTY) Then
                 If MsgBox("No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_INT
                     COMP_INT1.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -334,8 +334,8 @@ Partial Class CalcRegRlf2Cut
         Else
             If INT_DP_1 <= 0 Or INT_QOUTP_1 <= 0 Then
                 MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_INT
                 COMP_INT1.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -346,8 +346,8 @@ Partial Class CalcRegRlf2Cut
         If STK_COMPS_1 = 0 Then
             If Not CBool(ALLOW_EMPTY) Then
                 If MsgBox("No Components Are Assigned To The First Stage Stack Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 4
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_STK
                     COMP_STK1.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -356,8 +356,8 @@ Partial Class CalcRegRlf2Cut
         Else
             If STK_DP_1 <= 0 Or STK_QOUTP_1 <= 0 Then
                 MsgBox("Unacceptable First Stage Stack Piping Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_STK
                 COMP_STK1.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -368,8 +368,8 @@ Partial Class CalcRegRlf2Cut
         ' when their component lists are empty.
         If INT_EFF_1 <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_INT
             DAT_EFF_INT1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -377,8 +377,8 @@ Partial Class CalcRegRlf2Cut
 
         If STK_EFF_1 <= 0 Then
             MsgBox("Unacceptable Stack Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
             DAT_EFF_STK1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -388,8 +388,8 @@ Partial Class CalcRegRlf2Cut
         ' just below. Both checks must pass before the loop can start from MAXP_1.
         If MAXP_1 < -PATM Then
             MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_MAXP_SUP1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -399,8 +399,8 @@ Partial Class CalcRegRlf2Cut
         ' can change it rather than the source of the value.
         If REG_FACT_1 <= 0 Then
             MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_WFACT_REG1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -409,7 +409,7 @@ Partial Class CalcRegRlf2Cut
         ' MIN_Q of zero is allowed. Then all of each trial flow is given to the relief valves.
         If MIN_Q < 0 Then
             MsgBox("Unacceptable Minimum Downstream Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             DAT_MINQ_DOWN.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -417,8 +417,8 @@ Partial Class CalcRegRlf2Cut
 
         If RLF_PS_1 < -PATM Then
             MsgBox("Unacceptable First Stage Relief Valve Set Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_SETP_RLF1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -426,8 +426,8 @@ Partial Class CalcRegRlf2Cut
 
         If REG_PS_1 < -PATM Then
             MsgBox("Unacceptable First Stage Regulator Set Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -438,8 +438,8 @@ Partial Class CalcRegRlf2Cut
             ' A set pressure above the inlet could never be reached. Inside the loop, the inlet
             ' pressure falling below the set pressure marks a flow as too high.
             MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -455,8 +455,8 @@ Partial Class CalcRegRlf2Cut
 
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_ELEV_SUP1.Focus()
             GoTo CalcFinished
         End If
@@ -472,8 +472,8 @@ Partial Class CalcRegRlf2Cut
         ' first stage. Failures select TB_TOP page 2 and the matching TB_BOTTOM2 page.
         If REG_IDX_2 = 0 Then
             MsgBox("Unacceptable Downstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -495,8 +495,8 @@ Partial Class CalcRegRlf2Cut
         RLF_IDX_2 = FNCT_PROP.Find_Prop_IDX(6, DAT_LST_RLF2.Text)
         If RLF_IDX_2 = 0 Then
             MsgBox("Unacceptable Relief Valve Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_LST_RLF2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -543,8 +543,8 @@ Partial Class CalcRegRlf2Cut
 
         If STK_OUTP_2 < -PATM Then
             MsgBox("Unacceptable Second Stage Stack Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_STK
             DAT_QOUTP_STK2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -554,8 +554,8 @@ Partial Class CalcRegRlf2Cut
         ' are rejected before any calculation.
         If RLF_COUNT_2 <= 0 Then
             MsgBox("Unacceptable Second Stage Relief Valve Count.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_LST_NO_RLF2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -565,8 +565,8 @@ Partial Class CalcRegRlf2Cut
         If SUP_COMPS_2 = 0 Then
             If Not CBool(ALLOW_EMPTY) Then
                 If MsgBox("No Components Are Assigned To The Second Supply Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_SUP
                     COMP_SUP2.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -577,8 +577,8 @@ Partial Class CalcRegRlf2Cut
             ' is rejected with -1, not offered the -99 prompt.
             If SUP_DP_2 <= 0 Or SUP_QOUTP_2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_SUP
                 COMP_SUP2.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -589,8 +589,8 @@ Partial Class CalcRegRlf2Cut
         If INT_COMPS_2 = 0 Then
             If Not CBool(ALLOW_EMPTY) Then
                 If MsgBox("No Components Are Assigned To The Second Stage Intermediate Supply Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_INT
                     COMP_INT2.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -599,8 +599,8 @@ Partial Class CalcRegRlf2Cut
         Else
             If INT_DP_2 <= 0 Or INT_QOUTP_2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_INT
                 COMP_INT2.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -610,8 +610,8 @@ Partial Class CalcRegRlf2Cut
         'CHECK INTERMEDIATE EFFICIENCY VALUE - REF CASE
         If INT_EFF_2 <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_INT
             DAT_EFF_INT2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -621,8 +621,8 @@ Partial Class CalcRegRlf2Cut
         If STK_COMPS_2 = 0 Then
             If Not CBool(ALLOW_EMPTY) Then
                 If MsgBox("No Components Are Assigned To The Second Stage Stack Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 4
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_STK
                     COMP_STK2.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -631,8 +631,8 @@ Partial Class CalcRegRlf2Cut
         Else
             If STK_DP_2 <= 0 Or STK_QOUTP_2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_STK
                 COMP_STK2.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -644,7 +644,7 @@ Partial Class CalcRegRlf2Cut
             ' Outlet piping lives on its own top-level page, so only TB_TOP is switched here.
             If Not CBool(ALLOW_EMPTY) Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 3
+                    TB_TOP.SelectedIndex = TB_OUT
                     COMP_OUTLET.Focus()
                     Calc_Fail_Fail_3 = -99
                     GoTo CalcFinished
@@ -653,7 +653,7 @@ Partial Class CalcRegRlf2Cut
         Else
             If OUT_DP <= 0 Or OUT_QOUTP <= 0 Then
                 MsgBox("Unacceptable Outlet Piping Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 3
+                TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
@@ -663,8 +663,8 @@ Partial Class CalcRegRlf2Cut
         'CHECK SECOND STAGE REGULATOR FACTOR - REF CASE
         If REG_FACT_2 <= 0 Then
             MsgBox("Unacceptable Second Stage Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -675,8 +675,8 @@ Partial Class CalcRegRlf2Cut
             ' Because RLF_PS_2 already includes the build-up, a negative build-up can push an
             ' otherwise valid set pressure below -PATM.
             MsgBox("Unacceptable Second Stage Relief Valve Set Plus Minimum Build-Up Pressure Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
@@ -687,8 +687,8 @@ Partial Class CalcRegRlf2Cut
             ' REG_OUTP_1 still equals the first-stage set pressure here, so this requires the
             ' second stage to be set no higher than the first.
             MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_SETP_REG2.Focus()
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished

@@ -147,8 +147,8 @@ Partial Friend Class CalcRegRlf2Cut
                 "LantaNia Error...")
             ' Each rejection switches the tab controls to the page that holds the bad field and
             ' focuses that field before returning.
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_TEMP_SUP1.Focus()
 
             Calc_Fail_First = -1
@@ -163,8 +163,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Regulator Size/Type Code.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_LST_REG1.Focus()
 
             Calc_Fail_First = -1
@@ -210,8 +210,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Relief Valve Size/Type Code.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_LST_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -291,8 +291,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable First Stage Stack Outlet Pressure Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
             DAT_QOUTP_STK1.Focus()
 
             Calc_Fail_First = -1
@@ -304,8 +304,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable First Stage Relief Valve Count.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_LST_NO_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -319,8 +319,8 @@ Partial Friend Class CalcRegRlf2Cut
                         "No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...",
                         vbYesNo + vbCritical + vbQuestion + vbDefaultButton2, "LantaNia Error...") = vbYes Then
                     Else
-                        TB_TOP.SelectedIndex = 1
-                        TB_BOTTOM1.SelectedIndex = 0
+                        TB_TOP.SelectedIndex = TB_1ST
+                        TB_BOTTOM1.SelectedIndex = TB_SUP
                         COMP_SUP1.Focus()
 
                         Calc_Fail_First = -99
@@ -337,8 +337,8 @@ Partial Friend Class CalcRegRlf2Cut
                 MsgBox(
                     "Unacceptable First Stage Supply Components.", vbOKOnly + vbCritical,
                     "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 COMP_SUP1.Focus()
 
                 Calc_Fail_First = -1
@@ -350,8 +350,8 @@ Partial Friend Class CalcRegRlf2Cut
                 MsgBox(
                     "Unacceptable Supply Efficiency Value.", vbOKOnly + vbCritical,
                     "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 DAT_EFF_SUP1.Focus()
 
                 Calc_Fail_First = -1
@@ -367,8 +367,8 @@ Partial Friend Class CalcRegRlf2Cut
                         "No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...",
                         vbYesNo + vbCritical + vbQuestion + vbDefaultButton2, "LantaNia Error...") = vbYes Then
                     Else
-                        TB_TOP.SelectedIndex = 1
-                        TB_BOTTOM1.SelectedIndex = 2
+                        TB_TOP.SelectedIndex = TB_1ST
+                        TB_BOTTOM1.SelectedIndex = TB_INT
                         COMP_INT1.Focus()
 
                         Calc_Fail_First = -99
@@ -383,8 +383,8 @@ Partial Friend Class CalcRegRlf2Cut
                 MsgBox(
                     "Unacceptable First Stage Intermediate Components.", vbOKOnly + vbCritical,
                     "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_INT
                 COMP_INT1.Focus()
 
                 Calc_Fail_First = -1
@@ -400,8 +400,8 @@ Partial Friend Class CalcRegRlf2Cut
                         "No Components Are Assigned To The First Stage Stack Piping - Ignore & Continue...",
                         vbYesNo + vbCritical + vbQuestion + vbDefaultButton2, "LantaNia Error...") = vbYes Then
                     Else
-                        TB_TOP.SelectedIndex = 1
-                        TB_BOTTOM1.SelectedIndex = 4
+                        TB_TOP.SelectedIndex = TB_1ST
+                        TB_BOTTOM1.SelectedIndex = TB_STK
                         COMP_STK1.Focus()
 
                         Calc_Fail_First = -99
@@ -418,8 +418,8 @@ Partial Friend Class CalcRegRlf2Cut
                 MsgBox(
                     "Unacceptable First Stage Stack Components.", vbOKOnly + vbCritical,
                     "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_STK
                 COMP_STK1.Focus()
 
                 Calc_Fail_First = -1
@@ -432,8 +432,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Intermediate Efficiency Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_INT
             DAT_EFF_INT1.Focus()
 
             Calc_Fail_First = -1
@@ -445,8 +445,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Stack Efficiency Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
             DAT_EFF_STK1.Focus()
 
             Calc_Fail_First = -1
@@ -460,8 +460,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Inlet Pressure Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_MAXP_SUP1.Focus()
 
             Calc_Fail_First = -1
@@ -471,8 +471,8 @@ Partial Friend Class CalcRegRlf2Cut
         '******************* CHECK THE FIRST STAGE REGULATOR FACTOR VALUE **************
         If CG_F <= 0 Then
             MsgBox("Unacceptable Regulator Factor.", vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_WFACT_REG1.Focus()
 
             Calc_Fail_First = -1
@@ -484,7 +484,7 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Minimum Downstream Flow Rate Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             DAT_MINQ_DOWN.Focus()
 
             Calc_Fail_First = -1
@@ -495,7 +495,7 @@ Partial Friend Class CalcRegRlf2Cut
         If DP_3 < 0 Then
             MsgBox(
                 "Unacceptable Intermediate MAOP Value.", vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_COMP
             DAT_INT1.Focus()
 
             Calc_Fail_First = -1
@@ -507,8 +507,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable First Stage Relief Valve Factor.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_FACTOR_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -520,8 +520,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable First Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Value.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_SETP_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -534,8 +534,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "The First Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Is Less Than The Stack Outlet Pressure Value.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_SETP_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -548,8 +548,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "First Stage Relief Valve Set Pressure Less Than Regulator Set Pressure.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_SETP_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -561,8 +561,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "First Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Is Greater Than The Inlet Pressure.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             DAT_SETP_RLF1.Focus()
 
             Calc_Fail_First = -1
@@ -574,8 +574,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable First Stage Regulator Set Pressure.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
 
             Calc_Fail_First = -1
@@ -587,8 +587,8 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
 
             Calc_Fail_First = -1
@@ -606,7 +606,7 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Atmospheric Pressure Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
             DAT_ELEV_SUP1.Focus()
 
             GoTo CALC_EXIT
@@ -628,7 +628,7 @@ Partial Friend Class CalcRegRlf2Cut
             MsgBox(
                 "Unacceptable Downstream Flow Rate Value - Greater Than First Stage Capacity.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             DAT_MINQ_DOWN.Focus()
 
             Calc_Fail_First = -1

@@ -67,8 +67,8 @@ Partial Class CalcRegRlf2Cut
         ' jumps to the common exit.
         If CV_REG = 0 Then
             MsgBox("Unacceptable Regulator Size/Type Code.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -104,8 +104,8 @@ Partial Class CalcRegRlf2Cut
         CV_RLF = Find_Prop_IDX(6, DAT_LST_RLF2.Text)
         If CV_RLF = 0 Then
             MsgBox("Unacceptable Relief Valve Size/Type Code.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_LST_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -152,8 +152,8 @@ Partial Class CalcRegRlf2Cut
         PS = CVal(DAT_QOUTP_STK2.Text) * PFACT_B
         If PS < -(PATM) Then
             MsgBox("Unacceptable Second Stage Stack Outlet Pressure Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_STK
             DAT_QOUTP_STK2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -164,8 +164,8 @@ Partial Class CalcRegRlf2Cut
             ' The count must be positive because the per-valve relief flow F is the excess flow
             ' divided by KX.
             MsgBox("Unacceptable Second Stage Relief Valve Count.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_LST_NO_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -178,8 +178,8 @@ Partial Class CalcRegRlf2Cut
             If NUM_COMP2 = 0 Then
                 If ALLOW_EMPTY = False Then
                     If MsgBox("No Components Are Assigned To The Second Stage Supply Piping - Ignore & Continue...", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                        TB_TOP.SelectedIndex = 2
-                        TB_BOTTOM2.SelectedIndex = 0
+                        TB_TOP.SelectedIndex = TB_2ND
+                        TB_BOTTOM2.SelectedIndex = TB_SUP
                         COMP_SUP2.Focus()
                         Calc_Fail_Second = -99
                         GoTo L1010
@@ -192,8 +192,8 @@ Partial Class CalcRegRlf2Cut
         If NUM_COMP2 Then
             If D_SUP2 <= 0 Or L_SUP2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_SUP
                 COMP_SUP2.Focus()
                 Calc_Fail_Second = -1
                 GoTo L1010
@@ -205,8 +205,8 @@ Partial Class CalcRegRlf2Cut
             If NC_EL2 = 0 Then
                 If ALLOW_EMPTY = False Then
                     If MsgBox("No Components Are Assigned To The Second Stage Intermediate Piping - Ignore & Continue...", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                        TB_TOP.SelectedIndex = 2
-                        TB_BOTTOM2.SelectedIndex = 2
+                        TB_TOP.SelectedIndex = TB_2ND
+                        TB_BOTTOM2.SelectedIndex = TB_INT
                         COMP_INT2.Focus()
                         Calc_Fail_Second = -99
                         GoTo L1010
@@ -218,8 +218,8 @@ Partial Class CalcRegRlf2Cut
         If NC_EL2 Then
             If D2 <= 0 Or L22 <= 0 Then
                 MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_INT
                 COMP_INT2.Focus()
                 Calc_Fail_Second = -1
                 GoTo L1010
@@ -231,8 +231,8 @@ Partial Class CalcRegRlf2Cut
             If NC_EL22 = 0 Then
                 If ALLOW_EMPTY = False Then
                     If MsgBox("No Components Are Assigned To The Second Stage Stack Piping - Ignore & Continue...", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                        TB_TOP.SelectedIndex = 2
-                        TB_BOTTOM2.SelectedIndex = 4
+                        TB_TOP.SelectedIndex = TB_2ND
+                        TB_BOTTOM2.SelectedIndex = TB_STK
                         COMP_STK2.Focus()
                         Calc_Fail_Second = -99
                         GoTo L1010
@@ -244,8 +244,8 @@ Partial Class CalcRegRlf2Cut
         If NC_EL22 Then
             If D_STK2 <= 0 Or L_STK2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Stack Components.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_STK
                 COMP_STK2.Focus()
                 Calc_Fail_Second = -1
                 GoTo L1010
@@ -255,8 +255,8 @@ Partial Class CalcRegRlf2Cut
         'CHECK SECOND STAGE INTERMEDIATE EFFICIENCY VALUE
         If E2 <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_INT
             DAT_EFF_INT2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -265,8 +265,8 @@ Partial Class CalcRegRlf2Cut
         ' The inlet must be at least the stack outlet pressure, or no flow could reach the stack.
         If P3 < PS Then
             MsgBox("Inlet Pressure Value Less Than Minimum Stack Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM2.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM2.SelectedIndex = TB_SUP
             DAT_SETP_REG1.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -274,8 +274,8 @@ Partial Class CalcRegRlf2Cut
 
         If N34 <= 0 Then
             MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_WFACT_REG2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -283,7 +283,7 @@ Partial Class CalcRegRlf2Cut
 
         If PS2 < 0 Then
             MsgBox("Unacceptable Intermediate MAOP Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_COMP
             DAT_INT2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -291,8 +291,8 @@ Partial Class CalcRegRlf2Cut
 
         If N_RLF <= 0 Then
             MsgBox("Unacceptable Relief Valve Factor.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_FACT_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -302,8 +302,8 @@ Partial Class CalcRegRlf2Cut
         ' example, PS 0, A 50, B 60 and P3 100 pass all of them.
         If B < -PATM Then
             MsgBox("Unacceptable Second Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -311,8 +311,8 @@ Partial Class CalcRegRlf2Cut
 
         If B < PS Then
             MsgBox("Unacceptable Second Stage Relief Valve Set Pressure Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -320,8 +320,8 @@ Partial Class CalcRegRlf2Cut
 
         If (B < A) Then
             MsgBox("Second Stage Relief Valve Set Pressure Less Than Regulator Set Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -329,8 +329,8 @@ Partial Class CalcRegRlf2Cut
 
         If (B > P3) Then
             MsgBox("Second Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_RLF
             DAT_SETP_RLF2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010
@@ -338,8 +338,8 @@ Partial Class CalcRegRlf2Cut
 
         If (A > P3) Then
             MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_SETP_REG2.Focus()
             Calc_Fail_Second = -1
             GoTo L1010

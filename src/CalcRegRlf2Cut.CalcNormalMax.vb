@@ -93,8 +93,8 @@ Partial Class CalcRegRlf2Cut
             ' field is focused before returning FAIL. This pattern repeats throughout the checks
             ' below.
             MsgBox("Unacceptable Average Temperature.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_TEMP_SUP1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -108,8 +108,8 @@ Partial Class CalcRegRlf2Cut
         ' index is needed to read REG(S_PROP1), so the code stops before the lookup.
         If S_PROP1 = 0 Then
             MsgBox("Unacceptable Upstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_LST_REG1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -167,8 +167,8 @@ Partial Class CalcRegRlf2Cut
             ' a "No" (the default button) stops the calculation with NO_COMP.
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...", CType(MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MsgBoxStyle), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_SUP
                     COMP_SUP1.Focus()
                     Calc_Normal_Max = NO_COMP
                     GoTo EXIT_NORMAL_CALC
@@ -181,8 +181,8 @@ Partial Class CalcRegRlf2Cut
         If N_SUP1 Then
             If D_SUP1 <= 0 Or L_SUP1 <= 0 Then
                 MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 COMP_SUP1.Focus()
                 Calc_Normal_Max = FAIL
                 GoTo EXIT_NORMAL_CALC
@@ -192,8 +192,8 @@ Partial Class CalcRegRlf2Cut
 
             If EFF_SUP1 <= 0 Then
                 MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 DAT_EFF_SUP1.Focus()
                 Calc_Normal_Max = FAIL
                 GoTo EXIT_NORMAL_CALC
@@ -205,8 +205,8 @@ Partial Class CalcRegRlf2Cut
         If N_INT1 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...", CType(MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MsgBoxStyle), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_INT
                     COMP_INT1.Focus()
                     Calc_Normal_Max = NO_COMP
                     GoTo EXIT_NORMAL_CALC
@@ -216,8 +216,8 @@ Partial Class CalcRegRlf2Cut
         If N_INT1 Then
             If D_INT1 <= 0 Or L_INT1 <= 0 Then
                 MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_INT
                 COMP_INT1.Focus()
                 Calc_Normal_Max = FAIL
                 GoTo EXIT_NORMAL_CALC
@@ -227,8 +227,8 @@ Partial Class CalcRegRlf2Cut
         ' used for the stage two supply segment.
         If EFF_INT1 <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_INT
             DAT_EFF_INT1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -241,8 +241,8 @@ Partial Class CalcRegRlf2Cut
             ' pressure. For example, with PATM 14.7, an inlet of -15 is rejected and -14 is
             ' accepted.
             MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_MINP_SUP1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -254,15 +254,15 @@ Partial Class CalcRegRlf2Cut
             ' The regulator coefficient scales the regulator flow calculation. A zero or negative
             ' value could not give a usable outlet pressure.
             MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_WFACT_REG1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
         End If
         If MAXQ_DOWN < 0 Then
             MsgBox("Unacceptable Downstream Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             DAT_MINQ_DOWN.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -272,8 +272,8 @@ Partial Class CalcRegRlf2Cut
 
         If P_SETP_REG1 < -PATM Then
             MsgBox("Unacceptable First Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -282,8 +282,8 @@ Partial Class CalcRegRlf2Cut
         ' inlet would therefore fail at every flow in the search.
         If P_SETP_REG1 > P_INLET Then
             MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -303,7 +303,7 @@ Partial Class CalcRegRlf2Cut
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedTab.TabIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_ELEV_SUP1.Focus()
             GoTo EXIT_NORMAL_CALC
         End If
@@ -321,8 +321,8 @@ Partial Class CalcRegRlf2Cut
 
         If S_PROP2 = 0 Then
             MsgBox("Unacceptable Downstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -361,8 +361,8 @@ Partial Class CalcRegRlf2Cut
         If N_SUP2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Supply Piping - Ignore & Continue...", CType(MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MsgBoxStyle), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_SUP
                     COMP_SUP2.Focus()
                     Calc_Normal_Max = NO_COMP
                     GoTo EXIT_NORMAL_CALC
@@ -372,8 +372,8 @@ Partial Class CalcRegRlf2Cut
         If N_SUP2 Then
             If D_SUP2 <= 0 Or L_SUP2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_SUP
                 COMP_SUP2.Focus()
                 Calc_Normal_Max = FAIL
                 GoTo EXIT_NORMAL_CALC
@@ -382,8 +382,8 @@ Partial Class CalcRegRlf2Cut
         If N_INT2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Intermediate Piping - Ignore & Continue...", CType(MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MsgBoxStyle), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_INT
                     COMP_INT2.Focus()
                     Calc_Normal_Max = NO_COMP
                     GoTo EXIT_NORMAL_CALC
@@ -393,8 +393,8 @@ Partial Class CalcRegRlf2Cut
         If N_INT2 Then
             If D_INT2 <= 0 Or L_INT2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_INT
                 COMP_INT2.Focus()
                 Calc_Normal_Max = FAIL
                 GoTo EXIT_NORMAL_CALC
@@ -405,8 +405,8 @@ Partial Class CalcRegRlf2Cut
 
         If EFF_INT2 <= 0 Then
             MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_INT
             DAT_EFF_INT2.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -414,7 +414,7 @@ Partial Class CalcRegRlf2Cut
         If N_OUT = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", CType(MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MsgBoxStyle), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 3
+                    TB_TOP.SelectedIndex = TB_OUT
                     COMP_OUTLET.Focus()
                     Calc_Normal_Max = NO_COMP
                     GoTo EXIT_NORMAL_CALC
@@ -424,7 +424,7 @@ Partial Class CalcRegRlf2Cut
         If N_OUT Then
             If D_OUT <= 0 Or L_OUT <= 0 Then
                 MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 3
+                TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
                 Calc_Normal_Max = FAIL
                 GoTo EXIT_NORMAL_CALC
@@ -432,8 +432,8 @@ Partial Class CalcRegRlf2Cut
         End If
         If REG2_CF <= 0 Then
             MsgBox("Unacceptable Second Stage Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -443,8 +443,8 @@ Partial Class CalcRegRlf2Cut
 
         If P_SETP_REG2 < -PATM Then
             MsgBox("Unacceptable Second Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_SETP_REG2.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -453,8 +453,8 @@ Partial Class CalcRegRlf2Cut
         ' second set point to be no higher than the first one.
         If P_SETP_REG2 > P_OUTP_REG1 Then
             MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_SETP_REG2.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC
@@ -464,7 +464,7 @@ Partial Class CalcRegRlf2Cut
 
         If MAXQ_DOWN < 0 Then
             MsgBox("Unacceptable Maximum Downstream Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             DAT_MAXQ_DOWN.Focus()
             Calc_Normal_Max = FAIL
             GoTo EXIT_NORMAL_CALC

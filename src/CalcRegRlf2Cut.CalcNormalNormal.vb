@@ -94,8 +94,8 @@ Partial Friend Class CalcRegRlf2Cut
             Call MsgBox("Unacceptable Average Temperature.", MsgBoxStyle.Critical, "LantaNia Error...")
             ' Switches to the tab and sub-tab that hold the offending field before focusing it,
             ' and every rejection below follows the same pattern.
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_TEMP_SUP1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -110,8 +110,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' no CG_C can be read for it.
         If (RIDX = 0) Then
             Call MsgBox("Unacceptable Upstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_LST_REG1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -177,8 +177,8 @@ Partial Friend Class CalcRegRlf2Cut
             If (ALLOW_EMPTY = 0) Then
                 If (MsgBox("No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...",
                            MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes) Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_SUP
                     COMP_SUP1.Focus()
                     Calc_Normal_Normal = -99
                     GoTo Exit_Renamed
@@ -191,8 +191,8 @@ Partial Friend Class CalcRegRlf2Cut
             ' before Calc_Pipe may use them.
             If ((PIDX <= 0) Or (TIDX <= 0)) Then
                 Call MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 COMP_SUP1.Focus()
                 Calc_Normal_Normal = -1
                 GoTo Exit_Renamed
@@ -201,8 +201,8 @@ Partial Friend Class CalcRegRlf2Cut
             ' an empty section skips Calc_Pipe and never uses it.
             If (EFF_SUP1 <= 0) Then
                 Call MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 DAT_EFF_SUP1.Focus()
 
                 Calc_Normal_Normal = -1
@@ -214,8 +214,8 @@ Partial Friend Class CalcRegRlf2Cut
             If (ALLOW_EMPTY = 0) Then
                 If (MsgBox("No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...",
                            MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes) Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_INT
                     COMP_INT1.Focus()
                     Calc_Normal_Normal = -99
                     GoTo Exit_Renamed
@@ -226,8 +226,8 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP2 <> 0) Then
             If ((PIDX1 <= 0) Or (TIDX1 <= 0)) Then
                 Call MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_INT
                 COMP_INT1.Focus()
                 Calc_Normal_Normal = -1
                 GoTo Exit_Renamed
@@ -239,8 +239,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' calculation.
         If (EFF_INT1 <= 0) Then
             Call MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_INT
             DAT_EFF_INT1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -250,8 +250,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' 14.7, an inlet of -15 would mean a negative absolute pressure and is rejected.
         If (P_SUP1 < -PATM) Then
             Call MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_MINP_SUP1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -260,8 +260,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' A regulator constant of zero or less is rejected before it can reach Calc_Reg.
         If (CG_C <= 0) Then
             Call MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_WFACT_REG1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -269,8 +269,8 @@ Partial Friend Class CalcRegRlf2Cut
 
         If (P_SET1 < -PATM) Then ' Changed 2/20/2020
             Call MsgBox("Unacceptable First Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -281,8 +281,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' passes.
         If (P_SET1 > P_SUP1) Then
             Call MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             DAT_SETP_REG1.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -297,8 +297,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' focusing the elevation field.
         If (PATM < 0) Then
             Call MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             DAT_ELEV_SUP1.Focus()
             GoTo Exit_Renamed
         End If
@@ -319,8 +319,8 @@ Partial Friend Class CalcRegRlf2Cut
 
         If (RIDX2 = 0) Then
             Call MsgBox("Unacceptable Downstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -357,8 +357,8 @@ Partial Friend Class CalcRegRlf2Cut
             If (ALLOW_EMPTY = 0) Then
                 If (MsgBox("No Components Are Assigned To The Second Stage Supply Piping - Ignore & Continue...",
                             MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes) Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_SUP
                     COMP_SUP2.Focus()
                     Calc_Normal_Normal = -99
                     GoTo Exit_Renamed
@@ -369,8 +369,8 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP3 <> 0) Then
             If ((PIDX2 <= 0) Or (TIDX2 <= 0)) Then
                 Call MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_SUP
                 COMP_SUP2.Focus()
                 Calc_Normal_Normal = -1
                 GoTo Exit_Renamed
@@ -381,8 +381,8 @@ Partial Friend Class CalcRegRlf2Cut
             If (ALLOW_EMPTY = 0) Then
                 If (MsgBox("No Components Are Assigned To The Second Stage Intermediate Piping - Ignore & Continue...",
                            MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes) Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_INT
                     COMP_INT2.Focus()
                     Calc_Normal_Normal = -99
                     GoTo Exit_Renamed
@@ -393,8 +393,8 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP4 <> 0) Then
             If ((PIDX3 <= 0) Or (TIDX3 <= 0)) Then
                 Call MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_INT
                 COMP_INT2.Focus()
                 Calc_Normal_Normal = -1
                 GoTo Exit_Renamed
@@ -404,8 +404,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' Checked whatever N_COMP4 is, because EFF_INT2 also feeds the outlet pipe calculation.
         If (EFF_INT2 <= 0) Then ' Changed 2/11/2021
             Call MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_INT
             DAT_EFF_INT2.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -416,7 +416,7 @@ Partial Friend Class CalcRegRlf2Cut
             If (ALLOW_EMPTY = 0) Then
                 If (MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...",
                             MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes) Then
-                    TB_TOP.SelectedIndex = 3
+                    TB_TOP.SelectedIndex = TB_OUT
                     COMP_OUTLET.Focus()
                     Calc_Normal_Normal = -99
                     GoTo Exit_Renamed
@@ -427,7 +427,7 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP5 <> 0) Then
             If ((PIDX4 <= 0) Or (TIDX4 <= 0)) Then ' Changed 6/20/2023
                 Call MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 3
+                TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
                 Calc_Normal_Normal = -1
                 GoTo Exit_Renamed
@@ -436,8 +436,8 @@ Partial Friend Class CalcRegRlf2Cut
 
         If (CG_C2 <= 0) Then
             Call MsgBox("Unacceptable Second Stage Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_LST_REG2.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -445,8 +445,8 @@ Partial Friend Class CalcRegRlf2Cut
 
         If (P_SET2 < -PATM) Then ' Changed 2/20/2020
             Call MsgBox("Unacceptable Second Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_SETP_REG2.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -457,8 +457,8 @@ Partial Friend Class CalcRegRlf2Cut
         ' rejected.
         If (P_SET2 > P_OUT) Then ' ***** Changed 3/8/2023 *****
             Call MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             DAT_SETP_REG2.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed
@@ -467,7 +467,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' A zero flow is accepted; only a negative flow is rejected.
         If (S_DOWN < 0) Then
             Call MsgBox("Unacceptable Maximum Downstream Rate Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             DAT_MAXQ_DOWN.Focus()
             Calc_Normal_Normal = -1
             GoTo Exit_Renamed

@@ -189,8 +189,8 @@ Partial Class CalcRegRlf2Cut
             Call MsgBox("Unacceptable Average Temperature.", MsgBoxStyle.Critical, "LantaNia Error...")
             ' Each rejection switches the tab pages to the one that holds the bad entry and
             ' focuses it before returning -1.
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             Call DAT_TEMP_SUP1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -203,8 +203,8 @@ Partial Class CalcRegRlf2Cut
         ' regulator's CG_F factor from the property table.
         If Reg1_Size_IDX = 0 Then
             Call MsgBox("Unacceptable Upstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             Call DAT_LST_REG1.Focus()
             Calc_UpFail_DnNorm = -1
             GoTo Err_Exit
@@ -241,8 +241,8 @@ Partial Class CalcRegRlf2Cut
         ' with -1.
         If RV_IDX = 0 Then
             Call MsgBox("Unacceptable Relief Valve Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_BOTTOM1.SelectedIndex = 3
-            TB_TOP.SelectedIndex = 1
+            TB_BOTTOM1.SelectedIndex = TB_RLF
+            TB_TOP.SelectedIndex = TB_1ST
             Call DAT_LST_RLF1.Focus()
             Calc_UpFail_DnNorm = -1
             GoTo Err_Exit
@@ -313,8 +313,8 @@ Partial Class CalcRegRlf2Cut
 
         If RV_PIN < -PATM Then
             Call MsgBox("Unacceptable First Stage Stack Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
             Call DAT_QOUTP_STK1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -328,8 +328,8 @@ Partial Class CalcRegRlf2Cut
             ' but Yes returns -99, so the caller can tell a declined run from bad data.
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...", MsgBoxStyle.Exclamation Or vbYesNo Or vbDefaultButton2, "LantaNia Error...") <> vbYes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_SUP
                     Call COMP_SUP1.Focus()
 
                     Calc_UpFail_DnNorm = -99
@@ -343,8 +343,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Sup <> 0 Then
             If W1 <= 0 Or L1 <= 0 Then
                 Call MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 Call COMP_SUP1.Focus()
 
                 Calc_UpFail_DnNorm = -1
@@ -355,8 +355,8 @@ Partial Class CalcRegRlf2Cut
             ' list never reaches Calc_Pipe.
             If Sup_vdot <= 0 Then
                 Call MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_SUP
                 Call DAT_EFF_SUP1.Focus()
 
                 Calc_UpFail_DnNorm = -1
@@ -369,8 +369,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Int = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...", MsgBoxStyle.Exclamation Or vbYesNo Or vbDefaultButton2, "LantaNia Error...") <> vbYes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_INT
                     Call COMP_INT1.Focus()
 
                     Calc_UpFail_DnNorm = -99
@@ -382,8 +382,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Int <> 0 Then
             If W2 <= 0 Or L2 <= 0 Then
                 Call MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_INT
                 Call COMP_INT1.Focus()
 
                 Calc_UpFail_DnNorm = -1
@@ -394,8 +394,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Stk = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Stack Piping - Ignore & Continue...", MsgBoxStyle.Exclamation Or vbYesNo Or vbDefaultButton2, "LantaNia Error...") <> vbYes Then
-                    TB_TOP.SelectedIndex = 1
-                    TB_BOTTOM1.SelectedIndex = 4
+                    TB_TOP.SelectedIndex = TB_1ST
+                    TB_BOTTOM1.SelectedIndex = TB_STK
                     Call COMP_STK1.Focus()
 
                     Calc_UpFail_DnNorm = -99
@@ -407,8 +407,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Stk <> 0 Then
             If Stk_W <= 0 Or Stk_L <= 0 Then
                 Call MsgBox("Unacceptable First Stage Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 1
-                TB_BOTTOM1.SelectedIndex = 4
+                TB_TOP.SelectedIndex = TB_1ST
+                TB_BOTTOM1.SelectedIndex = TB_STK
                 Call COMP_STK1.Focus()
 
                 Calc_UpFail_DnNorm = -1
@@ -420,8 +420,8 @@ Partial Class CalcRegRlf2Cut
         ' when their lists are empty.
         If PD_vdot <= 0 Then
             Call MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_INT
             Call DAT_EFF_INT1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -430,8 +430,8 @@ Partial Class CalcRegRlf2Cut
 
         If Stk_Pout <= 0 Then
             Call MsgBox("Unacceptable Stack Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 4
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_STK
             Call DAT_EFF_STK1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -440,8 +440,8 @@ Partial Class CalcRegRlf2Cut
 
         If MaxP < -PATM Then
             Call MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             Call DAT_MAXP_SUP1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -450,8 +450,8 @@ Partial Class CalcRegRlf2Cut
 
         If Reg1_cg <= 0 Then
             Call MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_REG
             Call DAT_WFACT_REG1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -463,8 +463,8 @@ Partial Class CalcRegRlf2Cut
         If RV_POUT < -PATM Then
             Call MsgBox("Unacceptable First Stage Relief Valve Set Pressure " &
             "Plus Minimum Build-Up Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             Call DAT_SETP_RLF1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -480,8 +480,8 @@ Partial Class CalcRegRlf2Cut
 
         If PATM < 0 Then
             Call MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 0
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_SUP
             Call DAT_ELEV_SUP1.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -500,8 +500,8 @@ Partial Class CalcRegRlf2Cut
         Reg2_Size_IDX = FNCT_PROP.Find_Prop_IDX(1, DAT_LST_REG2.Text)
         If Reg2_Size_IDX = 0 Then
             Call MsgBox("Unacceptable Downstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             Call DAT_LST_REG2.Focus()
             Calc_UpFail_DnNorm = -1
             GoTo Err_Exit
@@ -541,8 +541,8 @@ Partial Class CalcRegRlf2Cut
         If RV_No <= 0 Then
             Call MsgBox("Unacceptable First Stage Relief Valve Count.", MsgBoxStyle.Critical, "LantaNia Error...")
 
-            TB_TOP.SelectedIndex = 1
-            TB_BOTTOM1.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_1ST
+            TB_BOTTOM1.SelectedIndex = TB_RLF
             Call DAT_LST_NO_RLF1.Focus()
             Calc_UpFail_DnNorm = -1
             GoTo Err_Exit
@@ -551,8 +551,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Pout = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Supply Piping - Ignore & Continue...", MsgBoxStyle.Exclamation Or vbYesNo Or vbDefaultButton2, "LantaNia Error...") <> vbYes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 0
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_SUP
                     Call COMP_SUP2.Focus()
 
                     Calc_UpFail_DnNorm = -99
@@ -564,8 +564,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Pout <> 0 Then
             If Sup2_W <= 0 Or Sup2_L <= 0 Then
                 Call MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 0
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_SUP
                 Call COMP_SUP2.Focus()
 
                 Calc_UpFail_DnNorm = -1
@@ -576,8 +576,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Int2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Intermediate Piping - Ignore & Continue...", MsgBoxStyle.Exclamation Or vbYesNo Or vbDefaultButton2, "LantaNia Error...") <> vbYes Then
-                    TB_TOP.SelectedIndex = 2
-                    TB_BOTTOM2.SelectedIndex = 2
+                    TB_TOP.SelectedIndex = TB_2ND
+                    TB_BOTTOM2.SelectedIndex = TB_INT
                     Call COMP_INT2.Focus()
 
                     Calc_UpFail_DnNorm = -99
@@ -589,8 +589,8 @@ Partial Class CalcRegRlf2Cut
         If Ck_Int2 <> 0 Then
             If Int2_W <= 0 Or Int2_L <= 0 Then
                 Call MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 2
-                TB_BOTTOM2.SelectedIndex = 2
+                TB_TOP.SelectedIndex = TB_2ND
+                TB_BOTTOM2.SelectedIndex = TB_INT
                 Call COMP_INT2.Focus()
 
                 Calc_UpFail_DnNorm = -1
@@ -600,8 +600,8 @@ Partial Class CalcRegRlf2Cut
 
         If PU2_vdot <= 0 Then
             Call MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 2
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_INT
             Call DAT_EFF_INT2.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -612,7 +612,7 @@ Partial Class CalcRegRlf2Cut
         If Ck_Out = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", MsgBoxStyle.Exclamation Or vbYesNo Or vbDefaultButton2, "LantaNia Error...") <> vbYes Then
-                    TB_TOP.SelectedIndex = 3
+                    TB_TOP.SelectedIndex = TB_OUT
 
                     Call COMP_OUTLET.Focus()
 
@@ -625,7 +625,7 @@ Partial Class CalcRegRlf2Cut
         If Ck_Out <> 0 Then
             If Out_W <= 0 Or Out_L <= 0 Then
                 Call MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 3
+                TB_TOP.SelectedIndex = TB_OUT
 
                 Call COMP_OUTLET.Focus()
 
@@ -636,8 +636,8 @@ Partial Class CalcRegRlf2Cut
 
         If Reg2_cg <= 0 Then
             Call MsgBox("Unacceptable Second Stage Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             Call DAT_LST_REG2.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -646,8 +646,8 @@ Partial Class CalcRegRlf2Cut
 
         If Reg2_Set_P < -PATM Then
             Call MsgBox("Unacceptable Second Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             Call DAT_SETP_REG2.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -658,8 +658,8 @@ Partial Class CalcRegRlf2Cut
         ' found later.
         If Reg2_Set_P > MaxP Then
             Call MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 2
-            TB_BOTTOM2.SelectedIndex = 1
+            TB_TOP.SelectedIndex = TB_2ND
+            TB_BOTTOM2.SelectedIndex = TB_REG
             Call DAT_SETP_REG2.Focus()
 
             Calc_UpFail_DnNorm = -1
@@ -669,7 +669,7 @@ Partial Class CalcRegRlf2Cut
         ' A negative MinQ would put the lower bound of the search below zero flow.
         If MinQ < 0 Then
             Call MsgBox("Unacceptable Minimum Downstream Rate Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
-            TB_TOP.SelectedIndex = 3
+            TB_TOP.SelectedIndex = TB_OUT
             Call DAT_MINQ_DOWN.Focus()
 
             Calc_UpFail_DnNorm = -1

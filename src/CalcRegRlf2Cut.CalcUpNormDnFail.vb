@@ -147,7 +147,7 @@ Partial Friend Class CalcRegRlf2Cut
         If Temp_Abs <= 0 Then
             ' The temperature is converted to Rankine, so a zero or negative result means the
             ' entry is at or below absolute zero.
-            MsgBox("Unacceptable Average Temperature.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 0 : DAT_TEMP_SUP1.Focus() : Calc_UpNorm_DnFail = -1
+            MsgBox("Unacceptable Average Temperature.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_SUP : DAT_TEMP_SUP1.Focus() : Calc_UpNorm_DnFail = -1
             GoTo L3
         End If
         'Get The First Stage Regulator
@@ -155,7 +155,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' Find_Prop_IDX returns 0 when the size/type text is not in regulator table 1, and the REG
         ' lookup just below needs a valid index.
         If Reg1_Idx = 0 Then
-            MsgBox("Unacceptable Upstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 1 : DAT_LST_REG1.Focus() : Calc_UpNorm_DnFail = -1
+            MsgBox("Unacceptable Upstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_REG : DAT_LST_REG1.Focus() : Calc_UpNorm_DnFail = -1
             GoTo L3
         End If
         'Save The Regulator Coefficient
@@ -204,7 +204,7 @@ Partial Friend Class CalcRegRlf2Cut
                 ' DefaultButton2 makes No the default, so pressing Enter cancels the calculation
                 ' with -99 rather than continuing.
                 If MsgBox("No Components Are Assigned To The First Stage Supply Piping - Ignore & Continue...", (MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 0 : COMP_SUP1.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
+                    TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_SUP : COMP_SUP1.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
                 End If
             End If
         End If
@@ -213,57 +213,57 @@ Partial Friend Class CalcRegRlf2Cut
             ' These checks run only when components exist, because an empty list leaves the
             ' diameter and length at zero.
             If D_SUP1 <= 0 Or L_SUP1 <= 0 Then
-                MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 0 : COMP_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_SUP : COMP_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
             If Eff_SUP1 <= 0 Then
-                MsgBox("Unacceptable First Stage Supply Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 0 : DAT_EFF_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable First Stage Supply Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_SUP : DAT_EFF_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
         End If
         'Verify User Has At Least Assigned Intermediate Components
         If NoComps_INT1 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The First Stage Intermediate Piping - Ignore & Continue...", (MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 2 : COMP_INT1.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
+                    TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_INT : COMP_INT1.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
                 End If
             End If
         End If
         'Verify Components
         If NoComps_INT1 <> 0 Then
             If D_INT1 <= 0 Or L_INT1 <= 0 Then
-                MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 2 : COMP_INT1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_INT : COMP_INT1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
         End If
         'Verify Efficiency
         If Eff_INT1 <= 0 Then
             ' Efficiency is required even with no intermediate components, because the same value
             ' is used for the second stage supply piping.
-            MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 2 : DAT_EFF_INT1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_INT : DAT_EFF_INT1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify Upstream Pressure Value
         If P_Supply < -PATM Then
             ' Pressures are gauge values, so the lowest acceptable entry is minus the atmospheric
             ' pressure, which is absolute zero.
-            MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 0 : DAT_MAXP_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_SUP : DAT_MAXP_SUP1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify The Regulator Coefficient Value
         If Reg1_Coef <= 0 Then
-            MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 1 : DAT_WFACT_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_REG : DAT_WFACT_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify Regulator Set Pressure Value
         If P_Reg1_Set < -PATM Then
-            MsgBox("Unacceptable First Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 1 : DAT_SETP_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable First Stage Regulator Set Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_REG : DAT_SETP_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify That The Set Pressure Value Is Not Greater Than The Inlet Pressure Value
         If P_Reg1_Set > P_Supply Then
             ' A regulator cannot deliver more than its inlet supplies, so a set pressure above the
             ' maximum supply pressure is rejected.
-            MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 1 : DAT_SETP_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("First Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_REG : DAT_SETP_REG1.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Validate Gas Property Entries
         If Ck_GP_Values(GP, 1, 1, 0) = 0 Then Calc_UpNorm_DnFail = -1 : GoTo L3
         'Verify The Atmospheric Pressure
         If PATM < 0 Then
-            MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 1 : TB_BOTTOM1.SelectedIndex = 0 : DAT_ELEV_SUP1.Focus() : GoTo L3
+            MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_1ST : TB_BOTTOM1.SelectedIndex = TB_SUP : DAT_ELEV_SUP1.Focus() : GoTo L3
         End If
         'Get The Second Stage Supply Components
         NoComps_SUP2 = COMP_SUP2.Items.Count
@@ -275,7 +275,7 @@ Partial Friend Class CalcRegRlf2Cut
         If Reg2_Idx = 0 Then
             ' Relief and regulator errors for the second stage select tab 2 and its own lower tab
             ' strip, TB_BOTTOM2.
-            MsgBox("Unacceptable Downstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 1 : DAT_LST_REG2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Downstream Regulator Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_REG : DAT_LST_REG2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Save The Regulator Factor
         Reg2_Coef = REG(Reg2_Idx).CG_F
@@ -302,7 +302,7 @@ Partial Friend Class CalcRegRlf2Cut
         If RLF_Idx = 0 Then
             ' Relief valves are looked up in property table 6; the RLF record gives the equation
             ' code, pressure unit, reseat and minimum differential values.
-            MsgBox("Unacceptable Relief Valve Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 3 : DAT_LST_RLF2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Relief Valve Size/Type Code.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_RLF : DAT_LST_RLF2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Get The Relief Valve Factor
         RLF_Fact = CVal(DAT_FACT_RLF2.Text)
@@ -349,85 +349,85 @@ Partial Friend Class CalcRegRlf2Cut
         Q_Down = CVal(DAT_MINQ_DOWN.Text) * CF_Flow
         'Verify Stack Outlet Pressure
         If P_STK2_Out < -PATM Then
-            MsgBox("Unacceptable Second Stage Stack Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 4 : DAT_QOUTP_STK2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Second Stage Stack Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_STK : DAT_QOUTP_STK2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify Number Of Reliefs
         If RLF_Count <= 0 Then
             ' The relief count divides the flow per valve in the search, so zero or a negative
             ' count is rejected before that division.
-            MsgBox("Unacceptable Second Stage Relief Valve Count.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 3 : DAT_LST_NO_RLF2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Second Stage Relief Valve Count.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_RLF : DAT_LST_NO_RLF2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify User Has At Least Assigned Second Stage Supply Components
         If NoComps_SUP2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Supply Piping - Ignore & Continue...", (MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 0 : COMP_SUP2.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
+                    TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_SUP : COMP_SUP2.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
                 End If
             End If
         End If
         If NoComps_SUP2 <> 0 Then
             If D_SUP2 <= 0 Or L_SUP2 <= 0 Then
-                MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 0 : COMP_SUP2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_SUP : COMP_SUP2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
         End If
         'Verify User Has At Least Assigned Second Stage Intermediate Components
         If NoComps_INT2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Intermediate Piping - Ignore & Continue...", (MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 2 : COMP_INT2.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
+                    TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_INT : COMP_INT2.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
                 End If
             End If
         End If
         If NoComps_INT2 <> 0 Then
             If D_INT2 <= 0 Or L_INT2 <= 0 Then
-                MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 2 : COMP_INT2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_INT : COMP_INT2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
         End If
         'Verify Efficiency
         If Eff_INT2 <= 0 Then
-            MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 2 : DAT_EFF_INT2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_INT : DAT_EFF_INT2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify User Has At Least Assigned Second Stage Stack Components
         If NoComps_STK2 = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Second Stage Stack Piping - Ignore & Continue...", (MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 4 : COMP_STK2.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
+                    TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_STK : COMP_STK2.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
                 End If
             End If
         End If
         If NoComps_STK2 <> 0 Then
             If D_STK2 <= 0 Or L_STK2 <= 0 Then
-                MsgBox("Unacceptable Second Stage Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 4 : COMP_STK2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable Second Stage Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_STK : COMP_STK2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
         End If
         'Verify User Has At Least Assigned Outlet Components
         If NoComps_OUTLET = 0 Then
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", (MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2), "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 3 : COMP_OUTLET.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
+                    TB_TOP.SelectedIndex = TB_OUT : COMP_OUTLET.Focus() : Calc_UpNorm_DnFail = -99 : GoTo L3
                 End If
             End If
         End If
         If NoComps_OUTLET <> 0 Then
             If D_OUT <= 0 Or L_OUT <= 0 Then
-                MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 3 : COMP_OUTLET.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+                MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_OUT : COMP_OUTLET.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
             End If
         End If
         'Verify The Second Stage Regulator Factor
         If Reg2_Coef <= 0 Then
-            MsgBox("Unacceptable Second Stage Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 1 : DAT_LST_REG2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Second Stage Regulator Factor.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_REG : DAT_LST_REG2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify The Relief Valve Set Pressure Plus Build-Up Pressure
         If P_RLF_Set < -PATM Then
-            MsgBox("Unacceptable Second Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 3 : DAT_SETP_RLF2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Second Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_RLF : DAT_SETP_RLF2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify The Second Stage Set Pressure Is Not Greater Than The Inlet Pressure
         If P_Reg2_Set > P_Reg1_Out Then
-            MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 2 : TB_BOTTOM2.SelectedIndex = 1 : DAT_SETP_REG2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Second Stage Regulator Set Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_2ND : TB_BOTTOM2.SelectedIndex = TB_REG : DAT_SETP_REG2.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Verify The Downstream Flow Value
         If Q_Down < 0 Then
-            MsgBox("Unacceptable Minimum Downstream Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = 3 : DAT_MINQ_DOWN.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
+            MsgBox("Unacceptable Minimum Downstream Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...") : TB_TOP.SelectedIndex = TB_OUT : DAT_MINQ_DOWN.Focus() : Calc_UpNorm_DnFail = -1 : GoTo L3
         End If
         'Set The Upper Flow Rate Limit
         Q_High = 9999999999.0#

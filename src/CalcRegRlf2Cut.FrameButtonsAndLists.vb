@@ -346,16 +346,16 @@ Partial Friend Class CalcRegRlf2Cut
     Private Sub CMD_NEXT_GEN_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_GEN.Click
         ' Moves to top tab 1 and also resets its inner tab strip to page 0. This way the user
         ' always enters the first stage at its first page, whatever page was open before.
-        TB_TOP.SelectedIndex = 1
-        TB_BOTTOM1.SelectedIndex = 0
+        TB_TOP.SelectedIndex = TB_1ST
+        TB_BOTTOM1.SelectedIndex = TB_SUP
     End Sub 'CMD_NEXT_GEN_Click
 
     '   Back / Next buttons on Outlet Tab
     Private Sub CMD_BACK_OUT_Click(sender As System.Object, e As System.EventArgs) Handles CMD_BACK_OUT.Click
         ' Going back from the outlet tab lands on top tab 2 with TB_BOTTOM2 on page 4. It is the
         ' mirror of CMD_NEXT_STK2, which leaves from that stage.
-        TB_TOP.SelectedIndex = 2
-        TB_BOTTOM2.SelectedIndex = 4
+        TB_TOP.SelectedIndex = TB_2ND
+        TB_BOTTOM2.SelectedIndex = TB_STK
     End Sub 'CMD_BACK_OUT_Click
     Private Sub CMD_NEXT_OUT_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_OUT.Click
         ' Relative step: from top tab 3 this selects 4. The result depends on the tab being shown
@@ -366,16 +366,16 @@ Partial Friend Class CalcRegRlf2Cut
     Private Sub CMD_BACK_COMP_Click(sender As System.Object, e As System.EventArgs) Handles CMD_BACK_COMP.Click
         ' Fixed index, so it returns to top tab 3 regardless of where the tab order places this
         ' page.
-        TB_TOP.SelectedIndex = 3
+        TB_TOP.SelectedIndex = TB_OUT
     End Sub 'CMD_BACK_COMP_Click
     Private Sub CMD_NEXT_COMP_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_COMP.Click
         ' Closes the top-level loop by returning to tab 0, the page CMD_BACK_GEN leaves from.
-        TB_TOP.SelectedIndex = 0
+        TB_TOP.SelectedIndex = TB_GEN
     End Sub 'CMD_NEXT_COMP_Click
 
     '   Back / Next buttons on Supply 1 Tab
     Private Sub CMD_BACK_SUP1_Click(sender As System.Object, e As System.EventArgs) Handles CMD_BACK_SUP1.Click
-        TB_TOP.SelectedIndex = 0
+        TB_TOP.SelectedIndex = TB_GEN
     End Sub 'CMD_BACK_SUP1_Click
     Private Sub CMD_NEXT_SUP1_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_SUP1.Click
         ' The inner Next and Back buttons of TB_BOTTOM1 all step the page index by one. Their
@@ -408,16 +408,16 @@ Partial Friend Class CalcRegRlf2Cut
     Private Sub CMD_NEXT_STK1_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_STK1.Click
         ' Leaving the last inner page of stage 1 jumps to top tab 2. TB_BOTTOM2 is reset to page 0
         ' so stage 2 starts at its first page.
-        TB_TOP.SelectedIndex = 2
-        TB_BOTTOM2.SelectedIndex = 0
+        TB_TOP.SelectedIndex = TB_2ND
+        TB_BOTTOM2.SelectedIndex = TB_SUP
     End Sub 'CMD_NEXT_STK1_Click
 
     '   Back / Next buttons on Supply 2 Tab
     Private Sub CMD_BACK_SUP2_Click(sender As System.Object, e As System.EventArgs) Handles CMD_BACK_SUP2.Click
         ' Returns from the first page of stage 2 to top tab 1 with TB_BOTTOM1 on page 4. This
         ' assumes stage 1 keeps its last page at index 4.
-        TB_TOP.SelectedIndex = 1
-        TB_BOTTOM1.SelectedIndex = 4
+        TB_TOP.SelectedIndex = TB_1ST
+        TB_BOTTOM1.SelectedIndex = TB_STK
     End Sub 'CMD_BACK_SUP2_Click
     Private Sub CMD_NEXT_SUP2_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_SUP2.Click
         TB_BOTTOM2.SelectedIndex = TB_BOTTOM2.SelectedIndex + 1
@@ -448,7 +448,7 @@ Partial Friend Class CalcRegRlf2Cut
     Private Sub CMD_NEXT_STK2_Click(sender As System.Object, e As System.EventArgs) Handles CMD_NEXT_STK2.Click
         ' Only the top index changes here. TB_BOTTOM2 keeps its page, so coming back via
         ' CMD_BACK_OUT sets it explicitly.
-        TB_TOP.SelectedIndex = 3
+        TB_TOP.SelectedIndex = TB_OUT
     End Sub 'CMD_NEXT_STK2_Click
 
 #End Region

@@ -88,7 +88,7 @@ Partial Class CalcRegRlf2Cut
             ' default button is No, so anything other than an explicit Yes stops the run.
             If ALLOW_EMPTY = 0 Then
                 If MsgBox("No Components Are Assigned To The Outlet Piping - Ignore & Continue...", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "LantaNia Error...") <> MsgBoxResult.Yes Then
-                    TB_TOP.SelectedIndex = 3
+                    TB_TOP.SelectedIndex = TB_OUT
                     COMP_OUTLET.Focus()
                     Calc_Normal_Outlet = -99
                     GoTo EXIT_CALC
@@ -99,7 +99,7 @@ Partial Class CalcRegRlf2Cut
         If CMP_CNT <> 0 Then
             If DPI <= 0.0# Or OP2 <= 0.0# Then
                 MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
-                TB_TOP.SelectedIndex = 3
+                TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
                 Calc_Normal_Outlet = -1
                 GoTo EXIT_CALC

@@ -51,14 +51,14 @@ On Error Resume Next
 			Case 1
 				TB_TOP.TabPages(TB_TOP.SelectedIndex).Text = "> 1st Stage <"
 				TB_BOTTOM1.Enabled = True
-				TB_BOTTOM1.SelectedIndex = 0
+				TB_BOTTOM1.SelectedIndex = TB_SUP
 				' Setting SelectedIndex to 0 raises no change event when it is already 0, so the
 				' handler is called directly to set up the bottom tabs.
 				TB_BOTTOM1_SelectedIndexChanged(TB_BOTTOM1, New System.EventArgs())
 			Case 2
 				TB_TOP.TabPages(TB_TOP.SelectedIndex).Text = "> 2nd Stage <"
 				TB_BOTTOM2.Enabled = True
-				TB_BOTTOM2.SelectedIndex = 0
+				TB_BOTTOM2.SelectedIndex = TB_SUP
 				TB_BOTTOM2_SelectedIndexChanged(TB_BOTTOM2, New System.EventArgs())
 			Case 3
 				TB_TOP.TabPages(TB_TOP.SelectedIndex).Text = "> Outlet Piping <"

@@ -78,13 +78,13 @@ Partial Friend Class CalcRegRlf2Cut
     ''' matches the overlay and focus tables in the inner tab handlers.
     ''' </summary>
     Private Sub LBL_SCH_SUP1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_SUP1.Click
-        TB_TOP.SelectedIndex = 1
+        TB_TOP.SelectedIndex = TB_1ST
         ' DoEvents lets the outer tab switch be processed before the inner index is set, because
         ' the inner handler focuses a control that sits on that page. If the inner tab already has
         ' this index, WinForms raises no SelectedIndexChanged, so nothing flashes and focus does
         ' not move.
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM1.SelectedIndex = 0
+        TB_BOTTOM1.SelectedIndex = TB_SUP
 
     End Sub
 
@@ -93,65 +93,65 @@ Partial Friend Class CalcRegRlf2Cut
     ''' them is on show.
     ''' </summary>
     Private Sub LBL_SCH_REG1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles IMG_REG1_FAIL.Click, LBL_SCH_REG1.Click, IMG_REG1_NORM.Click
-        TB_TOP.SelectedIndex = 1
+        TB_TOP.SelectedIndex = TB_1ST
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM1.SelectedIndex = 1
+        TB_BOTTOM1.SelectedIndex = TB_REG
 
     End Sub
 
     Private Sub LBL_SCH_INT1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_INT1.Click
-        TB_TOP.SelectedIndex = 1
+        TB_TOP.SelectedIndex = TB_1ST
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM1.SelectedIndex = 2
+        TB_BOTTOM1.SelectedIndex = TB_INT
 
     End Sub
 
     Private Sub LBL_SCH_RLF1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles IMG_RLF1_OPEN.Click, IMG_RLF1_NORM.Click, LBL_SCH_RLF1.Click
-        TB_TOP.SelectedIndex = 1
+        TB_TOP.SelectedIndex = TB_1ST
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM1.SelectedIndex = 3
+        TB_BOTTOM1.SelectedIndex = TB_RLF
 
     End Sub
 
     Private Sub LBL_SCH_STK1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_STK1.Click
-        TB_TOP.SelectedIndex = 1
+        TB_TOP.SelectedIndex = TB_1ST
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM1.SelectedIndex = 4
+        TB_BOTTOM1.SelectedIndex = TB_STK
 
     End Sub
 
     Private Sub LBL_SCH_SUP2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_SUP2.Click
-        TB_TOP.SelectedIndex = 2
+        TB_TOP.SelectedIndex = TB_2ND
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM2.SelectedIndex = 0
+        TB_BOTTOM2.SelectedIndex = TB_SUP
 
     End Sub
 
     Private Sub LBL_SCH_REG2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles IMG_REG2_FAIL.Click, IMG_REG2_NORM.Click, LBL_SCH_REG2.Click
-        TB_TOP.SelectedIndex = 2
+        TB_TOP.SelectedIndex = TB_2ND
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM2.SelectedIndex = 1
+        TB_BOTTOM2.SelectedIndex = TB_REG
 
     End Sub
 
     Private Sub LBL_SCH_INT2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_INT2.Click
-        TB_TOP.SelectedIndex = 2
+        TB_TOP.SelectedIndex = TB_2ND
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM2.SelectedIndex = 2
+        TB_BOTTOM2.SelectedIndex = TB_INT
 
     End Sub
 
     Private Sub LBL_SCH_RLF2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles IMG_RLF2_OPEN.Click, LBL_SCH_RLF2.Click, IMG_RLF2_NORM.Click
-        TB_TOP.SelectedIndex = 2
+        TB_TOP.SelectedIndex = TB_2ND
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM2.SelectedIndex = 3
+        TB_BOTTOM2.SelectedIndex = TB_RLF
 
     End Sub
 
     Private Sub LBL_SCH_STK2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_STK2.Click
-        TB_TOP.SelectedIndex = 2
+        TB_TOP.SelectedIndex = TB_2ND
         System.Windows.Forms.Application.DoEvents()
-        TB_BOTTOM2.SelectedIndex = 4
+        TB_BOTTOM2.SelectedIndex = TB_STK
 
     End Sub
 
@@ -160,7 +160,7 @@ Partial Friend Class CalcRegRlf2Cut
     ''' gets focus.
     ''' </summary>
     Private Sub LBL_SCH_OUT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LBL_SCH_OUT.Click
-        TB_TOP.SelectedIndex = 3
+        TB_TOP.SelectedIndex = TB_OUT
 
     End Sub
     ''' <summary>
