@@ -11,7 +11,7 @@ Partial Friend Class CalcRegRlf2Cut
     ''' </summary>
     Sub Calculate()
 
-        Dim reg_mode As Short
+        Dim ALLOW_EMPTY As Short
 
         ' Each run starts from a clean error state, so an earlier failed run doesn't carry over.
         CALC_ERR = 0
@@ -23,7 +23,7 @@ Partial Friend Class CalcRegRlf2Cut
         Call Clear_Form()
 
         'INITIALIZE LOCAL VARIABLES
-        reg_mode = PREF(12)
+        ALLOW_EMPTY = PREF(12)
 
         ' A negative return means the base conditions can't be used; focus moves to the base
         ' button and CALC_DONE is left as it was.
@@ -44,49 +44,49 @@ Partial Friend Class CalcRegRlf2Cut
 
                 ' A nonzero return from any mode routine skips Ck_Error and leaves CALC_DONE
                 ' unset.
-                If Calc_Fail_Single(reg_mode) <> 0 Then
+                If Calc_Fail_Single(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 1
 
-                If Calc_Fail_Fail_1(reg_mode) <> 0 Then
+                If Calc_Fail_Fail_1(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 2
 
-                If Calc_Normal_Normal(reg_mode) <> 0 Then
+                If Calc_Normal_Normal(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 3
 
-                If Calc_UpFail_DnNorm(reg_mode) <> 0 Then
+                If Calc_UpFail_DnNorm(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 4
 
-                If Calc_UpNorm_DnFail(reg_mode) <> 0 Then
+                If Calc_UpNorm_DnFail(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 5
 
-                If Calc_Normal_Max(reg_mode) <> 0 Then
+                If Calc_Normal_Max(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 6
 
-                If Calc_Fail_Fail_2(reg_mode) <> 0 Then
+                If Calc_Fail_Fail_2(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
             Case 7
 
-                If Calc_Fail_Fail_3(reg_mode) <> 0 Then
+                If Calc_Fail_Fail_3(ALLOW_EMPTY) <> 0 Then
                     Exit Sub
                 End If
 
