@@ -673,7 +673,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_MAXVEL_STK1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_STKS, VEL_LMT, 0))
         DAT_MAXVEL_STK1.Text = Format(V_STKS / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR) & TEMP_STR
         '
-        LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(&H80000008)
+        LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(WINDOW_TEXT)
 
         ' ************************************
         ' *** Check Regulator Flow Capacity ***
@@ -682,13 +682,13 @@ Partial Friend Class CalcRegRlf2Cut
         Select Case N_STAGE
 
             Case 1
-                ' &HFF& is pure red in the VB colour order; the label is reset to its normal
+                ' RED is pure red in the VB colour order; the label is reset to its normal
                 ' colour just before this check, so a shortfall from an earlier run does not stay
                 ' red.
-                LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(&HFF&)
+                LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(RED)
                 LBL_REG1.Text = "*** Insufficient Capacity - The Upstream Regulator Cannot Maintain Its Set Pressure"
             Case 2
-                LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(&HFF&)
+                LBL_REG1.ForeColor = FNCT_COLOR.Set_VB_Color(RED)
                 LBL_REG1.Text = "*** Insufficient Capacity - The Downstream Regulator Cannot Maintain Its Set Pressure"
             ' Neither regulator fell to or below its set pressure, so N_STAGE stayed 0.
             Case Else

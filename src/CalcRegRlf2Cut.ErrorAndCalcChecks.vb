@@ -17,12 +17,12 @@ Partial Friend Class CalcRegRlf2Cut
         'determine if any tab labels should be red
         COM_FLAG = 0
         BAD_FLAG = 0
-        ' ToOle returns the colour as a BGR integer, so 255 means red 255, green 0, blue 0. Only
+        ' ToOle returns the colour as a BGR integer, so RED (255) means red 255, green 0, blue 0. Only
         ' exactly pure red counts; a dark red such as (128,0,0) gives 128 and is not flagged.
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_SUP1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_SUP1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_SUP1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_SUP1.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_SUP1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_SUP1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_SUP1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_SUP1.ForeColor) = RED Then BAD_FLAG = 1
         ' BAD_FLAG collects any red field within one group, while COM_FLAG collects across the
         ' groups of the whole stage so the top tab is marked once after all five groups.
         If BAD_FLAG Then
@@ -30,35 +30,35 @@ Partial Friend Class CalcRegRlf2Cut
             TB_1ST_BAD(0) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_REG1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_REG1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG1.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_REG1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_REG1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_1ST_BAD(1) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_INT1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_INT1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_INT1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT1.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_INT1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_INT1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_INT1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_1ST_BAD(2) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_RLF1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_RLF1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF1.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_RLF1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_RLF1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_1ST_BAD(3) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_STK1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_STK1.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_STK1.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_STK1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_STK1.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_STK1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_1ST_BAD(4) = 1
@@ -71,44 +71,44 @@ Partial Friend Class CalcRegRlf2Cut
         ' TB_TOP_BAD(2).
         COM_FLAG = 0
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_SUP2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_SUP2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_SUP2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_SUP2.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_SUP2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_SUP2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_SUP2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_SUP2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_2ND_BAD(0) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_REG2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_REG2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG2.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_REG2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_REG2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_2ND_BAD(1) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_INT2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_INT2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_INT2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT2.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_INT2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_INT2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_INT2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_2ND_BAD(2) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_RLF2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_RLF2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF2.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_RLF2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_RLF2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_2ND_BAD(3) = 1
         End If
         BAD_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_STK2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_STK2.ForeColor) = 255 Then BAD_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_STK2.ForeColor) = 255 Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_STK2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_STK2.ForeColor) = RED Then BAD_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_STK2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
             TB_2ND_BAD(4) = 1
@@ -121,23 +121,23 @@ Partial Friend Class CalcRegRlf2Cut
         ' The downstream fields and the limit fields have no sub-tab array, so a single red one
         ' marks top tab 3 directly.
         COM_FLAG = 0
-        If System.Drawing.ColorTranslator.ToOle(DAT_INP_DOWN.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_Q_DOWN.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_DOWN.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_DOWN.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-        If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXC.ForeColor) = 255 Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INP_DOWN.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_Q_DOWN.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_DOWN.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_DOWN.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAXC.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAOP.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXA.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXC.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAOP.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXA.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXC.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAOP.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXA.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXC.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAOP.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXA.ForeColor) = RED Then COM_FLAG = 1
+        If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXC.ForeColor) = RED Then COM_FLAG = 1
         If COM_FLAG = 1 Then
             TB_TOP_BAD(3) = 1
         End If
@@ -146,33 +146,33 @@ Partial Friend Class CalcRegRlf2Cut
         ' only while visible, so a hidden red box never flags the tab.
         COM_FLAG = 0
         If DAT_REG1.Visible Then
-            If System.Drawing.ColorTranslator.ToOle(DAT_REG1.ForeColor) = 255 Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_REG1.ForeColor) = RED Then COM_FLAG = 1
         End If
         If DAT_RLFV1.Visible Then
-            If System.Drawing.ColorTranslator.ToOle(DAT_RLFV1.ForeColor) = 255 Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_RLFV1.ForeColor) = RED Then COM_FLAG = 1
         End If
         If DAT_REG2.Visible Then
-            If System.Drawing.ColorTranslator.ToOle(DAT_REG2.ForeColor) = 255 Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_REG2.ForeColor) = RED Then COM_FLAG = 1
         End If
         If DAT_RLFV2.Visible Then
-            If System.Drawing.ColorTranslator.ToOle(DAT_RLFV2.ForeColor) = 255 Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_RLFV2.ForeColor) = RED Then COM_FLAG = 1
         End If
         ' Any red limit box among these also marks top tab 4. For example, a red DAT_UP1_MAXC sets
         ' both TB_TOP_BAD(3) above and TB_TOP_BAD(4) here.
         For NDX = 306 To 318 Step 3
-            If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXA.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXC.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAOP.ForeColor) = 255 Then COM_FLAG = 1
-            If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXA.ForeColor) = 255 Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAXA.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAXC.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_UP1_MAOP.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXA.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAXC.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INT1_MAOP.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXA.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAXC.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_UP2_MAOP.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXA.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAXC.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_INT2_MAOP.ForeColor) = RED Then COM_FLAG = 1
+            If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXA.ForeColor) = RED Then COM_FLAG = 1
         Next
         ' As with tab 3, one red field is enough to set the flag, and nothing in this routine
         ' resets it.

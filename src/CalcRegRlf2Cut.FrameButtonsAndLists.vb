@@ -636,15 +636,15 @@ Partial Friend Class CalcRegRlf2Cut
         IMG_RLF2_NORM.Visible = False
         IMG_RLF2_OPEN.Visible = False
         '   set the default line colors
-        LN_SUPPLY1.BorderColor = Set_VB_Color(255)
+        LN_SUPPLY1.BorderColor = Set_VB_Color(RED)
         ' All seven line colours are reset before the Select. Modes 2 and 5 change no lines and
         ' therefore show exactly these defaults.
-        LN_INT1.BorderColor = Set_VB_Color(16711680)
-        LN_STACK1.BorderColor = Set_VB_Color(65280)
-        LN_SUPPLY2.BorderColor = Set_VB_Color(16711680)
-        LN_INT2.BorderColor = Set_VB_Color(16711680)
-        LN_STACK2.BorderColor = Set_VB_Color(65280)
-        LN_OUTLET.BorderColor = Set_VB_Color(16711680)
+        LN_INT1.BorderColor = Set_VB_Color(BLUE)
+        LN_STACK1.BorderColor = Set_VB_Color(GREEN)
+        LN_SUPPLY2.BorderColor = Set_VB_Color(BLUE)
+        LN_INT2.BorderColor = Set_VB_Color(BLUE)
+        LN_STACK2.BorderColor = Set_VB_Color(GREEN)
+        LN_OUTLET.BorderColor = Set_VB_Color(BLUE)
         '   determine the indicators and line colors based on the mode
         Select Case NDX
             ' Mode 0 shows both regulators failed and both relief valves open. LN_SUPPLY2 and
@@ -655,12 +655,12 @@ Partial Friend Class CalcRegRlf2Cut
                 IMG_REG2_FAIL.Visible = True
                 IMG_RLF1_OPEN.Visible = True
                 IMG_RLF2_OPEN.Visible = True
-                LN_INT1.BorderColor = Set_VB_Color(255)
-                LN_STACK1.BorderColor = Set_VB_Color(255)
-                LN_SUPPLY2.BorderColor = Set_VB_Color(16711680)
-                LN_INT2.BorderColor = Set_VB_Color(255)
-                LN_STACK2.BorderColor = Set_VB_Color(255)
-                LN_OUTLET.BorderColor = Set_VB_Color(16711680)
+                LN_INT1.BorderColor = Set_VB_Color(RED)
+                LN_STACK1.BorderColor = Set_VB_Color(RED)
+                LN_SUPPLY2.BorderColor = Set_VB_Color(BLUE)
+                LN_INT2.BorderColor = Set_VB_Color(RED)
+                LN_STACK2.BorderColor = Set_VB_Color(RED)
+                LN_OUTLET.BorderColor = Set_VB_Color(BLUE)
             ' Mode 1 matches mode 0 except that LN_SUPPLY2 and LN_OUTLET get 65535 instead of
             ' their default value. Modes 6 and 7 repeat mode 1 exactly.
             Case 1
@@ -669,12 +669,12 @@ Partial Friend Class CalcRegRlf2Cut
                 IMG_REG2_FAIL.Visible = True
                 IMG_RLF1_OPEN.Visible = True
                 IMG_RLF2_OPEN.Visible = True
-                LN_INT1.BorderColor = Set_VB_Color(255)
-                LN_STACK1.BorderColor = Set_VB_Color(255)
-                LN_SUPPLY2.BorderColor = Set_VB_Color(65535)
-                LN_INT2.BorderColor = Set_VB_Color(255)
-                LN_STACK2.BorderColor = Set_VB_Color(255)
-                LN_OUTLET.BorderColor = Set_VB_Color(65535)
+                LN_INT1.BorderColor = Set_VB_Color(RED)
+                LN_STACK1.BorderColor = Set_VB_Color(RED)
+                LN_SUPPLY2.BorderColor = Set_VB_Color(YELLOW)
+                LN_INT2.BorderColor = Set_VB_Color(RED)
+                LN_STACK2.BorderColor = Set_VB_Color(RED)
+                LN_OUTLET.BorderColor = Set_VB_Color(YELLOW)
             Case 2, 5
                 '   all indicators and lines that are voting should be shown
                 IMG_REG1_NORM.Visible = True
@@ -689,9 +689,9 @@ Partial Friend Class CalcRegRlf2Cut
                 IMG_REG2_NORM.Visible = True
                 IMG_RLF1_OPEN.Visible = True
                 IMG_RLF2_NORM.Visible = True
-                LN_INT1.BorderColor = Set_VB_Color(255)
-                LN_STACK1.BorderColor = Set_VB_Color(255)
-                LN_SUPPLY2.BorderColor = Set_VB_Color(65535)
+                LN_INT1.BorderColor = Set_VB_Color(RED)
+                LN_STACK1.BorderColor = Set_VB_Color(RED)
+                LN_SUPPLY2.BorderColor = Set_VB_Color(YELLOW)
             ' Mode 4 mirrors mode 3 for stage 2. It recolours LN_INT2, LN_STACK2 and LN_OUTLET.
             Case 4
                 '   reg 2 fail / Rlf on normal
@@ -699,21 +699,21 @@ Partial Friend Class CalcRegRlf2Cut
                 IMG_REG2_FAIL.Visible = True
                 IMG_RLF1_NORM.Visible = True
                 IMG_RLF2_OPEN.Visible = True
-                LN_INT2.BorderColor = Set_VB_Color(255)
-                LN_STACK2.BorderColor = Set_VB_Color(255)
-                LN_OUTLET.BorderColor = Set_VB_Color(65535)
+                LN_INT2.BorderColor = Set_VB_Color(RED)
+                LN_STACK2.BorderColor = Set_VB_Color(RED)
+                LN_OUTLET.BorderColor = Set_VB_Color(YELLOW)
             Case 6, 7
                 '   both reg fails / both relief on
                 IMG_REG1_FAIL.Visible = True
                 IMG_REG2_FAIL.Visible = True
                 IMG_RLF1_OPEN.Visible = True
                 IMG_RLF2_OPEN.Visible = True
-                LN_INT1.BorderColor = Set_VB_Color(255)
-                LN_STACK1.BorderColor = Set_VB_Color(255)
-                LN_SUPPLY2.BorderColor = Set_VB_Color(65535)
-                LN_INT2.BorderColor = Set_VB_Color(255)
-                LN_STACK2.BorderColor = Set_VB_Color(255)
-                LN_OUTLET.BorderColor = Set_VB_Color(65535)
+                LN_INT1.BorderColor = Set_VB_Color(RED)
+                LN_STACK1.BorderColor = Set_VB_Color(RED)
+                LN_SUPPLY2.BorderColor = Set_VB_Color(YELLOW)
+                LN_INT2.BorderColor = Set_VB_Color(RED)
+                LN_STACK2.BorderColor = Set_VB_Color(RED)
+                LN_OUTLET.BorderColor = Set_VB_Color(YELLOW)
         End Select
 
         ' Result controls are made visible again before the second Select, because modes 2 to 5
