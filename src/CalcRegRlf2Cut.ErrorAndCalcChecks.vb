@@ -27,7 +27,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' groups of the whole stage so the top tab is marked once after all five groups.
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_1ST_BAD(0) = 1
+            TB_1ST_BAD(TB_SUP) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_REG1.ForeColor) = RED Then BAD_FLAG = 1
@@ -35,7 +35,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_1ST_BAD(1) = 1
+            TB_1ST_BAD(TB_REG) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_INT1.ForeColor) = RED Then BAD_FLAG = 1
@@ -44,7 +44,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_1ST_BAD(2) = 1
+            TB_1ST_BAD(TB_INT) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_RLF1.ForeColor) = RED Then BAD_FLAG = 1
@@ -52,7 +52,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_1ST_BAD(3) = 1
+            TB_1ST_BAD(TB_RLF) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK1.ForeColor) = RED Then BAD_FLAG = 1
@@ -61,11 +61,11 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_STK1.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_1ST_BAD(4) = 1
+            TB_1ST_BAD(TB_STK) = 1
         End If
         ' Worked case: if only DAT_INP_STK1 is red, the STK1 group sets TB_1ST_BAD(4) and
         ' COM_FLAG, so top tab 1 is flagged here.
-        If COM_FLAG = 1 Then TB_TOP_BAD(1) = 1
+        If COM_FLAG = 1 Then TB_TOP_BAD(TB_1ST) = 1
 
         ' Both flags are reset before the second stage so first-stage results do not carry into
         ' TB_TOP_BAD(2).
@@ -77,7 +77,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_SUP2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_2ND_BAD(0) = 1
+            TB_2ND_BAD(TB_SUP) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_REG2.ForeColor) = RED Then BAD_FLAG = 1
@@ -85,7 +85,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_REG2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_2ND_BAD(1) = 1
+            TB_2ND_BAD(TB_REG) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_INT2.ForeColor) = RED Then BAD_FLAG = 1
@@ -94,7 +94,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_MAXVEL_INT2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_2ND_BAD(2) = 1
+            TB_2ND_BAD(TB_INT) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_RLF2.ForeColor) = RED Then BAD_FLAG = 1
@@ -102,7 +102,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_Q_RLF2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_2ND_BAD(3) = 1
+            TB_2ND_BAD(TB_RLF) = 1
         End If
         BAD_FLAG = 0
         If System.Drawing.ColorTranslator.ToOle(DAT_INP_STK2.ForeColor) = RED Then BAD_FLAG = 1
@@ -111,12 +111,12 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_OUTP_STK2.ForeColor) = RED Then BAD_FLAG = 1
         If BAD_FLAG Then
             COM_FLAG = 1
-            TB_2ND_BAD(4) = 1
+            TB_2ND_BAD(TB_STK) = 1
         End If
         ' Worked case: if only DAT_Q_STK2 is red, TB_2ND_BAD(4) and TB_TOP_BAD(2) become 1. The
         ' final loop then reaches index 2, provided entries 0 and 1 are still zero, and enables
         ' the timer.
-        If COM_FLAG = 1 Then TB_TOP_BAD(2) = 1
+        If COM_FLAG = 1 Then TB_TOP_BAD(TB_2ND) = 1
 
         ' The downstream fields and the limit fields have no sub-tab array, so a single red one
         ' marks top tab 3 directly.
@@ -139,7 +139,7 @@ Partial Friend Class CalcRegRlf2Cut
         If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXA.ForeColor) = RED Then COM_FLAG = 1
         If System.Drawing.ColorTranslator.ToOle(DAT_OUT_MAXC.ForeColor) = RED Then COM_FLAG = 1
         If COM_FLAG = 1 Then
-            TB_TOP_BAD(3) = 1
+            TB_TOP_BAD(TB_OUT) = 1
         End If
         If PREF(5) = 0 Then Exit Sub
         ' Top tab 4 is decided from the four boxes below and the limit boxes. The four boxes count
@@ -177,7 +177,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' As with tab 3, one red field is enough to set the flag, and nothing in this routine
         ' resets it.
         If (COM_FLAG = 1) Then
-            TB_TOP_BAD(4) = 1
+            TB_TOP_BAD(TB_COMP) = 1
         End If
         ' Scans from index 0 upwards and stops at the first flagged tab. If no flag is set, the
         ' timer is left unchanged rather than turned off, and TB_TOP_BAD needs an entry for every
