@@ -291,7 +291,7 @@ Partial Class CalcRegRlf2Cut
         ' area-unit factor. Other equations use the factor exactly as typed.
         Select Case FNCT_PROP.RLF(RELF_CODE1).EQ
             Case 12, 13, 14
-                FACTOR_RLF1 = CSng(CDbl(FACTOR_RLF1) * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF1.Text, 0))
+                FACTOR_RLF1 = CSng(FACTOR_RLF1 * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF1.Text, 0))
         End Select
 
         PUS_RLF1 = UNIT_LST_PUS_RLF1.Text
@@ -667,7 +667,7 @@ Partial Class CalcRegRlf2Cut
 
         Select Case FNCT_PROP.RLF(RELF_CODE2).EQ
             Case 12, 13, 14
-                FACTOR_RLF2 = CSng(CDbl(FACTOR_RLF2) * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF2.Text, 0))
+                FACTOR_RLF2 = CSng(FACTOR_RLF2 * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF2.Text, 0))
         End Select
 
         PUS_RLF2 = UNIT_LST_PUS_RLF2.Text
