@@ -250,7 +250,7 @@ Fnc_Exit:
                     ' enabled, so later selections take the first path.
                     Case 12, 13, 14, 20
                         If UNIT_LST_AUS.Enabled Then
-                            UNIT_LST_AUS_SelectedIndexChanged(UNIT_LST_AUS, DAT_CG, DAT_LST_RLF)
+                            Convert_Relief_Area_Unit(UNIT_LST_AUS, DAT_CG, DAT_LST_RLF)
                         Else
                             STR_AUS = Map_Rlf_Table_Aus(MakeStr(.AUS)) 'GET AREA
                             Set_List(UNIT_LST_AUS, STR_AUS)
@@ -289,11 +289,11 @@ Fnc_Exit:
     ''' Not bound to a control event. Select_Relief_Valve calls it with the unit list, factor box
     ''' and valve list of one relief stage.
     ''' </summary>
-    Private Sub UNIT_LST_AUS_SelectedIndexChanged(ByVal unit_lst_aus As ComboBox, ByVal dat_cg As TextBox, ByVal dat_lst_st As ComboBox)
+    Private Sub Convert_Relief_Area_Unit(ByVal unit_lst_aus As ComboBox, ByVal dat_cg As TextBox, ByVal dat_lst_rlf As ComboBox)
         Dim STR_AUS = "" 'relieving area
         Dim rlf_index As Short
         Dim conversion_factor As Double
-        rlf_index = CShort(Get_List_Itemdata(dat_lst_st))
+        rlf_index = CShort(Get_List_Itemdata(dat_lst_rlf))
 
         ' A negative item data value leaves the factor box unchanged, as does any equation code
         ' not listed below.

@@ -62,14 +62,14 @@ Partial Friend Class CalcRegRlf2Cut
     End Sub
 
     ''' <summary>
-    ''' Both relief valves share UNIT_LST_AUS_SelectedIndexChanged. Each passes its own unit combo,
+    ''' Both relief valves share Convert_Relief_Area_Unit. Each passes its own unit combo,
     ''' factor box and valve list, so any change to that helper affects both runs.
     ''' </summary>
     Private Sub UNIT_LST_AUS_RLF1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles UNIT_LST_AUS_RLF1.SelectedIndexChanged
-        Call UNIT_LST_AUS_SelectedIndexChanged(UNIT_LST_AUS_RLF1, DAT_FACTOR_RLF1, DAT_LST_RLF1)
+        Call Convert_Relief_Area_Unit(UNIT_LST_AUS_RLF1, DAT_FACTOR_RLF1, DAT_LST_RLF1)
     End Sub
     Private Sub UNIT_LST_AUS_RLF2_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles UNIT_LST_AUS_RLF2.SelectedIndexChanged
-        Call UNIT_LST_AUS_SelectedIndexChanged(UNIT_LST_AUS_RLF2, DAT_FACT_RLF2, DAT_LST_RLF2)
+        Call Convert_Relief_Area_Unit(UNIT_LST_AUS_RLF2, DAT_FACT_RLF2, DAT_LST_RLF2)
     End Sub
 
     ''' <summary>
