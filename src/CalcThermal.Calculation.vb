@@ -359,21 +359,21 @@ ERR_CALCULATE:
                 Call Clear_Share(APPFORM(18).STYLE)
 
                 With SHARED_PIPE_DATA
-                    .L = CStr(DAT_OL.Text)
-                    .LUS = CStr(UNIT_LST_LUS1.Text)
+                    .L = DAT_OL.Text
+                    .LUS = UNIT_LST_LUS1.Text
 
                     ' The installation temperature is shared as T1 and the minimum check
                     ' temperature as T2, copied as the raw box text in the displayed units.
-                    .T1 = CStr(DAT_TI.Text)
-                    .TUS = CStr(UNIT_LST_TUS.Text)
-                    .T2 = CStr(DAT_TMIN.Text)
+                    .T1 = DAT_TI.Text
+                    .TUS = UNIT_LST_TUS.Text
+                    .T2 = DAT_TMIN.Text
 
-                    .SMYS = CStr(DAT_SMYS.Text)
-                    .SUS = CStr(UNIT_LST_SUS1.Text)
-                    .PSMYS = CStr(DAT_PSMYS.Text)
+                    .SMYS = DAT_SMYS.Text
+                    .SUS = UNIT_LST_SUS1.Text
+                    .PSMYS = DAT_PSMYS.Text
 
-                    .MOE = CStr(DAT_MOE.Text)
-                    .MUS = CStr(UNIT_LST_SUS2.Text)
+                    .MOE = DAT_MOE.Text
+                    .MUS = UNIT_LST_SUS2.Text
 
                 End With
 
