@@ -126,16 +126,16 @@ Partial Friend Class CalcCone
     End Sub
     ''' <summary>
     ''' On losing focus, this copies the current inputs and units as raw text into SHARED_METER_DATA
-    ''' for other calculator forms. Form 23 is recorded as the source.
+    ''' for other calculator forms. FORMNO is recorded as the source.
     ''' </summary>
     Private Sub CalcCone_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK Then Exit Sub
         ' Sharing is skipped when the form is being cancelled or when PREF(2) is 0. The same
         ' PREF(2) gate controls whether Paint reads shared data back.
         If PREF(2) = 0 Then Exit Sub
-        SHARED_FORMNO = 23
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        FNCT_SHARED.Clear_Share(APPFORM(23).STYLE)
+        FNCT_SHARED.Clear_Share(APPFORM(FORMNO).STYLE)
         ' Values are copied as displayed text with no parsing, so an empty or invalid box is
         ' shared as-is.
         With SHARED_METER_DATA
@@ -190,9 +190,9 @@ Partial Friend Class CalcCone
         FORM_LOADING = 1
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
-        FNCT_FORMS.Place_Form(Me, 23, 1 / 2, 1 / 2, 1, 0)
+        FNCT_FORMS.Place_Form(Me, FORMNO, 1 / 2, 1 / 2, 1, 0)
         FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
-        APPFORM(23).STYLE = 5
+        APPFORM(FORMNO).STYLE = 5
         ' All unit and property lists are filled before Form_Initialize runs.
         FNCT_LIST.Make_List_Prop(DAT_LST_TUBE, "PIPE", -1)
         FNCT_LIST.Make_List_Units(UNIT_LST_DUS, "DUS", -1)
@@ -230,7 +230,7 @@ Partial Friend Class CalcCone
     Private Sub CalcCone_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The file name is FRM_INI_PATH followed directly by the form's Name and ".ini".
         If CANCEL_OK = 0 Then Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-        FNCT_FORMS.Save_Form(Me, 23, 0, 1)
+        FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
         BASE_BLOCK = 0
         Try
             form_calc_table.close()
@@ -245,9 +245,9 @@ Partial Friend Class CalcCone
 
         If FIRST_PAINT Then
             If PREF(2) Then
-                ' Ck_Shared_Form(23) picks the action. 0 does nothing, 2 hands the form to
+                ' Ck_Shared_Form(FORMNO) picks the action. 0 does nothing, 2 hands the form to
                 ' Set_Shared_Form, and any other value copies the meter-run fields below.
-                Select Case FNCT_SHARED.Ck_Shared_Form(23)
+                Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
 
                     Case 0     'Nothing
 

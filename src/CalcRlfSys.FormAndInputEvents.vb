@@ -80,9 +80,9 @@ Partial Friend Class CalcRlfSys
 
         If CANCEL_OK <> 0 Then Exit Sub
         If PREF(2) = 0 Then Exit Sub
-        SHARED_FORMNO = 38
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        Call Clear_Share(APPFORM(38).STYLE)
+        Call Clear_Share(APPFORM(FORMNO).STYLE)
         With SHARED_STA_DATA
             ' STA_TYPE 3 falls in all three Select Case groups in Paint, so every block written
             ' here can be restored by this form.
@@ -151,12 +151,12 @@ Partial Friend Class CalcRlfSys
             TB_BAD(I) = 0
         Next I
 
-        Call Place_Form(Me, 38, 0.5, 0.5, 1, 0)
+        Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        ' Style 2 is set before any Deactivate can pass APPFORM(38).STYLE to Clear_Share.
-        APPFORM(38).STYLE = 2
+        ' Style 2 is set before any Deactivate can pass APPFORM(FORMNO).STYLE to Clear_Share.
+        APPFORM(FORMNO).STYLE = 2
 
         ' The drop-down lists and unit lists are filled before Form_Initialize, so stored
         ' selections can be matched against their items.
@@ -199,8 +199,8 @@ Partial Friend Class CalcRlfSys
         FIRST_PAINT = -1
         OK_A_LIST = -1
         FORM_LOADING = 0
-        ' Restores the tab that was last selected, as stored in APPFORM(38).TAB_IDX.
-        TAB.SelectedIndex = APPFORM(38).TAB_IDX
+        ' Restores the tab that was last selected, as stored in APPFORM(FORMNO).TAB_IDX.
+        TAB.SelectedIndex = APPFORM(FORMNO).TAB_IDX
     End Sub
     ''' <summary>
     ''' On the first paint after Load, loads shared station data into the form, then clears
@@ -217,7 +217,7 @@ Partial Friend Class CalcRlfSys
 
         If PREF(2) = 0 Then GoTo 99
 
-        SH_FORM = Ck_Shared_Form(38)
+        SH_FORM = Ck_Shared_Form(FORMNO)
         If SH_FORM = 0 Then
         ElseIf SH_FORM = 2 Then
             Call Set_Shared_Form(Me)

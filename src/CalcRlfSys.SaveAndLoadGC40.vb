@@ -16,7 +16,7 @@ Partial Class CalcRlfSys
             FILE = FRM_INI_PATH & Me.Name & ".ini"
             Save_Data(FILE)
         End If
-        Call FNCT_FORMS.Save_Form(Me, 38, TAB.SelectedIndex, 1)
+        Call FNCT_FORMS.Save_Form(Me, FORMNO, TAB.SelectedIndex, 1)
         BASE_BLOCK = False
 
     End Sub

@@ -30,11 +30,11 @@ Partial Friend Class CalcService
             '... sharing not enabled, exit....
             Exit Sub
         End If
-        ' Form number 59 is the same index this form uses with Place_Form, APPFORM, Ck_Shared_Form
+        ' FORMNO is the same index this form uses with Place_Form, APPFORM, Ck_Shared_Form
         ' and Save_Form, so the shared data is tagged as coming from here.
-        FNCT_SHARED.SHARED_FORMNO = 59
+        FNCT_SHARED.SHARED_FORMNO = FORMNO
         FNCT_SHARED.SHARED_FORM = Me
-        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(59).STYLE)
+        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)
 
         With FNCT_SHARED.SHARED_PIPE_DATA
             .CODE = DAT_LST_D.Text
@@ -94,11 +94,11 @@ Partial Friend Class CalcService
 
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        Call FNCT_FORMS.Place_Form(Me, 59, 0.5F, 0.5F, 1, 0)
+        Call FNCT_FORMS.Place_Form(Me, FORMNO, 0.5F, 0.5F, 1, 0)
 
         Call FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        APPFORM(59).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         '-------------Load UNIT controls--------------------
         Call FNCT_LIST.Make_List_Units(UNIT_LST_PUS, "PUS", -1)
@@ -174,7 +174,7 @@ Partial Friend Class CalcService
             If PREF(2) <> 0 Then
                 ' Ck_Shared_Form decides the direction. On 0 nothing is done, on 2 this form's
                 ' data is sent out, and any other result loads this form from SHARED_PIPE_DATA.
-                Select Case FNCT_SHARED.Ck_Shared_Form(59)
+                Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
 
                     Case 0
                         'Nothing to share
@@ -298,7 +298,7 @@ Partial Friend Class CalcService
             Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
         End If
 
-        Call FNCT_FORMS.Save_Form(Me, 59, 0, 1)
+        Call FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
 
         BASE_BLOCK = False
 

@@ -73,14 +73,14 @@ Partial Friend Class CalcTable
 		' Set to 1 while this window is open; FormClosed sets it back to 0.
 		BASE_BLOCK = 1
 		CMD_CALC.Text = "*** Ca&lculate ***"
-		Call Place_Form(Me, 115, 0.5!, 0.5!, 1, 0)
+		Call Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 		Call Enable_Help_CMD(Name, CMD_HELP)
 		
 		calc_table_idx_l = calc_table_idx
 		
 		Call Set_Up_Table()
 		
-		APPFORM(115).STYLE = 2
+		APPFORM(FORMNO).STYLE = 2
 		
 		Call Make_Grid()
 		
@@ -115,7 +115,7 @@ Partial Friend Class CalcTable
 			Call Save_Data_Ini(FRM_INI_PATH & INI_FILE & ".ini")
 		End If
 		
-		Call Save_Form(Me, 115, 0, 1)
+		Call Save_Form(Me, FORMNO, 0, 1)
 		BASE_BLOCK = 0
 		' If no graph was ever opened, Graph_Form is Nothing and Close throws; the empty Catch
 		' lets closing finish.

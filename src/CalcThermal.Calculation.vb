@@ -350,13 +350,13 @@ ERR_CALCULATE:
             ' Sharing runs only when the form was not cancelled and PREF(2) is nonzero.
             If PREF(2) <> 0 Then 'Perform Pipe Data Sharing Only If Selected
 
-                SHARED_FORMNO = 18
+                SHARED_FORMNO = FORMNO
 
                 SHARED_FORM = Me
 
-                ' The form number 18 is used both for SHARED_FORMNO and for the style passed to
+                ' FORMNO is used both for SHARED_FORMNO and for the style passed to
                 ' Clear_Share, so the two must stay in step.
-                Call Clear_Share(APPFORM(18).STYLE)
+                Call Clear_Share(APPFORM(FORMNO).STYLE)
 
                 With SHARED_PIPE_DATA
                     .L = DAT_OL.Text

@@ -3,7 +3,7 @@ Partial Friend Class CalcThermal
 
     ''' <summary>
     ''' The steps run in order: reset the state flags, build the unit lists, set the number formats,
-    ''' call Form_Initialize, colour the result boxes, then clear FORM_LOADING. Index 18 is used
+    ''' call Form_Initialize, colour the result boxes, then clear FORM_LOADING. FORMNO is used
     ''' here and in Paint and FormClosed, so all of them address the same form slot.
     ''' </summary>
     Private Sub CalcThermal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -19,13 +19,13 @@ Partial Friend Class CalcThermal
         CMD_CALC.Text = "*** Ca&lculate ***"
 
         'locate form on the screen
-        Place_Form(Me, 18, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         'set the help ID and make a call to Windows Help
         Enable_Help_CMD(Name, CMD_HELP)
 
         'set the form style
-        APPFORM(18).Style = 1
+        APPFORM(FORMNO).Style = 1
 
         ' The lists must be filled before Form_Initialize or any loader calls Set_List on them.
         Make_List_Units(UNIT_LST_LUS1, "LUS", -1)
@@ -78,7 +78,7 @@ Partial Friend Class CalcThermal
                 ' Nothing is copied unless the PREF(2) preference is set.
                 If PREF(2) Then
                     ' shared form data
-                    Select Case Ck_Shared_Form(18)
+                    Select Case Ck_Shared_Form(FORMNO)
                         ' A result of 2 hands the whole form to Set_Shared_Form, and 0 leaves the
                         ' fields untouched.
                         Case 2
@@ -486,6 +486,6 @@ SAVE_ERR:
             INI_FILE = FRM_INI_PATH & Name & ".ini"
             Save_Data(INI_FILE)
         End If
-        Save_Form(Me, 18, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
     End Sub
 End Class

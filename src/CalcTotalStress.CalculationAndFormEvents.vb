@@ -162,10 +162,10 @@ BAD_CALC:
 		If CANCEL_OK Then Exit Sub
 		If PREF(2) = 0 Then Exit Sub
 
-		' Index 96 is this form's slot in APPFORM, Place_Form and Save_Form.
-		SHARED_FORMNO = 96
+		' FORMNO is this form's slot in APPFORM, Place_Form and Save_Form.
+		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
-		Clear_Share(APPFORM(96).STYLE)
+		Clear_Share(APPFORM(FORMNO).STYLE)
 		With SHARED_PIPE_DATA
 			.HOOP = DAT_HOOP.Text
 			.PUS = UNIT_LST_SUS.Text
@@ -186,11 +186,11 @@ BAD_CALC:
 
 		CALC_DONE = 0
 		CMD_CALC.Text = "*** Ca&lculate ***"
-		Place_Form(Me, 96, 0.5!, 0.5!, 1, 0)
+		Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 
 		Enable_Help_CMD(Me.Name, CMD_HELP)
 
-		APPFORM(96).STYLE = 1
+		APPFORM(FORMNO).STYLE = 1
 
 		Make_List_Units(UNIT_LST_SUS, "PUS", -1)
 		Make_List_Units(UNIT_LST_TUS, "TUS", -1)
@@ -227,7 +227,7 @@ BAD_CALC:
 				With SHARED_PIPE_DATA
 					' A result of 0 takes nothing and 2 hands the form to Set_Shared_Form. Any
 					' other result copies each non-empty shared value together with its unit.
-					Select Case Ck_Shared_Form(96)
+					Select Case Ck_Shared_Form(FORMNO)
 						Case 0
 						Case 2
 							Set_Shared_Form(Me)
@@ -261,7 +261,7 @@ BAD_CALC:
 		' saved.
 		If CANCEL_OK = False Then Save_Data((FRM_INI_PATH & Me.Name & ".ini"))
 
-		Save_Form(Me, 96, 0, 1)
+		Save_Form(Me, FORMNO, 0, 1)
 	End Sub
 
 	''' <summary>
