@@ -146,9 +146,9 @@ Partial Class CalcCone
 		' CALC_ITEM comes from the Tag of the label picked in Calc_Click: 1 is cone diameter, 2 is
 		' differential pressure, 3 is flow rate.
 		Select Case CALC_ITEM
-			Case 1 : stype = "ORF"
-			Case 2 : stype = "DP"
-			Case 3 : stype = "Q"
+			Case CALC_ITEM_CONE : stype = "ORF"
+			Case CALC_ITEM_DP : stype = "DP"
+			Case CALC_ITEM_Q : stype = "Q"
 			Case Else : MsgBox("No Item Selected For Calculation.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
 		End Select
 
@@ -159,23 +159,23 @@ Partial Class CalcCone
 		End If
 		' The item being calculated is exempt from its own input check, since its field will be
 		' overwritten. The cone must also be strictly smaller than the tube bore.
-		If cone_d <= 0 And CALC_ITEM <> 1 Then
+		If cone_d <= 0 And CALC_ITEM <> CALC_ITEM_CONE Then
 			MsgBox("Unacceptable Cone Diameter Size Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			DAT_CONE.Focus()
 			Exit Sub
 		End If
-		If cone_d >= tube_d And CALC_ITEM <> 1 Then
+		If cone_d >= tube_d And CALC_ITEM <> CALC_ITEM_CONE Then
 			MsgBox("Unacceptable Cone Diameter Size Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			DAT_CONE.Focus()
 			Exit Sub
 		End If
 
-		If dp <= 0 And CALC_ITEM <> 2 Then
+		If dp <= 0 And CALC_ITEM <> CALC_ITEM_DP Then
 			MsgBox("Unacceptable Differential Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			DAT_DP.Focus()
 			Exit Sub
 		End If
-		If q <= 0 And CALC_ITEM <> 3 Then
+		If q <= 0 And CALC_ITEM <> CALC_ITEM_Q Then
 			MsgBox("Unacceptable Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			DAT_Q.Focus()
 			Exit Sub
@@ -232,7 +232,7 @@ Partial Class CalcCone
 				' The table title uses the cone value and unit exactly as typed, not the converted
 				' diameter.
 				calc_tbl_tbl_name = "Capacity Table For: " & pcode & ", Cone Diameter = " & FNCT_CVAL.CVal(DAT_CONE.Text) & " " & UNIT_LST_DUS.Text & ", " & calc_tbl_calc_method_str
-				calc_table_idx = 7
+				calc_table_idx = CALC_TABLE_CONE
 				If FNCT_CALCFACT.Pus_Is_Abs(UNIT_LST_PUS.Text) Then
 					calc_tbl_units_are_abs = True
 				Else
@@ -260,7 +260,7 @@ Partial Class CalcCone
 				DAT_OTHER.Text = DETAIL
 
 				Select Case CALC_ITEM
-					Case 1
+					Case CALC_ITEM_CONE
 						' The cone result is converted back to the display unit. Its size relative
 						' to the tube bore is then checked only as a warning; the computed value
 						' stays in the field.
@@ -283,9 +283,9 @@ Partial Class CalcCone
 									MsgBox("Flow Out-Of-Range. The Required Cone Diameter Size Is Outside The Range Of 10 To 75 Of The Meter Tube Size.", MsgBoxStyle.Exclamation, "LantaNia Error...")
 								End If
 						End Select
-					Case 2
+					Case CALC_ITEM_DP
 						DAT_DP.Text = Format(dp / dp_fact, FNCT_DEC.DEC(10).FORMAT_STR)
-					Case 3
+					Case CALC_ITEM_Q
 						DAT_Q.Text = Format(q / q_fact, FNCT_DEC.DEC(6).FORMAT_STR)
 				End Select
 
@@ -341,7 +341,7 @@ CALC_ERR:
 
 		' The capacity-table menu entry is enabled only when flow rate is the calculated item.
 		Select Case CALC_ITEM
-			Case 3
+			Case CALC_ITEM_Q
 				MENU_CALC_TABLE.Enabled = True
 			Case Else
 				MENU_CALC_TABLE.Enabled = False

@@ -183,7 +183,7 @@ Partial Friend Class CalcCone
         CALC_OK = 0
         ' Set to 1 here and back to 0 in FormClosed.
         BASE_BLOCK = 1
-        CALC_ITEM = 1
+        CALC_ITEM = CALC_ITEM_CONE
         ZF = 1.0#
         ' Raised before any list is filled, so selection events fired during setup reach
         ' Clear_Form while it returns early.

@@ -90,11 +90,11 @@ Partial Friend Class CalcCone
         Select Case CALC_ITEM
             ' Calc_Click presets which label and field act as the output; a saved value other than
             ' 1, 2 or 3 matches no case and presets nothing.
-            Case 1
+            Case CALC_ITEM_CONE
                 Calc_Click(CALC_LBL_CONE, DAT_CONE)
-            Case 2
+            Case CALC_ITEM_DP
                 Calc_Click(CALC_LBL_DP, DAT_DP)
-            Case 3
+            Case CALC_ITEM_Q
                 Calc_Click(CALC_LBL_Q, DAT_Q)
         End Select
 

@@ -119,13 +119,13 @@ Partial Friend Class CalcCone
 		' than entered. The IGNORED warning can only appear when the calculation was completed.
 		If CALC_DONE Then
 			Select Case CALC_ITEM
-				Case 1
+				Case CALC_ITEM_CONE
 					FNCT_PRINT.Do_Print_Notes("The Cone Diameter Size value was calculated.", 0, 1, 0)
 
-				Case 2
+				Case CALC_ITEM_DP
 					FNCT_PRINT.Do_Print_Notes("The Differential Pressure valuewas calculated.", 0, 1, 0)
 
-				Case 3
+				Case CALC_ITEM_Q
 					FNCT_PRINT.Do_Print_Notes("The Flow Rate value was calculated.", 0, 1, 0)
 			End Select
 
@@ -356,13 +356,13 @@ PROC_ERR:
 		Input(DFile, CALC_ITEM)
 
 		Select Case CALC_ITEM
-			Case 1
+			Case CALC_ITEM_CONE
 				Calc_Click(CALC_LBL_CONE, DAT_CONE)
 
-			Case 2
+			Case CALC_ITEM_DP
 				Calc_Click(CALC_LBL_DP, DAT_DP)
 
-			Case 3
+			Case CALC_ITEM_Q
 				Calc_Click(CALC_LBL_Q, DAT_Q)
 		End Select
 

@@ -324,7 +324,7 @@ Partial Friend Class CalcRlfSys
         ' trial flows and working forwards. Any other value leaves calc_code_up at zero, which
         ' ends in the error message below.
         Select Case CALC_ITEM
-            Case 2 'Calculate Inlet Pressure From User Defined Flow Rate Value.
+            Case CALC_ITEM_P 'Calculate Inlet Pressure From User Defined Flow Rate Value.
                 ' Check The Upstream Flow Rate Value.
                 If q_up < 0 Then
                     MsgBox("Unacceptable Upstream Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -450,7 +450,7 @@ Partial Friend Class CalcRlfSys
                 ' This is reached only when no supply velocity check failed.
                 calc_code_up = 1
 
-            Case 5 'Calculate Flow Rate From User Defined Inlet Pressure Value.
+            Case CALC_ITEM_Q 'Calculate Flow Rate From User Defined Inlet Pressure Value.
                 ' Check The Inlet Supply Pressure Value.
                 If pin_nom_up < 0 Then
                     MsgBox("Unacceptable Inlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -730,7 +730,7 @@ Partial Friend Class CalcRlfSys
 
             ' Display Calculated Relief Valve Values.
 
-            If CALC_ITEM = 2 Then
+            If CALC_ITEM = CALC_ITEM_P Then
                 ' The mode's unknown is written back into its input box in the user's unit: the
                 ' inlet pressure for mode 2, the flow for mode 5.
                 DAT_PIN_UP.Text = Format(pin_nom_up / c_cust_fact, FNCT_DEC.DEC(10).FORMAT_STR) 'Update Upstream Inlet Pressure Display.
@@ -830,7 +830,7 @@ Partial Friend Class CalcRlfSys
 
 
             ' Calculate The Capacity Requirements.
-            If (CALC_ITEM = 2) Then DAT_CAP_REQ.Text = Format((q_up - q_dn) / c_q_fact, FNCT_DEC.DEC(6).FORMAT_STR)
+            If (CALC_ITEM = CALC_ITEM_P) Then DAT_CAP_REQ.Text = Format((q_up - q_dn) / c_q_fact, FNCT_DEC.DEC(6).FORMAT_STR)
 
             ' Calculate The Capacity Of The No. Of Relief Valves.
 
@@ -842,7 +842,7 @@ Partial Friend Class CalcRlfSys
 
             ' pin_rlf now holds the displayed build-up pressure in the user's unit: the valve
             ' inlet in flow mode, the supply inlet in pressure mode.
-            If CALC_ITEM <> 2 Then
+            If CALC_ITEM <> CALC_ITEM_P Then
                 pin_rlf = pin_rlf / c_cust_fact
             Else
                 pin_rlf = pin_nom_up / c_cust_fact

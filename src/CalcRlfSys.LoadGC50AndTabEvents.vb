@@ -172,9 +172,9 @@ Partial Friend Class CalcRlfSys
         Input(I, CALC_ITEM)
 
         Select Case CALC_ITEM 'FORCE THE SET CALC AP OPTIONS
-            Case 2 'MAINTAIN ABSOLUTE PRESSURE
+            Case CALC_ITEM_P 'MAINTAIN ABSOLUTE PRESSURE
                 Calc_Click(CALC_LBL_PIN_UP, DAT_PIN_UP)
-            Case 5 'CUT RATE 
+            Case CALC_ITEM_Q 'CUT RATE 
                 Calc_Click(CALC_LBL_Q_UP, DAT_Q_UP)
         End Select
 

@@ -136,9 +136,9 @@ Partial Friend Class CalcRlfSys
         ' nothing.
         Input(ffree, CALC_ITEM)
         Select Case CALC_ITEM
-            Case 2              'PIN_UP...
+            Case CALC_ITEM_P              'PIN_UP...
                 Calc_Click(CALC_LBL_PIN_UP, DAT_PIN_UP)
-            Case 5
+            Case CALC_ITEM_Q
                 Calc_Click(CALC_LBL_Q_UP, DAT_Q_UP)
             Case Else
         End Select
@@ -419,7 +419,7 @@ PRINTOUT:
 
         ' DAT_CAP_REQ is marked along with the chosen field only when CALC_ITEM is 2, the inlet
         ' pressure case; for any other value it is unmarked.
-        If Not (CALC_ITEM = 2) Then     'TOGGLE BASED ON OUTPUT OPTION...
+        If Not (CALC_ITEM = CALC_ITEM_P) Then     'TOGGLE BASED ON OUTPUT OPTION...
             Set_Calc(DAT_CAP_REQ, 0, 0, TT)
         Else
             Set_Calc(DAT_CAP_REQ, 1, 0, TT)

@@ -247,11 +247,11 @@ Partial Class CalcRlfSys
         ' 5 and selects the flow label. Any other value is kept as read and no Calc_Click runs.
         Select Case CALC_ITEM
             Case 0
-                CALC_ITEM = 2
+                CALC_ITEM = CALC_ITEM_P
                 Calc_Click(CALC_LBL_PIN_UP, DAT_PIN_UP)
 
             Case 1
-                CALC_ITEM = 5
+                CALC_ITEM = CALC_ITEM_Q
                 Calc_Click(CALC_LBL_Q_UP, DAT_Q_UP)
 
         End Select

@@ -205,8 +205,8 @@ Partial Class CalcRlfSys
         ' inlet pressure note and 5 the flow rate note, while any other value prints neither.
         If CALC_DONE Then
             Select Case CALC_ITEM
-                Case 2 : Call FNCT_PRINT.Do_Print_Notes("The Inlet Pressure value was calculated.", 0.0, LPRT, 0)
-                Case 5 : Call FNCT_PRINT.Do_Print_Notes("The Flow Rate value was calculated.", 0.0, LPRT, 0)
+                Case CALC_ITEM_P : Call FNCT_PRINT.Do_Print_Notes("The Inlet Pressure value was calculated.", 0.0, LPRT, 0)
+                Case CALC_ITEM_Q : Call FNCT_PRINT.Do_Print_Notes("The Flow Rate value was calculated.", 0.0, LPRT, 0)
             End Select
             FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 
