@@ -216,9 +216,9 @@ Partial Friend Class CalcCone
             .SelectedIndex = 0
         End With
         FNCT_FORMS.Form_Initialize(Me, VER_NO, FRM_INI_PATH)
-        DAT_VELTUBE.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_VELTHROAT.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_OTHER.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
+        DAT_VELTUBE.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_VELTHROAT.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_OTHER.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
         ' Cleared in the first Paint, which is where shared data is applied.
         FIRST_PAINT = -1
         FORM_LOADING = 0

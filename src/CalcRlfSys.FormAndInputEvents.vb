@@ -179,22 +179,22 @@ Partial Friend Class CalcRlfSys
 
         ' None of these boxes are among the input fields handled by the TextChanged, Enter or
         ' KeyPress handlers. They are all given the same back color.
-        DAT_OUTP_UP.BackColor = Set_VB_Color(8454143)
-        DAT_MAXV_UP.BackColor = Set_VB_Color(8454143)
-        DAT_INP_V.BackColor = Set_VB_Color(8454143)
-        DAT_OUTP_V.BackColor = Set_VB_Color(8454143)
-        DAT_Q_V.BackColor = Set_VB_Color(8454143)
-        DAT_STATUS.BackColor = Set_VB_Color(8454143)
-        DAT_INP_STK.BackColor = Set_VB_Color(8454143)
-        DAT_Q_STK.BackColor = Set_VB_Color(8454143)
-        DAT_MAXV_STK.BackColor = Set_VB_Color(8454143)
-        DAT_MAXV_CALC.BackColor = Set_VB_Color(8454143)
-        DAT_CAP_CALC.BackColor = Set_VB_Color(8454143)
-        DAT_BUILD_CALC.BackColor = Set_VB_Color(8454143)
-        DAT_OUTV_V.BackColor = Set_VB_Color(8454143)
-        DAT_OUP_STK1.BackColor = Set_VB_Color(8454143)
-        DAT_OUTT_V.BackColor = Set_VB_Color(8454143)
-        DAT_SIZEF.BackColor = Set_VB_Color(8454143)
+        DAT_OUTP_UP.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_MAXV_UP.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_INP_V.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_OUTP_V.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_Q_V.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_STATUS.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_INP_STK.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_Q_STK.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_MAXV_STK.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_MAXV_CALC.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_CAP_CALC.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_BUILD_CALC.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_OUTV_V.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_OUP_STK1.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_OUTT_V.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_SIZEF.BackColor = Set_VB_Color(CALC_COLOR)
         ' FIRST_PAINT = -1 makes the next Paint do its one-time shared-data load.
         FIRST_PAINT = -1
         OK_A_LIST = -1

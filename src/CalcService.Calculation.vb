@@ -702,7 +702,7 @@ Partial Friend Class CalcService
 
         ' CHECK EFV RESET TIME CALC
 
-        DAT_QMAX_EFV.ForeColor = Set_VB_Color(&H80000008)
+        DAT_QMAX_EFV.ForeColor = Set_VB_Color(WINDOW_TEXT)
         Dim EROR As String
         ' The DAT_QMAX_EFV field shows the bypass flow MINSEV_EFV. Both it and the reset field
         ' are blank whenever EFVRESET is negative, which covers a missing EFV file (-1) and a
@@ -713,13 +713,13 @@ Partial Friend Class CalcService
             DAT_QMAX_EFV.Text = Format(MINSEV_EFV / Qf, DEC(6).FORMAT_STR) & " " & QUS
         End If
 
-        DAT_RESET_EFV.ForeColor = Set_VB_Color(&H80000008)
+        DAT_RESET_EFV.ForeColor = Set_VB_Color(WINDOW_TEXT)
         If EFVRESET < 0 Then
             DAT_RESET_EFV.Text = "*Not Calculated*"
         Else
             DAT_RESET_EFV.Text = Format(EFVRESET, DEC(34).FORMAT_STR) & " Seconds"
         End If ' EFVRESET < 0
-        DAT_MINTRIP.ForeColor = Set_VB_Color(&H80000008)
+        DAT_MINTRIP.ForeColor = Set_VB_Color(WINDOW_TEXT)
         ' The trip checks run only when the file gave a positive QMIN_EFV. The two warnings
         ' are independent, so both can appear in one run, and each turns DAT_MINTRIP red.
         If QMIN_EFV > 0 Then
@@ -744,7 +744,7 @@ Partial Friend Class CalcService
         End If
 
         ' CHECK QMAX FOR EFV
-        DAT_MAXTRIP.ForeColor = Set_VB_Color(&H80000008)
+        DAT_MAXTRIP.ForeColor = Set_VB_Color(WINDOW_TEXT)
         If QMIN_EFV > 0 And QMAX_EFV > 0 Then
             ' The maximum-trip warning fires only when MINLD lies strictly between QMIN_EFV
             ' and QMAX_EFV. With QMIN 100 and QMAX 300, a MINLD of 200 warns and 350 does not.
@@ -763,7 +763,7 @@ Partial Friend Class CalcService
         Else
             DAT_MAXTRIP.Text = "*Not Calculated*"
         End If
-        DAT_LMAX.ForeColor = Set_VB_Color(&H80000008)
+        DAT_LMAX.ForeColor = Set_VB_Color(WINDOW_TEXT)
         ' The protected length appears only when it is positive. Its colour comes from
         ' comparing the service length L with it.
         If CALCULATED_EFV_Length > 0 Then

@@ -150,15 +150,15 @@ Partial Friend Class CalcService
 
         ' These nine read-only result boxes get a fixed back color. They are the same nine boxes
         ' that Clear_Form empties whenever an input changes.
-        DAT_DP.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_EQL.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_LMAX.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_MAXTRIP.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_MINTRIP.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_PIPESIZE.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_QMAX_EFV.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_QMIN_SEV.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
-        DAT_RESET_EFV.BackColor = FNCT_COLOR.Set_VB_Color(8454143)
+        DAT_DP.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_EQL.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_LMAX.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_MAXTRIP.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_MINTRIP.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_PIPESIZE.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_QMAX_EFV.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_QMIN_SEV.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
+        DAT_RESET_EFV.BackColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.CALC_COLOR)
 
         FIRST_PAINT = True
         FORM_LOADING = False
@@ -400,7 +400,7 @@ SAVE_ERR:
         DAT_QMAX_EFV.Text = ""
         DAT_QMIN_SEV.Text = ""
         DAT_RESET_EFV.Text = ""
-        DAT_VEL.ForeColor = FNCT_COLOR.Set_VB_Color(-2147483640)
+        DAT_VEL.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.WINDOW_TEXT)
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
 

@@ -13,7 +13,7 @@ Partial Class CalcTable
         With GRD
             With .DefaultCellStyle
                 .SelectionBackColor = FNCT_COLOR.ROW_HILIT_SYS
-                .SelectionForeColor = FNCT_COLOR.Set_VB_Color(CInt(&H80000008))
+                .SelectionForeColor = FNCT_COLOR.Set_VB_Color(FNCT_COLOR.WINDOW_TEXT)
             End With
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill

@@ -241,7 +241,7 @@ Partial Friend Class CalcThermal
             Case 6
                 ' The color is reset first so the placeholder paths do not keep the previous
                 ' result's coloring.
-                DAT_PSMYS.ForeColor = Set_VB_Color(-2147483640)
+                DAT_PSMYS.ForeColor = Set_VB_Color(WINDOW_TEXT)
                 If SMYS > 0 Then
                     If Alowtemp <> 0 Then
                         ' Both operands are in internal units, for example 18850 / 35000 * 100 ≈

@@ -45,12 +45,12 @@ Partial Friend Class CalcThermal
         Form_Initialize(Me, VER_NO, FRM_INI_PATH)
 
         'lock fields
-        DAT_STRESSMAX.BackColor = Set_VB_Color(&H80FFFF)
+        DAT_STRESSMAX.BackColor = Set_VB_Color(CALC_COLOR)
         ' The four computed boxes share one background colour that sets them apart from the input
         ' boxes.
-        DAT_STRESSMIN.BackColor = Set_VB_Color(&H80FFFF)
-        DAT_DLMINCALC.BackColor = Set_VB_Color(&H80FFFF)
-        DAT_DLMAXCALC.BackColor = Set_VB_Color(&H80FFFF)
+        DAT_STRESSMIN.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_DLMINCALC.BackColor = Set_VB_Color(CALC_COLOR)
+        DAT_DLMAXCALC.BackColor = Set_VB_Color(CALC_COLOR)
 
         FIRST_PAINT = -1
 
@@ -316,7 +316,7 @@ SAVE_ERR:
         DAT_STRESSMIN.Text = ""
         DAT_STRESSMAX.Text = ""
         DAT_DLMAXCALC.Text = ""
-        DAT_PSMYS.ForeColor = Set_VB_Color(&H80000008)
+        DAT_PSMYS.ForeColor = Set_VB_Color(WINDOW_TEXT)
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
     End Sub

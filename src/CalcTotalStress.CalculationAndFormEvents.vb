@@ -210,10 +210,10 @@ BAD_CALC:
 
 		' Gives the four read-only result boxes a shared background so they stand out from the
 		' inputs.
-		DAT_CALLOW.BackColor = Set_VB_Color(&H80FFFF)
-		DAT_COMB.BackColor = Set_VB_Color(&H80FFFF)
-		DAT_LALLOW.BackColor = Set_VB_Color(&H80FFFF)
-		DAT_LONG.BackColor = Set_VB_Color(&H80FFFF)
+		DAT_CALLOW.BackColor = Set_VB_Color(CALC_COLOR)
+		DAT_COMB.BackColor = Set_VB_Color(CALC_COLOR)
+		DAT_LALLOW.BackColor = Set_VB_Color(CALC_COLOR)
+		DAT_LONG.BackColor = Set_VB_Color(CALC_COLOR)
 
 		FIRST_PAINT = True
 		FORM_LOADING = False
