@@ -132,7 +132,7 @@ Partial Friend Class CalcCone
         If CANCEL_OK Then Exit Sub
         ' Sharing is skipped when the form is being cancelled or when PREF(2) is 0. The same
         ' PREF(2) gate controls whether Paint reads shared data back.
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
         FNCT_SHARED.Clear_Share(APPFORM(FORMNO).STYLE)
@@ -244,7 +244,7 @@ Partial Friend Class CalcCone
     Private Sub CalcCone_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 ' Ck_Shared_Form(FORMNO) picks the action. 0 does nothing, 2 hands the form to
                 ' Set_Shared_Form, and any other value copies the meter-run fields below.
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)

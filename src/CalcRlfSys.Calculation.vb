@@ -124,7 +124,7 @@ Partial Friend Class CalcRlfSys
         dp_min_rlf = 0.0
         ' dp_min_rlf stays zero unless PREF(11) is zero. In that case the valve's DP_MIN, stated
         ' in the valve table's own pressure unit, is converted to customary units.
-        If PREF(11) = 0 Then
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then
             dp_min_rlf = FNCT_PROP.RLF(calc_code).DP_MIN * c_rlf_cust
         End If
         ' dp_reset_rlf is used only to decide the popping or open status at the end.
@@ -187,8 +187,8 @@ Partial Friend Class CalcRlfSys
         t_calc_rlf = t_temp1
         ' opt_set (PREF(1)) gates the sonic-velocity limiting in both modes. A nonzero chk_up
         ' (PREF(12)) suppresses the prompts about empty component lists.
-        opt_set = PREF(1)
-        chk_up = PREF(12)
+        opt_set = PREF(PREF_IDX_SONIC_PIPE)
+        chk_up = PREF(PREF_IDX_ALLOW_EMPTY)
 
         If chk_up = 0 Then
             If no_supply_up = 0 Then

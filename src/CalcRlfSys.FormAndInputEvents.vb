@@ -79,7 +79,7 @@ Partial Friend Class CalcRlfSys
         Dim j As Short
 
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
         Call Clear_Share(APPFORM(FORMNO).STYLE)
@@ -215,7 +215,7 @@ Partial Friend Class CalcRlfSys
 
         If FIRST_PAINT = 0 Then GoTo 100
 
-        If PREF(2) = 0 Then GoTo 99
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then GoTo 99
 
         SH_FORM = Ck_Shared_Form(FORMNO)
         If SH_FORM = 0 Then

@@ -236,7 +236,7 @@ Partial Friend Class CalcRlfSys
 		' handling.
 		On Error Resume Next
 		Reset_Tmr(0)
-		If PREF(4) <> 0 Then
+		If PREF(PREF_IDX_FLASH_SCHEMATIC) <> 0 Then
 			Select Case TAB.SelectedIndex
 				Case 1
 					TMR_OBJ = LN_UP_GRAY

@@ -10,8 +10,8 @@ Partial Class CalcRlfSys
         APP_CANCEL = 0
         Dim T_CNT As Short = 0 'Temp Counter (Loops)
         ' PREF(4) is held in APP_TMP and set to zero while the schematic is printed.
-        Dim APP_TMP As Short = PREF(4) 'Save Array Setting
-        PREF(4) = 0
+        Dim APP_TMP As Short = PREF(PREF_IDX_FLASH_SCHEMATIC) 'Save Array Setting
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = 0
 
         TB_SelectedIndexChanged(TAB, New System.EventArgs()) 'TRICK: Resizes ALT Tabs to Fit Correct Position
         Application.DoEvents()
@@ -111,7 +111,7 @@ Partial Class CalcRlfSys
             ' section below the schematic.
             PRINT_Y += PRT_HI + PRINT_LSPACE
 
-        PREF(4) = APP_TMP 'Restore Array Setting
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = APP_TMP 'Restore Array Setting
     End Sub
 
     ''' <summary>

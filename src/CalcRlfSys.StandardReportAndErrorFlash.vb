@@ -432,7 +432,7 @@ L_ERR:
         Dim LBAD As Short
 
         ' With PREF(5) at zero, nothing here changes: TB_BAD and TMR_1 keep their current values.
-        If PREF(5) Then
+        If PREF(PREF_IDX_FLASH_TAB) Then
             LBAD = 0
             ' ToOle turns the ForeColor into an OLE color integer so it can be compared with
             ' RED; any red result field marks its tab. Index 1 covers the upstream results.

@@ -26,7 +26,7 @@ Partial Friend Class CalcService
             Exit Sub
         End If
 
-        If FNCT_GLOBAL.PREF(2) = 0 Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = 0 Then
             '... sharing not enabled, exit....
             Exit Sub
         End If
@@ -171,7 +171,7 @@ Partial Friend Class CalcService
 		' overwrite what the user has typed.
 		If FIRST_PAINT <> 0 Then
             '.......check shared data.......
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 ' Ck_Shared_Form decides the direction. On 0 nothing is done, on 2 this form's
                 ' data is sent out, and any other result loads this form from SHARED_PIPE_DATA.
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)

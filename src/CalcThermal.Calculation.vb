@@ -348,7 +348,7 @@ ERR_CALCULATE:
         If CANCEL_OK = 0 Then
 
             ' Sharing runs only when the form was not cancelled and PREF(2) is nonzero.
-            If PREF(2) <> 0 Then 'Perform Pipe Data Sharing Only If Selected
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then 'Perform Pipe Data Sharing Only If Selected
 
                 SHARED_FORMNO = FORMNO
 

@@ -76,7 +76,7 @@ Partial Friend Class CalcThermal
         If FIRST_PAINT Then
             With SHARED_PIPE_DATA
                 ' Nothing is copied unless the PREF(2) preference is set.
-                If PREF(2) Then
+                If PREF(PREF_IDX_SHARE_DATA) Then
                     ' shared form data
                     Select Case Ck_Shared_Form(FORMNO)
                         ' A result of 2 hands the whole form to Set_Shared_Form, and 0 leaves the

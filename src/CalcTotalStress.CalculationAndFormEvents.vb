@@ -160,7 +160,7 @@ BAD_CALC:
 	Private Sub CalcTotalStress_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = 0 Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
 		' FORMNO is this form's slot in APPFORM, Place_Form and Save_Form.
 		SHARED_FORMNO = FORMNO
@@ -223,7 +223,7 @@ BAD_CALC:
 		' Shared data is applied only on the first paint, after Load has built the unit lists that
 		' Set_List selects from.
 		If FIRST_PAINT Then
-			If PREF(2) Then
+			If PREF(PREF_IDX_SHARE_DATA) Then
 				With SHARED_PIPE_DATA
 					' A result of 0 takes nothing and 2 hands the form to Set_Shared_Form. Any
 					' other result copies each non-empty shared value together with its unit.
