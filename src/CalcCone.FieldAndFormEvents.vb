@@ -249,9 +249,9 @@ Partial Friend Class CalcCone
                 ' Set_Shared_Form, and any other value copies the meter-run fields below.
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
 
-                    Case 0     'Nothing
+                    Case SHARE_FORMNO.NONE     'Nothing
 
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         FNCT_SHARED.Set_Shared_Form(Me)
 
                     Case Else

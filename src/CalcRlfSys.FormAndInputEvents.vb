@@ -218,10 +218,10 @@ Partial Friend Class CalcRlfSys
         If PREF(PREF_IDX_SHARE_DATA) = 0 Then GoTo 99
 
         SH_FORM = Ck_Shared_Form(FORMNO)
-        If SH_FORM = 0 Then
-        ElseIf SH_FORM = 2 Then
+        If SH_FORM = SHARE_FORMNO.NONE Then
+        ElseIf SH_FORM = SHARE_FORMNO.SAME Then
             Call Set_Shared_Form(Me)
-        ElseIf SH_FORM <> 0 Then
+        ElseIf SH_FORM <> SHARE_FORMNO.NONE Then
 
             With SHARED_STA_DATA
                 ' Each shared value is applied only when it is non-empty, so blank entries leave

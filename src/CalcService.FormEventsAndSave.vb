@@ -176,9 +176,9 @@ Partial Friend Class CalcService
                 ' data is sent out, and any other result loads this form from SHARED_PIPE_DATA.
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
 
-                    Case 0
+                    Case SHARE_FORMNO.NONE
                         'Nothing to share
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         'send data to shared area.....
                         Call FNCT_SHARED.Set_Shared_Form(Me)
 

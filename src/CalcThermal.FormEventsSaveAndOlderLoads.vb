@@ -81,9 +81,9 @@ Partial Friend Class CalcThermal
                     Select Case Ck_Shared_Form(FORMNO)
                         ' A result of 2 hands the whole form to Set_Shared_Form, and 0 leaves the
                         ' fields untouched.
-                        Case 2
+                        Case SHARE_FORMNO.SAME
                             Set_Shared_Form(Me)
-                        Case 0
+                        Case SHARE_FORMNO.NONE
                         Case Else
                             ' Each shared value is copied only when it is non-empty, together with
                             ' its unit, so blank entries keep what Form_Initialize loaded.

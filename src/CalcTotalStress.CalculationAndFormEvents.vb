@@ -228,8 +228,8 @@ BAD_CALC:
 					' A result of 0 takes nothing and 2 hands the form to Set_Shared_Form. Any
 					' other result copies each non-empty shared value together with its unit.
 					Select Case Ck_Shared_Form(FORMNO)
-						Case 0
-						Case 2
+						Case SHARE_FORMNO.NONE
+						Case SHARE_FORMNO.SAME
 							Set_Shared_Form(Me)
 						Case Else
 							If .HOOP <> "" Then
