@@ -15,7 +15,7 @@ Partial Class CalcTable
     ''' Copies the chosen unit text into both S unit labels and the S column header, then calls
     ''' Clear_Form, so every change of unit resets the form.
     ''' </summary>
-    Private Sub UNIT_LST_P2US_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UNIT_LST_SUS.SelectedIndexChanged
+    Private Sub UNIT_LST_SUS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UNIT_LST_SUS.SelectedIndexChanged
         Dim new_unit_select As String
         new_unit_select = UNIT_LST_SUS.Text
 

@@ -103,7 +103,7 @@ Partial Class CalcTable
     End Sub
 
 
-    Private Sub UNIT_LST_PUS1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles UNIT_LST_XUS.SelectedIndexChanged
+    Private Sub UNIT_LST_XUS_SelectedIndexChanged(sender As Object, e As EventArgs) Handles UNIT_LST_XUS.SelectedIndexChanged
         Dim txt As String
         txt = UNIT_LST_XUS.Text
         UNITS_X_MAX.Text = txt
@@ -122,7 +122,7 @@ Partial Class CalcTable
         ' Clearing the form drops results that were computed in the previous units.
         Call Clear_Form()
     End Sub
-    Private Sub UNIT_LST_QUS_SelectedIndexChanged(sender As Object, e As EventArgs) Handles UNIT_LST_YUS.SelectedIndexChanged
+    Private Sub UNIT_LST_YUS_SelectedIndexChanged(sender As Object, e As EventArgs) Handles UNIT_LST_YUS.SelectedIndexChanged
         GRD.Columns(y_col).HeaderText = y_hdr & UNIT_LST_YUS.Text
         Call Clear_Form()
     End Sub
