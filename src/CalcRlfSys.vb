@@ -63,8 +63,8 @@ Partial Friend Class CalcRlfSys
 	Private CHANGED As Short
     Private GP As FNCT_PROP.BASE_PROP
 	''' <summary>
-	''' Declared without bounds, these arrays are Nothing until ReDim sizes them; indexing or
-	''' calling UBound before that throws, and ReDim without Preserve discards existing contents.
+	''' New sizes it to three slots (0 to 2) before InitializeComponent runs, so it is never
+	''' Nothing; each flashing timer keeps its on/off state in the slot its Tag names.
 	''' </summary>
 	Private TMR_CNT() As Short
 	''' <summary>
