@@ -59,36 +59,36 @@ Partial Friend Class CalcMonitor
         ' These counts are used as truth values below: any nonzero count means that section has
         ' components and must be computed.
         Dim INLET As Short 'number of inlet component supply structures
-        Dim Q_SUPPLY As Short
-        Dim Q_INTER As Short
-        Dim Q_OUTLET As Short
+        Dim EQ_SUPPLY As Short
+        Dim EQ_INTER As Short
+        Dim EQ_OUTLET As Short
         Dim UP_REG As Short 'upstream regulator index
         Dim INTER As Short 'number of intermediate components
         Dim OUTLET As Short 'number of outlet components
         Dim OUT_PIPE As Short 'number of out components
         Dim DN_REG As Short 'downstream regulator index
-        Dim ZU As Single 'supply pipe upstream compressibility factor
-        Dim SUPPLY_PIPE_LENGTH As Single 'supply pipe length
+        Dim SUPPLY_EFF As Single 'supply pipe efficiency
         Dim SUPPLY_PIPE_ID As Single 'supply pipe ID
+        Dim SUPPLY_PIPE_LENGTH As Single 'supply pipe length
         Dim SUPPLY_ROUGH As Single 'supply pipe rouughness
-        Dim DP_SUPPLY As Single 'supply pipe pressure drop
-        Dim INTER_PIPE_LENGTH As Single 'intermediate pipe length
+        Dim ELEV As Single 'elevation at both ends of every pipe
         Dim INTER_PIPE_ID As Single 'intermediate pipe ID
+        Dim INTER_PIPE_LENGTH As Single 'intermediate pipe length
         Dim INTER_PIPE_ROUGH As Single 'intermediate pipe roughness
-        Dim DP_INTER As Single
-        Dim DP_OUTLET As Single
-        Dim OUTLET_PIPE_LENGTH As Single 'outlet pipe length
+        Dim INTER_EFF As Single
+        Dim OUT_PIPE_ID As Single
         Dim OUTLET_PIPE_ID As Single 'outlet pipe ID
+        Dim OUTLET_PIPE_LENGTH As Single 'outlet pipe length
         Dim OUTLET_PIPE_ROUGH As Single 'outlet pipe roughness
-        Dim OUTLET_ELEV As Single
+        Dim OUTLET_EFF As Single
         Dim OUT_ROUGH As Single
         ' Holds P5 from the previous pass. The outlet loops end when P5 moves by no more than
         ' P_TOL between passes.
         Dim P_OLD As Single 'old estimate of P5
-        Dim V_SUPPLY As Single
+        Dim EFF_FACT As Single
         Dim VEL_ID As Short
         Dim Z_PATM As Short
-        Dim V_OUTLET As Single
+        Dim OUT_PIPE_LENGTH As Single
         ' Layout 2 only: the downstream regulator outlet, which is also the ceiling for P5.
         Dim PUP As Single
         ' Layout 0 only: the inlet pressure the downstream regulator needs, worked back from P5.
@@ -115,7 +115,7 @@ Partial Friend Class CalcMonitor
         On Error GoTo Calc_Normal_Err
         
         INLET = COMP_SUPPLY.Items.Count
-        Calc_Normal = Get_Supply_Data(Q_SUPPLY, SUPPLY_PIPE_LENGTH, SUPPLY_PIPE_ID, SUPPLY_ROUGH, ZU, DP_SUPPLY, TF12, PATM, V_SUPPLY, ALLOW_EMPTY, patm_method) 'get supply component gas and pipe data
+        Calc_Normal = Get_Supply_Data(EQ_SUPPLY, SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_ROUGH, SUPPLY_EFF, ELEV, TF12, PATM, EFF_FACT, ALLOW_EMPTY, patm_method) 'get supply component gas and pipe data
         If Calc_Normal <> 1 Then GoTo Calc_Normal_Exit 'error error
         
         'define maximum rate at set pressures
@@ -133,7 +133,7 @@ Partial Friend Class CalcMonitor
         End If
         
         INTER = COMP_INT.Items.Count
-        Calc_Normal = Get_Int_Data(Q_INTER, INTER_PIPE_LENGTH, INTER_PIPE_ID, INTER_PIPE_ROUGH, DP_INTER, V_SUPPLY, ALLOW_EMPTY) 'get intermediate component gas and pipe data
+        Calc_Normal = Get_Int_Data(EQ_INTER, INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_PIPE_ROUGH, INTER_EFF, EFF_FACT, ALLOW_EMPTY) 'get intermediate component gas and pipe data
         If Calc_Normal <> 1 Then GoTo Calc_Normal_Exit 'error error
     
         Calc_Normal = Get_Dn_Reg(SET_P2, DP_DN, CG_DN, DN_REG, 0)
@@ -146,13 +146,13 @@ Partial Friend Class CalcMonitor
         End If
         
         OUTLET = COMP_DOWN.Items.Count
-        Calc_Normal = Get_Dn_Pipe(Q_OUTLET, OUTLET_PIPE_LENGTH, OUTLET_PIPE_ID, OUTLET_PIPE_ROUGH, OUTLET_ELEV, V_SUPPLY, ALLOW_EMPTY)
+        Calc_Normal = Get_Dn_Pipe(EQ_OUTLET, OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_PIPE_ROUGH, OUTLET_EFF, EFF_FACT, ALLOW_EMPTY)
         If Calc_Normal <> 1 Then GoTo Calc_Normal_Exit 'error error
         
         OUT_PIPE = COMP_OUT.Items.Count
-        ' Get_Out_Pipe fills DP_OUTLET, V_OUTLET and OUT_ROUGH, which are used later to size the
-        ' out pipe from P6 to P7.
-        Calc_Normal = Get_Out_Pipe(Q_OUTLET, DP_OUTLET, V_OUTLET, OUT_ROUGH, Q_OUT, Q_OUT_CK, ALLOW_EMPTY) 'get outlet pipe
+        ' Get_Out_Pipe fills OUT_PIPE_ID, OUT_PIPE_LENGTH and OUT_ROUGH, which are used later to
+        ' size the out pipe from P6 to P7.
+        Calc_Normal = Get_Out_Pipe(EQ_OUTLET, OUT_PIPE_ID, OUT_PIPE_LENGTH, OUT_ROUGH, Q_OUT, Q_OUT_CK, ALLOW_EMPTY) 'get outlet pipe
         If Calc_Normal <> 1 Then GoTo Calc_Normal_Exit 'error error
         
         Z_PATM = PREF(1)
@@ -231,7 +231,7 @@ Partial Friend Class CalcMonitor
                 ' Calc_Pipe aborts the run with -5.
                 If INLET Then
                     'downstream pressure regulator maximum upstream pressure is determined by sizing the supply, intermediate, and outlet piping
-                    If (Calc_Pipe(Q_SUPPLY, "P2", SUPPLY_PIPE_LENGTH, SUPPLY_PIPE_ID, ZU, SUPPLY_ROUGH, Q_OUT, P1, P2, DP_SUPPLY, DP_SUPPLY, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
+                    If (Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
                         Calc_Normal = -5 'error calculating pipe pressure drop
                         GoTo Calc_Normal_Exit
                     End If
@@ -277,7 +277,7 @@ Partial Friend Class CalcMonitor
                 
                 'step 2 - calculate pipe from the upsteam regulator to the downstream monitor
                 If INTER Then
-                    Call Calc_Pipe(Q_INTER, "P2", INTER_PIPE_LENGTH, INTER_PIPE_ID, DP_INTER, INTER_PIPE_ROUGH, Q_OUT, P3, P4, DP_SUPPLY, DP_SUPPLY, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Call Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     ' With no intermediate components, the downstream regulator inlet P4 is the
                     ' upstream regulator outlet P3.
@@ -303,7 +303,7 @@ Partial Friend Class CalcMonitor
                     ' With outlet components, P6 stays fixed and the pipe call updates P5. Without
                     ' them, P5 simply equals P6.
                     If OUTLET Then
-                        Call Calc_Pipe(Q_OUTLET, "P1", OUTLET_PIPE_LENGTH, OUTLET_PIPE_ID, OUTLET_ELEV, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, DP_SUPPLY, DP_SUPPLY, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P5 = P6
                     End If
@@ -357,7 +357,7 @@ Partial Friend Class CalcMonitor
                 '***** UPSTREAM OF MONITOR *****
                 P6 = SET_P1
                 If INLET Then
-                    If (Calc_Pipe(Q_SUPPLY, "P2", SUPPLY_PIPE_LENGTH, SUPPLY_PIPE_ID, ZU, SUPPLY_ROUGH, Q_OUT, P1, P2, DP_SUPPLY, DP_SUPPLY, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
+                    If (Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
                        Calc_Normal = -5 'error calculating pipe pressure drop
                        GoTo Calc_Normal_Exit
                     End If
@@ -400,7 +400,7 @@ Partial Friend Class CalcMonitor
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
                     
                     If OUTLET Then
-                        Call Calc_Pipe(Q_OUTLET, "P1", OUTLET_PIPE_LENGTH, OUTLET_PIPE_ID, OUTLET_ELEV, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, DP_SUPPLY, DP_SUPPLY, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P5 = P6
                     End If
@@ -432,7 +432,7 @@ Partial Friend Class CalcMonitor
                     ' With P4 now known, the intermediate pipe call updates P3. With no
                     ' intermediate components, P3 equals P4.
                     If INTER Then
-                        Call Calc_Pipe(Q_INTER, "P1", INTER_PIPE_LENGTH, INTER_PIPE_ID, DP_INTER, INTER_PIPE_ROUGH, Q_OUT, P3, P4, DP_SUPPLY, DP_SUPPLY, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_INTER, "P1", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P3 = P4
                     End If
@@ -462,7 +462,7 @@ Partial Friend Class CalcMonitor
                 P6 = SET_P2
                 
                 If INLET Then
-                    If (Calc_Pipe(Q_SUPPLY, "P2", SUPPLY_PIPE_LENGTH, SUPPLY_PIPE_ID, ZU, SUPPLY_ROUGH, Q_OUT, P1, P2, DP_SUPPLY, DP_SUPPLY, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
+                    If (Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
                         Calc_Normal = -5 'error calculating pipe pressure drop
                         GoTo Calc_Normal_Exit
                     End If
@@ -509,7 +509,7 @@ Partial Friend Class CalcMonitor
                
                 If INTER Then
                     'calculate pressure loss
-                    Call Calc_Pipe(Q_INTER, "P2", INTER_PIPE_LENGTH, INTER_PIPE_ID, DP_INTER, INTER_PIPE_ROUGH, Q_OUT, P3, P4, DP_SUPPLY, DP_SUPPLY, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Call Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P4 = P3
                 End If
@@ -542,7 +542,7 @@ Partial Friend Class CalcMonitor
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
                     
                     If OUTLET Then
-                        Call Calc_Pipe(Q_OUTLET, "P1", OUTLET_PIPE_LENGTH, OUTLET_PIPE_ID, OUTLET_ELEV, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, DP_SUPPLY, DP_SUPPLY, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P5 = P6
                     End If
@@ -562,7 +562,7 @@ Partial Friend Class CalcMonitor
         If (OUT_PIPE) Then
             ' If there is an out pipe, it carries P6 forward to P7 at TF56, using the values
             ' Get_Out_Pipe filled.
-            If (Calc_Pipe(Q_OUTLET, "P2", DP_OUTLET, V_OUTLET, OUTLET_ELEV, OUT_ROUGH, Q_OUT, P6, P7, DP_SUPPLY, DP_SUPPLY, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
+            If (Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)) <> 0 Then
                Calc_Normal = -5 'error calculating pipe pressure drop
                GoTo Calc_Normal_Exit
             End If
@@ -588,28 +588,28 @@ Partial Friend Class CalcMonitor
         
         ' Each velocity uses the absolute pressure at the downstream end of its section. A section
         ' whose stored value here is zero reports a velocity of 0.
-        If SUPPLY_PIPE_LENGTH = 0 Then
+        If SUPPLY_PIPE_ID = 0 Then
             VEL_12 = 0
         Else
-            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_LENGTH, pb, (P2 + PATM), TF12, tb, ZF, vel_abs, 0)
+            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, (P2 + PATM), TF12, tb, ZF, vel_abs, 0)
         End If
         
-        If (INTER_PIPE_LENGTH = 0) Then
+        If (INTER_PIPE_ID = 0) Then
             VEL_34 = 0
         Else
-            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_LENGTH, pb, (P4 + PATM), TF34, tb, ZF, vel_abs, 0)
+            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, (P4 + PATM), TF34, tb, ZF, vel_abs, 0)
         End If
         
-        If (OUTLET_PIPE_LENGTH = 0) Then
+        If (OUTLET_PIPE_ID = 0) Then
             VEL_56 = 0
         Else
-            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_LENGTH, pb, (P6 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, (P6 + PATM), TF56, tb, ZF, vel_abs, 0)
         End If
         
-        If (DP_OUTLET = 0) Then
+        If (OUT_PIPE_ID = 0) Then
             VEL_67 = 0
         Else
-            VEL_67 = Calc_Velocity(Q_OUT, DP_OUTLET, pb, (P7 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, (P7 + PATM), TF56, tb, ZF, vel_abs, 0)
         End If
         
         ' A regulator whose diameter came out as zero or negative reports -1 instead of a
