@@ -8,10 +8,10 @@ Partial Friend Class CalcAnode
     ' (CALC_LBL_NANODE 0) or pipe length (CALC_LBL_LPIPE 1), utilization factor
     ' (CALC_LBL_UFACT 4) or life (CALC_LBL_LIFE 5).
     Private Enum Calculation_Type As Short
-        Perpendicular = 0
-        Parallel = 1
-        Enter_Current_Density_Enter_Current = 4
-        Enter_Life_Enter_Current = 5
+        Anode_Count = 0
+        Pipe_Length = 1
+        Utilization_Factor = 4
+        Anode_Life = 5
     End Enum
 
     ''' <summary>
@@ -22,7 +22,7 @@ Partial Friend Class CalcAnode
         'Used by main file to get calculator answers for each file type.
         Dim jj As Short
         Dim XX As Single
-        Dim A_ORIENT As Short
+        Dim SAVED_CALC_ITEM As Short
         Dim tmp_name As String = ""
         Dim tmp_unit_d As String = ""
         Dim tmp_unit_l As String = ""
@@ -129,25 +129,25 @@ Partial Friend Class CalcAnode
         Input(jj, tmp_unit_l)
         Input(jj, tmp_unit_wt)
 
-        ' A_ORIENT is reused for two mode codes. The first picks whether anode count or pipe
+        ' SAVED_CALC_ITEM is reused for two mode codes. The first picks whether anode count or pipe
         ' length is the calculated field; the second picks utilization factor or life. Any other
         ' value leaves the defaults and calls no Calc_Click.
-        Input(jj, A_ORIENT)
+        Input(jj, SAVED_CALC_ITEM)
 
-        Select Case A_ORIENT
-            Case Calculation_Type.Perpendicular
+        Select Case SAVED_CALC_ITEM
+            Case Calculation_Type.Anode_Count
                 Calc_Click(CALC_LBL_NANODE, DAT_LST_NANODE)
-            Case Calculation_Type.Parallel
+            Case Calculation_Type.Pipe_Length
                 Calc_Click(CALC_LBL_LPIPE, DAT_LPIPE)
         End Select
 
-        Input(jj, A_ORIENT)
+        Input(jj, SAVED_CALC_ITEM)
 
-        Select Case A_ORIENT
-            Case Calculation_Type.Enter_Current_Density_Enter_Current
+        Select Case SAVED_CALC_ITEM
+            Case Calculation_Type.Utilization_Factor
 
                 Calc_Click(CALC_LBL_UFACT, DAT_UFACT)
-            Case Calculation_Type.Enter_Life_Enter_Current
+            Case Calculation_Type.Anode_Life
                 Calc_Click(CALC_LBL_LIFE, DAT_LIFE)
         End Select
 
