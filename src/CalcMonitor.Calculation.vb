@@ -105,7 +105,7 @@ Partial Friend Class CalcMonitor
         ' reset and compared after solving (values 0 to 3 appear here).
         OPER_MODE = FNCT_LIST.Get_List_Itemdata(LST_CONFIG)
         REG_TYPE = FNCT_LIST.Get_List_Itemdata(LST_MDL)
-        If REG_TYPE < 0 Then  'Fix REG_TYPE Bug
+        If REG_TYPE < 0 Then  'nothing picked in LST_MDL (-1) counts as Intermediate (0)
             REG_TYPE = 0
         End If
         CALC_CODE = FNCT_LIST.Get_List_Itemdata(LST_CODE)
