@@ -18,13 +18,13 @@ Partial Friend Class CalcMonitor
         Dim k As Short
         Dim itime As Short
 
-        Dim fTF12, Z1, F1, P1_ALLOW, dp1, Pr As Single
-        Dim fu1 As Short
-        Dim Z2, L2, D2, pm2_up As Single
-        Dim fu2, fu3 As Short
-        Dim Z3, F3, pm2_dn, pm3, pm5 As Single
-        Dim fd2, fd3 As Short
-        Dim fTF67, Z4, F4, pm4, pm7 As Single
+        Dim SUPPLY_EFF, SUPPLY_ROUGH, SUPPLY_PIPE_LENGTH, SUPPLY_PIPE_ID, ELEV, EFF_FACT As Single
+        Dim EQ_SUPPLY As Short
+        Dim INTER_PIPE_LENGTH, INTER_PIPE_ID, INTER_EFF, INTER_PIPE_ROUGH As Single
+        Dim UP_REG, EQ_INTER As Short
+        Dim OUTLET_PIPE_LENGTH, OUTLET_PIPE_ID, OUTLET_PIPE_ROUGH, UP_REG_DIA, OUTLET_EFF As Single
+        Dim DN_REG, EQ_OUTLET As Short
+        Dim ZB, OUT_PIPE_LENGTH, OUT_PIPE_ID, DN_REG_DIA, OUT_ROUGH As Single
 
         Dim VelLimit As Single
         Dim VelMach As Single
@@ -48,38 +48,38 @@ Partial Friend Class CalcMonitor
         ' Each n_*_allow holds the item count of a component list. A count of zero means that pipe
         ' section is left out, and the search carries the pressure across it unchanged.
         n_up_allow = COMP_SUPPLY.Items.Count
-        Calc_Max_Vel = Get_Supply_Data(fu1, P1_ALLOW, F1, Z1, fTF12, dp1, TF12, PATM, Pr, ALLOW_EMPTY, patm_method)
+        Calc_Max_Vel = Get_Supply_Data(EQ_SUPPLY, SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_ROUGH, SUPPLY_EFF, ELEV, TF12, PATM, EFF_FACT, ALLOW_EMPTY, patm_method)
 
         If Calc_Max_Vel <> 1 Then GoTo Vel_Exit
-        Calc_Max_Vel = Get_Up_Reg(UP_MONITOR, SET_P1, DP_UP, CG_UP, fu2, 0)
+        Calc_Max_Vel = Get_Up_Reg(UP_MONITOR, SET_P1, DP_UP, CG_UP, UP_REG, 0)
         If Calc_Max_Vel <> 1 Then GoTo Vel_Exit
         ' Taking 0.0001 off a nonzero minimum drop lets a drop exactly equal to the entered value
         ' pass the later "< DP_UP" tests despite Single rounding. A zero minimum is left at zero.
         If DP_UP <> 0# Then DP_UP = DP_UP - 0.0001
         ' A regulator whose EQ_C is 9 is refused with -60 before any flow is tried. The same test
         ' is made for the downstream regulator below.
-        If FNCT_PROP.REG(fu2).EQ_C = 9 Then
+        If FNCT_PROP.REG(UP_REG).EQ_C = 9 Then
             Calc_Max_Vel = -60
             GoTo Vel_Exit
         End If
 
         n_int_allow = COMP_INT.Items.Count
-        Calc_Max_Vel = Get_Int_Data(fu3, L2, Z2, pm2_up, D2, Pr, ALLOW_EMPTY)
+        Calc_Max_Vel = Get_Int_Data(EQ_INTER, INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_PIPE_ROUGH, INTER_EFF, EFF_FACT, ALLOW_EMPTY)
         If Calc_Max_Vel <> 1 Then GoTo Vel_Exit
-        Calc_Max_Vel = Get_Dn_Reg(SET_P2, DP_DN, CG_DN, fd2, 0)
+        Calc_Max_Vel = Get_Dn_Reg(SET_P2, DP_DN, CG_DN, DN_REG, 0)
         If Calc_Max_Vel <> 1 Then GoTo Vel_Exit
         If DP_DN <> 0# Then DP_DN = DP_DN - 0.0001
-        If FNCT_PROP.REG(fd2).EQ_C = 9 Then
+        If FNCT_PROP.REG(DN_REG).EQ_C = 9 Then
             Calc_Max_Vel = -60
             GoTo Vel_Exit
         End If
 
         n_down_allow = COMP_DOWN.Items.Count
-        Calc_Max_Vel = Get_Dn_Pipe(fd3, F3, Z3, pm2_dn, pm5, Pr, ALLOW_EMPTY)
+        Calc_Max_Vel = Get_Dn_Pipe(EQ_OUTLET, OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_PIPE_ROUGH, OUTLET_EFF, EFF_FACT, ALLOW_EMPTY)
         If Calc_Max_Vel <> 1 Then GoTo Vel_Exit
 
         n_out_allow = COMP_OUT.Items.Count
-        Calc_Max_Vel = Get_Out_Pipe(fd3, F4, Z4, pm7, Q_OUT, Q_OUT_CK, ALLOW_EMPTY)
+        Calc_Max_Vel = Get_Out_Pipe(EQ_OUTLET, OUT_PIPE_ID, OUT_PIPE_LENGTH, OUT_ROUGH, Q_OUT, Q_OUT_CK, ALLOW_EMPTY)
         If Calc_Max_Vel <> 1 Then GoTo Vel_Exit
 
         ' A zero result from the general-property check stops the run with -99.
@@ -125,18 +125,18 @@ Partial Friend Class CalcMonitor
 
         itime = 0
         rt = 0
-        ' ZF is set to 1 before the search and passed to every pipe and velocity call. fTF67 is
+        ' ZF is set to 1 before the search and passed to every pipe and velocity call. ZB is
         ' likewise a fixed 1 passed to every Calc_Velocity call.
         ZF = 1.0!
-        fTF67 = 1.0!
-        ' pm3 and pm4 are the regulator dimensions converted by the "DUS" unit factor, with
-        ' negatives clamped to zero. A zero value switches off that regulator's velocity check,
-        ' and the regulator velocity is then reported as -1.
-        pm3 = FNCT_PROP.REG(fu2).D * Calc_Fact("DUS", FNCT_PROP.REG(fu2).DUS, 0)
+        ZB = 1.0!
+        ' UP_REG_DIA and DN_REG_DIA are the regulator diameters converted by the "DUS" unit factor,
+        ' with negatives clamped to zero. A zero value switches off that regulator's velocity
+        ' check, and the regulator velocity is then reported as -1.
+        UP_REG_DIA = FNCT_PROP.REG(UP_REG).D * Calc_Fact("DUS", FNCT_PROP.REG(UP_REG).DUS, 0)
 
-        If pm3 < 0.0! Then pm3 = 0.0!
-        pm4 = FNCT_PROP.REG(fd2).D * Calc_Fact("DUS", FNCT_PROP.REG(fd2).DUS, 0)
-        If pm4 < 0.0! Then pm4 = 0.0!
+        If UP_REG_DIA < 0.0! Then UP_REG_DIA = 0.0!
+        DN_REG_DIA = FNCT_PROP.REG(DN_REG).D * Calc_Fact("DUS", FNCT_PROP.REG(DN_REG).DUS, 0)
+        If DN_REG_DIA < 0.0! Then DN_REG_DIA = 0.0!
         ' The wait state set here is always undone at Vel_Exit, on every exit path.
         Call Set_App_Wait(-1)
 
@@ -173,14 +173,14 @@ Adnew0:
                     ' With no supply pipe, or no supply size or length data, the regulator inlet
                     ' pressure equals the supply pressure.
                     If n_up_allow = 0 Then P2 = P1 : GoTo jn0
-                    If P1_ALLOW = 0.0! Or F1 = 0.0! Then P2 = P1 : GoTo jn0
-                    If FNCT_PIPECALC.Calc_Pipe(fu1, "P2", P1_ALLOW, F1, fTF12, Z1, Q_OUT, P1, P2,
-                                               dp1, dp1, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                    If SUPPLY_PIPE_ID = 0.0! Or SUPPLY_PIPE_LENGTH = 0.0! Then P2 = P1 : GoTo jn0
+                    If FNCT_PIPECALC.Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2,
+                                               ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                         Calc_Max_Vel = -5
                         GoTo Vel_Exit
                     End If
                     VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-                    VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, P1_ALLOW, pb, P2 + PATM, TF12, tb, ZF, fTF67, 0)
+                    VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
                     ' A supply-pipe velocity above the limit marks this flow as too large. Exit
                     ' For leaves k and Q_OUT at the failing point for the bracket update.
                     If VelMach > VelLimit Then Exit For
@@ -192,7 +192,7 @@ jn0:
                     ' Calc_Reg works in absolute pressure, so gauge values have PATM added and its
                     ' outlet result has PATM taken away. A result below 1 is treated as a
                     ' calculation failure and returns -4.
-                    If FNCT_REG.Calc_Reg("P2", fu2, CG_UP, Q_OUT, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1.0!, MODE_UP, 0, UP_MIN_DP) < 1 Then
+                    If FNCT_REG.Calc_Reg("P2", UP_REG, CG_UP, Q_OUT, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1.0!, MODE_UP, 0, UP_MIN_DP) < 1 Then
                         Calc_Max_Vel = -4
                         GoTo Vel_Exit
                     End If
@@ -210,20 +210,20 @@ jn0:
                     ' The gas temperature after the regulator is the inlet temperature plus the
                     ' change Calc_T_JT returns for the drop from P2 to P3.
                     TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
-                    If pm3 <> 0.0! Then
+                    If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, pm3, pb, P3 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
 
                     ' The intermediate pipe is solved at this flow from P3 to give P4. Its return
                     ' value is not checked, unlike the supply and outlet pipes.
                     If n_int_allow <> 0 Then
-                        If L2 = 0.0! Or Z2 = 0.0! Then P4 = P3 : GoTo jn1
-                        FNCT_PIPECALC.Calc_Pipe(fu3, "P2", L2, Z2, D2, pm2_up, Q_OUT, P3, P4,
-                                                dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        If INTER_PIPE_ID = 0.0! Or INTER_PIPE_LENGTH = 0.0! Then P4 = P3 : GoTo jn1
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
+                                                ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, L2, pb, P4 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P4 = P3
@@ -232,7 +232,7 @@ jn1:
                     If P4 < SET_P + DP_DN Then Exit For
                     ' The downstream regulator's achievable outlet goes to P6_REG. A failed
                     ' calculation returns -6.
-                    If FNCT_REG.Calc_Reg("P2", fd2, CG_DN, Q_OUT, P4 + PATM, P6_REG, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0) < 1 Then
+                    If FNCT_REG.Calc_Reg("P2", DN_REG, CG_DN, Q_OUT, P4 + PATM, P6_REG, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0) < 1 Then
                         Calc_Max_Vel = -6
                         GoTo Vel_Exit
                     End If
@@ -245,20 +245,20 @@ jn1:
                     ' set pressure on the first one, because the downstream pipe is solved after
                     ' this line.
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
-                    If pm4 <> 0.0! Then
+                    If DN_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, pm4, pb, P5 + PATM, TF56, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
 
                     If n_down_allow <> 0 Then
-                        If F3 = 0.0! Or Z3 = 0.0! Then P5 = P6 : GoTo jn2
+                        If OUTLET_PIPE_ID = 0.0! Or OUTLET_PIPE_LENGTH = 0.0! Then P5 = P6 : GoTo jn2
                         ' The downstream pipe is called in "P1" mode with P6 held at the set
                         ' pressure. P5 then gives the pressure this flow needs at the regulator
                         ' outlet.
-                        FNCT_PIPECALC.Calc_Pipe(fd3, "P1", F3, Z3, pm5, pm2_dn, Q_OUT, P5, P6,
-                                                dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, F3, pb, P6 + PATM, TF56, tb, ZF, fTF67, 0)
+                        FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6,
+                                                ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P5 = P6
@@ -268,13 +268,13 @@ jn2:
                     ' outlet than the regulator can deliver.
                     If P5 > P6_REG Then Exit For
                     If n_out_allow <> 0 Then
-                        If F4 = 0.0! Or Z4 = 0.0! Then P7 = P6 : GoTo jn3
-                        If FNCT_PIPECALC.Calc_Pipe(fd3, "P2", F4, Z4, pm5, pm7, Q_OUT, P6, P7,
-                                                   dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                        If OUT_PIPE_ID = 0.0! Or OUT_PIPE_LENGTH = 0.0! Then P7 = P6 : GoTo jn3
+                        If FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7,
+                                                   ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                             Calc_Max_Vel = -5
                             GoTo Vel_Exit
                         End If
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, F4, pb, P7 + PATM, TF56, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P7 = P6
@@ -332,20 +332,20 @@ Adnew1:
                     Q_OUT = Qr + k * ma
                     If Q_OUT = 0.0# Then GoTo cont1
                     If n_up_allow = 0 Then P2 = P1 : GoTo jn4
-                    If P1_ALLOW = 0.0! Or F1 = 0.0! Then P2 = P1 : GoTo jn4
-                    If FNCT_PIPECALC.Calc_Pipe(fu1, "P2", P1_ALLOW, F1, fTF12, Z1, Q_OUT, P1, P2,
-                                               dp1, dp1, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                    If SUPPLY_PIPE_ID = 0.0! Or SUPPLY_PIPE_LENGTH = 0.0! Then P2 = P1 : GoTo jn4
+                    If FNCT_PIPECALC.Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2,
+                                               ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                         Calc_Max_Vel = -5
                         GoTo Vel_Exit
                     End If
                     VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-                    VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, P1_ALLOW, pb, P2 + PATM, TF12, tb, ZF, fTF67, 0)
+                    VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
                     If VelMach > VelLimit Then Exit For
 jn4:
                     If P2 < SET_P + DP_DN Then Exit For
                     ' In mode 1 the last Calc_Reg argument is fixed at 1 instead of taking
                     ' UP_MIN_DP.
-                    If FNCT_REG.Calc_Reg("P2", fu2, CG_UP, Q_OUT, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1.0!, MODE_UP, 0, 1) < 1 Then
+                    If FNCT_REG.Calc_Reg("P2", UP_REG, CG_UP, Q_OUT, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1.0!, MODE_UP, 0, 1) < 1 Then
                         Calc_Max_Vel = -4
                         GoTo Vel_Exit
                     End If
@@ -359,25 +359,25 @@ jn4:
                     End If
                     If P3 < SET_P + DP_DN Then Exit For
                     TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
-                    If pm3 <> 0.0! Then
+                    If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, pm3, pb, P3 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
 
                     If n_int_allow <> 0 Then
-                        If L2 = 0.0! Or Z2 = 0.0! Then P4 = P3 : GoTo jn5
-                        FNCT_PIPECALC.Calc_Pipe(fu3, "P2", L2, Z2, D2, pm2_up, Q_OUT, P3, P4,
-                                                dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        If INTER_PIPE_ID = 0.0! Or INTER_PIPE_LENGTH = 0.0! Then P4 = P3 : GoTo jn5
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
+                                                ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, L2, pb, P4 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P4 = P3
                     End If
 jn5:
                     If P4 < SET_P + DP_DN Then Exit For
-                    If FNCT_REG.Calc_Reg("P2", fd2, CG_DN, Q_OUT, P4 + PATM, P6_REG, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0) < 1 Then
+                    If FNCT_REG.Calc_Reg("P2", DN_REG, CG_DN, Q_OUT, P4 + PATM, P6_REG, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0) < 1 Then
                         Calc_Max_Vel = -6
                         GoTo Vel_Exit
                     End If
@@ -385,17 +385,17 @@ jn5:
                     If P6_REG < SET_P Then Exit For
 
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
-                    If pm4 <> 0.0! Then
+                    If DN_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, pm4, pb, P5 + PATM, TF56, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
 
                     If n_down_allow <> 0 Then
-                        If F3 = 0.0! Or Z3 = 0.0! Then P5 = P6 : GoTo jn6
-                        FNCT_PIPECALC.Calc_Pipe(fd3, "P1", F3, Z3, pm5, pm2_dn, Q_OUT, P5, P6,
-                                                dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, F3, pb, P6 + PATM, TF56, tb, ZF, fTF67, 0)
+                        If OUTLET_PIPE_ID = 0.0! Or OUTLET_PIPE_LENGTH = 0.0! Then P5 = P6 : GoTo jn6
+                        FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6,
+                                                ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P5 = P6
@@ -403,13 +403,13 @@ jn5:
 jn6:
                     If P5 > P6_REG Then Exit For
                     If n_out_allow <> 0 Then
-                        If F4 = 0.0! Or Z4 = 0.0! Then P7 = P6 : GoTo jn7
-                        If FNCT_PIPECALC.Calc_Pipe(fd3, "P2", F4, Z4, pm5, pm7, Q_OUT, P6, P7,
-                                                   dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                        If OUT_PIPE_ID = 0.0! Or OUT_PIPE_LENGTH = 0.0! Then P7 = P6 : GoTo jn7
+                        If FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7,
+                                                   ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                             Calc_Max_Vel = -5
                             GoTo Vel_Exit
                         End If
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, F4, pb, P7 + PATM, TF56, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P7 = P6
@@ -418,22 +418,22 @@ jn7:
                     If P7 < -PATM Then Exit For
                     ' Calc_Reg in "P1" mode takes the absolute outlet P5 + PATM and returns the
                     ' regulator inlet in P4. PATM is then removed to give gauge pressure.
-                    FNCT_REG.Calc_Reg("P1", fd2, CG_DN, Q_OUT, P4, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0)
+                    FNCT_REG.Calc_Reg("P1", DN_REG, CG_DN, Q_OUT, P4, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0)
                     P4 = P4 - PATM
                     If n_int_allow <> 0 Then
                         ' The intermediate pipe in "P1" mode recovers P3 from the back-solved P4.
                         ' The velocity checks are then repeated at those pressures.
-                        FNCT_PIPECALC.Calc_Pipe(fu3, "P1", L2, Z2, D2, pm2_up, Q_OUT, P3, P4,
-                                                dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P1", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
+                                                ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, L2, pb, P4 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P3 = P4
                     End If
-                    If pm3 <> 0.0! Then
+                    If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, pm3, pb, P3 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
                     If rt = 2 Then GoTo nxt1
@@ -465,11 +465,11 @@ nxt1:
                 End If
                 ' The back-solve is repeated at the final flow, so P4 and P3 match Q_OUT rather
                 ' than the last trial point.
-                FNCT_REG.Calc_Reg("P1", fd2, CG_DN, Q_OUT, P4, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0)
+                FNCT_REG.Calc_Reg("P1", DN_REG, CG_DN, Q_OUT, P4, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0)
                 P4 = P4 - PATM
                 If n_int_allow <> 0 Then
-                    FNCT_PIPECALC.Calc_Pipe(fu3, "P1", L2, Z2, D2, pm2_up, Q_OUT, P3, P4,
-                                            dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P1", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
+                                            ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P3 = P4
                 End If
@@ -490,14 +490,14 @@ Adnew2:
 
                     If Q_UP <= 0.0# Then GoTo cont2
                     If n_up_allow = 0 Then P2 = P1 : GoTo jn8
-                    If P1_ALLOW = 0.0! Or F1 = 0.0! Then P2 = P1 : GoTo jn8
-                    If FNCT_PIPECALC.Calc_Pipe(fu1, "P2", P1_ALLOW, F1, fTF12, Z1, Q_UP, P1, P2,
-                                               dp1, dp1, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                    If SUPPLY_PIPE_ID = 0.0! Or SUPPLY_PIPE_LENGTH = 0.0! Then P2 = P1 : GoTo jn8
+                    If FNCT_PIPECALC.Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_UP, P1, P2,
+                                               ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                         Calc_Max_Vel = -5
                         GoTo Vel_Exit
                     End If
                     VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-                    VelMach = FNCT_CALC.Calc_Velocity(Q_UP, P1_ALLOW, pb, P2 + PATM, TF12, tb, ZF, fTF67, 0)
+                    VelMach = FNCT_CALC.Calc_Velocity(Q_UP, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
                     If VelMach > VelLimit Then Exit For
 jn8:
                     ' UP_MIN_DP selects whether the upstream regulator's inlet margin is measured
@@ -508,7 +508,7 @@ jn8:
                         Case 1
                             If P2 < SET_P2 + DP_UP Then Exit For
                     End Select
-                    If FNCT_REG.Calc_Reg("P2", fu2, CG_UP, Q_UP, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1.0!, MODE_UP, 0, 0) < 1 Then
+                    If FNCT_REG.Calc_Reg("P2", UP_REG, CG_UP, Q_UP, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1.0!, MODE_UP, 0, 0) < 1 Then
                         Calc_Max_Vel = -4
                         GoTo Vel_Exit
                     End If
@@ -517,9 +517,9 @@ jn8:
                     If P3 < SET_P1 Then Exit For
                     If P3 > SET_P1 Then P3 = SET_P1
                     TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
-                    If pm3 <> 0.0! Then
+                    If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_UP, pm3, pb, P3 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_UP, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
                     If rt = 2 Then GoTo nxt2
@@ -582,11 +582,11 @@ Adnew3:
                     Q_DN = Qr + k * ma
                     If Q_DN <= 0.0# Then GoTo cont3
                     If n_int_allow <> 0 Then
-                        If L2 = 0.0! Or Z2 = 0.0! Then P4 = P3 : GoTo jn9
-                        FNCT_PIPECALC.Calc_Pipe(fu3, "P2", L2, Z2, D2, pm2_up, Q_DN, P3, P4,
-                                                dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        If INTER_PIPE_ID = 0.0! Or INTER_PIPE_LENGTH = 0.0! Then P4 = P3 : GoTo jn9
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_DN, P3, P4,
+                                                ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, L2, pb, P4 + PATM, TF34, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P4 = P3
@@ -594,23 +594,23 @@ Adnew3:
 jn9:
                     ' Without an intermediate pipe, the downstream regulator sees SET_P1 directly
                     ' as its inlet.
-                    If FNCT_REG.Calc_Reg("P2", fd2, CG_DN, Q_DN, P4 + PATM, P6_REG, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0) < 1 Then
+                    If FNCT_REG.Calc_Reg("P2", DN_REG, CG_DN, Q_DN, P4 + PATM, P6_REG, PATM, pb, tb, sg, TF34, cpcv, 1.0!, MODE_DN, 0, 0) < 1 Then
                         Calc_Max_Vel = -6
                         GoTo Vel_Exit
                     End If
                     P6_REG = P6_REG - PATM
                     If P6_REG < SET_P2 Then Exit For
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
-                    If pm4 <> 0.0! Then
+                    If DN_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, pm4, pb, P5 + PATM, TF56, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     End If
                     If n_down_allow <> 0 Then
-                        If F3 = 0.0! Or Z3 = 0.0! Then P5 = P6 : GoTo jn10
-                        FNCT_PIPECALC.Calc_Pipe(fd3, "P1", F3, Z3, pm5, pm2_dn, Q_DN, P5, P6,
-                                                dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, F3, pb, P6 + PATM, TF56, tb, ZF, fTF67, 0)
+                        If OUTLET_PIPE_ID = 0.0! Or OUTLET_PIPE_LENGTH = 0.0! Then P5 = P6 : GoTo jn10
+                        FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_DN, P5, P6,
+                                                ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P5 = P6
@@ -618,13 +618,13 @@ jn9:
 jn10:
                     If P5 > P6_REG Then Exit For
                     If n_out_allow <> 0 Then
-                        If F4 = 0.0! Or Z4 = 0.0! Then P7 = P6 : GoTo jn11
-                        If FNCT_PIPECALC.Calc_Pipe(fd3, "P2", F4, Z4, pm5, pm7, Q_DN, P6, P7,
-                                                   dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                        If OUT_PIPE_ID = 0.0! Or OUT_PIPE_LENGTH = 0.0! Then P7 = P6 : GoTo jn11
+                        If FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_DN, P6, P7,
+                                                   ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                             Calc_Max_Vel = -5
                             GoTo Vel_Exit
                         End If
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, F4, pb, P7 + PATM, TF56, tb, ZF, fTF67, 0)
+                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
                         If VelMach > VelLimit Then Exit For
                     Else
                         P7 = P6
@@ -666,22 +666,22 @@ nxt3:
                 If Q_DN < Q_UP Then
                     Q_OUT = Q_DN
                     If n_up_allow <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(fu1, "P2", P1_ALLOW, F1, fTF12, Z1, Q_OUT, P1, P2,
-                                                dp1, dp1, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2,
+                                                ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P2 = P1
                     End If
                 Else
                     Q_OUT = Q_UP
                     If n_int_allow <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(fu3, "P2", L2, Z2, D2, pm2_up, Q_OUT, P3, P4,
-                                                dp1, dp1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
+                                                ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P4 = P3
                     End If
                     If n_down_allow <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(fd3, "P2", F3, Z3, pm5, pm2_dn, Q_OUT, P5, P6,
-                                                dp1, dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P2", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6,
+                                                ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P6 = P5
                     End If
@@ -693,8 +693,8 @@ nxt3:
         ' result there gives -52.
         If rt <> 0 Then
             If n_out_allow <> 0 Then
-                If FNCT_PIPECALC.Calc_Pipe(fd3, "P2", F4, Z4, pm5, pm7, Q_OUT, P6, P7, dp1,
-                                           dp1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                If FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7, ELEV,
+                                           ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                     Calc_Max_Vel = -5
                     GoTo Vel_Exit
                 End If
@@ -710,9 +710,9 @@ nxt3:
         If rt <> 0 Then
             Select Case UP_MONITOR
                 Case 0
-                    FNCT_REG.Calc_Reg("CG", fd2, CG_DN, Q_OUT, P4 + PATM, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1.0!, 0, 0, 0)
+                    FNCT_REG.Calc_Reg("CG", DN_REG, CG_DN, Q_OUT, P4 + PATM, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1.0!, 0, 0, 0)
                 Case 1
-                    FNCT_REG.Calc_Reg("CG", fu2, CG_UP, Q_OUT, P2 + PATM, P3 + PATM, PATM, pb, tb, sg, TF12, cpcv, 1.0!, 0, 0, 0)
+                    FNCT_REG.Calc_Reg("CG", UP_REG, CG_UP, Q_OUT, P2 + PATM, P3 + PATM, PATM, pb, tb, sg, TF12, cpcv, 1.0!, 0, 0, 0)
             End Select
         Else
             ' rt stays 0 only when UP_MONITOR matched no case. The velocities below are still
@@ -724,35 +724,35 @@ nxt3:
         ' Each pipe velocity is worked out at the final flow, using the pressure and temperature
         ' at the pipe's lower-pressure end as the search left them. A section with a zero size
         ' value reports 0.
-        If P1_ALLOW <> 0.0! Then
-            VEL_12 = FNCT_CALC.Calc_Velocity(Q_OUT, P1_ALLOW, pb, P2 + PATM, TF12, tb, ZF, fTF67, 0)
+        If SUPPLY_PIPE_ID <> 0.0! Then
+            VEL_12 = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
         Else
             VEL_12 = 0.0!
         End If
-        If L2 <> 0.0! Then
-            VEL_34 = FNCT_CALC.Calc_Velocity(Q_OUT, L2, pb, P4 + PATM, TF34, tb, ZF, fTF67, 0)
+        If INTER_PIPE_ID <> 0.0! Then
+            VEL_34 = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
         Else
             VEL_34 = 0.0!
         End If
-        If F3 <> 0.0! Then
-            VEL_56 = FNCT_CALC.Calc_Velocity(Q_OUT, F3, pb, P6 + PATM, TF56, tb, ZF, fTF67, 0)
+        If OUTLET_PIPE_ID <> 0.0! Then
+            VEL_56 = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_56 = 0.0!
         End If
-        If F4 <> 0.0! Then
-            VEL_67 = FNCT_CALC.Calc_Velocity(Q_OUT, F4, pb, P7 + PATM, TF56, tb, ZF, fTF67, 0)
+        If OUT_PIPE_ID <> 0.0! Then
+            VEL_67 = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_67 = 0.0!
         End If
         ' A regulator with no dimension reports -1 instead of 0, which separates "not checked"
         ' from a real velocity.
-        If pm3 <> 0.0! Then
-            VEL_UP = FNCT_CALC.Calc_Velocity(Q_OUT, pm3, pb, P3 + PATM, TF34, tb, ZF, fTF67, 0)
+        If UP_REG_DIA <> 0.0! Then
+            VEL_UP = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
         Else
             VEL_UP = -1.0!
         End If
-        If pm4 <> 0.0! Then
-            VEL_DN = FNCT_CALC.Calc_Velocity(Q_OUT, pm4, pb, P5 + PATM, TF56, tb, ZF, fTF67, 0)
+        If DN_REG_DIA <> 0.0! Then
+            VEL_DN = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_DN = -1.0!
         End If
