@@ -78,11 +78,11 @@ Partial Class CalcMonitor
         Dim KK As Short
         Dim DP_SUM As Single, DP_SUM_UP As Single
         Dim QOUT_UP As Double, QOUT_DN As Double
-        Dim ID12 As Short, IDI As Short, ID3 As Short
-        Dim L12 As Single, Q12 As Single, D12 As Single, K12 As Single, C12 As Single, IMIN12 As Single
-        Dim LI As Single, Q3 As Single, DI As Single, KINT As Single
-        Dim L3 As Single, Q4 As Single, D4 As Single, K4 As Single
-        Dim L5 As Single, Q5 As Single, D5 As Single
+        Dim EQ_SUPPLY As Short, EQ_INTER As Short, EQ_OUTLET As Short
+        Dim SUPPLY_PIPE_ID As Single, SUPPLY_PIPE_LENGTH As Single, SUPPLY_ROUGH As Single, SUPPLY_EFF As Single, ELEV As Single, EFF_FACT As Single
+        Dim INTER_PIPE_ID As Single, INTER_PIPE_LENGTH As Single, INTER_PIPE_ROUGH As Single, INTER_EFF As Single
+        Dim OUTLET_PIPE_ID As Single, OUTLET_PIPE_LENGTH As Single, OUTLET_PIPE_ROUGH As Single, OUTLET_EFF As Single
+        Dim OUT_PIPE_ID As Single, OUT_PIPE_LENGTH As Single, OUT_ROUGH As Single
         Dim REG_NUM12 As Short, REG_NUM3 As Short
 
         ' The status starts at 1, meaning success, unless a later step overwrites it. Each
@@ -104,9 +104,9 @@ Partial Class CalcMonitor
         ' An empty supply list means no inlet pipe is in use. Every search then takes P2 equal to
         ' P1 instead of calling Calc_Pipe.
         Dim NumFields As Short = COMP_SUPPLY.Items.Count
-        ' This call fills the inlet-pipe data and also TF12, PATM, IMIN12 and ALLOW_EMPTY, which
+        ' This call fills the inlet-pipe data and also TF12, PATM, EFF_FACT and ALLOW_EMPTY, which
         ' every later stage reads.
-        Calc_Max_No_Vel = Get_Supply_Data(ID12, L12, Q12, D12, K12, C12, TF12, PATM, IMIN12, ALLOW_EMPTY, patm_method)
+        Calc_Max_No_Vel = Get_Supply_Data(EQ_SUPPLY, SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_ROUGH, SUPPLY_EFF, ELEV, TF12, PATM, EFF_FACT, ALLOW_EMPTY, patm_method)
         If Calc_Max_No_Vel <> 1 Then GoTo CLEAN_UP_AND_EXIT
 
         ' P2 Pressures
@@ -127,9 +127,10 @@ Partial Class CalcMonitor
 
         ' P4 Pressures
         Dim NumFieldsI As Short = COMP_INT.Items.Count
-        ' This reads the internal pipe between the two regulators into IDI, LI, Q3, DI and KINT.
-        ' Those values drive every P3-to-P4 step below.
-        Calc_Max_No_Vel = Get_Int_Data(IDI, LI, Q3, DI, KINT, IMIN12, ALLOW_EMPTY)
+        ' This reads the internal pipe between the two regulators into EQ_INTER, INTER_PIPE_ID,
+        ' INTER_PIPE_LENGTH, INTER_PIPE_ROUGH and INTER_EFF. Those values drive every P3-to-P4 step
+        ' below.
+        Calc_Max_No_Vel = Get_Int_Data(EQ_INTER, INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_PIPE_ROUGH, INTER_EFF, EFF_FACT, ALLOW_EMPTY)
         If Calc_Max_No_Vel <> 1 Then
             GoTo CLEAN_UP_AND_EXIT
         End If
@@ -152,9 +153,9 @@ Partial Class CalcMonitor
 
         ' P6 Pressures
         Dim NumFieldsD As Short = COMP_DOWN.Items.Count
-        ' This reads the downstream pipe, which runs from P5 to P6. The index ID3 it fills is
-        ' reused below for the outlet pipe as well.
-        Calc_Max_No_Vel = Get_Dn_Pipe(ID3, L3, Q4, D4, K4, IMIN12, ALLOW_EMPTY)
+        ' This reads the downstream pipe, which runs from P5 to P6. The equation code EQ_OUTLET it
+        ' fills is reused below for the outlet pipe as well.
+        Calc_Max_No_Vel = Get_Dn_Pipe(EQ_OUTLET, OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_PIPE_ROUGH, OUTLET_EFF, EFF_FACT, ALLOW_EMPTY)
         If Calc_Max_No_Vel <> 1 Then
             GoTo CLEAN_UP_AND_EXIT
         End If
@@ -163,7 +164,7 @@ Partial Class CalcMonitor
         Dim NumFieldsO As Short = COMP_OUT.Items.Count
         ' This reads the outlet pipe, which runs from P6 to P7. Q_OUT is passed in here, but every
         ' search below overwrites it with its trial flows.
-        Calc_Max_No_Vel = Get_Out_Pipe(ID3, L5, Q5, D5, Q_OUT, Q_OUT_CK, ALLOW_EMPTY)
+        Calc_Max_No_Vel = Get_Out_Pipe(EQ_OUTLET, OUT_PIPE_ID, OUT_PIPE_LENGTH, OUT_ROUGH, Q_OUT, Q_OUT_CK, ALLOW_EMPTY)
         If Calc_Max_No_Vel <> 1 Then
             GoTo CLEAN_UP_AND_EXIT
         End If
@@ -274,22 +275,23 @@ Partial Class CalcMonitor
                         Else
 
                             If NumFields <> 0 Then
-                                If L12 <> 0 And Q12 <> 0 Then
+                                If SUPPLY_PIPE_ID <> 0 And SUPPLY_PIPE_LENGTH <> 0 Then
                                     ' The code reads P2 afterwards as the pressure at the far end
                                     ' of the inlet pipe, starting from P1 at the trial flow. A
                                     ' nonzero return from Calc_Pipe is reported as pipe error -5.
-                                    If Calc_Pipe(ID12, "P2", L12, Q12, K12, D12, Q_OUT, P1, P2, C12, C12, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                                    If Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                                         Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                                         GoTo CLEAN_UP_AND_EXIT
                                     End If
 
                                     ' The sonic velocity is taken at TF12, and the gas velocity
-                                    ' comes from Q_OUT, L12 and the absolute pressure P2 + PATM. A
-                                    ' velocity above sonic makes this trial flow too high.
+                                    ' comes from Q_OUT, SUPPLY_PIPE_ID and the absolute pressure
+                                    ' P2 + PATM. A velocity above sonic makes this trial flow too
+                                    ' high.
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF12, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, L12, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -354,15 +356,15 @@ Partial Class CalcMonitor
                             ' *********Find P4 If Pipe And Internal Regulator Are Defined *************************
 
                             If NumFieldsI <> 0 Then
-                                If LI <> 0 And Q3 <> 0 Then ' Solve For P4
+                                If INTER_PIPE_ID <> 0 And INTER_PIPE_LENGTH <> 0 Then ' Solve For P4
                                     ' The internal pipe is solved from P3 to P4 at TF34. Unlike
                                     ' the inlet pipe, its return value is not tested.
-                                    Call Calc_Pipe(IDI, "P2", LI, Q3, KINT, DI, Q_OUT, P3, P4, C12, C12, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Call Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, LI, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -415,19 +417,19 @@ Partial Class CalcMonitor
                             End If
 
                             If NumFieldsD <> 0 Then
-                                If L3 <> 0 And Q4 <> 0 Then
+                                If OUTLET_PIPE_ID <> 0 And OUTLET_PIPE_LENGTH <> 0 Then
 
                                     ' With P6 held at SET_P, the code reads P5 afterwards as the
                                     ' inlet pressure this pipe needs to deliver P6 at the trial
                                     ' flow.
-                                    Call Calc_Pipe(ID3, "P1", L3, Q4, K4, D4, Q_OUT, P5, P6, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Call Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                     If USE_SOS <> 0 Then
 
                                         ' Only the velocity is recomputed here. It is compared
                                         ' with the last SON_DN, which is the TF56 value when DN is
                                         ' nonzero and the earlier TF34 value otherwise.
-                                        V_DN = Calc_Velocity(Q_OUT, L3, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -444,18 +446,18 @@ Partial Class CalcMonitor
                             If P5 > p5mod Then Exit For
 
                             If NumFieldsO <> 0 Then
-                                If L5 <> 0 And Q5 <> 0 Then
+                                If OUT_PIPE_ID <> 0 And OUT_PIPE_LENGTH <> 0 Then
 
                                     ' The outlet pipe is solved from P6 to P7, and an error return
                                     ' is reported as -5.
-                                    If Calc_Pipe(ID3, "P2", L5, Q5, K4, D5, Q_OUT, P6, P7, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                                    If Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                                         Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                                         GoTo CLEAN_UP_AND_EXIT
                                     End If
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(Q_OUT, L5, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -546,9 +548,9 @@ Partial Class CalcMonitor
 
                             If NumFields <> 0 Then
 
-                                If L12 <> 0 And Q12 <> 0 Then
+                                If SUPPLY_PIPE_ID <> 0 And SUPPLY_PIPE_LENGTH <> 0 Then
 
-                                    If Calc_Pipe(ID12, "P2", L12, Q12, K12, D12, Q_OUT, P1, P2, C12, C12, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                                    If Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                                         Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                                         GoTo CLEAN_UP_AND_EXIT
                                     End If
@@ -556,7 +558,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF12, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, L12, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -603,13 +605,13 @@ Partial Class CalcMonitor
                             End If
 
                             If NumFieldsI <> 0 Then
-                                If LI <> 0 And Q3 <> 0 Then
-                                    Call Calc_Pipe(IDI, "P2", LI, Q3, KINT, DI, Q_OUT, P3, P4, C12, C12, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                If INTER_PIPE_ID <> 0 And INTER_PIPE_LENGTH <> 0 Then
+                                    Call Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, LI, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -649,13 +651,13 @@ Partial Class CalcMonitor
                             End If
 
                             If NumFieldsD <> 0 Then
-                                If L3 <> 0 And Q4 <> 0 Then
+                                If OUTLET_PIPE_ID <> 0 And OUTLET_PIPE_LENGTH <> 0 Then
 
-                                    Call Calc_Pipe(ID3, "P1", L3, Q4, K4, D4, Q_OUT, P5, P6, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Call Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(Q_OUT, L3, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -670,16 +672,16 @@ Partial Class CalcMonitor
                             If P5 > p5mod Then Exit For
 
                             If NumFieldsO <> 0 Then
-                                If L5 <> 0 And Q5 <> 0 Then
+                                If OUT_PIPE_ID <> 0 And OUT_PIPE_LENGTH <> 0 Then
 
-                                    If Calc_Pipe(ID3, "P2", L5, Q5, K4, D5, Q_OUT, P6, P7, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                                    If Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                                         Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                                         GoTo CLEAN_UP_AND_EXIT
                                     End If
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(Q_OUT, L5, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -727,7 +729,7 @@ Partial Class CalcMonitor
                 If NumFieldsI <> 0 Then
                     ' The internal pipe is then solved backward from P4 to give P3. With no
                     ' internal pipe, P3 equals P4.
-                    Call Calc_Pipe(IDI, "P1", LI, Q3, KINT, DI, Q_OUT, P3, P4, C12, C12, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Call Calc_Pipe(EQ_INTER, "P1", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P3 = P4
                 End If
@@ -757,9 +759,9 @@ Partial Class CalcMonitor
                         Else
 
                             If NumFields <> 0 Then
-                                If L12 <> 0 And Q12 <> 0 Then
+                                If SUPPLY_PIPE_ID <> 0 And SUPPLY_PIPE_LENGTH <> 0 Then
 
-                                    If Calc_Pipe(ID12, "P2", L12, Q12, K12, D12, QOUT_UP, P1, P2, C12, C12, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                                    If Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, QOUT_UP, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                                         Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                                         GoTo CLEAN_UP_AND_EXIT
                                     End If
@@ -767,7 +769,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF12, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(QOUT_UP, L12, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_UP, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -905,13 +907,13 @@ Partial Class CalcMonitor
                         Else
 
                             If NumFieldsI <> 0 Then
-                                If LI <> 0 And Q3 <> 0 Then
-                                    Call Calc_Pipe(IDI, "P2", LI, Q3, KINT, DI, QOUT_DN, P3, P4, C12, C12, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                If INTER_PIPE_ID <> 0 And INTER_PIPE_LENGTH <> 0 Then
+                                    Call Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, QOUT_DN, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(QOUT_DN, LI, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_DN, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -946,13 +948,13 @@ Partial Class CalcMonitor
                             End If
 
                             If NumFieldsD <> 0 Then
-                                If L3 <> 0 And Q4 <> 0 Then
+                                If OUTLET_PIPE_ID <> 0 And OUTLET_PIPE_LENGTH <> 0 Then
 
-                                    Call Calc_Pipe(ID3, "P1", L3, Q4, K4, D4, QOUT_DN, P5, P6, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Call Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, QOUT_DN, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(QOUT_DN, L3, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_DN, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -966,16 +968,16 @@ Partial Class CalcMonitor
                             If P5 > p5mod Then Exit For
 
                             If NumFieldsO <> 0 Then
-                                If L5 <> 0 And Q5 <> 0 Then
+                                If OUT_PIPE_ID <> 0 And OUT_PIPE_LENGTH <> 0 Then
 
-                                    If Calc_Pipe(ID3, "P2", L5, Q5, K4, D5, QOUT_DN, P6, P7, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                                    If Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, QOUT_DN, P6, P7, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                                         Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                                         GoTo CLEAN_UP_AND_EXIT
                                     End If
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(QOUT_DN, L5, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_DN, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -1031,19 +1033,19 @@ Partial Class CalcMonitor
                 If QOUT_DN < QOUT_UP Then
                     Q_OUT = QOUT_DN
                     If NumFields <> 0 Then
-                        Call Calc_Pipe(ID12, "P2", L12, Q12, K12, D12, Q_OUT, P1, P2, C12, C12, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P2 = P1
                     End If
                 Else
                     Q_OUT = QOUT_UP
                     If NumFieldsI <> 0 Then
-                        Call Calc_Pipe(IDI, "P2", LI, Q3, KINT, DI, Q_OUT, P3, P4, C12, C12, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P4 = P3
                     End If
                     If NumFieldsD <> 0 Then
-                        Call Calc_Pipe(ID3, "P2", L3, Q4, K4, D4, Q_OUT, P5, P6, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EQ_OUTLET, "P2", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P6 = P5
                     End If
@@ -1054,7 +1056,7 @@ Partial Class CalcMonitor
         ' match the chosen flow.
         If KK <> 0 Then
             If NumFieldsO <> 0 Then
-                If Calc_Pipe(ID3, "P2", L5, Q5, K4, D5, Q_OUT, P6, P7, C12, C12, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                If Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                     Calc_Max_No_Vel = -5 ' General Pipe Calculation error
                     GoTo CLEAN_UP_AND_EXIT
                 End If
@@ -1092,28 +1094,28 @@ Partial Class CalcMonitor
 
         'Calculate Velocities
 
-        If L12 <> 0 Then ' UPSTREAM NON REGULATOR
+        If SUPPLY_PIPE_ID <> 0 Then ' UPSTREAM NON REGULATOR
             ' Each pipe's velocity uses the final flow and the absolute pressure at one of its
-            ' ends: P2, P4, P6 and P7 for the four pipes. A zero L value reports 0 for that pipe.
-            VEL_12 = Calc_Velocity(Q_OUT, L12, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+            ' ends: P2, P4, P6 and P7 for the four pipes. A zero diameter reports 0 for that pipe.
+            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
         Else
             VEL_12 = 0
         End If
 
-        If LI <> 0 Then ' P4
-            VEL_34 = Calc_Velocity(Q_OUT, LI, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+        If INTER_PIPE_ID <> 0 Then ' P4
+            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
         Else
             VEL_34 = 0
         End If
 
-        If L3 <> 0 Then ' P 6
-            VEL_56 = Calc_Velocity(Q_OUT, L3, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+        If OUTLET_PIPE_ID <> 0 Then ' P 6
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
         Else
             VEL_56 = 0
         End If
 
-        If L5 <> 0 Then ' Outlet Pipe
-            VEL_67 = Calc_Velocity(Q_OUT, L5, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+        If OUT_PIPE_ID <> 0 Then ' Outlet Pipe
+            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
         Else
             VEL_67 = 0
         End If
