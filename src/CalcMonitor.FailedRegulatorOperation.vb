@@ -48,11 +48,11 @@ Partial Friend Class CalcMonitor
                               ByRef cpcv As Single,
                               ByRef patm_method As Short) As Short
 
-        Dim P1EQ As Short, DN_EQ As Short, UP_EQ As Short, INT_EQ As Short, DN_EQ2 As Short, CalcErr As Short, EMP_PSV As Short
-        Dim D1 As Single, L1 As Single, R1 As Single, P1A As Single, T1 As Single, F1 As Single
-        Dim D2 As Single, L2 As Single, T2 As Single, F2 As Single
-        Dim D3 As Single, L3 As Single, R3 As Single, F3 As Single
-        Dim D4 As Single, L4 As Single, R4 As Single
+        Dim EQ_SUPPLY As Short, DN_REG As Short, UP_REG As Short, EQ_INTER As Short, EQ_OUTLET As Short, CalcErr As Short, EMP_PSV As Short
+        Dim SUPPLY_PIPE_ID As Single, SUPPLY_PIPE_LENGTH As Single, SUPPLY_ROUGH As Single, EFF_FACT As Single, SUPPLY_EFF As Single, ELEV As Single
+        Dim INTER_PIPE_ID As Single, INTER_PIPE_LENGTH As Single, INTER_EFF As Single, INTER_PIPE_ROUGH As Single
+        Dim OUTLET_PIPE_ID As Single, OUTLET_PIPE_LENGTH As Single, OUTLET_EFF As Single, OUTLET_PIPE_ROUGH As Single
+        Dim OUT_PIPE_ID As Single, OUT_PIPE_LENGTH As Single, OUT_ROUGH As Single
         ' Every step overwrites DCK_PASS, and any value other than 1 jumps to EXIT_SUB, so the
         ' first failing step decides the return code.
         Dim DCK_PASS As Short = 1
@@ -63,13 +63,13 @@ Partial Friend Class CalcMonitor
 
         'Get Supply Piping Data
         Dim SPLY_CNT As Short = COMP_SUPPLY.Items.Count
-        ' This step must come first, because it sets PATM and P1A, and the intermediate and
-        ' downstream pipe readers take P1A.
-        DCK_PASS = Get_Supply_Data(P1EQ, D1, L1, R1, T1, F1, TF12, PATM, P1A, ALLOW_EMPTY, patm_method)
+        ' This step must come first, because it sets PATM and EFF_FACT, and the intermediate and
+        ' downstream pipe readers take EFF_FACT.
+        DCK_PASS = Get_Supply_Data(EQ_SUPPLY, SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_ROUGH, SUPPLY_EFF, ELEV, TF12, PATM, EFF_FACT, ALLOW_EMPTY, patm_method)
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'Calculate The Regulator Settings For UP MONITOR
-        DCK_PASS = Get_Up_Reg(UP_MONITOR, SET_P1, DP_UP, CG_UP, UP_EQ, 0)
+        DCK_PASS = Get_Up_Reg(UP_MONITOR, SET_P1, DP_UP, CG_UP, UP_REG, 0)
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'Perturb The Settings
@@ -77,39 +77,39 @@ Partial Friend Class CalcMonitor
         ' DP_UP has just been reduced by 0.0001, so a setting of 5 becomes 4.9999 and a drop of
         ' exactly 5 passes the later "< DP_UP" checks. A regulator whose EQ_C is 9 is rejected
         ' with -60.
-        If REG(UP_EQ).EQ_C = 9 Then
+        If REG(UP_REG).EQ_C = 9 Then
             DCK_PASS = -60
             GoTo EXIT_SUB
         End If
 
         'Get Intermediate Pipe Data
         Dim INT_CNT As Short = COMP_INT.Items.Count
-        DCK_PASS = Get_Int_Data(INT_EQ, D2, L2, F2, T2, P1A, ALLOW_EMPTY)
+        DCK_PASS = Get_Int_Data(EQ_INTER, INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_PIPE_ROUGH, INTER_EFF, EFF_FACT, ALLOW_EMPTY)
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'Calculate The Regulator Settings For DOWN MONITOR
-        DCK_PASS = Get_Dn_Reg(SET_P2, DP_DN, CG_DN, DN_EQ, 0)
+        DCK_PASS = Get_Dn_Reg(SET_P2, DP_DN, CG_DN, DN_REG, 0)
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'Perturb The Settings
         DP_DN = DP_DN - 1 * 0.0001
         ' Same rule for the downstream regulator: DP_DN is lowered by 0.0001 and an EQ_C of 9
         ' gives -60.
-        If REG(DN_EQ).EQ_C = 9 Then
+        If REG(DN_REG).EQ_C = 9 Then
             DCK_PASS = -60
             GoTo EXIT_SUB
         End If
 
         'GET DOWNSTREAM PIPING DATA
         Dim DN_CNT As Short = COMP_DOWN.Items.Count
-        DCK_PASS = Get_Dn_Pipe(DN_EQ2, D3, L3, F3, R3, P1A, ALLOW_EMPTY)
+        DCK_PASS = Get_Dn_Pipe(EQ_OUTLET, OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_PIPE_ROUGH, OUTLET_EFF, EFF_FACT, ALLOW_EMPTY)
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'GET OUTLET PIPING DATA
         Dim OUT_CNT As Short = COMP_OUT.Items.Count
         ' Get_Out_Pipe also sets Q_OUT, the flow in converted units that every pipe, regulator and
         ' velocity call below uses.
-        DCK_PASS = Get_Out_Pipe(DN_EQ2, D4, L4, R4, Q_OUT, Q_OUT_CK, ALLOW_EMPTY)
+        DCK_PASS = Get_Out_Pipe(EQ_OUTLET, OUT_PIPE_ID, OUT_PIPE_LENGTH, OUT_ROUGH, Q_OUT, Q_OUT_CK, ALLOW_EMPTY)
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'Collect Base Program Values And Check Values
@@ -163,14 +163,14 @@ Partial Friend Class CalcMonitor
                     If DN_CNT <> 0 Then
                         ' The "P1" mode solves the pipe's inlet pressure P5 from its outlet P6 at
                         ' flow Q_OUT.
-                        Calc_Pipe(DN_EQ2, "P1", D3, L3, R3, F3, Q_OUT, P5, P6, F1, F1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         'Assume That Downstream Pressure Equals Outlet Pressure - No Piping In Between
                         P5 = P6
                     End If
 
                     'Calculate Down Stream Regulator
-                    If Calc_Reg("P1", DN_EQ, CG_DN, Q_OUT, P4, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1, MODE_DN, 0, 0) < 1 Then
+                    If Calc_Reg("P1", DN_REG, CG_DN, Q_OUT, P4, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1, MODE_DN, 0, 0) < 1 Then
                         'Error Calculating - Exit The Calculation
                         DCK_PASS = -6
                         GoTo EXIT_SUB
@@ -190,7 +190,7 @@ Partial Friend Class CalcMonitor
                         ' Solves the intermediate pipe's inlet P3 from the P4 the downstream
                         ' regulator needs, and so produces the new estimate tested for
                         ' convergence.
-                        Calc_Pipe(INT_EQ, "P1", D2, L2, T2, F2, Q_OUT, P3, P4, F1, F1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(EQ_INTER, "P1", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         'Assume That Intermediate Pressure Equals Regulator 2 Outlet Pressure - No Piping In Between
                         P3 = P4
@@ -216,7 +216,7 @@ Partial Friend Class CalcMonitor
                     If SPLY_CNT <> 0 Then
                         ' The "P2" mode carries the supply pressure P1 forward to the regulator
                         ' inlet P2. A nonzero (True) result is treated as failure and returns -5.
-                        If Calc_Pipe(P1EQ, "P2", D1, L1, T1, R1, Q_OUT, P1, P2, F1, F1, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+                        If Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
                             DCK_PASS = -5
                             GoTo EXIT_SUB
                         End If
@@ -242,7 +242,7 @@ Partial Friend Class CalcMonitor
                     End Select
 
                     'Calculate Up Stream Regulator Based On Changed Up Stream Pressures
-                    If Calc_Reg("P2", UP_EQ, CG_UP, Q_OUT, P2 + PATM, CK_P3, PATM, pb, tb, sg, TF12, cpcv, 1, MODE_UP, 0, UP_MIN_DP) < 1 Then
+                    If Calc_Reg("P2", UP_REG, CG_UP, Q_OUT, P2 + PATM, CK_P3, PATM, pb, tb, sg, TF12, cpcv, 1, MODE_UP, 0, UP_MIN_DP) < 1 Then
                         'Error Calculating - Exit The Calculation
                         DCK_PASS = -4
                         GoTo EXIT_SUB
@@ -271,7 +271,7 @@ Partial Friend Class CalcMonitor
                 P6 = SET_P2
                 'Calculate Up Stream Loading Pressure
                 If SPLY_CNT <> 0 Then
-                    If Calc_Pipe(P1EQ, "P2", D1, L1, T1, R1, Q_OUT, P1, P2, F1, F1, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+                    If Calc_Pipe(EQ_SUPPLY, "P2", SUPPLY_PIPE_ID, SUPPLY_PIPE_LENGTH, SUPPLY_EFF, SUPPLY_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
                         DCK_PASS = -5
                         GoTo EXIT_SUB
                     End If
@@ -288,7 +288,7 @@ Partial Friend Class CalcMonitor
                 End If
 
                 'Calculate Up Stream Regulator
-                If Calc_Reg("P2", UP_EQ, CG_UP, Q_OUT, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1, MODE_UP, 0, UP_MIN_DP) < 1 Then
+                If Calc_Reg("P2", UP_REG, CG_UP, Q_OUT, P2 + PATM, P3, PATM, pb, tb, sg, TF12, cpcv, 1, MODE_UP, 0, UP_MIN_DP) < 1 Then
                     'Error Calculating - Exit The Calculation
                     DCK_PASS = -4
                     GoTo EXIT_SUB
@@ -304,7 +304,7 @@ Partial Friend Class CalcMonitor
                 If INT_CNT <> 0 Then
                     ' In "P2" mode the intermediate pipe is carried forward from P3 to its outlet
                     ' P4.
-                    If Calc_Pipe(INT_EQ, "P2", D2, L2, T2, F2, Q_OUT, P3, P4, F1, F1, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+                    If Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
                         DCK_PASS = -5
                         GoTo EXIT_SUB
                     End If
@@ -332,14 +332,14 @@ Partial Friend Class CalcMonitor
 
                     'Calculate Downstream Pressure Based On Flow Rate
                     If DN_CNT <> 0 Then
-                        Calc_Pipe(DN_EQ2, "P1", D3, L3, R3, F3, Q_OUT, P5, P6, F1, F1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         'Assume That Downstream Pressure Equals Outlet Pressure - No Piping In Between
                         P5 = P6
                     End If
 
                     'Calculate Regulator
-                    If Calc_Reg("P1", DN_EQ, CG_DN, Q_OUT, IN_P2, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1, MODE_DN, 0, 0) < 1 Then
+                    If Calc_Reg("P1", DN_REG, CG_DN, Q_OUT, IN_P2, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1, MODE_DN, 0, 0) < 1 Then
                         'Error Calculating - Exit The Calculation
                         DCK_PASS = -6
                         GoTo EXIT_SUB
@@ -370,7 +370,7 @@ Partial Friend Class CalcMonitor
         If OUT_CNT <> 0 Then
             ' Carries the outlet pipe forward from P6 to P7, and fails with -5 when Calc_Pipe
             ' reports an error.
-            If Calc_Pipe(DN_EQ2, "P2", D4, L4, R3, R4, Q_OUT, P6, P7, F1, F1, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+            If Calc_Pipe(EQ_OUTLET, "P2", OUT_PIPE_ID, OUT_PIPE_LENGTH, OUTLET_EFF, OUT_ROUGH, Q_OUT, P6, P7, ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
                 DCK_PASS = -5
                 GoTo EXIT_SUB
             End If
@@ -390,50 +390,50 @@ Partial Friend Class CalcMonitor
                 Case 0, 2
                     ' Calls the controlling regulator in "CG" mode with the final absolute inlet
                     ' and outlet pressures. Mode 1 uses the downstream pair, P4 and P5.
-                    Calc_Reg("CG", UP_EQ, CG_UP, Q_OUT, P2 + PATM, P3 + PATM, PATM, pb, tb, sg, TF12, cpcv, 1, 0, 0, 0)
+                    Calc_Reg("CG", UP_REG, CG_UP, Q_OUT, P2 + PATM, P3 + PATM, PATM, pb, tb, sg, TF12, cpcv, 1, 0, 0, 0)
                 Case 1
-                    Calc_Reg("CG", DN_EQ, CG_DN, Q_OUT, P4 + PATM, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1, 0, 0, 0)
+                    Calc_Reg("CG", DN_REG, CG_DN, Q_OUT, P4 + PATM, P5 + PATM, PATM, pb, tb, sg, TF34, cpcv, 1, 0, 0, 0)
             End Select
         End If
 
         'Calculate Pipe Velocities
-        If D1 <> 0 Then
+        If SUPPLY_PIPE_ID <> 0 Then
             ' Each pipe velocity uses the pressure at one fixed point (P2, P4, P6 or P7) and that
             ' section's temperature. A zero diameter, meaning no data, gives a velocity of 0.
-            VEL_12 = Calc_Velocity(Q_OUT, D1, pb, P2 + PATM, TF12, tb, ZF, P_TOLx, 0)
+            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, P_TOLx, 0)
         Else
             VEL_12 = 0
         End If
-        If D2 <> 0 Then
-            VEL_34 = Calc_Velocity(Q_OUT, D2, pb, P4 + PATM, TF34, tb, ZF, P_TOLx, 0)
+        If INTER_PIPE_ID <> 0 Then
+            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, P_TOLx, 0)
         Else
             VEL_34 = 0
         End If
-        If D3 <> 0 Then
-            VEL_56 = Calc_Velocity(Q_OUT, D3, pb, P6 + PATM, TF56, tb, ZF, P_TOLx, 0)
+        If OUTLET_PIPE_ID <> 0 Then
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, P_TOLx, 0)
         Else
             VEL_56 = 0
         End If
-        If D4 <> 0 Then
-            VEL_67 = Calc_Velocity(Q_OUT, D4, pb, P7 + PATM, TF56, tb, ZF, P_TOLx, 0)
+        If OUT_PIPE_ID <> 0 Then
+            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, P_TOLx, 0)
         Else
             VEL_67 = 0
         End If
 
         'Get Regulator Velocities
-        Dim REG_D As Single = REG(UP_EQ).D
+        Dim REG_D As Single = REG(UP_REG).D
         ' The regulator diameter is first scaled by the unit factor for its DUS value. A missing
         ' diameter gives -1 instead of 0, so callers can tell a regulator with no size from a pipe
         ' with no flow section.
         If REG_D <> 0 Then
-            REG_D = REG_D * Calc_Fact("DUS", REG(UP_EQ).DUS, 0)
+            REG_D = REG_D * Calc_Fact("DUS", REG(UP_REG).DUS, 0)
             VEL_UP = Calc_Velocity(Q_OUT, REG_D, pb, P3 + PATM, TF34, tb, ZF, P_TOLx, 0)
         Else
             VEL_UP = -1
         End If
-        REG_D = REG(DN_EQ).D
+        REG_D = REG(DN_REG).D
         If REG_D <> 0 Then
-            REG_D = REG_D * Calc_Fact("DUS", REG(DN_EQ).DUS, 0)
+            REG_D = REG_D * Calc_Fact("DUS", REG(DN_REG).DUS, 0)
             VEL_DN = Calc_Velocity(Q_OUT, REG_D, pb, P5 + PATM, TF56, tb, ZF, P_TOLx, 0)
         Else
             VEL_DN = -1
