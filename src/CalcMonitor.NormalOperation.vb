@@ -96,10 +96,10 @@ Partial Friend Class CalcMonitor
         ' Layout 1 only: the upstream regulator outlet for inlet P2, which is the ceiling for
         ' every pressure solved after it.
         Dim PDN_LIM As Single
-        ' Regulator diameter for the velocity checks at the end; DUMMY1 holds the same for the
-        ' downstream regulator.
-        Dim DUMMY As Single
-        Dim DUMMY1 As Single
+        ' Regulator diameters for the velocity checks at the end: UP_REG_DIA for the upstream
+        ' regulator, DN_REG_DIA for the downstream one.
+        Dim UP_REG_DIA As Single
+        Dim DN_REG_DIA As Single
         
         Dim cv As Single 'use for checking supply pressure calc
         Dim cvm As Single 'use for checking outlet pressure
@@ -206,13 +206,13 @@ Partial Friend Class CalcMonitor
         vel_abs = 1
         
         'calculate pipe diameters
-        DUMMY = REG(UP_REG).D * Calc_Fact("DUS", REG(UP_REG).DUS, 0)
+        UP_REG_DIA = REG(UP_REG).D * Calc_Fact("DUS", REG(UP_REG).DUS, 0)
         ' Regulator size D times the DUS factor gives the diameter used for the regulator
         ' velocities at the end. A negative product is clamped to 0, and a 0 is later reported as
         ' velocity -1.
-        If DUMMY < 0 Then DUMMY = 0
-        DUMMY1 = REG(DN_REG).D * Calc_Fact("DUS", REG(DN_REG).DUS, 0)
-        If DUMMY1 < 0 Then DUMMY1 = 0
+        If UP_REG_DIA < 0 Then UP_REG_DIA = 0
+        DN_REG_DIA = REG(DN_REG).D * Calc_Fact("DUS", REG(DN_REG).DUS, 0)
+        If DN_REG_DIA < 0 Then DN_REG_DIA = 0
         
         
         ' Paired with Set_App_Wait(0) in the exit block, which every path from here reaches,
@@ -614,16 +614,16 @@ Partial Friend Class CalcMonitor
         
         ' A regulator whose diameter came out as zero or negative reports -1 instead of a
         ' velocity, so it cannot be mistaken for a real zero.
-        If (DUMMY = 0) Then
+        If (UP_REG_DIA = 0) Then
             VEL_UP = -1
         Else
-            VEL_UP = Calc_Velocity(Q_OUT, DUMMY, pb, (P3 + PATM), TF34, tb, ZF, vel_abs, 0)
+            VEL_UP = Calc_Velocity(Q_OUT, UP_REG_DIA, pb, (P3 + PATM), TF34, tb, ZF, vel_abs, 0)
         End If
         
-        If (DUMMY1 = 0) Then
+        If (DN_REG_DIA = 0) Then
             VEL_DN = -1
         Else
-            VEL_DN = Calc_Velocity(Q_OUT, DUMMY1, pb, (P5 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_DN = Calc_Velocity(Q_OUT, DN_REG_DIA, pb, (P5 + PATM), TF56, tb, ZF, vel_abs, 0)
         End If
         
         ' Final drop check on the upstream regulator. When UP_MIN_DP is 1, the drop is measured
