@@ -554,8 +554,8 @@ SAVE_ERROR:
     ''' </summary>
     Public Sub Turn_On_Match(ByRef STYLE As Short)
 
-        Dim QBC As Single, PBC As Single, TFC As Single, FPV_C As Single, C_GAS As Single, SGC As Single, ERROR_MSG_C As String
-        Dim METHOD_SW_C As Short, COMPRESSIBILITY_ERROR_C As Short
+        Dim GP_PB As Single, GP_TB As Single, GP_SG As Single, GP_MU As Single, GP_CPCV As Single, GP_HV As Single, GP_PRP_FILE As String
+        Dim GP_PA_METHOD As Short, GP_Z_METHOD As Short
         Dim ZU As String
         Dim RESULT As Short, Z_RAW As Single, Zv As Single
         Dim Q As Double, VEL_MAX As Single
@@ -567,7 +567,7 @@ SAVE_ERROR:
         Dim PUS As Single, PUF As Single
         Dim DPS As Single, DPUF As Single
 
-        ERROR_MSG_C = ""
+        GP_PRP_FILE = ""
 
         MATCH_STYLE = STYLE
 
@@ -618,7 +618,7 @@ SAVE_ERROR:
 
         ' A negative result means the base conditions in GP cannot be evaluated, so the user is
         ' sent to the Base Conditions button.
-        If Get_GP_Calc_Values(GP, QBC, PBC, TFC, FPV_C, C_GAS, SGC, ERROR_MSG_C, METHOD_SW_C, COMPRESSIBILITY_ERROR_C, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, GP_PB, GP_TB, GP_SG, GP_MU, GP_CPCV, GP_HV, GP_PRP_FILE, GP_PA_METHOD, GP_Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -626,11 +626,11 @@ SAVE_ERROR:
 
         ' Method 11 means DAT_Z holds an atmospheric pressure, so it is converted with the
         ' pressure factor; any other method derives the pressure from the elevation Zv.
-        If METHOD_SW_C = 11 Then
+        If GP_PA_METHOD = 11 Then
 
             PATM = Z_RAW * FNCT_CALCFACT.Calc_Fact("PUS", ZU, 0)
         Else
-            PATM = FNCT_PATM.Calc_Patm(Zv, Zv, METHOD_SW_C)
+            PATM = FNCT_PATM.Calc_Patm(Zv, Zv, GP_PA_METHOD)
         End If
 
         If PATM < 0 Then
@@ -668,7 +668,7 @@ SAVE_ERROR:
         Call FNCT_APP.Set_App_Wait(-1)
 
         ' Arguments are matched to Match_Meter's parameters by position, not by name.
-        RESULT = Match_Meter(MTR_TYPE, STYLE, DevMan, Q, QRU * CFG, PUS, DPS, PUF, DPUF, QBC, PBC, PATM, TFC, Zv, FLOW_LOW, FLOW_HIGH, VEL_MAX)
+        RESULT = Match_Meter(MTR_TYPE, STYLE, DevMan, Q, QRU * CFG, PUS, DPS, PUF, DPUF, GP_PB, GP_TB, PATM, GP_SG, Zv, FLOW_LOW, FLOW_HIGH, VEL_MAX)
 
         ' An enabled grid is the signal Print_Handler uses to decide whether to print the results
         ' table.
