@@ -307,16 +307,16 @@ SAVE_ERR:
         Dim CK_POMAX As Single
         Dim GP_PB As Single
         Dim GP_TB As Single
-        Dim GP_PF As Single
-        Dim GP_TF As Single
+        Dim GP_SG As Single
+        Dim GP_MU As Single
         Dim CK_QFACT As Single
         Dim CK_PFACT As Single
         Dim CK_POFACT As Single
         Dim MATCH_OK As Short
         Dim DATAFILE As String
         Dim METHODS As String
-        Dim GP_Z As Single
-        Dim GP_SG As Single
+        Dim GP_HV As Single
+        Dim GP_CPCV As Single
         Dim TEMP_CVAL As Single
         Dim COUNT As Short
         Dim MATCH_COUNT As Short
@@ -376,7 +376,7 @@ SAVE_ERR:
             MsgBox("Unacceptable Outlet Pressure Value - Must Be Less Than The Minimum Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
             Me.DAT_OUTP.Focus()
 
-        ElseIf Get_GP_Calc_Values(GP, GP_PB, GP_TB, GP_PF, GP_TF, GP_SG, GP_Z, TEMP_FILE, _
+        ElseIf Get_GP_Calc_Values(GP, GP_PB, GP_TB, GP_SG, GP_MU, GP_CPCV, GP_HV, TEMP_FILE, _
                                   0, 0, 0) < 0 Then
 
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
