@@ -354,21 +354,21 @@ SAVE_ERROR:
         Dim VELU As String
         Dim VEL As Single
         Dim MAKE As String
-        Dim INDX As Short
+        Dim GP_Z_METHOD As Short
         Dim J As Short
         Dim Z_FACT As Single
         Dim Z As Single
         Dim Z_ELEV As Single
         Dim ZU As String
-        Dim TF, PB, PA, PV, PRV, TV, G, K, TS As Single
-        Dim EQV As Short
-        Dim MSG_STR As String
+        Dim TF, PB, GP_MU, PV, PRV, TV, G, K, GP_HV As Single
+        Dim GP_PA_METHOD As Short
+        Dim GP_PRP_FILE As String
         Dim TW, TB As Single
         Dim DPMIN, Q_MIN As Single
         Dim Q_LO As Single
         Dim Q_HI As Single
 
-        MSG_STR = ""
+        GP_PRP_FILE = ""
 
         ' Set before validation, so MATCH_STYLE reflects this search even when a check below stops
         ' it.
@@ -401,9 +401,9 @@ SAVE_ERROR:
         ZU = UNIT_LST_ZUS.Text
         Z_ELEV = Z * Calc_Fact("LUS", ZU, 0)
 
-        ' Fills PB, TB, G, K and EQV from GP; G and K reach the match functions as SG and CPCV. A
-        ' negative result stops the search before any input is checked.
-        If Get_GP_Calc_Values(GP, PB, TB, G, PA, K, TS, MSG_STR, EQV, INDX, 0) < 0 Then
+        ' Fills PB, TB, G, K and GP_PA_METHOD from GP; G and K reach the match functions as SG and
+        ' CPCV. A negative result stops the search before any input is checked.
+        If Get_GP_Calc_Values(GP, PB, TB, G, GP_MU, K, GP_HV, GP_PRP_FILE, GP_PA_METHOD, GP_Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -411,11 +411,11 @@ SAVE_ERROR:
 
         ' With method 11 the box holds atmospheric pressure, so it is only converted. Any other
         ' method computes PATM from the elevation.
-        Select Case EQV
+        Select Case GP_PA_METHOD
             Case 11
                 PATM = Z * Calc_Fact("PUS", ZU, 0)
             Case Else
-                PATM = Calc_Patm(Z_ELEV, Z_ELEV, EQV)
+                PATM = Calc_Patm(Z_ELEV, Z_ELEV, GP_PA_METHOD)
         End Select
         If PATM < 0 Then
             MsgBox("Unacceptable Atmospheric Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
