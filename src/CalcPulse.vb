@@ -109,9 +109,9 @@ Class CalcPulse
         Dim PUS_UNITS As String
         Dim GP_OK As Integer
         Dim PULSE_CALC As Short
-        Dim PBASE_, TF_, SPGR_, CPCV_, FPB_, FTB_ As Single
+        Dim PBASE_, TB_, SPGR_, MU_, CPCV_, HV_ As Single
         Dim PA_METHOD_, Z_METHOD_ As Short
-        Dim FIELD_NAME As String = ""
+        Dim PRP_FILE As String = ""
         Dim VOLUS_UNITS As String
 
         IGNORED = 0 : On Error GoTo L5
@@ -145,9 +145,9 @@ Class CalcPulse
         ' The elevation in internal length units, used by Calc_Patm. ZVAL keeps the raw entry for
         ' the case where the box holds a pressure.
         Z = ZVAL * Calc_Fact("LUS", ZUS, 0)
-        ' Copies base pressure, base temperature, gravity, the field name and the PA and Z method
-        ' codes out of GP. A negative return stops the solve before any value is used.
-        GP_OK = Get_GP_Calc_Values(GP, PBASE_, TF_, SPGR_, CPCV_, FPB_, FTB_, FIELD_NAME, PA_METHOD_, Z_METHOD_, 0)
+        ' Copies base pressure, base temperature, gravity, the property file name and the PA and Z
+        ' method codes out of GP. A negative return stops the solve before any value is used.
+        GP_OK = Get_GP_Calc_Values(GP, PBASE_, TB_, SPGR_, MU_, CPCV_, HV_, PRP_FILE, PA_METHOD_, Z_METHOD_, 0)
         If GP_OK < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical, "LantaNia Error...") : CMD_BASE.Focus() : Exit Sub
@@ -186,7 +186,7 @@ Class CalcPulse
             ' pressure and base temperature. A return of 0 means the selected Z method is
             ' unsupported here and stops the solve. A negative value means a failed computation,
             ' which is replaced by 1.0 after a warning.
-            ZF = Calc_ZF(Z_METHOD_, PUS, PATM, PBASE_, TF_, SPGR_, TF, FIELD_NAME, ROE, IGNORED, 0, 1)      ' Get ZF...
+            ZF = Calc_ZF(Z_METHOD_, PUS, PATM, PBASE_, TB_, SPGR_, TF, PRP_FILE, ROE, IGNORED, 0, 1)      ' Get ZF...
             Select Case ZF
                 Case 0
                     MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
@@ -195,7 +195,7 @@ Class CalcPulse
             End Select
 
             ' ZB has no zero check here; a zero is caught later by the ZB <= 0 test.
-            ZB = Calc_ZF(Z_METHOD_, PBASE_, PATM, PBASE_, TF_, SPGR_, TF_, FIELD_NAME, ROE, IGNORED, 0, 1)           ' Get ZB...
+            ZB = Calc_ZF(Z_METHOD_, PBASE_, PATM, PBASE_, TB_, SPGR_, TB_, PRP_FILE, ROE, IGNORED, 0, 1)           ' Get ZB...
             Select Case ZB
                 Case Is < 0
                     MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...") : ZB = 1.0#
@@ -246,7 +246,7 @@ Class CalcPulse
                     If PULSE_CALC <> 0 Then MsgBox("No Calculation Method Selected.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
                     ' Eq_AGA7_Pulse always returns 0, so the branch always reaches L0. The solved
                     ' value comes back through the ByRef argument matching CALC_ITEM.
-                    If Eq_AGA7_Pulse(CALC_ITEM, ER_, COUNT, Q, PUS, TF, PBASE_, TF_, ZB, ZF) = 0 Then GoTo L0
+                    If Eq_AGA7_Pulse(CALC_ITEM, ER_, COUNT, Q, PUS, TF, PBASE_, TB_, ZB, ZF) = 0 Then GoTo L0
                     MsgBox("Calculation Error.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
 L0:
                     ' Finish with results...
@@ -272,7 +272,7 @@ L0:
                     ' multiplies in TB/TF and ZB/ZF. For example, 100/14.73 = 6.789; × 520/530
                     ' (0.981) = 6.661; × 0.998/0.985 (1.013) ≈ 6.749.
                     DAT_CALC1.Text = Format(PUS / PBASE_, DEC(37).FORMAT_STR)
-                    DAT_CALC2.Text = Format((PUS / PBASE_) * (TF_ / TF) * (ZB / ZF), DEC(37).FORMAT_STR)
+                    DAT_CALC2.Text = Format((PUS / PBASE_) * (TB_ / TF) * (ZB / ZF), DEC(37).FORMAT_STR)
                     ' Marks the results as current and drops the asterisks that Clear_Form put on
                     ' the button.
                     CALC_DONE = 1
