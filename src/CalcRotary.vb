@@ -103,7 +103,7 @@ Friend Class CalcRotary
     ''' unknown it repeats until the pressure settles.
     ''' </summary>
     Private Sub Calculate(ByRef calc_type As Short)
-        Dim calc_str As String = ""
+        Dim PRP_FILE As String = ""
         Dim RMTR_IDX As Short
         Dim DP_CALC As Single
         Dim PB As Single
@@ -158,7 +158,7 @@ Friend Class CalcRotary
         ' PB, TB, SG and the PA_METHOD and Z_METHOD selectors used below are taken from this call;
         ' a negative return means the base conditions are unusable, so focus moves to the Base
         ' Conditions button.
-        If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, V, CPCV, HV, calc_str, PA_METHOD, Z_METHOD, 0) < 0 Then
+        If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, V, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
             CMD_BASE.Focus()
@@ -247,7 +247,7 @@ Friend Class CalcRotary
                 ' Base compressibility is evaluated at base pressure and base temperature (PB, TB
                 ' passed as the flowing values); a result of exactly 0 marks a method this routine
                 ' cannot use.
-                ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PB, PATM, PB, TB, SG, TB, calc_str, ROE, IGNORED, 0, 1)
+                ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PB, PATM, PB, TB, SG, TB, PRP_FILE, ROE, IGNORED, 0, 1)
                 If ZB = 0 Then
                     MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
                     GoTo CALC_EXIT
@@ -258,7 +258,7 @@ Friend Class CalcRotary
                 End If
                 ' Flowing compressibility uses the current absolute PF and TF_FACT, so during the
                 ' pressure loop it is recomputed on every pass.
-                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PF, PATM, PB, TB, SG, TF_FACT, calc_str, ROE, IGNORED, 0, 1)
+                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PF, PATM, PB, TB, SG, TF_FACT, PRP_FILE, ROE, IGNORED, 0, 1)
                 If ZF < 0 Then
                     MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
                     ZF = 1
