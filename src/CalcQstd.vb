@@ -119,12 +119,12 @@ Friend Class CalcQstd
 	''' </summary>
 	Private Sub Calculate( ByRef VERBOSE As Short, ByRef calc_type As Short)
 
-		Dim LOCAL_GP_MF As Single
-		Dim LOCAL_GP_MW As Single
+		Dim LOCAL_GP_PB As Single
+		Dim LOCAL_GP_TB As Single
 		Dim LOCAL_GP_SG As Single
-		Dim LOCAL_GP_HV_BTU As Single
-		Dim LOCAL_GP_HV_MJ As Single
-		Dim LOCAL_GP_HV_KJ As Single
+		Dim LOCAL_GP_MU As Single
+		Dim LOCAL_GP_CPCV As Single
+		Dim LOCAL_GP_HV As Single
 		Dim LOCAL_CPR As Single
 		Dim LOCAL_PRP As String = ""
 		Dim LOCAL_PATM_METHOD As Short
@@ -199,7 +199,7 @@ Friend Class CalcQstd
 
 		' Fills the gas-property locals, including the atmospheric and compressibility method
 		' codes, from GP; a negative return stops the run whatever VERBOSE is.
-		If Get_GP_Calc_Values(GP, LOCAL_GP_MF, LOCAL_GP_MW, LOCAL_GP_SG, LOCAL_GP_HV_BTU, LOCAL_GP_HV_MJ, LOCAL_GP_HV_KJ, LOCAL_PRP, LOCAL_PATM_METHOD, LOCAL_Z_METHOD, 0) < 0 Then
+		If Get_GP_Calc_Values(GP, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_GP_MU, LOCAL_GP_CPCV, LOCAL_GP_HV, LOCAL_PRP, LOCAL_PATM_METHOD, LOCAL_Z_METHOD, 0) < 0 Then
 			MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
 			CMD_BASE.Focus()
 			Exit Sub
@@ -344,7 +344,7 @@ Friend Class CalcQstd
 
 				' Other methods compute the flowing Z from the gas properties; Calc_ZF may set
 				' IGNORED, which Print_Handler reports.
-				LOCAL_ZF = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PF, PATM, LOCAL_GP_MF, LOCAL_GP_MW, LOCAL_GP_SG, LOCAL_TF, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
+				LOCAL_ZF = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PF, PATM, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_TF, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
 
 				' A return of 0 means the method is unsupported and stops the run; a negative
 				' return is replaced by 1.0 and the run continues.
@@ -364,7 +364,7 @@ Friend Class CalcQstd
 
 				' get local base z
 
-				LOCAL_ZB = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PB, PATM, LOCAL_GP_MF, LOCAL_GP_MW, LOCAL_GP_SG, LOCAL_TB, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
+				LOCAL_ZB = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PB, PATM, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_TB, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
 
 				' For base Z only a negative return is handled, so a 0 return passes through to
 				' Calc_Qstd unchanged.
