@@ -292,8 +292,7 @@ Friend Class MatchMeter
 
         MATCH_STYLE = -1
 		
-		' 103 is the same value as FORMNO.
-		Call Place_Form(Me, 103, 0.5!, 0.5!, 1, 0)
+		Call Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 		Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
         ' Clear_Share in Deactivate reads this style value for the form.
@@ -412,7 +411,7 @@ Friend Class MatchMeter
             Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
         End If
 
-        Call FNCT_FORMS.Save_Form(Me, 103, 0, 1)
+        Call FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
 
         BASE_BLOCK = 0
 
