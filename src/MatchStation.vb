@@ -99,8 +99,8 @@ Friend Class MatchStation
         Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        ' 99 is the same value as FORMNO; Deactivate later passes this STYLE to Clear_Share.
-        APPFORM(99).STYLE = 2
+        ' Deactivate later passes this STYLE to Clear_Share.
+        APPFORM(FORMNO).STYLE = 2
 
         ' The item data 0 and 1 select the data file extension in Turn_On_Match and the
         ' calculation form opened from the grid, so the two must stay in step.
