@@ -516,12 +516,12 @@ L5:
         CALC_OK = 0 : BASE_BLOCK = 1
         CALC_ITEM = 1 : ZF = 1.0# : ZB = 1.0# : FORM_LOADING = 1 : CALC_DONE = 0 : CMD_CALC.Text = "*** Ca&lculate ***"
 
-        Place_Form(Me, 76, 0.5!, 0.5!, 1, 0)
+        Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 
         ' Allow help...
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        APPFORM(76).STYLE = 5
+        APPFORM(FORMNO).STYLE = 5
         ' Index 0 of the meter list is the entered-values entry; Make_List_Prop appends the
         ' defined meters after it.
         LST_METER.Items.Clear() : LST_METER.Items.Add(New LISTITEM("N/A - Entered Values", 0)) : Make_List_Prop(LST_METER, "METER_P", 0)
