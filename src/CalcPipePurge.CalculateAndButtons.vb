@@ -50,9 +50,9 @@ Partial Friend Class CalcPipePurge
         ' Square brackets are needed because Event is a Visual Basic keyword.
         Dim [EVENT] As Single
 
-        Dim MW_AIR As Single
-        Dim MU_AIR As Single
-        Dim GAMMA_AIR As Single
+        Dim GP_PB As Single
+        Dim GP_TB As Single
+        Dim GP_HV As Single
 
         Dim MU_GAS As Single
         Dim GAMMA_GAS As Single
@@ -82,7 +82,7 @@ Partial Friend Class CalcPipePurge
         Dim IND_METHOD As Short
         Dim IND_EQ As Short
         Dim PATM_METHOD As Short
-        Dim NUMROWS As Short
+        Dim GP_Z_METHOD As Short
 
         Dim DVENT As Single
 
@@ -94,11 +94,11 @@ Partial Friend Class CalcPipePurge
 
         Dim BEAN As Single
 
-        ' Collects warning text, which is handed first to the global parameter lookup and then to
-        ' the purge calculation.
-        Dim Warnings As String
+        ' Receives the property file name from the global parameter lookup and hands it to the
+        ' purge calculation.
+        Dim PRP_FILE As String
 
-        Warnings = "" ' Clear warning message space
+        PRP_FILE = "" ' Clear the property file name
 
         ' IGNORED is reset before each run so that a value left by an earlier calculation is not
         ' carried into this one.
@@ -183,10 +183,10 @@ Partial Friend Class CalcPipePurge
 
         VSF = CVal(DAT_VSF.Text)
 
-        ' Fills the air and gas properties, the atmospheric method and NUMROWS from the global
-        ' parameters GP. A negative return stops the run and sends the user to the base conditions
-        ' button.
-        If FNCT_GP.Get_GP_Calc_Values(GP, MW_AIR, MU_AIR, DGAS, MU_GAS, GAMMA_GAS, GAMMA_AIR, Warnings, PATM_METHOD, NUMROWS, 0) < 0 Then ' Get required global parameters
+        ' Fills the base pressure and temperature, the gas properties, the property file name and
+        ' the atmospheric and Z-factor methods from the global parameters GP. A negative return
+        ' stops the run and sends the user to the base conditions button.
+        If FNCT_GP.Get_GP_Calc_Values(GP, GP_PB, GP_TB, DGAS, MU_GAS, GAMMA_GAS, GP_HV, PRP_FILE, PATM_METHOD, GP_Z_METHOD, 0) < 0 Then ' Get required global parameters
 
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 
@@ -541,8 +541,8 @@ Partial Friend Class CalcPipePurge
                                              LENGTH_VENT,
                                              [EVENT],
                                              NUM_90LR_VENT,
-                                             MW_AIR,
-                                             MU_AIR,
+                                             GP_PB,
+                                             GP_TB,
                                              MW_IN,
                                              MU_IN,
                                              GAMMA_IN,
@@ -550,8 +550,8 @@ Partial Friend Class CalcPipePurge
                                              MU_POUT,
                                              GAMMA_POUT,
                                              PATM,
-                                             NUMROWS,
-                                             Warnings,
+                                             GP_Z_METHOD,
+                                             PRP_FILE,
                                              P_OUT,
                                              Q_OUT_VB,
                                              Q_IN_VB,
@@ -609,8 +609,8 @@ Partial Friend Class CalcPipePurge
                                              LENGTH_VENT,
                                              [EVENT],
                                              NUM_90LR_VENT,
-                                             MW_AIR,
-                                             MU_AIR,
+                                             GP_PB,
+                                             GP_TB,
                                              MW_IN,
                                              MU_IN,
                                              GAMMA_IN,
@@ -618,8 +618,8 @@ Partial Friend Class CalcPipePurge
                                              MU_POUT,
                                              GAMMA_POUT,
                                              PATM,
-                                             NUMROWS,
-                                             Warnings,
+                                             GP_Z_METHOD,
+                                             PRP_FILE,
                                              P_OUT,
                                              Q_OUT_VB,
                                              Q_IN_VB,
