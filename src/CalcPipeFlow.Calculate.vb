@@ -28,7 +28,7 @@ Partial Friend Class CalcPipeFlow
 
         Dim D_INPUT, D_NOM, D_OD, D_WALL, DEN_VAL, COMP_D, COMP_L, COMP_E, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD As Single
         Dim Pb, Tb, Sg, VISC, KAPPA, HHV As Single
-        Dim PIP_CALC_CODE, Z_CALCTYPE As Short
+        Dim PATM_CALCTYPE, Z_CALCTYPE As Short
         Dim D_FACT, R_FACT, R_INPUT, L_FACT, L_INPUT, E_FACT, AGA_E_INPUT, Q_FACT, PC_VAL, P1_INPUT, P2_INPUT As Single
         Dim Z_FACT, Z1_VAL, Z2_VAL, Patm_1, Patm_2, Pf, AGA_T_1, AGA_T_2, Tf, VEL_FACT, AGA_VEL_LIMIT As Single
         Dim COMP_P, COMP_D_RET, COMP_Z_VAL, Zav_CALC, DPF, AGA_D_SIZED, VEL_MIN, AVE_VEL, P_VEL_IN, COMP_D_CHK, COMP_D_VEL As Single
@@ -38,7 +38,7 @@ Partial Friend Class CalcPipeFlow
         Dim UNITS_D, TMP_STR, UNITS, UNITS_L, UNITS_Q, P_UNITS, UNITS_T, UNITS_VEL, CALC_ITEM_STR, QvolUNITS As String
         Dim AGA_REPRF As String = ""
         Dim PipeModelComments As String = ""
-        Dim ZMESS As String = ""
+        Dim PRP_FILE As String = ""
 
         ' Reset before the Calc_ZF calls below, which receive it as an argument.
         IGNORED = 0
@@ -85,7 +85,7 @@ Partial Friend Class CalcPipeFlow
         Z_FACT = Calc_Fact("LUS", UNITS, 0)
         Z1_VAL = CVal(DAT_Z1.Text) * Z_FACT
         Z2_VAL = CVal(DAT_Z2.Text) * Z_FACT
-        If Get_GP_Calc_Values(GP, Pb, Tb, Sg, VISC, KAPPA, HHV, ZMESS, PIP_CALC_CODE, Z_CALCTYPE, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, Pb, Tb, Sg, VISC, KAPPA, HHV, PRP_FILE, PATM_CALCTYPE, Z_CALCTYPE, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", vbCritical + vbOKOnly, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -99,16 +99,16 @@ Partial Friend Class CalcPipeFlow
         Else
             ' When the code is 11, the Z1 and Z2 boxes are read as pressures in the Z unit list
             ' and averaged, not converted from elevations.
-            If PIP_CALC_CODE = 11 Then
+            If PATM_CALCTYPE = 11 Then
                 Patm_1 = CVal(DAT_Z1.Text) * Calc_Fact("PUS", UNIT_LST_ZUS.Text, 0)
                 Patm_2 = CVal(DAT_Z2.Text) * Calc_Fact("PUS", UNIT_LST_ZUS.Text, 0)
                 PATM = Calc_Pave(Patm_1, Patm_2)
             Else
-                PATM = Calc_Patm(Z1_VAL, Z2_VAL, PIP_CALC_CODE)
+                PATM = Calc_Patm(Z1_VAL, Z2_VAL, PATM_CALCTYPE)
                 ' Passing the same elevation twice gives the atmospheric pressure at that single
                 ' end, while PATM above spans both ends.
-                Patm_1 = Calc_Patm(Z1_VAL, Z1_VAL, PIP_CALC_CODE)
-                Patm_2 = Calc_Patm(Z2_VAL, Z2_VAL, PIP_CALC_CODE)
+                Patm_1 = Calc_Patm(Z1_VAL, Z1_VAL, PATM_CALCTYPE)
+                Patm_2 = Calc_Patm(Z2_VAL, Z2_VAL, PATM_CALCTYPE)
             End If
         End If
 
@@ -376,7 +376,7 @@ Partial Friend Class CalcPipeFlow
 AGA8_D_ENTER:
         ' ====================================================================
 
-        ZF = Calc_ZF(Z_CALCTYPE, Pf, PATM, Pb, Tb, Sg, Tf, ZMESS, DEN_VAL, IGNORED, 0, 1)
+        ZF = Calc_ZF(Z_CALCTYPE, Pf, PATM, Pb, Tb, Sg, Tf, PRP_FILE, DEN_VAL, IGNORED, 0, 1)
         ' A result of zero means the method cannot be used here and aborts; a negative result is
         ' an error that falls back to 1.0.
         Select Case ZF
@@ -391,7 +391,7 @@ AGA8_D_ENTER:
 
         ' Base compressibility is evaluated at base pressure, with any negative result again
         ' replaced by 1.0.
-        ZB = Calc_ZF(Z_CALCTYPE, Pb, PATM, Pb, Tb, Sg, Tb, ZMESS, DEN_VAL, IGNORED, 0, 1)
+        ZB = Calc_ZF(Z_CALCTYPE, Pb, PATM, Pb, Tb, Sg, Tb, PRP_FILE, DEN_VAL, IGNORED, 0, 1)
         Select Case ZB
             Case Is < 0
                 MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", vbCritical + vbOKOnly, "LantaNia Error...")
@@ -493,7 +493,7 @@ Z_LOOP:     '<------------------------------------------------------------------
         ' the trailing arguments.
         PipeModelComments = Calc_Pipe_Sizes(CALC_METHOD, COMP_D_RET, L_INPUT, AGA_E_INPUT, R_INPUT, AGA_Q_INPUT, P1_INPUT, P2_INPUT, Z1_VAL, Z2_VAL, Pb, Tb, Tf, Sg, VISC,
                                             Patm_1, Patm_2, ZF, 0, KAPPA, Tf, Tf, L_FACT, UNITS_L, AGA_VEL_LIMIT, UNITS_VEL, DEC(9).FORMAT_STR,
-                                            PIP_CALC_CODE, SIZE_GRP, MAX_VELCOMP, AGA_D_SIZED, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD)
+                                            PATM_CALCTYPE, SIZE_GRP, MAX_VELCOMP, AGA_D_SIZED, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD)
         ' Recomputes the component allowance as an equivalent length at the minimum component
         ' diameter found by sizing.
         COMP_P = Equiv_Pipe_L(AGA_COMP_D_MIN, COMP_D, COMP_L, Get_List_Itemdata(LST_METHOD))
@@ -510,7 +510,7 @@ AVE_ZM_1:
         ' the solve repeats. This continues until two values differ by no more than 0.00001 or 20
         ' passes have run. Type 0 skips this.
         If Z_CALCTYPE <> 0 Then
-            ZF = Calc_ZF(Z_CALCTYPE, Pf, PATM, Pb, Tb, Sg, Tf, ZMESS, DEN_VAL, IGNORED, 0, 1)
+            ZF = Calc_ZF(Z_CALCTYPE, Pf, PATM, Pb, Tb, Sg, Tf, PRP_FILE, DEN_VAL, IGNORED, 0, 1)
             Select Case ZF
                 Case Is <= 0   'method not compatible, error in calculating
                     ZF = 1
