@@ -169,11 +169,11 @@ Partial Friend Class CalcPipePurge
 
         Dim I As Short
 
-        ' Index 78 is used for this form throughout: in Place_Form, APPFORM, Ck_Shared_Form and
-        ' Save_Form. A change must be made in all of them together.
-        SHARED_FORMNO = 78
+        ' FORMNO is the index this form uses throughout: in Place_Form, APPFORM, Ck_Shared_Form and
+        ' Save_Form.
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        Clear_Share(APPFORM(78).STYLE)
+        Clear_Share(APPFORM(FORMNO).STYLE)
 
         With SHARED_PIPE_DATA
             ' The equation is shared as the selected item's data, not its text. Paint restores it
@@ -241,11 +241,11 @@ Partial Friend Class CalcPipePurge
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
         ' center the form
-        Place_Form(Me, 78, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        APPFORM(78).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         ' Number input and its label start hidden. Their values are still saved by Save_Data and
         ' shared by Deactivate.
@@ -297,7 +297,7 @@ Partial Friend Class CalcPipePurge
     End Sub
 
     ''' <summary>
-    ''' Pulls shared inputs into the form once, on the first paint after Load. Ck_Shared_Form(78)
+    ''' Pulls shared inputs into the form once, on the first paint after Load. Ck_Shared_Form(FORMNO)
     ''' picks the case: 0 changes nothing, 2 hands the form to Set_Shared_Form, and any other value
     ''' copies SHARED_PIPE_DATA field by field. It runs only when PREF(2) is nonzero.
     ''' </summary>
@@ -308,7 +308,7 @@ Partial Friend Class CalcPipePurge
         End If
         If PREF(2) <> 0 Then
             ' check if this form has been updated - otherwise use form's current values
-            Select Case Ck_Shared_Form(78)
+            Select Case Ck_Shared_Form(FORMNO)
                 Case 0
                 Case 2
                     Set_Shared_Form(Me)
@@ -396,7 +396,7 @@ Partial Friend Class CalcPipePurge
         If CANCEL_OK = 0 Then
             Save_Data(FRM_INI_PATH & Me.Name & ".ini")
         End If
-        Save_Form(Me, 78, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
         BASE_BLOCK = 0
     End Sub
     ''' <summary>
