@@ -464,7 +464,7 @@ L1:
     Private Sub CMD_PLOT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_PLOT.Click
         ' Any profile window already open is closed first, so only one is shown. PROFILE_HWND
         ' records this form as its owner for CMD_CLOSE to check.
-        PROFILE_TYPE = 60
+        PROFILE_TYPE = FORMNO
         If (APPFORM(95).OPEN <> 0) Then View_Profile.Close()
         PROFILE_HWND = Me.Handle.ToInt32
         View_Profile.Show()

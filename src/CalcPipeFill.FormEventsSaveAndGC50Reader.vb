@@ -56,11 +56,11 @@ Partial Friend Class CalcPipeFill
 			Exit Sub
 		End If
 		
-		' Records this form (number 60) as the source of the shared data before Clear_Share resets
+		' Records this form's FORMNO as the source of the shared data before Clear_Share resets
 		' it for the form's style.
-		SHARED_FORMNO = 60
+		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
-		Clear_Share(APPFORM(60).STYLE)
+		Clear_Share(APPFORM(FORMNO).STYLE)
 		With SHARED_PIPE_DATA
 			' Only inputs and unit names are published; DAT_PI, DAT_PF and the volume boxes are
 			' not copied.
@@ -109,12 +109,12 @@ Partial Friend Class CalcPipeFill
         CMD_CALC.Text = "*** Ca&lculate ***"
         CMD_PLOT.Enabled = False
 
-        Place_Form(Me, 60, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
         ' STYLE is set here and later passed to Clear_Share in Deactivate.
-        APPFORM(60).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         Make_List_Units(UNIT_LST_PUS, "PUS", -1)
         Make_List_Units(UNIT_LST_ZUS, "ZUS", -1)
@@ -149,7 +149,7 @@ Partial Friend Class CalcPipeFill
             If PREF(2) Then
                 ' Result 0 restores nothing, 2 hands the form to Set_Shared_Form, and any other
                 ' value copies SHARED_PIPE_DATA field by field.
-                Select Case Ck_Shared_Form(60)
+                Select Case Ck_Shared_Form(FORMNO)
 
                     Case 0
                     Case 2
@@ -233,7 +233,7 @@ Partial Friend Class CalcPipeFill
         If CANCEL_OK = 0 Then
             Save_Data(FRM_INI_PATH & Me.Name & ".ini")
         End If
-        Save_Form(Me, 60, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
         BASE_BLOCK = 0
     End Sub
 
