@@ -58,11 +58,11 @@ Partial Friend Class CalcPipeFlow
         '  Skip If Canceled
         If CANCEL_OK Then Exit Sub
         If PREF(2) = 0 Then Exit Sub
-        ' Marks form 1 as the source of the shared data, then clears the shared record with this
+        ' Marks FORMNO as the source of the shared data, then clears the shared record with this
         ' form's style before the fields are written.
-        SHARED_FORMNO = 1
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(1).STYLE)
+        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)
 
         With SHARED_PIPE_DATA
 
@@ -122,9 +122,9 @@ Partial Friend Class CalcPipeFlow
         CALC_DONE = 0
 
         CMD_CALC.Text = "*** Ca&lculate ***"
-        FNCT_FORMS.Place_Form(Me, 1, 0.5, 0.5, 1, 0)
+        FNCT_FORMS.Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
-        FNCT_FORMS.APPFORM(1).STYLE = 1
+        FNCT_FORMS.APPFORM(FORMNO).STYLE = 1
         FIRST_PAINT = 0
 
         ' The diameter list is filled from the "PIPE" property table, so it offers pipe codes that
@@ -193,12 +193,12 @@ Partial Friend Class CalcPipeFlow
         ' Cleared last, so from here on Clear_Form empties results normally.
         FORM_LOADING = CBool(0)
 
-        ' Reopens the tab index kept in APPFORM(1).
-        TAB.SelectedIndex = APPFORM(1).TAB_IDX
+        ' Reopens the tab index kept in APPFORM(FORMNO).
+        TAB.SelectedIndex = APPFORM(FORMNO).TAB_IDX
 
     End Sub
     ''' <summary>
-    ''' On the first paint only, and only with PREF(2) set, checks the link to form 1: result 0 does
+    ''' On the first paint only, and only with PREF(2) set, checks the link to FORMNO: result 0 does
     ''' nothing, 2 registers this form through Set_Shared_Form, and any other value loads
     ''' SHARED_PIPE_DATA into the inputs.
     ''' </summary>
@@ -209,7 +209,7 @@ Partial Friend Class CalcPipeFlow
         'Check Form Linkage
         If FIRST_PAINT Then
             If PREF(2) Then
-                Select Case FNCT_SHARED.Ck_Shared_Form(1)
+                Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2
                         FNCT_SHARED.Set_Shared_Form(Me)
@@ -311,7 +311,7 @@ Partial Friend Class CalcPipeFlow
         End If
 
         'Save Form Position
-        FNCT_FORMS.Save_Form(Me, 1, TAB.SelectedIndex, 1)
+        FNCT_FORMS.Save_Form(Me, FORMNO, TAB.SelectedIndex, 1)
         BASE_BLOCK = 0
 
         Try
