@@ -375,13 +375,13 @@ PROC_EXIT:
 
 		CMD_CALC.Text = "*** Ca&lculate ***"
 
-		' Slot 55 is the index this window uses with Place_Form, APPFORM, Ck_Shared_Form and
+		' FORMNO is the index this window uses with Place_Form, APPFORM, Ck_Shared_Form and
 		' Save_Form.
-		Place_Form((Me), 55, 0.5, 0.5, 1, 0)
+		Place_Form((Me), FORMNO, 0.5, 0.5, 1, 0)
 
 		Enable_Help_CMD(Me.Name, CMD_HELP)
 
-		APPFORM(55).STYLE = 1
+		APPFORM(FORMNO).STYLE = 1
 
 		'SET UP COMBO BOXES
 
@@ -443,13 +443,13 @@ PROC_EXIT:
 	
 	''' <summary>
 	''' The shared values are copied only on the first paint, only when PREF(2) is set, and only if
-	''' Ck_Shared_Form(55) agrees. A blank shared field leaves the current entry and unit in place.
+	''' Ck_Shared_Form(FORMNO) agrees. A blank shared field leaves the current entry and unit in place.
 	''' </summary>
 	Private Sub CalcPipeTran_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) _
 			Handles Me.Paint
 		If FIRST_PAINT Then
 			If PREF(2) Then
-				If Ck_Shared_Form(55) Then
+				If Ck_Shared_Form(FORMNO) Then
 					With SHARED_PIPE_DATA
 						If .P1 <> "" Then
 							DAT_PIN.Text = .P1
@@ -487,7 +487,7 @@ PROC_EXIT:
 	Private Sub CalcPipeTran_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) _
 			Handles Me.FormClosed
 		If CANCEL_OK = 0 Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-		Save_Form(Me, 55, 0, 1)
+		Save_Form(Me, FORMNO, 0, 1)
 
 		BASE_BLOCK = 0
 
