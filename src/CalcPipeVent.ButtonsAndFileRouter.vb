@@ -121,7 +121,7 @@ Partial Friend Class CalcPipeVent
     Private Sub CMD_PLOT_Click(sender As Object, e As EventArgs) Handles CMD_PLOT.Click
         ' The profile window reads PROFILE_TYPE and PROFILE_HWND, so both are set before
         ' View_Profile is shown.
-        PROFILE_TYPE = 69 'PR_PF 'PRESSURE LOSS
+        PROFILE_TYPE = FORMNO 'PR_PF 'PRESSURE LOSS
         ' Any open profile is closed first so that it reopens for this form and plot type.
         If APPFORM(95).OPEN Then View_Profile.Close()
         PROFILE_HWND = Me.Handle.ToInt32 'SAVE ACTIVE FORM HANDLE

@@ -260,17 +260,17 @@ CALC_ERR:
     'UPGRADE_WARNING: Event CalcPipeVent.Deactivate may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
     Private Sub CalcPipeVent_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         ' On losing focus, copies the raw text of the entries and unit lists into SHARED_PIPE_DATA
-        ' and registers this form as number 69, so another form can pick them up. Nothing is
+        ' and registers this form as number FORMNO, so another form can pick them up. Nothing is
         ' shared when CANCEL_OK is set or PREF(2) is zero.
         Dim I As Short
         If CANCEL_OK <> 0 Then GoTo EXIT_SUB
         If PREF(2) = 0 Then GoTo EXIT_SUB
 
-        SHARED_FORMNO = 69
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
 
         ' Clears any earlier shared record before the fields below are written.
-        Call Clear_Share(APPFORM(69).STYLE)
+        Call Clear_Share(APPFORM(FORMNO).STYLE)
 
         With SHARED_PIPE_DATA
             .EQ = Get_List_Itemdata(DAT_LST_EQ)
@@ -331,11 +331,11 @@ EXIT_SUB:
         ' Plotting stays off until a calculation succeeds and the log file exists.
         CMD_PLOT.Enabled = False
 
-        Call PLACE_FORM(Me, 69, 0.5, 0.5, 1, 0)
+        Call PLACE_FORM(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        APPFORM(69).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         'MAKE DISPLAY UNITS LIST BOXES
         Make_List_Units(UNIT_LST_ZUS, "ZUS", -1)
@@ -380,7 +380,7 @@ EXIT_SUB:
 
         If FIRST_PAINT Then
             If PREF(2) Then
-                Select Case Ck_Shared_Form(69)
+                Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2
                         Call Set_Shared_Form(Me)
@@ -456,7 +456,7 @@ EXIT_SUB:
         ' Entries are saved unless the form was cancelled, but the form itself is always saved
         ' through Save_Form.
         If CANCEL_OK = 0 Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-        Call Save_Form(Me, 69, 0, 1)
+        Call Save_Form(Me, FORMNO, 0, 1)
         ' Releases the hold that Load set.
         BASE_BLOCK = 0
     End Sub
