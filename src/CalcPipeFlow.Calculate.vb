@@ -26,15 +26,15 @@ Partial Friend Class CalcPipeFlow
     ''' </summary>
     Private Sub Calculate(ByRef calc_type As Short)
 
-        Dim D_INPUT, D_NOM, D_OD, D_WALL, DEN_VAL, COMP_D, COMP_L, COMP_E, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD As Single
+        Dim D_INPUT, PIPE_OD, PIPE_WALL, PIPE_ROUGH, DEN_VAL, COMP_D, COMP_L, COMP_E, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD As Single
         Dim Pb, Tb, Sg, VISC, KAPPA, HHV As Single
         Dim PATM_CALCTYPE, Z_CALCTYPE As Short
-        Dim D_FACT, R_FACT, R_INPUT, L_FACT, L_INPUT, E_FACT, AGA_E_INPUT, Q_FACT, PC_VAL, P1_INPUT, P2_INPUT As Single
+        Dim D_FACT, R_FACT, R_INPUT, L_FACT, L_INPUT, E_FACT, AGA_E_INPUT, Q_FACT, P_FACT, P1_INPUT, P2_INPUT As Single
         Dim Z_FACT, Z1_VAL, Z2_VAL, Patm_1, Patm_2, Pf, AGA_T_1, AGA_T_2, Tf, VEL_FACT, AGA_VEL_LIMIT As Single
-        Dim COMP_P, COMP_D_RET, COMP_Z_VAL, Zav_CALC, DPF, AGA_D_SIZED, VEL_MIN, AVE_VEL, P_VEL_IN, COMP_D_CHK, COMP_D_VEL As Single
+        Dim L_ADD, COMP_D_RET, L_TOTAL, Zav_CALC, VEL_MAX, AGA_D_SIZED, VEL_MIN, VEL_CALC, P_VEL_IN, COMP_D_CHK, COMP_D_VEL As Single
         Dim QvolUnitsFact As Single
         Dim AGA_Q_INPUT, DPF_CONV, QvolCALC As Double
-        Dim Z_ITER, CALC_TEMP, CALC_METHOD, i, SIZE_GRP, MAX_VELCOMP, COMP_MET_VAL As Short
+        Dim Z_ITER, CALC_TEMP, CALC_METHOD, i, SIZE_GRP, MULTI_SIZE_OK, COMP_MET_VAL As Short
         Dim UNITS_D, TMP_STR, UNITS, UNITS_L, UNITS_Q, P_UNITS, UNITS_T, UNITS_VEL, CALC_ITEM_STR, QvolUNITS As String
         Dim AGA_REPRF As String = ""
         Dim PipeModelComments As String = ""
@@ -57,7 +57,7 @@ Partial Friend Class CalcPipeFlow
         R_INPUT = CVal(DAT_R.Text) * R_FACT
         ' A diameter entry that Find_D recognises fills the diameter values from its table; any
         ' other text is taken as a plain number in the selected diameter units.
-        If Not Find_D(TMP_STR, D_NOM, D_OD, D_INPUT, D_WALL, 0, 0) Then
+        If Not Find_D(TMP_STR, PIPE_OD, PIPE_WALL, D_INPUT, PIPE_ROUGH, 0, 0) Then
             D_INPUT = CVal(TMP_STR) * D_FACT
         End If
 
@@ -74,9 +74,9 @@ Partial Friend Class CalcPipeFlow
         AGA_Q_INPUT = CVal(DAT_Q.Text) * Q_FACT
 
         P_UNITS = UNIT_LST_PUS.Text
-        PC_VAL = Calc_Fact("PUS", P_UNITS, 0)
-        P1_INPUT = CVal(DAT_P1.Text) * PC_VAL
-        P2_INPUT = CVal(DAT_P2.Text) * PC_VAL
+        P_FACT = Calc_Fact("PUS", P_UNITS, 0)
+        P1_INPUT = CVal(DAT_P1.Text) * P_FACT
+        P2_INPUT = CVal(DAT_P2.Text) * P_FACT
 
         '--- Convert Z Values Selected To Standard Units Selected --------------
         UNITS = UNIT_LST_ZUS.Text
@@ -158,7 +158,7 @@ Partial Friend Class CalcPipeFlow
 
         ' Maps the check box to -1 when unchecked, 0 when checked and 1 when indeterminate before
         ' it is passed to the sizing routine.
-        MAX_VELCOMP = CK_PIPESIZE.CheckState - 1
+        MULTI_SIZE_OK = CK_PIPESIZE.CheckState - 1
 
         '06-06-07
         If UCase(RTrim(LST_H_METHOD.Text)) <> "NONE" Then
@@ -189,33 +189,33 @@ Partial Friend Class CalcPipeFlow
         End If
 
         '06-06-07
-        COMP_P = 0
+        L_ADD = 0
         ' Defaults to the entered diameter; replaced below by the component diameter when that is
         ' the smaller one.
         COMP_D_RET = D_INPUT
 
         ' Components are combined with the pipe as one equivalent length at a single diameter. A
         ' pipe wider than the components is converted to the component diameter and the run is
-        ' solved there. Otherwise the component length is converted to the pipe diameter. COMP_P
+        ' solved there. Otherwise the component length is converted to the pipe diameter. L_ADD
         ' ends as the length added on top of L_INPUT.
         If CK_COMP.CheckState = CheckState.Unchecked Then
             If COMP.Items.Count Then
                 COMP_MET_VAL = Get_List_Itemdata(LST_METHOD)
                 Call Get_Comp_Values(COMP, COMP_MET_VAL, COMP_D, COMP_L, COMP_E, 0, 0, 0, 0)
                 If D_INPUT > COMP_D Then
-                    COMP_P = COMP_L
+                    L_ADD = COMP_L
                     COMP_MET_VAL = Get_List_Itemdata(LST_METHOD)
                     L_INPUT = Equiv_Pipe_L(COMP_D, D_INPUT, L_INPUT, COMP_MET_VAL)
                     COMP_D_RET = COMP_D
                 Else
                     COMP_MET_VAL = Get_List_Itemdata(LST_METHOD)
-                    COMP_P = Equiv_Pipe_L(D_INPUT, COMP_D, COMP_L, COMP_MET_VAL)
+                    L_ADD = Equiv_Pipe_L(D_INPUT, COMP_D, COMP_L, COMP_MET_VAL)
                 End If
             End If
         End If
         ' Total length handed to the solver, e.g. 1000 of pipe plus 50 of component equivalent
         ' gives 1050.
-        COMP_Z_VAL = L_INPUT + COMP_P
+        L_TOTAL = L_INPUT + L_ADD
 
         ' Maps the selected item index to the code Calc_Pipe and the output switch expect; any
         ' other index aborts.
@@ -412,11 +412,11 @@ DONE_Z:
         '--------------------------------------------------------------------------
         Select Case CALC_ITEM_STR
             Case "D"
-                ' When sizing, DPF enters Calc_Pipe carrying the allowed velocity; otherwise it
+                ' When sizing, VEL_MAX enters Calc_Pipe carrying the allowed velocity; otherwise it
                 ' starts at zero.
-                DPF = AGA_VEL_LIMIT
+                VEL_MAX = AGA_VEL_LIMIT
             Case Else
-                DPF = 0
+                VEL_MAX = 0
         End Select
 
 Z_LOOP:     '<--------------------------------------------------------------------
@@ -435,7 +435,7 @@ Z_LOOP:     '<------------------------------------------------------------------
                 calc_tbl_calc_method = CALC_METHOD
                 calc_tbl_calc_method_str = MakeStr(LST_METHOD.Text)
                 calc_tbl_pipeflow_d_calc = COMP_D_RET
-                calc_tbl_pipeflow_l_calc = COMP_Z_VAL
+                calc_tbl_pipeflow_l_calc = L_TOTAL
                 calc_tbl_pipeflow_e = AGA_E_INPUT
                 calc_tbl_pipeflow_r = R_INPUT
                 calc_tbl_pipeflow_z1 = Z1_VAL
@@ -464,14 +464,14 @@ Z_LOOP:     '<------------------------------------------------------------------
         End Select
         ' Calc_Pipe solves for CALC_ITEM_STR, updating the matching argument and DPF_CONV; a
         ' nonzero return means the equation does not suit this pipe and goes to CALC_ERROR.
-        If Calc_Pipe(CALC_METHOD, CALC_ITEM_STR, COMP_D_RET, COMP_Z_VAL, AGA_E_INPUT, R_INPUT, AGA_Q_INPUT, P1_INPUT, P2_INPUT, Z1_VAL, Z2_VAL, Pb,
-                     Tb, Tf, Sg, VISC, KAPPA, Patm_1, Patm_2, ZF, CALC_TEMP, DPF, DPF_CONV,
+        If Calc_Pipe(CALC_METHOD, CALC_ITEM_STR, COMP_D_RET, L_TOTAL, AGA_E_INPUT, R_INPUT, AGA_Q_INPUT, P1_INPUT, P2_INPUT, Z1_VAL, Z2_VAL, Pb,
+                     Tb, Tf, Sg, VISC, KAPPA, Patm_1, Patm_2, ZF, CALC_TEMP, VEL_MAX, DPF_CONV,
                      AGA_T_1, AGA_T_2, Me) <> 0 Then GoTo CALC_ERROR
 
-        ' The solved length includes the component equivalent, so COMP_P is taken back off. For
+        ' The solved length includes the component equivalent, so L_ADD is taken back off. For
         ' example, 1050 - 50 gives 1000, and a negative result is held at 0.
         If CALC_ITEM_STR = "L" Then
-            L_INPUT = COMP_Z_VAL - COMP_P
+            L_INPUT = L_TOTAL - L_ADD
             If L_INPUT < 0 Then L_INPUT = 0
         End If
 
@@ -493,10 +493,10 @@ Z_LOOP:     '<------------------------------------------------------------------
         ' the trailing arguments.
         PipeModelComments = Calc_Pipe_Sizes(CALC_METHOD, COMP_D_RET, L_INPUT, AGA_E_INPUT, R_INPUT, AGA_Q_INPUT, P1_INPUT, P2_INPUT, Z1_VAL, Z2_VAL, Pb, Tb, Tf, Sg, VISC,
                                             Patm_1, Patm_2, ZF, 0, KAPPA, Tf, Tf, L_FACT, UNITS_L, AGA_VEL_LIMIT, UNITS_VEL, DEC(9).FORMAT_STR,
-                                            PATM_CALCTYPE, SIZE_GRP, MAX_VELCOMP, AGA_D_SIZED, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD)
+                                            PATM_CALCTYPE, SIZE_GRP, MULTI_SIZE_OK, AGA_D_SIZED, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD)
         ' Recomputes the component allowance as an equivalent length at the minimum component
         ' diameter found by sizing.
-        COMP_P = Equiv_Pipe_L(AGA_COMP_D_MIN, COMP_D, COMP_L, Get_List_Itemdata(LST_METHOD))
+        L_ADD = Equiv_Pipe_L(AGA_COMP_D_MIN, COMP_D, COMP_L, Get_List_Itemdata(LST_METHOD))
         GoTo CALC_COMPZ
 
         '------------------------------------------------------------
@@ -565,9 +565,9 @@ CALC_COMPZ:
         ' Large starting value so that the first computed velocity replaces it; at least one
         ' velocity is always computed below.
         VEL_MIN = 1000000000
-        ' After sizing, DPF no longer carries the velocity limit and is reused to hold the maximum
+        ' After sizing, VEL_MAX no longer carries the velocity limit and is reused to hold the maximum
         ' velocity found.
-        If CALC_ITEM = 0 Then DPF = 0
+        If CALC_ITEM = 0 Then VEL_MAX = 0
         '--------------------------------------------------------------------------
         ' PUT MINIMUM VELOCITY AT COMPONENTS IN TEXTBOX DAT_VEL_MM
         '--------------------------------------------------------------------------
@@ -576,8 +576,8 @@ CALC_COMPZ:
                 COMP_D_VEL = Get_Comp_D(COMP.Items(i).ToString)
                 ' Component velocities use inlet absolute pressure, and the smallest is kept as
                 ' the minimum.
-                AVE_VEL = Calc_Velocity(AGA_Q_INPUT, COMP_D_VEL, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)
-                If AVE_VEL < VEL_MIN Then VEL_MIN = AVE_VEL
+                VEL_CALC = Calc_Velocity(AGA_Q_INPUT, COMP_D_VEL, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)
+                If VEL_CALC < VEL_MIN Then VEL_MIN = VEL_CALC
             Next i
         End If
         '--------------------------------------------------------------------------
@@ -587,18 +587,18 @@ CALC_COMPZ:
             If AGA_COMP_D_MIN <> 0 Then
                 ' The maximum velocity for a sized line uses the outlet-side pressure and the
                 ' minimum component diameter when sizing returned one.
-                AVE_VEL = Calc_Velocity(AGA_Q_INPUT, AGA_COMP_D_MIN, Pb, P_VEL_IN + Patm_2, Tf, Tb, ZF, ZB, 0)
+                VEL_CALC = Calc_Velocity(AGA_Q_INPUT, AGA_COMP_D_MIN, Pb, P_VEL_IN + Patm_2, Tf, Tb, ZF, ZB, 0)
             Else
-                AVE_VEL = Calc_Velocity(AGA_Q_INPUT, AGA_D_SIZED, Pb, P_VEL_IN + Patm_2, Tf, Tb, ZF, ZB, 0)
+                VEL_CALC = Calc_Velocity(AGA_Q_INPUT, AGA_D_SIZED, Pb, P_VEL_IN + Patm_2, Tf, Tb, ZF, ZB, 0)
             End If
-            If AVE_VEL > DPF Then DPF = AVE_VEL
-            AVE_VEL = Calc_Velocity(AGA_Q_INPUT, AGA_D_SIZED, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)
-            If AVE_VEL < VEL_MIN Then VEL_MIN = AVE_VEL
+            If VEL_CALC > VEL_MAX Then VEL_MAX = VEL_CALC
+            VEL_CALC = Calc_Velocity(AGA_Q_INPUT, AGA_D_SIZED, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)
+            If VEL_CALC < VEL_MIN Then VEL_MIN = VEL_CALC
         Else
             ' For other items the single velocity at inlet pressure is compared with the component
             ' minimum.
-            AVE_VEL = Calc_Velocity(AGA_Q_INPUT, COMP_D_RET, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)
-            If AVE_VEL < VEL_MIN Then VEL_MIN = AVE_VEL
+            VEL_CALC = Calc_Velocity(AGA_Q_INPUT, COMP_D_RET, Pb, P1_INPUT + Patm_1, Tf, Tb, ZF, ZB, 0)
+            If VEL_CALC < VEL_MIN Then VEL_MIN = VEL_CALC
         End If
         '--------------------------------------------------------------------------
         '**** TITLE FORMAT, PIPELINE CALC ITEM SET ****
@@ -608,15 +608,15 @@ CALC_COMPZ:
         End If
         ' Pressure drop and average pressure are shown in the user's units; PATM is subtracted so
         ' the average is shown in the same terms as the entered pressures.
-        DAT_DP.Text = Format(Math.Abs(P1_INPUT - P2_INPUT) / PC_VAL, DEC(10).FORMAT_STR) & " " & P_UNITS
-        DAT_PAVG.Text = Format((Pf - PATM) / PC_VAL, DEC(10).FORMAT_STR) & " " & P_UNITS
+        DAT_DP.Text = Format(Math.Abs(P1_INPUT - P2_INPUT) / P_FACT, DEC(10).FORMAT_STR) & " " & P_UNITS
+        DAT_PAVG.Text = Format((Pf - PATM) / P_FACT, DEC(10).FORMAT_STR) & " " & P_UNITS
         DAT_ZCALC.Text = Format$(ZF, DEC(18).FORMAT_STR)
         DAT_VOL.Text = Format(QvolCALC / QvolUnitsFact, DEC(16).FORMAT_STR) & " " & QvolUNITS
-        ' The maximum velocity DPF is coloured against the velocity limit derived from the gas
+        ' The maximum velocity VEL_MAX is coloured against the velocity limit derived from the gas
         ' properties; the box shows minimum and maximum separated by a slash.
         VEL_LIMIT = Calc_Velocity_Limit(KAPPA, Tf, Sg, 0, 0)
-        DAT_VEL_MM.ForeColor = Set_VB_Color(Set_Calc_Color(DPF, VEL_LIMIT, 0))
-        DAT_VEL_MM.Text = Format(VEL_MIN / Calc_Fact("VELUS", UNITS_VEL, 0), DEC(14).FORMAT_STR) & " / " & Format(DPF / Calc_Fact("VELUS", UNITS_VEL, 0), DEC(14).FORMAT_STR)
+        DAT_VEL_MM.ForeColor = Set_VB_Color(Set_Calc_Color(VEL_MAX, VEL_LIMIT, 0))
+        DAT_VEL_MM.Text = Format(VEL_MIN / Calc_Fact("VELUS", UNITS_VEL, 0), DEC(14).FORMAT_STR) & " / " & Format(VEL_MAX / Calc_Fact("VELUS", UNITS_VEL, 0), DEC(14).FORMAT_STR)
         DAT_P2.ForeColor = Set_VB_Color(&H80000008)
         Set_Diameter(0)
         Select Case CALC_ITEM_STR
@@ -624,7 +624,7 @@ CALC_COMPZ:
                 ' Only the solved quantity is written back, divided by its entry factor so it
                 ' appears in the units the user chose.
                 DAT_LST_D.Text = Format(COMP_D_RET / D_FACT, DEC(1).FORMAT_STR) & " - " & AGA_REPRF
-                DAT_L_ADD.Text = Format(COMP_P / L_FACT, DEC(9).FORMAT_STR)
+                DAT_L_ADD.Text = Format(L_ADD / L_FACT, DEC(9).FORMAT_STR)
                 DAT_PIPESIZE.Text = PipeModelComments
             Case "L"
                 DAT_L.Text = Format(L_INPUT / L_FACT, DEC(9).FORMAT_STR)
@@ -637,12 +637,12 @@ CALC_COMPZ:
                 ' For a flow solution DPF_CONV is compared as an outlet pressure, and a value
                 ' above P2 is reported as the minimum outlet pressure.
                 If CSng(DPF_CONV) > P2_INPUT Then
-                    LBL_SONIC.Text = "*Choked Flow Present - Min Out P = " & Format(DPF_CONV / PC_VAL, DEC(10).FORMAT_STR) & " " & UNIT_LST_PUS.Text
+                    LBL_SONIC.Text = "*Choked Flow Present - Min Out P = " & Format(DPF_CONV / P_FACT, DEC(10).FORMAT_STR) & " " & UNIT_LST_PUS.Text
                     LBL_SONIC.Enabled = True
                     LBL_SONIC.Visible = True
                 End If
             Case "P1"
-                DAT_P1.Text = Format(P1_INPUT / PC_VAL, DEC(10).FORMAT_STR)
+                DAT_P1.Text = Format(P1_INPUT / P_FACT, DEC(10).FORMAT_STR)
                 ' For pressure solutions DPF_CONV is compared as a flow, and a value below the
                 ' requested flow is reported as the maximum flow.
                 If DPF_CONV < AGA_Q_INPUT Then
@@ -652,7 +652,7 @@ CALC_COMPZ:
                 End If
             Case "P2"
                 DAT_P2.ForeColor = Set_VB_Color(Set_Calc_Color(0, P2_INPUT, 1))
-                DAT_P2.Text = Format(P2_INPUT / PC_VAL, DEC(10).FORMAT_STR)
+                DAT_P2.Text = Format(P2_INPUT / P_FACT, DEC(10).FORMAT_STR)
                 If DPF_CONV < AGA_Q_INPUT Then
                     LBL_SONIC.Text = "*Choked Flow Present - Max Flow = " & Format(DPF_CONV / Q_FACT, DEC(6).FORMAT_STR) & " " & UNIT_LST_QUS.Text
                     LBL_SONIC.Enabled = True
