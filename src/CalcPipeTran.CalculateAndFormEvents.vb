@@ -33,14 +33,14 @@ Partial Friend Class CalcPipeTran
 		'INITIALIZE VARIABLES
 		Dim RN As Single
 
-		Dim DN As Single
-		Dim Z1 As Single
+		Dim PIPE_OD As Single
+		Dim PIPE_WALL As Single
 		Dim T1N As Single
 		Dim P1N As Single
 
 		Dim CN As Short
 
-		Dim LUS1 As Single
+		Dim ZUS1 As Single
 		Dim TIMEUS1 As Single
 		Dim PUS1 As Single
 
@@ -52,7 +52,7 @@ Partial Friend Class CalcPipeTran
 		' Holds the grid row inside the loops, then is reused for the solver's return code.
 		Dim T1 As Short
 
-		Dim SECFLAG As Single
+		Dim QUS1 As Single
 		Dim CKEND As Short
 
 		Dim INC As Short
@@ -74,12 +74,12 @@ Partial Friend Class CalcPipeTran
 		' one-based loop below.
 		Dim PIPESIZE(N) As String
 		Dim DM(N) As Single
-		Dim PL(N) As Single
-		Dim Dj(N) As Single
-		Dim Rj(N) As Single
+		Dim PIPE_ROUGH(N) As Single
+		Dim SEG_LEN(N) As Single
+		Dim SEG_Z_IN(N) As Single
 		Dim EF(N) As Single
-		Dim DZ1(N) As Single
-		Dim PSI(N + 1) As Short
+		Dim SEG_Z_OUT(N) As Single
+		Dim SEG_INCR_CNT(N + 1) As Short
 
 		' Drops the previous run's plot data before the solver refills it.
 		ReDim PLOT_DAT(0)
@@ -90,7 +90,7 @@ Partial Friend Class CalcPipeTran
 		' for the ZUS units.
 		UNITFACT = FNCT_CALCFACT.Calc_Fact("LUS", LUS, 0)
 
-		LUS1 = FNCT_CALCFACT.Calc_Fact("LUS", ZUS, 0)
+		ZUS1 = FNCT_CALCFACT.Calc_Fact("LUS", ZUS, 0)
 
 		For i = 1 To N
 
@@ -98,15 +98,15 @@ Partial Friend Class CalcPipeTran
 
 			'Generate Out Put Array
 			PIPESIZE(i) = GRD_SEG.Rows(T1).Cells(1).Value
-			' Find_D fills DM(i) and PL(i) from the pipe table. One unknown code aborts the whole
-			' run.
-			If Not FNCT_PROP.Find_D(PIPESIZE(i), DN, Z1, DM(i), PL(i), 0, 0) Then
+			' Find_D fills DM(i) and PIPE_ROUGH(i) from the pipe table. One unknown code aborts the
+			' whole run.
+			If Not FNCT_PROP.Find_D(PIPESIZE(i), PIPE_OD, PIPE_WALL, DM(i), PIPE_ROUGH(i), 0, 0) Then
 				MsgBox("Pipe Size/Type Code " & PIPESIZE(i) & " Not Found In The Pipe Property Table. Cannot Calculate.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 				GoTo PROC_EXIT
 			End If
-			Dj(i) = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(2).Value)) * UNITFACT
-			Rj(i) = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(3).Value)) * LUS1
-			DZ1(i) = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(4).Value)) * LUS1
+			SEG_LEN(i) = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(2).Value)) * UNITFACT
+			SEG_Z_IN(i) = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(3).Value)) * ZUS1
+			SEG_Z_OUT(i) = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(4).Value)) * ZUS1
 			' Column 5 is entered as a percent: 95 becomes 0.95, and zero or negative falls back
 			' to 1.
 			RN = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(5).Value)) * 0.01
@@ -119,9 +119,9 @@ Partial Friend Class CalcPipeTran
 			' result of zero or less becomes 1.
 			RN = FNCT_CVAL.CVal(CStr(GRD_SEG.Rows(T1).Cells(6).Value))
 			If RN > 0 Then
-				PSI(i) = RN
+				SEG_INCR_CNT(i) = RN
 			Else
-				PSI(i) = 1
+				SEG_INCR_CNT(i) = 1
 			End If
 
 
@@ -147,7 +147,7 @@ Partial Friend Class CalcPipeTran
 		'get time units
 		TIMEUS1 = FNCT_CALCFACT.Calc_Fact("TIMESUS", TIMEUS, 0)
 		'get flow units
-		SECFLAG = FNCT_CALCFACT.Calc_Fact("QUS", QUS, 0)
+		QUS1 = FNCT_CALCFACT.Calc_Fact("QUS", QUS, 0)
 
 		'conversion factors
 		FT1 = FNCT_CVAL.CVal(DAT_TIME.Text) * TIMEUS1
@@ -163,7 +163,7 @@ Partial Friend Class CalcPipeTran
 		If TL_SMAX <= 0 Then TL_SMAX = 1
 
 		' Outlet rows become one-based arrays: column 1 as times scaled by TIMEUS1 and column 2 as
-		' flows scaled by SECFLAG.
+		' flows scaled by QUS1.
 		T_CNT = GRD_OUTLET.RowCount
 		ReDim T_INC(T_CNT) : ReDim FTSN(T_CNT)
 
@@ -171,7 +171,7 @@ Partial Friend Class CalcPipeTran
 		For i = 1 To T_CNT
 			T1 = i - 1
 			T_INC(i) = FNCT_CVAL.CVal(CStr(GRD_OUTLET.Rows(T1).Cells(1).Value)) * TIMEUS1
-			FTSN(i) = FNCT_CVAL.CVal(CStr(GRD_OUTLET.Rows(T1).Cells(2).Value)) * SECFLAG
+			FTSN(i) = FNCT_CVAL.CVal(CStr(GRD_OUTLET.Rows(T1).Cells(2).Value)) * QUS1
 
 		Next i
 
@@ -189,9 +189,9 @@ Partial Friend Class CalcPipeTran
 
 		'run the calculation
 		T1 = FNCT_TRAN.Calc_Wylie_Tran( _
-		N, PIPESIZE, DM, Dj, EF, PSI, Rj, DZ1, P1N, T1N, FT1, TL_SMAX, _
+		N, PIPESIZE, DM, SEG_LEN, EF, SEG_INCR_CNT, SEG_Z_IN, SEG_Z_OUT, P1N, T1N, FT1, TL_SMAX, _
 		T_CNT, FTSN, T_INC, GP.PB, GP.TB, GP.SG, GP.V, GP.Z_METHOD, GP.PRP, GP.PATM_METHOD, OUT_TXT, _
-		SECFLAG, QUS, PUS1, PUS, UNITFACT, LUS, LUS1, INC, PLOT_DAT, TIMEUS, _
+		QUS1, QUS, PUS1, PUS, UNITFACT, LUS, ZUS1, INC, PLOT_DAT, TIMEUS, _
 		CN, CKEND, DAT_STATUS, IGNORED, CALC_CANCEL)
 		' 0 means success and switches from tab 0 to tab 1. Codes -1 to -8 each name the failing
 		' stage, with -7 meaning the user cancelled; any other value gives a generic error.
@@ -246,7 +246,7 @@ Partial Friend Class CalcPipeTran
 
 ' Reached both after a normal run and from the early aborts.
 PROC_EXIT:
-		Erase PIPESIZE, DM, Dj, Rj, DZ1, PL, FTSN
+		Erase PIPESIZE, DM, SEG_LEN, SEG_Z_IN, SEG_Z_OUT, PIPE_ROUGH, FTSN
 
 	End Sub
 	
