@@ -25,9 +25,9 @@ Partial Friend Class CalcRelief
         ' CK_C_FACT scales both valve factors for some equations, and is divided back out before
         ' display.
         Dim CGCALC, CGRATE, CK_C_FACT As Single
-        Dim tb, Ts, Sg, zb, CPCV, kb As Single
-        Dim EQ, K As Short
-        Dim GP_MSG As String = ""
+        Dim PB, TB, Sg, MU, CPCV, HV As Single
+        Dim PATM_METHOD, Z_METHOD As Short
+        Dim PRP_FILE As String = ""
         Dim DP_SAVED As Single
         Dim RV_MODE As Short
         Dim QUS, PUS, ZUS, TUS_TEMP As String
@@ -100,20 +100,20 @@ Partial Friend Class CalcRelief
         ' tub is the typed elevation scaled by the length-unit factor. It feeds Calc_Patm below.
         tub = zts * FNCT_CALCFACT.Calc_Fact("LUS", ZUS, 0)
 
-        ' Fills tb, Ts, Sg, zb, CPCV, kb, EQ and K from the gas properties. A negative return
-        ' stops the calculation and sends focus to the base-conditions button.
-        If FNCT_GP.Get_GP_Calc_Values((GP), tb, Ts, Sg, zb, CPCV, kb, GP_MSG, EQ, K, 0) < 0 Then 'get values from gp
+        ' Fills PB, TB, Sg, MU, CPCV, HV, PATM_METHOD and Z_METHOD from the gas properties. A
+        ' negative return stops the calculation and sends focus to the base-conditions button.
+        If FNCT_GP.Get_GP_Calc_Values((GP), PB, TB, Sg, MU, CPCV, HV, PRP_FILE, PATM_METHOD, Z_METHOD, 0) < 0 Then 'get values from gp
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
         End If
 
-        ' When EQ is 11, the elevation box is read as a pressure, using the PUS factor for the ZUS
-        ' unit text. Otherwise atmospheric pressure comes from Calc_Patm using the elevation.
-        If EQ = 11 Then
+        ' When PATM_METHOD is 11, the elevation box is read as a pressure, using the PUS factor for
+        ' the ZUS unit text. Otherwise atmospheric pressure comes from Calc_Patm using the elevation.
+        If PATM_METHOD = 11 Then
             patm_calc = zts * FNCT_CALCFACT.Calc_Fact("PUS", ZUS, 0)
         Else
-            patm_calc = FNCT_PATM.Calc_Patm(tub, tub, EQ)
+            patm_calc = FNCT_PATM.Calc_Patm(tub, tub, PATM_METHOD)
         End If
 
         ' Absolute units take no atmospheric offset. With gauge units, a typed 50 and a PATM of
@@ -218,7 +218,6 @@ Partial Friend Class CalcRelief
 
         ' Table mode does not support equations 9, 19 and 20. It copies the converted inputs into
         ' the calc_tbl_* globals for CalcTable, shows that form and returns without calculating.
-        ' Note that tb goes to calc_tbl_pb and Ts goes to calc_tbl_tb.
         If calc_type = 1 Then
             Select Case FNCT_PROP.RLF(RLF_IDX).EQ
                 Case 9, 19, 20
@@ -229,8 +228,8 @@ Partial Friend Class CalcRelief
             calc_tbl_rlf_idx = RLF_IDX
             calc_tbl_rlf_cv = CGCALC
             calc_tbl_tf = tmt
-            calc_tbl_pb = tb
-            calc_tbl_tb = Ts
+            calc_tbl_pb = PB
+            calc_tbl_tb = TB
             calc_tbl_patm = PATM
             calc_tbl_sg = Sg
             calc_tbl_cpcv = CPCV
@@ -252,7 +251,7 @@ Partial Friend Class CalcRelief
 
         ' The result is read back below from CGCALC, Q, pin or pout, according to calc_item_txt.
         ' RV_MODE is read afterwards to pick the flow-mode text.
-        OK = FNCT_RV.Calc_Relief(calc_item_txt, RLF_IDX, CGCALC, Q, pin, pout, tmt, tb, Ts, PATM, Sg, CPCV, 1, RV_MODE, SETP, 1, ignored)
+        OK = FNCT_RV.Calc_Relief(calc_item_txt, RLF_IDX, CGCALC, Q, pin, pout, tmt, PB, TB, PATM, Sg, CPCV, 1, RV_MODE, SETP, 1, ignored)
 
         ' The negative codes shown end the calculation. -2367 ends it without a message, and any
         ' other value goes on to the display.
@@ -329,7 +328,7 @@ Partial Friend Class CalcRelief
         ' zero area means no velocity, shown as *Not Calculated*.
         AUS_TEMP = CSng(FNCT_PROP.RLF(RLF_IDX).D_OUT * FNCT_CALCFACT.Calc_Fact("AUS", FNCT_PROP.RLF(RLF_IDX).AUS, 0))
         If AUS_TEMP <> 0 Then
-            VEL = FNCT_CALC.Calc_Velocity(Q, AUS_TEMP, tb, pout, tout, Ts, 1, 1, Sonic_VEL)
+            VEL = FNCT_CALC.Calc_Velocity(Q, AUS_TEMP, PB, pout, tout, TB, 1, 1, Sonic_VEL)
         Else
             VEL = -1
         End If
