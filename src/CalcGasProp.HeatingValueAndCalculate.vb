@@ -312,24 +312,24 @@ Partial Friend Class CalcGasProp
     ''' </summary>
     Private Sub Calculate(ByRef VERBOSE As Short)
 
-        Dim I, ZCK As Short
-        Dim SUM, Hv, PBC, TBC, GC_T, GC_CO2, GC_N2, UCAL, H2, SGI As Single
+        Dim I, Z_METHOD As Short
+        Dim SUM, Hv, PBC, TBC, SG, MU, CPCV, UCAL, H2, SGI As Single
         Dim FTBTT, MUI As Single
         Dim ZF_VAL As Single
         Dim CVALUE() As Single
-        Dim VBT, VBS, DUM_VBT As String
+        Dim VBT, PRP_FILE, DUM_VBT As String
         Dim RTN_CODE As Short
-        Dim AMENU As Short
+        Dim PATM_METHOD As Short
         VBT = ""
-        VBS = ""
+        PRP_FILE = ""
         ' IGNORED is class state, reset here and set to 1 only when the user accepts skipping the
         ' base compressibility calculation; it is also passed on to Calc_ZF.
         IGNORED = 0
         RTN_CODE = 0
 
-        ' The base-condition values used below, including ZCK, come from this call; a negative
+        ' The base-condition values used below, including Z_METHOD, come from this call; a negative
         ' result aborts before any component box is read.
-        If (FNCT_GP.Get_GP_Calc_Values(GP, PBC, TBC, GC_T, GC_CO2, GC_N2, UCAL, VBS, AMENU, ZCK, 0) < 0) Then
+        If (FNCT_GP.Get_GP_Calc_Values(GP, PBC, TBC, SG, MU, CPCV, UCAL, PRP_FILE, PATM_METHOD, Z_METHOD, 0) < 0) Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -641,9 +641,9 @@ CTDC_SKIP_A:
             ' takes this branch.
             If (CK_REAL.CheckState) Then
 
-                ' ZCK selects the compressibility method: 0 lets the user continue with ZB = 1,
+                ' Z_METHOD selects the compressibility method: 0 lets the user continue with ZB = 1,
                 ' the listed values abort, and any other value goes on to Calc_ZF.
-                Select Case ZCK
+                Select Case Z_METHOD
 
                     Case 0
                         MB_RSLT = MsgBox("Unacceptable Compressibility Factor Method - Calculation Of The Real Gas Specific Gravity Value Requires The Use Of A Full Composition Calculation Method - Ignore & Continue...", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, "LantaNia Warning...")
@@ -663,7 +663,7 @@ CTDC_SKIP_A:
                 ' path is passed to Calc_ZF.
                 Call Save_Data(FNCT_GLOBAL.INI_PATH & "gp_temp.prp")
 
-                ZB = FNCT_ZF.Calc_ZF(ZCK, PBC, PATM, PBC, TBC, SGI, TBC, FNCT_GLOBAL.INI_PATH & "gp_temp.prp", ZF_VAL, IGNORED, 0, 1)
+                ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PBC, PATM, PBC, TBC, SGI, TBC, FNCT_GLOBAL.INI_PATH & "gp_temp.prp", ZF_VAL, IGNORED, 0, 1)
 
                 ' A zero result is treated as an unsupported method and aborts; a negative one
                 ' falls back to 1 with a warning, and positive values are used as returned.
