@@ -23,9 +23,9 @@ Partial Friend Class CalcRegulator
         ' calculate regulator values
         ' all pressures are absolute
 
-        Dim base_press, base_temp, base_sg, base_exp, base_z, base_ideal_sg As Single
-        Dim base_tc_idx, base_sm_base_idx As Short
-        Dim base_units As String = ""
+        Dim base_press, base_temp, base_sg, base_exp, base_mu, base_hv As Single
+        Dim base_patm_method, base_z_method As Short
+        Dim base_prp_file As String = ""
         Dim z As String
         Dim pout As Single
         Dim calc_val As Short
@@ -117,7 +117,7 @@ Partial Friend Class CalcRegulator
 
         ' convert compressibility & displacement volume/speed
         Dim zi As Single
-        ' DAT_Z serves two uses. With base_tc_idx 11 it is read as a pressure, and otherwise
+        ' DAT_Z serves two uses. With base_patm_method 11 it is read as a pressure, and otherwise
         ' zi_base is its value scaled by the length (LUS) factor of the same unit list.
         zi = FNCT_CVAL.CVal(DAT_Z.Text)
         Dim zi_base As Single
@@ -126,21 +126,21 @@ Partial Friend Class CalcRegulator
         zi_base = zi * FNCT_CALCFACT.Calc_Fact("LUS", zus_patm, 0)
 
         ' get base conditions
-        If FNCT_GP.Get_GP_Calc_Values(GP, base_press, base_temp, base_sg, base_z, base_exp, base_ideal_sg, _
-                base_units, base_tc_idx, base_sm_base_idx, 0) < 0 Then
+        If FNCT_GP.Get_GP_Calc_Values(GP, base_press, base_temp, base_sg, base_mu, base_exp, base_hv, _
+                base_prp_file, base_patm_method, base_z_method, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
         End If
 
-        ' PATM is the gauge-to-absolute offset used by every pressure step below. With base_tc_idx
-        ' 11 it is the entered pressure converted by the PUS factor, and otherwise Calc_Patm
-        ' computes it from zi_base.
-        If base_tc_idx = 11 Then
+        ' PATM is the gauge-to-absolute offset used by every pressure step below. With
+        ' base_patm_method 11 it is the entered pressure converted by the PUS factor, and otherwise
+        ' Calc_Patm computes it from zi_base.
+        If base_patm_method = 11 Then
             PATM = zi * FNCT_CALCFACT.Calc_Fact("PUS", zus_patm, 0)
         Else
-            PATM = FNCT_PATM.Calc_Patm(zi_base, zi_base, base_tc_idx)
+            PATM = FNCT_PATM.Calc_Patm(zi_base, zi_base, base_patm_method)
         End If
 
         ' A negative PATM stops the run before any pressure is made absolute.
