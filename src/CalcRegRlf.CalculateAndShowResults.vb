@@ -12,7 +12,7 @@ Partial Friend Class CalcRegRlf
         'DECLARATIONS
         Dim CALC_STRING, UNITS_P1, UNITS_P2, UNITS_P3 As String
         Dim UNITS_Q, UNITS_VEL, UNITS_T, UNITS_MAOP As String
-        Dim GP_STR As String
+        Dim PRP_FILE As String
         ' The K factors come from Calc_Fact. Each input value is multiplied by its factor to put
         ' it in internal units, and each displayed value is divided by the same factor to convert
         ' it back.
@@ -25,13 +25,13 @@ Partial Friend Class CalcRegRlf
         Dim MAOP_UP, MAOP_INT, MAOP_OUT, MAOP, MAOP_ALLOW, P_CALC As Single
         Dim CG_CALC As Single
         Dim GRD_VAL, GRD_LIM, GRD_PCT As Single
-        Dim GP_VAL1, GP_VAL2, GP_VAL3, GP_VAL4, GP_VAL5, GP_VAL6 As Single
-        Dim GP_IND1, GP_IND2 As Short
+        Dim PB, TB, SG, MU, CPCV, HV As Single
+        Dim PATM_METHOD, Z_METHOD As Short
         Dim ERR_NO, FAIL_IND, MODE, TABLE_IND, PMAX As Short
         Dim REG_MODE, RLF_STATUS, N_RLF As Short
         'START OF CODE ---------------------------------------------------------------------------
         CALC_STRING = ""
-        GP_STR = ""
+        PRP_FILE = ""
         ' RLF_STATUS starts at 0, which the status Select below shows as "Continuously Closed."
         ' unless the calculation routine changes it.
         RLF_STATUS = 0
@@ -73,7 +73,7 @@ Partial Friend Class CalcRegRlf
         ' it is also passed to Calc_Fail.
         P_MIN = 0.0
         'GET COMPRESSIBILITY FACTORS AND ISENTROPIC COEFFICIENTS
-        If Get_GP_Calc_Values(GP, GP_VAL1, GP_VAL2, GP_VAL3, GP_VAL4, GP_VAL5, GP_VAL6, GP_STR, GP_IND1, GP_IND2, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP_FILE, PATM_METHOD, Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", _
                     MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
@@ -91,7 +91,7 @@ Partial Friend Class CalcRegRlf
                             N_RLF, FAIL_VAL, Q_RLF_CAP, RLF_STATUS, _
                             VEL_SUP, VEL_INT, VEL_OUT, VEL_STK, VEL_REG, VEL_RLF, _
                             T_SUP, T_REG, T_RLF, REG_MODE, MAOP_INT, MAOP_OUT, P_MIN, TABLE_IND, _
-                            GP_VAL1, GP_VAL2, GP_VAL3, GP_VAL4, GP_VAL5, GP_IND1)
+                            PB, TB, SG, MU, CPCV, PATM_METHOD)
                 ' -99 clears the form without showing any message.
                 If ERR_NO = -99 Then
                     GoTo JMP3
@@ -141,21 +141,21 @@ JMP3:
                             P_SUP_IN, P_SUP_OUT, P_REG_OUT, P_INT_OUT, P_RLF_OUT, P_STK_OUT, P_OUT_OUT, _
                             Q_RLF_CAP, VEL_SUP, VEL_INT, VEL_OUT, VEL_STK, VEL_REG, VEL_RLF, _
                             T_SUP, T_REG, T_RLF, CG_CALC, REG_MODE, PMAX, _
-                            GP_VAL1, GP_VAL2, GP_VAL3, GP_VAL4, GP_VAL5, GP_IND1)
+                            PB, TB, SG, MU, CPCV, PATM_METHOD)
             ElseIf MODE = 2 Then
                 'CALCULATE MAXIMUM FLOW RATE WITHOUT VELOCITY RESTRAINTS
                 ERR_NO = Calc_Max_No_Vel(Q_SUP, Q_OUT, Q_RLF, Q_REQ, Q_MAX, _
                             P_SUP_IN, P_SUP_OUT, P_REG_OUT, P_INT_OUT, P_RLF_OUT, P_STK_OUT, P_OUT_OUT, _
                             Q_RLF_CAP, VEL_SUP, VEL_INT, VEL_OUT, VEL_STK, VEL_REG, VEL_RLF, _
                             T_SUP, T_REG, T_RLF, CG_CALC, REG_MODE, PMAX, _
-                            GP_VAL1, GP_VAL2, GP_VAL3, GP_VAL4, GP_VAL5, GP_IND1)
+                            PB, TB, SG, MU, CPCV, PATM_METHOD)
             ElseIf MODE = 3 Then
                 'CALCULATE THE MAXIMUM FLOW RATE OF THE REGULATOR
                 ERR_NO = Calc_Max_Vel(Q_SUP, Q_OUT, Q_RLF, Q_REQ, Q_MAX, _
                             P_SUP_IN, P_SUP_OUT, P_REG_OUT, P_INT_OUT, P_RLF_OUT, P_STK_OUT, P_OUT_OUT, _
                             Q_RLF_CAP, VEL_SUP, VEL_INT, VEL_OUT, VEL_STK, VEL_REG, VEL_RLF, _
                             T_SUP, T_REG, T_RLF, CG_CALC, REG_MODE, PMAX, _
-                            GP_VAL1, GP_VAL2, GP_VAL3, GP_VAL4, GP_VAL5, GP_IND1)
+                            PB, TB, SG, MU, CPCV, PATM_METHOD)
             End If
             ' The relief inlet is taken as the intermediate outlet pressure. The failed-mode
             ' success path jumps past this line, so there P_RLF_IN keeps the value set by
