@@ -61,14 +61,14 @@ Partial Friend Class CalcBlowDown
         Dim TEMP_MPRESS As Single
         Dim TEMP_MTEMP As Single
         Dim TEMP_MGRAV As Single
-        Dim TEMP_MNITR As Single
-        Dim TEMP_MCO2 As Single
-        Dim TEMP_MUNITS As Single
-        ' Pressure and temperature method codes returned by Get_GP_Calc_Values. TEMP_NPRESS = 11
-        ' switches how DAT_Z is interpreted when PATM is derived.
-        Dim TEMP_NPRESS As Short
-        Dim TEMP_NTEMP As Short
-        Dim ERR_STR As String = ""
+        Dim MU As Single
+        Dim CPCV As Single
+        Dim HV As Single
+        ' Atmospheric-pressure and Z-factor method codes returned by Get_GP_Calc_Values.
+        ' PATM_METHOD = 11 switches how DAT_Z is interpreted when PATM is derived.
+        Dim PATM_METHOD As Short
+        Dim Z_METHOD As Short
+        Dim PRP_FILE As String = ""
         Dim CK_OK As Short
         Dim I As Short
 
@@ -208,7 +208,7 @@ Partial Friend Class CalcBlowDown
         VZ = CALC_Z * FNCT_CALCFACT.Calc_Fact("LUS", UNIT_SET_Z, 0) ' convert the units...
 
         ' ** get the gas properties...
-        If (FNCT_GP.Get_GP_Calc_Values(GP, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, TEMP_MNITR, TEMP_MCO2, TEMP_MUNITS, ERR_STR, TEMP_NPRESS, TEMP_NTEMP, 0) < 0) Then
+        If (FNCT_GP.Get_GP_Calc_Values(GP, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, MU, CPCV, HV, PRP_FILE, PATM_METHOD, Z_METHOD, 0) < 0) Then
             '
             ' ** Invalid Gas Properties - Return To Main Screen With No Action
             '
@@ -226,10 +226,10 @@ Partial Friend Class CalcBlowDown
                 ' makes every later "+ PATM" a no-op.
                 PATM = 0
             Else
-                If (TEMP_NPRESS <> 11) Then
+                If (PATM_METHOD <> 11) Then
                     ' For pressure methods other than 11, atmospheric pressure is derived from VZ,
                     ' which is passed in both of Calc_Patm's first two positions.
-                    PATM = FNCT_PATM.Calc_Patm(VZ, VZ, TEMP_NPRESS)
+                    PATM = FNCT_PATM.Calc_Patm(VZ, VZ, PATM_METHOD)
                 Else
                     ' Under method 11 the DAT_Z entry is scaled with the "PUS" factor using its
                     ' own unit text, so the field is treated as a pressure entry.
@@ -464,7 +464,7 @@ Partial Friend Class CalcBlowDown
         Call Calc_Walworth_Modified(VARLBL, VARD, VARL, VARP1, VARP2, VARD_OUT, VARD2_OUT, VARD3_OUT, VARP, CF2, CF3, TEMP_MGRAV, VART)
 
         ' calculate z factor for P1 and Pf - atmospheric calc method is allowed for this calc...
-        ZF1 = FNCT_ZF.Calc_ZF(TEMP_NTEMP, VARP1 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, ERR_STR, CHK_SF, IGNORED, 0, 1)  ' calculate z factor value...
+        ZF1 = FNCT_ZF.Calc_ZF(Z_METHOD, VARP1 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, PRP_FILE, CHK_SF, IGNORED, 0, 1)  ' calculate z factor value...
         ' A zero compressibility factor means the chosen method is unsupported, so the run stops
         ' before any volume is computed. A negative value is only an error and falls back to 1.
         If ZF1 = 0 Then
@@ -483,7 +483,7 @@ Partial Friend Class CalcBlowDown
 
         ' ZF2 uses VARP2 as returned by the solver, so when P2 was solved this is the computed
         ' final pressure. Only the negative-error fallback is applied here.
-        ZF2 = FNCT_ZF.Calc_ZF(TEMP_NTEMP, VARP2 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, ERR_STR, CHK_SF, IGNORED, 0, 1)    ' calculate z factor value...
+        ZF2 = FNCT_ZF.Calc_ZF(Z_METHOD, VARP2 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, PRP_FILE, CHK_SF, IGNORED, 0, 1)    ' calculate z factor value...
         If ZF2 < 0 Then
             '
             ' an error occurred - set zf value to unity
