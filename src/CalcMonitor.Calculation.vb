@@ -37,13 +37,13 @@ Partial Friend Class CalcMonitor
         Dim RESP_UP_VEL As Single
         Dim RESP_DN_VEL As Single
         Dim BASEPRES As Single
-        Dim TEMP As Single
+        Dim BASETEMP As Single
         Dim SGAS As Single
-        Dim TBASE As Single
-        Dim ELEV As Single
-        Dim BASEELEV As Single
-        Dim ENG_CONST As Short
-        Dim GP_FLAG As Short
+        Dim MU As Single
+        Dim CPCV As Single
+        Dim HV As Single
+        Dim PATM_METHOD As Short
+        Dim Z_METHOD As Short
         Dim PFACT_MAOP_UP As Single
         Dim PFACT_MAOP_INT As Single
         Dim PFACT_MAOP_DN As Single
@@ -91,7 +91,7 @@ Partial Friend Class CalcMonitor
         Dim CALC_MODE As Short
         Dim CALC_CODE As Short
         Dim OPER_MODE_S As String = ""
-        Dim [CSTR] As String = ""
+        Dim PRP_FILE As String = ""
 
         ' Any runtime error jumps to ErrorHandler, which shows the error and ends the routine through
         ' EXIT_CALC, so CALC_DONE is not set and result boxes may hold a mix of new and earlier
@@ -125,7 +125,7 @@ Partial Friend Class CalcMonitor
         ' The base-condition values are read before any pressure check; a negative return stops
         ' the run at once and moves focus to the base-conditions button, leaving the previous
         ' results untouched.
-        If FNCT_GP.Get_GP_Calc_Values(GP, BASEPRES, TEMP, SGAS, TBASE, ELEV, BASEELEV, [CSTR], ENG_CONST, GP_FLAG, 0) < 0 Then
+        If FNCT_GP.Get_GP_Calc_Values(GP, BASEPRES, BASETEMP, SGAS, MU, CPCV, HV, PRP_FILE, PATM_METHOD, Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -246,7 +246,7 @@ Partial Friend Class CalcMonitor
                                      PIN_SPLY, PIN_INT, CG_CALC_UP, CG_CALC_DN, CALC_UP_FAIL, CALC_DN_FAIL, _
                                      CALC_UP_VEL, CALC_INT_VEL, CALC_DN_VEL, CALC_SOUT_VEL, RESP_UP_VEL, RESP_DN_VEL, _
                                      CALC_UP_TEMP, CALC_INT_TEMP, CALC_DN_TEMP, FACT_PLIMIT, _
-                                     REG_TYPE, BASEPRES, TEMP, SGAS, TBASE, ELEV, ENG_CONST)
+                                     REG_TYPE, BASEPRES, BASETEMP, SGAS, MU, CPCV, PATM_METHOD)
                 Case 2
                     ' Modes 2 and 4 use the same solver and differ only in the literal 0 or 1
                     ' passed after REG_TYPE.
@@ -255,21 +255,21 @@ Partial Friend Class CalcMonitor
                                      PIN_SPLY, PIN_INT, CG_CALC_UP, CG_CALC_DN, CALC_UP_FAIL, CALC_DN_FAIL, _
                                      CALC_UP_VEL, CALC_INT_VEL, CALC_DN_VEL, CALC_SOUT_VEL, RESP_UP_VEL, RESP_DN_VEL, _
                                      CALC_UP_TEMP, CALC_INT_TEMP, CALC_DN_TEMP, FACT_PLIMIT, _
-                                     REG_TYPE, 0, BASEPRES, TEMP, SGAS, TBASE, ELEV, ENG_CONST)
+                                     REG_TYPE, 0, BASEPRES, BASETEMP, SGAS, MU, CPCV, PATM_METHOD)
                 Case 3
                     FLAG = Calc_Max_Vel(OPER_MODE, PIN_REG, PSET_UP, PSET_DN, _
                                      P1_L, P2L_L, P2_L, P3L_L, P3_L, P4_L, QHR, QHR_LIMIT, _
                                      PIN_SPLY, PIN_INT, CG_CALC_UP, CG_CALC_DN, CALC_UP_FAIL, CALC_DN_FAIL, _
                                      CALC_UP_VEL, CALC_INT_VEL, CALC_DN_VEL, CALC_SOUT_VEL, RESP_UP_VEL, RESP_DN_VEL, _
                                      CALC_UP_TEMP, CALC_INT_TEMP, CALC_DN_TEMP, FACT_PLIMIT, _
-                                     REG_TYPE, BASEPRES, TEMP, SGAS, TBASE, ELEV, ENG_CONST)
+                                     REG_TYPE, BASEPRES, BASETEMP, SGAS, MU, CPCV, PATM_METHOD)
                 Case 4
                     FLAG = Calc_Max_No_Vel(OPER_MODE, PIN_REG, PSET_UP, PSET_DN, _
                                      P1_L, P2L_L, P2_L, P3L_L, P3_L, P4_L, QHR, QHR_LIMIT, _
                                      PIN_SPLY, PIN_INT, CG_CALC_UP, CG_CALC_DN, CALC_UP_FAIL, CALC_DN_FAIL, _
                                      CALC_UP_VEL, CALC_INT_VEL, CALC_DN_VEL, CALC_SOUT_VEL, RESP_UP_VEL, RESP_DN_VEL, _
                                      CALC_UP_TEMP, CALC_INT_TEMP, CALC_DN_TEMP, FACT_PLIMIT, _
-                                     REG_TYPE, 1, BASEPRES, TEMP, SGAS, TBASE, ELEV, ENG_CONST)
+                                     REG_TYPE, 1, BASEPRES, BASETEMP, SGAS, MU, CPCV, PATM_METHOD)
                     ' Mode 4 keeps the model switch at 1 for the velocity-limit and MAOP colour
                     ' calls that follow.
                     CALC_MODEL_USE = 1
@@ -392,7 +392,7 @@ Partial Friend Class CalcMonitor
                              PIN_SPLY, PIN_INT, CG_CALC_UP, CG_CALC_DN, CALC_UP_FAIL, CALC_DN_FAIL, _
                              CALC_UP_VEL, CALC_INT_VEL, CALC_DN_VEL, CALC_SOUT_VEL, RESP_UP_VEL, RESP_DN_VEL, _
                              CALC_UP_TEMP, CALC_INT_TEMP, CALC_DN_TEMP, FACT_PLIMIT, _
-                             REG_TYPE, BASEPRES, TEMP, SGAS, TBASE, ELEV, ENG_CONST)
+                             REG_TYPE, BASEPRES, BASETEMP, SGAS, MU, CPCV, PATM_METHOD)
             Select Case FLAG
                 Case 1 'SUCCESS
                     GoTo PROC_OK
@@ -544,7 +544,7 @@ PROC_OK:
         ' gravity and the model switch. The solver temperature is converted from the "R" unit code
         ' to the selected temperature unit.
         If CALC_UP_TEMP <> -999 Then
-            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(ELEV, CALC_UP_TEMP, SGAS, CALC_MODEL_USE, 0)
+            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(CPCV, CALC_UP_TEMP, SGAS, CALC_MODEL_USE, 0)
             DAT_VEL_S.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(CALC_UP_VEL, CALC_VEL, 0))
             DAT_VEL_S.Text = Format(CALC_UP_VEL / FACT_VLIMIT, FNCT_DEC.DEC(14).FORMAT_STR)
             DAT_TF_S.Text = Format(FNCT_CALCFACT.Calc_T("R", UNITS_T_S, CALC_UP_TEMP), FNCT_DEC.DEC(13).FORMAT_STR) & " " & UNITS_T_S
@@ -572,7 +572,7 @@ PROC_OK:
             DAT_VEL_UP.Text = "*N/C*"
         Else
             If CALC_INT_TEMP <> -999 Then
-                CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(ELEV, CALC_INT_TEMP, SGAS, CALC_MODEL_USE, 0)
+                CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(CPCV, CALC_INT_TEMP, SGAS, CALC_MODEL_USE, 0)
                 DAT_VEL_UP.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(RESP_UP_VEL, CALC_VEL, 0))
                 DAT_VEL_UP.Text = Format(RESP_UP_VEL / FACT_VLIMIT, FNCT_DEC.DEC(14).FORMAT_STR) & UNITS_VEL_S
             End If
@@ -610,7 +610,7 @@ PROC_OK:
         DAT_Q_I.Text = DAT_Q_S.Text
         'VELOCITY
         If CALC_INT_TEMP <> -999 Then
-            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(ELEV, CALC_INT_TEMP, SGAS, CALC_MODEL_USE, 0)
+            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(CPCV, CALC_INT_TEMP, SGAS, CALC_MODEL_USE, 0)
             DAT_VEL_I.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(CALC_INT_VEL, CALC_VEL, 0))
             DAT_VEL_I.Text = Format(CALC_INT_VEL / FACT_VLIMIT, FNCT_DEC.DEC(14).FORMAT_STR) & UNITS_VEL_S
             DAT_TF_I.Text = Format(FNCT_CALCFACT.Calc_T("R", UNITS_T_S, CALC_INT_TEMP), FNCT_DEC.DEC(13).FORMAT_STR) & " " & UNITS_T_S
@@ -644,7 +644,7 @@ PROC_OK:
             DAT_VEL_DN.Text = "*N/C*"
         Else
             If CALC_DN_TEMP <> -999 Then
-                CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(ELEV, CALC_DN_TEMP, SGAS, CALC_MODEL_USE, 0)
+                CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(CPCV, CALC_DN_TEMP, SGAS, CALC_MODEL_USE, 0)
                 DAT_VEL_DN.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(RESP_DN_VEL, CALC_VEL, 0))
                 DAT_VEL_DN.Text = Format(RESP_DN_VEL / FACT_VLIMIT, FNCT_DEC.DEC(14).FORMAT_STR) & UNITS_VEL_S
             End If
@@ -686,7 +686,7 @@ PROC_OK:
         DAT_Q_D.Text = DAT_Q_S.Text
         'VELOCITY
         If CALC_DN_TEMP <> -999 Then
-            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(ELEV, CALC_DN_TEMP, SGAS, CALC_MODEL_USE, 0)
+            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(CPCV, CALC_DN_TEMP, SGAS, CALC_MODEL_USE, 0)
             DAT_VEL_D.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(CALC_DN_VEL, CALC_VEL, 0))
             DAT_VEL_D.Text = Format(CALC_DN_VEL / FACT_VLIMIT, FNCT_DEC.DEC(14).FORMAT_STR) & UNITS_VEL_S
             DAT_TF_D.Text = Format(FNCT_CALCFACT.Calc_T("R", UNITS_T_S, CALC_DN_TEMP), FNCT_DEC.DEC(13).FORMAT_STR) & " " & UNITS_T_S
@@ -708,7 +708,7 @@ PROC_OK:
         DAT_Q_O.Text = DAT_Q_S.Text
         'VELOCITY
         If CALC_DN_TEMP <> -999 Then
-            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(ELEV, CALC_DN_TEMP, SGAS, CALC_MODEL_USE, 0)
+            CALC_VEL = FNCT_CALC.Calc_Velocity_Limit(CPCV, CALC_DN_TEMP, SGAS, CALC_MODEL_USE, 0)
             DAT_VEL_O.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(CALC_SOUT_VEL, CALC_VEL, 0))
             DAT_VEL_O.Text = Format(CALC_SOUT_VEL / FACT_VLIMIT, FNCT_DEC.DEC(14).FORMAT_STR) & UNITS_VEL_S
             ' The outlet section has no temperature of its own, so the downstream temperature is
