@@ -327,12 +327,12 @@ Partial Class CalcRegRlf
     End Sub
     ''' <summary>
     ''' Inputs are written to an INI file named after the form only when CANCEL_OK is 0. Layout and
-    ''' the current page are always saved under slot 26, the slot Load reads through Place_Form and
-    ''' APPFORM(26). BASE_BLOCK is cleared here to pair with the 1 set in Load.
+    ''' the current page are always saved under slot FORMNO, the slot Load reads through Place_Form
+    ''' and APPFORM(FORMNO). BASE_BLOCK is cleared here to pair with the 1 set in Load.
     ''' </summary>
     Private Sub CalcRegRlf_FormClosed1(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If CANCEL_OK = 0 Then Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-        Save_Form(Me, 26, TAB.SelectedIndex, 1)
+        Save_Form(Me, FORMNO, TAB.SelectedIndex, 1)
         BASE_BLOCK = 0
     End Sub
     Private Sub CalcRegRlf_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -363,10 +363,10 @@ Partial Class CalcRegRlf
             TB_BAD(I) = 0
         Next I
 
-        Place_Form(Me, 26, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        APPFORM(26).STYLE = 2
+        APPFORM(FORMNO).STYLE = 2
 
         Make_List_Units(UNIT_LST_EUS,"EUS",True)
         Make_List_Units(UNIT_LST_PUS1,"PUS",True)
@@ -473,11 +473,11 @@ Partial Class CalcRegRlf
         DAT_MODE_REG.BackColor = Set_VB_Color(&H80FFFF)
 
     ' FORM_LOADING is cleared only after lists, grid and saved inputs are set up. The page saved
-    ' in APPFORM(26).TAB_IDX is restored last.
+    ' in APPFORM(FORMNO).TAB_IDX is restored last.
     FIRST_PAINT = -1
     FORM_LOADING = 0
 
-    TAB.SelectedIndex = APPFORM(26).TAB_IDX
+    TAB.SelectedIndex = APPFORM(FORMNO).TAB_IDX
 
     End Sub
     ''' <summary>
