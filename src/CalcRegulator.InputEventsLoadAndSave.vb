@@ -194,9 +194,9 @@ Partial Friend Class CalcRegulator
 		FORM_LOADING = 1
 		CALC_DONE = 0
 		CMD_CALC.Text = "*** Ca&lculate ***"
-		Call Place_Form(Me, 22, 0.5!, 0.5!, 1, 0)
+		Call Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 		Call Enable_Help_CMD(Me.Name, CMD_HELP)
-		APPFORM(22).STYLE = 2
+		APPFORM(FORMNO).STYLE = 2
 		
 		Call Make_List_Prop(DAT_LST_ST, "REG_W_TABLES", -1)
 		Call Make_List_Units(UNIT_LST_QUS, "QUS", -1)
@@ -280,8 +280,8 @@ Partial Friend Class CalcRegulator
 		' FIRST_PAINT is then cleared so later repaints don't overwrite user edits.
 		If FIRST_PAINT Then
 			If PREF(2) Then
-				Select Case Ck_Shared_Form(22)
-					Case 0 'no shared data for this ID (22)
+				Select Case Ck_Shared_Form(FORMNO)
+					Case 0 'no shared data for this ID (FORMNO)
 					Case 2 'send this form's data to the shared structure
 						Call Set_Shared_Form(Me)
 					Case Else 'get data from the shared structure
@@ -339,7 +339,7 @@ Partial Friend Class CalcRegulator
 		' Unless the form was cancelled, the current inputs are saved to this form's ini file in
 		' the same path passed to Form_Initialize, so they return on the next load.
 		If CANCEL_OK = 0 Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-		Call Save_Form(Me, 22, 0, 1)
+		Call Save_Form(Me, FORMNO, 0, 1)
 		BASE_BLOCK = 0
 		' The calculation table form may not be open; any exception from closing it is ignored so
 		' closing this form always finishes.

@@ -8,17 +8,17 @@ Partial Friend Class CalcRegulator
 
     ''' <summary>
     ''' Runs whenever the form loses activation. It does nothing when CANCEL_OK is set or PREF(2) is
-    ''' zero; otherwise it registers this form as shared form 22 and copies the raw control texts
-    ''' into SHARED_STA_DATA.
+    ''' zero; otherwise it registers this form as shared form FORMNO and copies the raw control
+    ''' texts into SHARED_STA_DATA.
     ''' </summary>
     Private Sub CalcRegulator_Deactivate(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Deactivate
 
         If CANCEL_OK Then Exit Sub
         If PREF(2) = 0 Then Exit Sub
 
-        SHARED_FORMNO = 22
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        Clear_Share(APPFORM(22).STYLE)
+        Clear_Share(APPFORM(FORMNO).STYLE)
 
         ' Only inlet-side inputs and unit names are copied. Outlet pressure, droop and calculated
         ' results are not passed on.
