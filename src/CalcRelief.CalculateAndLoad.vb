@@ -429,10 +429,10 @@ PROC_ERR:
         CALC_DONE = 0 'show user still needs to calculate
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        FNCT_FORMS.Place_Form(Me, 37, 0.5!, 0.5!, 1, 0)
+        FNCT_FORMS.Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
         FNCT_HELP.Enable_Help_CMD(Name, CMD_HELP)
 
-        APPFORM(37).STYLE = FNCT_FORMS.SHARE_STYLE_STA
+        APPFORM(FORMNO).STYLE = FNCT_FORMS.SHARE_STYLE_STA
 
         OK_A_LIST = False
 
@@ -475,7 +475,7 @@ PROC_ERR:
     End Sub
 
     ''' <summary>
-    ''' On the first paint, and only when PREF(2) is set, looks up shared data for form 37. NONE
+    ''' On the first paint, and only when PREF(2) is set, looks up shared data for form FORMNO. NONE
     ''' does nothing, and THIS_FORM restores this form's own values. In every other case each
     ''' non-empty field of SHARED_STA_DATA is copied into the matching box or unit list.
     ''' </summary>
@@ -483,7 +483,7 @@ PROC_ERR:
         Dim [SHARED] As Short
         If FIRST_PAINT Then
             If PREF(2) Then
-                [SHARED] = FNCT_SHARED.Ck_Shared_Form(37)
+                [SHARED] = FNCT_SHARED.Ck_Shared_Form(FORMNO)
                 Select Case [SHARED]
                     Case FNCT_SHARED.SHARED_DATA.NONE 'no shared data
 

@@ -22,7 +22,7 @@ Partial Friend Class CalcRelief
             FILE = FRM_INI_PATH & Me.Name & ".ini"
             Call Save_Data(FILE)
         End If
-        Call FNCT_FORMS.Save_Form(Me, 37, 0, 1)
+        Call FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
         ' Reset here after the form state has been saved.
         FNCT_GLOBAL.BASE_BLOCK = 0
         Try
@@ -245,9 +245,9 @@ Partial Friend Class CalcRelief
             ' Runs only when the preference is set. The current inputs are copied into the shared
             ' station record so other screens can take them over.
             If PREF(2) Then
-                SHARED_FORMNO = 37
+                SHARED_FORMNO = FORMNO
                 SHARED_FORM = Me
-                FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(37).STYLE)
+                FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)
                 With SHARED_STA_DATA
                     .STA_TYPE = 5
                     .Q_MAX = DAT_Q.Text
