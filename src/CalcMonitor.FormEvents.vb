@@ -72,15 +72,15 @@ Partial Friend Class CalcMonitor
 		
 		If PREF(2) = False Then Return
 		
-		' Records 30, the same index this form uses for APPFORM and Place_Form, as the source of
+		' Records FORMNO, the same index this form uses for APPFORM and Place_Form, as the source of
 		' the shared data, before the shared block is cleared and refilled.
-		SHARED_FORMNO = 30
+		SHARED_FORMNO = FORMNO
 		
 		SHARED_FORM = Me
 		
 		' Clear_Share runs before any field is written, using the STYLE that Load sets to 2, so
 		' values from an earlier publisher don't survive beside this form's values.
-		Clear_Share(APPFORM(30).STYLE)
+		Clear_Share(APPFORM(FORMNO).STYLE)
 		
 		With SHARED_STA_DATA
 			' Paint chooses restore branches from STA_TYPE. With 1, data published here matches
@@ -169,12 +169,12 @@ Partial Friend Class CalcMonitor
 			TB_BAD(I) = False
 		Next 
 		
-		Place_Form(Me, 30, 0.5!, 0.5!, 1, 0)
+		Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 		
 		Enable_Help_CMD(Me.Name, CMD_HELP)
 		
 		' This STYLE is the value Deactivate later passes to Clear_Share.
-		APPFORM(30).STYLE = 2
+		APPFORM(FORMNO).STYLE = 2
 		
 		Make_List_Units(UNIT_LST_EUS, "EUS", -1)
 		Make_List_Units(UNIT_LST_PUS1, "PUS", -1)
@@ -308,9 +308,9 @@ Partial Friend Class CalcMonitor
 		
 		FORM_LOADING = False
 		
-		' The tab index comes from APPFORM(30).TAB_IDX, which FormClosed writes back through
+		' The tab index comes from APPFORM(FORMNO).TAB_IDX, which FormClosed writes back through
 		' Save_Form with TAB.SelectedIndex.
-		TAB.SelectedIndex = APPFORM(30).TAB_IDX
+		TAB.SelectedIndex = APPFORM(FORMNO).TAB_IDX
 	End Sub
 
 	Private Sub CalcMonitor_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -324,7 +324,7 @@ Partial Friend Class CalcMonitor
 				Dim num_recs As Single
 				' A result of 0 restores nothing and 2 hands the form to Set_Shared_Form. Any
 				' other value copies SHARED_STA_DATA into the controls, group by group.
-				Select Case Ck_Shared_Form(30)
+				Select Case Ck_Shared_Form(FORMNO)
 					Case 0
 						
 						
@@ -508,7 +508,7 @@ Partial Friend Class CalcMonitor
 		If CANCEL_OK = False Then
 			Save_Data(FRM_INI_PATH & Me.Name & ".ini")
 		End If
-		Save_Form(Me, 30, TAB.SelectedIndex, 1)
+		Save_Form(Me, FORMNO, TAB.SelectedIndex, 1)
 		' Clears the BASE_BLOCK flag that Load set to 1.
 		BASE_BLOCK = False
 	End Sub
