@@ -243,9 +243,9 @@ Partial Friend Class CalcBlowDown
             Exit Sub
         End If
 
-        SHARED_FORMNO = 2
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        Clear_Share(APPFORM(2).STYLE)
+        Clear_Share(APPFORM(FORMNO).STYLE)
 
         With SHARED_PIPE_DATA
             .CODE = DAT_LST_DIN.Text
@@ -293,9 +293,9 @@ Partial Friend Class CalcBlowDown
 
 
         CMD_CALC.Text = "*** Ca&lculate ***"
-        Place_Form(Me, 2, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Enable_Help_CMD(Me.Name, CMD_HELP)
-        APPFORM(2).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         ' The pressure unit list is filled from two groups, "PUS" with -1 and then "PUS_ABS" with
         ' 0.
@@ -360,9 +360,9 @@ Partial Friend Class CalcBlowDown
     End Sub
 
     ''' <summary>
-    ''' On the first paint only, with sharing on, Ck_Shared_Form(2) picks the action. A result of 0
-    ''' does nothing, 2 calls Set_Shared_Form, and any other value copies the shared fields into the
-    ''' controls.
+    ''' On the first paint only, with sharing on, Ck_Shared_Form(FORMNO) picks the action. A result
+    ''' of 0 does nothing, 2 calls Set_Shared_Form, and any other value copies the shared fields
+    ''' into the controls.
     ''' </summary>
     Private Sub CalcBlowDown_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
@@ -371,7 +371,7 @@ Partial Friend Class CalcBlowDown
         If FIRST_PAINT Then
             'SHARING?
             If PREF(2) Then
-                Select Case Ck_Shared_Form(2)
+                Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2
                         Set_Shared_Form(Me)
@@ -446,7 +446,7 @@ Partial Friend Class CalcBlowDown
         End If
 
         'SAVE FORM COORDS
-        Save_Form(Me, 2, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
 
         BASE_BLOCK = 0
 
