@@ -20,7 +20,7 @@ Partial Friend Class CalcRegRlf
         Dim REG_REF As Short
         Dim RLF_REF As Short
         Dim STR As String
-        Dim TITLE_OK As Short = 1 'True for printing title
+        Dim PAGE_NO As Short = 1 'page number, counted up by the print helpers on each new page
         Dim T_TEXT As String
 
         ' Reset the cancel flag and the result code; PRINT_MSG stays 0 unless the user cancels
@@ -40,31 +40,31 @@ Partial Friend Class CalcRegRlf
         ' helper below positions text by line.
         Calc_Line_Height(PRINT_EVENT)
 
-        Do_Print_Title("Regulator & Relief Valve System Calculation - Standard Report", LOCAL_TITLE, TITLE_OK)
-        Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, TITLE_OK)
+        Do_Print_Title("Regulator & Relief Valve System Calculation - Standard Report", LOCAL_TITLE, PAGE_NO)
+        Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, PAGE_NO)
 
-        Do_Print_Filename(FILENAME, TITLE_OK)
+        Do_Print_Filename(FILENAME, PAGE_NO)
 
-        If PRINT_LINES Then Print_Schematic(0, TITLE_OK)
+        If PRINT_LINES Then Print_Schematic(0, PAGE_NO)
 
-        Do_Print_Section_Title("General Data...", TITLE_OK, 1)
+        Do_Print_Section_Title("General Data...", PAGE_NO, 1)
 
         ' Advancing PRINT_Y by PRINT_LSPACE leaves a blank line between groups; the same step is
         ' used throughout the report.
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("Station Identification", DAT_STA_ID.Text, TITLE_OK, 0)
-        Do_One_Line("Station Description", DAT_STA_DESC.Text, TITLE_OK, 0)
-        Do_One_Line("District Identification", DAT_DIST_ID.Text, TITLE_OK, 0)
-        Do_One_Line("Legal Description", DAT_LEGAL.Text, TITLE_OK, 0)
-        Do_One_Line("Location", DAT_LOC.Text, TITLE_OK, 0)
+        Do_One_Line("Station Identification", DAT_STA_ID.Text, PAGE_NO, 0)
+        Do_One_Line("Station Description", DAT_STA_DESC.Text, PAGE_NO, 0)
+        Do_One_Line("District Identification", DAT_DIST_ID.Text, PAGE_NO, 0)
+        Do_One_Line("Legal Description", DAT_LEGAL.Text, PAGE_NO, 0)
+        Do_One_Line("Location", DAT_LOC.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("Review Date", DAT_DATE.Text, TITLE_OK, 0)
-        Do_One_Line("Reviewed By", DAT_BY.Text, TITLE_OK, 0)
-        Do_One_Line("Previous Review Date", DAT_PREVIOUS.Text, TITLE_OK, 0)
-        Do_One_Line("Next Review Date", DAT_NEXT.Text, TITLE_OK, 0)
+        Do_One_Line("Review Date", DAT_DATE.Text, PAGE_NO, 0)
+        Do_One_Line("Reviewed By", DAT_BY.Text, PAGE_NO, 0)
+        Do_One_Line("Previous Review Date", DAT_PREVIOUS.Text, PAGE_NO, 0)
+        Do_One_Line("Next Review Date", DAT_NEXT.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
@@ -73,74 +73,74 @@ Partial Friend Class CalcRegRlf
         ' prints the maximum-flow comment.
         POS = Get_List_Itemdata(LST_MODE)
 
-        Do_Print_Notes("Operating Mode: " & LST_MODE.Text, 0, TITLE_OK, 0)
+        Do_Print_Notes("Operating Mode: " & LST_MODE.Text, 0, PAGE_NO, 0)
 
-        Do_Print_Section_Title("Supply Piping Data/Results...", TITLE_OK, 1)
+        Do_Print_Section_Title("Supply Piping Data/Results...", PAGE_NO, 1)
 
         PRINT_Y += PRINT_LSPACE
 
         ' Each pipe section prints its component list through the same helper, which prints the
         ' given fallback sentence when the list has no components.
-        Do_Print_Comp_List(COMP_SUPPLY, "Components...", "No Components Are Defined For The Supply Piping.", 0, "", 1, TITLE_OK)
+        Do_Print_Comp_List(COMP_SUPPLY, "Components...", "No Components Are Defined For The Supply Piping.", 0, "", 1, PAGE_NO)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Pipe Efficiency", DAT_EFF_SUP.Text & " " & UNIT_LST_EUS.Text, TITLE_OK, 0)
-        Do_One_Line("  Pipe Flow Equation", DAT_LST_EQ_SUP.Text, TITLE_OK, 0)
+        Do_One_Line("  Pipe Efficiency", DAT_EFF_SUP.Text & " " & UNIT_LST_EUS.Text, PAGE_NO, 0)
+        Do_One_Line("  Pipe Flow Equation", DAT_LST_EQ_SUP.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Flow Conditions...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Flow Conditions...", 0, PAGE_NO, 0)
 
-        Do_One_Line("  Minimum Inlet Pressure", DAT_PMIN_SUP.Text & " " & UNITS_PMAX.Text, TITLE_OK, 0)
-        Do_One_Line("  Maximum Inlet Pressure", DAT_PMAX_SUP.Text & " " & UNIT_LST_PUS1.Text, TITLE_OK, 0)
+        Do_One_Line("  Minimum Inlet Pressure", DAT_PMIN_SUP.Text & " " & UNITS_PMAX.Text, PAGE_NO, 0)
+        Do_One_Line("  Maximum Inlet Pressure", DAT_PMAX_SUP.Text & " " & UNIT_LST_PUS1.Text, PAGE_NO, 0)
 
         ' The atmospheric pressure method and the caption from LBL_Z are passed together so
         ' Do_Print_Patm decides how the elevation or pressure line is written.
-        Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, TITLE_OK)
+        Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, PAGE_NO)
 
-        Do_One_Line("  Flowing Temperature", DAT_T_SUP.Text & " " & UNIT_LST_TUS.Text, TITLE_OK, 0)
+        Do_One_Line("  Flowing Temperature", DAT_T_SUP.Text & " " & UNIT_LST_TUS.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculated Values...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
 
         ' Calculated values are printed as shown on the form, with no unit text appended here.
-        Do_One_Line("  Inlet Pressure", DAT_PIN_SUP.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Pressure", DAT_POUT_SUP.Text, TITLE_OK, 0)
-        Do_One_Line("  Flow Rate", DAT_Q_SUP.Text, TITLE_OK, 0)
-        Do_One_Line("  Maximum Velocity", DAT_VEL_SUP.Text & " " & UNIT_LST_VELUS.Text, TITLE_OK, 0)
+        Do_One_Line("  Inlet Pressure", DAT_PIN_SUP.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Pressure", DAT_POUT_SUP.Text, PAGE_NO, 0)
+        Do_One_Line("  Flow Rate", DAT_Q_SUP.Text, PAGE_NO, 0)
+        Do_One_Line("  Maximum Velocity", DAT_VEL_SUP.Text & " " & UNIT_LST_VELUS.Text, PAGE_NO, 0)
 
-        Do_Print_Section_Title("Regulator Data/Results...", TITLE_OK, 1)
+        Do_Print_Section_Title("Regulator Data/Results...", PAGE_NO, 1)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Regulator Data...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Regulator Data...", 0, PAGE_NO, 0)
 
-        Do_One_Line("  Regulator Size/Type Code", DAT_LST_REG.Text, TITLE_OK, 0)
+        Do_One_Line("  Regulator Size/Type Code", DAT_LST_REG.Text, PAGE_NO, 0)
         ' The caption comes from the form label through Get_Print_Lbl, so the printed wording
         ' follows whatever the label currently shows.
-        Do_One_Line("  " & Get_Print_Lbl(LBL_CGRATE.Text), DAT_CGRATE.Text, TITLE_OK, 0)
-        Do_One_Line("  Required Valve Factor", DAT_CGCALC.Text, TITLE_OK, 0)
-        Do_One_Line("  Ratio Of Required Valve Factor To Rated Factor (Factor Ratio)", DAT_CGRATIO.Text, TITLE_OK, 0)
+        Do_One_Line("  " & Get_Print_Lbl(LBL_CGRATE.Text), DAT_CGRATE.Text, PAGE_NO, 0)
+        Do_One_Line("  Required Valve Factor", DAT_CGCALC.Text, PAGE_NO, 0)
+        Do_One_Line("  Ratio Of Required Valve Factor To Rated Factor (Factor Ratio)", DAT_CGRATIO.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Set Pressure", DAT_PSET_REG.Text & " " & UNIT_LST_PUS2.Text, TITLE_OK, 0)
+        Do_One_Line("  Set Pressure", DAT_PSET_REG.Text & " " & UNIT_LST_PUS2.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculated Values...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
 
-        Do_One_Line("  Inlet Pressure", DAT_PIN_REG.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Pressure", DAT_POUT_REG.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Temperature", DAT_T_REG.Text, TITLE_OK, 0)
+        Do_One_Line("  Inlet Pressure", DAT_PIN_REG.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Pressure", DAT_POUT_REG.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Temperature", DAT_T_REG.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Flow Rate", DAT_Q_REG.Text, TITLE_OK, 0)
-        Do_One_Line("  Flow Mode", DAT_MODE_REG.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Velocity", DAT_VEL_REG.Text, TITLE_OK, 0)
+        Do_One_Line("  Flow Rate", DAT_Q_REG.Text, PAGE_NO, 0)
+        Do_One_Line("  Flow Mode", DAT_MODE_REG.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Velocity", DAT_VEL_REG.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
@@ -150,95 +150,95 @@ Partial Friend Class CalcRegRlf
             MSG = "Failed Wide-Open"
         End If
 
-        Do_One_Line("Operating Status", MSG, TITLE_OK, 0)
+        Do_One_Line("Operating Status", MSG, PAGE_NO, 0)
 
-        Do_Print_Section_Title("Intermediate Piping Data/Results...", TITLE_OK, 1)
-
-        PRINT_Y += PRINT_LSPACE
-
-        Do_Print_Comp_List(COMP_INT, "Components...", "No Components Are Defined For The Intermediate Piping.", 0, "", 1, TITLE_OK)
+        Do_Print_Section_Title("Intermediate Piping Data/Results...", PAGE_NO, 1)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Pipe Efficiency", DAT_EFF_INT.Text & " " & UNITS_EFF_INT.Text, TITLE_OK, 0)
-        Do_One_Line("  Pipe Flow Equation", DAT_LST_EQ_INT.Text, TITLE_OK, 0)
+        Do_Print_Comp_List(COMP_INT, "Components...", "No Components Are Defined For The Intermediate Piping.", 0, "", 1, PAGE_NO)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculated Values...", 0, TITLE_OK, 0)
-
-        Do_One_Line("  Inlet Pressure", DAT_PIN_INT.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Pressure", DAT_POUT_INT.Text, TITLE_OK, 0)
-        Do_One_Line("  Flowing Temperature", DAT_T_INT.Text, TITLE_OK, 0)
+        Do_One_Line("  Pipe Efficiency", DAT_EFF_INT.Text & " " & UNITS_EFF_INT.Text, PAGE_NO, 0)
+        Do_One_Line("  Pipe Flow Equation", DAT_LST_EQ_INT.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Flow Rate", DAT_Q_INT.Text, TITLE_OK, 0)
-        Do_One_Line("  Maximum Velocity", DAT_VEL_INT.Text, TITLE_OK, 0)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
 
-        Do_Print_Section_Title("Relief Valve Data/Results...", TITLE_OK, 1)
+        Do_One_Line("  Inlet Pressure", DAT_PIN_INT.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Pressure", DAT_POUT_INT.Text, PAGE_NO, 0)
+        Do_One_Line("  Flowing Temperature", DAT_T_INT.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Relief Valve Data...", 0, TITLE_OK, 0)
+        Do_One_Line("  Flow Rate", DAT_Q_INT.Text, PAGE_NO, 0)
+        Do_One_Line("  Maximum Velocity", DAT_VEL_INT.Text, PAGE_NO, 0)
 
-        Do_One_Line("  Relief Valve Size/Type Code", DAT_LST_RLF.Text, TITLE_OK, 0)
+        Do_Print_Section_Title("Relief Valve Data/Results...", PAGE_NO, 1)
+
+        PRINT_Y += PRINT_LSPACE
+
+        Do_Print_Notes("Relief Valve Data...", 0, PAGE_NO, 0)
+
+        Do_One_Line("  Relief Valve Size/Type Code", DAT_LST_RLF.Text, PAGE_NO, 0)
 
         ' The unit text is appended only while its list is enabled, so a unitless sizing factor
         ' prints as the bare value.
         If UNIT_LST_AUS.Enabled = True Then
 
             'Cg units are enabled
-            Do_One_Line("  Sizing Factor", DAT_CG_RLF.Text & " " & UNIT_LST_AUS.Text, TITLE_OK, 0)
+            Do_One_Line("  Sizing Factor", DAT_CG_RLF.Text & " " & UNIT_LST_AUS.Text, PAGE_NO, 0)
 
         Else
 
             'Cg units are disabled
-            Do_One_Line("  Sizing Factor", DAT_CG_RLF.Text, TITLE_OK, 0)
+            Do_One_Line("  Sizing Factor", DAT_CG_RLF.Text, PAGE_NO, 0)
 
         End If
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Set Pressure", DAT_PSET_RLF.Text & " " & UNIT_LST_PUS1.Text, TITLE_OK, 0)
-        Do_One_Line("  Minimum Build-Up Pressure", DAT_BUILDUP.Text & " " & UNIT_LST_PUS1.Text, TITLE_OK, 0)
-        Do_One_Line("  Number Of Valves", DAT_LST_NV.Text, TITLE_OK, 0)
+        Do_One_Line("  Set Pressure", DAT_PSET_RLF.Text & " " & UNIT_LST_PUS1.Text, PAGE_NO, 0)
+        Do_One_Line("  Minimum Build-Up Pressure", DAT_BUILDUP.Text & " " & UNIT_LST_PUS1.Text, PAGE_NO, 0)
+        Do_One_Line("  Number Of Valves", DAT_LST_NV.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculated Values...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
 
-        Do_One_Line("  Inlet (Build-Up) Pressure", DAT_PIN_RLF.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet (Back) Pressure", DAT_POUT_RLF.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Temperature", DAT_T_RLF.Text, TITLE_OK, 0)
+        Do_One_Line("  Inlet (Build-Up) Pressure", DAT_PIN_RLF.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet (Back) Pressure", DAT_POUT_RLF.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Temperature", DAT_T_RLF.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Flow Rate", DAT_Q_RLF.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Velocity", DAT_VEL_RLF.Text, TITLE_OK, 0)
+        Do_One_Line("  Flow Rate", DAT_Q_RLF.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Velocity", DAT_VEL_RLF.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
         ' The relief valve status is taken directly from the form's status field rather than
         ' worked out here.
-        Do_Print_Notes("Operating Status: " & DAT_STATUS.Text, 0, TITLE_OK, 0)
+        Do_Print_Notes("Operating Status: " & DAT_STATUS.Text, 0, PAGE_NO, 0)
 
-        Do_Print_Section_Title("Stack Piping Data/Results...", TITLE_OK, 1)
-
-        PRINT_Y += PRINT_LSPACE
-
-        Do_Print_Comp_List(COMP_STACK, "Components...", "No Components Are Defined For The Stack Piping.", 0, "", 1, TITLE_OK)
+        Do_Print_Section_Title("Stack Piping Data/Results...", PAGE_NO, 1)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Pipe Efficiency", DAT_EFF_STK.Text & " " & UNITS_EFF_STK.Text, TITLE_OK, 0)
-        Do_One_Line("  Pipe Flow Equation", DAT_LST_EQ_STK.Text, TITLE_OK, 0)
+        Do_Print_Comp_List(COMP_STACK, "Components...", "No Components Are Defined For The Stack Piping.", 0, "", 1, PAGE_NO)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculated Values...", 0, TITLE_OK, 0)
+        Do_One_Line("  Pipe Efficiency", DAT_EFF_STK.Text & " " & UNITS_EFF_STK.Text, PAGE_NO, 0)
+        Do_One_Line("  Pipe Flow Equation", DAT_LST_EQ_STK.Text, PAGE_NO, 0)
 
-        Do_One_Line("  Inlet Pressure", DAT_PIN_STK.Text, TITLE_OK, 0)
+        PRINT_Y += PRINT_LSPACE
+
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
+
+        Do_One_Line("  Inlet Pressure", DAT_PIN_STK.Text, PAGE_NO, 0)
 
         ' Any checked state other than Unchecked counts as true and appends the atmospheric note
         ' to the set outlet pressure line.
@@ -248,98 +248,98 @@ Partial Friend Class CalcRegRlf
             MSG = ""
         End If
 
-        Do_One_Line("  Set Outlet Pressure", DAT_PVENT.Text & " " & UNITS_PVENT.Text & MSG, TITLE_OK, 0)
+        Do_One_Line("  Set Outlet Pressure", DAT_PVENT.Text & " " & UNITS_PVENT.Text & MSG, PAGE_NO, 0)
 
-        Do_One_Line("  Calculated Outlet Pressure", DAT_POUT_STK.Text, TITLE_OK, 0)
+        Do_One_Line("  Calculated Outlet Pressure", DAT_POUT_STK.Text, PAGE_NO, 0)
 
-        Do_One_Line("  Inlet Flowing Temperature", DAT_T_STK.Text, TITLE_OK, 0)
-
-        PRINT_Y += PRINT_LSPACE
-
-        Do_One_Line("  Flow Rate", DAT_Q_STK.Text, TITLE_OK, 0)
-        Do_One_Line("  Maximum Velocity", DAT_VEL_STK.Text, TITLE_OK, 0)
-
-        Do_Print_Section_Title("Outlet Piping Data/Results...", TITLE_OK, 1)
+        Do_One_Line("  Inlet Flowing Temperature", DAT_T_STK.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Comp_List(COMP_OUT, "Components...", "No Components Are Defined For The Outlet Piping.", 0, "", 1, TITLE_OK)
+        Do_One_Line("  Flow Rate", DAT_Q_STK.Text, PAGE_NO, 0)
+        Do_One_Line("  Maximum Velocity", DAT_VEL_STK.Text, PAGE_NO, 0)
+
+        Do_Print_Section_Title("Outlet Piping Data/Results...", PAGE_NO, 1)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Downstream Flow Rates...", 0, TITLE_OK, 0)
-
-        Do_One_Line("  Minimum Flow Rate", DAT_QMIN_OUT.Text & " " & UNIT_LST_QUS.Text, TITLE_OK, 0)
-        Do_One_Line("  Maximum Flow Rate", DAT_QMAX_OUT.Text & " " & UNITS_Q_OUT.Text, TITLE_OK, 0)
+        Do_Print_Comp_List(COMP_OUT, "Components...", "No Components Are Defined For The Outlet Piping.", 0, "", 1, PAGE_NO)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculated Values...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Downstream Flow Rates...", 0, PAGE_NO, 0)
 
-        Do_One_Line("  Inlet Pressure", DAT_PIN_OUT.Text, TITLE_OK, 0)
-        Do_One_Line("  Outlet Pressure", DAT_POUT_OUT.Text, TITLE_OK, 0)
-        Do_One_Line("  Average Flowing Temperature", DAT_T_OUT.Text, TITLE_OK, 0)
-
-        PRINT_Y += PRINT_LSPACE
-
-        Do_One_Line("  Flow Rate", DAT_Q_OUT.Text, TITLE_OK, 0)
-        Do_One_Line("  Maximum Velocity", DAT_VEL_OUT.Text, TITLE_OK, 0)
-
-        Do_Print_Section_Title("Compliance Data/Results...", TITLE_OK, 1)
+        Do_One_Line("  Minimum Flow Rate", DAT_QMIN_OUT.Text & " " & UNIT_LST_QUS.Text, PAGE_NO, 0)
+        Do_One_Line("  Maximum Flow Rate", DAT_QMAX_OUT.Text & " " & UNITS_Q_OUT.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Regulatory Code: " & LST_CODE.Text, 0, TITLE_OK, 0)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
+
+        Do_One_Line("  Inlet Pressure", DAT_PIN_OUT.Text, PAGE_NO, 0)
+        Do_One_Line("  Outlet Pressure", DAT_POUT_OUT.Text, PAGE_NO, 0)
+        Do_One_Line("  Average Flowing Temperature", DAT_T_OUT.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Capacity Comparison...", 0, TITLE_OK, 0)
+        Do_One_Line("  Flow Rate", DAT_Q_OUT.Text, PAGE_NO, 0)
+        Do_One_Line("  Maximum Velocity", DAT_VEL_OUT.Text, PAGE_NO, 0)
+
+        Do_Print_Section_Title("Compliance Data/Results...", PAGE_NO, 1)
+
+        PRINT_Y += PRINT_LSPACE
+
+        Do_Print_Notes("Regulatory Code: " & LST_CODE.Text, 0, PAGE_NO, 0)
+
+        PRINT_Y += PRINT_LSPACE
+
+        Do_Print_Notes("Capacity Comparison...", 0, PAGE_NO, 0)
 
         ' MSG and STR are reused here as the two capacity captions, taken from the form labels so
         ' they match the screen.
         MSG = Get_Print_Lbl(LBL_REGCAP.Text)
         STR = Get_Print_Lbl(LBL_RLFCAP.Text)
 
-        Do_One_Line("  " & MSG, DAT_REGCAP.Text, TITLE_OK, 0)
-        Do_One_Line("  " & STR, DAT_RLFCAP.Text, TITLE_OK, 0)
+        Do_One_Line("  " & MSG, DAT_REGCAP.Text, PAGE_NO, 0)
+        Do_One_Line("  " & STR, DAT_RLFCAP.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Pressure Comparison...", 0, TITLE_OK, 0)
+        Do_Print_Notes("Pressure Comparison...", 0, PAGE_NO, 0)
 
-        Do_One_Line("  Upstream (Supply) Piping:", "", TITLE_OK, 0)
+        Do_One_Line("  Upstream (Supply) Piping:", "", PAGE_NO, 0)
         ' T_TEXT holds the MAOP unit with a leading space and is reset for each piping section
         ' before its MAOP line.
         T_TEXT = " " & UNITS_MAOPUP.Text
 
-        Do_One_Line("    MAOP", DAT_MAOPUP.Text & T_TEXT, TITLE_OK, 0)
-        Do_One_Line("    Maximum Allowable Value", DAT_ALLOWUP.Text, TITLE_OK, 0)
-        Do_One_Line("    Maximum Calculated Value", DAT_CALCUP.Text, TITLE_OK, 0)
-        Do_One_Line("    Percent (%) Of MAOP", DAT_PMAOPUP.Text, TITLE_OK, 0)
+        Do_One_Line("    MAOP", DAT_MAOPUP.Text & T_TEXT, PAGE_NO, 0)
+        Do_One_Line("    Maximum Allowable Value", DAT_ALLOWUP.Text, PAGE_NO, 0)
+        Do_One_Line("    Maximum Calculated Value", DAT_CALCUP.Text, PAGE_NO, 0)
+        Do_One_Line("    Percent (%) Of MAOP", DAT_PMAOPUP.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Intermediate Piping:", "", TITLE_OK, 0)
+        Do_One_Line("  Intermediate Piping:", "", PAGE_NO, 0)
         T_TEXT = " " & UNITS_MAOPINT.Text
 
-        Do_One_Line("    MAOP", DAT_MAOPINT.Text & T_TEXT, TITLE_OK, 0)
-        Do_One_Line("    Maximum Allowable Value", DAT_ALLOWINT.Text, TITLE_OK, 0)
-        Do_One_Line("    Maximum Calculated Value", DAT_CALCINT.Text, TITLE_OK, 0)
-        Do_One_Line("    Percent (%) Of MAOP", DAT_PMAOPINT.Text, TITLE_OK, 0)
+        Do_One_Line("    MAOP", DAT_MAOPINT.Text & T_TEXT, PAGE_NO, 0)
+        Do_One_Line("    Maximum Allowable Value", DAT_ALLOWINT.Text, PAGE_NO, 0)
+        Do_One_Line("    Maximum Calculated Value", DAT_CALCINT.Text, PAGE_NO, 0)
+        Do_One_Line("    Percent (%) Of MAOP", DAT_PMAOPINT.Text, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_One_Line("  Outlet Piping:", "", TITLE_OK, 0)
+        Do_One_Line("  Outlet Piping:", "", PAGE_NO, 0)
         T_TEXT = " " & UNITS_MAOPOUT.Text
 
-        Do_One_Line("    MAOP", DAT_MAOPOUT.Text & T_TEXT, TITLE_OK, 0)
-        Do_One_Line("    Maximum Allowable Value", DAT_ALLOWOUT.Text, TITLE_OK, 0)
-        Do_One_Line("    Maximum Calculated Value", DAT_CALCOUT.Text, TITLE_OK, 0)
-        Do_One_Line("    Percent (%) Of MAOP", DAT_PMAOPOUT.Text, TITLE_OK, 0)
+        Do_One_Line("    MAOP", DAT_MAOPOUT.Text & T_TEXT, PAGE_NO, 0)
+        Do_One_Line("    Maximum Allowable Value", DAT_ALLOWOUT.Text, PAGE_NO, 0)
+        Do_One_Line("    Maximum Calculated Value", DAT_CALCOUT.Text, PAGE_NO, 0)
+        Do_One_Line("    Percent (%) Of MAOP", DAT_PMAOPOUT.Text, PAGE_NO, 0)
 
-        Do_Print_Section_Title("Design Data...", TITLE_OK, 1)
+        Do_Print_Section_Title("Design Data...", PAGE_NO, 1)
 
-        Print_Design_Data(TITLE_OK)
+        Print_Design_Data(PAGE_NO)
 
         ' Each field is set to 1 or 0 before the call to Print_Base_Props; here HV, ZF and
         ' Z_METHOD are the fields given 0, and the rest are given 1.
@@ -360,8 +360,8 @@ Partial Friend Class CalcRegRlf
 
         ' Base gas properties follow the design data, then the notes heading is printed before
         ' comments and references.
-        Print_Base_Props(GP, PROP, PATM, ZF, TITLE_OK, 1)
-        Do_Print_Notes_Title(TITLE_OK)
+        Print_Base_Props(GP, PROP, PATM, ZF, PAGE_NO, 1)
+        Do_Print_Notes_Title(PAGE_NO)
 
         ' The comments describe how the calculation was run, so they appear only once CALC_DONE is
         ' nonzero.
@@ -369,13 +369,13 @@ Partial Friend Class CalcRegRlf
 
             PRINT_Y += PRINT_LSPACE
 
-            Do_Print_Notes("Comments:", 0, TITLE_OK, 0)
+            Do_Print_Notes("Comments:", 0, PAGE_NO, 0)
 
-            Do_Print_Notes("The Supply Elevation is used to calculate results for all pipe sections and devices.", 0.1, TITLE_OK, 0)
+            Do_Print_Notes("The Supply Elevation is used to calculate results for all pipe sections and devices.", 0.1, PAGE_NO, 0)
 
-            Do_Print_Notes("The Intermediate Pipe Flow Equation is used to calculate results for the Intermediate and Downstream pipe section.", 0.1, TITLE_OK, 0)
+            Do_Print_Notes("The Intermediate Pipe Flow Equation is used to calculate results for the Intermediate and Downstream pipe section.", 0.1, PAGE_NO, 0)
 
-            Do_Print_Notes("The Relief Valve Set Pressure is assumed to be sensed at the Relief Valve inlet.", 0.1, TITLE_OK, 0)
+            Do_Print_Notes("The Relief Valve Set Pressure is assumed to be sensed at the Relief Valve inlet.", 0.1, PAGE_NO, 0)
 
             ' POS from the operating mode selects the sentence: 1 names the minimum downstream
             ' flow rate, any other value names the maximum.
@@ -385,28 +385,28 @@ Partial Friend Class CalcRegRlf
                 MSG = "The Maximum Downstream Flow Rate was used in the calculations."
             End If
 
-            Do_Print_Notes(MSG, 0.1, TITLE_OK, 0)
+            Do_Print_Notes(MSG, 0.1, PAGE_NO, 0)
 
-            Do_Print_Notes("The Downstream Flow Rate is applied at the downstream end of the Outlet piping.", 0.1, TITLE_OK, 0)
+            Do_Print_Notes("The Downstream Flow Rate is applied at the downstream end of the Outlet piping.", 0.1, PAGE_NO, 0)
 
         End If
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("References:", 0, TITLE_OK, 0)
+        Do_Print_Notes("References:", 0, PAGE_NO, 0)
 
-        Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, TITLE_OK, 0)
+        Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, PAGE_NO, 0)
 
         ' EQ_REF is reused for each pipe section; the item data of that section's equation list is
         ' turned into reference text by Get_Pipe_Eq_Ref.
         EQ_REF = Get_List_Itemdata(DAT_LST_EQ_SUP)
-        Do_Print_Notes("Supply Pipe Flow Equation - " & Get_Pipe_Eq_Ref(EQ_REF), 0.1, TITLE_OK, 0)
+        Do_Print_Notes("Supply Pipe Flow Equation - " & Get_Pipe_Eq_Ref(EQ_REF), 0.1, PAGE_NO, 0)
 
         EQ_REF = Get_List_Itemdata(DAT_LST_EQ_INT)
-        Do_Print_Notes("Intermediate & Outlet Pipe Flow Equation - " & Get_Pipe_Eq_Ref(EQ_REF), 0.1, TITLE_OK, 0)
+        Do_Print_Notes("Intermediate & Outlet Pipe Flow Equation - " & Get_Pipe_Eq_Ref(EQ_REF), 0.1, PAGE_NO, 0)
 
         EQ_REF = Get_List_Itemdata(DAT_LST_EQ_STK)
-        Do_Print_Notes("Stack Pipe Flow Equation - " & Get_Pipe_Eq_Ref(EQ_REF), 0.1, TITLE_OK, 0)
+        Do_Print_Notes("Stack Pipe Flow Equation - " & Get_Pipe_Eq_Ref(EQ_REF), 0.1, PAGE_NO, 0)
 
         REG_REF = Get_List_Itemdata(DAT_LST_REG)
 
@@ -421,10 +421,10 @@ Partial Friend Class CalcRegRlf
                 MSG = Get_Reg_Eq_Ref(REG(REG_REF).EQ_C)
         End Select
 
-        Do_Print_Notes("Regulator Flow - " & MSG, 0.1, TITLE_OK, 0)
+        Do_Print_Notes("Regulator Flow - " & MSG, 0.1, PAGE_NO, 0)
 
         RLF_REF = Get_List_Itemdata(DAT_LST_RLF)
-        Do_Print_Notes("Relief Valve Flow - " & Get_Rlf_Eq_Ref(RLF_REF), 0.1, TITLE_OK, 0)
+        Do_Print_Notes("Relief Valve Flow - " & Get_Rlf_Eq_Ref(RLF_REF), 0.1, PAGE_NO, 0)
 
         ' The regulator data reference is printed only when the selected item data is nonzero and
         ' its REF text is not empty.
@@ -432,7 +432,7 @@ Partial Friend Class CalcRegRlf
 
             MSG = MakeStr(REG(REG_REF).REF)
 
-            If MSG <> "" Then Do_Print_Notes("Regulator Data - " & MSG, 0.1, TITLE_OK, 0)
+            If MSG <> "" Then Do_Print_Notes("Regulator Data - " & MSG, 0.1, PAGE_NO, 0)
 
         End If
 
@@ -442,13 +442,13 @@ Partial Friend Class CalcRegRlf
 
             MSG = MakeStr(RLF(RLF_REF).REF)
 
-            If MSG <> "" Then Do_Print_Notes("Relief Valve Data - " & MSG, 0.1, TITLE_OK, 0)
+            If MSG <> "" Then Do_Print_Notes("Relief Valve Data - " & MSG, 0.1, PAGE_NO, 0)
 
         End If
 
         PRINT_Y += PRINT_LSPACE
 
-        Do_Print_Notes("Calculation Notes:", 0, TITLE_OK, 0)
+        Do_Print_Notes("Calculation Notes:", 0, PAGE_NO, 0)
 
         ' Descriptions follow the same nonzero-selection and non-empty-text rules as the
         ' references above; only the regulator description is preceded by a blank line.
@@ -458,7 +458,7 @@ Partial Friend Class CalcRegRlf
 
             If MSG <> "" Then
                 PRINT_Y += PRINT_LSPACE
-                Do_Print_Notes("Regulator Description - " & MSG, 0.1, TITLE_OK, 0)
+                Do_Print_Notes("Regulator Description - " & MSG, 0.1, PAGE_NO, 0)
             End If
 
         End If
@@ -467,16 +467,16 @@ Partial Friend Class CalcRegRlf
 
             MSG = MakeStr(RLF(RLF_REF).DESC)
 
-            If MSG <> "" Then Do_Print_Notes("Relief Valve Description - " & MSG, 0.1, TITLE_OK, 0)
+            If MSG <> "" Then Do_Print_Notes("Relief Valve Description - " & MSG, 0.1, PAGE_NO, 0)
 
         End If
 
         ' The project's own notes always close the notes section, whether or not a calculation has
         ' been done.
-        Do_Print_Notes(LOCAL_NOTES, 0.1, TITLE_OK, 0)
+        Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO, 0)
 
-        ' Program footer, passed the negated TITLE_OK.
-        Do_Print_Prgm(-TITLE_OK)
+        ' Program footer, passed the negated PAGE_NO.
+        Do_Print_Prgm(-PAGE_NO)
 
         ' Lets pending window messages run so a cancel request can set APP_CANCEL before it is
         ' tested.
