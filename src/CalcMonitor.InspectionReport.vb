@@ -113,20 +113,20 @@ ERROR_TRAP:
     ''' <summary>
     ''' PrintPage handler that draws the whole inspection sheet on one page and then sets
     ''' HasMorePages to False. Vertical position lives in the shared PRINT_Y, which the helper
-    ''' routines and the explicit PRINT_LSPACE steps move down. LCNT starts at 1 and is passed to
-    ''' every helper. RET_VAL stays 0 on success, becomes -2 when the user cancels and -3 when a
+    ''' routines and the explicit PRINT_LSPACE steps move down. PAGE_NO starts at 1 and is passed
+    ''' to every helper. RET_VAL stays 0 on success, becomes -2 when the user cancels and -3 when a
     ''' print error is cancelled, and is handed to Do_Print_Msg.
     ''' </summary>
     Sub Print_Calc_Inspection(ByVal sender As Object, ByVal e As PrintPageEventArgs)
 
-        Dim LCNT As Short
+        Dim PAGE_NO As Short
         Dim RET_VAL As Short
 
         ' RESET THE CANCEL FLAG
         APP_CANCEL = 0
 
         ' PLOT TITLE ON A NEW PAGE
-        LCNT = 1
+        PAGE_NO = 1
 
         ' SKIP THE DATE ON EACH PAGE DURING PRINTING
         SKIP_DATE = 1
@@ -140,123 +140,123 @@ ERROR_TRAP:
         Call Calc_Line_Height(PRINT_EVENT)
 
         'CHECK TO SEE IF THERE IS ENOUGH ROOM ON THE PAGE TO PRINT THE NEXT TITLE
-        Call Do_Print_Title("Regulator & Monitor System - Inspection", LOCAL_TITLE, LCNT)
+        Call Do_Print_Title("Regulator & Monitor System - Inspection", LOCAL_TITLE, PAGE_NO)
         ' Adding PRINT_LSPACE to PRINT_Y leaves one blank line. The same step separates each block
         ' below.
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         ' SITE INFO
-        Call Do_Three_Line_13("District ID", DAT_DIST_ID.Text, "Station ID", DAT_STA_ID.Text, LCNT)
-        Call Do_Three_Line_13("Location", DAT_LOC.Text, "Legal", DAT_LEGAL.Text, LCNT)
-        Call Do_One_Line("Station Description", DAT_STA_DESC.Text, LCNT, 0)
-        Call Do_One_Line("Previous Inspection Date", DAT_PREVIOUS.Text, LCNT, 0)
-        Call Do_Print_Filename(FILENAME, LCNT)
+        Call Do_Three_Line_13("District ID", DAT_DIST_ID.Text, "Station ID", DAT_STA_ID.Text, PAGE_NO)
+        Call Do_Three_Line_13("Location", DAT_LOC.Text, "Legal", DAT_LEGAL.Text, PAGE_NO)
+        Call Do_One_Line("Station Description", DAT_STA_DESC.Text, PAGE_NO, 0)
+        Call Do_One_Line("Previous Inspection Date", DAT_PREVIOUS.Text, PAGE_NO, 0)
+        Call Do_Print_Filename(FILENAME, PAGE_NO)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         ' CALC MODE
-        Call Do_Print_Notes("Operating Configuration: " & LST_CONFIG.Text, 0, LCNT, 0)
+        Call Do_Print_Notes("Operating Configuration: " & LST_CONFIG.Text, 0, PAGE_NO, 0)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         ' NOTES
-        Call Do_Print_Notes("Calculation Notes:", 0, LCNT, 0)
-        Call Do_Print_Notes(LOCAL_NOTES, 0.1, LCNT, 0)
+        Call Do_Print_Notes("Calculation Notes:", 0, PAGE_NO, 0)
+        Call Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO, 0)
 
         ' UPSTREAM REGULATOR
-        Call Do_Print_Section_Title("Upstream Regulator Data/Results...", LCNT, 1)
+        Call Do_Print_Section_Title("Upstream Regulator Data/Results...", PAGE_NO, 1)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_One_Line("Regulator Size/Type Code", DAT_LST_UPREG.Text, LCNT, 0)
+        Call Do_One_Line("Regulator Size/Type Code", DAT_LST_UPREG.Text, PAGE_NO, 0)
         ' With monitor pressure shown, the valve factor gets its own row, and set and monitor
         ' pressures share the next row with the PUS4 unit. Without it, the valve factor and set
         ' pressure share one row with the PUS2 unit.
         If DAT_PMON_UP.Visible = True Then
-            Call Do_One_Line("Valve Factor", DAT_CGRATE_UP.Text, LCNT, 0)
-            Call Do_Two_Line("Set Pressure", DAT_PSET_UP.Text, "Monitor Pressure", DAT_PMON_UP.Text & " " & UNIT_LST_PUS4.Text, LCNT)
+            Call Do_One_Line("Valve Factor", DAT_CGRATE_UP.Text, PAGE_NO, 0)
+            Call Do_Two_Line("Set Pressure", DAT_PSET_UP.Text, "Monitor Pressure", DAT_PMON_UP.Text & " " & UNIT_LST_PUS4.Text, PAGE_NO)
         Else
-            Call Do_Two_Line("Valve Factor", DAT_CGRATE_UP.Text, "Set Pressure", DAT_PSET_UP.Text & " " & UNIT_LST_PUS2.Text, LCNT)
+            Call Do_Two_Line("Valve Factor", DAT_CGRATE_UP.Text, "Set Pressure", DAT_PSET_UP.Text & " " & UNIT_LST_PUS2.Text, PAGE_NO)
         End If
         ' Inlet and outlet pressures are printed without any unit text.
-        Call Do_Two_Line("Inlet Pressure", DAT_PIN_UP.Text, "Outlet Pressure", DAT_POUT_UP.Text, LCNT)
-        Call Do_One_Line("Flow Rate", DAT_Q_UP.Text, LCNT, 0)
+        Call Do_Two_Line("Inlet Pressure", DAT_PIN_UP.Text, "Outlet Pressure", DAT_POUT_UP.Text, PAGE_NO)
+        Call Do_One_Line("Flow Rate", DAT_Q_UP.Text, PAGE_NO, 0)
 
         ' DOWNSTREAM REGULATOR
-        Call Do_Print_Section_Title("Downstream Regulator Data/Results...", LCNT, 1)
+        Call Do_Print_Section_Title("Downstream Regulator Data/Results...", PAGE_NO, 1)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_One_Line("Regulator Size/Type Code", DAT_LST_DNREG.Text, LCNT, 0)
-        Call Do_Two_Line("Valve Factor", DAT_CGRATE_DN.Text, "Set Pressure", DAT_PSET_DN.Text & " " & UNIT_LST_PUS3.Text, LCNT)
-        Call Do_Two_Line("Inlet Pressure", DAT_PIN_DN.Text, "Outlet Pressure", DAT_POUT_DN.Text, LCNT)
-        Call Do_One_Line("Flow Rate", DAT_Q_DN.Text, LCNT, 0)
+        Call Do_One_Line("Regulator Size/Type Code", DAT_LST_DNREG.Text, PAGE_NO, 0)
+        Call Do_Two_Line("Valve Factor", DAT_CGRATE_DN.Text, "Set Pressure", DAT_PSET_DN.Text & " " & UNIT_LST_PUS3.Text, PAGE_NO)
+        Call Do_Two_Line("Inlet Pressure", DAT_PIN_DN.Text, "Outlet Pressure", DAT_POUT_DN.Text, PAGE_NO)
+        Call Do_One_Line("Flow Rate", DAT_Q_DN.Text, PAGE_NO, 0)
 
         ' REGULATOR STATION CAPACITY
-        Call Do_Print_Section_Title("Compliance Data/Results...", LCNT, 1)
+        Call Do_Print_Section_Title("Compliance Data/Results...", PAGE_NO, 1)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_Print_Notes("Capacity Comparison...", 0, LCNT, 0)
+        Call Do_Print_Notes("Capacity Comparison...", 0, PAGE_NO, 0)
         ' Both capacities are printed exactly as they are shown on the form. No comparison is
         ' computed here.
-        Call Do_Two_Line("  Maximum Station Capacity", DAT_MAXCAP.Text, "Required Capacity", DAT_REQCAP.Text, LCNT)
+        Call Do_Two_Line("  Maximum Station Capacity", DAT_MAXCAP.Text, "Required Capacity", DAT_REQCAP.Text, PAGE_NO)
 
         ' PRESSURE COMPARISONS
         PRINT_Y = PRINT_Y + PRINT_LSPACE
-        Call Do_Print_Notes("Pressure Comparison...", 0, LCNT, 0)
+        Call Do_Print_Notes("Pressure Comparison...", 0, PAGE_NO, 0)
         ' Each pressure row appends its UNITS_MAOP label text to the MAOP value. The allowed
         ' maximum is printed with no unit.
-        Call Do_Three_Line("  Supply (Upstream)", "", "MAOP", DAT_MAOPUP.Text & " " & UNITS_MAOP1.Text, "Max Value", DAT_ALLOWUP.Text, LCNT)
-        Call Do_Three_Line("  Intermediate", "", "MAOP", DAT_MAOPINT.Text & " " & UNITS_MAOP2.Text, "Max Value", DAT_ALLOWINT.Text, LCNT)
-        Call Do_Three_Line("  Downstream", "", "MAOP", DAT_MAOPDN.Text & " " & UNITS_MAOP3.Text, "Max Value", DAT_ALLOWDN.Text, LCNT)
-        Call Do_Three_Line("  Outlet", "", "MAOP", DAT_MAOPOUT.Text & " " & UNITS_MAOP4.Text, "Max Value", DAT_ALLOWOUT.Text, LCNT)
+        Call Do_Three_Line("  Supply (Upstream)", "", "MAOP", DAT_MAOPUP.Text & " " & UNITS_MAOP1.Text, "Max Value", DAT_ALLOWUP.Text, PAGE_NO)
+        Call Do_Three_Line("  Intermediate", "", "MAOP", DAT_MAOPINT.Text & " " & UNITS_MAOP2.Text, "Max Value", DAT_ALLOWINT.Text, PAGE_NO)
+        Call Do_Three_Line("  Downstream", "", "MAOP", DAT_MAOPDN.Text & " " & UNITS_MAOP3.Text, "Max Value", DAT_ALLOWDN.Text, PAGE_NO)
+        Call Do_Three_Line("  Outlet", "", "MAOP", DAT_MAOPOUT.Text & " " & UNITS_MAOP4.Text, "Max Value", DAT_ALLOWOUT.Text, PAGE_NO)
 
         ' FIELD INSPECTION
-        Call Do_Print_Section_Title("Field Inspection...", LCNT, 1)
+        Call Do_Print_Section_Title("Field Inspection...", PAGE_NO, 1)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         ' Header row that puts Y, N and X over the two checkbox columns. Every checklist row
         ' passes the same four trailing values so the columns line up.
-        Call Do_Print_Four_Line("", "", "  Y       N        X  ", "", "", "", "  Y       N        X  ", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("1. Vault/Building OK?", "", "[    ]    [    ]    [    ]", "", "10. Regulators Lock-Up OK?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("2. Paint OK?", "", "[    ]    [    ]    [    ]", "", "11. Regulator Internals Inspected?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("3. Site Protection OK?", "", "[    ]    [    ]    [    ]", "", "12. Relief/OPP Operated?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("4. Required Signs Installed?", "", "[    ]    [    ]    [    ]", "", "13. Relief/OPP Lock-Up OK?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("5. All Vents Cleared?", "", "[    ]    [    ]    [    ]", "", "14. OPP Internals Inspected?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("6. Strainer Cleaned?", "", "[    ]    [    ]    [    ]", "", "15. Press Recorder Tested?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("7. All Valves Operational?", "", "[    ]    [    ]    [    ]", "", "16. Atmospheric Corrosion OK?", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
-        Call Do_Print_Four_Line("8. Required Locks Installed?", "", "[    ]    [    ]    [    ]", "", "17. Other (see below)", "", "[    ]    [    ]    [    ]", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("", "", "  Y       N        X  ", "", "", "", "  Y       N        X  ", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("1. Vault/Building OK?", "", "[    ]    [    ]    [    ]", "", "10. Regulators Lock-Up OK?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("2. Paint OK?", "", "[    ]    [    ]    [    ]", "", "11. Regulator Internals Inspected?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("3. Site Protection OK?", "", "[    ]    [    ]    [    ]", "", "12. Relief/OPP Operated?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("4. Required Signs Installed?", "", "[    ]    [    ]    [    ]", "", "13. Relief/OPP Lock-Up OK?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("5. All Vents Cleared?", "", "[    ]    [    ]    [    ]", "", "14. OPP Internals Inspected?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("6. Strainer Cleaned?", "", "[    ]    [    ]    [    ]", "", "15. Press Recorder Tested?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("7. All Valves Operational?", "", "[    ]    [    ]    [    ]", "", "16. Atmospheric Corrosion OK?", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("8. Required Locks Installed?", "", "[    ]    [    ]    [    ]", "", "17. Other (see below)", "", "[    ]    [    ]    [    ]", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
         ' Item 9 has no partner, so the right half of this row is left empty.
-        Call Do_Print_Four_Line("9. Regulators Operated?", "", "[    ]    [    ]    [    ]", "", "", "", "", "", LCNT, 1.0#, 0.5#, 1.0#, 0.5#)
+        Call Do_Print_Four_Line("9. Regulators Operated?", "", "[    ]    [    ]    [    ]", "", "", "", "", "", PAGE_NO, 1.0#, 0.5#, 1.0#, 0.5#)
 
         ' OTHER
         PRINT_Y = PRINT_Y + PRINT_LSPACE
-        Call Do_One_Line("Other", "", 1, LCNT)
+        Call Do_One_Line("Other", "", 1, PAGE_NO)
 
         ' SET POINT
         PRINT_Y = PRINT_Y + PRINT_LSPACE
-        Call Do_Print_Notes("Set Points... ", 0, LCNT, 0)
+        Call Do_Print_Notes("Set Points... ", 0, PAGE_NO, 0)
 
         ' Uses the same visibility test as the upstream data block, so the set-point blanks match
         ' the regulator rows printed above.
         If DAT_PMON_UP.Visible = True Then
-            Call Do_Print_Notes("Upstream Regulator, Working Pressure - Initial: __________  Final: __________ " & UNIT_LST_PUS2.Text & " ", 0.1, LCNT, 0)
-            Call Do_Print_Notes("Upstream Regulator, Monitor Pressure - Initial: __________  Final: __________ " & UNIT_LST_PUS4.Text & " ", 0.1, LCNT, 0)
+            Call Do_Print_Notes("Upstream Regulator, Working Pressure - Initial: __________  Final: __________ " & UNIT_LST_PUS2.Text & " ", 0.1, PAGE_NO, 0)
+            Call Do_Print_Notes("Upstream Regulator, Monitor Pressure - Initial: __________  Final: __________ " & UNIT_LST_PUS4.Text & " ", 0.1, PAGE_NO, 0)
         Else
-            Call Do_Print_Notes("Upstream Regulator - Initial: __________  Final: __________ " & UNIT_LST_PUS2.Text & " ", 0.1, LCNT, 0)
+            Call Do_Print_Notes("Upstream Regulator - Initial: __________  Final: __________ " & UNIT_LST_PUS2.Text & " ", 0.1, PAGE_NO, 0)
         End If
 
         ' The downstream blank always uses the PUS3 unit, matching the downstream set pressure
         ' row.
-        Call Do_Print_Notes("Downstream Regulator - Initial: __________  Final: __________ " & UNIT_LST_PUS3.Text & " ", 0.1, LCNT, 0)
+        Call Do_Print_Notes("Downstream Regulator - Initial: __________  Final: __________ " & UNIT_LST_PUS3.Text & " ", 0.1, PAGE_NO, 0)
 
         ' COMMENTS
         PRINT_Y = PRINT_Y + PRINT_LSPACE
-        Call Do_One_Line("Comments", "", 1, LCNT)
+        Call Do_One_Line("Comments", "", 1, PAGE_NO)
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
 
         ' The sign-off blanks are literal underscores in the labels, printed with empty values.
-        Call Do_Two_Line("Inspected By: ______________________________", "", "Date: _______________", "", LCNT)
+        Call Do_Two_Line("Inspected By: ______________________________", "", "Date: _______________", "", PAGE_NO)
 
         ' PRINT STATEMENT PROGRAMATICALLY BLOCK OUT MARGIN IF IT IS NOT TO BE USED
-        Call Do_Print_Prgm(-LCNT)
+        Call Do_Print_Prgm(-PAGE_NO)
 
         ' ALLOW USER TO CANCEL
         System.Windows.Forms.Application.DoEvents()

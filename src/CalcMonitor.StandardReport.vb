@@ -40,7 +40,7 @@ Partial Friend Class CalcMonitor
         Dim J As Short
         ' Starts at 1 and is handed to every print helper in this routine. At the end it is passed
         ' negated to Do_Print_Prgm.
-        Dim LINE_NUM As Short = 1
+        Dim PAGE_NO As Short = 1
 
         'CLEAR THE DATES FROM THE HEADERS AND FOOTERS
         SKIP_DATE = 0
@@ -58,9 +58,9 @@ Partial Friend Class CalcMonitor
 
         ' The title, project block and file name are printed first, in this order, so they head
         ' the report before the schematic and the data sections.
-        Do_Print_Title("Regulator & Monitor System Calculation - Standard Report", LOCAL_TITLE, LINE_NUM)
-        Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, LINE_NUM)
-        Do_Print_Filename(FILENAME, LINE_NUM)
+        Do_Print_Title("Regulator & Monitor System Calculation - Standard Report", LOCAL_TITLE, PAGE_NO)
+        Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, PAGE_NO)
+        Do_Print_Filename(FILENAME, PAGE_NO)
 
         '-----------------------------------------------------------
         'PRINT THE SCHEMATIC
@@ -68,12 +68,12 @@ Partial Friend Class CalcMonitor
         If (PRINT_SCHEMATIC <> 0) Then
             ' Printed right after the header and before General Data, so the schematic sits above
             ' all tabulated values.
-            Call Me.Print_Schematic(0, LINE_NUM)
+            Call Me.Print_Schematic(0, PAGE_NO)
         End If
 
         'PRINT GENERAL DATA
         '========================================================================================
-        Do_Print_Section_Title("General Data...", LINE_NUM, 1)
+        Do_Print_Section_Title("General Data...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -83,23 +83,23 @@ Partial Friend Class CalcMonitor
         ' Each With block passes the control's current Text straight to Do_One_Line. The report
         ' therefore shows exactly what the form shows, including blank fields.
         With DAT_STA_ID
-            Do_One_Line("Station Identification", .Text, LINE_NUM, False)
+            Do_One_Line("Station Identification", .Text, PAGE_NO, False)
         End With
 
         With DAT_STA_DESC
-            Do_One_Line("Station Description", .Text, LINE_NUM, False)
+            Do_One_Line("Station Description", .Text, PAGE_NO, False)
         End With
 
         With DAT_DIST_ID
-            Do_One_Line("District Identification", .Text, LINE_NUM, False)
+            Do_One_Line("District Identification", .Text, PAGE_NO, False)
         End With
 
         With DAT_LEGAL
-            Do_One_Line("Legal Description", .Text, LINE_NUM, False)
+            Do_One_Line("Legal Description", .Text, PAGE_NO, False)
         End With
 
         With DAT_LOC
-            Do_One_Line("Location", .Text, LINE_NUM, False)
+            Do_One_Line("Location", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -110,19 +110,19 @@ Partial Friend Class CalcMonitor
         ' The review dates and reviewer are printed as typed on the form; no date formatting or
         ' checking is done here.
         With DAT_DATE
-            Do_One_Line("Review Date", .Text, LINE_NUM, False)
+            Do_One_Line("Review Date", .Text, PAGE_NO, False)
         End With
 
         With DAT_BY
-            Do_One_Line("Reviewed By", .Text, LINE_NUM, False)
+            Do_One_Line("Reviewed By", .Text, PAGE_NO, False)
         End With
 
         With DAT_PREVIOUS
-            Do_One_Line("Previous Review Date", .Text, LINE_NUM, False)
+            Do_One_Line("Previous Review Date", .Text, PAGE_NO, False)
         End With
 
         With DAT_NEXT
-            Do_One_Line("Next Review Date", .Text, LINE_NUM, False)
+            Do_One_Line("Next Review Date", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -131,14 +131,14 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'Display Configuration
-        Do_Print_Notes("Operating Configuration: " & LST_CONFIG.Text, 0, LINE_NUM)
+        Do_Print_Notes("Operating Configuration: " & LST_CONFIG.Text, 0, PAGE_NO)
 
         'Display Mode
-        Do_Print_Notes("Operating Mode: " & LST_MODE.Text, 0, LINE_NUM)
+        Do_Print_Notes("Operating Mode: " & LST_MODE.Text, 0, PAGE_NO)
 
         'PRINT SUPPLY LINE DATA
         '========================================================================================
-        Do_Print_Section_Title("Supply Piping Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Supply Piping Data/Results...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -147,7 +147,7 @@ Partial Friend Class CalcMonitor
 
         'CHECK COMPONENTS
         Do_Print_Comp_List(COMP_SUPPLY, "Components...", "No Components Defined For The Supply Piping.", _
-                    False, "", 1, LINE_NUM)
+                    False, "", 1, PAGE_NO)
 
         '******************
         'ADD A EXTRA SPACE
@@ -155,12 +155,12 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DISPLAY SUPPLY LINE DATA
-        Do_One_Line("  Pipe Efficiency", DAT_EFF_S.Text & " " & UNIT_LST_EUS.Text, LINE_NUM, False)
+        Do_One_Line("  Pipe Efficiency", DAT_EFF_S.Text & " " & UNIT_LST_EUS.Text, PAGE_NO, False)
 
         ' The selected equation name is printed from the list's Text. Its item data is used again
         ' in the References section to look up the equation reference.
         With DAT_LST_EQ_S
-            Do_One_Line("  Pipe Flow Equation", .Text, LINE_NUM, False)
+            Do_One_Line("  Pipe Flow Equation", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -170,21 +170,21 @@ Partial Friend Class CalcMonitor
 
         'DISPLAY SUPPLY CONDITIONS - FOR MONITOR: HAS THE REQ FLOW RATE FIELD INVISIBLE NOT DISABLED
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Flow Conditions...", 0, LINE_NUM)
+        Do_Print_Notes("Flow Conditions...", 0, PAGE_NO)
         ' Entered values are printed as the value text joined by a space to the selected unit list
         ' text. For example, "100" and "psig" print as "100 psig".
-        Do_One_Line("  Inlet Pressure", DAT_PIN_S.Text & " " & UNIT_LST_PUS1.Text, LINE_NUM, False)
+        Do_One_Line("  Inlet Pressure", DAT_PIN_S.Text & " " & UNIT_LST_PUS1.Text, PAGE_NO, False)
 
         'SHOW ATMOS. PRESS
         If (LBL3_ENABLED) Then
             ' The atmospheric pressure line, with elevation label, value and units, is printed
             ' only when LBL3_ENABLED is true. The method passed comes from GP.PATM_METHOD, which
             ' the References section also reads.
-            Call Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, LINE_NUM)
+            Call Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, PAGE_NO)
         End If
 
         'SHOW INLET FLOWING TEMP.
-        Do_One_Line("  Inlet Flowing Temperature", DAT_T_S.Text & " " & UNIT_LST_TUS.Text, LINE_NUM, False)
+        Do_One_Line("  Inlet Flowing Temperature", DAT_T_S.Text & " " & UNIT_LST_TUS.Text, PAGE_NO, False)
 
         '******************
         'ADD A EXTRA SPACE
@@ -193,16 +193,16 @@ Partial Friend Class CalcMonitor
 
         'DISPLAY SUPPLY RESULTS - FOR MONITOR: HAS THE REQ FLOW RATE FIELD INVISIBLE NOT DISABLED
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Calculated Values...", 0, LINE_NUM)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO)
 
         ' Calculated values are printed from the control text alone, with no unit list appended,
         ' unlike the entered values above that join value and unit.
         With DAT_POUT_S
-            Do_One_Line("  Outlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_TF_S
-            Do_One_Line("  Outlet Flowing Temperature", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Flowing Temperature", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -211,16 +211,16 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         With DAT_Q_S
-            Do_One_Line("  Flow Rate", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Rate", .Text, PAGE_NO, False)
         End With
 
         ' Maximum velocity is the one calculated supply value printed with a unit list appended
         ' (UNIT_LST_VELUS).
-        Do_One_Line("  Maximum Velocity", DAT_VEL_S.Text & " " & UNIT_LST_VELUS.Text, LINE_NUM, False)
+        Do_One_Line("  Maximum Velocity", DAT_VEL_S.Text & " " & UNIT_LST_VELUS.Text, PAGE_NO, False)
 
         'PRINT UPSTREAM REGULATOR RESULTS
         '========================================================================================
-        Do_Print_Section_Title("Upstream Regulator Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Upstream Regulator Data/Results...", PAGE_NO, 1)
 
         'PRINT UPSTREAM REGULATOR CONFIGURATION
         '========================================================================================
@@ -253,7 +253,7 @@ Partial Friend Class CalcMonitor
 
         ' Printed before the mode line because the mode wording below depends on the same CONFIG
         ' value.
-        Do_One_Line("Regulator Configuration", PRINT_STRING, LINE_NUM, False)
+        Do_One_Line("Regulator Configuration", PRINT_STRING, PAGE_NO, False)
 
         'Select Case REG MODE
         Select Case CONFIG
@@ -286,7 +286,7 @@ Partial Friend Class CalcMonitor
 
         ' Together with the line above, this gives the upstream regulator's role and state. The
         ' downstream block later prints the matching role for the same CONFIG and MODECALC.
-        Do_One_Line("Regulator Operating Mode", PRINT_STRING, LINE_NUM, False)
+        Do_One_Line("Regulator Operating Mode", PRINT_STRING, PAGE_NO, False)
 
         '******************
         'ADD A EXTRA SPACE
@@ -295,28 +295,28 @@ Partial Friend Class CalcMonitor
 
 
         'REGULATOR DATA
-        Do_Print_Notes("Regulator Data...", 0, LINE_NUM)
+        Do_Print_Notes("Regulator Data...", 0, PAGE_NO)
 
         'REGULATOR SIZE/TYPE CODE
-        Do_One_Line("  Regulator Size/Type Code", DAT_LST_UPREG.Text, LINE_NUM, False)
+        Do_One_Line("  Regulator Size/Type Code", DAT_LST_UPREG.Text, PAGE_NO, False)
 
         ' Rated factor, required factor and their ratio are printed in this order, each from its
         ' form field text.
         With DAT_CGRATE_UP
-            Do_One_Line("  Rated Valve Factor", .Text, LINE_NUM, False)
+            Do_One_Line("  Rated Valve Factor", .Text, PAGE_NO, False)
         End With
 
         With DAT_CGCALC_UP
-            Do_One_Line("  Required Valve Factor", .Text, LINE_NUM, False)
+            Do_One_Line("  Required Valve Factor", .Text, PAGE_NO, False)
         End With
 
         With DAT_RATIO_UP
-            Do_One_Line("  Ratio Of Required Factor To Rated Factor (Factor Ratio)", .Text, LINE_NUM, False)
+            Do_One_Line("  Ratio Of Required Factor To Rated Factor (Factor Ratio)", .Text, PAGE_NO, False)
         End With
 
         ' The location text comes from LST_MDL and is printed as a note line under the regulator
         ' data rather than as a label/value pair.
-        Do_Print_Notes("  Minimum Differential Measured At " & LST_MDL.Text & " Location", 0, LINE_NUM)
+        Do_Print_Notes("  Minimum Differential Measured At " & LST_MDL.Text & " Location", 0, PAGE_NO)
         '******************
         'ADD A EXTRA SPACE
         '******************
@@ -324,16 +324,16 @@ Partial Friend Class CalcMonitor
 
         'UPSTREAM FLOWING CONDITIONS
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Flow Conditions...", 0, LINE_NUM)
+        Do_Print_Notes("Flow Conditions...", 0, PAGE_NO)
 
         ' The set pressure is an entered value, so it is joined with its own unit list
         ' UNIT_LST_PUS2.
-        Do_One_Line("  Set Pressure", DAT_PSET_UP.Text & " " & UNIT_LST_PUS2.Text, LINE_NUM, False)
+        Do_One_Line("  Set Pressure", DAT_PSET_UP.Text & " " & UNIT_LST_PUS2.Text, PAGE_NO, False)
 
         ' The monitor set pressure line appears only when its field is visible on the form, so the
         ' report follows whatever layout the current configuration shows.
         If (DAT_PMON_UP.Visible = True) Then
-            Do_One_Line("  Monitor Set Pressure", DAT_PMON_UP.Text & " " & UNIT_LST_PUS4.Text, LINE_NUM, False)
+            Do_One_Line("  Monitor Set Pressure", DAT_PMON_UP.Text & " " & UNIT_LST_PUS4.Text, PAGE_NO, False)
         End If
 
         '******************
@@ -343,20 +343,20 @@ Partial Friend Class CalcMonitor
 
         'UPSTREAM RESULTS
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Calculated Values...", 0, LINE_NUM)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO)
 
         ' The upstream regulator's inlet and outlet pressure and temperature are printed from
         ' calculated fields, as text only.
         With DAT_PIN_UP
-            Do_One_Line("  Inlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Inlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_POUT_UP
-            Do_One_Line("  Outlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_T_UP
-            Do_One_Line("  Outlet Temperature", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Temperature", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -365,26 +365,26 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         With DAT_Q_UP
-            Do_One_Line("  Flow Rate", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Rate", .Text, PAGE_NO, False)
         End With
 
         'DISPLAY UPSTREAM OUTLET VELOCITY
         With DAT_VEL_UP
             ' Velocity at the regulator outlet, printed as the field text; the piping sections
             ' report a maximum velocity instead.
-            Do_One_Line("  Regulator Outlet Velocity", .Text, LINE_NUM, False)
+            Do_One_Line("  Regulator Outlet Velocity", .Text, PAGE_NO, False)
         End With
 
         'DISPLAY UPSTREAM FLOW MODE
         With DAT_MODE_UP
             ' The flow mode text is printed as the form shows it; this routine does not interpret
             ' it.
-            Do_One_Line("  Flow Mode", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Mode", .Text, PAGE_NO, False)
         End With
 
         'PRINT INTERMEDIATE PIPING RESULTS
         '========================================================================================
-        Do_Print_Section_Title("Intermediate Piping Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Intermediate Piping Data/Results...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -393,7 +393,7 @@ Partial Friend Class CalcMonitor
 
         'CHECK COMPONENT LIST
         Do_Print_Comp_List(COMP_INT, "Components...", "No Components Are Defined For The Intermediate Piping.", _
-                        False, "", 1, LINE_NUM)
+                        False, "", 1, PAGE_NO)
 
         '******************
         'ADD A EXTRA SPACE
@@ -401,12 +401,12 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DISPLAY INTERMEDIATE PIPE ID/EFF
-        Do_One_Line("  Pipe Efficiency", DAT_EFF_I.Text & " " & UNITS_E_INT.Text, LINE_NUM, False)
+        Do_One_Line("  Pipe Efficiency", DAT_EFF_I.Text & " " & UNITS_E_INT.Text, PAGE_NO, False)
 
         ' The intermediate equation list's item data is read again in References for
         ' Get_Pipe_Eq_Ref.
         With DAT_LST_EQ_I
-            Do_One_Line("  Pipe Flow Equation", .Text, LINE_NUM, False)
+            Do_One_Line("  Pipe Flow Equation", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -416,19 +416,19 @@ Partial Friend Class CalcMonitor
 
         'INTERMEDIATE PIPE RESULTS - REPLACED for MON.: HAS THE REQ FLOW RATE and REQ FLOW TEXT BOX
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Calculated Values...", 0, LINE_NUM)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO)
         ' The intermediate piping section prints only calculated values; unlike the supply
         ' section, there is no flow conditions block.
         With DAT_PIN_I
-            Do_One_Line("  Inlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Inlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_POUT_I
-            Do_One_Line("  Outlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_TF_I
-            Do_One_Line("  Flowing Temperature", .Text, LINE_NUM, False)
+            Do_One_Line("  Flowing Temperature", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -437,17 +437,17 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         With DAT_Q_I
-            Do_One_Line("  Flow Rate", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Rate", .Text, PAGE_NO, False)
         End With
 
         With DAT_VEL_I
-            Do_One_Line("  Maximum Velocity", .Text, LINE_NUM, False)
+            Do_One_Line("  Maximum Velocity", .Text, PAGE_NO, False)
         End With
 
 
         'PRINT DOWNSTREAM REGULATOR RESULTS
         '========================================================================================
-        Do_Print_Section_Title("Downstream Regulator Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Downstream Regulator Data/Results...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -471,7 +471,7 @@ Partial Friend Class CalcMonitor
                 PRINT_STRING = "Passive Monitor Regulator"
 
         End Select
-        Do_One_Line("Regulator Configuration", PRINT_STRING, LINE_NUM, False)
+        Do_One_Line("Regulator Configuration", PRINT_STRING, PAGE_NO, False)
 
         Select Case CONFIG
             ' As upstream, MODECALC 0 gives normal wording and any other value gives failed
@@ -496,7 +496,7 @@ Partial Friend Class CalcMonitor
 
         ' Printed directly under the downstream configuration line, matching the order used in the
         ' upstream block.
-        Do_One_Line("Regulator Operating Mode", PRINT_STRING, LINE_NUM, False)
+        Do_One_Line("Regulator Operating Mode", PRINT_STRING, PAGE_NO, False)
 
         '******************
         'ADD A EXTRA SPACE
@@ -504,23 +504,23 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DOWNSTREAM REGULATOR DATA
-        Do_Print_Notes("Regulator Data...", 0, LINE_NUM)
+        Do_Print_Notes("Regulator Data...", 0, PAGE_NO)
 
         'REGULATOR SIZE/TYPE CODE
-        Do_One_Line("  Regulator Size/Type Code", DAT_LST_DNREG.Text, LINE_NUM, False)
+        Do_One_Line("  Regulator Size/Type Code", DAT_LST_DNREG.Text, PAGE_NO, False)
 
         ' Same three valve factor lines as upstream, read from the _DN fields. Unlike upstream, no
         ' minimum differential note follows.
         With DAT_CGRATE_DN
-            Do_One_Line("  Rated Valve Factor", .Text, LINE_NUM, False)
+            Do_One_Line("  Rated Valve Factor", .Text, PAGE_NO, False)
         End With
 
         With DAT_CGCALC_DN
-            Do_One_Line("  Required Valve Factor", .Text, LINE_NUM, False)
+            Do_One_Line("  Required Valve Factor", .Text, PAGE_NO, False)
         End With
 
         With DAT_RATIO_DN
-            Do_One_Line("  Ratio Of Required Factor To Rated Factor (Factor Ratio)", .Text, LINE_NUM, False)
+            Do_One_Line("  Ratio Of Required Factor To Rated Factor (Factor Ratio)", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -530,11 +530,11 @@ Partial Friend Class CalcMonitor
 
         'DOWNSTREAM FLOWING CONDITITONS
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Flow Conditions...", 0, LINE_NUM)
+        Do_Print_Notes("Flow Conditions...", 0, PAGE_NO)
 
         ' Only the set pressure is listed under flow conditions here; there is no downstream
         ' monitor set pressure field in this report.
-        Do_One_Line("  Set Pressure", DAT_PSET_DN.Text & " " & UNIT_LST_PUS3.Text, LINE_NUM, False)
+        Do_One_Line("  Set Pressure", DAT_PSET_DN.Text & " " & UNIT_LST_PUS3.Text, PAGE_NO, False)
 
         '******************
         'ADD A EXTRA SPACE
@@ -543,20 +543,20 @@ Partial Friend Class CalcMonitor
 
         'DOWNSTREAM RESULTS
         '---------------------------------------------------------------------------------------------------------
-        Do_Print_Notes("Calculated Values...", 0, LINE_NUM)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO)
 
         ' The downstream regulator's calculated pressures and temperature are printed as field
         ' text without appended units.
         With DAT_PIN_DN
-            Do_One_Line("  Inlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Inlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_POUT_DN
-            Do_One_Line("  Outlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_T_DN
-            Do_One_Line("  Outlet Temperature", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Temperature", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -566,22 +566,22 @@ Partial Friend Class CalcMonitor
 
         'DOWNSTREAM FLOW RATE
         With DAT_Q_DN
-            Do_One_Line("  Flow Rate", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Rate", .Text, PAGE_NO, False)
         End With
 
         'DOWNSTREAM OUTLET VELOCITY
         With DAT_VEL_DN
-            Do_One_Line("  Regulator Outlet Velocity", .Text, LINE_NUM, False)
+            Do_One_Line("  Regulator Outlet Velocity", .Text, PAGE_NO, False)
         End With
 
         'DOWNSTREAM FLOW MODE
         With DAT_MODE_DN
-            Do_One_Line("  Flow Mode", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Mode", .Text, PAGE_NO, False)
         End With
 
         'PRINT DOWNSTREAM PIPING RESULTS
         '========================================================================================
-        Do_Print_Section_Title("Downstream Piping Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Downstream Piping Data/Results...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -590,7 +590,7 @@ Partial Friend Class CalcMonitor
 
         'CHECK COMPONENT LIST
         Do_Print_Comp_List(COMP_DOWN, "Components...", "No Components Are Defined For The Downstream Piping.", _
-                        False, "", 1, LINE_NUM)
+                        False, "", 1, PAGE_NO)
 
         '******************
         'ADD A EXTRA SPACE
@@ -598,12 +598,12 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DOWNSTREAM PIPE ID/EFF
-        Do_One_Line("  Pipe Efficiency", DAT_EFF_D.Text & " " & UNITS_E_DNP.Text, LINE_NUM, False)
+        Do_One_Line("  Pipe Efficiency", DAT_EFF_D.Text & " " & UNITS_E_DNP.Text, PAGE_NO, False)
 
         ' The same downstream equation is named in the notes as applying to both the downstream
         ' and outlet pipe sections.
         With DAT_LST_EQ_D
-            Do_One_Line("  Pipe Flow Equation", .Text, LINE_NUM, False)
+            Do_One_Line("  Pipe Flow Equation", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -612,23 +612,23 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DOWNSTREAM RESULTS
-        Do_Print_Notes("Calculated Values...", 0, LINE_NUM)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO)
 
         ' The downstream piping values come from the _D fields, which are separate from the
         ' downstream regulator's _DN fields above.
         With DAT_PIN_D
             'DOWNSTREAM INLET PRESSURE
-            Do_One_Line("  Inlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Inlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_POUT_D
             'DOWNSTREAM OUTLET PRESSURE
-            Do_One_Line("  Outlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_TF_D
             'DOWNSTREAM OUTLET TEMPERATURE
-            Do_One_Line("  Flowing Temperature", .Text, LINE_NUM, False)
+            Do_One_Line("  Flowing Temperature", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -641,19 +641,19 @@ Partial Friend Class CalcMonitor
 
             ' Flow and velocity are separated from pressures and temperature by an extra line
             ' space, as in every other section.
-            Do_One_Line("  Flow Rate", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Rate", .Text, PAGE_NO, False)
         End With
 
 
         With DAT_VEL_D
             'DOWNSTREAM MAX. VELOCITY
-            Do_One_Line("  Maximum Velocity", .Text, LINE_NUM, False)
+            Do_One_Line("  Maximum Velocity", .Text, PAGE_NO, False)
         End With
 
 
         'PRINT OUTLET LINE RESULTS
         '========================================================================================
-        Do_Print_Section_Title("Outlet Piping Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Outlet Piping Data/Results...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -662,7 +662,7 @@ Partial Friend Class CalcMonitor
 
         'CHECK COMPONENT LIST
         Do_Print_Comp_List(COMP_OUT, "Components...", "No Components Are Defined For The Outlet Piping.", _
-                        False, "", 1, LINE_NUM)
+                        False, "", 1, PAGE_NO)
 
         '******************
         'ADD A EXTRA SPACE
@@ -670,12 +670,12 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'OUTLET LINE - REQUIRED FLOW CONDITIONS
-        Do_Print_Notes("Flow Conditions...", 0, LINE_NUM)
+        Do_Print_Notes("Flow Conditions...", 0, PAGE_NO)
 
         ' The required flow rate is the only entered value in the outlet section, joined with
         ' UNIT_LST_QUS. The notes later state whether flow results reflect this rate or the
         ' maximum.
-        Do_One_Line("  Required Flow Rate", DAT_QREQ.Text & " " & UNIT_LST_QUS.Text, LINE_NUM, False)
+        Do_One_Line("  Required Flow Rate", DAT_QREQ.Text & " " & UNIT_LST_QUS.Text, PAGE_NO, False)
 
         '******************
         'ADD A EXTRA SPACE
@@ -683,22 +683,22 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'OUTLET LINE RESULTS
-        Do_Print_Notes("Calculated Values...", 0, LINE_NUM)
+        Do_Print_Notes("Calculated Values...", 0, PAGE_NO)
         ' The outlet piping results follow the same inlet, outlet, temperature, flow and velocity
         ' order as the other pipe sections.
         With DAT_PIN_O
             'OUTLET INLET PRESSURE
-            Do_One_Line("  Inlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Inlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_POUT_O
             'OUTLET LINE OUTLET PRESSURE
-            Do_One_Line("  Outlet Pressure", .Text, LINE_NUM, False)
+            Do_One_Line("  Outlet Pressure", .Text, PAGE_NO, False)
         End With
 
         With DAT_TF_O
             'TEMPERATURE
-            Do_One_Line("  Flowing Temperature", .Text, LINE_NUM, False)
+            Do_One_Line("  Flowing Temperature", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -709,18 +709,18 @@ Partial Friend Class CalcMonitor
         'OUTLET FLOW RATE
         With DAT_Q_O
             ' Outlet flow rate as calculated, shown as field text.
-            Do_One_Line("  Flow Rate", .Text, LINE_NUM, False)
+            Do_One_Line("  Flow Rate", .Text, PAGE_NO, False)
         End With
 
 
         'OUTLET MAX. VELOCITY
         With DAT_VEL_O
-            Do_One_Line("  Maximum Velocity", .Text, LINE_NUM, False)
+            Do_One_Line("  Maximum Velocity", .Text, PAGE_NO, False)
         End With
 
         'Display Results for the Regulatory Flags
         '------------------------------------------------------------------------------------------------------------
-        Do_Print_Section_Title("Compliance Data/Results...", LINE_NUM, 1)
+        Do_Print_Section_Title("Compliance Data/Results...", PAGE_NO, 1)
 
         '******************
         'ADD A EXTRA SPACE
@@ -728,7 +728,7 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DISPLAY REGULATORY CODE
-        Do_Print_Notes("Regulatory Code: " & LST_CODE.Text, 0, LINE_NUM)
+        Do_Print_Notes("Regulatory Code: " & LST_CODE.Text, 0, PAGE_NO)
 
         '******************
         'ADD A EXTRA SPACE
@@ -737,16 +737,16 @@ Partial Friend Class CalcMonitor
 
         ' Capacity compares the maximum station capacity with the required capacity. Both are
         ' printed from their fields; no comparison is made here.
-        Do_Print_Notes("Capacity Comparison...", 0, LINE_NUM)
+        Do_Print_Notes("Capacity Comparison...", 0, PAGE_NO)
 
         ' Maximum capacity is printed first, then required capacity, so the two can be read side
         ' by side.
         With DAT_MAXCAP
-            Do_One_Line("  Maximum Regulator/Station Capacity", .Text, LINE_NUM, False)
+            Do_One_Line("  Maximum Regulator/Station Capacity", .Text, PAGE_NO, False)
         End With
 
         With DAT_REQCAP
-            Do_One_Line("  Required Capacity", .Text, LINE_NUM, False)
+            Do_One_Line("  Required Capacity", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -754,25 +754,25 @@ Partial Friend Class CalcMonitor
         '******************
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Do_Print_Notes("Pressure Comparison...", 0, LINE_NUM)
+        Do_Print_Notes("Pressure Comparison...", 0, PAGE_NO)
         'MAOP CHECKS
         'UPSTREAM LINE CHECKS
-        Do_One_Line("  Supply (Upstream) Piping:", "", LINE_NUM, False)
+        Do_One_Line("  Supply (Upstream) Piping:", "", PAGE_NO, False)
 
         ' Each piping group prints four lines: the entered MAOP with its unit list, then the
         ' allowable value, the calculated maximum and the percent of MAOP as field text.
-        Do_One_Line("    MAOP", DAT_MAOPUP.Text & " " & UNITS_MAOP1.Text, LINE_NUM, False)
+        Do_One_Line("    MAOP", DAT_MAOPUP.Text & " " & UNITS_MAOP1.Text, PAGE_NO, False)
 
         With DAT_ALLOWUP
-            Do_One_Line("    Maximum Allowable Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Allowable Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_CALCUP
-            Do_One_Line("    Maximum Calculated Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Calculated Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_PMAOPUP
-            Do_One_Line("    Percent (%) Of MAOP", .Text, LINE_NUM, False)
+            Do_One_Line("    Percent (%) Of MAOP", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -781,22 +781,22 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'INTERMEDIATE DATA
-        Do_One_Line("  Intermediate Piping:", "", LINE_NUM, False)
+        Do_One_Line("  Intermediate Piping:", "", PAGE_NO, False)
 
         ' Intermediate piping MAOP uses UNITS_MAOP2; each group has its own unit list, so the
         ' groups may show different units.
-        Do_One_Line("    MAOP", DAT_MAOPINT.Text & " " & UNITS_MAOP2.Text, LINE_NUM, False)
+        Do_One_Line("    MAOP", DAT_MAOPINT.Text & " " & UNITS_MAOP2.Text, PAGE_NO, False)
 
         With DAT_ALLOWINT
-            Do_One_Line("    Maximum Allowable Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Allowable Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_CALCINT
-            Do_One_Line("    Maximum Calculated Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Calculated Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_PMAOPINT
-            Do_One_Line("    Percent (%) Of MAOP", .Text, LINE_NUM, False)
+            Do_One_Line("    Percent (%) Of MAOP", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -805,21 +805,21 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DOWNSTREAM LINE CHECKS
-        Do_One_Line("  Downstream Piping:", "", LINE_NUM, False)
+        Do_One_Line("  Downstream Piping:", "", PAGE_NO, False)
 
         ' Downstream piping MAOP group, with UNITS_MAOP3.
-        Do_One_Line("    MAOP", DAT_MAOPDN.Text & " " & UNITS_MAOP3.Text, LINE_NUM, False)
+        Do_One_Line("    MAOP", DAT_MAOPDN.Text & " " & UNITS_MAOP3.Text, PAGE_NO, False)
 
         With DAT_ALLOWDN
-            Do_One_Line("    Maximum Allowable Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Allowable Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_CALCDN
-            Do_One_Line("    Maximum Calculated Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Calculated Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_PMAOPDN
-            Do_One_Line("    Percent (%) Of MAOP", .Text, LINE_NUM, False)
+            Do_One_Line("    Percent (%) Of MAOP", .Text, PAGE_NO, False)
         End With
 
         '******************
@@ -829,30 +829,30 @@ Partial Friend Class CalcMonitor
 
 
         'OUTLET LINE CHECKS
-        Do_One_Line("  Outlet Piping:", "", LINE_NUM, False)
+        Do_One_Line("  Outlet Piping:", "", PAGE_NO, False)
 
         ' Outlet piping MAOP group, with UNITS_MAOP4. No extra line space follows because the
         ' Design Data section title comes next.
-        Do_One_Line("    MAOP", DAT_MAOPOUT.Text & " " & UNITS_MAOP4.Text, LINE_NUM, False)
+        Do_One_Line("    MAOP", DAT_MAOPOUT.Text & " " & UNITS_MAOP4.Text, PAGE_NO, False)
 
         With DAT_ALLOWOUT
-            Do_One_Line("    Maximum Allowable Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Allowable Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_CALCOUT
-            Do_One_Line("    Maximum Calculated Value", .Text, LINE_NUM, False)
+            Do_One_Line("    Maximum Calculated Value", .Text, PAGE_NO, False)
         End With
 
         With DAT_PMAOPOUT
-            Do_One_Line("    Percent (%) Of MAOP", .Text, LINE_NUM, False)
+            Do_One_Line("    Percent (%) Of MAOP", .Text, PAGE_NO, False)
         End With
 
         'PRINT DESIGN DATA
         '========================================================================================
-        Do_Print_Section_Title("Design Data...", LINE_NUM, 1)
+        Do_Print_Section_Title("Design Data...", PAGE_NO, 1)
 
         'PRINT PHYSICAL DESIGN DATA
-        Call Print_Design_Data(LINE_NUM)
+        Call Print_Design_Data(PAGE_NO)
 
         'SET THE BASE PROPERTIES TO PRINT
         BASE_ERR.PB = 1
@@ -871,19 +871,19 @@ Partial Friend Class CalcMonitor
         BASE_ERR.Z_METHOD = 0
 
         'PRINT BASE GAS PROPERTIES
-        Call Print_Base_Props(GP, BASE_ERR, PATM, ZF, LINE_NUM, 1)
+        Call Print_Base_Props(GP, BASE_ERR, PATM, ZF, PAGE_NO, 1)
 
         'DO PRINT NOTES
         '========================================================================================
         'PRINT THE NOTES TITLE
-        Do_Print_Notes_Title(LINE_NUM)
+        Do_Print_Notes_Title(PAGE_NO)
 
         'DISPLAY NO RESULTS AVAILABLE MSG
         If (CALC_DONE = 0) Then
             ' When no calculation has been done, only this note is printed. The check further down
             ' skips the comments block for the same case, but references and notes still print.
             PRINT_Y = PRINT_Y + PRINT_LSPACE
-            Do_Print_Notes("*** Calculation Not Completed ***", 0, LINE_NUM)
+            Do_Print_Notes("*** Calculation Not Completed ***", 0, PAGE_NO)
         Else
             PRINT_Y = PRINT_Y + PRINT_LSPACE
             'DISPLAY RESULTS ARE BASED ON CURRENT OPERATING MODE
@@ -894,7 +894,7 @@ Partial Friend Class CalcMonitor
             Else
                 PRINT_STRING = "Failed Operating Conditions"
             End If
-            Do_One_Line("Results Calculated For", PRINT_STRING, LINE_NUM, False)
+            Do_One_Line("Results Calculated For", PRINT_STRING, PAGE_NO, False)
 
             'DISPLAY FLOW RATE IN QUOTES FOR NON-WIDE OPEN LINES
             Select Case Get_List_Itemdata(LST_MODE)
@@ -906,7 +906,7 @@ Partial Friend Class CalcMonitor
                     PRINT_STRING = "Flow Results Reflect The Required Flow Rate"
             End Select
 
-            Do_Print_Notes(PRINT_STRING, 0, LINE_NUM)
+            Do_Print_Notes(PRINT_STRING, 0, PAGE_NO)
 
         End If
 
@@ -920,27 +920,27 @@ Partial Friend Class CalcMonitor
 
             'COMMENTS
             'DISPLAY SPECIAL DATA INFO FOR CONFIGURATION/MODE
-            Do_Print_Notes("Comments:", 0, LINE_NUM)
+            Do_Print_Notes("Comments:", 0, PAGE_NO)
 
             ' The wide-open assumption depends on the mode. In normal mode the passive monitors
             ' are taken as wide-open; in any other mode the failed regulators are.
             If (MODECALC = 0) Then
                 'NORMAL OPERATION
-                Do_Print_Notes("These calculations assumed that passive monitor regulators are in a wide-open position.", 0.1, LINE_NUM)
+                Do_Print_Notes("These calculations assumed that passive monitor regulators are in a wide-open position.", 0.1, PAGE_NO)
             Else
-                Do_Print_Notes("These calculations assumed that failed regulators are in a wide-open position.", 0.1, LINE_NUM)
+                Do_Print_Notes("These calculations assumed that failed regulators are in a wide-open position.", 0.1, PAGE_NO)
             End If
 
             'DISPLAY GENERAL COMMENTS
-            Do_Print_Notes("These calculations are only valid when used within the applicable operating range of the selected regulators.", 0.1, LINE_NUM)
+            Do_Print_Notes("These calculations are only valid when used within the applicable operating range of the selected regulators.", 0.1, PAGE_NO)
 
             'NOTE THAT SIZING EQUATION APPLICABILITY MAY NOT BE CHECKED ON UP OR DOWNSTREAM REGULATORS
-            Do_Print_Notes("These calculations are only valid when used within the applicable range of the associated sizing equation for the selected regulators.", 0.1, LINE_NUM)
+            Do_Print_Notes("These calculations are only valid when used within the applicable range of the associated sizing equation for the selected regulators.", 0.1, PAGE_NO)
 
             ' These three notes print for every configuration and mode once a calculation exists.
-            Do_Print_Notes("These calculations are only valid within the applicabile range of the selected pipe flow equations.", 0.1, LINE_NUM)
-            Do_Print_Notes("The Supply Elevation is used to calculate results for all pipe sections and devices.", 0.1, LINE_NUM)
-            Do_Print_Notes("The Downstream Pipe Flow Equation is used to calculate results for the downstream and outlet pipe sections.", 0.1, LINE_NUM)
+            Do_Print_Notes("These calculations are only valid within the applicabile range of the selected pipe flow equations.", 0.1, PAGE_NO)
+            Do_Print_Notes("The Supply Elevation is used to calculate results for all pipe sections and devices.", 0.1, PAGE_NO)
+            Do_Print_Notes("The Downstream Pipe Flow Equation is used to calculate results for the downstream and outlet pipe sections.", 0.1, PAGE_NO)
 
             'SENSE POINT LOCATIONS DEPEND ON CONFIGURATION
             Select Case CONFIG
@@ -948,17 +948,17 @@ Partial Friend Class CalcMonitor
                 ' the upstream regulator has both a monitor point and a control point. Any other
                 ' value prints none.
                 Case 0 'DEPRESSION
-                    Do_Print_Notes("The monitor sense point for the Upstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, LINE_NUM)
-                    Do_Print_Notes("The control sense point for the Downstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, LINE_NUM)
+                    Do_Print_Notes("The monitor sense point for the Upstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, PAGE_NO)
+                    Do_Print_Notes("The control sense point for the Downstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, PAGE_NO)
 
                 Case 1 'UPSTREAM CONTROL
-                    Do_Print_Notes("The control sense point for the Upstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, LINE_NUM)
-                    Do_Print_Notes("The monitor sense point for the Downstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, LINE_NUM)
+                    Do_Print_Notes("The control sense point for the Upstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, PAGE_NO)
+                    Do_Print_Notes("The monitor sense point for the Downstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, PAGE_NO)
 
                 Case 2 'PEAK SHAVING
-                    Do_Print_Notes("The monitor sense point for the Upstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, LINE_NUM)
-                    Do_Print_Notes("The control sense point for the Upstream Regulator is assumed to be immediately downstream of the Upstream Regulator.", 0.1, LINE_NUM)
-                    Do_Print_Notes("The control sense point for the Downstream Regulator is assumed to be at the downstream end of the Ddownstream Piping.", 0.1, LINE_NUM)
+                    Do_Print_Notes("The monitor sense point for the Upstream Regulator is assumed to be at the downstream end of the Downstream Piping.", 0.1, PAGE_NO)
+                    Do_Print_Notes("The control sense point for the Upstream Regulator is assumed to be immediately downstream of the Upstream Regulator.", 0.1, PAGE_NO)
+                    Do_Print_Notes("The control sense point for the Downstream Regulator is assumed to be at the downstream end of the Ddownstream Piping.", 0.1, PAGE_NO)
             End Select
 
         End If
@@ -969,22 +969,22 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DISPLAY THE REFERENCES
-        Do_Print_Notes("References:", 0, LINE_NUM)
+        Do_Print_Notes("References:", 0, PAGE_NO)
 
         ' The atmospheric pressure reference is printed for every report, whether or not the
         ' atmospheric pressure line was shown earlier.
-        Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, LINE_NUM)
+        Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, PAGE_NO)
 
         ' Each pipe equation reference is found from its list's item data, not its text, so it
         ' follows the equation actually selected.
-        Do_Print_Notes("Upstream Pipe Flow Equation - " & Get_Pipe_Eq_Ref(Get_List_Itemdata(DAT_LST_EQ_S)), 0.1, LINE_NUM)
-        Do_Print_Notes("Intermediate Pipe Flow Equation - " & Get_Pipe_Eq_Ref(Get_List_Itemdata(DAT_LST_EQ_I)), 0.1, LINE_NUM)
-        Do_Print_Notes("Downstream & Outlet Pipe Flow Equation - " & Get_Pipe_Eq_Ref(Get_List_Itemdata(DAT_LST_EQ_D)), 0.1, LINE_NUM)
+        Do_Print_Notes("Upstream Pipe Flow Equation - " & Get_Pipe_Eq_Ref(Get_List_Itemdata(DAT_LST_EQ_S)), 0.1, PAGE_NO)
+        Do_Print_Notes("Intermediate Pipe Flow Equation - " & Get_Pipe_Eq_Ref(Get_List_Itemdata(DAT_LST_EQ_I)), 0.1, PAGE_NO)
+        Do_Print_Notes("Downstream & Outlet Pipe Flow Equation - " & Get_Pipe_Eq_Ref(Get_List_Itemdata(DAT_LST_EQ_D)), 0.1, PAGE_NO)
         'Display Regulator Reference
-        Do_Print_Notes("Upstream Regulator Flow - " & Get_Reg_Eq_Ref(REG(Get_List_Itemdata(DAT_LST_UPREG)).EQ_C), 0.1, LINE_NUM)
+        Do_Print_Notes("Upstream Regulator Flow - " & Get_Reg_Eq_Ref(REG(Get_List_Itemdata(DAT_LST_UPREG)).EQ_C), 0.1, PAGE_NO)
         ' Both regulator flow references index REG by the regulator list's item data and read its
         ' EQ_C value.
-        Do_Print_Notes("Downstream Regulator Flow - " & Get_Reg_Eq_Ref(REG(Get_List_Itemdata(DAT_LST_DNREG)).EQ_C), 0.1, LINE_NUM)
+        Do_Print_Notes("Downstream Regulator Flow - " & Get_Reg_Eq_Ref(REG(Get_List_Itemdata(DAT_LST_DNREG)).EQ_C), 0.1, PAGE_NO)
 
         'FOR UPSTREAM REGULATOR
         I = Get_List_Itemdata(DAT_LST_UPREG)
@@ -994,7 +994,7 @@ Partial Friend Class CalcMonitor
             PRINT_STRING = MakeStr(REG(I).REF)
             'MAKE SURE TEXT IS NOT NULL
             If (PRINT_STRING <> "") Then
-                Do_Print_Notes("Upstream Regulator Data - " & PRINT_STRING, 0.1, LINE_NUM)
+                Do_Print_Notes("Upstream Regulator Data - " & PRINT_STRING, 0.1, PAGE_NO)
             End If
         End If
 
@@ -1005,7 +1005,7 @@ Partial Friend Class CalcMonitor
             PRINT_STRING = MakeStr(REG(J).REF)
             'MAKE SURE TEXT IS NOT NULL
             If (PRINT_STRING <> "") Then
-                Do_Print_Notes("Downstream Regulator Data - " & PRINT_STRING, 0.1, LINE_NUM)
+                Do_Print_Notes("Downstream Regulator Data - " & PRINT_STRING, 0.1, PAGE_NO)
             End If
         End If
 
@@ -1015,7 +1015,7 @@ Partial Friend Class CalcMonitor
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
         'DISPLAY ADDITIONAL NOTES
-        Do_Print_Notes("Calculation Notes:", 0, LINE_NUM)
+        Do_Print_Notes("Calculation Notes:", 0, PAGE_NO)
 
         'DISPLAY THE UP/DOWNSTREAM REGULATOR DESCRIPTION, IN ORDER THAT IT WAS ENTERED
         'FOR UPSTREAM REGULATOR
@@ -1032,7 +1032,7 @@ Partial Friend Class CalcMonitor
                 PRINT_Y = PRINT_Y + PRINT_LSPACE
 
                 'ADD DESCRIPTIVE TEXT
-                Do_Print_Notes("Upstream Regulator Description - " & PRINT_STRING, 0.1, LINE_NUM)
+                Do_Print_Notes("Upstream Regulator Description - " & PRINT_STRING, 0.1, PAGE_NO)
             End If
         End If
 
@@ -1045,16 +1045,16 @@ Partial Friend Class CalcMonitor
             ' text is not empty.
             If (PRINT_STRING <> "") Then 'DO NOTES IF DEFINED
                 'ADD DESCRIPTIVE TEXT
-                Do_Print_Notes("Downstream Regulator Description - " & PRINT_STRING, 0.1, LINE_NUM)
+                Do_Print_Notes("Downstream Regulator Description - " & PRINT_STRING, 0.1, PAGE_NO)
             End If
         End If
 
 
         'ADD ADDITIONAL NOTES
-        Do_Print_Notes(LOCAL_NOTES, 0.1, LINE_NUM)
+        Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO)
 
         'RELEASE UNLOADED FORMS
-        Call Do_Print_Prgm(-LINE_NUM)
+        Call Do_Print_Prgm(-PAGE_NO)
         ' Processes pending window messages before APP_CANCEL is read, so a cancel recorded while
         ' they run is caught by the check below.
         Call Application.DoEvents()
