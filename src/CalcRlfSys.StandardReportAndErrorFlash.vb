@@ -8,7 +8,7 @@ Partial Class CalcRlfSys
         Dim OK As BASE_PROP_OK
         Dim SI_OK As Short
         Dim Local_Sect As Short
-        Dim LPRT As Short
+        Dim PAGE_NO As Short
 
         ' Cleared first so that a -1 left over from an earlier print job is not read as a cancel
         ' by the check after Do_Print_Prgm.
@@ -19,10 +19,10 @@ Partial Class CalcRlfSys
         RET = 0     'init return value.
         FNCT_PRINT.SKIP_DATE = 0
 
-        ' SI_OK and LPRT are fixed at 1 here, so the schematic is always printed and every helper
-        ' below receives the same LPRT flag.
+        ' SI_OK is fixed at 1 here, so the schematic is always printed. PAGE_NO starts at 1, and
+        ' every helper below takes it as the page number and counts it up on each new page.
         SI_OK = 1
-        LPRT = 1
+        PAGE_NO = 1
 
         ' Stored in the shared FNCT_PRINT state before any helper runs; the line-height call reads
         ' it from there, and HasMorePages is later set through it.
@@ -41,107 +41,107 @@ Partial Class CalcRlfSys
 
         'Print the page number at the bottom.
         '09Mar2022 - Two line title option.
-        Call FNCT_PRINT.Do_Print_Title("Relief Valve & Piping System Calculation - Standard Report", LOCAL_TITLE, LPRT)
+        Call FNCT_PRINT.Do_Print_Title("Relief Valve & Piping System Calculation - Standard Report", LOCAL_TITLE, PAGE_NO)
 
         'Do project name left, prepared & reviewed by print on the right margin
-        Call FNCT_PRINT.Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, LPRT)
+        Call FNCT_PRINT.Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, PAGE_NO)
 
         'Print the file name under the project name at the top.
-        FNCT_PRINT.Do_Print_Filename(FILENAME, LPRT)
+        FNCT_PRINT.Do_Print_Filename(FILENAME, PAGE_NO)
 
         'Print the flow diagram for empty systems.
-        If SI_OK Then Call Print_Schematic(0, LPRT)
+        If SI_OK Then Call Print_Schematic(0, PAGE_NO)
 
         'Print the actual project report.
         'Print header info.
-        Call FNCT_PRINT.Do_Print_Section_Title("General Data...", LPRT, 1)
+        Call FNCT_PRINT.Do_Print_Section_Title("General Data...", PAGE_NO, 1)
         ' Adding PRINT_LSPACE to the shared PRINT_Y cursor leaves a gap before the next group; the
         ' same step recurs before each block below.
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_One_Line("Station Identification", DAT_STA_ID.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Station Description", DAT_STA_DESC.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("District Identification", DAT_DIST_ID.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Legal Description", DAT_LEGAL.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Location", DAT_LOC.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Station Identification", DAT_STA_ID.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Station Description", DAT_STA_DESC.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("District Identification", DAT_DIST_ID.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Legal Description", DAT_LEGAL.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Location", DAT_LOC.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_One_Line("Review Date", DAT_DATE.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Reviewed By", DAT_BY.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Previous Review Date", DAT_PREV.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Next Review Date", DAT_NEXT.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Review Date", DAT_DATE.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Reviewed By", DAT_BY.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Previous Review Date", DAT_PREV.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Next Review Date", DAT_NEXT.Text, PAGE_NO, 0)
 
         'UPstream data/results
-        Call FNCT_PRINT.Do_Print_Section_Title("Upstream Piping Data/Results...", LPRT, 1)
+        Call FNCT_PRINT.Do_Print_Section_Title("Upstream Piping Data/Results...", PAGE_NO, 1)
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
         ' The third argument is the text used when the upstream piping has no components.
-        Call FNCT_PRINT.Do_Print_Comp_List(COMP_UP, "Components...", "No Components Are Defined For The Upstream Piping.", 0, "", 1, LPRT)
+        Call FNCT_PRINT.Do_Print_Comp_List(COMP_UP, "Components...", "No Components Are Defined For The Upstream Piping.", 0, "", 1, PAGE_NO)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
         ' Value and unit are joined with a space so they print as a single entry on one line.
-        Call FNCT_PRINT.Do_One_Line("Pipe Efficiency", DAT_EFF_UP.Text & " " & UNIT_LST_EUS.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Pipe Flow Equation", DAT_LST_EQN_UP.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Pipe Efficiency", DAT_EFF_UP.Text & " " & UNIT_LST_EUS.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Pipe Flow Equation", DAT_LST_EQN_UP.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Conditions...", 0.0, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Conditions...", 0.0, PAGE_NO, 0)
 
-        Call FNCT_PRINT.Do_One_Line("  Inlet Pressure", DAT_PIN_UP.Text & " " & UNIT_LST_PUS.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("  Inlet Pressure", DAT_PIN_UP.Text & " " & UNIT_LST_PUS.Text, PAGE_NO, 0)
 
         ' The label passed in is the current LBL_Z text, which Set_Patm switches between "Atm
         ' Pressure:" and "Elevation:", so the printed row follows whichever input is active.
-        Call FNCT_PRINT.Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, LPRT)
+        Call FNCT_PRINT.Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, PAGE_NO)
 
-        Call FNCT_PRINT.Do_One_Line("  Flowing Temperature", DAT_TEMP_UP.Text & " " & UNIT_LST_TUS.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Flow Rate", DAT_Q_UP.Text & " " & UNIT_LST_QUS.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("  Flowing Temperature", DAT_TEMP_UP.Text & " " & UNIT_LST_TUS.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Flow Rate", DAT_Q_UP.Text & " " & UNIT_LST_QUS.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Calculated Values...", 0.0, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Calculated Values...", 0.0, PAGE_NO, 0)
         ' Calculated fields are printed from their Text alone, with no unit list appended, so
         ' whatever the result box shows is printed verbatim.
-        Call FNCT_PRINT.Do_One_Line("  Outlet Pressure", DAT_OUTP_UP.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Maximum Velocity", DAT_MAXV_UP.Text & " " & UNIT_LST_VELUS.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("  Outlet Pressure", DAT_OUTP_UP.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Maximum Velocity", DAT_MAXV_UP.Text & " " & UNIT_LST_VELUS.Text, PAGE_NO, 0)
 
         'Relief Valve Data...
-        Call FNCT_PRINT.Do_Print_Section_Title("Relief Valve Data/Results...", LPRT, 1)
+        Call FNCT_PRINT.Do_Print_Section_Title("Relief Valve Data/Results...", PAGE_NO, 1)
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_One_Line("Relief Valve Size/Type Code", DAT_LST_VALVE.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Relief Valve Size/Type Code", DAT_LST_VALVE.Text, PAGE_NO, 0)
         ' The area unit is appended only while its unit list is enabled; otherwise the size value
         ' prints bare under whatever LBL_SIZEF currently reads.
         If UNIT_LST_AUS.Enabled Then
-            Call FNCT_PRINT.Do_One_Line(LBL_SIZEF.Text, DAT_SIZEF.Text & " " & UNIT_LST_AUS.Text, LPRT, 0)
+            Call FNCT_PRINT.Do_One_Line(LBL_SIZEF.Text, DAT_SIZEF.Text & " " & UNIT_LST_AUS.Text, PAGE_NO, 0)
         Else
-            Call FNCT_PRINT.Do_One_Line(LBL_SIZEF.Text, DAT_SIZEF.Text, LPRT, 0)
+            Call FNCT_PRINT.Do_One_Line(LBL_SIZEF.Text, DAT_SIZEF.Text, PAGE_NO, 0)
         End If
-        Call FNCT_PRINT.Do_One_Line("Set Pressure", DAT_SETP.Text & " " & UNITS_SETP.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Minimum Build-Up Pressure", DAT_MIN_BUILD.Text & " " & UNITS_MIN_BUILD.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Number Of Valves", DAT_LST_NO_V.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Set Pressure", DAT_SETP.Text & " " & UNITS_SETP.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Minimum Build-Up Pressure", DAT_MIN_BUILD.Text & " " & UNITS_MIN_BUILD.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Number Of Valves", DAT_LST_NO_V.Text, PAGE_NO, 0)
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_One_Line("Minimum Downstream Flow Rate", DAT_Q_DN.Text & " " & UNITS_QUS_DN.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Minimum Downstream Flow Rate", DAT_Q_DN.Text & " " & UNITS_QUS_DN.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Calculated Values...", 0.0, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Inlet (Build-Up) Pressure", DAT_INP_V.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Outlet (Back) Pressure", DAT_OUTP_V.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Outlet Temperature", DAT_OUTT_V.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Flow Rate", DAT_Q_V.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Outlet Velocity", DAT_OUTV_V.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Calculated Values...", 0.0, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Inlet (Build-Up) Pressure", DAT_INP_V.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Outlet (Back) Pressure", DAT_OUTP_V.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Outlet Temperature", DAT_OUTT_V.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Flow Rate", DAT_Q_V.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Outlet Velocity", DAT_OUTV_V.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("  Operating Status...", 0.0, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("  Operating Status...", 0.0, PAGE_NO, 0)
         ' Headings in this report use a 0.0 offset and the detail lines beneath them use 0.1, as
         ' with the status text here.
-        Call FNCT_PRINT.Do_Print_Notes(DAT_STATUS.Text, 0.1, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes(DAT_STATUS.Text, 0.1, PAGE_NO, 0)
 
         'Stack data/results
-        Call FNCT_PRINT.Do_Print_Section_Title("Stack Piping Data/Results...", LPRT, 1)
+        Call FNCT_PRINT.Do_Print_Section_Title("Stack Piping Data/Results...", PAGE_NO, 1)
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Comp_List(COMP_STACK, "Components...", "No Components Are Defined For The Stack Piping.", 0, "", 1, LPRT)
+        Call FNCT_PRINT.Do_Print_Comp_List(COMP_STACK, "Components...", "No Components Are Defined For The Stack Piping.", 0, "", 1, PAGE_NO)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_One_Line("Pipe Efficiency", DAT_EFF_STK.Text & " " & UNITS_EFF.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("Pipe Flow Equation", DAT_LST_QEQN_STK.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("Pipe Efficiency", DAT_EFF_STK.Text & " " & UNITS_EFF.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("Pipe Flow Equation", DAT_LST_QEQN_STK.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Conditions...", 0.0, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Conditions...", 0.0, PAGE_NO, 0)
 
         ' CheckState is non-zero for both Checked and Indeterminate, so either state adds the
         ' atmospheric note to the stack outlet pressure line.
@@ -151,35 +151,35 @@ Partial Class CalcRlfSys
             LTITLE = ""
         End If
 
-        Call FNCT_PRINT.Do_One_Line("  Outlet Pressure", DAT_OUTP_STK.Text & " " & UNITS_PUS_STK.Text & LTITLE, LPRT, 0)
+        Call FNCT_PRINT.Do_One_Line("  Outlet Pressure", DAT_OUTP_STK.Text & " " & UNITS_PUS_STK.Text & LTITLE, PAGE_NO, 0)
         ' The sonic-velocity note is added only when OPT_SONIC is selected.
         If OPT_SONIC.Checked Then
             FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-            Call FNCT_PRINT.Do_Print_Notes("The Stack Flow Rate May Be Limited To Sonic Velocity", 0.0, LPRT, 0)
+            Call FNCT_PRINT.Do_Print_Notes("The Stack Flow Rate May Be Limited To Sonic Velocity", 0.0, PAGE_NO, 0)
         End If
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Calculated Values...", 0.0, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Inlet Pressure", DAT_INP_STK.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Flow Rate", DAT_Q_STK.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Maximum Velocity", DAT_MAXV_STK.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Calculated Values...", 0.0, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Inlet Pressure", DAT_INP_STK.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Flow Rate", DAT_Q_STK.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Maximum Velocity", DAT_MAXV_STK.Text, PAGE_NO, 0)
 
         'Compliance data.
-        Call FNCT_PRINT.Do_Print_Section_Title("Compliance Data/Results...", LPRT, 1)
+        Call FNCT_PRINT.Do_Print_Section_Title("Compliance Data/Results...", PAGE_NO, 1)
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Relief Valve & Stack Capacity...", 0.0, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Required Capacity", DAT_CAP_REQ.Text & " " & UNITS_CAPUS.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Calculated Capacity", DAT_CAP_CALC.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Relief Valve & Stack Capacity...", 0.0, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Required Capacity", DAT_CAP_REQ.Text & " " & UNITS_CAPUS.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Calculated Capacity", DAT_CAP_CALC.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Build-Up Pressure...", 0.0, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Allowable Pressure", DAT_BUILD_ALL.Text & " " & UNITS_BUILDUS.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Calculated Maximum Pressure", DAT_BUILD_CALC.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Build-Up Pressure...", 0.0, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Allowable Pressure", DAT_BUILD_ALL.Text & " " & UNITS_BUILDUS.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Calculated Maximum Pressure", DAT_BUILD_CALC.Text, PAGE_NO, 0)
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Maximum Velocity...", 0.0, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Allowable Velocity", DAT_MAXV_ALL.Text & " " & UNITS_MAXVUS.Text, LPRT, 0)
-        Call FNCT_PRINT.Do_One_Line("  Calculated Velocity", DAT_MAXV_CALC.Text, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Maximum Velocity...", 0.0, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Allowable Velocity", DAT_MAXV_ALL.Text & " " & UNITS_MAXVUS.Text, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_One_Line("  Calculated Velocity", DAT_MAXV_CALC.Text, PAGE_NO, 0)
 
         'Get all base property conditions and methodologies.
         OK.PB = 1
@@ -195,74 +195,74 @@ Partial Class CalcRlfSys
         OK.Z_METHOD = 0
         ' The OK flags set just above choose which base properties are listed: PB, TB, V, PRP,
         ' PATM and PATM_METHOD are 1, while SG, CPCV, HV, ZF and Z_METHOD are 0.
-        FNCT_PRINT.Print_Base_Props(GP, OK, PATM, ZF, LPRT, 1)
+        FNCT_PRINT.Print_Base_Props(GP, OK, PATM, ZF, PAGE_NO, 1)
 
         'Notes and comments
-        Call FNCT_PRINT.Do_Print_Notes_Title(LPRT)
+        Call FNCT_PRINT.Do_Print_Notes_Title(PAGE_NO)
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 
         ' The notes depend on CALC_DONE; CALC_ITEM picks the solved-value line, e.g. 2 prints the
         ' inlet pressure note and 5 the flow rate note, while any other value prints neither.
         If CALC_DONE Then
             Select Case CALC_ITEM
-                Case CALC_ITEM_P : Call FNCT_PRINT.Do_Print_Notes("The Inlet Pressure value was calculated.", 0.0, LPRT, 0)
-                Case CALC_ITEM_Q : Call FNCT_PRINT.Do_Print_Notes("The Flow Rate value was calculated.", 0.0, LPRT, 0)
+                Case CALC_ITEM_P : Call FNCT_PRINT.Do_Print_Notes("The Inlet Pressure value was calculated.", 0.0, PAGE_NO, 0)
+                Case CALC_ITEM_Q : Call FNCT_PRINT.Do_Print_Notes("The Flow Rate value was calculated.", 0.0, PAGE_NO, 0)
             End Select
             FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 
-            Call FNCT_PRINT.Do_Print_Notes("Comments:", 0.0, LPRT, 0)
-            Call FNCT_PRINT.Do_Print_Notes("The Upstream Elevation is used for all piping and devices.", 0.1, LPRT, 0)
-            Call FNCT_PRINT.Do_Print_Notes("The Upstream Flowing Temperature is used for all piping and devices.", 0.1, LPRT, 0)
-            Call FNCT_PRINT.Do_Print_Notes("The Relief Valve Set Pressure is assumed to be sensed at the Relief Valve inlet.", 0.1, LPRT, 0)
-            Call FNCT_PRINT.Do_Print_Notes("The Downstream Flow Rate is applied at the downstream end of the Upstream Piping.", 0.1, LPRT, 0)
+            Call FNCT_PRINT.Do_Print_Notes("Comments:", 0.0, PAGE_NO, 0)
+            Call FNCT_PRINT.Do_Print_Notes("The Upstream Elevation is used for all piping and devices.", 0.1, PAGE_NO, 0)
+            Call FNCT_PRINT.Do_Print_Notes("The Upstream Flowing Temperature is used for all piping and devices.", 0.1, PAGE_NO, 0)
+            Call FNCT_PRINT.Do_Print_Notes("The Relief Valve Set Pressure is assumed to be sensed at the Relief Valve inlet.", 0.1, PAGE_NO, 0)
+            Call FNCT_PRINT.Do_Print_Notes("The Downstream Flow Rate is applied at the downstream end of the Upstream Piping.", 0.1, PAGE_NO, 0)
         Else
             ' An incomplete calculation prints only this marker, and the four standing comments
             ' are skipped.
-            Call FNCT_PRINT.Do_Print_Notes("*** Calculation Not Completed ***", 0.0, LPRT, 0)
+            Call FNCT_PRINT.Do_Print_Notes("*** Calculation Not Completed ***", 0.0, PAGE_NO, 0)
         End If
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
 
-        Call FNCT_PRINT.Do_Print_Notes("References:", 0.0, LPRT, 0)
-        Call FNCT_PRINT.Do_Print_Notes("Atmospheric Pressure Method - " & FNCT_REF.Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("References:", 0.0, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Atmospheric Pressure Method - " & FNCT_REF.Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, PAGE_NO, 0)
         ' References are looked up by the ItemData of the selected list entry, not by its display
         ' text, so reordering or renaming list items does not change the lookup.
-        Call FNCT_PRINT.Do_Print_Notes("Upstream Pipe Flow Equation - " & FNCT_REF.Get_Pipe_Eq_Ref(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_UP)), 0.1, LPRT, 0)
-        Call FNCT_PRINT.Do_Print_Notes("Stack Pipe Flow Equation - " & FNCT_REF.Get_Pipe_Eq_Ref(FNCT_LIST.Get_List_Itemdata(DAT_LST_QEQN_STK)), 0.1, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Upstream Pipe Flow Equation - " & FNCT_REF.Get_Pipe_Eq_Ref(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_UP)), 0.1, PAGE_NO, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Stack Pipe Flow Equation - " & FNCT_REF.Get_Pipe_Eq_Ref(FNCT_LIST.Get_List_Itemdata(DAT_LST_QEQN_STK)), 0.1, PAGE_NO, 0)
 
         ' The valve's ItemData serves twice: as the key for the flow equation reference and as the
         ' index into FNCT_PROP.RLF.
         Local_Sect = FNCT_LIST.Get_List_Itemdata(DAT_LST_VALVE)
 
-        Call FNCT_PRINT.Do_Print_Notes("Relief Valve Flow - " & FNCT_REF.Get_Rlf_Eq_Ref(Local_Sect), 0.1, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Relief Valve Flow - " & FNCT_REF.Get_Rlf_Eq_Ref(Local_Sect), 0.1, PAGE_NO, 0)
 
         ' A zero ItemData skips the RLF lookup entirely; otherwise an empty REF string from
         ' MakeStr suppresses the line.
         If Local_Sect Then
             LTITLE = FNCT_APP.MakeStr(FNCT_PROP.RLF(Local_Sect).REF)
             If LTITLE <> "" Then
-                Call FNCT_PRINT.Do_Print_Notes("Relief Valve Data - " & LTITLE, 0.1, LPRT, 0)
+                Call FNCT_PRINT.Do_Print_Notes("Relief Valve Data - " & LTITLE, 0.1, PAGE_NO, 0)
             End If
         End If
 
 
         FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-        Call FNCT_PRINT.Do_Print_Notes("Calculation Notes:", 0.0, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes("Calculation Notes:", 0.0, PAGE_NO, 0)
         ' Same guard for the description; the extra line space is added only when a description is
         ' actually printed.
         If Local_Sect Then
             LTITLE = FNCT_APP.MakeStr(FNCT_PROP.RLF(Local_Sect).DESC)
             If LTITLE <> "" Then
                 FNCT_PRINT.PRINT_Y = FNCT_PRINT.PRINT_Y + FNCT_PRINT.PRINT_LSPACE
-                Call FNCT_PRINT.Do_Print_Notes("Relief Valve Description - " & LTITLE, 0.1, LPRT, 0)
+                Call FNCT_PRINT.Do_Print_Notes("Relief Valve Description - " & LTITLE, 0.1, PAGE_NO, 0)
             End If
         End If
 
         ' The user's own notes are printed last, whether or not the calculation completed.
-        Call FNCT_PRINT.Do_Print_Notes(LOCAL_NOTES, 0.1, LPRT, 0)
+        Call FNCT_PRINT.Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO, 0)
 
         'Home grown print job control method.
-        Call FNCT_PRINT.Do_Print_Prgm(-LPRT)
+        Call FNCT_PRINT.Do_Print_Prgm(-PAGE_NO)
         ' Lets pending UI events run so that a cancel raised during the print job can set
         ' APP_CANCEL before it is tested.
         System.Windows.Forms.Application.DoEvents()
