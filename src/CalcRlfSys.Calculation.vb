@@ -24,7 +24,7 @@ Partial Friend Class CalcRlfSys
         Dim d_stk, l_stk, thk_stk As Single
         Dim eff_up, eff_stk As Single
         Dim c_cust_fact, c_q_fact, c_rlf_cust, c_vel_fact As Single
-        Dim c_t_b_rlf, c_p_b_rlf, c_gs_rlf, c_es_rlf, c_kappa_rlf, c_cp_rlf As Single
+        Dim c_pb_rlf, c_tb_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, c_hv_rlf As Single
         Dim z1_rlf, z_calc, zf_rlf As Single
         Dim t_temp1, t_calc_rlf As Single
         Dim l3_vin_vlv, a_rlf As Single
@@ -35,7 +35,7 @@ Partial Friend Class CalcRlfSys
         Dim q_up, q_dn, q_rlf, q_sys As Double
         Dim cp_step, q_step, q_step2, q_err_pout As Double
         Dim c_cust_pus, u_q_up, u_z_rlf, u_t_up, u_velus_rlf, c_rlf_extra As String
-        Dim card_cmd1 As String = ""
+        Dim c_prp_rlf As String = ""
         ' pre_iter1 and warn_err are passed to every Calc_Relief call. warn_err becomes 1 when the
         ' user chooses to continue past an empty supply or stack list.
         Dim pre_iter1 As Short = 1
@@ -147,7 +147,7 @@ Partial Friend Class CalcRlfSys
         End If
 
         ' Get The Base Conditions Required For Use In The Gas Compressibility Factor Calculations.
-        If Get_GP_Calc_Values(GP, c_t_b_rlf, c_p_b_rlf, c_gs_rlf, c_es_rlf, c_kappa_rlf, c_cp_rlf, card_cmd1, p_calc_atm_rlf, z_calc_atm_rlf, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, c_pb_rlf, c_tb_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, c_hv_rlf, c_prp_rlf, p_calc_atm_rlf, z_calc_atm_rlf, 0) < 0 Then
             ' A negative return means the gas properties and base conditions could not be set up,
             ' and no later call would have valid inputs.
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -359,15 +359,15 @@ Partial Friend Class CalcRlfSys
                         ' If the per-valve flow at the nominal outlet pressure is faster than
                         ' sound, the outlet pressure is replaced by the pressure at which
                         ' Calc_Velocity_P gives exactly sos_calc, less PATM.
-                        If Calc_Velocity(q_rlf, d_stk, c_t_b_rlf, pout_nom_stk + PATM, t_calc_rlf, c_p_b_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_nom_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
                             If (opt_set) Then
-                                pout_calc_stk = Calc_Velocity_P(q_rlf, d_stk, c_t_b_rlf, sos_calc, t_calc_rlf, c_p_b_rlf, ZF, zf_rlf) - PATM
+                                pout_calc_stk = Calc_Velocity_P(q_rlf, d_stk, c_pb_rlf, sos_calc, t_calc_rlf, c_tb_rlf, ZF, zf_rlf) - PATM
                             End If
                         End If
                         ' In "P1" mode the known downstream pressure pout_calc_stk is given. The
                         ' stack inlet is then read from pout_rlf, which is used as the valve
                         ' outlet pressure.
-                        Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_calc_rlf, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                     Else
                         ' Without a sized stack, the valve outlet sits at the stack outlet
@@ -380,7 +380,7 @@ Partial Friend Class CalcRlfSys
                 End If
 
                 ' Calculate Actual Relief Valve Inlet Pressure.
-                Calc_Relief("P1", calc_code, l3_vin_vlv, q_rlf, pin_rlf, pout_rlf + PATM, t_temp1, c_t_b_rlf, c_p_b_rlf, PATM, c_gs_rlf, c_kappa_rlf, ZF, iter2, p1_rlf, pre_iter1, warn_err)
+                Calc_Relief("P1", calc_code, l3_vin_vlv, q_rlf, pin_rlf, pout_rlf + PATM, t_temp1, c_pb_rlf, c_tb_rlf, PATM, c_gs_rlf, c_kappa_rlf, ZF, iter2, p1_rlf, pre_iter1, warn_err)
 
                 ' Returns the valve inlet pressure to the basis without PATM, matching s_start and
                 ' pout_rlf.
@@ -409,25 +409,25 @@ Partial Friend Class CalcRlfSys
                         ' with sos_calc. Exceeding it sets -2 and leaves the Select, which skips
                         ' the success code below. Unlike the stack check, this does not depend on
                         ' opt_set.
-                        If Calc_Velocity(q_rlf, d_vin_up, c_t_b_rlf, pin_rlf + PATM, t_temp1, c_p_b_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
                             calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                             Exit Select
                         End If
                         ' The valve inlet pipe's upstream pressure comes back in pout_hdr_up, the
                         ' downstream end of the header.
-                        Calc_Pipe(eqn_ref_up, "P1", d_vin_up, l_vin_up, eff_up, thk_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_temp1, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(eqn_ref_up, "P1", d_vin_up, l_vin_up, eff_up, thk_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         pout_hdr_up = pin_rlf
                     End If
 
                     If l_hdr_up <> 0 Then
-                        If Calc_Velocity(q_rlf, d_hdr_up, c_t_b_rlf, pout_hdr_up + PATM, t_temp1, c_p_b_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
                             calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                             Exit Select
                         End If
                         ' The header flow q_rlf * no_rlf equals q_up - q_dn. Its upstream end is
                         ' returned in pout_nom_up.
-                        Calc_Pipe(eqn_ref_up, "P1", d_hdr_up, l_hdr_up, eff_up, thk_up, q_rlf * no_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_temp1, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(eqn_ref_up, "P1", d_hdr_up, l_hdr_up, eff_up, thk_up, q_rlf * no_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         pout_nom_up = pout_hdr_up
                     End If
@@ -435,11 +435,11 @@ Partial Friend Class CalcRlfSys
 
                     ' The main pipe carries the full q_up, including the draw-off. Its upstream
                     ' end, pin_nom_up, is the solved inlet pressure.
-                    If Calc_Velocity(q_up, d_up, c_t_b_rlf, pout_nom_up + PATM, t_temp1, c_p_b_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                    If Calc_Velocity(q_up, d_up, c_pb_rlf, pout_nom_up + PATM, t_temp1, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
                         calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                         Exit Select
                     End If
-                    Calc_Pipe(eqn_ref_up, "P1", d_up, l_up, eff_up, thk_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_temp1, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Calc_Pipe(eqn_ref_up, "P1", d_up, l_up, eff_up, thk_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     ' With no supply piping, all supply pressures equal the valve inlet pressure.
                     pout_hdr_up = pin_rlf
@@ -507,11 +507,11 @@ Partial Friend Class CalcRlfSys
                                     ' In "P2" mode the known upstream pressure pin_nom_up is
                                     ' given, and the downstream pressure is read afterwards from
                                     ' pout_nom_up.
-                                    Calc_Pipe(eqn_ref_up, "P2", d_up, l_up, eff_up, thk_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_temp1, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_up, "P2", d_up, l_up, eff_up, thk_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
                                         ' With opt_set on, a velocity above sos_calc at the
                                         ' downstream end marks this trial flow as too high.
-                                        If Calc_Velocity(q_up, d_up, c_t_b_rlf, pout_nom_up + PATM, t_temp1, c_p_b_rlf, ZF, 1, 0) > sos_calc Then
+                                        If Calc_Velocity(q_up, d_up, c_pb_rlf, pout_nom_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
                                             Exit For
                                         End If
@@ -529,9 +529,9 @@ Partial Friend Class CalcRlfSys
                                 End If
 
                                 If d_hdr_up <> 0 And l_hdr_up <> 0 Then
-                                    Calc_Pipe(eqn_ref_up, "P2", d_hdr_up, l_hdr_up, eff_up, thk_up, q_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_temp1, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_up, "P2", d_hdr_up, l_hdr_up, eff_up, thk_up, q_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
-                                        If Calc_Velocity(q_up, d_hdr_up, c_t_b_rlf, pout_hdr_up + PATM, t_temp1, c_p_b_rlf, ZF, 1, 0) > sos_calc Then
+                                        If Calc_Velocity(q_up, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
                                             Exit For
                                         End If
@@ -544,9 +544,9 @@ Partial Friend Class CalcRlfSys
                                 q_rlf = q_rlf / no_rlf
 
                                 If d_vin_up <> 0 And l_vin_up <> 0 Then
-                                    Calc_Pipe(eqn_ref_up, "P2", d_vin_up, l_vin_up, eff_up, thk_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_temp1, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_up, "P2", d_vin_up, l_vin_up, eff_up, thk_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
-                                        If Calc_Velocity(q_up, d_vin_up, c_t_b_rlf, pin_rlf + PATM, t_temp1, c_p_b_rlf, ZF, 1, 0) > sos_calc Then
+                                        If Calc_Velocity(q_up, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
                                             Exit For
                                         End If
@@ -574,7 +574,7 @@ Partial Friend Class CalcRlfSys
                             End If
 
                             ' Get Actual Relief Valve Outlet Pressure.
-                            myerr = Calc_Relief("P2", calc_code, l3_vin_vlv, q_rlf, pin_rlf + PATM, pout_rlf, t_temp1, c_t_b_rlf, c_p_b_rlf, PATM, c_gs_rlf, c_kappa_rlf, ZF, iter2, p1_rlf, pre_iter1, warn_err)
+                            myerr = Calc_Relief("P2", calc_code, l3_vin_vlv, q_rlf, pin_rlf + PATM, pout_rlf, t_temp1, c_pb_rlf, c_tb_rlf, PATM, c_gs_rlf, c_kappa_rlf, ZF, iter2, p1_rlf, pre_iter1, warn_err)
 
                             ' A return of -2367 ends the run at once, with no further message from
                             ' this method.
@@ -602,9 +602,9 @@ Partial Friend Class CalcRlfSys
                                     ' The stack pressure is carried forward from the valve outlet.
                                     ' Its velocity is checked against the sonic speed at the
                                     ' exhaust temperature, not against sos_calc.
-                                    Calc_Pipe(eqn_ref_stk, "P2", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_calc_rlf, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_stk, "P2", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
-                                        If Calc_Velocity(q_rlf, d_stk, c_t_b_rlf, pout_calc_stk + PATM, t_calc_rlf, c_p_b_rlf, ZF, 1, 0) > Calc_Sonic_GPSA(c_kappa_rlf, t_calc_rlf, c_gs_rlf) Then
+                                        If Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_calc_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, 1, 0) > Calc_Sonic_GPSA(c_kappa_rlf, t_calc_rlf, c_gs_rlf) Then
                                             calc_code_up = -3
                                             Exit For
                                         End If
@@ -689,12 +689,12 @@ Partial Friend Class CalcRlfSys
             ' The stack is recomputed once more for display. Its outlet pressure is reset to
             ' nominal, or, when opt_set is on and the nominal velocity exceeds sound, set to the
             ' sonic pressure if that is lower than the current outlet.
-            v_calc_stk = Calc_Velocity(q_rlf, d_stk, c_t_b_rlf, pout_nom_stk + PATM, t_calc_rlf, c_p_b_rlf, ZF, 1, 0)
+            v_calc_stk = Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_nom_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, 1, 0)
             one_flag = 0
             If (opt_set) Then
                 sos_calc = Calc_Sonic_GPSA(c_kappa_rlf, t_calc_rlf, c_gs_rlf) 'Get The Speed Of Sound.
                 If (v_calc_stk > sos_calc) Then
-                    p_sonic_stk = Calc_Velocity_P(q_rlf, d_stk, c_t_b_rlf, sos_calc, t_calc_rlf, c_p_b_rlf, ZF, 1)
+                    p_sonic_stk = Calc_Velocity_P(q_rlf, d_stk, c_pb_rlf, sos_calc, t_calc_rlf, c_tb_rlf, ZF, 1)
                     ' If the sonic pressure is not below the outlet already found, that outlet and
                     ' pout_rlf are kept, and no recompute follows.
                     If p_sonic_stk < pout_calc_stk + PATM Then
@@ -712,11 +712,11 @@ Partial Friend Class CalcRlfSys
 
 
             ' The velocity at the final outlet pressure is the stack velocity that is displayed.
-            v_calc_stk = Calc_Velocity(q_rlf, d_stk, c_t_b_rlf, pout_calc_stk + PATM, t_calc_rlf, c_p_b_rlf, ZF, 1, 0)
+            v_calc_stk = Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_calc_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, 1, 0)
             If (one_flag <> 0) Then
                 ' This overwrites the valve outlet pressure found by either mode, so the displayed
                 ' valve outlet and stack inlet come from this pass.
-                Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_t_b_rlf, c_p_b_rlf, t_calc_rlf, c_gs_rlf, c_es_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             End If
         Else
             ' With no stack diameter, the stack velocity shows as zero.
@@ -784,18 +784,18 @@ Partial Friend Class CalcRlfSys
             If d_up <> 0 Then
                 ' The supply velocity shown is the largest of the main pipe, header and
                 ' valve-inlet velocities, each taken at its downstream pressure.
-                v_up = Calc_Velocity(q_up, d_up, c_t_b_rlf, pout_nom_up + PATM, t_temp1, c_p_b_rlf, ZF, 1, 0)
+                v_up = Calc_Velocity(q_up, d_up, c_pb_rlf, pout_nom_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0)
             Else
                 v_up = 0
             End If
             If d_hdr_up <> 0 Then
-                v_temp = Calc_Velocity(q_rlf * no_rlf, d_hdr_up, c_t_b_rlf, pout_hdr_up + PATM, t_temp1, c_p_b_rlf, ZF, 1, 0)
+                v_temp = Calc_Velocity(q_rlf * no_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0)
             End If
             If v_temp > v_up Then
                 v_up = v_temp
             End If
             If d_vin_up <> 0 Then
-                v_temp = Calc_Velocity(q_rlf, d_vin_up, c_t_b_rlf, pin_rlf + PATM, t_temp1, c_p_b_rlf, ZF, 1, 0)
+                v_temp = Calc_Velocity(q_rlf, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, 1, 0)
             End If
             If v_temp > v_up Then
                 v_up = v_temp
@@ -807,7 +807,7 @@ Partial Friend Class CalcRlfSys
             ' Calculate The Relief Valve Outlet Velocity.
             a_rlf = FNCT_PROP.RLF(calc_code).D_OUT * Calc_Fact("AUS", FNCT_PROP.RLF(calc_code).AUS, 0)
             If a_rlf <> 0 Then
-                v_rlf = Calc_Velocity(q_rlf, a_rlf, c_t_b_rlf, pout_rlf + PATM, t_calc_rlf, c_p_b_rlf, 1, 1, sos_calc)
+                v_rlf = Calc_Velocity(q_rlf, a_rlf, c_pb_rlf, pout_rlf + PATM, t_calc_rlf, c_tb_rlf, 1, 1, sos_calc)
             Else
                 v_rlf = -1
             End If
