@@ -110,7 +110,7 @@ Friend Class CalcDiaphragm
         Dim Q_UNITS As String
         Dim CQF_UNITS As String
         Dim CT_UNITS As String
-        Dim GP_UNITS As String = ""
+        Dim PRP_FILE As String = ""
 
         Dim P_CONV As Single
         Dim DP_CONV As Single
@@ -131,9 +131,9 @@ Friend Class CalcDiaphragm
         Dim CB_PRESSURE As Single
         Dim CB_TEMPERATURE As Single
         Dim SG_TOTAL As Single
-        Dim CP As Single
-        Dim CV As Single
+        Dim MU As Single
         Dim CPCV As Single
+        Dim HV As Single
         Dim PA_METHOD As Short
         Dim Z_METHOD As Short
 
@@ -175,7 +175,7 @@ Friend Class CalcDiaphragm
         ' Get_GP_Calc_Values unpacks GP into base pressure, base temperature, total specific
         ' gravity, the atmospheric pressure and Z methods, and related values. A negative return
         ' means the base conditions cannot be used.
-        If Get_GP_Calc_Values(GP, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, CP, CV, CPCV, GP_UNITS, PA_METHOD, Z_METHOD, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, MU, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
@@ -308,7 +308,7 @@ Friend Class CalcDiaphragm
 
                 ' Base compressibility is evaluated at base pressure and base temperature, so it
                 ' is the same on every pass.
-                ZB = Calc_ZF(Z_METHOD, CB_PRESSURE, PATM, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, CB_TEMPERATURE, GP_UNITS, ROE, IGNORED, 0, 1)
+                ZB = Calc_ZF(Z_METHOD, CB_PRESSURE, PATM, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, CB_TEMPERATURE, PRP_FILE, ROE, IGNORED, 0, 1)
 
                 ' Zero from Calc_ZF means the chosen Z method is not supported here, and the run
                 ' is abandoned. A negative value means the evaluation failed, and unity is used
@@ -326,7 +326,7 @@ Friend Class CalcDiaphragm
                 If CALC_ITEM = CALC_ITEM_P And ITER_COUNTER = 0 Then
                     ZF = 1
                 Else
-                    ZF = Calc_ZF(Z_METHOD, CPM_VALUE, PATM, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, EXP_FACTOR, GP_UNITS, ROE, IGNORED, 0, 1)
+                    ZF = Calc_ZF(Z_METHOD, CPM_VALUE, PATM, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, EXP_FACTOR, PRP_FILE, ROE, IGNORED, 0, 1)
                 End If
 
                 If ZF < 0 Then
