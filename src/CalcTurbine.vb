@@ -112,8 +112,8 @@ Partial Friend Class CalcTurbine
     ''' </summary>
     Private Sub Calculate(ByRef calc_type As Short)
         Dim CALC_EQN As String
-        Dim DT As Short
-        Dim ZM As Short
+        Dim GP_PA_METHOD As Short
+        Dim GP_Z_METHOD As Short
         Dim ESTDIFF_CVT As Single
         Dim METER As Short
         Dim CALC_METHOD As Short
@@ -136,11 +136,11 @@ Partial Friend Class CalcTurbine
         Dim ZB As Single
         Dim T_CONV As Single
         Dim SG As Single
+        Dim MU As Single
         Dim CPCV As Single
-        Dim V As Single
         Dim HV As Single
         Dim PB As Single
-        Dim DUMMY_STR As String = ""
+        Dim PRP_FILE As String = ""
         ' Per-run state: violations are cleared, and both compressibility factors start at unity
         ' unless they are computed or entered below.
         IGNORED = 0
@@ -173,7 +173,7 @@ Partial Friend Class CalcTurbine
         Z_CVT = Z * Calc_Fact("LUS", ZUS, 0)
         ' A negative return means the base conditions cannot be used. Focus moves to the Base
         ' Conditions button.
-        If Get_GP_Calc_Values(GP, PB, TB, SG, CPCV, V, HV, DUMMY_STR, DT, ZM, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP_FILE, GP_PA_METHOD, GP_Z_METHOD, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "LantaNia Error...")
             CMD_BASE.Focus()
@@ -183,13 +183,14 @@ Partial Friend Class CalcTurbine
         If Pus_Is_Abs(PUS) Then
             PATM = 0.0#
         Else
-            ' For DT 11 the field holds atmospheric pressure in the pressure units that Set_Patm
-            ' loads into UNIT_LST_ZUS. Any other method derives it from the converted elevation.
-            Select Case DT
+            ' For GP_PA_METHOD 11 the field holds atmospheric pressure in the pressure units that
+            ' Set_Patm loads into UNIT_LST_ZUS. Any other method derives it from the converted
+            ' elevation.
+            Select Case GP_PA_METHOD
                 Case 11
                     PATM = Z * Calc_Fact("PUS", ZUS, 0)
                 Case Else
-                    PATM = Calc_Patm(Z_CVT, Z_CVT, DT)
+                    PATM = Calc_Patm(Z_CVT, Z_CVT, GP_PA_METHOD)
             End Select
         End If
         If PATM < 0 Then
@@ -210,7 +211,7 @@ Partial Friend Class CalcTurbine
             ' have run. Other items leave after one pass.
             Do
                 ' Z method 11 uses factors typed by the user. Both must be positive.
-                If ZM = 11 Then
+                If GP_Z_METHOD = 11 Then
                     ZB = CVal(DAT_ZB.Text)
                     ZF = CVal(DAT_ZF.Text)
                     If ZB <= 0 Then
@@ -225,7 +226,7 @@ Partial Friend Class CalcTurbine
                     End If
                 Else
                     ' Base compressibility is evaluated at base pressure and base temperature.
-                    ZB = Calc_ZF(ZM, CSng(PB), PATM, PB, TB, CSng(SG), TB, DUMMY_STR, ROE, IGNORED, False, 1)
+                    ZB = Calc_ZF(GP_Z_METHOD, CSng(PB), PATM, PB, TB, CSng(SG), TB, PRP_FILE, ROE, IGNORED, False, 1)
                     Select Case ZB
                         Case 0
                             MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "LantaNia Error...")
@@ -240,7 +241,7 @@ Partial Friend Class CalcTurbine
                     If CALC_ITEM = CALC_ITEM_P And P_IT = 0 Then
                         ZF = 1.0#
                     Else
-                        ZF = Calc_ZF(ZM, P_CVT, PATM, PB, TB, CSng(SG), T_CONV, DUMMY_STR, ROE, IGNORED, False, 1)
+                        ZF = Calc_ZF(GP_Z_METHOD, P_CVT, PATM, PB, TB, CSng(SG), T_CONV, PRP_FILE, ROE, IGNORED, False, 1)
                     End If
                     Select Case ZF
                         Case Is < 0
