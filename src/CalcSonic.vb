@@ -99,13 +99,13 @@ Friend Class CalcSonic
         Dim STR_Z As Single
         Dim PUS_CF As Single
         Dim LUS_CF As Single
-        Dim Z As Single, X As Single, Y As Single
-        Dim zb1r As Single, CPCV As Single
+        Dim PB As Single, TB As Single, SG As Single
+        Dim MU As Single, CPCV As Single
         Dim TOOL_TIP As String
         Dim gpdatcode As String
         Dim PATMCODE As Short
         Dim ZEQCODE As Short
-        Dim str_sg As Single
+        Dim HV As Single
         Dim PUS, LUS As String
         Dim VELACT As Single
         Dim MTCODE As Short
@@ -130,9 +130,9 @@ Friend Class CalcSonic
         ' Despite the name, LUS_CF holds the elevation already converted (entered value times unit
         ' factor), not a factor.
         LUS_CF = STR_Z * FNCT_CALCFACT.Calc_Fact("LUS", LUS, 0)
-        ' Fills Z, X, Y, zb1r, CPCV, str_sg, gpdatcode, PATMCODE and ZEQCODE from GP; a negative
+        ' Fills PB, TB, SG, MU, CPCV, HV, gpdatcode, PATMCODE and ZEQCODE from GP; a negative
         ' return sends focus to the Base Conditions button.
-        If (FNCT_GP.Get_GP_Calc_Values(GP, Z, X, Y, zb1r, CPCV, str_sg, gpdatcode, PATMCODE, ZEQCODE, 0) < 0) Then
+        If (FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, gpdatcode, PATMCODE, ZEQCODE, 0) < 0) Then
             VB.MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -235,7 +235,7 @@ Friend Class CalcSonic
                 'show calc table
                 FNCT_TABLE.calc_tbl_calc_method = MTCODE
                 FNCT_TABLE.calc_tbl_cpcv = CPCV
-                FNCT_TABLE.calc_tbl_sg = Y
+                FNCT_TABLE.calc_tbl_sg = SG
                 FNCT_TABLE.calc_tbl_zf = ZF
                 FNCT_TABLE.calc_tbl_patm = PATM
                 FNCT_TABLE.calc_tbl_gp = GP
@@ -255,7 +255,7 @@ Friend Class CalcSonic
 
             Case Else
                 'do normal calc
-                VELACT = FNCT_SOS.Calc_Sonic(MTCODE, CPCV, TUS_CF, Y, P, ZF, PATM, GP, TOOL_TIP, 1, 1)
+                VELACT = FNCT_SOS.Calc_Sonic(MTCODE, CPCV, TUS_CF, SG, P, ZF, PATM, GP, TOOL_TIP, 1, 1)
                 '**************************************************************************
                 If (VELACT < 0) Then Exit Sub
                 ' Divides by the factor of the chosen velocity unit to convert from the base unit,
