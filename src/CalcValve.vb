@@ -107,18 +107,18 @@ Friend Class CalcValve
         '  4 - Outlet Pressure
 
         Dim DP_LIMIT As Single
-        ' Filled by Get_GP_Calc_Values; HGOOD picks the atmospheric pressure method, CGOOD and
-        ' EGOOD go to Calc_Valve and the velocity limit, and AGOOD and BGOOD go to the velocity
+        ' Filled by Get_GP_Calc_Values; GP_PA_METHOD picks the atmospheric pressure method,
+        ' SG and CPCV go to Calc_Valve and the velocity limit, and PB and TB go to the velocity
         ' routine.
-        Dim AGOOD As Single
-        Dim BGOOD As Single
-        Dim CGOOD As Single
-        Dim DGOOD As Single
-        Dim EGOOD As Single
-        Dim FGOOD As Single
-        Dim GGOOD As String
-        Dim HGOOD As Short
-        Dim IGOOD As Short
+        Dim PB As Single
+        Dim TB As Single
+        Dim SG As Single
+        Dim MU As Single
+        Dim CPCV As Single
+        Dim HV As Single
+        Dim PRP_FILE As String
+        Dim GP_PA_METHOD As Short
+        Dim Z_METHOD As Short
 
         ' Mode string for Calc_Valve: "CV", "Q", "P1" or "P2", naming the unknown.
         Dim DELP As String
@@ -141,7 +141,7 @@ Friend Class CalcValve
         Dim Z_US As String
         Dim Z1 As Single
         ' Initialised because it is passed by reference to Get_GP_Calc_Values below.
-        GGOOD = ""
+        PRP_FILE = ""
 
         'See If Information Is Acceptable - Get Values 
         On Error GoTo ERROR_LABEL
@@ -187,8 +187,8 @@ Friend Class CalcValve
         ELEV = Z1 * FNCT_CALCFACT.Calc_Fact("LUS", Z_US, 0)
 
         'Get Base Values
-        If FNCT_GP.Get_GP_Calc_Values(GP, AGOOD, BGOOD, CGOOD, DGOOD, EGOOD, FGOOD, GGOOD, HGOOD,
-            IGOOD, 0) < 0 Then
+        If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP_FILE, GP_PA_METHOD,
+            Z_METHOD, 0) < 0 Then
             ' A negative return from the base value lookup stops the run before any pressure is
             ' adjusted, and focus moves to the Base Conditions button.
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "LantaNia Error...")
@@ -204,10 +204,10 @@ Friend Class CalcValve
             ' Method 11 treats the elevation box as a direct atmospheric pressure in the units
             ' chosen beside it, for example 14.7 with a unit factor of 1 gives PATM 14.7. Every
             ' other method derives PATM from the converted elevation.
-            If HGOOD = 11 Then
+            If GP_PA_METHOD = 11 Then
                 PATM = Z1 * FNCT_CALCFACT.Calc_Fact("PUS", Z_US, 0)
             Else
-                PATM = FNCT_PATM.Calc_Patm(ELEV, ELEV, HGOOD)
+                PATM = FNCT_PATM.Calc_Patm(ELEV, ELEV, GP_PA_METHOD)
             End If
         End If
 
@@ -281,7 +281,7 @@ Friend Class CalcValve
 
         ' The display code below reads the solved item from the variable that matches DELP, so the
         ' variables passed here must stay the same ones used afterwards.
-        If Not FNCT_VALVE.Calc_Valve(DELP, VALVE_INDEX, VALVE_FACTOR, FLOW, P_IN, P_OUT, TEMP_IN, CGOOD, EGOOD) Then
+        If Not FNCT_VALVE.Calc_Valve(DELP, VALVE_INDEX, VALVE_FACTOR, FLOW, P_IN, P_OUT, TEMP_IN, SG, CPCV) Then
             MsgBox("Error Calculating Valve Values.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "LantaNia Error...")
             Exit Sub
         End If
@@ -321,8 +321,8 @@ Friend Class CalcValve
         End Select
 
         'Outlet Velocity Via Equivalent Pipe Dia
-        VEL = FNCT_CALC.Calc_Velocity(FLOW, VLV(VALVE_INDEX).D * FNCT_CALCFACT.Calc_Fact("DUS", VLV(VALVE_INDEX).DUS, 0), AGOOD, P_OUT, TEMP_IN, BGOOD, 1, 1, 0)
-        VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(EGOOD, TEMP_IN, CGOOD, 0, 0)
+        VEL = FNCT_CALC.Calc_Velocity(FLOW, VLV(VALVE_INDEX).D * FNCT_CALCFACT.Calc_Fact("DUS", VLV(VALVE_INDEX).DUS, 0), PB, P_OUT, TEMP_IN, TB, 1, 1, 0)
+        VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(CPCV, TEMP_IN, SG, 0, 0)
 
         'Outlet Velocity
         DAT_VEL.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL, VEL_LIMIT, 0))
