@@ -105,8 +105,8 @@ Friend Class CalcWellFlow
 
         Dim CALC_CPCV As Single
         Dim CALC_ZF As Single
+        Dim CALC_MU As Single
         Dim CALC_HV As Single
-        Dim CALC_TEMP As Single
         Dim CALC_SG As Single
         Dim CALC_PATM_METHOD As Short
         Dim CALC_Z_METHOD As Short
@@ -132,7 +132,7 @@ Friend Class CalcWellFlow
         ' Fills base pressure, base temperature, gas properties and the atmospheric and Z methods
         ' from GP. A negative return stops before any input is used and sends focus to the Base
         ' Conditions button.
-        If Get_GP_Calc_Values(GP, TEMP_PB, TEMP_TB, CALC_SG, CALC_HV, CALC_CPCV, CALC_TEMP, WELL_PRP, CALC_PATM_METHOD, CALC_Z_METHOD, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, TEMP_PB, TEMP_TB, CALC_SG, CALC_MU, CALC_CPCV, CALC_HV, WELL_PRP, CALC_PATM_METHOD, CALC_Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
