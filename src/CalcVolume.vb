@@ -814,15 +814,15 @@ SAVE_ABORT:
 		Dim Z_Z As Single
 		Dim PRS As Single
 		Dim TMP As Single
-		Dim DEN As Single
+		Dim SG As Single
 		Dim VIS As Single
 		Dim VF_VOL As Double
 		Dim VE_VOL As Double
 		Dim VOLUS As String
 		Dim VOL_C As Single
-		Dim Z_FACT As Single
-		Dim HF As Single
-        Dim DOUT_MSG As String = ""
+		Dim CPCV As Single
+		Dim HV As Single
+        Dim PRP_FILE As String = ""
         Dim GAS_TYPE As Short
         Dim GSG As Single
         Dim PA_METHOD As Short
@@ -890,8 +890,8 @@ SAVE_ABORT:
         Z_Z = Calc_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
 
         '*** COMPUTE THE BASE CONDITIONS
-        If Get_GP_Calc_Values(GP, PRS, TMP, DEN, VIS, Z_FACT, HF, DOUT_MSG, PA_METHOD, Z_METHOD, 0) < 0 Then
-            ' Get_GP_Calc_Values fills PRS, TMP, DEN, VIS, Z_FACT, HF and the two method codes
+        If Get_GP_Calc_Values(GP, PRS, TMP, SG, VIS, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0 Then
+            ' Get_GP_Calc_Values fills PRS, TMP, SG, VIS, CPCV, HV and the two method codes
             ' from GP. A negative return stops the calculation before any of them are used.
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
@@ -991,7 +991,7 @@ SAVE_ABORT:
                 End If
             Else
                 ' The filled-state factor is evaluated at the absolute filled pressure P_Z.
-                ZF = Calc_ZF(Z_METHOD, P_Z, PATM, PRS, TMP, DEN, Z_Z, DOUT_MSG, GSG, GAS_TYPE, 0, 1)
+                ZF = Calc_ZF(Z_METHOD, P_Z, PATM, PRS, TMP, SG, Z_Z, PRP_FILE, GSG, GAS_TYPE, 0, 1)
 
                 ' A return of 0 means the method is unsupported and stops the run. A negative
                 ' return is an error, and the value falls back to 1 so the calculation can
@@ -1007,7 +1007,7 @@ SAVE_ABORT:
 
                 ' The base factor is obtained from the same routine at base conditions, PRS and
                 ' TMP. Here only a negative result is handled; it falls back to 1.
-                ZB = Calc_ZF(Z_METHOD, PRS, PATM, PRS, TMP, DEN, TMP, DOUT_MSG, GSG, GAS_TYPE, 0, 1)
+                ZB = Calc_ZF(Z_METHOD, PRS, PATM, PRS, TMP, SG, TMP, PRP_FILE, GSG, GAS_TYPE, 0, 1)
 
                 Select Case (ZB)
                     Case Is < 0
