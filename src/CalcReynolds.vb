@@ -144,18 +144,18 @@ Friend Class CalcReynolds
 		Dim PB As Single
 		Dim TB As Single
 		Dim SG As Single
-		Dim PSG As Single
+		Dim MU As Single
 		Dim PKF As Single
-		Dim PCV As Single
+		Dim HV As Single
 		Dim PATM_METHOD As Short
 		Dim Z_METHOD As Short
-		Dim MSG As String
+		Dim PRP_FILE As String
 		' This local shadows the DETAIL field, so the letters set in the Select Case below stay
 		' inside this method.
 		Dim DETAIL As String
 		Dim CKVL As Short
 		
-		MSG = ""
+		PRP_FILE = ""
 		IGNORED = 0
 		' ZF and C1 are fixed at 1 for the velocity calculation.
 		ZF = 1
@@ -197,7 +197,7 @@ Friend Class CalcReynolds
 		
 		' A negative return means the base conditions cannot be used, so focus is sent to the Base
 		' Conditions button.
-		If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, PSG, PKF, PCV, MSG, PATM_METHOD, Z_METHOD, 0) < 0 Then
+		If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, MU, PKF, HV, PRP_FILE, PATM_METHOD, Z_METHOD, 0) < 0 Then
 			MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 			CMD_BASE.Focus()
 			Exit Sub
@@ -264,18 +264,18 @@ Friend Class CalcReynolds
 		End If
 		
 		' Only one of D1, Q1 or RE is replaced; the other two stay as entered. All three solvers
-		' take the gravity values and the base pressure and temperature, not the flowing
-		' conditions.
+		' take the specific gravity, the viscosity and the base pressure and temperature, not
+		' the flowing conditions.
 		Select Case CALC_ITEM
 			Case 0
 				DETAIL = "D"
-				D1 = FNCT_PIPECALC.Calc_Re_D(SG, RE, PB, PSG, Q1, TB)
+				D1 = FNCT_PIPECALC.Calc_Re_D(SG, RE, PB, MU, Q1, TB)
 			Case 1
 				DETAIL = "Q"
-				Q1 = FNCT_PIPECALC.Calc_Re_Q(SG, RE, PB, PSG, D1, TB)
+				Q1 = FNCT_PIPECALC.Calc_Re_Q(SG, RE, PB, MU, D1, TB)
 			Case 5
 				DETAIL = "RE"
-				RE = FNCT_PIPECALC.Calc_Re(SG, Q1, PB, PSG, D1, TB)
+				RE = FNCT_PIPECALC.Calc_Re(SG, Q1, PB, MU, D1, TB)
 		End Select
 		
 		' Velocity is computed after the solve, so it uses the solved diameter or flow. Besides
