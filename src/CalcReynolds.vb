@@ -98,8 +98,7 @@ Friend Class CalcReynolds
 	Private Const VER_NO As String = "GC61_REY"
 	
 	''' <summary>
-	''' Screen number. The literal 79 passed to the placement, sharing and save calls matches this
-	''' value.
+	''' Screen number, passed to the placement, sharing and save calls.
 	''' </summary>
 	Private Const FORMNO As Short = 79
 	Private Const FORM_TITLE As String = "Reynolds Number"
@@ -340,9 +339,9 @@ CALC_ERR:
 
         If FNCT_GLOBAL.PREF(2) = 0 Then Exit Sub
 
-        FNCT_SHARED.SHARED_FORMNO = 79
+        FNCT_SHARED.SHARED_FORMNO = FORMNO
         FNCT_SHARED.SHARED_FORM = Me
-        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(79).STYLE)
+        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)
 
         With FNCT_SHARED.SHARED_PIPE_DATA
             .CODE = DAT_LST_D.Text
@@ -379,9 +378,9 @@ CALC_ERR:
         ' The asterisks mark the results as out of date until a calculation finishes.
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        FNCT_FORMS.Place_Form(Me, 79, 0.5, 0.5, 1, 0)
+        FNCT_FORMS.Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
-        FNCT_FORMS.APPFORM(79).STYLE = 1
+        FNCT_FORMS.APPFORM(FORMNO).STYLE = 1
 
 
         FNCT_LIST.Make_List_Units(UNIT_LST_DUS, "DUS", -1)
@@ -414,7 +413,7 @@ CALC_ERR:
 
     ''' <summary>
     ''' Runs the shared-data read on the first paint only, when sharing is on. Ck_Shared_Form for
-    ''' screen 79 decides what happens: 0 does nothing, 2 registers this form with Set_Shared_Form,
+    ''' FORMNO decides what happens: 0 does nothing, 2 registers this form with Set_Shared_Form,
     ''' and any other value copies the shared pipe data in. Empty shared fields leave the matching
     ''' input and unit alone, except the pipe code and the diameter and flow units, which are always
     ''' copied.
@@ -429,7 +428,7 @@ CALC_ERR:
 
         If FIRST_PAINT <> 0 Then
             If FNCT_GLOBAL.PREF(2) <> 0 Then
-                SF = 79
+                SF = FORMNO
                 SHARE_STAT = FNCT_SHARED.Ck_Shared_Form(SF)
                 Select Case SHARE_STAT
                     Case 0
@@ -486,7 +485,7 @@ CALC_ERR:
             Call Save_Data(FILE)
         End If
 
-        FNCT_FORMS.Save_Form(Me, 79, 0, 1)
+        FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
 
     End Sub
 
