@@ -439,7 +439,7 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
         CMD_CALC.Text = "*** Ca&lculate ***"
         Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
-        APPFORM(50).STYLE = 9
+        APPFORM(FORMNO).STYLE = 9
         ' The pressure list gets both the PUS and PUS_ABS unit sets, so absolute and gauge units
         ' share one list, which Pus_Is_Abs later tells apart.
         FNCT_LIST.Make_List_Units(UNIT_LST_PUS, "PUS", -1)
