@@ -18,7 +18,7 @@ Friend Class CalcValve
     Const VER_NO As String = "GC61_VLV"
     ''' <summary>
     ''' Index into APPFORM and the key given to Place_Form, Save_Form and Ck_Shared_Form; Deactivate
-    ''' writes the literal 33 to SHARED_FORMNO, so the two must stay equal.
+    ''' also writes it to SHARED_FORMNO.
     ''' </summary>
     Const FORMNO As Short = 33
     Const FORM_TITLE As String = "Valve Values"
@@ -728,7 +728,7 @@ SAVE_ERROR:
         If CANCEL_OK Then Exit Sub
         If PREF(2) = 0 Then Exit Sub
 
-        SHARED_FORMNO = 33
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
         Clear_Share(APPFORM(FORMNO).STYLE)
 
