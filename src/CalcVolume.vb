@@ -160,13 +160,13 @@ Friend Class CalcVolume
 				If Get_List_Itemdata(LST_SHAPE) = 0 Then
 					
 					'*** SAVE DATA
-					SHARED_FORMNO = 83
-					' Registers this form as the current sharer under form number 83; Clear_Share
-					' is given the style that Load stored in APPFORM(83).
+					SHARED_FORMNO = FORMNO
+					' Registers this form as the current sharer under FORMNO; Clear_Share
+					' is given the style that Load stored in APPFORM(FORMNO).
 					SHARED_FORM = Me
 					' The shared record is cleared first so fields this form does not set are not
 					' left from another form.
-					Clear_Share(APPFORM(83).STYLE)
+					Clear_Share(APPFORM(FORMNO).STYLE)
 					' Raw control texts are copied, unparsed, so the receiving form gets the same
 					' strings and unit names the user saw.
 					With SHARED_PIPE_DATA
@@ -218,7 +218,7 @@ Friend Class CalcVolume
         Enable_Help_CMD(Me.Name, CMD_HELP)
 		
         '*** SET STYLE VARIABLE
-        APPFORM(83).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 		
         '*** INITIALIZE UNITS
         Make_List_Units(UNIT_LST_ZUS, "LUS", -1)
@@ -277,10 +277,10 @@ Friend Class CalcVolume
                     '*** IF PIPE ALREADY SPECIFIED, EXIT
                     If Get_List_Itemdata(LST_SHAPE) <> 0 Then Exit Sub
 
-                    ' Ck_Shared_Form(83) decides the action: 0 does nothing, 2 registers this form
-                    ' through Set_Shared_Form, and any other value copies the shared fields into
-                    ' the controls.
-                    Select Case (Ck_Shared_Form(83))
+                    ' Ck_Shared_Form(FORMNO) decides the action: 0 does nothing, 2 registers this
+                    ' form through Set_Shared_Form, and any other value copies the shared fields
+                    ' into the controls.
+                    Select Case (Ck_Shared_Form(FORMNO))
                         Case 0
 
                         Case 2
