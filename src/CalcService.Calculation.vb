@@ -17,7 +17,7 @@ Partial Friend Class CalcService
         InsufCompPDwn = -14
         NoLdCalc = -15
         ErrorLdCalc = -16
-        NoLdIter = -17
+        LoadOverCapacity = -17
     End Enum
 
     ''' <summary>
@@ -454,7 +454,7 @@ Partial Friend Class CalcService
                 MsgBox("Error Calculating Load Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 GoTo CLEANUP
 
-            Case CalcERRs.NoLdIter
+            Case CalcERRs.LoadOverCapacity
                 MsgBox("Error Calculating Service Line Value - Excessive Load Compared To Capacity.", MsgBoxStyle.Critical, "LantaNia Error...")
                 GoTo CLEANUP
 
