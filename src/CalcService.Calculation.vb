@@ -11,7 +11,7 @@ Partial Friend Class CalcService
     ''' inlet is not above its outlet).
     ''' </summary>
     Enum CalcERRs As Short
-        InsufftPDwn = -11
+        InsufTapPDwn = -11
         InsufEfvPDwn = -12
         InsufPipePDwn = -13
         InsufCompPDwn = -14
@@ -431,7 +431,7 @@ Partial Friend Class CalcService
                 MsgBox("Error Calculating Riser/Termination Pressure/Flow Rate Values.", MsgBoxStyle.Critical, "LantaNia Error...")
                 GoTo CLEANUP
 
-            Case CalcERRs.InsufftPDwn
+            Case CalcERRs.InsufTapPDwn
                 MsgBox("Insufficient Pressure Downstream Of The Tap.", MsgBoxStyle.Critical, "LantaNia Error...")
                 GoTo CLEANUP
             Case CalcERRs.InsufEfvPDwn
