@@ -39,7 +39,7 @@ Partial Friend Class CalcService
                 ' Each forward step stops as soon as a pressure is no longer positive, so the next
                 ' section never starts from a zero or negative inlet.
                 If EFV_IN <= 0 Then
-                    Calc_Service = -11
+                    Calc_Service = CalcERRs.InsufTapPDwn
                     Exit Select
                 End If
                 If D2 = 0 Then
@@ -51,7 +51,7 @@ Partial Friend Class CalcService
                     End If
                 End If
                 If EFV_OUT <= 0 Then
-                    Calc_Service = -12
+                    Calc_Service = CalcERRs.InsufEfvPDwn
                     Exit Select
                 End If
                 If D4 = 0 Then
@@ -85,7 +85,7 @@ Partial Friend Class CalcService
                 ' The solved section 3 is rejected unless its inlet pressure is strictly above its
                 ' outlet pressure.
                 If SL_IN <= SL_OUT Then
-                    Calc_Service = -17
+                    Calc_Service = CalcERRs.LoadOverCapacity
                     Exit Select
                 End If
 
@@ -140,7 +140,7 @@ Partial Friend Class CalcService
                     End If
                 End If
                 If EFV_IN <= 0 Then
-                    Calc_Service = -11
+                    Calc_Service = CalcERRs.InsufTapPDwn
                     Exit Select
                 End If
 
@@ -153,7 +153,7 @@ Partial Friend Class CalcService
                     End If
                 End If
                 If EFV_OUT <= 0 Then
-                    Calc_Service = -12
+                    Calc_Service = CalcERRs.InsufEfvPDwn
                     Exit Select
                 End If
 
@@ -166,7 +166,7 @@ Partial Friend Class CalcService
                     End If
                 End If
                 If SL_IN <= 0 Then
-                    Calc_Service = -14
+                    Calc_Service = CalcERRs.InsufCompPDwn
                     Exit Select
                 End If
 
@@ -175,7 +175,7 @@ Partial Friend Class CalcService
                     Exit Select
                 End If
                 If SL_OUT <= 0 Then
-                    Calc_Service = -13
+                    Calc_Service = CalcERRs.InsufPipePDwn
                     Exit Select
                 End If
 
@@ -192,14 +192,14 @@ Partial Friend Class CalcService
                 ' Gives the flow that section 3 alone carries across the full P1 to P2 drop. This
                 ' is the upper end of the first search range.
                 If Calc_Pipe(EQ, "Q", D3, L3, E3, R3, QMAX, P1, P2, Z1, Z2, pb, tb, TF, sg, mu, cpcv, P1A, P2A, ZF, 0, 0, 0, 0, 0, Nothing) Then
-                    Calc_Service = -15
+                    Calc_Service = CalcERRs.NoLdCalc
                     Exit Select
                 End If
                 ITER = 0
                 QLOW = 0
                 ' Preset, so that running the step size below Q_TOL without a match reports -16. A
                 ' match overwrites it with 0.
-                Calc_Service = -16
+                Calc_Service = CalcERRs.ErrorLdCalc
                 Do
                     ITER = ITER + 1
                     ' Each pass splits the current range into ten steps. For example, with QMAX
