@@ -249,11 +249,11 @@ L3:     Set_App_Wait(CShort(0))
 		If CANCEL_OK Then Exit Sub
 		If PREF(2) = False Then Exit Sub
 
-		SHARED_FORMNO = 53
+		SHARED_FORMNO = FORMNO
 		SHARED_FORM = CType(Me, System.Windows.Forms.Form)
 
-		' Clear_Share is given this form's STYLE from APPFORM(53), which CalcTap_Load set to 1.
-		Clear_Share(APPFORM(53).STYLE)
+		' Clear_Share is given this form's STYLE from APPFORM(FORMNO), which CalcTap_Load set to 1.
+		Clear_Share(APPFORM(FORMNO).STYLE)
 
 		' Only raw text and unit names are shared, not converted values; diameter, pressure drop
 		' and shape factor are left out.
@@ -289,10 +289,10 @@ L3:     Set_App_Wait(CShort(0))
 		' the plain caption.
 		CMD_CALC.Text = "*** Ca&lculate ***"
 
-		Place_Form(Me, 53, 0.5, 0.5, 1, False)
+		Place_Form(Me, FORMNO, 0.5, 0.5, 1, False)
 
 		Enable_Help_CMD(Me.Name, CMD_HELP)
-		APPFORM(53).STYLE = 1
+		APPFORM(FORMNO).STYLE = 1
 
 
 		Make_List_Units(UNIT_LST_DUS, "DUS", True)
@@ -325,7 +325,7 @@ L3:     Set_App_Wait(CShort(0))
 
     ''' <summary>
     ''' On the first paint only, and only when PREF(2) is on, fills the inputs from SHARED_PIPE_DATA
-    ''' according to Ck_Shared_Form(53). A result of 0 leaves the form alone, 2 hands it to
+    ''' according to Ck_Shared_Form(FORMNO). A result of 0 leaves the form alone, 2 hands it to
     ''' Set_Shared_Form, and any other value copies the shared fields.
     ''' </summary>
     Private Sub CalcTap_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -335,7 +335,7 @@ L3:     Set_App_Wait(CShort(0))
 
                 If PREF(2) <> 0 Then
 
-                    Select Case Ck_Shared_Form(53)
+                    Select Case Ck_Shared_Form(FORMNO)
 
                         Case 0
                         Case 2 : Set_Shared_Form(Me)
@@ -399,7 +399,7 @@ L3:     Set_App_Wait(CShort(0))
 			FILE = FRM_INI_PATH & Me.Name & ".ini"
 			Save_Data(FILE)
 		End If
-		Save_Form(Me, 53, 0, 1)
+		Save_Form(Me, FORMNO, 0, 1)
 		' Releases the BASE_BLOCK set in CalcTap_Load.
 		BASE_BLOCK = 0
 	End Sub
@@ -1212,7 +1212,7 @@ LOAD_ERR:
     ''' </summary>
     Const VER_NO As String = "GC61_TAP"
     ''' <summary>
-    ''' Matches the literal 53 used for APPFORM, Place_Form, Save_Form and the shared data.
+    ''' This form's number for APPFORM, Place_Form, Save_Form and the shared data.
     ''' </summary>
     Const FORMNO As Short = 53
 	Const FORM_TITLE As String = "Pipe Tap Values"
