@@ -98,12 +98,12 @@ Partial Friend Class CalcAnode
         FORM_LOADING = 1
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
-        ' Index 108 is this form's slot, shared with APPFORM below and with Save_Form on close.
-        Call Place_Form(Me, 108, 0.5, 0.5, 1, 0)
+        ' FORMNO is this form's slot, shared with APPFORM below and with Save_Form on close.
+        Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Call Enable_Help_CMD((Me.Name), CMD_HELP)
 
-        APPFORM(108).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
 
         ' The anode count list is filled from the "1TO10" set.
@@ -162,7 +162,7 @@ Partial Friend Class CalcAnode
         If CANCEL_OK = 0 Then
             Save_Data((FRM_INI_PATH & Me.Name & ".ini"))
         End If
-        Call Save_Form(Me, 108, 0, 1)
+        Call Save_Form(Me, FORMNO, 0, 1)
 
     End Sub
     Sub Save_Data(ByRef FILE As String)
