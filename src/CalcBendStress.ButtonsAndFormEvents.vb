@@ -407,7 +407,7 @@ Partial Friend Class CalcBendStress
     ''' <summary>
     ''' Copies this form's inputs into SHARED_PIPE_DATA each time the form loses activation, so
     ''' another form can load them. It is skipped after Cancel and when PREF(2) is 0. Values and
-    ''' unit names are copied as text, form number 19 marks the source, and Clear_Share runs before
+    ''' unit names are copied as text, FORMNO marks the source, and Clear_Share runs before
     ''' any field is written.
     ''' </summary>
     Private Sub CalcBendStress_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
@@ -416,9 +416,9 @@ Partial Friend Class CalcBendStress
         If CANCEL_OK <> 0 Then Exit Sub
         If PREF(2) = 0 Then Exit Sub
 
-        SHARED_FORMNO = 19
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        Clear_Share(APPFORM(19).STYLE)
+        Clear_Share(APPFORM(FORMNO).STYLE)
         With SHARED_PIPE_DATA
             .CODE = DAT_LST_OD.Text
             .THICK = DAT_THICK.Text
@@ -448,13 +448,13 @@ Partial Friend Class CalcBendStress
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        ' Place_Form runs before APPFORM(19).STYLE is set, and lists and decimal formats are all
+        ' Place_Form runs before APPFORM(FORMNO).STYLE is set, and lists and decimal formats are all
         ' set up before Form_Initialize reads the ini settings.
-        Place_Form(Me, 19, 0.5F, 0.5F, 1, 0)
+        Place_Form(Me, FORMNO, 0.5F, 0.5F, 1, 0)
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
         'IMPORTANT: SET FORM PROPERTY SO CALC HEIGHT IS MAINTAINED ON SMALLER SCREEN RESOLUTION - 600 X 800
-        APPFORM(19).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
 
         'ADD ALL ENTRIES TO THE CLOCULATION LISTS
@@ -534,10 +534,10 @@ Partial Friend Class CalcBendStress
             'CHECK FOR SHARED DATA
             If PREF(2) Then
 
-                ' Ck_Shared_Form(19) returns 0 when there is nothing to take, and 2 to copy the
+                ' Ck_Shared_Form(FORMNO) returns 0 when there is nothing to take, and 2 to copy the
                 ' whole shared form through Set_Shared_Form. Any other value means pipe data is
                 ' taken field by field, each only when its shared text is not empty.
-                Select Case Ck_Shared_Form(19)
+                Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2
                         Set_Shared_Form(Me)
@@ -609,7 +609,7 @@ Partial Friend Class CalcBendStress
             SAVE_FILE = FRM_INI_PATH & Me.Name & ".ini"
             Save_Data(SAVE_FILE)
         End If
-        Save_Form(Me, 19, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
 
 
     End Sub
