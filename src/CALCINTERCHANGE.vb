@@ -335,11 +335,10 @@ Friend Class CalcInterchange
         ' The asterisks mark results as missing or stale until Calculate succeeds.
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        ' 113 is the same number as FORMNO, used again for APPFORM below.
-        Call Place_Form(Me, 113, 0.5!, 0.5!, 1, 0)
+        Call Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
         Call FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
 
-        APPFORM(113).STYLE = 9
+        APPFORM(FORMNO).STYLE = 9
 
         Call FNCT_LIST.Make_List_Units(UNIT_LST_HVUS_A, "HVUS", -1)
         Call FNCT_LIST.Make_List_Units(UNIT_LST_HVUS_S, "HVUS", -1)
