@@ -408,7 +408,7 @@ Partial Friend Class CalcBuoyancy
             FORM_LOADING = 1
             CALC_DONE = 0
             CMD_CALC.Text = "*** Ca&lculate ***"
-            Call FNCT_FORMS.Place_Form(Me, 15, 0.5, 0.5, 1, 0)
+            Call FNCT_FORMS.Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
             Call FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
             FNCT_FORMS.APPFORM(FORMNO).STYLE = 1
             Call Make_List_Prop(DAT_LST_OD, "PIPE", True)
@@ -502,7 +502,7 @@ Partial Friend Class CalcBuoyancy
             If CANCEL_OK = 0 Then
                 Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
             End If
-            Call FNCT_FORMS.Save_Form(Me, 15, 0, 1)
+            Call FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
         End Sub
 
         ''' <summary>
