@@ -144,7 +144,7 @@ Partial Friend Class CalcCompressor
         ' same text whenever an input changes. The & makes L the button's access key.
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        Place_Form(Me, 51, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
@@ -196,7 +196,7 @@ Partial Friend Class CalcCompressor
     ''' </summary>
     Private Sub CalcCompressor_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If CANCEL_OK = False Then Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-        Save_Form(Me, 51, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
         BASE_BLOCK = False
     End Sub
 
