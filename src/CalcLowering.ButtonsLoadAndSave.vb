@@ -519,14 +519,14 @@ Partial Friend Class CalcLowering
         CMD_CALC.Text = "*** Ca&lculate ***"
 
         'Set Start Position For Form
-        Place_Form(Me, 116, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
         'Check if Help Provider is Available
         Enable_Help_CMD(Me.Name, CMD_HELP)
 
         'Set Application Form To Show Without Notes Button
 
-        APPFORM(116).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         'Set Number of Decimal Places
         DEC(33).FORMAT_STR = Set_Dec(0)
@@ -645,9 +645,9 @@ Partial Friend Class CalcLowering
 
         End If
 
-        ' Save_Form runs on every close, including a cancel, with the same index 116 that Load
+        ' Save_Form runs on every close, including a cancel, with the same FORMNO that Load
         ' uses.
-        Save_Form(Me, 116, TB.SelectedIndex, 1)
+        Save_Form(Me, FORMNO, TB.SelectedIndex, 1)
 
     End Sub
 
