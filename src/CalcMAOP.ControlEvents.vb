@@ -816,9 +816,9 @@ Partial Friend Class CalcMAOP
 	Private Sub CalcMAOP_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 		If CANCEL_OK Then Exit Sub
 		If PREF(2) = NO Then Exit Sub
-		SHARED_FORMNO = 77
+		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
-		Call Clear_Share(APPFORM(77).STYLE)
+		Call Clear_Share(APPFORM(FORMNO).STYLE)
 		With SHARED_PIPE_DATA
 			' OD data is shared only while the OD list is visible. Wall thickness is always left
 			' blank because this form has no thickness input.
@@ -847,12 +847,11 @@ Partial Friend Class CalcMAOP
 		CALC_DONE = 0
 		CMD_CALC.Text = "*** Ca&lculate ***"
 		
-		Call Place_Form(Me, 77, 0.5, 0.5, 1, 0)
+		Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 		Call Enable_Help_CMD(Me.Name, CMD_HELP)
 		
-		' The same form number, 77, identifies this form in Place_Form, the APPFORM table and
-		' SHARED_FORMNO, so these entries must stay in step.
-		APPFORM(77).STYLE = 1
+		' FORMNO identifies this form in Place_Form, the APPFORM table and SHARED_FORMNO.
+		APPFORM(FORMNO).STYLE = 1
 		
 		Call Make_List_Units(UNIT_LST_DUS, "DUS", -1)
 		Call Make_List_Units(UNIT_LST_PUS5, "PUS", -1)

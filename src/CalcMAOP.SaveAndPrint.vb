@@ -3,14 +3,14 @@ Partial Friend Class CalcMAOP
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs setup once, on the first paint. If PREF(2) is set, it consults Ck_Shared_Form(77): 0
+    ''' Runs setup once, on the first paint. If PREF(2) is set, it consults Ck_Shared_Form(FORMNO): 0
     ''' does nothing, 2 pushes this form to the shared data, and anything else pulls the material,
     ''' diameter and design pressure from SHARED_PIPE_DATA.
     ''' </summary>
     Private Sub CalcMAOP_Paint(eventSender As Object, eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If FIRST_PAINT <> False Then
             If PREF(2) Then
-                Select Case Ck_Shared_Form(77)
+                Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2 : Set_Shared_Form(Me)
                     Case Else
@@ -50,9 +50,9 @@ Partial Friend Class CalcMAOP
     End Sub
 
     Private Sub CalcMAOP_FormClosed(eventSender As Object, eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' The save is skipped when CANCEL_OK is nonzero, but Save_Form(Me, 77, 0, 1) always runs.
+        ' The save is skipped when CANCEL_OK is nonzero, but Save_Form(Me, FORMNO, 0, 1) always runs.
         If CANCEL_OK = False Then Call Save_Data(FRM_INI_PATH & Me.Name & ".ini")
-        Call Save_Form(Me, 77, 0, 1)
+        Call Save_Form(Me, FORMNO, 0, 1)
     End Sub
 
     ''' <summary>
