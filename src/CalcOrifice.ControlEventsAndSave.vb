@@ -306,7 +306,7 @@ Partial Friend Class CalcOrifice
 
   ''' <summary>
   ''' When the form loses focus, its entered values are published to SHARED_METER_DATA for the other
-  ''' calculation forms. Form number 4 and this instance are recorded as the source, and Clear_Share
+  ''' calculation forms. FORMNO and this instance are recorded as the source, and Clear_Share
   ''' uses the style set in Load. Nothing is shared when PREF(2) is zero.
   ''' </summary>
   Private Sub CalcOrifice_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
@@ -314,9 +314,9 @@ Partial Friend Class CalcOrifice
     If CANCEL_OK Then Exit Sub
     If PREF(2) = 0 Then Exit Sub
 
-    SHARED_FORMNO = 4
+    SHARED_FORMNO = FORMNO
     SHARED_FORM = Me
-    Clear_Share(APPFORM(4).STYLE)
+    Clear_Share(APPFORM(FORMNO).STYLE)
 
     With SHARED_METER_DATA
       .CODE = DAT_LST_TUBE.Text
@@ -383,12 +383,12 @@ Partial Friend Class CalcOrifice
     CALC_DONE = False
     CMD_CALC.Text = "*** Ca&lculate ***"
 
-    Place_Form(Me, 4, 0.5, 0.5, 1, 0)
+    Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
     Enable_Help_CMD(Name, CMD_HELP)
 
     ' Clear_Share reads this style in Deactivate.
-    APPFORM(4).STYLE = 5
+    APPFORM(FORMNO).STYLE = 5
 
     Make_List_Prop(DAT_LST_TUBE, "PIPE", -1)
     Make_List_Units(UNIT_LST_DUS, "DUS", -1)
@@ -426,7 +426,7 @@ Partial Friend Class CalcOrifice
   End Sub
 
   ''' <summary>
-  ''' Only the first paint after Load does any work. Ck_Shared_Form(4) returning 0 means there is
+  ''' Only the first paint after Load does any work. Ck_Shared_Form(FORMNO) returning 0 means there is
   ''' nothing to import, and 2 hands the import to Set_Shared_Form. Any other result copies
   ''' SHARED_METER_DATA field by field. Every exit clears CHANGED, so imported values do not count
   ''' as user edits.
@@ -444,7 +444,7 @@ Partial Friend Class CalcOrifice
       Exit Sub
     End If
 
-    Select Case Ck_Shared_Form(4)
+    Select Case Ck_Shared_Form(FORMNO)
 
       Case Is = 0
         FIRST_PAINT = False
@@ -546,7 +546,7 @@ Partial Friend Class CalcOrifice
       Save_Data(FRM_INI_PATH & Me.Name & ".ini")
     End If
 
-    Save_Form(Me, 4, 0, 1)
+    Save_Form(Me, FORMNO, 0, 1)
 
     BASE_BLOCK = 0
 
