@@ -378,16 +378,16 @@ Partial Friend Class CalcPDesign
         If KeyAscii = System.Windows.Forms.Keys.Return Then CK_Calc()
     End Sub
     ''' <summary>
-    ''' Leaving the form publishes its pipe and pressure values under form number 17, unless it is
+    ''' Leaving the form publishes its pipe and pressure values under FORMNO, unless it is
     ''' being cancelled or PREF(2) is off. When the diameter caption contains "Ratio", the code,
     ''' thickness and unit are not written, so they stay as Clear_Share left them.
     ''' </summary>
     Private Sub CalcPDesign_Deactivate(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK <> 0 Then Exit Sub
         If PREF(2) = 0 Then Exit Sub
-        SHARED_FORMNO = 17
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
-        Clear_Share(APPFORM(17).STYLE)
+        Clear_Share(APPFORM(FORMNO).STYLE)
         With SHARED_PIPE_DATA
             If InStr(1, CALC_LBL_OD.Text, "Ratio") = 0 Then
                 .CODE = DAT_LST_OD.Text
@@ -407,9 +407,9 @@ Partial Friend Class CalcPDesign
         FORM_LOADING = 1
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
-        Place_Form(Me, 17, 0.5, 0.5, 1, 0)
+        Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Enable_Help_CMD(Me.Name, CMD_HELP)
-        APPFORM(17).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
         Make_List_Units(UNIT_LST_DUS, "DUS", -1)
         Make_List_Units(UNIT_LST_PUS, "PUS", -1)
         Make_List_Units(UNIT_LST_DPUS, "PUS", -1)
@@ -442,7 +442,7 @@ Partial Friend Class CalcPDesign
         If PREF(2) Then
             ' A result of 0 imports nothing and 2 calls Set_Shared_Form. Any other result copies
             ' the shared pipe and pressure values into the fields.
-            Select Case Ck_Shared_Form(17)
+            Select Case Ck_Shared_Form(FORMNO)
                 Case Is = 0
                 Case Is = 2
                     Set_Shared_Form(Me)
@@ -482,6 +482,6 @@ EXIT_SUB:
         ' form was not cancelled, while Save_Form runs on every close.
         FILE_NAME = FRM_INI_PATH & Me.Name & ".ini"
         If CANCEL_OK = 0 Then Save_Data(FILE_NAME)
-        Save_Form(Me, 17, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
     End Sub
 End Class
