@@ -514,7 +514,7 @@ Friend Class CalcPFactor
 		
 		CMD_CALC.Text = "*** Ca&lculate ***"
 		
-		Place_Form(Me, 5, 0.5, 0.5, 1, 0)
+		Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
 		FNCT_HELP.Enable_Help_CMD(Me.Name, CMD_HELP)
 
