@@ -303,7 +303,7 @@ Friend Class CalcPId
         ' removes the stars.
         Me.CMD_CALC.Text = "*** Ca&lculate ***"
 
-        Call Place_Form(Me, 72, 0.5, 0.5, 1, 0)
+        Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
         Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
         FNCT_FORMS.APPFORM(FORMNO).STYLE = 1
