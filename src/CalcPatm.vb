@@ -70,8 +70,8 @@ Friend Class CalcPatm
     ''' </summary>
     Const VER_NO = "GC60_ATM"
     ''' <summary>
-    ''' FORMNO is passed to Save_Form on close, while Load and Calculate use the literal 13 for
-    ''' Place_Form, APPFORM and calc_table_idx, so these values must be kept equal by hand.
+    ''' This form's number for Place_Form, APPFORM and Save_Form. The 13 that Calculate puts in
+    ''' calc_table_idx is CalcTable's atmospheric pressure table (CALC_TABLE_PATM), not this.
     ''' </summary>
     Const FORMNO As Short = 13
     Const FORM_TITLE = "Atmospheric Pressure"
@@ -245,8 +245,8 @@ Friend Class CalcPatm
         FORM_LOADING = 1
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
-        Call Place_Form(Me, 13, 0.5, 0.5, 1, 0)
-        APPFORM(13).STYLE = 9
+        Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
+        APPFORM(FORMNO).STYLE = 9
         Call Enable_Help_CMD(Me.Name, CMD_HELP)
         Call Make_List_Units(UNIT_LST_ZUS, "LUS", -1)
         Call Make_List_Units(UNIT_LST_PUS, "PUS_ABS", -1)
@@ -453,7 +453,7 @@ Friend Class CalcPatm
         '-----------------------------------------
         Select Case calc_type
             ' Table mode passes the method id, its text, the calculated item (as a string) and
-            ' form number 13 through shared globals, then opens a new CalcTable. CALC_DONE is left
+            ' table index 13 through shared globals, then opens a new CalcTable. CALC_DONE is left
             ' unchanged on this path.
             Case 1
                 calc_tbl_calc_method = LST_SEL
