@@ -116,8 +116,7 @@ Friend Class CalcVelocity
 
     Const VER_NO As String = "GC61_VEL"
     ''' <summary>
-    ''' Same value as the literal 74 passed to the placement, sharing and settings calls in this
-    ''' class.
+    ''' This form's number, passed to the placement, sharing and settings calls in this class.
     ''' </summary>
     Const FORMNO As Short = 74
     Const FORM_TITLE As String = "Velocity"
@@ -985,12 +984,12 @@ L6:
         If CANCEL_OK Then Exit Sub
         If FNCT_GLOBAL.PREF(2) = False Then Exit Sub
 
-        SHARED_FORMNO = 74 'SET CURRENT FORM NUMBER
+        SHARED_FORMNO = FORMNO 'SET CURRENT FORM NUMBER
         SHARED_FORM = Me 'LOAD FORM NAME
 
         'SET CLEAR VARIABLES
 
-        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(74).STYLE)
+        FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)
 
         'SET VARIABLES
 
@@ -1032,13 +1031,13 @@ L6:
         CALC_DONE = 0
         CMD_CALC.Text = "*** Ca&lculate ***"
 
-        Place_Form(Me, 74, 0.5!, 0.5!, 1, 0)
+        Place_Form(Me, FORMNO, 0.5!, 0.5!, 1, 0)
 
         Enable_Help_CMD(Name, CMD_HELP)
 
         'ENABLE THE HINTS CONTROL
 
-        APPFORM(74).STYLE = 1
+        APPFORM(FORMNO).STYLE = 1
 
         'SET DEFAULT UNITS
 
@@ -1100,7 +1099,7 @@ L6:
 
                 ' Result 0 skips sharing, 2 means this form started the share and registers
                 ' itself, and any other result copies the shared values in.
-                Select Case FNCT_SHARED.Ck_Shared_Form(74)
+                Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
 
                     'SKIP SHARED VARIABLES
 
@@ -1189,7 +1188,7 @@ L6:
 
         End If
 
-        Save_Form(Me, 74, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
 
     End Sub
 
