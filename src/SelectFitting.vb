@@ -99,16 +99,16 @@ Friend Class SelectFitting
 
     Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
-    Call Place_Form(Me, 89, 0.5, 0.5, 1, 0)
+    Call Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 
     ' This restores the tab index that Save_Form receives when the form closes.
-    TB.SelectedIndex = APPFORM(89).TAB_IDX
+    TB.SelectedIndex = APPFORM(FORMNO).TAB_IDX
     Call Set_App_Wait(0)
 
   End Sub
 
   Private Sub SelectFitting_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-    Save_Form(Me, 89, TB.SelectedIndex, 1)
+    Save_Form(Me, FORMNO, TB.SelectedIndex, 1)
   End Sub
 
   Private Sub FULL_LIST_KeyPress(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles FULL_LIST.KeyPress
