@@ -338,8 +338,8 @@ Partial Friend Class ViewProp
 			DFLT_TOP = ((.Height - DFLT_H) * 0.5) - (WIN_MENU * 2)
 		End With
 		
-		' FormClosed passes the same 40 to Save_Form.
-		Place_Form(Me, 40, 0.5, 0.5, 1, 1)
+		' FormClosed passes the same FORM_NO to Save_Form.
+		Place_Form(Me, FORM_NO, 0.5, 0.5, 1, 1)
 		
 		Make_Header()
 		
@@ -395,12 +395,12 @@ Partial Friend Class ViewProp
 	
 	''' <summary>
 	''' Resets SEARCH_REC, calls Set_Columns for the current table with 2, and saves the form under
-	''' the same 40 that Load passed to Place_Form.
+	''' the same FORM_NO that Load passed to Place_Form.
 	''' </summary>
 	Private Sub ViewProp_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 		SEARCH_REC = 0
 		Set_Columns(TBL_IDX, 2)
-		Save_Form(Me, 40, 0, 1)
+		Save_Form(Me, FORM_NO, 0, 1)
 	End Sub
 	
 	''' <summary>
