@@ -27,7 +27,7 @@ Partial Friend Class CalcOrifice
     Private Sub Calculate(ByRef calc_type As Short)
         Dim d, dat_sched, dat_schedb, d20 As Single
         Dim q As Double
-        Dim zs, pb, rb, sg, t, cv_max, z As Single
+        Dim zs, pb, rb, sg, mu, cpcv, hv As Single
         Dim patm_method, z_method As Short
         Dim prp As String
         Dim calc_items As String
@@ -91,9 +91,9 @@ Partial Friend Class CalcOrifice
         ' as a pressure below when patm_method is 11.
         patm_val = z_value * FNCT_CALCFACT.Calc_Fact("LUS", z_units, 0)
 
-        ' Besides testing the result, this call fills pb, rb, sg, t, cv_max, z, prp and both
+        ' Besides testing the result, this call fills pb, rb, sg, mu, cpcv, hv, prp and both
         ' method codes. A negative result sends focus to the base-conditions button.
-        If FNCT_GP.Get_GP_Calc_Values(GP, pb, rb, sg, t, cv_max, z, prp, patm_method, z_method, 0) < 0 Then
+        If FNCT_GP.Get_GP_Calc_Values(GP, pb, rb, sg, mu, cpcv, hv, prp, patm_method, z_method, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox((calc_msg & ".."), MsgBoxStyle.Critical, "LantaNia Error...") : CMD_BASE.Focus() : Exit Sub
         End If
@@ -185,12 +185,12 @@ Partial Friend Class CalcOrifice
                 calc_tbl_tf = tf
                 calc_tbl_sg = sg
                 calc_tbl_sg_real = GP.SG_REAL
-                calc_tbl_mu = t
+                calc_tbl_mu = mu
                 calc_tbl_patm = PATM
                 calc_tbl_zb = ZB
                 calc_tbl_zf = ZF
                 calc_tbl_orf_zs = zs
-                calc_tbl_cpcv = cv_max
+                calc_tbl_cpcv = cpcv
                 calc_tbl_z_method = z_method
                 calc_tbl_prp = prp
                 calc_tbl_orf_tr_orf = tr_orf
@@ -217,7 +217,7 @@ Partial Friend Class CalcOrifice
                 ' Afterwards, orf_size, hw, q and DETAIL are read back as results. Code 0
                 ' continues; -1 and -2 end the run without a message; -3 also moves focus to the
                 ' base-conditions button.
-                Select Case FNCT_METER.Calc_Orifice(calc_method, CALC_ITEM, dpt_c, orf_size, d, IGNORED, orf_pres_tap, calc_items, hw, q, pm, pb, rb, tf, sg, GP.SG_REAL, t, PATM, ZB, ZF, zs, cv_max, z_method, prp, tr_orf, xp_orf, DETAIL, tr_tube, xp_tube, ROE, ROESTP, 1)
+                Select Case FNCT_METER.Calc_Orifice(calc_method, CALC_ITEM, dpt_c, orf_size, d, IGNORED, orf_pres_tap, calc_items, hw, q, pm, pb, rb, tf, sg, GP.SG_REAL, mu, PATM, ZB, ZF, zs, cpcv, z_method, prp, tr_orf, xp_orf, DETAIL, tr_tube, xp_tube, ROE, ROESTP, 1)
                     Case 0
                     Case -1 : Exit Sub
                     Case -2 : GoTo calc_exit
@@ -234,7 +234,7 @@ Partial Friend Class CalcOrifice
                 End If
                 ' Set_Calc_Color compares the velocity against this limit to choose the text
                 ' colour.
-                VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(cv_max, tf, sg, 0, 0)
+                VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(cpcv, tf, sg, 0, 0)
 
                 DAT_TUBE_VEL.ForeColor = System.Drawing.ColorTranslator.FromOle(FNCT_CALC.Set_Calc_Color(vel, VEL_LIMIT, 0))
                 ' Velocity is divided by the VELUS factor so it is shown in the selected unit with
@@ -251,7 +251,7 @@ Partial Friend Class CalcOrifice
                 Else
                     vel = 0
                 End If
-                VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(cv_max, tf, sg, 0, 0)
+                VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(cpcv, tf, sg, 0, 0)
 
                 DAT_ORF_VEL.ForeColor = System.Drawing.ColorTranslator.FromOle(FNCT_CALC.Set_Calc_Color(vel, VEL_LIMIT, 0))
                 DAT_ORF_VEL.Text = Format(vel / FNCT_CALCFACT.Calc_Fact("VELUS", vel_units, 0), FNCT_DEC.DEC(14).FORMAT_STR)
