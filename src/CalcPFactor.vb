@@ -94,7 +94,7 @@ Friend Class CalcPFactor
 		
 		Dim PRP As String
 		
-		Dim HV, SG, CPCV As Single
+		Dim CPCV, SG, HV As Single
 		Dim PA_METHOD, ZF_METHOD As Short
 		
 		PRP = ""
@@ -118,7 +118,7 @@ Friend Class CalcPFactor
 		VBF = FNCT_CVAL.CVal(DAT_VB.Text) * VBC
 		
 		'Get The Calculation Properties
-		If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, VISC, HV, CPCV, PRP, PA_METHOD, ZF_METHOD, 0) < 0 Then
+		If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, VISC, CPCV, HV, PRP, PA_METHOD, ZF_METHOD, 0) < 0 Then
 			MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
 			CMD_BASE.Focus()
 			Exit Sub
