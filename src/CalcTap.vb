@@ -19,7 +19,7 @@ Partial Friend Class CalcTap
 		Dim PIPE_TYPE, PIPE_ROUGH, PIPE_ID, PIPE_AREA As Single
 		Dim TAP_FLOW_REGIME As Short
 		Dim TAP_FLOW_RESULT As Single
-		Dim TH, TA, MW, KH, CPCV, HV As Single
+		Dim PB, TB, SG, MU, CPCV, HV As Single
 		Dim PA_METHOD, Z_METHOD As Short
 		Dim CODE As String = ""
 		Dim DUS_FACT, QFACT, P1FACT, EFACT, TAP_D As Single
@@ -28,7 +28,7 @@ Partial Friend Class CalcTap
 		Dim TUS, DUS, QUS, PUS, ZUS, EUS, VELUS As String
 		Dim TAP_Z, ZA, TAU As Single
 		Dim SHAPE_FACT As Single
-		Dim ERR_DES As String = ""
+		Dim PRP As String = ""
 		Dim TAP_VEL As Single
 		Dim PIPE_LEN As Single
 
@@ -73,7 +73,7 @@ Partial Friend Class CalcTap
 
 		' A negative return means GP could not supply the gas values, so the user is sent to the
 		' Base Conditions button.
-		If Get_GP_Calc_Values(GP, TH, TA, MW, KH, CPCV, HV, ERR_DES, PA_METHOD, Z_METHOD, 0) < 0 Then
+		If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP, PA_METHOD, Z_METHOD, 0) < 0 Then
 			MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 			CMD_BASE.Focus()
 			Exit Sub
@@ -146,7 +146,7 @@ Partial Friend Class CalcTap
 		End If
 
 		' Compressibility is evaluated at the inlet absolute pressure and the flowing temperature.
-		ZF = Calc_ZF(Z_METHOD, PATM_ACT, PATM, TH, TA, MW, TAU, ERR_DES, ROE, IGNORED, 0, 1)
+		ZF = Calc_ZF(Z_METHOD, PATM_ACT, PATM, PB, TB, SG, TAU, PRP, ROE, IGNORED, 0, 1)
 
 		' Zero means the method chosen in base conditions is not handled here, and the run stops;
 		' a negative value is a failed evaluation, replaced with 1 so the run can go on.
@@ -168,7 +168,7 @@ Partial Friend Class CalcTap
 			Case 6 : CODE = "E"
 		End Select
 
-		TAP_FLOW_RESULT = Eq_Bean(CODE, QACT, TAP_D, PATM_ACT, PATM_P, TA, TH, TAU, MW, CPCV, SHAPE_FACT)
+		TAP_FLOW_RESULT = Eq_Bean(CODE, QACT, TAP_D, PATM_ACT, PATM_P, TB, PB, TAU, SG, CPCV, SHAPE_FACT)
 
 		' A result of 1 marks critical flow and 0 sub-critical; -1 means the flow rate is above
 		' the critical value, and the jump to L2 skips every output.
@@ -182,8 +182,8 @@ Partial Friend Class CalcTap
 		' A zero diameter skips the velocity call and reports 0.
 		If TAP_D <> 0 Then
 			' The velocity uses the outlet pressure PATM_P, and Calc_Sonic_GPSA supplies a sonic
-			' value from CPCV, TAU and MW as the last argument.
-			TAP_VEL = Calc_Velocity(QACT, TAP_D, TH, PATM_P, TAU, TA, ZF, 1, Calc_Sonic_GPSA(CPCV, TAU, MW))
+			' value from CPCV, TAU and SG as the last argument.
+			TAP_VEL = Calc_Velocity(QACT, TAP_D, PB, PATM_P, TAU, TB, ZF, 1, Calc_Sonic_GPSA(CPCV, TAU, SG))
 		Else
 			TAP_VEL = 0
 		End If
@@ -195,7 +195,7 @@ Partial Friend Class CalcTap
 		' set.
 		If Find_D(LST_SIZE.Text, PIPE_TYPE, PIPE_ROUGH, PIPE_ID, PIPE_AREA, 0, 0) = False Then
 			MsgBox("Error Calculating Equivalent Length.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-		ElseIf Calc_Pipe(CShort(Get_List_Itemdata(LST_FLOWEQ)), "L", PIPE_ID, PIPE_LEN, SHAPE_FACT, PIPE_AREA, QACT, PATM_ACT, PATM_P, ZA, ZA, TH, TA, TAU, MW, KH, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+		ElseIf Calc_Pipe(CShort(Get_List_Itemdata(LST_FLOWEQ)), "L", PIPE_ID, PIPE_LEN, SHAPE_FACT, PIPE_AREA, QACT, PATM_ACT, PATM_P, ZA, ZA, PB, TB, TAU, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
 			MsgBox("Error Calculating Equivalent Length.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 		Else
 			' The length is converted out of internal units with the factor of UNIT_LST_LUS, not
@@ -209,7 +209,7 @@ Partial Friend Class CalcTap
 		End Select
 
 		' Set_Calc_Color compares TAP_VEL with VEL_LIMIT to choose the velocity text colour.
-		VEL_LIMIT = Calc_Velocity_Limit(CPCV, TAU, MW, 0, 0)
+		VEL_LIMIT = Calc_Velocity_Limit(CPCV, TAU, SG, 0, 0)
 		DAT_VEL.ForeColor = Set_VB_Color(Set_Calc_Color(TAP_VEL, VEL_LIMIT, 0))
 		DAT_VEL.Text = VB.Format(TAP_VEL / Calc_Fact("VELUS", VELUS, 0), Dec(14).FORMAT_STR)
 
