@@ -141,7 +141,7 @@ Friend Class CalcVelocity
 
         'LOCALS
         Dim WHAT_TO_CALC As String = "" 'CALCULATION VARIABLE
-        Dim D, KVIS, DVIS, VELMAX, PB, TB, SG, HV, CPCV, TP As Single 'VALUES
+        Dim D, KVIS, DVIS, VELMAX, PB, TB, SG, MU, CPCV, HV As Single 'VALUES
         Dim VEL, P, T, Z1, ZUSTOTAL, PFPC, SOS As Single 'VALUES
         Dim Q As Double 'VALUES
         Dim PUS_FACT, AUS_FACT, QUS_FACT, VEL_FACT As Single 'UNIT CONVERSION FACTORS
@@ -150,7 +150,7 @@ Friend Class CalcVelocity
         Dim PATM_METHOD, Z_METHOD As Short 'ATMOSPHERIC PRESSURE & COMPRESSIBILITY FACTOR METHODS
         Dim GPCOND, GPM As Short 'STATUS FLAGS
         Dim CALC_ERROR As Single 'CALCULATION STATUS
-        Dim REF1 As String = "" 'REFERENCE INTERNAL TABLE NUMBER VALUES
+        Dim PRP As String = "" 'PROPERTY FILE NAME
         Dim LSTCALC As String 'SIZE VALUE
         Dim DIA_AREA_CODE As Short 'PARAMETER BASED MODE VALUE
         Dim LOCAL_P1 As Single 'LOCAL PRESSURE VALUE
@@ -237,9 +237,9 @@ Friend Class CalcVelocity
         VEL_FACT = FNCT_CALCFACT.Calc_Fact("VELUS", VELUS, 0)
         VEL = FNCT_CVAL.CVal(DAT_VEL.Text) * VEL_FACT
 
-        ' Fills PB, TB, SG, HV, CPCV, TP, REF1 and both method codes from GP; a negative return
+        ' Fills PB, TB, SG, MU, CPCV, HV, PRP and both method codes from GP; a negative return
         ' means the base conditions are not usable.
-        GPCOND = FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, HV, CPCV, TP, REF1, PATM_METHOD, Z_METHOD, 0)
+        GPCOND = FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP, PATM_METHOD, Z_METHOD, 0)
 
         If GPCOND < 0 Then
 
@@ -425,7 +425,7 @@ CALC_Z_FACTOR_AGAIN:
 
             ' The base factor is taken at base pressure and base temperature: PB fills both
             ' pressure arguments and TB both temperature arguments.
-            ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PB, PATM, PB, TB, SG, TB, REF1, ROE, IGNORED, 0, 1)
+            ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PB, PATM, PB, TB, SG, TB, PRP, ROE, IGNORED, 0, 1)
 
             Select Case ZB
 
@@ -452,7 +452,7 @@ CALC_Z_FACTOR_AGAIN:
             Else
 
                 ' Flowing factor at the absolute flowing pressure and flowing temperature.
-                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PFPC, PATM, PB, TB, SG, T, REF1, ROE, IGNORED, 0, 1)
+                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PFPC, PATM, PB, TB, SG, T, PRP, ROE, IGNORED, 0, 1)
 
             End If
 
