@@ -441,13 +441,13 @@ Partial Friend Class CalcPDesign
                     ' The note depends on the CALC_ITEM field, not on CALC_METHOD. A value with no
                     ' Case here prints no note, and the comments still follow.
                     Select Case CALC_ITEM
-                        Case 0
+                        Case CalcSel.M_OD
                             Call Do_Print_Notes("The Outside Diameter value was calculated.", 0, PRINT_PG, 0)
-                        Case 1
+                        Case CalcSel.M_T
                             Call Do_Print_Notes("The Wall Thickness value was calculated.", 0, PRINT_PG, 0)
-                        Case 4
+                        Case CalcSel.M_S
                             Call Do_Print_Notes("The Hydrostatic Strength value was calculated.", 0, PRINT_PG, 0)
-                        Case 5
+                        Case CalcSel.M_P
                             Call Do_Print_Notes("The Design Pressure value was calculated.", 0, PRINT_PG, 0)
                     End Select
 
@@ -485,11 +485,11 @@ Partial Friend Class CalcPDesign
 
                 If CALC_DONE Then
                     Select Case CALC_ITEM
-                        Case 0
+                        Case CalcSel.M_OD
                             Call Do_Print_Notes("The Dimension Ratio value was calculated.", 0, PRINT_PG, 0)
-                        Case 4
+                        Case CalcSel.M_S
                             Call Do_Print_Notes("The Hydrostatic Strength value was calculated.", 0, PRINT_PG, 0)
-                        Case 5
+                        Case CalcSel.M_P
                             Call Do_Print_Notes("The Design Pressure value was calculated.", 0, PRINT_PG, 0)
                     End Select
 
@@ -524,11 +524,11 @@ Partial Friend Class CalcPDesign
 
                 If CALC_DONE Then
                     Select Case CALC_ITEM
-                        Case 0
+                        Case CalcSel.M_OD
                             Call Do_Print_Notes("The Dimension Ratio value was calculated.", 0, PRINT_PG, 0)
-                        Case 4
+                        Case CalcSel.M_S
                             Call Do_Print_Notes("The Hydrostatic Strength value was calculated.", 0, PRINT_PG, 0)
-                        Case 5
+                        Case CalcSel.M_P
                             Call Do_Print_Notes("The Design Pressure value was calculated.", 0, PRINT_PG, 0)
                     End Select
 

@@ -69,7 +69,7 @@ Partial Friend Class CalcPDesign
 
         ' Each check exempts the item being solved, because its box may be blank or hold a stale
         ' value until the result is written.
-        If (OD < 0) And (Not CALC_ITEM = 0) Then
+        If (OD < 0) And (Not CALC_ITEM = CalcSel.M_OD) Then
             MsgBox("Unacceptable Diameter Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_LST_OD.Focus()
             Exit Function

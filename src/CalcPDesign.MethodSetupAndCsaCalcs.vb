@@ -356,13 +356,13 @@ Partial Friend Class CalcPDesign
         ' Each positivity check is skipped for the item being solved, so that field may be empty
         ' or zero. Only the first failing check is reported, and its field gets the focus. The
         ' combined factor is always checked.
-        If OD <= 0 And CALC_ITEM <> 0 Then
+        If OD <= 0 And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Dimensional Ratio Value.", vbCritical, "LantaNia Error...")
             DAT_LST_OD.Focus()
-        ElseIf dp_u <= 0 And CALC_ITEM <> &H5 Then
+        ElseIf dp_u <= 0 And CALC_ITEM <> CalcSel.M_P Then
             MsgBox("Unacceptable Design Pressure Value.", vbCritical, "LantaNia Error...")
             DAT_DP.Focus()
-        ElseIf HDS_U <= 0 And CALC_ITEM <> &H4 Then
+        ElseIf HDS_U <= 0 And CALC_ITEM <> CalcSel.M_S Then
             MsgBox("Unacceptable " & CALC_LBL_HDS.Text & " Value.", vbCritical, "LantaNia Error...")
             DAT_HDS.Focus()
         ElseIf F_TF <= 0 Then
@@ -370,9 +370,9 @@ Partial Friend Class CalcPDesign
             DAT_LST_DF.Focus()
         Else
             Select Case CALC_ITEM
-                Case 0 : ITM_CALC = "DR"
-                Case 4 : ITM_CALC = "S"
-                Case 5 : ITM_CALC = "P"
+                Case CalcSel.M_OD : ITM_CALC = "DR"
+                Case CalcSel.M_S : ITM_CALC = "S"
+                Case CalcSel.M_P : ITM_CALC = "P"
                 Case Else
                     MsgBox("No Item Selected For Calculation.", vbCritical, "LantaNia Error...")
                     Exit Function
@@ -381,9 +381,9 @@ Partial Friend Class CalcPDesign
 
             ' Only the solved field is rewritten, so the user's other inputs stay as typed.
             Select Case CALC_ITEM
-                Case 0 : DAT_LST_OD.Text = Format(OD, DEC(1).FORMAT_STR)
-                Case 4 : DAT_HDS.Text = Format(HDS_U / K_HDS1, DEC(33).FORMAT_STR)
-                Case 5 : DAT_DP.Text = Format(dp_u / K_DP, DEC(10).FORMAT_STR)
+                Case CalcSel.M_OD : DAT_LST_OD.Text = Format(OD, DEC(1).FORMAT_STR)
+                Case CalcSel.M_S : DAT_HDS.Text = Format(HDS_U / K_HDS1, DEC(33).FORMAT_STR)
+                Case CalcSel.M_P : DAT_DP.Text = Format(dp_u / K_DP, DEC(10).FORMAT_STR)
             End Select
             Calculate_CSA_DR = 1
         End If
@@ -432,19 +432,19 @@ Partial Friend Class CalcPDesign
         End If
 
         ' This diameter check rejects zero and negative values.
-        If OD <= 0 And CALC_ITEM <> &H0 Then
+        If OD <= 0 And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Diameter Value.", vbCritical, "LantaNia Error...")
             DAT_LST_OD.Focus()
-        ElseIf dp_u <= 0 And CALC_ITEM <> 5 Then
+        ElseIf dp_u <= 0 And CALC_ITEM <> CalcSel.M_P Then
             MsgBox("Unacceptable Design Pressure Value.", vbCritical, "LantaNia Error...")
             DAT_DP.Focus()
-        ElseIf HDS_U <= 0 And CALC_ITEM <> &H4 Then
+        ElseIf HDS_U <= 0 And CALC_ITEM <> CalcSel.M_S Then
             MsgBox("Unacceptable " & CALC_LBL_HDS.Text & " Value.", vbCritical, "LantaNia Error...")
             DAT_HDS.Focus()
-        ElseIf THICK <= 0 And CALC_ITEM <> &H1 Then
+        ElseIf THICK <= 0 And CALC_ITEM <> CalcSel.M_T Then
             MsgBox("Unacceptable Wall Thickness Value.", vbCritical, "LantaNia Error...")
             DAT_THICK.Focus()
-        ElseIf 2 * THICK >= OD And CALC_ITEM <> &H1 And CALC_ITEM <> &H0 Then
+        ElseIf 2 * THICK >= OD And CALC_ITEM <> CalcSel.M_T And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Wall Thickness Value.", vbCritical, "LantaNia Error...")
             DAT_THICK.Focus()
         ElseIf T_DF <= 0 Then
@@ -452,10 +452,10 @@ Partial Friend Class CalcPDesign
             DAT_LST_DF.Focus()
         Else
             Select Case CALC_ITEM
-                Case 0 : ITM_CALC = "D"
-                Case 1 : ITM_CALC = "T"
-                Case &H4 : ITM_CALC = "S"
-                Case &H5 : ITM_CALC = "P"
+                Case CalcSel.M_OD : ITM_CALC = "D"
+                Case CalcSel.M_T : ITM_CALC = "T"
+                Case CalcSel.M_S : ITM_CALC = "S"
+                Case CalcSel.M_P : ITM_CALC = "P"
                 Case Else
                     MsgBox("No Item Selected For Calculation.", vbCritical, "LantaNia Error...")
                     Exit Function
@@ -463,10 +463,10 @@ Partial Friend Class CalcPDesign
             Call Calc_API_T(ITM_CALC, OD, THICK, HDS_U, dp_u, T_DF)
 
             Select Case CALC_ITEM
-                Case 0 : DAT_LST_OD.Text = Format(OD / UNIT_HDS, DEC(1).FORMAT_STR)
-                Case 1 : DAT_THICK.Text = Format(THICK / UNIT_HDS, DEC(1).FORMAT_STR)
-                Case 4 : DAT_HDS.Text = Format(HDS_U / K_HDS1, DEC(33).FORMAT_STR)
-                Case 5 : DAT_DP.Text = Format(dp_u / K_DP, DEC(10).FORMAT_STR)
+                Case CalcSel.M_OD : DAT_LST_OD.Text = Format(OD / UNIT_HDS, DEC(1).FORMAT_STR)
+                Case CalcSel.M_T : DAT_THICK.Text = Format(THICK / UNIT_HDS, DEC(1).FORMAT_STR)
+                Case CalcSel.M_S : DAT_HDS.Text = Format(HDS_U / K_HDS1, DEC(33).FORMAT_STR)
+                Case CalcSel.M_P : DAT_DP.Text = Format(dp_u / K_DP, DEC(10).FORMAT_STR)
             End Select
             Calculate_CSA_WT = 1
         End If
@@ -486,8 +486,8 @@ Partial Friend Class CalcPDesign
     ''' </summary>
     Sub Set_Wall_T()
         Select Case CALC_ITEM
-            Case 1 '  do nothing
-            Case 0 : Call Set_Calc(DAT_THICK, 0, 0, TT)
+            Case CalcSel.M_T '  do nothing
+            Case CalcSel.M_OD : Call Set_Calc(DAT_THICK, 0, 0, TT)
             Case Else : Call Set_Dat_Lst_OD(DAT_LST_OD.Text, UNIT_LST_DUS.Text, DAT_THICK, TT)
         End Select
     End Sub

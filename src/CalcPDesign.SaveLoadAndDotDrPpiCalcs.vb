@@ -30,11 +30,11 @@ Partial Class CalcPDesign
         ' an output. Solving for strength (4) turns off strength selection. Any other code leaves
         ' all three buttons on.
         Select Case CALC_ITEM
-            Case 0
+            Case CalcSel.M_OD
                 CMD_SEL_PIPE.Enabled = False
                 CMD_INFO.Enabled = False
                 CMD_SEL_HDS.Enabled = True
-            Case 4
+            Case CalcSel.M_S
                 CMD_SEL_PIPE.Enabled = True
                 CMD_INFO.Enabled = True
                 CMD_SEL_HDS.Enabled = False
@@ -138,10 +138,10 @@ SaveErr:
             Case 1
                 Calc_Click(CALC_LBL_THICK, DAT_THICK)
             Case 2
-                CALC_ITEM = 4
+                CALC_ITEM = CalcSel.M_S
                 Calc_Click(CALC_LBL_HDS, DAT_HDS)
             Case 3
-                CALC_ITEM = 5
+                CALC_ITEM = CalcSel.M_P
                 Calc_Click(CALC_LBL_DP, DAT_DP)
         End Select
         LOCAL_TITLE = LineInput(I)
@@ -215,13 +215,13 @@ SaveErr:
         Set_List(UNIT_LST_DPUS, TMP_STR)
         Input(I, CALC_ITEM)
         Select Case CALC_ITEM
-            Case 0
+            Case CalcSel.M_OD
                 Calc_Click(CALC_LBL_OD, DAT_LST_OD)
-            Case 1
+            Case CalcSel.M_T
                 Calc_Click(CALC_LBL_THICK, DAT_THICK)
-            Case 4
+            Case CalcSel.M_S
                 Calc_Click(CALC_LBL_HDS, DAT_HDS)
-            Case 5
+            Case CalcSel.M_P
                 Calc_Click(CALC_LBL_DP, DAT_DP)
         End Select
         LOCAL_TITLE = LineInput(I)
@@ -258,25 +258,25 @@ SaveErr:
         DRv = CSng(CVal(DAT_LST_DF.Text))
         ' Each check skips the item being solved, since that field may be empty. The ElseIf chain
         ' reports only the first bad input.
-        If OD <= 0 And CALC_ITEM <> 0 Then
+        If OD <= 0 And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Dimensional Ratio Value.", vbOKOnly + vbCritical, "LantaNia Error...")
             DAT_LST_OD.Focus()
             Exit Function
-        ElseIf P <= 0 And CALC_ITEM <> 5 Then
+        ElseIf P <= 0 And CALC_ITEM <> CalcSel.M_P Then
             MsgBox("Unacceptable Design Pressure Value.", vbOKOnly + vbCritical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Function
-        ElseIf S <= 0 And CALC_ITEM <> 4 Then
+        ElseIf S <= 0 And CALC_ITEM <> CalcSel.M_S Then
             MsgBox("Unacceptable Hydrostatic Design Basis Value.", vbOKOnly + vbCritical, "LantaNia Error...")
             DAT_HDS.Focus()
             Exit Function
         End If
         Select Case CALC_ITEM
-            Case 0
+            Case CalcSel.M_OD
                 D = "DR"
-            Case 4
+            Case CalcSel.M_S
                 D = "S"
-            Case 5
+            Case CalcSel.M_P
                 D = "P"
             Case Else
                 MsgBox("No Item Selected For Calculation.", vbOKOnly + vbCritical, "LantaNia Error...")
@@ -299,11 +299,11 @@ SaveErr:
             End If
         End If
         Select Case CALC_ITEM
-            Case 0
+            Case CalcSel.M_OD
                 DAT_LST_OD.Text = Format(OD, DEC(1).FORMAT_STR)
-            Case 4
+            Case CalcSel.M_S
                 DAT_HDS.Text = Format(S / MAXPFCT, DEC(33).FORMAT_STR)
-            Case 5
+            Case CalcSel.M_P
                 DAT_DP.Text = Format(P / POS, DEC(10).FORMAT_STR)
         End Select
         Calculate_DOT_DR = 1
@@ -329,25 +329,25 @@ SaveErr:
         AF = CSng(CVal(DAT_LST_DF.Text))
         ' The ratio must be above 1 here, not just above 0, because Calc_Design_PPI divides by
         ' DR-1 when solving for pressure or strength.
-        If OD <= 1 And CALC_ITEM <> 0 Then
+        If OD <= 1 And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Dimensional Ratio Value.", vbOKOnly + vbCritical, "LantaNia Error...")
             DAT_LST_OD.Focus()
             Exit Function
-        ElseIf P <= 0 And CALC_ITEM <> 5 Then
+        ElseIf P <= 0 And CALC_ITEM <> CalcSel.M_P Then
             MsgBox("Unacceptable Pressure Value.", vbOKOnly + vbCritical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Function
-        ElseIf S <= 0 And CALC_ITEM <> 4 Then
+        ElseIf S <= 0 And CALC_ITEM <> CalcSel.M_S Then
             MsgBox("Unacceptable Yield Strength Value.", vbOKOnly + vbCritical, "LantaNia Error...")
             DAT_HDS.Focus()
             Exit Function
         End If
         Select Case CALC_ITEM
-            Case 0
+            Case CalcSel.M_OD
                 D = "DR"
-            Case 4
+            Case CalcSel.M_S
                 D = "S"
-            Case 5
+            Case CalcSel.M_P
                 D = "P"
             Case Else
                 MsgBox("No Item Selected For Calculation.", vbOKOnly + vbCritical, "LantaNia Error...")
@@ -355,11 +355,11 @@ SaveErr:
         End Select
         Calc_Design_PPI(D, OD, S, P, FT, AF)
         Select Case CALC_ITEM
-            Case 0
+            Case CalcSel.M_OD
                 DAT_LST_OD.Text = Format(OD, "0.000")
-            Case 4
+            Case CalcSel.M_S
                 DAT_HDS.Text = Format(S / MAXPFCT, DEC(33).FORMAT_STR)
-            Case 5
+            Case CalcSel.M_P
                 DAT_DP.Text = Format(P / PFCT, DEC(10).FORMAT_STR)
         End Select
         Calculate_PPI = 1

@@ -70,29 +70,29 @@ Partial Friend Class CalcPDesign
         If DUSF_POS Then DUSF = Strings.Left(DUSF, DUSF_POS)
         DSF = FNCT_CVAL.CVal(DUSF)
         'Check Results and display values
-        If D <= 0 And CALC_ITEM <> 0 Then
+        If D <= 0 And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Diameter Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_LST_OD.Focus()
             Exit Function
         End If
-        If P <= 0 And CALC_ITEM <> 5 Then
+        If P <= 0 And CALC_ITEM <> CalcSel.M_P Then
             MsgBox("Unacceptable Design Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_DP.Focus()
             Exit Function
         End If
-        If S <= 0 And CALC_ITEM <> 4 Then
+        If S <= 0 And CALC_ITEM <> CalcSel.M_S Then
             MsgBox("Unacceptable Hydrostatic Strength Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_HDS.Focus()
             Exit Function
         End If
-        If T <= 0 And CALC_ITEM <> 1 Then
+        If T <= 0 And CALC_ITEM <> CalcSel.M_T Then
             MsgBox("Unacceptable Wall Thickness Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_THICK.Focus()
             Exit Function
         End If
         ' The wall must be less than half the diameter. For example, D = 4 with T = 2 gives 4 >=
         ' 4, which is rejected. The check is skipped when thickness or diameter is the unknown.
-        If 2 * T >= D And CALC_ITEM <> 1 And CALC_ITEM <> 0 Then
+        If 2 * T >= D And CALC_ITEM <> CalcSel.M_T And CALC_ITEM <> CalcSel.M_OD Then
             MsgBox("Unacceptable Wall Thickness Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_THICK.Focus()
             Exit Function
@@ -109,13 +109,13 @@ Partial Friend Class CalcPDesign
             Exit Function
         Else
             Select Case CALC_ITEM
-                Case 0
+                Case CalcSel.M_OD
                     CALC_VAR = "D"
-                Case 1
+                Case CalcSel.M_T
                     CALC_VAR = "T"
-                Case 4
+                Case CalcSel.M_S
                     CALC_VAR = "S"
-                Case 5
+                Case CalcSel.M_P
                     CALC_VAR = "P"
                 Case Else
                     MsgBox("No Item Selected For Calculation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -128,13 +128,13 @@ Partial Friend Class CalcPDesign
             ' Only the solved variable is read back from D, T, S or P after the call. Each one is
             ' divided by the same factor it was scaled by on input.
             Select Case CALC_ITEM
-                Case 0
+                Case CalcSel.M_OD
                     DAT_LST_OD.Text = Format(D / DUS_FACT, FNCT_DEC.DEC(1).FORMAT_STR)
-                Case 1
+                Case CalcSel.M_T
                     DAT_THICK.Text = Format(T / DUS_FACT, FNCT_DEC.DEC(1).FORMAT_STR)
-                Case 4
+                Case CalcSel.M_S
                     DAT_HDS.Text = Format(S / HDS_FACT, FNCT_DEC.DEC(33).FORMAT_STR)
-                Case 5
+                Case CalcSel.M_P
                     DAT_DP.Text = Format(P / D_FACT, FNCT_DEC.DEC(10).FORMAT_STR)
             End Select
             Calculate_API_T = 1
