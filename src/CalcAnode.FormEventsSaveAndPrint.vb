@@ -71,7 +71,7 @@ Partial Friend Class CalcAnode
         ' Spacing is switched off only when the orientation item data is nonzero, CALC_ITEM is
         ' nonzero and the count is 1 or less; with CALC_ITEM 0 the count is the solved value, so
         ' spacing stays on.
-        If Get_List_Itemdata(LST_ORIENT) <> 0 And CALC_ITEM <> 0 Then
+        If Get_List_Itemdata(LST_ORIENT) <> 0 And CALC_ITEM <> Calculation_Type.Anode_Count Then
             If CVal((DAT_LST_NANODE.Text)) > 1 Then
                 LBL_SPACE.Enabled = True
                 DAT_SPACE.Enabled = True
@@ -347,15 +347,15 @@ SAVE_ERR:
         ' pick which notes are printed.
         If CALC_DONE Then
             Select Case CALC_ITEM
-                Case 0
+                Case Calculation_Type.Anode_Count
                     Call Do_Print_Notes("The Number Of Anodes value was calculated.", 0, STATUS, 0)
-                Case 1
+                Case Calculation_Type.Pipe_Length
                     Call Do_Print_Notes("The Pipe Length value was calculated.", 0, STATUS, 0)
             End Select
             Select Case CALC_ITEM_2
-                Case 4
+                Case Calculation_Type.Utilization_Factor
                     Call Do_Print_Notes("The Utilization Factor value was calculated.", 0, STATUS, 0)
-                Case 5
+                Case Calculation_Type.Anode_Life
                     Call Do_Print_Notes("The Anode Life value was calculated.", 0, STATUS, 0)
             End Select
 

@@ -85,7 +85,7 @@ Partial Friend Class CalcAnode
 
         ' With CALC_ITEM 1 the pipe length is the result, so its box is not read and LV stays zero
         ' until the loop computes it.
-        If CALC_ITEM <> 1 Then
+        If CALC_ITEM <> Calculation_Type.Pipe_Length Then
 
             'Set Pipe Length Value In Meters.
             LV = CVal(DAT_LPIPE.Text) * LF / Calc_Fact("LUS", "M", 0)
@@ -283,7 +283,7 @@ Partial Friend Class CalcAnode
 
         ' CALC_ITEM_2 4 makes utilization the result and 5 makes life the result. The field being
         ' solved is skipped here, and the other one must be positive.
-        If CALC_ITEM_2 <> 4 Then
+        If CALC_ITEM_2 <> Calculation_Type.Utilization_Factor Then
 
             'Set Anode Utilization Factor (Conversion Not Really Necessary, Required Due To Fractional Nature).
             UF_YR = CVal(DAT_UFACT.Text) * LZF
@@ -299,7 +299,7 @@ Partial Friend Class CalcAnode
         'Get Anode Life Value Conversion Factor For Unit Selected In UNIT_LST_TIMEUS.
         TYF = Calc_Fact("TIMEUS", (UNIT_LST_TIMEUS.Text), 0)
 
-        If CALC_ITEM_2 <> 5 Then
+        If CALC_ITEM_2 <> Calculation_Type.Anode_Life Then
 
             'Set Anode Life Value In Hours.
             TY = CVal(DAT_LIFE.Text) * TYF / Calc_Fact("TIMEUS", "HOUR", 0)
@@ -368,7 +368,7 @@ Partial Friend Class CalcAnode
         ' until its output meets the demand or a limit is hit.
         Do
 
-            If CALC_ITEM = 0 Then
+            If CALC_ITEM = Calculation_Type.Anode_Count Then
                 NANODE += 1
                 If NANODE > 1 Then
                     ' Anodes are spread evenly along the pipe, with LV in meters and RK in
@@ -408,7 +408,7 @@ Partial Friend Class CalcAnode
             'Get Anode Current Output From Driving Potential And Resistance To Ground.
             LZ = SRF / RIV
 
-            If CALC_ITEM = 1 Then
+            If CALC_ITEM = Calculation_Type.Pipe_Length Then
                 'Based On Current Number Of Anodes And Spacing Specified Determine Required Length.
                 EN = LZ * 1000.0
                 ' Pipe surface is pi times diameter times length, and demand is ISF times the
@@ -444,14 +444,14 @@ Partial Friend Class CalcAnode
 
             ' For example, TY 374850, LZ 0.05, two anodes, rHo 10 and UF 1102.5 give a utilization
             ' of 0.85. That value is then divided by LZF for display.
-            Case 4
+            Case Calculation_Type.Utilization_Factor
                 'Calculate Utilization Factor (As A Percentage).
                 UF_YR = TY * LZ / (NANODE * rHo * UF)
                 'Set Anode Utilization Factor (Percentage) (Do Not Change This Line - Results Verify Computation).
                 DAT_UFACT.Text = Format(UF_YR / LZF, FNCT_DEC.DEC(2).FORMAT_STR)
             ' This is the inverse of case 4: 1102.5 x 2 x 10 x 0.85 / 0.05 gives TY 374850 hours.
             ' If CALC_ITEM_2 is neither 4 nor 5, neither value is computed.
-            Case 5
+            Case Calculation_Type.Anode_Life
                 'Calculate Anode Life In Hours.
                 TY = UF * NANODE * rHo * UF_YR / LZ
                 'Set Anode Life Value.
