@@ -103,7 +103,7 @@ Friend Partial Class CalcPipeVolume
     Private Sub Calculate()
         Dim DIAMETER, LENGTH, ROUGHNESS As Single
         Dim RHO, RHO_B As Single
-        Dim PB, TB, SG, CP_CV, HV, MW As Single
+        Dim PB, TB, SG, GP_MU, GP_CPCV, GP_HV As Single
         Dim PEQ, ZEQ As Short
         Dim P, DUS_OUT, T, PIPE_Z As Single
         Dim QA, QS, Q As Double
@@ -112,7 +112,7 @@ Friend Partial Class CalcPipeVolume
         Dim CF As Single
         Dim CI As Short
         Dim MASS As Single
-        Dim LOC_GP_STR As String = ""
+        Dim PRP_FILE As String = ""
 
         IGNORED = 0
         On Error GoTo L4
@@ -138,7 +138,7 @@ Friend Partial Class CalcPipeVolume
         T = Calc_T((UNIT_LST_TUS.Text), "R", CVal(DAT_T.Text))
 
         '--- Get Base Gas Properties...
-        If Get_GP_Calc_Values(GP, PB, TB, SG, CP_CV, HV, MW, LOC_GP_STR, PEQ, ZEQ, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, GP_MU, GP_CPCV, GP_HV, PRP_FILE, PEQ, ZEQ, 0) < 0 Then
             ' A negative return from Get_GP_Calc_Values means the base conditions cannot be used.
             ' Focus moves to the Base Conditions button and nothing is written.
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -208,14 +208,14 @@ Friend Partial Class CalcPipeVolume
             ' negative result means failure and is replaced by 1 after a warning, so the
             ' calculation still finishes.
             If ZEQ <> Eqs.GP_CHOICE11 Then
-                ZF = Calc_ZF(ZEQ, P, PATM, PB, TB, SG, T, LOC_GP_STR, RHO, IGNORED, 0, 1)
+                ZF = Calc_ZF(ZEQ, P, PATM, PB, TB, SG, T, PRP_FILE, RHO, IGNORED, 0, 1)
                 If ZF < 0 Then
                     MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
                     ZF = 1
                 End If
                 ' RHO_B is kept separate so that the base call does not overwrite the flowing RHO
                 ' used for the weight.
-                ZB = Calc_ZF(ZEQ, PB, PATM, PB, TB, SG, TB, LOC_GP_STR, RHO_B, IGNORED, 0, 1)
+                ZB = Calc_ZF(ZEQ, PB, PATM, PB, TB, SG, TB, PRP_FILE, RHO_B, IGNORED, 0, 1)
                 If ZB < 0 Then
                     MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
                     ZB = 1
@@ -1185,7 +1185,7 @@ L1:
     Private Sub Calculate_REV1()
         Dim DIAMETER, LENGTH, ROUGHNESS As Single
         Dim RHO As Single
-        Dim PB, TB, SG, CP_CV, HV, MW As Single
+        Dim PB, TB, SG, GP_MU, GP_CPCV, GP_HV As Single
         Dim PEQ, ZEQ As Short
         Dim P, DUS_OUT, T, PIPE_Z As Single
         Dim QA, QS, Q As Double
@@ -1193,7 +1193,7 @@ L1:
         Dim PUS As String, ZUS As String
         Dim CF As Single
         Dim CI As Short
-        Dim LOC_GP_STR As String = ""
+        Dim PRP_FILE As String = ""
 
         IGNORED = 0
         On Error GoTo L4
@@ -1209,7 +1209,7 @@ L1:
         P = CVal(DAT_P.Text) * Calc_Fact("PUS", PUS, 0)
         T = Calc_T((UNIT_LST_TUS.Text), "R", CVal(DAT_T.Text))
 
-        If Get_GP_Calc_Values(GP, PB, TB, SG, CP_CV, HV, MW, LOC_GP_STR, PEQ, ZEQ, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, GP_MU, GP_CPCV, GP_HV, PRP_FILE, PEQ, ZEQ, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -1262,13 +1262,13 @@ L1:
             Next
 
             If ZEQ <> Eqs.GP_CHOICE11 Then
-                ZF = Calc_ZF(ZEQ, P, PATM, PB, TB, SG, T, LOC_GP_STR, RHO, IGNORED, 0, 1)
+                ZF = Calc_ZF(ZEQ, P, PATM, PB, TB, SG, T, PRP_FILE, RHO, IGNORED, 0, 1)
                 If ZF < 0 Then
                     MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
                     ZF = 1
                 End If
                 ' The base call reuses RHO, which here is not read again afterwards.
-                ZB = Calc_ZF(ZEQ, PB, PATM, PB, TB, SG, TB, LOC_GP_STR, RHO, IGNORED, 0, 1)
+                ZB = Calc_ZF(ZEQ, PB, PATM, PB, TB, SG, TB, PRP_FILE, RHO, IGNORED, 0, 1)
                 If ZB < 0 Then
                     MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
                     ZB = 1
