@@ -745,7 +745,7 @@ LOAD_ERR:
 
         Dim gx_idx As Short
         Dim cp, cv, hr, sr, jt, t_delta As Single
-        Dim tc, pc, sg, tpc, ppc, hv As Single
+        Dim gp_pb, gp_tb, sg, gp_mu, gp_cpcv, hv As Single
         Dim patm_meth, hv_type As Short
         Dim P_STR, lzs, TTMP_STR As String
         Dim cidx As Short
@@ -785,9 +785,9 @@ LOAD_ERR:
         ' vsfb is the elevation in feet and is used only when the atmospheric pressure is derived
         ' from elevation.
         vsfb = zs * Calc_Fact("LUS", lzs, 0) 'Feet
-        ' Fills tc, pc, sg, tpc, ppc, hv, PRP_CALC, patm_meth and hv_type from GP. A negative
-        ' return means nothing else runs.
-        If Get_GP_Calc_Values(GP, tc, pc, sg, tpc, ppc, hv, PRP_CALC, patm_meth, hv_type, 0) < 0 Then
+        ' Fills gp_pb, gp_tb, sg, gp_mu, gp_cpcv, hv, PRP_CALC, patm_meth and hv_type from GP. A
+        ' negative return means nothing else runs.
+        If Get_GP_Calc_Values(GP, gp_pb, gp_tb, sg, gp_mu, gp_cpcv, hv, PRP_CALC, patm_meth, hv_type, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
