@@ -112,12 +112,12 @@ Partial Friend Class CalcUltraSonic
 	''' </summary>
 	Private Sub Calculate()
 
-        Dim r As Single, PR_V1 As Single, PB As Single, TB As Single, PR_Z As Single, PR_T As Single
-        Dim N_PR_P As Single, N_PR_Q As Single, CK_PATM As Short, CK_COND As Short
+        Dim r As Single, PR_V1 As Single, PB As Single, TB As Single, GP_SG As Single, GP_MU As Single
+        Dim GP_CPCV As Single, GP_HV As Single, CK_PATM As Short, GP_Z_METHOD As Short
         Dim E_STRING As String, LUS As Single, mus As Single, PR_P As Single, q As Double
         Dim qus As Single, E_METER_DATA As String, T As Single, vel As Single, X As Single
         Dim ZB As Single, CK_METHOD As Short, zus As String, z As Single, P_UNIT As String
-        Dim MP_OK As Double, CK_EMF As Short, velus As Single, method_string As String = ""
+        Dim MP_OK As Double, CK_EMF As Short, velus As Single, PRP_FILE As String = ""
         Dim t_unit As String
         ' Cleared before each run so a violation flag from an earlier run does not leak into the
         ' report.
@@ -157,10 +157,10 @@ Partial Friend Class CalcUltraSonic
         ' Elevation converted to internal length for the atmospheric-pressure calculation; z
         ' itself is kept raw for the method-11 case.
         X = z * FNCT_CALCFACT.Calc_Fact("LUS", zus, 0)
-        ' Fills the base pressure and temperature, the condition codes CK_PATM and CK_COND, and
-        ' method_string from GP. A negative return aborts before any field is validated and sends
-        ' focus to the Base Conditions button.
-        If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, PR_Z, PR_T, N_PR_P, N_PR_Q, method_string, CK_PATM, CK_COND, 0) < 0 Then
+        ' Fills the base pressure and temperature, the atmospheric-pressure and Z-factor method codes
+        ' CK_PATM and GP_Z_METHOD, and the property file PRP_FILE from GP. A negative return aborts
+        ' before any field is validated and sends focus to the Base Conditions button.
+        If FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, GP_SG, GP_MU, GP_CPCV, GP_HV, PRP_FILE, CK_PATM, GP_Z_METHOD, 0) < 0 Then
             calc_msg = "Unable To Calculate - Check Base Conditions."
             VB.MsgBox(calc_msg & "..", VB.MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
@@ -252,9 +252,9 @@ Partial Friend Class CalcUltraSonic
                 ' Only the pressure case repeats: Q, VEL and D leave the loop after one meter
                 ' call. ZF is recomputed on each pass from the latest PR_P.
                 Do While True
-                    ' When CK_COND is 11, both factors come from the ZB and ZF boxes and must be
-                    ' positive.
-                    If CK_COND = 11 Then
+                    ' When GP_Z_METHOD is 11, both factors come from the ZB and ZF boxes and must
+                    ' be positive.
+                    If GP_Z_METHOD = 11 Then
                         ZB = FNCT_CVAL.CVal(DAT_ZB.Text)
                         ZF = FNCT_CVAL.CVal(DAT_ZF.Text)
                         If ZB <= 0 Then
@@ -270,7 +270,7 @@ Partial Friend Class CalcUltraSonic
                     Else
                         ' The base factor is evaluated at PB and TB, which are passed in place of
                         ' the flowing pressure and temperature.
-                        ZB = FNCT_ZF.Calc_ZF(CK_COND, PB, PATM, PB, TB, PR_Z, TB, method_string, ROE, IGNORED, 0, 1)
+                        ZB = FNCT_ZF.Calc_ZF(GP_Z_METHOD, PB, PATM, PB, TB, GP_SG, TB, PRP_FILE, ROE, IGNORED, 0, 1)
 
                         ' A return of 0 means the chosen compressibility method is unsupported;
                         ' the run stops at L8 with CALC_DONE still 0. A negative return falls back
@@ -286,7 +286,7 @@ Partial Friend Class CalcUltraSonic
 
                         ' The flowing factor uses the absolute meter pressure and flowing
                         ' temperature.
-                        ZF = FNCT_ZF.Calc_ZF(CK_COND, PR_P, PATM, PB, TB, PR_Z, T, method_string, ROE, IGNORED, 0, 1)
+                        ZF = FNCT_ZF.Calc_ZF(GP_Z_METHOD, PR_P, PATM, PB, TB, GP_SG, T, PRP_FILE, ROE, IGNORED, 0, 1)
 
                         Select Case ZF
                             Case Is < 0
