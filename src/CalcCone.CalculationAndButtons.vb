@@ -14,8 +14,8 @@ Partial Class CalcCone
 		Dim cone_d, tube_d, dp As Single
 		Dim q As Double
 		Dim tube_x1, tube_x2, tube_x3 As Single
-		Dim p_std, tbase, sg, mu, cpcv, gp_zb As Single
-		Dim z, z_method As Short
+		Dim p_std, tbase, sg, mu, cpcv, gp_hv As Single
+		Dim gp_patm_method, z_method As Short
 		Dim j As Short
 		Dim dp_fact, q_fact, d_fact, ps_fact, x_fact As Single
 		Dim prp As String = ""
@@ -72,23 +72,23 @@ Partial Class CalcCone
 
 		' Get_GP_Calc_Values fills the base-condition locals from GP. A negative return stops the
 		' calculation and moves focus to the base-conditions button.
-		If FNCT_GP.Get_GP_Calc_Values(GP, p_std, tbase, sg, mu, cpcv, gp_zb, prp, z, z_method, 0) < 0 Then
+		If FNCT_GP.Get_GP_Calc_Values(GP, p_std, tbase, sg, mu, cpcv, gp_hv, prp, gp_patm_method, z_method, 0) < 0 Then
 			calc_msg = "Unable To Calculate - Check Base Conditions."
 			MsgBox(calc_msg & "..", vbCritical, "LantaNia Error...")
 			CMD_BASE.Focus()
 			Exit Sub
 		End If
 
-		' With an absolute pressure unit, PATM is 0, so adding it to PS changes nothing. When z is
-		' 11, the elevation field is read as a pressure instead, scaled by the pressure factor of
-		' the unit shown in the elevation unit list.
+		' With an absolute pressure unit, PATM is 0, so adding it to PS changes nothing. When
+		' gp_patm_method is 11, the elevation field is read as a pressure instead, scaled by the
+		' pressure factor of the unit shown in the elevation unit list.
 		If FNCT_CALCFACT.Pus_Is_Abs(pus_str) Then
 			PATM = 0
 		Else
-			If z = 11 Then
+			If gp_patm_method = 11 Then
 				PATM = elev * FNCT_CALCFACT.Calc_Fact("PUS", unit_str, 0)
 			Else
-				PATM = FNCT_PATM.Calc_Patm(patm_1, patm_1, z)
+				PATM = FNCT_PATM.Calc_Patm(patm_1, patm_1, gp_patm_method)
 			End If
 		End If
 
