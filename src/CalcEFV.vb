@@ -125,7 +125,7 @@ Partial Friend Class CalcEFV
         Dim MSG_STR As String
         Dim ERROR_NO As Short = 0
         Dim EFV_STR As String = ""
-        Dim MATERIAL_ID As String = ""
+        Dim PRP_FILE As String = ""
 
         ' Cleared first so a message from an earlier run is not printed with this one.
         calc_msg = ""
@@ -139,7 +139,7 @@ Partial Friend Class CalcEFV
 
         ' *** INITIALIZE SOME VARIABLES ***
 
-        If (FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, VISC, CPCV, HV, MATERIAL_ID, PA_METHOD, Z_METHOD, 0) < 0) Then
+        If (FNCT_GP.Get_GP_Calc_Values(GP, PB, TB, SG, VISC, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0) Then
             ' A negative return from Get_GP_Calc_Values means the base conditions cannot be used,
             ' so focus moves to the Base Conditions button.
             calc_msg = "Unable To Calculate - Check Base Conditions."
