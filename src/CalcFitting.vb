@@ -97,8 +97,8 @@ Friend Class CalcFitting
     ''' </summary>
     Private Sub Calculate(ByRef Q_CK_ONLY As Short)
 
-        Dim QC_BASE, PC_BASE, TC_BASE, GE_BASE, ZC_BASE As Single
-        Dim GPA_BASE As Single
+        Dim GP_PB, GP_TB, GP_SG, GP_MU, GP_CPCV As Single
+        Dim GP_HV As Single
         Dim Q_CALC As Double
         Dim VEL_CALC As Single, VEL_UNITS As String
         Dim DH_CALC As Single
@@ -112,13 +112,13 @@ Friend Class CalcFitting
         Dim TS1_CNV As Single
         Dim EQ_NO As Short
         Dim EQ_ITEM As Short
-        Dim GPA_METHOD As Short
+        Dim GP_PATM_METHOD As Short
         Dim L_FACT As Single
         Dim Z_METHOD As Short
         Dim Q_CNV As Single
         Dim str_result As String
 
-        Dim str_code As String = ""
+        Dim GP_PRP_FILE As String = ""
 
         On Error GoTo LOCAL_ERR
 
@@ -149,7 +149,7 @@ Friend Class CalcFitting
 
         ' Loads the base values from GP; a negative return stops here with focus sent to the Base
         ' Conditions button.
-        If Get_GP_Calc_Values(GP, QC_BASE, PC_BASE, TC_BASE, GE_BASE, ZC_BASE, GPA_BASE, str_code, GPA_METHOD, Z_METHOD, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, GP_PB, GP_TB, GP_SG, GP_MU, GP_CPCV, GP_HV, GP_PRP_FILE, GP_PATM_METHOD, Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", 16, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -163,10 +163,10 @@ Friend Class CalcFitting
         Else
 
 
-            If GPA_METHOD = 11 Then
+            If GP_PATM_METHOD = 11 Then
                 PATM = Z_CALC * Calc_Fact("PUS", Z_UNITS, 0)
             Else
-                PATM = Calc_Patm(ZDAT_CNV, ZDAT_CNV, GPA_METHOD)
+                PATM = Calc_Patm(ZDAT_CNV, ZDAT_CNV, GP_PATM_METHOD)
             End If
 
         End If
@@ -227,7 +227,7 @@ Friend Class CalcFitting
         ' str_result tells Calc_Pipe which of Q_CALC, P1_CALC or P2_CALC to solve, and the display
         ' below reads that variable back. Elevation and PATM are passed twice, once for each end.
         ' A nonzero return is treated as an unusable flow equation.
-        If Calc_Pipe(EQ_NO, str_result, EQ_D_CALC, EQ_L_CALC, L_FACT, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, QC_BASE, PC_BASE, TS1_CNV, TC_BASE, GE_BASE, ZC_BASE, PATM, PATM, Q_CNV, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+        If Calc_Pipe(EQ_NO, str_result, EQ_D_CALC, EQ_L_CALC, L_FACT, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, GP_PB, GP_TB, TS1_CNV, GP_SG, GP_MU, GP_CPCV, PATM, PATM, Q_CNV, 0, 0, 0, 0, 0, Nothing) <> 0 Then
             MsgBox("Unacceptable Pipe Flow Equation.", 16, "LantaNia Error...")
             LST_FLOWEQ.Focus()
             Exit Sub
@@ -251,7 +251,7 @@ Friend Class CalcFitting
         ' Velocity uses the absolute outlet pressure, P2 plus PATM; a zero equivalent diameter
         ' skips the velocity and shows 0.
         If EQ_D_CALC <> 0 Then
-            VEL_CALC = Calc_Velocity(Q_CALC, EQ_D_CALC, QC_BASE, P2_CALC + PATM, TS1_CNV, PC_BASE, 1, 1, 0)
+            VEL_CALC = Calc_Velocity(Q_CALC, EQ_D_CALC, GP_PB, P2_CALC + PATM, TS1_CNV, GP_TB, 1, 1, 0)
         Else
             VEL_CALC = 0
         End If
@@ -266,7 +266,7 @@ Friend Class CalcFitting
             ' Same equation, flow and pressures, but solving "L" over the pipe's diameter, so
             ' PIPE_L_CALC is the straight length with the fitting's pressure drop. It is shown in
             ' UNITS_PIPEL, which tracks UNIT_LST_LUS.
-            If Calc_Pipe(EQ_NO, "L", PIPE_D_CALC, PIPE_L_CALC, L_FACT, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, QC_BASE, PC_BASE, TS1_CNV, TC_BASE, GE_BASE, ZC_BASE, PATM, PATM, Q_CNV, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+            If Calc_Pipe(EQ_NO, "L", PIPE_D_CALC, PIPE_L_CALC, L_FACT, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, GP_PB, GP_TB, TS1_CNV, GP_SG, GP_MU, GP_CPCV, PATM, PATM, Q_CNV, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                 MsgBox("Error Calculating Equivalent Length.", 16, "LantaNia Error...")
             Else
                 'Calc OK - Show result...
@@ -282,7 +282,7 @@ Friend Class CalcFitting
 
         ' The velocity text color comes from comparing the velocity with this limit through
         ' Set_Calc_Color.
-        VEL_LIMIT = Calc_Velocity_Limit(ZC_BASE, TS1_CNV, TC_BASE, 0, 0)
+        VEL_LIMIT = Calc_Velocity_Limit(GP_CPCV, TS1_CNV, GP_SG, 0, 0)
         DAT_VELOUT.ForeColor = Set_VB_Color(Set_Calc_Color(VEL_CALC, VEL_LIMIT, 0))
         DAT_VELOUT.Text = Format(VEL_CALC / Calc_Fact("VELUS", VEL_UNITS, 0), DEC(14).FORMAT_STR)
 
