@@ -125,11 +125,11 @@ Friend Class CalcFlowLimit
 		Dim PB As Single
 		Dim TB As Single
 		Dim SG As Single
-		Dim CPCV As Single
-        Dim HV As Single
-		Dim MOLE_WT As Single
+		Dim GP_MU As Single
+        Dim GP_CPCV As Single
+		Dim GP_HV As Single
 		Dim TF As Single
-		Dim vbUnits As String = ""
+		Dim GP_PRP_FILE As String = ""
         Dim PA_METHOD As Short
         Dim Z_meth As Short
 
@@ -175,7 +175,7 @@ Skip_Q_Convert:
         ZZ = (LZ * Calc_Fact("LUS", LZCD, 0))
 
         'CHECK AND GET BASE PROPERTIES
-        If Get_GP_Calc_Values(GP, PB, TB, SG, CPCV, HV, MOLE_WT, vbUnits, PA_METHOD, Z_meth, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, GP_MU, GP_CPCV, GP_HV, GP_PRP_FILE, PA_METHOD, Z_meth, 0) < 0 Then
             ' Get_GP_Calc_Values fills the base properties and the two method codes by reference.
             ' A negative return means they cannot be used, so the base conditions button gets the
             ' focus.
@@ -239,7 +239,7 @@ Skip_Q_Convert:
             ' Flowing factor at the absolute static pressure and flowing temperature. A return of
             ' 0 means the method is unsupported and aborts the calculation; a negative return
             ' warns and falls back to 1.
-            ZF = Calc_ZF(Z_meth, PSCD_UNITS, PATM, PB, TB, SG, TF, vbUnits, ROE, 0, 0, 1)
+            ZF = Calc_ZF(Z_meth, PSCD_UNITS, PATM, PB, TB, SG, TF, GP_PRP_FILE, ROE, 0, 0, 1)
             Select Case ZF
                 Case 0
                     MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", vbOKOnly + MsgBoxStyle.Critical, "LantaNia Error...")
@@ -250,7 +250,7 @@ Skip_Q_Convert:
             End Select
 
             'GET BASE COMPRESSIBILITY FACTOR
-            ZB = Calc_ZF(Z_meth, PB, PATM, PB, TB, SG, TB, vbUnits, ROE, 0, 0, 1)
+            ZB = Calc_ZF(Z_meth, PB, PATM, PB, TB, SG, TB, GP_PRP_FILE, ROE, 0, 0, 1)
             ' Base factor from the same routine, evaluated at base pressure and base temperature,
             ' with the same handling of 0 and negative returns.
             Select Case ZB
