@@ -25,13 +25,13 @@ Partial Friend Class CalcHeater
         Dim H_UNIT As String, FUEL_UNIT As String
         Dim Z_UNIT As String, PTY As String
         Dim FUEL As Single, ZVAL As Single
-        Dim TVAL As Single, HVAL As Single, SVAL As Single
-        Dim MVAL As Single, KVAL As Single, RVAL As Single
-        Dim CNT As Short, MTHD As Short, ATM_MTHD As Short, ZoneCnt As Short
+        Dim GP_PB As Single, GP_TB As Single, GP_SG As Single
+        Dim GP_MU As Single, GP_CPCV As Single, GP_HV As Single
+        Dim CNT As Short, MTHD As Short, ATM_MTHD As Short, Z_MTHD As Short
         Dim ST As Single, CT As Single
         Dim HEQ As Double
         Dim MK As String = "", TB As String = ""
-        Dim MT As String = ""
+        Dim GP_PRP_FILE As String = ""
 
         On Error GoTo L8
 
@@ -64,7 +64,7 @@ Partial Friend Class CalcHeater
 
         ' A negative return means the base conditions can't be used, so focus moves to the
         ' base-conditions button.
-        If Get_GP_Calc_Values(GP, TVAL, HVAL, SVAL, MVAL, KVAL, RVAL, MT, ATM_MTHD, ZoneCnt, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, GP_PB, GP_TB, GP_SG, GP_MU, GP_CPCV, GP_HV, GP_PRP_FILE, ATM_MTHD, Z_MTHD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
@@ -209,11 +209,11 @@ Partial Friend Class CalcHeater
 
         Select Case MTHD
             Case 0
-                CNT = Calc_Heat_Calc_Enthalpy(PTY, Q, P1, P2, TIN, TOUT, EFF, ERG, H1, H2, CT, TVAL, HVAL, RVAL, SVAL, KVAL, ZF, G, JT, ST, PATM, MT, ZoneCnt, 1)
+                CNT = Calc_Heat_Calc_Enthalpy(PTY, Q, P1, P2, TIN, TOUT, EFF, ERG, H1, H2, CT, GP_PB, GP_TB, GP_HV, GP_SG, GP_CPCV, ZF, G, JT, ST, PATM, GP_PRP_FILE, Z_MTHD, 1)
             Case 1
-                CNT = Calc_Heat_With_H(PTY, Q, P1, P2, TIN, TOUT, EFF, ERG, H1, H2, TVAL, HVAL, SVAL, KVAL, ZF, G, JT, ST, PATM, MT, ZoneCnt)
+                CNT = Calc_Heat_With_H(PTY, Q, P1, P2, TIN, TOUT, EFF, ERG, H1, H2, GP_PB, GP_TB, GP_SG, GP_CPCV, ZF, G, JT, ST, PATM, GP_PRP_FILE, Z_MTHD)
             Case 2
-                CNT = Calc_Heat_With_CP(PTY, Q, P1, P2, TIN, TOUT, EFF, ERG, CT, TVAL, HVAL, SVAL, KVAL, ZF, G, JT, ST, PATM, MT, ZoneCnt)
+                CNT = Calc_Heat_With_CP(PTY, Q, P1, P2, TIN, TOUT, EFF, ERG, CT, GP_PB, GP_TB, GP_SG, GP_CPCV, ZF, G, JT, ST, PATM, GP_PRP_FILE, Z_MTHD)
         End Select
 
         ' -3 and -2 mean a general calculation failure and -1 an unacceptable inlet pressure.
