@@ -619,7 +619,7 @@ Friend Class CalcHydrate
     '*** CALCULATE ***
     Public Sub Calculate(ByRef calc_type As Short)
         Dim T, P, Z, ZL As Single
-        Dim PB, TB, SG, CPCV, HV, ZF_GP As Single
+        Dim PB, TB, SG, MU, CPCV, HV As Single
         Dim TUS, PUS, ZUS As String
         Dim PF As Single
         Dim PATM_METHOD As Short
@@ -644,7 +644,7 @@ Friend Class CalcHydrate
         ZL = Z * Calc_Fact("LUS", ZUS, 0)
 
         'GET GAS SPECIFIC GRAVITY
-        If Get_GP_Calc_Values(GP, PB, TB, SG, CPCV, HV, ZF_GP, PRP, PATM_METHOD, Z_METHOD, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP, PATM_METHOD, Z_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", CShort(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical), "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
