@@ -41,7 +41,7 @@ Dim IFAULT As Short
 Dim EQ_COMP As Short
 Dim EQ_GAS As Short
 Dim IPATM As Short
-Dim TZ1, TZ2, ZB, ZA, EXPC, VOL_BASE As Single
+Dim PB, TB, SG, MU, CPCV, HV As Single
 
 Dim DIAM1, LEN1, RELEFF, RELROUGH1 As Single
 Dim TLOW, T2 As Single
@@ -74,7 +74,7 @@ Dim PTZ As Single
 Dim RED_DIMD As Short
 
 Dim user_area As String = ""
-Dim GP_STR As String = ""
+Dim PRP_FILE As String = ""
 
 	' Any runtime error, such as a failed conversion, jumps to ERR_HANDLER, which restores the
 	' cursor and shows one general message.
@@ -105,9 +105,9 @@ Dim GP_STR As String = ""
 	' is passed to Calc_Pipe as the downstream elevation.
 	ZBREAK_SI = CVal(DAT_ZBREAK.Text) * PTZ
 	
-	' Get_GP_Calc_Values fills TZ1, TZ2, ZB, ZA, EXPC, VOL_BASE, IPATM and EQ_GAS by reference. A
+	' Get_GP_Calc_Values fills PB, TB, SG, MU, CPCV, HV, IPATM and EQ_GAS by reference. A
 	' negative return stops the run before any further input is read.
-	If Get_GP_Calc_Values(GP, TZ1, TZ2, ZB, ZA, EXPC, VOL_BASE, GP_STR, IPATM, EQ_GAS, 0) < 0 Then
+	If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP_FILE, IPATM, EQ_GAS, 0) < 0 Then
 		MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
 		CMD_BASE.Focus()
 		Exit Sub
@@ -169,7 +169,7 @@ Dim GP_STR As String = ""
 	
 	' Dividing the unit cost by the volume factor gives a cost per internal volume unit, which
 	' later multiplies LOSTVOL.
-	UVOL = CVal(DAT_UNITVAL.Text) / Calc_Fact("VOLUS", (UNIT_LST_VOLUS1.Text), VOL_BASE)
+	UVOL = CVal(DAT_UNITVAL.Text) / Calc_Fact("VOLUS", (UNIT_LST_VOLUS1.Text), HV)
 	
 	'Convert Relative Efficiency Value To Internal Units
 	RELEFF = CVal(DAT_E.Text) * Calc_Fact("EUS", (UNIT_LST_EUS.Text), 0)
@@ -471,12 +471,12 @@ CALCAGAIN:
 
 			' With "Q", Eq_Bean returns in QSTOTAL the flow through the opening from the absolute
 			' break pressure PBREAKTEMP + P3A to atmosphere P3A.
-			Eq_Bean("Q", QSTOTAL, DIMD, PBREAKTEMP + P3A, P3A, TZ2, TZ1, PAVE, ZB, EXPC, shape_cor)
+			Eq_Bean("Q", QSTOTAL, DIMD, PBREAKTEMP + P3A, P3A, TB, PB, PAVE, SG, CPCV, shape_cor)
 
 			' A supply whose inlet pressure is not above the trial break pressure adds no flow.
 			If PLOW > PBREAKTEMP Then
 				'Calc Pipe Flow At Current Pressure
-				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, TZ1, TZ2, TLOW, ZB, ZA, EXPC, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
+				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
 				If IFAULT <> 0 Then
 					Call Set_App_Wait(0)
 					MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -493,7 +493,7 @@ CALCAGAIN:
 			End If
 			If PUFACT > PBREAKTEMP Then
 				If ICNT <> 0 Then
-					Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, RELROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, TZ1, TZ2, T2, ZB, ZA, EXPC, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
+					Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, RELROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
 				Else
 					Q2_SI = 0
 				End If
@@ -540,7 +540,7 @@ CALCAGAIN:
 		' QTOL is still 0 and the error message replaces the results.
 		QSTOTAL = Q1_SI + Q2_SI
 	Else
-		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, TZ1, TZ2, TLOW, ZB, ZA, EXPC, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
+		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
 		If IFAULT <> 0 Then
 			Call Set_App_Wait(0)
 			MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -553,7 +553,7 @@ CALCAGAIN:
 			If Q1_SI > DEP_Q Then Q1_SI = DEP_Q
 		End If
 		If ICNT <> 0 Then
-			Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, RELROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, TZ1, TZ2, T2, ZB, ZA, EXPC, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
+			Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, RELROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
 		Else
 			Q2_SI = 0
 		End If
