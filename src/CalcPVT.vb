@@ -123,7 +123,7 @@ Friend Class CalcPVT
         Dim cP1, cP2, Tf1, Tf2, Z1, Z2 As Single
         Dim Qf1, Qf2 As Double
         Dim FACT_P1, FACT_V1, FACT_P2, FACT_V2, FACT_Z As Single
-        Dim PB, TB, SG, CPCV, HV, VISC As Single
+        Dim PB, TB, SG, MU, CPCV, HV As Single
         Dim PATM_METHOD, ZF_METHOD As Short
         Dim PRP As String = ""
 
@@ -157,7 +157,7 @@ Friend Class CalcPVT
 
         ' A negative return means the base properties cannot be used, so the calculation stops
         ' before any atmospheric pressure is worked out.
-        If Get_GP_Calc_Values(GP, PB, TB, SG, CPCV, HV, VISC, PRP, PATM_METHOD, ZF_METHOD, 0) < 0 Then
+        If Get_GP_Calc_Values(GP, PB, TB, SG, MU, CPCV, HV, PRP, PATM_METHOD, ZF_METHOD, 0) < 0 Then
             MsgBox("Unable To Calculate - Check Base Conditions.", MsgBoxStyle.Critical, "LantaNia Error...")
             CMD_BASE.Focus()
             Exit Sub
