@@ -316,7 +316,7 @@ Friend Class CalcInterchange
 
     Private Sub CalcWobbe_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = False Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
     End Sub
 
     ''' <summary>

@@ -91,7 +91,7 @@ Partial Friend Class CalcAnode
     End Sub
     Private Sub CalcAnode_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
     End Sub
     Private Sub CalcAnode_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         CALC_OK = 0

@@ -414,7 +414,7 @@ Partial Friend Class CalcBendStress
 
         'SHARE ANY CHANGES IN CASE LOAD BUTTON IS CLICKED
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
@@ -532,7 +532,7 @@ Partial Friend Class CalcBendStress
 
         If FIRST_PAINT Then
             'CHECK FOR SHARED DATA
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
 
                 ' Ck_Shared_Form(FORMNO) returns 0 when there is nothing to take, and 2 to copy the
                 ' whole shared form through Set_Shared_Form. Any other value means pipe data is

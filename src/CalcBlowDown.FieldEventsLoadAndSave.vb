@@ -239,7 +239,7 @@ Partial Friend Class CalcBlowDown
         End If
 
         'SHARING?
-        If PREF(2) = 0 Then
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then
             Exit Sub
         End If
 
@@ -370,7 +370,7 @@ Partial Friend Class CalcBlowDown
         'CHECK FOR FIRST PAINT
         If FIRST_PAINT Then
             'SHARING?
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2

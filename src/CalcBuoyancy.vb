@@ -386,7 +386,7 @@ Partial Friend Class CalcBuoyancy
         ''' </summary>
         Private Sub CalcBuoyancy_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
             If CANCEL_OK Then Exit Sub
-            If FNCT_GLOBAL.PREF(2) = 0 Then Exit Sub
+            If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
             FNCT_SHARED.SHARED_FORMNO = FORMNO
             FNCT_SHARED.SHARED_FORM = Me
             Call FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)
@@ -453,7 +453,7 @@ Partial Friend Class CalcBuoyancy
             Dim W_FACT As Single
             Dim DUMMY As Single
             If FIRST_PAINT Then
-                If FNCT_GLOBAL.PREF(2) <> 0 Then
+                If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                     Select Case Ck_Shared_Form(FORMNO)
                         Case 0
                         Case 2

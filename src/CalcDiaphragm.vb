@@ -745,7 +745,7 @@ Input_Data_Error:
 
         If CANCEL_OK Then Exit Sub
 
-        If PREF(2) Then 'Check Sharing Preference...
+        If PREF(PREF_IDX_SHARE_DATA) Then 'Check Sharing Preference...
 
             SHARED_FORMNO = FORMNO
             SHARED_FORM = Me
@@ -891,7 +891,7 @@ Input_Data_Error:
         'Set Focus On First Paint & Do Calculation If Needed...
         If FIRST_PAINT Then
 
-            If PREF(2) Then 'Check Sharing Preference...
+            If PREF(PREF_IDX_SHARE_DATA) Then 'Check Sharing Preference...
 
                 ' Ck_Shared_Form returns 0 when nothing is shared, and 2 when the shared data came
                 ' from this same form, which is then handed to Set_Shared_Form. Any other value

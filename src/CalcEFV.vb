@@ -580,7 +580,7 @@ Partial Friend Class CalcEFV
     ''' </summary>
     Private Sub CalcEFV_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         FNCT_SHARED.SHARED_FORMNO = FORMNO
         FNCT_SHARED.SHARED_FORM = Me
@@ -671,7 +671,7 @@ Partial Friend Class CalcEFV
     Private Sub CalcEFV_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         If FIRST_PAINT = 0 Then GoTo SKIP_PAINT
 
-        If (PREF(2) = 0) Then GoTo SKIP_PAINT
+        If (PREF(PREF_IDX_SHARE_DATA) = 0) Then GoTo SKIP_PAINT
 
         Select Case Ck_Shared_Form(FORMNO)
             Case 0

@@ -492,7 +492,7 @@ Partial Friend Class CalcExternal
 		If CANCEL_OK <> 0 Then Exit Sub
 		' When PREF(2) is on, leaving this form publishes its pipe data as form 7 so other
 		' calculators can pick it up on their first paint.
-		If PREF(2) Then
+		If PREF(PREF_IDX_SHARE_DATA) Then
 			SHARED_FORMNO = FORMNO
 			SHARED_FORM = Me
 			' Clear_Share is passed this form's STYLE, set to 1 in Load, before the pipe fields
@@ -599,7 +599,7 @@ Partial Friend Class CalcExternal
 		
 		If FIRST_PAINT Then
 			
-			If PREF(2) Then
+			If PREF(PREF_IDX_SHARE_DATA) Then
 				
 				' Ck_Shared_Form(FORMNO) classes the shared data: 0 means nothing is shared, and 2
 				' means this form published it, so Set_Shared_Form restores it. Any other value

@@ -536,7 +536,7 @@ Friend Class CalcExtrapolate
 	Private Sub CalcExtrapolate_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
 		
 		If CANCEL_OK Then Exit Sub
-		If FNCT_GLOBAL.PREF(2) = 0 Then Exit Sub
+		If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
 	End Sub
 

@@ -526,7 +526,7 @@ LOCAL_ERR:
     Private Sub CalcFitting_Deactivate(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Deactivate
         If CANCEL_OK Then Exit Sub
 
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
@@ -603,7 +603,7 @@ LOCAL_ERR:
 
     Private Sub CalcFitting_Paint(eventSender As Object, eventArgs As PaintEventArgs) Handles MyBase.Paint
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 ' Ck_Shared_Form decides the action: 0 does nothing, 2 calls Set_Shared_Form, and
                 ' any other value copies SHARED_PIPE_DATA field by field, skipping blanks.
                 Select Case Ck_Shared_Form(FORMNO)

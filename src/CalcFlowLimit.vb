@@ -583,7 +583,7 @@ Calc_Error:
         If CANCEL_OK Then Exit Sub
 
         'SAVE FORM SHARE PROPERTIES
-        If PREF(2) Then
+        If PREF(PREF_IDX_SHARE_DATA) Then
             'SET SHARE FORM NUMBER
             SHARED_FORMNO = FORMNO
 
@@ -722,7 +722,7 @@ Calc_Error:
 
         If FIRST_PAINT Then
 
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
 
                 Select Case Ck_Shared_Form(FORMNO)
 

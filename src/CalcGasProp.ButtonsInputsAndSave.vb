@@ -460,7 +460,7 @@ Partial Friend Class CalcGasProp
 
 	Private Sub CalcGasProp_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 		If CANCEL_OK = True Then Exit Sub
-		If PREF(2) = False Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
 	End Sub
 
 	Private Sub CalcGasProp_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -676,7 +676,7 @@ L1:
         'THE USER CLICKS THE CANCEL BUTTON. IF FALSE, THEN SAVE DATA
         'WHEN THE USER ACTIVATES ANOTHER CALCULATOR WINDOW...
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub 'SHARE DATA IS OFF
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub 'SHARE DATA IS OFF
 
         'ADD CODE TO WRITE CALCULATION RESULTS TO THE TEMP INI FILE...
         FNCT_SHARED.SHARED_FORMNO = FORMNO 'NUMBER FOR EACH UNIQUE FORM
@@ -749,7 +749,7 @@ L1:
         ' Ck_Shared_Form returning 0 means no update, 2 means the same calculator (copied by
         ' Set_Shared_Form), and any other value copies the fields one by one.
         If FIRST_PAINT <> 0 Then
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
                     Case 0
                         'NO UPDATE IF WE CLEAR SHARED VALUES...

@@ -684,7 +684,7 @@ Partial Friend Class CalcLoss
         If CANCEL_OK Then Exit Sub
 
         'Save Preferences For Current Form, return on cancel (No prefences stored under abort option)
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
 		' FORMNO (25) is the same form index used for APPFORM and Place_Form in CalcLoss_Load.
 		SHARED_FORMNO = FORMNO

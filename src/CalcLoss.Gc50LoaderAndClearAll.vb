@@ -136,7 +136,7 @@ Partial Friend Class CalcLoss
 
         On Error Resume Next
         Reset_Tmr(0)
-        If FNCT_GLOBAL.PREF(4) Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_FLASH_SCHEMATIC) Then
             Select Case TAB.SelectedIndex
                 Case 1 : TMR_OBJ = LN_GREEN1 : TMR.Enabled = True
                 Case 0 : TMR_OBJ = IMG_BLUE : TMR.Enabled = True

@@ -13,7 +13,7 @@ Partial Friend Class CalcLoss
         ' FIRST_PAINT is cleared at the end of this block, so later repaints never overwrite what
         ' the user has typed with shared data again.
         If FIRST_PAINT <> 0 Then
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
 

@@ -815,7 +815,7 @@ Partial Friend Class CalcMAOP
 	''' </summary>
 	Private Sub CalcMAOP_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = NO Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = NO Then Exit Sub
 		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
 		Call Clear_Share(APPFORM(FORMNO).STYLE)

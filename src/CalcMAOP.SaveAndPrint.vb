@@ -9,7 +9,7 @@ Partial Friend Class CalcMAOP
     ''' </summary>
     Private Sub CalcMAOP_Paint(eventSender As Object, eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If FIRST_PAINT <> False Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2 : Set_Shared_Form(Me)

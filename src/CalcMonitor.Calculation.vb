@@ -100,7 +100,7 @@ Partial Friend Class CalcMonitor
 
         ' PREF(12) is stored in a Short, so under Option Strict Off a fractional preference value
         ' is converted implicitly before it is passed to every solver.
-        FACT_PLIMIT = PREF(12)
+        FACT_PLIMIT = PREF(PREF_IDX_ALLOW_EMPTY)
         ' OPER_MODE drives both the set-pressure checks below and which boxes have their colours
         ' reset and compared after solving (values 0 to 3 appear here).
         OPER_MODE = FNCT_LIST.Get_List_Itemdata(LST_CONFIG)

@@ -113,7 +113,7 @@ Partial Friend Class CalcMonitor
         If DCK_PASS <> 1 Then GoTo EXIT_SUB
 
         'Collect Base Program Values And Check Values
-        Dim P1_TO_TARGET As Short = PREF(1)
+        Dim P1_TO_TARGET As Short = PREF(PREF_IDX_SONIC_PIPE)
         DCK_PASS = Ck_GP_Values(GP, 1, 1, 0)
         If DCK_PASS = 0 Then
             DCK_PASS = -99
@@ -595,7 +595,7 @@ CHK_ERROR:
     'And Starts The Timer That Flags The Tabs Holding Them
     'This Only Checks Data Boxes Not OptionButtons, CheckBoxs Or ListBoxes
 
-    If PREF(5) = 0 Then Exit Sub
+    If PREF(PREF_IDX_FLASH_TAB) = 0 Then Exit Sub
 
     Dim CK_BAD, I, X As Short
 

@@ -70,7 +70,7 @@ Partial Friend Class CalcMonitor
 		
 		If CANCEL_OK <> 0 Then Return
 		
-		If PREF(2) = False Then Return
+		If PREF(PREF_IDX_SHARE_DATA) = False Then Return
 		
 		' Records FORMNO, the same index this form uses for APPFORM and Place_Form, as the source of
 		' the shared data, before the shared block is cleared and refilled.
@@ -319,7 +319,7 @@ Partial Friend Class CalcMonitor
 		' this block.
 		If FIRST_PAINT Then
 			
-			If PREF(2) Then
+			If PREF(PREF_IDX_SHARE_DATA) Then
 				Dim n As Single
 				Dim num_recs As Single
 				' A result of 0 restores nothing and 2 hands the form to Set_Shared_Form. Any

@@ -422,7 +422,7 @@ Partial Friend Class CalcMonitor
 		
 		' When PREF(4) is set, tabs 1 to 6 each give the timer its own gray line or picture box to
 		' work on.
-		If PREF(4) Then
+		If PREF(PREF_IDX_FLASH_SCHEMATIC) Then
 			Select Case TAB.SelectedIndex
 				Case 1
 					TMR_OBJ = LN_SP_GRAY

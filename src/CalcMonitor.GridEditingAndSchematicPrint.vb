@@ -219,8 +219,8 @@ Partial Friend Class CalcMonitor
 
         ' PREF(4) is cleared, then the tab change handler is run and pending events are processed,
         ' so the form is refreshed before its controls' sizes and positions are read.
-        Dim APP_TMP As Short = PREF(4) 'Save Array Setting
-        PREF(4) = 0
+        Dim APP_TMP As Short = PREF(PREF_IDX_FLASH_SCHEMATIC) 'Save Array Setting
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = 0
         TB_SelectedIndexChanged(TAB, New System.EventArgs())
         System.Windows.Forms.Application.DoEvents()
 
@@ -376,7 +376,7 @@ Partial Friend Class CalcMonitor
 
         ' Moves the shared print position past the schematic so the next section prints below it.
         PRINT_Y = PRINT_Y + SCH_HEIGHT
-        PREF(4) = APP_TMP 'Restore Array Setting
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = APP_TMP 'Restore Array Setting
     End Sub
 
     Private Sub GRD_Click(ByVal IDX As Short)

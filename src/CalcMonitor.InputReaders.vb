@@ -50,7 +50,7 @@ Partial Friend Class CalcMonitor
 
         ' ALLOW_EMPTY is read from preferences and handed back, so a nonzero value skips the
         ' empty-component prompt.
-        ALLOW_EMPTY = PREF(12)
+        ALLOW_EMPTY = PREF(PREF_IDX_ALLOW_EMPTY)
 
         ' The temperature has already been converted to the "R" scale, so the zero-or-below test
         ' applies on that scale and not to the entered units.
@@ -147,7 +147,7 @@ SUB_ERR:
         DP_UP = 0
         ' The regulator's pressure drop is used only when PREF(11) is 0 and is converted with the
         ' PUS unit stored on that REG entry; otherwise DP_UP stays 0.
-        If PREF(11) = 0 Then DP_UP = REG(REG_UP_INDEX).DP * Calc_Fact("PUS", REG(REG_UP_INDEX).PUS, 0)
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then DP_UP = REG(REG_UP_INDEX).DP * Calc_Fact("PUS", REG(REG_UP_INDEX).PUS, 0)
 
         ' When UP_MONITOR is 2, the monitor pressure with its own unit list supplies SET_P1; every
         ' other value uses the set-pressure field.
@@ -203,7 +203,7 @@ SUB_ERR:
         End If
 
         DP_DN = 0
-        If PREF(11) = 0 Then DP_DN = REG(REG_DN_INDEX).DP * Calc_Fact("PUS", REG(REG_DN_INDEX).PUS, 0)
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then DP_DN = REG(REG_DN_INDEX).DP * Calc_Fact("PUS", REG(REG_DN_INDEX).PUS, 0)
 
         SET_P2 = CVal(DAT_PSET_DN.Text) * Calc_Fact("PUS", UNIT_LST_PUS3.Text, 0)
 
@@ -237,7 +237,7 @@ SUB_ERR:
 
         ' This line runs before the error trap is set, so a failure while reading PREF(12) is not
         ' turned into -94.
-        ALLOW_EMPTY = PREF(12)
+        ALLOW_EMPTY = PREF(PREF_IDX_ALLOW_EMPTY)
 
         On Error GoTo SUB_ERR
 

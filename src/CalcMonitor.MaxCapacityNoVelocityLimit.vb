@@ -171,7 +171,7 @@ Partial Class CalcMonitor
 
         ' A nonzero PREF(1) turns on every sonic-velocity check. With it zero, only the pressure
         ' rules limit the flow.
-        Dim USE_SOS As Short = PREF(1)
+        Dim USE_SOS As Short = PREF(PREF_IDX_SONIC_PIPE)
 
         ' Gas properties are checked before any iteration, so no search starts with property
         ' values this check rejects.

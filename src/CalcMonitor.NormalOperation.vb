@@ -155,7 +155,7 @@ Partial Friend Class CalcMonitor
         Calc_Normal = Get_Out_Pipe(EQ_OUTLET, OUT_PIPE_ID, OUT_PIPE_LENGTH, OUT_ROUGH, Q_OUT, Q_OUT_CK, ALLOW_EMPTY) 'get outlet pipe
         If Calc_Normal <> 1 Then GoTo Calc_Normal_Exit 'error error
         
-        Z_PATM = PREF(1)
+        Z_PATM = PREF(PREF_IDX_SONIC_PIPE)
         'verify user input exists
         If Ck_GP_Values(GP, 1, 1, 0) = 0 Then
             ' -99 marks invalid user input; the set-pressure checks below use the same code.

@@ -312,7 +312,7 @@ Partial Friend Class CalcOrifice
   Private Sub CalcOrifice_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 
     If CANCEL_OK Then Exit Sub
-    If PREF(2) = 0 Then Exit Sub
+    If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
     SHARED_FORMNO = FORMNO
     SHARED_FORM = Me
@@ -438,7 +438,7 @@ Partial Friend Class CalcOrifice
       Exit Sub
     End If
 
-    If PREF(2) = 0 Then
+    If PREF(PREF_IDX_SHARE_DATA) = 0 Then
       FIRST_PAINT = False
       CHANGED = False
       Exit Sub

@@ -259,7 +259,7 @@ Friend Class CalcPArea
 	''' </summary>
 	Private Sub CalcPArea_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = False Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
 		SHARED_FORMNO = 87
 		SHARED_FORM = Me
 		Call Clear_Share(APPFORM(87).STYLE)
@@ -315,7 +315,7 @@ Friend Class CalcPArea
 		Dim dum_pipewall As Single
 		'
 		If FIRST_PAINT Then
-			If PREF(2) Then 'Check For Shared Variables...
+			If PREF(PREF_IDX_SHARE_DATA) Then 'Check For Shared Variables...
 				Select Case Ck_Shared_Form(FORMNO)
 					Case 0 'Do Nothing...
 					Case 2 : Call Set_Shared_Form(Me)

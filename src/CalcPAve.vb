@@ -425,7 +425,7 @@ Partial Friend Class CalcPAve
         ' 0.
         If CANCEL_OK Then Exit Sub
 
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         ' Pressures and units go to SHARED_PIPE_DATA for other screens. Both units are written to
         ' the single .PUS field, so the Pressure 2 unit is what remains.
@@ -490,7 +490,7 @@ Partial Friend Class CalcPAve
         ' Ck_Shared_Form reports data for this form. An empty .P1 means nothing was shared.
         If FIRST_PAINT Then
 
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 
                 ' First check if there are any shared data
 

@@ -384,7 +384,7 @@ Partial Friend Class CalcPDesign
     ''' </summary>
     Private Sub CalcPDesign_Deactivate(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
         Clear_Share(APPFORM(FORMNO).STYLE)
@@ -439,7 +439,7 @@ Partial Friend Class CalcPDesign
     Private Sub CalcPDesign_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim D, T, DPR, HRR As Single
         If FIRST_PAINT = 0 Then GoTo EXIT_SUB
-        If PREF(2) Then
+        If PREF(PREF_IDX_SHARE_DATA) Then
             ' A result of 0 imports nothing and 2 calls Set_Shared_Form. Any other result copies
             ' the shared pipe and pressure values into the fields.
             Select Case Ck_Shared_Form(FORMNO)

@@ -475,7 +475,7 @@ Friend Class CalcPFactor
 	Private Sub CalcPFactor_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 		
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = 0 Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
 		
@@ -549,7 +549,7 @@ Friend Class CalcPFactor
 		If FIRST_PAINT = 0 Then
 			Exit Sub
 		End If
-		If PREF(2) <> 0 Then
+		If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 			' Depending on the share state, the form either pushes its own values through
 			' Set_Shared_Form or fills any non-empty shared fields into its boxes. Base fields are
 			' taken only when the checkbox is unchecked, which mirrors what Deactivate publishes.

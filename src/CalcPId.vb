@@ -276,7 +276,7 @@ Friend Class CalcPId
 
         ' Nothing is shared after Cancel or while preference 2 is off.
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         ' Publishes this form, its pipe code, its thickness text and its unit, so that a form
         ' reading SHARED_PIPE_DATA, as Paint here does, can start from them.
@@ -341,7 +341,7 @@ Friend Class CalcPId
 
         ' Shared data is applied once, on the first paint after Load.
         If FIRST_PAINT <> 0 Then
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 ' Ck_Shared_Form picks the source. 0 leaves the form as loaded, 2 copies a whole
                 ' shared form through Set_Shared_Form, and any other value copies only the shared
                 ' pipe fields.

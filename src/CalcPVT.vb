@@ -750,7 +750,7 @@ Calc_Start:
 
         ' When the form is being cancelled, or when PREF(2) is zero, nothing is shared.
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         ' Pressures and unit are stored for the next screen's first Paint; .PUS is assigned twice,
         ' so the unit that remains is the one from UNIT_LST_PUS2.
@@ -809,7 +809,7 @@ Calc_Start:
         If FIRST_PAINT Then
             ' Shared data is taken only if sharing is on through PREF(2) and Ck_Shared_Form
             ' accepts this form number; an empty .P1 means nothing has been stored yet.
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 If Ck_Shared_Form(FORMNO) Then
                     With SHARED_PIPE_DATA
                         'Check for pipe data...

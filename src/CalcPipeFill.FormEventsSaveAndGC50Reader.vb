@@ -52,7 +52,7 @@ Partial Friend Class CalcPipeFill
 		If CANCEL_OK <> 0 Then
 			Exit Sub
 		End If
-		If PREF(2) = 0 Then
+		If PREF(PREF_IDX_SHARE_DATA) = 0 Then
 			Exit Sub
 		End If
 		
@@ -146,7 +146,7 @@ Partial Friend Class CalcPipeFill
         ' FIRST_PAINT is only cleared here, so later repaints skip the restore and leave
         ' CHANGED as it is.
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 ' Result 0 restores nothing, 2 hands the form to Set_Shared_Form, and any other
                 ' value copies SHARED_PIPE_DATA field by field.
                 Select Case Ck_Shared_Form(FORMNO)

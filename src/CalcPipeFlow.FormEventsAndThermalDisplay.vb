@@ -57,7 +57,7 @@ Partial Friend Class CalcPipeFlow
 
         '  Skip If Canceled
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         ' Marks FORMNO as the source of the shared data, then clears the shared record with this
         ' form's style before the fields are written.
         SHARED_FORMNO = FORMNO
@@ -208,7 +208,7 @@ Partial Friend Class CalcPipeFlow
 
         'Check Form Linkage
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2
@@ -523,7 +523,7 @@ Get_File: 'Get File Format Version
                 UNITS_11.Visible = True
                 UNITS_11.Text = UNIT_LST_TUS.Text
                 DAT_11.Visible = True
-                If PREF(3) Then TT.SetToolTip(DAT_11, "Pipe Wall Temperature (If Unknown, Assume The Same As The Surrounding Temperature) - Type A Value")
+                If PREF(PREF_IDX_SHOW_TT) Then TT.SetToolTip(DAT_11, "Pipe Wall Temperature (If Unknown, Assume The Same As The Surrounding Temperature) - Type A Value")
 
             Case 3
 
@@ -580,7 +580,7 @@ Get_File: 'Get File Format Version
 
                 ' Tooltips are set only when PREF(3) is on; tooltips set for a different method
                 ' are not removed here.
-                If PREF(3) Then
+                If PREF(PREF_IDX_SHOW_TT) Then
 
                     TT.SetToolTip(DAT_11,
                                   "Temperature Of The Environment Surrounding The Pipe - Type A Value")
@@ -617,7 +617,7 @@ Get_File: 'Get File Format Version
                 UNITS_12.Text = "Btu/Hr-Ft-F"
                 DAT_12.Visible = True
 
-                If PREF(3) Then
+                If PREF(PREF_IDX_SHOW_TT) Then
 
                     TT.SetToolTip(DAT_11,
                                   "Temperature Of The Envionment Surrounding The Pipe - Type A Value")

@@ -163,7 +163,7 @@ Partial Friend Class CalcPipePurge
         If CANCEL_OK <> 0 Then
             Exit Sub
         End If
-        If PREF(2) = 0 Then
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then
             Exit Sub
         End If
 
@@ -306,7 +306,7 @@ Partial Friend Class CalcPipePurge
         If FIRST_PAINT = 0 Then
             Exit Sub
         End If
-        If PREF(2) <> 0 Then
+        If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
             ' check if this form has been updated - otherwise use form's current values
             Select Case Ck_Shared_Form(FORMNO)
                 Case 0

@@ -97,8 +97,8 @@ Partial Friend Class CalcPipePurge
 		Next J
 		
 		' PREF(1) switches on the pipe sonic-velocity limit inside the search below, PREF(12) the stack one.
-		SONICPIPE = PREF(1)
-		SONICSTACK = PREF(12)
+		SONICPIPE = PREF(PREF_IDX_SONIC_PIPE)
+		SONICSTACK = PREF(PREF_IDX_ALLOW_EMPTY)
 		
 		' SONIC_VEL_PIPE is the sonic speed from gas 1 properties and SONIC_VEL_STACK from gas 2;
 		' both are used as limits in the search and in the choke flags.

@@ -77,8 +77,8 @@ Partial Friend Class CalcPipePurge
 
         ' PREF(1) is tested as a boolean: when nonzero, a trial that exceeds sonic speed ends the
         ' sweep so the bracket can narrow.
-        V1_CHOKE = PREF(1)
-        V2_CHOKE = PREF(12)
+        V1_CHOKE = PREF(PREF_IDX_SONIC_PIPE)
+        V2_CHOKE = PREF(PREF_IDX_ALLOW_EMPTY)
 
 
         SONIC_VEL_PIPE = Calc_Sonic_GPSA(CPCV1, TF, SG1)

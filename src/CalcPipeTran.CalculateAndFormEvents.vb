@@ -340,7 +340,7 @@ PROC_EXIT:
 			Handles Me.Deactivate
 
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = 0 Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
 		With SHARED_PIPE_DATA
 			.P1 = DAT_PIN.Text
@@ -448,7 +448,7 @@ PROC_EXIT:
 	Private Sub CalcPipeTran_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) _
 			Handles Me.Paint
 		If FIRST_PAINT Then
-			If PREF(2) Then
+			If PREF(PREF_IDX_SHARE_DATA) Then
 				If Ck_Shared_Form(FORMNO) Then
 					With SHARED_PIPE_DATA
 						If .P1 <> "" Then

@@ -264,7 +264,7 @@ CALC_ERR:
         ' shared when CANCEL_OK is set or PREF(2) is zero.
         Dim I As Short
         If CANCEL_OK <> 0 Then GoTo EXIT_SUB
-        If PREF(2) = 0 Then GoTo EXIT_SUB
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then GoTo EXIT_SUB
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
@@ -379,7 +379,7 @@ EXIT_SUB:
         Dim I As Single
 
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2

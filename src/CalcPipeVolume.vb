@@ -448,7 +448,7 @@ L4:
 		' Publishes this form's inputs for other calculators when the sharing preference PREF(2)
 		' is on, unless the form is being cancelled.
 		If CANCEL_OK <> 0 Then Exit Sub
-		If PREF(2) = OFF Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = OFF Then Exit Sub
 		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
 
@@ -525,7 +525,7 @@ L4:
 
             ' Runs on the first paint only. SAME hands the form to Set_Shared_Form; any other
             ' match copies each non-empty shared field into the inputs.
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case SHARE_FORMNO.NONE
                     Case SHARE_FORMNO.SAME

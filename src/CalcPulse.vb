@@ -485,7 +485,7 @@ L5:
     ''' </summary>
     Private Sub CalcPulse_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         SHARED_FORMNO = FORMNO : SHARED_FORM = Me : Clear_Share(APPFORM(FORMNO).STYLE)
         With SHARED_METER_DATA
@@ -551,7 +551,7 @@ L5:
         ' block is guarded by a non-empty check, so only the values that screen supplied overwrite
         ' this form.
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2 : Set_Shared_Form(Me)

@@ -637,7 +637,7 @@ Friend Class CalcQBase
         If CANCEL_OK Then Exit Sub
 
         ' *** Check The Shared Data Option
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         ' Registers this form as the source of shared data; 66 is the same number as FORMNO.
         SHARED_FORMNO = 66
@@ -719,7 +719,7 @@ Friend Class CalcQBase
         If FIRST_PAINT <> 0 Then
 
             ' *** Check The Shared Data Option
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 ' The value from Ck_Shared_Form chooses the action: 0 takes nothing, 2 hands the
                 ' form to Set_Shared_Form, and any other value copies fields from
                 ' SHARED_METER_VOLUME_DATA.

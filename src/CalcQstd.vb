@@ -740,7 +740,7 @@ Friend Class CalcQstd
 		' Publishes the inputs for other screens only when sharing is enabled in PREF(2) and the
 		' form is not being cancelled.
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = False Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
 
 		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
@@ -828,7 +828,7 @@ Friend Class CalcQstd
 		' Shared data is applied once, on the first Paint after Load, when the controls are fully
 		' set up.
 		If FIRST_PAINT Then
-			If PREF(2) Then
+			If PREF(PREF_IDX_SHARE_DATA) Then
 				' Ck_Shared_Form decides the case: 0 does nothing, 2 hands this form to
 				' Set_Shared_Form, and any other value copies the non-empty fields of
 				' SHARED_METER_VOLUME_DATA.

@@ -322,7 +322,7 @@ Friend Class CalcRStrength
     If CANCEL_OK Then
       Exit Sub
     End If
-    If PREF(2) = 0 Then
+    If PREF(PREF_IDX_SHARE_DATA) = 0 Then
       Exit Sub
     End If
 
@@ -432,7 +432,7 @@ Friend Class CalcRStrength
     ' Deactivate uses. For Ck_Shared_Form, 0 means nothing to do, 2 lets Set_Shared_Form fill the
     ' form, and any other value copies from SHARED_PIPE_DATA here.
     If FIRST_PAINT Then
-      If PREF(2) Then
+      If PREF(PREF_IDX_SHARE_DATA) Then
         Dim pipe_idx As Short
         Dim dummy As Single
         Select Case Ck_Shared_Form(FORMNO)

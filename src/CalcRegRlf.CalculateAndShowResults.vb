@@ -49,7 +49,7 @@ Partial Friend Class CalcRegRlf
         ' mode it stays -1 and the display shows "*Not Calculated*".
         CG_CALC = -1
         ' PMAX is passed only to the three non-failed calculation routines.
-        PMAX = PREF(12)
+        PMAX = PREF(PREF_IDX_ALLOW_EMPTY)
         'GET FORM VALUES
         TABLE_IND = Get_List_Itemdata(LST_CODE)
         ' MODE 1 is the failed-regulator case, 0 the normal case, 2 maximum flow without velocity

@@ -95,7 +95,7 @@ Partial Friend Class CalcRegRlf
         DPS = 0
         ' DPS is the smallest pressure drop the searches allow across the regulator; a non-zero
         ' PREF(11) leaves it at 0, so the regulator result is used as computed.
-        If PREF(11) = 0 Then _
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then _
             DPS = REG(RC).DP * Calc_Fact("PUS", REG(RC).PUS, 0)
 
         ' D_REG drives the regulator body velocity checks in the balance searches; a zero diameter
@@ -134,7 +134,7 @@ Partial Friend Class CalcRegRlf
         '******************************************************************************************
         RLF_MIN_DP = 0
         ' Like DPS, the minimum relief valve differential is switched off by a non-zero PREF(11).
-        If PREF(11) = 0 Then RLF_MIN_DP = RLF(RV).DP_MIN * CF_RLF
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then RLF_MIN_DP = RLF(RV).DP_MIN * CF_RLF
         P_RESET = RLF(RV).DP_RESET * CF_RLF
 
         CG_RLF = CVal(DAT_CG_RLF.Text)
@@ -216,8 +216,8 @@ Partial Friend Class CalcRegRlf
             GoTo CALC_BAD_EXIT
         End If
 
-        VEL_CHK = PREF(1)
-        NO_WARN = PREF(12)
+        VEL_CHK = PREF(PREF_IDX_SONIC_PIPE)
+        NO_WARN = PREF(PREF_IDX_ALLOW_EMPTY)
 
         ' With warnings on, the user may decline an empty section, which returns -99 with that
         ' section's tab shown. An accepted empty section later passes its inlet pressure through

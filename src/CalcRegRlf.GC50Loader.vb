@@ -31,7 +31,7 @@ Partial Friend Class CalcRegRlf
 		
 		' When PREF(4) is set, tabs 1 to 6 each pick a gray shape and start TMR_0. Tabs 0, 7 and 8
 		' jump past the timer start, so TMR_0 stays as Reset_Tmr left it.
-		If PREF(4) Then
+		If PREF(PREF_IDX_FLASH_SCHEMATIC) Then
 			Select Case TAB.SelectedIndex
 				Case 1
 					TMR_OBJ = LN_SP_GRAY

@@ -27,8 +27,8 @@ Partial Friend Class CalcRegRlf
         SKIP_PG_CK = False
         ' The value of PREF(4) is kept in ESCAPE, and PREF(4) is cleared before the tab handler
         ' runs.
-        ESCAPE = PREF(4)
-        PREF(4) = False
+        ESCAPE = PREF(PREF_IDX_FLASH_SCHEMATIC)
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = False
         Call TB_SelectedIndexChanged(TAB, New System.EventArgs)
         ' DoEvents lets the form process its pending messages before the frame's size and control
         ' positions are read below.
@@ -146,7 +146,7 @@ Partial Friend Class CalcRegRlf
         ' PRINT_Y advances by the scaled frame height only. The title and line spacing were
         ' already accounted for before drawing.
         PRINT_Y += SCHEMA_HT
-        PREF(4) = ESCAPE
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = ESCAPE
     End Sub
 
     ''' <summary>

@@ -87,7 +87,7 @@ Partial Friend Class CalcRegRlf
     ' When PREF(11) is 0, the regulator's DP value, converted to the pressure unit, becomes the
     ' minimum drop required across the regulator. Otherwise BPD_REG stays 0, and the drop check in
     ' the search fails only when P3 exceeds P2.
-    If PREF(11) = 0 Then 'Override DP Criteria
+    If PREF(PREF_IDX_IGNORE_DP) = 0 Then 'Override DP Criteria
 
       BPD_REG = REG(REG_LST_IDX).DP * Calc_Fact("PUS", REG(REG_LST_IDX).PUS, 0)
       BPD_REG = BPD_REG - 0.0001 'adjust BPD_REG slightly for calculation accuracy

@@ -132,7 +132,7 @@ Partial Friend Class CalcRegRlf
         dp_reg = 0
         ' The regulator DP is loaded only when PREF(11) is 0, and it is converted with the
         ' regulator record's own pressure unit rather than the form's.
-        If FNCT_GLOBAL.PREF(11) = 0 Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_IGNORE_DP) = 0 Then
             dp_reg = FNCT_PROP.REG(k_reg).DP * Calc_Fact("PUS", FNCT_PROP.REG(k_reg).PUS, 0)
         End If
 
@@ -582,7 +582,7 @@ PROC_ERR:
 
         Dim i_check As Short
 
-        If FNCT_GLOBAL.PREF(5) = 0 Then Exit Sub
+        If FNCT_GLOBAL.PREF(PREF_IDX_FLASH_TAB) = 0 Then Exit Sub
 
         ' CLEAR ALL TAB ERROR FLAGS...
 

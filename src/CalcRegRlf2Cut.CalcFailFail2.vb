@@ -313,7 +313,7 @@ Partial Class CalcRegRlf2Cut
         ' The valve's minimum flowing differential applies only when preference 11 is zero.
         ' Otherwise DP_MIN_RLF1_K stays 0, and the differential warning in the results then
         ' appears only if the relief inlet is below its outlet.
-        If FNCT_GLOBAL.PREF(11) = 0 Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_IGNORE_DP) = 0 Then
             DP_MIN_RLF1_K = FNCT_PROP.RLF(RELF_CODE1).DP_MIN * FACTOR_P_K
 
         End If
@@ -682,7 +682,7 @@ Partial Class CalcRegRlf2Cut
 
         DP_MIN_RLF2_K = 0
 
-        If FNCT_GLOBAL.PREF(11) = 0 Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_IGNORE_DP) = 0 Then
             DP_MIN_RLF2_K = FNCT_PROP.RLF(RELF_CODE2).DP_MIN * FACTOR_P_K
 
         End If

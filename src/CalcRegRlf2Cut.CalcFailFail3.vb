@@ -230,7 +230,7 @@ Partial Class CalcRegRlf2Cut
         DP_RESET_1 = RLF_PS_1 - DP_RESET_1
 
         DP_MIN_1 = 0
-        If FNCT_GLOBAL.PREF(11) = 0 Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_IGNORE_DP) = 0 Then
             DP_MIN_1 = FNCT_PROP.RLF(RLF_IDX).DP_MIN * CONV_FACT_RLF
         End If
         STK_EFF_1 = FNCT_CVAL.CVal(DAT_EFF_STK1.Text) * CONV_FACT
@@ -519,7 +519,7 @@ Partial Class CalcRegRlf2Cut
         DP_RESET_2 = RLF_PS_2 - DP_RESET_2
 
         DP_MIN_2 = 0
-        If FNCT_GLOBAL.PREF(11) = 0 Then
+        If FNCT_GLOBAL.PREF(PREF_IDX_IGNORE_DP) = 0 Then
             DP_MIN_2 = FNCT_PROP.RLF(RLF_IDX_2).DP_MIN * CONV_FACT_RLF
         End If
 

@@ -247,7 +247,7 @@ Partial Friend Class CalcRegRlf2Cut
         DP_MIN = 0
         ' DP_MIN stays 0 unless preference 11 selects the minimum-pressure option, and it only
         ' feeds the partly-open warning at the end.
-        If PREF(11) = 0 Then
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then
             DP_MIN = RLF(DC_3).DP_MIN * PFACT_R
         End If
 

@@ -134,7 +134,7 @@ Partial Class CalcRegRlf2Cut
         ' The minimum flowing differential is applied only when PREF(11) is 0; otherwise LP stays
         ' 0.
         LP = 0
-        If PREF(11) = 0 Then
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then
             LP = RLF(CV_RLF).DP_MIN * PFACT_R
         End If
 

@@ -269,7 +269,7 @@ Partial Class CalcRegRlf2Cut
         Min_P_Rlf = 0
         ' When PREF(11) is nonzero, Min_P_Rlf stays 0, so the later under-differential warning can
         ' appear only if the flowing differential is negative.
-        If PREF(11) = 0 Then Min_P_Rlf = FNCT_PROP.RLF(RV_IDX).DP_MIN * cF
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then Min_P_Rlf = FNCT_PROP.RLF(RV_IDX).DP_MIN * cF
         Sup_D_P = FNCT_CVAL.CVal(DAT_BUILD_RLF1.Text) * Rlf_Fact  ' Minimum Buildup
         ' From here on RV_POUT holds set pressure plus build-up, and that sum is what Calc_Relief
         ' and the first regulator call receive.

@@ -326,7 +326,7 @@ Partial Friend Class CalcRegRlf2Cut
         P_RLF_MinDP = 0
         ' When preference 11 is nonzero the minimum flowing differential stays 0, so the
         ' under-differential warning can never appear.
-        If PREF(11) = 0 Then P_RLF_MinDP = RLF(RLF_Idx).DP_MIN * CF_RLF_Prop
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then P_RLF_MinDP = RLF(RLF_Idx).DP_MIN * CF_RLF_Prop
         'Get The Relief Valve Build-Up Pressure Value
         P_Buildup = CVal(DAT_BUILD_RLF2.Text) * CF_RLF2
         ' From here P_RLF_Set is set pressure plus build-up; with set 10 and build-up 1 it is 11,

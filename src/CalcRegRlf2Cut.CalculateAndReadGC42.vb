@@ -23,7 +23,7 @@ Partial Friend Class CalcRegRlf2Cut
         Call Clear_Form()
 
         'INITIALIZE LOCAL VARIABLES
-        ALLOW_EMPTY = PREF(12)
+        ALLOW_EMPTY = PREF(PREF_IDX_ALLOW_EMPTY)
 
         ' A negative return means the base conditions can't be used; focus moves to the base
         ' button and CALC_DONE is left as it was.

@@ -11,7 +11,7 @@ Partial Friend Class CalcRegRlf2Cut
         Dim COM_FLAG As Short
         ' A zero in PREF(5) switches the whole check off: no flag array is touched and the timer
         ' is left as it is.
-        If PREF(5) = 0 Then
+        If PREF(PREF_IDX_FLASH_TAB) = 0 Then
             Exit Sub
         End If
         'determine if any tab labels should be red
@@ -141,7 +141,7 @@ Partial Friend Class CalcRegRlf2Cut
         If COM_FLAG = 1 Then
             TB_TOP_BAD(TB_OUT) = 1
         End If
-        If PREF(5) = 0 Then Exit Sub
+        If PREF(PREF_IDX_FLASH_TAB) = 0 Then Exit Sub
         ' Top tab 4 is decided from the four boxes below and the limit boxes. The four boxes count
         ' only while visible, so a hidden red box never flags the tab.
         COM_FLAG = 0

@@ -12,7 +12,7 @@ Partial Friend Class CalcRegRlf2Cut
     Private Sub CalcRegRlf2Cut_Deactivate(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK Then Exit Sub
         ' The copy only happens when PREF(2) is nonzero.
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me

@@ -31,7 +31,7 @@ Partial Friend Class CalcRegRlf2Cut
 		
 		' With PREF(2) zero nothing is copied, but INITIALIZE still clears FIRST_PAINT, so the
 		' fill is never tried on a later paint.
-		If PREF(2) = 0 Then
+		If PREF(PREF_IDX_SHARE_DATA) = 0 Then
 			GoTo INITIALIZE
 		End If
 		

@@ -16,8 +16,8 @@ Partial Class CalcRegRlf2Cut
         APP_CANCEL = 0 'RESET GLOBAL CANCEL FLAG 
         J = 0
         ' Keeps the user's preference value before the preference is set to 0 for printing.
-        SAV_SHOW_TRIP = PREF(4) 'GET USER PREFERENCE
-        PREF(4) = 0 'HIDE TRIP VALVES
+        SAV_SHOW_TRIP = PREF(PREF_IDX_FLASH_SCHEMATIC) 'GET USER PREFERENCE
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = 0 'HIDE TRIP VALVES
 
         'PRINT THE SCHEMATIC
         TB_TOP_SelectedIndexChanged(TB_TOP, New System.EventArgs) 'SET SCREEN
@@ -204,7 +204,7 @@ Fnc_Exit:
         ' The pen and font are created on every call, so they are released here after drawing.
         LN_PEN.Dispose()
         FONT.Dispose()
-        PREF(4) = SAV_SHOW_TRIP 'RESTORE USER PREFERENCE
+        PREF(PREF_IDX_FLASH_SCHEMATIC) = SAV_SHOW_TRIP 'RESTORE USER PREFERENCE
         TB_TOP_SelectedIndexChanged(TB_TOP, New System.EventArgs) 'SET SCREEN
         ' PRINT_Y advances by the scaled group height, not by YOFF, so the next section starts
         ' below the schematic.

@@ -66,7 +66,7 @@ On Error Resume Next
 				Call Reset_Tmr(0)
 				' Both statements after Then are conditional, so the timer starts with LN_OUT_GRAY
 				' only when PREF(4) is nonzero.
-				If PREF(4) <> 0 Then TMR_OBJ = LN_OUT_GRAY : TMR_0.Enabled = True
+				If PREF(PREF_IDX_FLASH_SCHEMATIC) <> 0 Then TMR_OBJ = LN_OUT_GRAY : TMR_0.Enabled = True
 				DAT_MINQ_DOWN.Focus()
 			Case 4
 				TB_TOP.TabPages(TB_TOP.SelectedIndex).Text = "> Compliance <"

@@ -243,7 +243,7 @@ Partial Friend Class CalcRegRlf2Cut
         Reset_Tmr(0)
         ' Flashing happens only when PREF(4) is nonzero. Focus still moves to the page's first
         ' input either way.
-        If PREF(4) Then
+        If PREF(PREF_IDX_FLASH_SCHEMATIC) Then
             Select Case TB_BOTTOM1.SelectedIndex
                 Case 0 : TMR_OBJ = LN_SUP1_GRAY
                 Case 1 : TMR_OBJ = IMG_REG1_GRAY
@@ -274,7 +274,7 @@ L0:     On Error GoTo 0
     Private Sub TB_BOTTOM2_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TB_BOTTOM2.SelectedIndexChanged
         On Error Resume Next
         Reset_Tmr(0)
-        If PREF(4) Then
+        If PREF(PREF_IDX_FLASH_SCHEMATIC) Then
             Select Case TB_BOTTOM2.SelectedIndex
                 Case 0 : TMR_OBJ = LN_SUP2_GRAY
                 Case 1 : TMR_OBJ = IMG_REG2_GRAY

@@ -53,7 +53,7 @@ Partial Friend Class CalcRegulator
         ' differential DP, converted from the model's own unit PUS, and it is used only to colour
         ' DAT_DP.
         base_delta_p = 0
-        If PREF(11) = 0 Then base_delta_p = CDbl(REG(calc_val).DP) * FNCT_CALCFACT.Calc_Fact("PUS", REG(calc_val).PUS, 0)
+        If PREF(PREF_IDX_IGNORE_DP) = 0 Then base_delta_p = CDbl(REG(calc_val).DP) * FNCT_CALCFACT.Calc_Fact("PUS", REG(calc_val).PUS, 0)
 
         ' convert coefficient factor
         Dim rated_cval As Single

@@ -279,7 +279,7 @@ Partial Friend Class CalcRegulator
 		' Shared data is applied once, on the first paint after Load, when PREF(2) is on;
 		' FIRST_PAINT is then cleared so later repaints don't overwrite user edits.
 		If FIRST_PAINT Then
-			If PREF(2) Then
+			If PREF(PREF_IDX_SHARE_DATA) Then
 				Select Case Ck_Shared_Form(FORMNO)
 					Case 0 'no shared data for this ID (FORMNO)
 					Case 2 'send this form's data to the shared structure

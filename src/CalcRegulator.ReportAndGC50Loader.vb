@@ -14,7 +14,7 @@ Partial Friend Class CalcRegulator
     Private Sub CalcRegulator_Deactivate(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Deactivate
 
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me

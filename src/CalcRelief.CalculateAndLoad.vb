@@ -482,7 +482,7 @@ PROC_ERR:
     Private Sub CalcRelief_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim [SHARED] As Short
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 [SHARED] = FNCT_SHARED.Ck_Shared_Form(FORMNO)
                 Select Case [SHARED]
                     Case FNCT_SHARED.SHARED_DATA.NONE 'no shared data

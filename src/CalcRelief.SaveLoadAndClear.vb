@@ -244,7 +244,7 @@ Partial Friend Class CalcRelief
         If CANCEL_OK = 0 Then
             ' Runs only when the preference is set. The current inputs are copied into the shared
             ' station record so other screens can take them over.
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 SHARED_FORMNO = FORMNO
                 SHARED_FORM = Me
                 FNCT_SHARED.Clear_Share(FNCT_FORMS.APPFORM(FORMNO).STYLE)

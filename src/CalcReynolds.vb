@@ -337,7 +337,7 @@ CALC_ERR:
             Exit Sub
         End If
 
-        If FNCT_GLOBAL.PREF(2) = 0 Then Exit Sub
+        If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         FNCT_SHARED.SHARED_FORMNO = FORMNO
         FNCT_SHARED.SHARED_FORM = Me
@@ -427,7 +427,7 @@ CALC_ERR:
         Dim SHARE_STAT As Short
 
         If FIRST_PAINT <> 0 Then
-            If FNCT_GLOBAL.PREF(2) <> 0 Then
+            If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 SF = FORMNO
                 SHARE_STAT = FNCT_SHARED.Ck_Shared_Form(SF)
                 Select Case SHARE_STAT

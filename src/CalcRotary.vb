@@ -565,7 +565,7 @@ CALC_ERROR:
     ''' </summary>
     Private Sub CalcRotary_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
         Clear_Share(APPFORM(FORMNO).STYLE)
@@ -656,7 +656,7 @@ CALC_ERROR:
     Private Sub CalcRotary_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         With SHARED_METER_DATA
             If FIRST_PAINT Then
-                If PREF(2) Then
+                If PREF(PREF_IDX_SHARE_DATA) Then
                     Select Case Ck_Shared_Form(FORMNO)
                         Case 0
 

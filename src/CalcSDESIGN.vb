@@ -681,7 +681,7 @@ Friend Class CalcSDesign
 
         ' Nothing is published while the form closes through Cancel or when PREF(2) is zero.
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         ' Records this form as the shared one and copies the raw pipe, SMYS and pressure texts
         ' with their units into SHARED_PIPE_DATA. Paint on another form can then pick them up; the
@@ -774,7 +774,7 @@ Friend Class CalcSDesign
         ' Ck_Shared_Form returning 0 does nothing, 2 registers this form as the shared one, and
         ' any other value copies the last shared pipe into the fields.
         If FIRST_PAINT <> 0 Then
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                         '***** Setting not found.

@@ -415,7 +415,7 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
         ' Skipped on Cancel and when the sharing preference PREF(2) is 0. Otherwise the inputs are
         ' copied to SHARED_GP_DATA, which Paint reads back when a form first shows.
         If CANCEL_OK Then Exit Sub
-        If FNCT_GLOBAL.PREF(2) = 0 Then Exit Sub
+        If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         With FNCT_SHARED.SHARED_GP_DATA
             .EQ_Z = LST_METHOD.Text
             .PAVE = DAT_P.Text
@@ -464,7 +464,7 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
         ' Runs only on the first paint. Shared values fill the inputs when sharing is on and
         ' Ck_Shared_Form accepts this form; a unit is set only when its value is non-empty.
         If (FIRST_PAINT <> 0) Then
-            If (FNCT_GLOBAL.PREF(2) <> 0) Then
+            If (FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0) Then
                 If (FNCT_SHARED.Ck_Shared_Form(FORMNO) <> 0) Then
                     With FNCT_SHARED.SHARED_GP_DATA
                         If (.EQ_Z <> "") Then FNCT_LIST.Set_List(LST_METHOD, .EQ_Z)

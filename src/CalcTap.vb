@@ -247,7 +247,7 @@ L3:     Set_App_Wait(CShort(0))
 	Private Sub CalcTap_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
 
 		If CANCEL_OK Then Exit Sub
-		If PREF(2) = False Then Exit Sub
+		If PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
 
 		SHARED_FORMNO = FORMNO
 		SHARED_FORM = CType(Me, System.Windows.Forms.Form)
@@ -333,7 +333,7 @@ L3:     Set_App_Wait(CShort(0))
 		With SHARED_PIPE_DATA
             If FIRST_PAINT = True Then
 
-                If PREF(2) <> 0 Then
+                If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 
                     Select Case Ck_Shared_Form(FORMNO)
 

@@ -593,7 +593,7 @@ L8:     Set_App_Wait(0)
         ' Skipped after Cancel. When PREF(2) is on, the current entries and units are published in
         ' SHARED_METER_DATA with TYPE 2, so another form can pick them up in its first Paint.
         If CANCEL_OK = 0 Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 SHARED_FORMNO = FORMNO
                 SHARED_FORM = Me
                 Clear_Share(APPFORM(FORMNO).STYLE)
@@ -675,7 +675,7 @@ L8:     Set_App_Wait(0)
 
     Private Sub CalcTurbine_Paint(ByVal eventSender As Object, ByVal eventArgs As PaintEventArgs) Handles Me.Paint
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 ' Ck_Shared_Form returning 0 does nothing, 2 calls Set_Shared_Form, and any other
                 ' value copies the non-empty shared entries together with their units.
                 Select Case Ck_Shared_Form(FORMNO)

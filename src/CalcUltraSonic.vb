@@ -620,7 +620,7 @@ L9:
     ''' </summary>
     Private Sub CalcUltraSonic_Deactivate(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Deactivate
         If CANCEL_OK <> 0 Then Exit Sub
-        If FNCT_GLOBAL.PREF(2) = 0 Then Exit Sub
+        If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         FNCT_SHARED.SHARED_FORMNO = FORMNO
         FNCT_SHARED.SHARED_FORM = Me
         ' Clear_Share receives this form's APPFORM style, which Load sets to 5.
@@ -717,7 +717,7 @@ L9:
     ''' </summary>
     Private Sub CalcUltraSonic_Paint(ByVal eventSender As Object, ByVal eventArgs As PaintEventArgs) Handles Me.Paint
         If FIRST_PAINT <> 0 Then
-            If FNCT_GLOBAL.PREF(2) <> 0 Then
+            If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 ' Set_Patm runs before the Z value is set, and Set_ZF before ZB/ZF, because both
                 ' rebuild or show the controls that receive them.
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)

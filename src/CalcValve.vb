@@ -464,7 +464,7 @@ ERROR_LABEL:
 
         If FIRST_PAINT Then
 
-            If PREF(2) <> 0 Then
+            If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0  'No Shared Data Or Form Not The Same As Current Form
 
@@ -726,7 +726,7 @@ SAVE_ERROR:
         'Save Values For Use With Other Screens
 
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me

@@ -982,7 +982,7 @@ L6:
     Private Sub CalcVelocity_Deactivate(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Deactivate
 
         If CANCEL_OK Then Exit Sub
-        If FNCT_GLOBAL.PREF(2) = False Then Exit Sub
+        If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
 
         SHARED_FORMNO = FORMNO 'SET CURRENT FORM NUMBER
         SHARED_FORM = Me 'LOAD FORM NAME
@@ -1095,7 +1095,7 @@ L6:
 
             'ASSIGN SHARED VARIABLES
 
-            If FNCT_GLOBAL.PREF(2) Then
+            If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) Then
 
                 ' Result 0 skips sharing, 2 means this form started the share and registers
                 ' itself, and any other result copies the shared values in.

@@ -154,7 +154,7 @@ Friend Class CalcVolume
 		If CANCEL_OK = 0 Then
 			
 			'*** IF PREFS SHARE SWITCH SET
-			If PREF(2) <> 0 Then
+			If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 				
 				'*** IF PIPE NOT ALREADY SPECIFIED
 				If Get_List_Itemdata(LST_SHAPE) = 0 Then
@@ -272,7 +272,7 @@ Friend Class CalcVolume
             If FIRST_PAINT Then
 
                 '*** IF SHARE SWITCH SET
-                If PREF(2) <> 0 Then
+                If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 
                     '*** IF PIPE ALREADY SPECIFIED, EXIT
                     If Get_List_Itemdata(LST_SHAPE) <> 0 Then Exit Sub

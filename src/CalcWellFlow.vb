@@ -282,7 +282,7 @@ ERROR_HANDLER:
 
     Private Sub CalcWellFlow_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
         If CANCEL_OK <> 0 Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
     End Sub
 
     ''' <summary>

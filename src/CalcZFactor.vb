@@ -411,7 +411,7 @@ Friend Class CalcZFactor
         ' Inputs are shared only when the form is not being cancelled and PREF(2) turns sharing
         ' on.
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         ' Stores the raw texts, not converted values, so another form can restore exactly what was
         ' typed.
         With SHARED_GP_DATA
@@ -477,7 +477,7 @@ Friend Class CalcZFactor
         ' Shared inputs are pulled in only on the first paint, after Load, so they override what
         ' Form_Initialize restored.
         If FIRST_PAINT Then
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 If Ck_Shared_Form(FORMNO) Then
                     With SHARED_GP_DATA
                         If Not .EQ_Z = "" Then Set_List(LST_METHOD, .EQ_Z)

@@ -403,11 +403,11 @@ filerr:
     Public Sub Ck_Base_Prefs(ByRef GP As FNCT_PROP.BASE_PROP)
         Dim CONVERT As Short
 
-        If PREF(9) <> 0 Then
+        If PREF(PREF_IDX_APPLY_BASE) <> 0 Then
             CONVERT = 0
             Get_Base_Props(CONVERT, GP)
         End If
-        If PREF(7) <> 0 Then
+        If PREF(PREF_IDX_UPDATE_GP) <> 0 Then
             ' UCase makes "none", "None" and "NONE" all skip the property load, just as a blank
             ' name does.
             Select Case UCase(GP.PRP)

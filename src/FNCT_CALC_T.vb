@@ -147,7 +147,7 @@ Module FNCT_CALC_T
         Calc_T_JT = 0.0#
 
         'ONLY Calculate temperature change for JT if requested (Ver 5.0.28)
-        If PREF(13) <> 0 Then
+        If PREF(PREF_IDX_IGNORE_JT) <> 0 Then
             ' Any nonzero PREF(13) returns 0 with no estimate.
             Exit Function
         End If

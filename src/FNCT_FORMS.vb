@@ -255,7 +255,7 @@ Module FNCT_FORMS
         Dim VET_TOP As Short, VET_LEFT As Short, VET_WIDTH As Short, VET_HEIGHT As Short, ok As Short, pt As Short, pw As Integer, ph As Integer, tmp As Short, c_open As Form, INI_FILE As String, io_fnum As Short, ERR_ As Exception, VTEMP As Integer
 
         'restore last known location
-        If PREF(10) = 0 Then
+        If PREF(PREF_IDX_IGNORE_SCREEN) = 0 Then
 
             'build ini file string
             If INI Then
@@ -327,7 +327,7 @@ Module FNCT_FORMS
                 ' bounds included, or it is rejected. For example, Left 2500 on a 1920-wide
                 ' screen, or any negative value, falls back to automatic placement. With PREF(0)
                 ' nonzero, any nonzero position is accepted.
-                If PREF(0) = 0 Then
+                If PREF(PREF_IDX_EXT_DISPLAY) = 0 Then
                     Select Case VET_LEFT
                         Case 0 To System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
 
@@ -436,7 +436,7 @@ Module FNCT_FORMS
 
             ' Precondition: the form must expose a TT member. The call is late-bound and sits
             ' outside any Try, so a form without TT makes Place_Form fail here.
-            If PREF(3) Then
+            If PREF(PREF_IDX_SHOW_TT) Then
                 FRM.TT.ACTIVE = True
             Else
                 FRM.TT.ACTIVE = False

@@ -1172,7 +1172,7 @@ CK_GP_VALUES_EXIT:
         Input(FILENO, GP.PATM_METHOD)
         Input(FILENO, GP.Z_METHOD)
 
-        If PREF(9) Then
+        If PREF(PREF_IDX_APPLY_BASE) Then
 
             ' The override applies only when File_Ck reports the INI file; otherwise LC stays 0
             ' and no conversion happens.
@@ -1236,7 +1236,7 @@ CK_GP_VALUES_EXIT:
         ' With PREF(7) set, any PRP name other than "NONE" or empty calls Get_GP with CONVERT 0.
         ' That overwrites GP.PP, HV, HVUS, V, VUS, SG, SG_REAL and CPCV with the composition
         ' file's values, including any just taken from the INI file.
-        If PREF(7) Then
+        If PREF(PREF_IDX_UPDATE_GP) Then
 
             Select Case UCase(GP.PRP)
 

@@ -200,7 +200,7 @@ Set_Up_DONE_1:
 
         ' PREF(6) nonzero reopens each saved form name in OPEN_FRM(1 To OPEN_CNT) in the order
         ' Ini_IO read them; slot 0 is not used.
-        If PREF(6) <> 0 Then
+        If PREF(PREF_IDX_OPEN_SCREENS) <> 0 Then
             For J = 1 To OPEN_CNT
                 Call Open_Form(OPEN_FRM(J))
             Next J
@@ -246,13 +246,13 @@ Set_Up_DONE_2:
 
                 ' Only zero or nonzero is kept for these two preferences, so a nonzero value comes
                 ' back as 1 after a save and read.
-                If PREF(2) <> 0 Then
+                If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                     PrintLine(I, 1)
                 Else
                     PrintLine(I, 0)
                 End If
 
-                If PREF(3) <> 0 Then
+                If PREF(PREF_IDX_SHOW_TT) <> 0 Then
                     PrintLine(I, 1)
                 Else
                     PrintLine(I, 0)
@@ -349,10 +349,10 @@ Set_Up_DONE_2:
                     ' Input reads one delimited field per call, while LineInput below takes the
                     ' whole line.
                     Input(I, J)
-                    PREF(2) = J                             'Get Prefix Character Settting
+                    PREF(PREF_IDX_SHARE_DATA) = J                             'Get Prefix Character Settting
 
                     Input(I, J)
-                    PREF(3) = J                             'Get Debugger Setting
+                    PREF(PREF_IDX_SHOW_TT) = J                             'Get Debugger Setting
 
                     FILE_PATH = LineInput(I)
                     K = FILE_PATH_DFLT
@@ -502,15 +502,15 @@ Set_Up_DONE_2:
                     Set_Default_Dec()                       'Set Default Values
                     ' Only PREF(0) to PREF(8) get defaults here; higher slots stay at zero from
                     ' the startup ReDim.
-                    PREF(0) = 0                             'Number Of Saved States
-                    PREF(1) = 1                             'Last Time Directory Was Current
-                    PREF(2) = 0                             'Prefix Character Settings
-                    PREF(3) = APP_OK                        'Debug
-                    PREF(4) = APP_OK                        'Intrepolate Properites
-                    PREF(5) = APP_OK                        'Use Compressed Properties
-                    PREF(6) = APP_OK                        'Open All Forms
-                    PREF(7) = APP_OK                        'Backups Y/N
-                    PREF(8) = 0                             'Debug
+                    PREF(PREF_IDX_EXT_DISPLAY) = 0                             'Number Of Saved States
+                    PREF(PREF_IDX_SONIC_PIPE) = 1                             'Last Time Directory Was Current
+                    PREF(PREF_IDX_SHARE_DATA) = 0                             'Prefix Character Settings
+                    PREF(PREF_IDX_SHOW_TT) = APP_OK                        'Debug
+                    PREF(PREF_IDX_FLASH_SCHEMATIC) = APP_OK                        'Intrepolate Properites
+                    PREF(PREF_IDX_FLASH_TAB) = APP_OK                        'Use Compressed Properties
+                    PREF(PREF_IDX_OPEN_SCREENS) = APP_OK                        'Open All Forms
+                    PREF(PREF_IDX_UPDATE_GP) = APP_OK                        'Backups Y/N
+                    PREF(PREF_IDX_IGNORE_RV_VELOCITY) = 0                             'Debug
                     ' A first run starts maximized, and Show_GC skips the saved bounds for a
                     ' maximized state.
                     GC_STATE = FormWindowState.Maximized    'Set Windows To Max Screen

@@ -305,7 +305,7 @@ Module FNCT_PIPECALC
 
                 ' With PREF(1) set and the sonic speed below the allowed velocity, the
                 ' diameter that keeps the flow at sonic speed becomes the floor instead.
-                If PREF(1) Then
+                If PREF(PREF_IDX_SONIC_PIPE) Then
                     If SSS < VEL Then
                         Vel_P2 = FNCT_CALC.Calc_Velocity_D(Q, SSS, PB, (P2 + P2_ATM), TF, TB, ZF, PFact)
                         If Vel_P2 > D Then
@@ -347,7 +347,7 @@ Module FNCT_PIPECALC
                 ' from P1abs² = P2abs²·EXP1 + PTEST.
                 If E > 0 And D > 0 And CNST > 0 And F > 0 Then
                     Q_RESULT = Q
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         Q_RESULT = FNCT_CALC.Calc_Velocity_Q(SSS, D, PB, (P2 + P2_ATM), TF, TB, ZF, PFact)
                         If Q_RESULT > Q Then
                             Q_RESULT = Q
@@ -384,7 +384,7 @@ Module FNCT_PIPECALC
                     ' sonic speed. If the computed P2 is below it, the flow would exceed sonic
                     ' speed, so the code searches for the flow at which the two pressures
                     ' meet.
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         Vel_P1 = FNCT_CALC.Calc_Velocity_P(Q, D, PB, SSS, TF, TB, ZF, PFact)
                         If Vel_P1 > (P2 + P2_ATM) Then
 
@@ -480,7 +480,7 @@ RETESTAGAIN:
                     ' density is lowest and velocity highest.
                     VEL = Calc_Velocity(Q_RESULT, D, PB, Vel_P2, TF, TB, ZF, PFact)
 
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         ' If the velocity exceeds sonic speed, the downstream pressure is
                         ' raised from 0 in steps of P1/10. Each trial recomputes PTEST and
                         ' flow. Raising P2 both lowers flow and densifies the gas, so velocity
@@ -613,7 +613,7 @@ RETESTAGAIN:
         ' flow. When PREF(1) is set, SSS is also passed to the helper.
         Vel_P2 = P2_ATTEMPT + P2_ATM
 
-        If PREF(1) Then
+        If PREF(PREF_IDX_SONIC_PIPE) Then
             VEL = Calc_Velocity(Q_RESULT, D, PB, Vel_P2, TF, TB, ZF, PFact, SSS)
         Else
             VEL = Calc_Velocity(Q_RESULT, D, PB, Vel_P2, TF, TB, ZF, PFact)
@@ -983,7 +983,7 @@ RECALC:
                     VEL = 100000000.0
                 End If
 
-                If PREF(1) Then
+                If PREF(PREF_IDX_SONIC_PIPE) Then
                     If SSS < VEL Then
                         Vel_P2 = P2_ABS
                         D1 = FNCT_CALC.Calc_Velocity_D(Q, SSS, PB, Vel_P2, TF, TB, ZF, PFact)
@@ -1017,7 +1017,7 @@ RECALC:
                         Exit Sub
                     End If
 
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         Vel_P2 = P2_ABS
                         VEL = FNCT_CALC.Calc_Velocity(Q, D, PB, Vel_P2, TF, TB, ZF, PFact)
 
@@ -1096,7 +1096,7 @@ RECALC:
                 If E > 0 And D > 0 And CNST > 0 And F > 0 Then
                     ' The sonic cap limits the flow to the one that reaches sonic speed at P2.
                     ' P1 then rises linearly by the drop for that flow.
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         Q_RESULT = FNCT_CALC.Calc_Velocity_Q(SSS, D, PB, P2_ABS, TF, TB, ZF, PFact)
                         If Q_RESULT > Q Then
                             Q_RESULT = Q
@@ -1131,7 +1131,7 @@ RECALC:
                     PTEST = (Q * (L ^ M_EXP) / (CNST * F * (D ^ N_EXP) * E)) ^ (1 / M_EXP)
                     P2_ABS = P1_ABS - PTEST
 
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         Vel_P1 = FNCT_CALC.Calc_Velocity_P(Q, D, PB, SSS, TF, TB, ZF, PFact)
                         If Vel_P1 > P2_ABS Then
 
@@ -1366,7 +1366,7 @@ RECALC:
                 Q_RESULT = Q
 
                 If E > 0 And D > 0 Then
-                    If PREF(1) Then
+                    If PREF(PREF_IDX_SONIC_PIPE) Then
                         Q_RESULT = FNCT_CALC.Calc_Velocity_Q(SSS, D, PB, P2_ABS, TF, TB, ZF, PFact)
                         If Q_RESULT > Q Then
                             Q_RESULT = Q

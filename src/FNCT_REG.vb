@@ -148,7 +148,7 @@ Module FNCT_REG
         ' Calc_Fact for the unit stored beside it. Calc_Max_Reg passes SKIP_DP 0, so the rule
         ' applies there.
         DP_MIN = 0
-        If (PREF(11) = 0 And SKIP_DP = 0) Then
+        If (PREF(PREF_IDX_IGNORE_DP) = 0 And SKIP_DP = 0) Then
             Select Case STYLE
                 Case 1
                     DP_MIN = RLF(IDX).DP_MIN * Calc_Fact("PUS", RLF(IDX).PUS, 0)

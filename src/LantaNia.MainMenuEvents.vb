@@ -45,7 +45,7 @@ Partial Class LantaNia
 		Dim STR85 As String
 		STR85 = ""
 		STR85 = "&Set Base Conditions"
-		If PREF(9) Then STR85 = STR85 & " (All)"
+		If PREF(PREF_IDX_APPLY_BASE) Then STR85 = STR85 & " (All)"
 		mnu_gp_base.Text = STR85
 	End Sub
 	

@@ -177,7 +177,7 @@ Friend Class MatchDev
             ' A nonzero PREF(2) turns data sharing on. A Ck_Shared_Form result of 0 leaves the
             ' form as it is, 2 calls Set_Shared_Form, and any other value copies the fields below
             ' from SHARED_STA_DATA. Each field is skipped when its shared text is empty.
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
                     Case 0
                     Case 2
@@ -303,7 +303,7 @@ SAVE_ERROR:
         ' unless the form is closing through Cancel or sharing (PREF(2)) is off. SHARED_FORMNO and
         ' SHARED_FORM mark this form as the source.
         If CANCEL_OK Then Exit Sub
-        If PREF(2) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
         Clear_Share(APPFORM(FORMNO).STYLE)
@@ -989,7 +989,7 @@ ERR_HANDLER:
                     ' With PREF(11) = 0, the record's DP becomes the required minimum difference
                     ' between inlet and set pressure. Otherwise the difference only has to be zero
                     ' or more.
-                    If PREF(11) = 0 Then DPMIN = .DP * P_UFACT
+                    If PREF(PREF_IDX_IGNORE_DP) = 0 Then DPMIN = .DP * P_UFACT
                     ' Velocity for the target flow through the record's diameter D, converted from
                     ' its unit DUS, at the absolute set pressure.
                     VEL = Calc_Velocity(Q, .D * Calc_Fact("DUS", .DUS, 0), PB, P2 + PATM, TB_REF, TB, VEL_UFACT, P_FACT, 0)
@@ -1190,7 +1190,7 @@ SKIP_MATCH:
                         ' above the set pressure; and a target flow inside the limits. Unlike
                         ' Match_Reg, the range ends are excluded, so a target equal to PO_MIN is
                         ' rejected.
-                        If PREF(11) = 0 Then DPMIN = .DP_MIN * P_UFACT ' DP IS IN PUS
+                        If PREF(PREF_IDX_IGNORE_DP) = 0 Then DPMIN = .DP_MIN * P_UFACT ' DP IS IN PUS
                         If DPMIN < PSET Then
                             If P2 > P2_CK Then
                                 If P2 < Q_LO_CK Then

@@ -348,7 +348,7 @@ Friend Class MatchMeter
 
             ' PREF(2) switches data sharing between forms on or off; it gates both this import and
             ' the export in Deactivate.
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
                 ' Ck_Shared_Form decides what to do with the shared data: 0 ignores it, 2 hands
                 ' the form to Set_Shared_Form, and any other value copies SHARED_METER_DATA field
                 ' by field.
@@ -491,7 +491,7 @@ SAVE_ERROR:
 
         ' A cancelled close does not publish its values to other forms.
         If CANCEL_OK Then Exit Sub
-        If Not PREF(2) Then Exit Sub
+        If Not PREF(PREF_IDX_SHARE_DATA) Then Exit Sub
 
         ' Registers this form as the source of the shared data before the shared record is cleared
         ' and refilled.

@@ -130,7 +130,7 @@ Friend Class MatchStation
         ' lists exist.
         If FIRST_PAINT <> 0 Then
 
-            If PREF(2) Then
+            If PREF(PREF_IDX_SHARE_DATA) Then
 
                 ' A result of 0 leaves the form alone, and 2 hands this form to Set_Shared_Form;
                 ' any other value copies each shared field that is not empty, together with its
@@ -251,7 +251,7 @@ SAVE_ERR:
         ' Values are not shared after a cancel, or when PREF(2) is off.
         If CANCEL_OK Then Return
 
-        If PREF(2) = 0 Then Return
+        If PREF(PREF_IDX_SHARE_DATA) = 0 Then Return
 
         SHARED_FORMNO = FORMNO
         SHARED_FORM = Me

@@ -114,7 +114,7 @@ Friend Class SetPath
 	Private Sub Set_ToolTips()
 		
 		'---SET THE TOOLTIPS FOR THIS FORM ONLY IF THE DISPLAY TOOLTIPS USER OPTION IS ON.
-		If PREF(3) = 0 Then Exit Sub
+		If PREF(PREF_IDX_SHOW_TT) = 0 Then Exit Sub
 		
 		With TT
 			.SetToolTip(DAT_CALC, "Type A Value Or Double-Click To Select A Path Location")

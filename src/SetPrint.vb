@@ -311,7 +311,7 @@ Friend Class SetPrint
 	
 	Private Sub Set_ToolTips()
 		' A zero in PREF(3) turns all tooltips off.
-		If PREF(3) = 0 Then Exit Sub
+		If PREF(PREF_IDX_SHOW_TT) = 0 Then Exit Sub
 		With TT
 			'LISTBOX
 			.SetToolTip(LST_PRNT, "Select An Item From The List")

@@ -249,7 +249,7 @@ Friend Class SetProp
     End Sub
     Private Sub Set_ToolTips()
         ' A zero in PREF(3) turns tooltips off for this screen.
-        If PREF(3) = 0 Then
+        If PREF(PREF_IDX_SHOW_TT) = 0 Then
             Exit Sub
         End If
         With TT

@@ -486,7 +486,7 @@ Friend Class ShowDevice
 	Private Sub Set_ToolTips()
 		' Tooltips are attached only when preference 3 is set; otherwise TT stays empty and no
 		' hints appear.
-		If PREF(3) Then
+		If PREF(PREF_IDX_SHOW_TT) Then
 			With TT
 				.SetToolTip(GRD, "Scroll To Browse Data Values")
 				.SetToolTip(CMD_APPLY, "Click To Apply The Selected Value")

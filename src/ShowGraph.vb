@@ -201,7 +201,7 @@ L1:
     Private Sub Set_ToolTips()
 
         ' When PREF(3) is 0, the button tooltips are not set.
-        If PREF(3) = 0 Then Exit Sub
+        If PREF(PREF_IDX_SHOW_TT) = 0 Then Exit Sub
 
         With TT
             .SetToolTip(CMD_CLOSE, "Click To Exit")

@@ -223,7 +223,7 @@ Friend Class SetBaseCond
         End Select
         ' The apply-to-all box shows PREF(9), which Save_Data updates, so the setting carries
         ' between openings of the dialog.
-        CK_APPLY.CheckState = PREF(9)
+        CK_APPLY.CheckState = PREF(PREF_IDX_APPLY_BASE)
 
     End Sub
 
@@ -322,7 +322,7 @@ Friend Class SetBaseCond
 
         ' PREF(9) is updated first, so it holds even when the file cannot be written; a failed open
         ' or write closes the file and is reported.
-        PREF(9) = CK_APPLY.CheckState
+        PREF(PREF_IDX_APPLY_BASE) = CK_APPLY.CheckState
         On Error GoTo SAVE_ERR
         FID = FreeFile()
 
