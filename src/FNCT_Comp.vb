@@ -202,7 +202,7 @@ Module FNCT_COMP
         Dim FTG_TYPE As String
         Dim EQ_D As Single
         Dim EQ_R As Single
-        Dim EQ_L As Single
+        Dim EQ_OD As Single
         Dim EQ_T As Single
 
         COMP_TRIM = ""
@@ -215,7 +215,7 @@ Module FNCT_COMP
         Select Case Left(COMP_TRIM, 1)
             Case "P"
                 COMP_TYPE = Get_Comp_Size(COMP_TRIM)
-                If Find_D(COMP_TYPE, EQ_L, EQ_T, EQ_D, EQ_R) = True Then
+                If Find_D(COMP_TYPE, EQ_OD, EQ_T, EQ_D, EQ_R) = True Then
                     Get_Comp_D = EQ_D
                 End If
             Case "F"
@@ -314,7 +314,7 @@ Module FNCT_COMP
 		Dim S_IDX As Short
 		Dim E_IDX As Short
 		Dim CNT As Short
-		Dim COMP_LEN As Single
+		Dim COMP_OD As Single
 		Dim FTG_TYPE As String
 		Dim EQ_FTG_TYPE As String
 		Dim COMP_TEST_B1 As Single
@@ -352,11 +352,11 @@ Module FNCT_COMP
 					COMP_TYPE = Mid(COMP_TYPE, 4)
 					EQ_D_RSLT = CVal(COMP_TYPE)
                     ' Pipes that Find_D does not recognise add nothing. With EQ = 99, the diameter
-                    ' used is COMP_LEN, the second value Find_D returns, instead of EQ_D_RSLT.
-                    If Find_D(COMP_TYPE, COMP_LEN, EQ_T_RSLT, EQ_D_RSLT, EQ_R_RSLT) = True Then
+                    ' used is COMP_OD, the outside diameter Find_D returns, instead of EQ_D_RSLT.
+                    If Find_D(COMP_TYPE, COMP_OD, EQ_T_RSLT, EQ_D_RSLT, EQ_R_RSLT) = True Then
                         Select Case EQ
                             Case 99     'Use specified value of pipe to find Eq. Length
-                                EQ_D_RSLT = COMP_LEN
+                                EQ_D_RSLT = COMP_OD
                             Case Else
                         End Select
                         ' D_EQ is set by the first component handled, pipe or fitting, and becomes
@@ -509,7 +509,7 @@ Module FNCT_COMP
         Dim COMP_TYPE As String
         Dim EQ_D_RSLT As Single
         Dim EQ_R_RSLT As Single
-        Dim EQ_L_RSLT As Single
+        Dim EQ_OD_RSLT As Single
         Dim EQ_T_RSLT As Single
 
         COMP_TRIM = ""
@@ -522,7 +522,7 @@ Module FNCT_COMP
         Select Case Left(COMP_TRIM, 1)
             Case "P"
                 COMP_TYPE = Get_Comp_Size(COMP_TRIM)
-                If Find_D(COMP_TYPE, EQ_L_RSLT, EQ_T_RSLT, EQ_D_RSLT, EQ_R_RSLT) = True Then
+                If Find_D(COMP_TYPE, EQ_OD_RSLT, EQ_T_RSLT, EQ_D_RSLT, EQ_R_RSLT) = True Then
                     ' This is the ratio of the diameter to the T value Find_D returns; fittings,
                     ' unrecognised pipes and other entries give 0.
                     Get_Comp_DT = EQ_D_RSLT / EQ_T_RSLT
