@@ -399,15 +399,15 @@ CASE_ZF:
         'used in calc_class to set thickness from OD selection
         'has to handle units
 
-        Dim d As Single, tst As Single
-        Dim throd As Single, thr As Single, D2 As Single, D3 As Single
+        Dim pipe_wall As Single, pipe_od As Single
+        Dim pipe_id As Single, pipe_rough As Single, pipe_eff As Single, pipe_smys As Single
 
-        ' Find_D returns whether d_str was found and fills the variables passed in. Only d is used
-        ' here; the other outputs are discarded.
-        If Find_D(d_str, tst, d, throd, thr, D2, D3) Then
-            ' d is divided by the factor Calc_Fact gives for the unit dus. The result is formatted
-            ' with the pattern from DEC(1), so the shown precision follows that setting.
-            DAT_THICK.Text = Format(d / Calc_Fact("DUS", dus, 0), DEC(1).FORMAT_STR)
+        ' Find_D returns whether d_str was found and fills the variables passed in. Only pipe_wall
+        ' is used here; the other outputs are discarded.
+        If Find_D(d_str, pipe_od, pipe_wall, pipe_id, pipe_rough, pipe_eff, pipe_smys) Then
+            ' pipe_wall is divided by the factor Calc_Fact gives for the unit dus. The result is
+            ' formatted with the pattern from DEC(1), so the shown precision follows that setting.
+            DAT_THICK.Text = Format(pipe_wall / Calc_Fact("DUS", dus, 0), DEC(1).FORMAT_STR)
             Set_Calc(DAT_THICK, 1, 0, TT)
         Else
             ' DAT_THICK keeps whatever text it had; only the Set_Calc flag changes.
