@@ -871,7 +871,7 @@ L1:
         Dim K As Single
         Dim ROUGH As Single
         Dim KLBL As String
-        Dim ABS_ROUGH As Single
+        Dim EFF As Single
 
         'ID_OK = 1   - Inside Diameter
         '	   2	- Internal Roundness
@@ -898,7 +898,7 @@ L1:
         ' IF USER ENTERS SIZE( E.G., 2 IN 40 SCH), LBL_1 IS THE TITLE
         '      SIZE( E.G.: 2 IN 40 SCH), LBL_2 IS THE TITLE
         '      UNITS IS THE PROPERTIES UNITS
-        If Find_D(SIZE, OD, WALL, ID, ROUGH, ABS_ROUGH, 0) Then
+        If Find_D(SIZE, OD, WALL, ID, ROUGH, EFF, 0) Then
             'YES, PIPE DATA WAS FOUND
             Select Case ID_OK
 
@@ -1746,7 +1746,7 @@ L1:
         Dim K As Single
         Dim ROUGH As Single
         Dim KLBL As String
-        Dim ABS_ROUGH As Single
+        Dim EFF As Single
 
         'ID_OK = 1   - Inside Diameter
         '	   2	- Internal Roundness
@@ -1769,7 +1769,7 @@ L1:
         ' IF USER ENTERS SIZE( E.G., 2 IN 40 SCH), LBL_1 IS THE TITLE
         '      SIZE( E.G.: 2 IN 40 SCH), LBL_2 IS THE TITLE
         '      UNITS IS THE PROPERTIES UNITS
-        If Find_D(SIZE, OD, WALL, ID, ROUGH, ABS_ROUGH, 0) Then
+        If Find_D(SIZE, OD, WALL, ID, ROUGH, EFF, 0) Then
             'YES, PIPE DATA WAS FOUND
             Select Case ID_OK
 
