@@ -13,7 +13,7 @@ Partial Friend Class CalcRelief
     Sub Print_Handler(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
         Dim reply As Short, retapp As Short = 0
         Dim tstr As String, tstr2 As String
-        Dim calc_title As Short = 1
+        Dim PAGE_NO As Short = 1
 
         APP_CANCEL = 0
         SKIP_DATE = 0
@@ -26,56 +26,56 @@ Partial Friend Class CalcRelief
 
         Call Calc_Line_Height(PRINT_EVENT)
 
-        Call Do_Print_Title("Relief Valve Values Calculation", LOCAL_TITLE, calc_title)
-        Call Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, calc_title)
-        Call Do_Print_Filename(FILENAME, calc_title)
+        Call Do_Print_Title("Relief Valve Values Calculation", LOCAL_TITLE, PAGE_NO)
+        Call Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, PAGE_NO)
+        Call Do_Print_Filename(FILENAME, PAGE_NO)
 
-        Call Do_Print_Calc_Title(0, calc_title, "")
+        Call Do_Print_Calc_Title(0, PAGE_NO, "")
 
         ' Each PRINT_LSPACE added to PRINT_Y leaves a blank line between report sections.
         PRINT_Y += PRINT_LSPACE
 
-        Call Do_Print_Notes("Relief Valve Data...", 0, calc_title, 0)
-        Call Do_One_Line("  Relief Valve Size/Type Code", LST_ST.Text, calc_title, 0)
+        Call Do_Print_Notes("Relief Valve Data...", 0, PAGE_NO, 0)
+        Call Do_One_Line("  Relief Valve Size/Type Code", LST_ST.Text, PAGE_NO, 0)
         tstr = "  " + LBL_CGRATE.Text
         tstr2 = "  " + CALC_LBL_CG.Text
         ' The rated and required valve factors carry an area unit only while the area unit list is
         ' visible; otherwise the bare values are printed.
         If UNIT_LST_AUS.Visible Then
-            Call Do_One_Line(tstr, DAT_CGRATE.Text + " " + UNIT_LST_AUS.Text, calc_title, 0)
-            Call Do_One_Line(tstr2, DAT_CGCALC.Text + " " + UNIT_LST_AUS.Text, calc_title, 0)
+            Call Do_One_Line(tstr, DAT_CGRATE.Text + " " + UNIT_LST_AUS.Text, PAGE_NO, 0)
+            Call Do_One_Line(tstr2, DAT_CGCALC.Text + " " + UNIT_LST_AUS.Text, PAGE_NO, 0)
         Else
-            Call Do_One_Line(tstr, DAT_CGRATE.Text, calc_title, 0)
-            Call Do_One_Line(tstr2, DAT_CGCALC.Text, calc_title, 0)
+            Call Do_One_Line(tstr, DAT_CGRATE.Text, PAGE_NO, 0)
+            Call Do_One_Line(tstr2, DAT_CGCALC.Text, PAGE_NO, 0)
         End If
         PRINT_Y += PRINT_LSPACE
 
-        Call Do_Print_Notes("Operating Data...", 0, calc_title, 0)
-        Call Do_One_Line("  Flow Rate", DAT_Q.Text + " " + UNIT_LST_QUS.Text, calc_title, 0)
-        Call Do_One_Line("  Inlet Pressure", DAT_PIN.Text + " " + UNIT_LST_PUS.Text, calc_title, 0)
-        Call Do_One_Line("  Outlet Pressure", DAT_POUT.Text + " " + UNIT_LST_PUS.Text, calc_title, 0)
-        Call Do_One_Line("  Inlet Temperature", DAT_TIN.Text + " " + UNIT_LST_TUS.Text, calc_title, 0)
-        Call Do_Print_Patm(GP.PATM_METHOD, "  " + LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, calc_title)
+        Call Do_Print_Notes("Operating Data...", 0, PAGE_NO, 0)
+        Call Do_One_Line("  Flow Rate", DAT_Q.Text + " " + UNIT_LST_QUS.Text, PAGE_NO, 0)
+        Call Do_One_Line("  Inlet Pressure", DAT_PIN.Text + " " + UNIT_LST_PUS.Text, PAGE_NO, 0)
+        Call Do_One_Line("  Outlet Pressure", DAT_POUT.Text + " " + UNIT_LST_PUS.Text, PAGE_NO, 0)
+        Call Do_One_Line("  Inlet Temperature", DAT_TIN.Text + " " + UNIT_LST_TUS.Text, PAGE_NO, 0)
+        Call Do_Print_Patm(GP.PATM_METHOD, "  " + LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, PAGE_NO)
         ' The set pressure line appears only when its input field is enabled.
         If DAT_SETP.Enabled Then
-            Call Do_One_Line("  " + LBL_SETP.Text, DAT_SETP.Text + " " + UNIT_LST_PUS.Text, calc_title, 0)
+            Call Do_One_Line("  " + LBL_SETP.Text, DAT_SETP.Text + " " + UNIT_LST_PUS.Text, PAGE_NO, 0)
         End If
         PRINT_Y += PRINT_LSPACE
 
-        Call Do_Print_Notes("Calculated Values...", 0, calc_title, 0)
-        Call Do_One_Line("  Differential Pressure (Pressure Drop)", DAT_DP.Text, calc_title, 0)
-        Call Do_One_Line("  Outlet Temperature", DAT_TOUT.Text, calc_title, 0)
+        Call Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
+        Call Do_One_Line("  Differential Pressure (Pressure Drop)", DAT_DP.Text, PAGE_NO, 0)
+        Call Do_One_Line("  Outlet Temperature", DAT_TOUT.Text, PAGE_NO, 0)
         ' InStr returns the match position, or 0 when there is none, so any nonzero result counts
         ' as true. A label containing "  Valve" gets the valve factor ratio wording, and any other
         ' label gets the area ratio wording.
         If InStr(1, LBL_RATIO.Text, "  Valve") Then
-            Call Do_One_Line("  Ratio Of Required To Rated Valve Factors (Valve Factor Ratio)", DAT_RATIO.Text, calc_title, 0)
+            Call Do_One_Line("  Ratio Of Required To Rated Valve Factors (Valve Factor Ratio)", DAT_RATIO.Text, PAGE_NO, 0)
         Else
-            Call Do_One_Line("  Ratio Of Required Area Values (Area Ratio)", DAT_RATIO.Text, calc_title, 0)
+            Call Do_One_Line("  Ratio Of Required Area Values (Area Ratio)", DAT_RATIO.Text, PAGE_NO, 0)
         End If
 
-        Call Do_One_Line("  Maximum Outlet Velocity", DAT_VEL.Text + " " + UNIT_LST_VELUS.Text, calc_title, 0)
-        Call Do_One_Line("  Flow Mode", DAT_MODE.Text, calc_title, 0)
+        Call Do_One_Line("  Maximum Outlet Velocity", DAT_VEL.Text + " " + UNIT_LST_VELUS.Text, PAGE_NO, 0)
+        Call Do_One_Line("  Flow Mode", DAT_MODE.Text, PAGE_NO, 0)
 
         ' Each flag tells Print_Base_Props whether to list that base property: 1 prints it and 0
         ' leaves it out, so V and HV are omitted here.
@@ -91,54 +91,54 @@ Partial Friend Class CalcRelief
         base_ok.PATM_METHOD = 1
         base_ok.ZF = 1
         base_ok.Z_METHOD = 1
-        Call Print_Base_Props(GP, base_ok, PATM, ZF, calc_title, 1)
+        Call Print_Base_Props(GP, base_ok, PATM, ZF, PAGE_NO, 1)
 
-        Call Do_Print_Notes_Title(calc_title)
+        Call Do_Print_Notes_Title(PAGE_NO)
         PRINT_Y += PRINT_LSPACE
         ' CALC_ITEM is the Tag of the label chosen in Calc_Click: 0 is the valve factor, 1 the
         ' flow rate, 2 the inlet pressure and 3 the outlet pressure.
         If CALC_DONE <> 0 Then
             Select Case CALC_ITEM
                 Case 0
-                    Call Do_Print_Notes("The Required Valve Factor value was calculated.", 0, calc_title, 0)
+                    Call Do_Print_Notes("The Required Valve Factor value was calculated.", 0, PAGE_NO, 0)
                 Case 1
-                    Call Do_Print_Notes("The Flow Rate value was calculated.", 0, calc_title, 0)
+                    Call Do_Print_Notes("The Flow Rate value was calculated.", 0, PAGE_NO, 0)
                 Case 2
-                    Call Do_Print_Notes("The Inlet Pressure value was calculated.", 0, calc_title, 0)
+                    Call Do_Print_Notes("The Inlet Pressure value was calculated.", 0, PAGE_NO, 0)
                 Case 3
-                    Call Do_Print_Notes("The Outlet Pressure value was calculated.", 0, calc_title, 0)
+                    Call Do_Print_Notes("The Outlet Pressure value was calculated.", 0, PAGE_NO, 0)
             End Select
             If ignored Then
                 PRINT_Y += PRINT_LSPACE
                 calc_msg = "*** At Least One Calculation Violation Was Ignored ***"
-                Call Do_Print_Notes(calc_msg, 0, calc_title, 0)
+                Call Do_Print_Notes(calc_msg, 0, PAGE_NO, 0)
             End If
         Else
-            Call Do_Print_Notes("*** Calculation Not Completed ***", 0, calc_title, 0)
+            Call Do_Print_Notes("*** Calculation Not Completed ***", 0, PAGE_NO, 0)
         End If
 
         PRINT_Y += PRINT_LSPACE
-        Call Do_Print_Notes("References:", 0, calc_title, 0)
-        Call Do_Print_Notes("Atmospheric Pressure Method - " + Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, calc_title, 0)
-        Call Do_Print_Notes("Compressibility Factor Method - " + Get_Z_Eq_Ref(GP.Z_METHOD), 0.1, calc_title, 0)
+        Call Do_Print_Notes("References:", 0, PAGE_NO, 0)
+        Call Do_Print_Notes("Atmospheric Pressure Method - " + Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, PAGE_NO, 0)
+        Call Do_Print_Notes("Compressibility Factor Method - " + Get_Z_Eq_Ref(GP.Z_METHOD), 0.1, PAGE_NO, 0)
 
         ' The item data of the selected valve type indexes RLF; a value of -1 or below skips every
         ' RLF lookup that follows.
         Dim rlf_ref As Short
         rlf_ref = Get_List_Itemdata(LST_ST)
-        Call Do_Print_Notes("Flow Equation - " + Get_Rlf_Eq_Ref(rlf_ref), 0.1, calc_title, 0)
+        Call Do_Print_Notes("Flow Equation - " + Get_Rlf_Eq_Ref(rlf_ref), 0.1, PAGE_NO, 0)
 
-        If rlf_ref > -1 Then Call Do_Print_Notes("Relief Valve Data - " + MakeStr(RLF(rlf_ref).REF), 0.1, calc_title, 0)
+        If rlf_ref > -1 Then Call Do_Print_Notes("Relief Valve Data - " + MakeStr(RLF(rlf_ref).REF), 0.1, PAGE_NO, 0)
 
         PRINT_Y += PRINT_LSPACE
-        Call Do_Print_Notes("Calculation Notes:", 0, calc_title, 0)
+        Call Do_Print_Notes("Calculation Notes:", 0, PAGE_NO, 0)
         If rlf_ref > -1 Then
             tstr = MakeStr(RLF(rlf_ref).DESC)
-            If tstr <> "" Then Call Do_Print_Notes("Relief Valve Description - " + tstr, 0.1, calc_title, 0)
+            If tstr <> "" Then Call Do_Print_Notes("Relief Valve Description - " + tstr, 0.1, PAGE_NO, 0)
         End If
-        Call Do_Print_Notes(LOCAL_NOTES, 0.1, calc_title, 0)
+        Call Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO, 0)
 
-        Call Do_Print_Prgm(-calc_title)
+        Call Do_Print_Prgm(-PAGE_NO)
 
         ' Lets queued window messages be processed before APP_CANCEL is checked.
         Application.DoEvents()
