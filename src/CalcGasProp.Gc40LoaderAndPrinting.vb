@@ -245,7 +245,7 @@ Load_Fail:
     Sub Print_Handler(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim PFILE As String
         Dim CMP_PRINT As Short
-        Dim LINE_NUM As Short
+        Dim PAGE_NO As Short
         Dim CMP_CS As FNCT_PROP.BASE_PROP_OK
 
 
@@ -265,45 +265,45 @@ Load_Fail:
         ' Status later passed to Do_Print_Msg: TRUE after a normal print, -2 if APP_CANCEL is set
         ' after drawing, and -3 if the user cancels at the error prompt.
         CMP_PRINT = TRUE
-        LINE_NUM = 1
+        PAGE_NO = 1
 
-        Call Do_Print_Title("Physical Properties Calculation", LOCAL_TITLE, LINE_NUM)
+        Call Do_Print_Title("Physical Properties Calculation", LOCAL_TITLE, PAGE_NO)
 
-        Call Do_Print_Project(TRUE, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, LINE_NUM)
-        Call Do_Print_Filename(FILENAME, LINE_NUM)
+        Call Do_Print_Project(TRUE, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, PAGE_NO)
+        Call Do_Print_Filename(FILENAME, PAGE_NO)
 
-        Call Do_Print_Calc_Title(FALSE, LINE_NUM, "")
+        Call Do_Print_Calc_Title(FALSE, PAGE_NO, "")
 
         ' Each added PRINT_LSPACE moves the drawing position down one line, leaving a blank gap
         ' between sections.
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_Print_Notes("Gas Composition (Mole Percent)...", 0.0, LINE_NUM)
+        Call Do_Print_Notes("Gas Composition (Mole Percent)...", 0.0, PAGE_NO)
 
 
         ' Two columns: hydrocarbons on the left and other gases on the right, twelve rows, with
         ' the total beside nonane and decane alone on the last row. Row names come from the label
         ' captions, so changing a label changes the report.
-        Call Do_Two_Line("  " & LBL_METHANE.Text, DAT_METHANE.Text, LBL_AIR.Text, DAT_AIR.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_ETHYLENE.Text, DAT_ETHYLENE.Text, LBL_WATER.Text, DAT_WATER.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_ETHANE.Text, DAT_ETHANE.Text, LBL_ARGON.Text, DAT_ARGON.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_PROPANE.Text, DAT_PROPANE.Text, LBL_CMONOXIDE.Text, DAT_CMONOXIDE.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_IBUTANE.Text, DAT_IBUTANE.Text, LBL_CDIOXIDE.Text, DAT_CDIOXIDE.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_NBUTANE.Text, DAT_NBUTANE.Text, LBL_HSULFIDE.Text, DAT_HSULFIDE.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_IPENTANE.Text, DAT_IPENTANE.Text, LBL_HELIUM.Text, DAT_HELIUM.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_NPENTANE.Text, DAT_NPENTANE.Text, LBL_HYDROGEN.Text, DAT_HYDROGEN.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_HEXANE.Text, DAT_HEXANE.Text, LBL_NITROGEN.Text, DAT_NITROGEN.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_HEPTANE.Text, DAT_HEPTANE.Text, LBL_OXYGEN.Text, DAT_OXYGEN.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_OCTANE.Text, DAT_OCTANE.Text, LBL_OTHER.Text, DAT_OTHER.Text, LINE_NUM)
-        Call Do_Two_Line("  " & LBL_NONANE.Text, DAT_NONANE.Text, LBL_TOTAL.Text, DAT_TOTAL.Text, LINE_NUM)
-        Call Do_One_Line("  " & LBL_DECANE.Text, DAT_DECANE.Text, LINE_NUM, FALSE)
+        Call Do_Two_Line("  " & LBL_METHANE.Text, DAT_METHANE.Text, LBL_AIR.Text, DAT_AIR.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_ETHYLENE.Text, DAT_ETHYLENE.Text, LBL_WATER.Text, DAT_WATER.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_ETHANE.Text, DAT_ETHANE.Text, LBL_ARGON.Text, DAT_ARGON.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_PROPANE.Text, DAT_PROPANE.Text, LBL_CMONOXIDE.Text, DAT_CMONOXIDE.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_IBUTANE.Text, DAT_IBUTANE.Text, LBL_CDIOXIDE.Text, DAT_CDIOXIDE.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_NBUTANE.Text, DAT_NBUTANE.Text, LBL_HSULFIDE.Text, DAT_HSULFIDE.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_IPENTANE.Text, DAT_IPENTANE.Text, LBL_HELIUM.Text, DAT_HELIUM.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_NPENTANE.Text, DAT_NPENTANE.Text, LBL_HYDROGEN.Text, DAT_HYDROGEN.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_HEXANE.Text, DAT_HEXANE.Text, LBL_NITROGEN.Text, DAT_NITROGEN.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_HEPTANE.Text, DAT_HEPTANE.Text, LBL_OXYGEN.Text, DAT_OXYGEN.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_OCTANE.Text, DAT_OCTANE.Text, LBL_OTHER.Text, DAT_OTHER.Text, PAGE_NO)
+        Call Do_Two_Line("  " & LBL_NONANE.Text, DAT_NONANE.Text, LBL_TOTAL.Text, DAT_TOTAL.Text, PAGE_NO)
+        Call Do_One_Line("  " & LBL_DECANE.Text, DAT_DECANE.Text, PAGE_NO, FALSE)
 
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_Print_Notes("Calculated Property Values...", 0.0, LINE_NUM)
+        Call Do_Print_Notes("Calculated Property Values...", 0.0, PAGE_NO)
 
 
-        Call Do_One_Line("  Heating Value Calculation Method", LST_METHOD.Text, LINE_NUM, FALSE)
+        Call Do_One_Line("  Heating Value Calculation Method", LST_METHOD.Text, PAGE_NO, FALSE)
 
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
@@ -315,20 +315,20 @@ Load_Fail:
         ' Any state other than Unchecked, Indeterminate included, counts as checked.
         If CK_HV.CheckState <> System.Windows.Forms.CheckState.Unchecked Then PFILE = PFILE & "   [" & "Manually Entered Value" & "]"
         If CK_REAL.CheckState <> System.Windows.Forms.CheckState.Unchecked Then PFILE = PFILE & "   [" & "Real Gas Value" & "]"
-        Call Do_One_Line("  Heating Value", PFILE, LINE_NUM, FALSE)
+        Call Do_One_Line("  Heating Value", PFILE, PAGE_NO, FALSE)
 
         PFILE = DAT_VIS.Text & " " & UNIT_LST_VISUS.Text
         If CK_VIS.CheckState <> System.Windows.Forms.CheckState.Unchecked Then PFILE = PFILE & "   [" & "Manually Entered Value" & "]"
-        Call Do_One_Line("  Viscosity (Absolute or Dynamic)", PFILE, LINE_NUM, FALSE)
+        Call Do_One_Line("  Viscosity (Absolute or Dynamic)", PFILE, PAGE_NO, FALSE)
 
         PFILE = DAT_SG.Text
         If CK_SG.CheckState <> System.Windows.Forms.CheckState.Unchecked Then PFILE = PFILE & "   [" & "Manually Entered Value" & "]"
         If CK_REAL.CheckState <> System.Windows.Forms.CheckState.Unchecked Then PFILE = PFILE & "   [" & "Real Gas Value" & "]"
-        Call Do_One_Line("  Specific Gravity", PFILE, LINE_NUM, FALSE)
+        Call Do_One_Line("  Specific Gravity", PFILE, PAGE_NO, FALSE)
 
         PFILE = DAT_CPCV.Text
         If CK_CPCV.CheckState <> System.Windows.Forms.CheckState.Unchecked Then PFILE = PFILE & "   [" & "Manually Entered Value" & "]"
-        Call Do_One_Line("  Specific Heat Ratio", PFILE, LINE_NUM, FALSE)
+        Call Do_One_Line("  Specific Heat Ratio", PFILE, PAGE_NO, FALSE)
 
         ' The compressibility block prints only for a real-gas result whose specific gravity was
         ' not typed in by hand. The gas factor's method comes from GP.Z_METHOD, while the air
@@ -337,14 +337,14 @@ Load_Fail:
 
             PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-            Call Do_One_Line("  Compressibility Factor Of Gas At Base Conditions", Format(ZB, "0.000000"), LINE_NUM, FALSE)
-            Call Do_One_Line("  Base Compressibility Factor Method", Get_Z_Method(GP.Z_METHOD), LINE_NUM, FALSE)
+            Call Do_One_Line("  Compressibility Factor Of Gas At Base Conditions", Format(ZB, "0.000000"), PAGE_NO, FALSE)
+            Call Do_One_Line("  Base Compressibility Factor Method", Get_Z_Method(GP.Z_METHOD), PAGE_NO, FALSE)
 
             PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-            Call Do_One_Line("  Compressibility Factor Of Air At Base Conditions", Format(ZBAIR, "0.000000"), LINE_NUM, FALSE)
+            Call Do_One_Line("  Compressibility Factor Of Air At Base Conditions", Format(ZBAIR, "0.000000"), PAGE_NO, FALSE)
 
-            Call Do_One_Line("  Base Air Compressibility Factor Method", Get_Z_Method(1), LINE_NUM, FALSE)
+            Call Do_One_Line("  Base Air Compressibility Factor Method", Get_Z_Method(1), PAGE_NO, FALSE)
 
         End If
 
@@ -362,34 +362,34 @@ Load_Fail:
         CMP_CS.ZF = FALSE
         CMP_CS.Z_METHOD = FALSE
 
-        Call Print_Base_Props(GP, CMP_CS, PATM, 0.0, LINE_NUM, TRUE)
+        Call Print_Base_Props(GP, CMP_CS, PATM, 0.0, PAGE_NO, TRUE)
 
-        Call Do_Print_Notes_Title(LINE_NUM)
+        Call Do_Print_Notes_Title(PAGE_NO)
 
         If CALC_DONE = 0 Then
 
             PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-            Call Do_Print_Notes("*** Calculation Not Completed ***", 0.0, LINE_NUM)
+            Call Do_Print_Notes("*** Calculation Not Completed ***", 0.0, PAGE_NO)
         Else
 
             If IGNORED <> 0 Then
                 PRINT_Y = PRINT_Y + PRINT_LSPACE
-                Call Do_Print_Notes("*** At Least One Calculation Violation Was Ignored ***", 0.0, LINE_NUM)
+                Call Do_Print_Notes("*** At Least One Calculation Violation Was Ignored ***", 0.0, PAGE_NO)
 
             End If
 
             PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-            Call Do_Print_Notes("Comments:", 0.0, LINE_NUM)
-            Call Do_Print_Notes("All properties except Viscosity are calculated at the specified Base Pressure and Temperature.", 0.1, LINE_NUM)
-            Call Do_Print_Notes("The Viscosity value is calculated at Atmospheric Pressure and 60 F.", 0.1, LINE_NUM)
-            Call Do_Print_Notes("The Viscosity values for Decane, Octane, and Nonane are not included in the calculations.", 0.1, LINE_NUM)
+            Call Do_Print_Notes("Comments:", 0.0, PAGE_NO)
+            Call Do_Print_Notes("All properties except Viscosity are calculated at the specified Base Pressure and Temperature.", 0.1, PAGE_NO)
+            Call Do_Print_Notes("The Viscosity value is calculated at Atmospheric Pressure and 60 F.", 0.1, PAGE_NO)
+            Call Do_Print_Notes("The Viscosity values for Decane, Octane, and Nonane are not included in the calculations.", 0.1, PAGE_NO)
 
         End If
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_Print_Notes("References:", 0.0, LINE_NUM)
+        Call Do_Print_Notes("References:", 0.0, PAGE_NO)
 
 
         ' The heating value reference depends on the item data of the selected method: items 2, 3
@@ -412,19 +412,19 @@ Load_Fail:
 
         End Select
 
-        Call Do_Print_Notes("Heating Value - " & PFILE, 0.1, LINE_NUM)
+        Call Do_Print_Notes("Heating Value - " & PFILE, 0.1, PAGE_NO)
 
-        Call Do_Print_Notes("Viscosity - American Gas Association, GEOP Series, Book D-1, 1990.", 0.1, LINE_NUM)
-        Call Do_Print_Notes("Specific Gravity - Industrial Press, Gas Engineers Handbook, 1965.", 0.1, LINE_NUM)
-        Call Do_Print_Notes("Specific Heat Ratio - Gas Processors Association, GPA Standard 2145-09, 2009.", 0.1, LINE_NUM)
+        Call Do_Print_Notes("Viscosity - American Gas Association, GEOP Series, Book D-1, 1990.", 0.1, PAGE_NO)
+        Call Do_Print_Notes("Specific Gravity - Industrial Press, Gas Engineers Handbook, 1965.", 0.1, PAGE_NO)
+        Call Do_Print_Notes("Specific Heat Ratio - Gas Processors Association, GPA Standard 2145-09, 2009.", 0.1, PAGE_NO)
 
         PRINT_Y = PRINT_Y + PRINT_LSPACE
 
-        Call Do_Print_Notes("Calculation Notes:", 0.0, LINE_NUM)
+        Call Do_Print_Notes("Calculation Notes:", 0.0, PAGE_NO)
 
-        Call Do_Print_Notes(LOCAL_NOTES, 0.1, LINE_NUM)
+        Call Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO)
 
-        Call Do_Print_Prgm(-LINE_NUM)
+        Call Do_Print_Prgm(-PAGE_NO)
 
         ' Pending window messages are handled before APP_CANCEL is tested, so a cancel made during
         ' drawing can still be seen.
