@@ -226,7 +226,7 @@ Partial Friend Class CalcTurbine
                     End If
                 Else
                     ' Base compressibility is evaluated at base pressure and base temperature.
-                    ZB = Calc_ZF(GP_Z_METHOD, CSng(PB), PATM, PB, TB, CSng(SG), TB, PRP_FILE, ROE, IGNORED, False, 1)
+                    ZB = Calc_ZF(GP_Z_METHOD, PB, PATM, PB, TB, SG, TB, PRP_FILE, ROE, IGNORED, False, 1)
                     Select Case ZB
                         Case 0
                             MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "LantaNia Error...")
@@ -241,7 +241,7 @@ Partial Friend Class CalcTurbine
                     If CALC_ITEM = CALC_ITEM_P And P_IT = 0 Then
                         ZF = 1.0#
                     Else
-                        ZF = Calc_ZF(GP_Z_METHOD, P_CVT, PATM, PB, TB, CSng(SG), T_CONV, PRP_FILE, ROE, IGNORED, False, 1)
+                        ZF = Calc_ZF(GP_Z_METHOD, P_CVT, PATM, PB, TB, SG, T_CONV, PRP_FILE, ROE, IGNORED, False, 1)
                     End If
                     Select Case ZF
                         Case Is < 0
