@@ -114,7 +114,7 @@ Friend Class CalcRotary
         Dim HV As Single
         Dim PA_METHOD As Short
         Dim Z_METHOD As Short
-        Dim calc_value As String
+        Dim ZUS_STR As String
         Dim PUS_STR As String
         Dim pb_factor As Single
         Dim q_factor As Single
@@ -128,7 +128,7 @@ Friend Class CalcRotary
         Dim PF_OLD As Double
         Dim KOUNT As Short
         Dim CMETH As Short
-        Dim TF_FACT As Single
+        Dim TF As Single
 
         IGNORED = 0
         On Error GoTo CALC_ERROR
@@ -150,11 +150,11 @@ Friend Class CalcRotary
         q_factor = FNCT_CALCFACT.Calc_Fact("QUS", CStr(UNIT_LST_QUS.Text), 0)
         PFS = FNCT_CVAL.CVal(DAT_Q.Text) * q_factor
 
-        calc_value = UNIT_LST_ZUS.Text
+        ZUS_STR = UNIT_LST_ZUS.Text
         ZVAL = CSng(FNCT_CVAL.CVal(DAT_Z.Text))
         ' ZVAL keeps the raw number because, under atmospheric-pressure method 11, the same box
         ' holds a pressure rather than an elevation.
-        ELEV = CSng(ZVAL * FNCT_CALCFACT.Calc_Fact("LUS", calc_value, 0))
+        ELEV = CSng(ZVAL * FNCT_CALCFACT.Calc_Fact("LUS", ZUS_STR, 0))
         ' PB, TB, SG and the PA_METHOD and Z_METHOD selectors used below are taken from this call;
         ' a negative return means the base conditions are unusable, so focus moves to the Base
         ' Conditions button.
@@ -172,7 +172,7 @@ Friend Class CalcRotary
         ElseIf PA_METHOD = 11 Then
             ' Method 11 turns the elevation box into an "Atm Pressure" box (see Set_Patm), so its
             ' value is converted with a pressure factor looked up from the ZUS unit text.
-            PATM = CSng(ZVAL * FNCT_CALCFACT.Calc_Fact("PUS", calc_value, 0))
+            PATM = CSng(ZVAL * FNCT_CALCFACT.Calc_Fact("PUS", ZUS_STR, 0))
         Else
             PATM = CSng(FNCT_PATM.Calc_Patm(ELEV, ELEV, PA_METHOD))
         End If
@@ -186,7 +186,7 @@ Friend Class CalcRotary
         PF = PF + PATM
         ' Temperature is converted to the "R" scale, so a value at or below zero there is rejected
         ' a few lines further on.
-        TF_FACT = CSng(FNCT_CALCFACT.Calc_T(CStr(UNIT_LST_TUS.Text), "R", FNCT_CVAL.CVal(DAT_TF.Text)))
+        TF = CSng(FNCT_CALCFACT.Calc_T(CStr(UNIT_LST_TUS.Text), "R", FNCT_CVAL.CVal(DAT_TF.Text)))
         CMETH = CShort(FNCT_LIST.Get_List_Itemdata(LST_METHOD))
         If CMETH < 0 Then
             MsgBox("No Calculation Method Selected.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
@@ -208,7 +208,7 @@ Friend Class CalcRotary
             DAT_Q.Focus()
             Exit Sub
         End If
-        If TF_FACT <= 0 Then
+        If TF <= 0 Then
             MsgBox("Unacceptable Flowing Temperature Value.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
             DAT_TF.Focus()
             Exit Sub
@@ -256,9 +256,9 @@ Friend Class CalcRotary
                     MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
                     ZB = 1
                 End If
-                ' Flowing compressibility uses the current absolute PF and TF_FACT, so during the
+                ' Flowing compressibility uses the current absolute PF and TF, so during the
                 ' pressure loop it is recomputed on every pass.
-                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PF, PATM, PB, TB, SG, TF_FACT, PRP_FILE, ROE, IGNORED, 0, 1)
+                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PF, PATM, PB, TB, SG, TF, PRP_FILE, ROE, IGNORED, 0, 1)
                 If ZF < 0 Then
                     MsgBox("An Error Occurred Calculating The Flowing Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
                     ZF = 1
@@ -271,7 +271,7 @@ Friend Class CalcRotary
             Select Case calc_type
                 Case 1
                     FNCT_TABLE.calc_tbl_rot_mtr_idx = RMTR_IDX
-                    FNCT_TABLE.calc_tbl_tf = TF_FACT
+                    FNCT_TABLE.calc_tbl_tf = TF
                     FNCT_TABLE.calc_tbl_sg = SG
                     FNCT_TABLE.calc_tbl_pb = PB
                     FNCT_TABLE.calc_tbl_tb = TB
@@ -302,7 +302,7 @@ Friend Class CalcRotary
             ' CALC_METHOD_STR ("P" or "Q") tells the routine which quantity is unknown; any
             ' nonzero return is treated as failure, and the adjustment factor comes back in
             ' DP_CALC.
-            FILE_ERROR = FNCT_METER.Calc_Rotary(CMETH, CALC_METHOD_STR, RMTR_IDX, PF, PFS, TF_FACT, SG, PB, TB, ZB, ZF, DP_CALC)
+            FILE_ERROR = FNCT_METER.Calc_Rotary(CMETH, CALC_METHOD_STR, RMTR_IDX, PF, PFS, TF, SG, PB, TB, ZB, ZF, DP_CALC)
             If FILE_ERROR <> 0 Then
                 MsgBox("Calculation Error.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, "LantaNia Error...")
                 Exit Sub
