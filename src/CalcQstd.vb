@@ -125,7 +125,7 @@ Friend Class CalcQstd
 		Dim LOCAL_GP_MU As Single
 		Dim LOCAL_GP_CPCV As Single
 		Dim LOCAL_GP_HV As Single
-		Dim LOCAL_CPR As Single
+		Dim LOCAL_DENSITY As Single
 		Dim LOCAL_PRP As String = ""
 		Dim LOCAL_PATM_METHOD As Short
 		Dim LOCAL_Z_METHOD As Short
@@ -344,7 +344,7 @@ Friend Class CalcQstd
 
 				' Other methods compute the flowing Z from the gas properties; Calc_ZF may set
 				' IGNORED, which Print_Handler reports.
-				LOCAL_ZF = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PF, PATM, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_TF, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
+				LOCAL_ZF = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PF, PATM, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_TF, LOCAL_PRP, LOCAL_DENSITY, IGNORED, 0, 1)
 
 				' A return of 0 means the method is unsupported and stops the run; a negative
 				' return is replaced by 1.0 and the run continues.
@@ -364,7 +364,7 @@ Friend Class CalcQstd
 
 				' get local base z
 
-				LOCAL_ZB = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PB, PATM, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_TB, LOCAL_PRP, LOCAL_CPR, IGNORED, 0, 1)
+				LOCAL_ZB = Calc_ZF(LOCAL_Z_METHOD, LOCAL_PB, PATM, LOCAL_GP_PB, LOCAL_GP_TB, LOCAL_GP_SG, LOCAL_TB, LOCAL_PRP, LOCAL_DENSITY, IGNORED, 0, 1)
 
 				' For base Z only a negative return is handled, so a 0 return passes through to
 				' Calc_Qstd unchanged.
