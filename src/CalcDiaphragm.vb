@@ -116,16 +116,16 @@ Friend Class CalcDiaphragm
         Dim DP_CONV As Single
         Dim Q_CONV As Single
 
-        Dim CVALUE As Double
-        Dim CQF_VALUE As Single
+        Dim FLOW_RATE As Double
+        Dim CONV_ELEVATION As Single
 
         Dim CPM_VALUE As Single
         Dim CDP_VALUE As Single
 
-        Dim EXP_FACTOR As Single
-        Dim SIZSIZ As Single
+        Dim FLOW_TEMPERATURE As Single
+        Dim CAPACITY_FACTOR As Single
         Dim ELEVATION As Single
-        Dim OLD_GAUGE_PRESSURE As Double
+        Dim OLD_ABS_PRESSURE As Double
         Dim ITER_COUNTER As Short
 
         Dim CB_PRESSURE As Single
@@ -164,13 +164,13 @@ Friend Class CalcDiaphragm
         CDP_VALUE = CVal(DAT_DP.Text) * DP_CONV
         Q_UNITS = UNIT_LST_QUS.Text
         Q_CONV = Calc_Fact("QUS", Q_UNITS, 0)
-        CVALUE = CVal(DAT_Q.Text) * Q_CONV
+        FLOW_RATE = CVal(DAT_Q.Text) * Q_CONV
 
         ' DAT_Z holds an elevation, or an atmospheric pressure under atmospheric method 11.
-        ' CQF_VALUE is that entry converted as a length.
+        ' CONV_ELEVATION is that entry converted as a length.
         CQF_UNITS = UNIT_LST_ZUS.Text
         ELEVATION = CVal(DAT_Z.Text)
-        CQF_VALUE = ELEVATION * Calc_Fact("LUS", CQF_UNITS, 0)
+        CONV_ELEVATION = ELEVATION * Calc_Fact("LUS", CQF_UNITS, 0)
 
         ' Get_GP_Calc_Values unpacks GP into base pressure, base temperature, total specific
         ' gravity, the atmospheric pressure and Z methods, and related values. A negative return
@@ -192,7 +192,7 @@ Friend Class CalcDiaphragm
             If PA_METHOD = 11 Then
                 PATM = ELEVATION * Calc_Fact("PUS", CQF_UNITS, 0)
             Else
-                PATM = Calc_Patm(CQF_VALUE, CQF_VALUE, PA_METHOD)
+                PATM = Calc_Patm(CONV_ELEVATION, CONV_ELEVATION, PA_METHOD)
             End If
         End If
 
@@ -210,7 +210,7 @@ Friend Class CalcDiaphragm
         CT_UNITS = UNIT_LST_TUS.Text
         ' Calc_T converts the flowing temperature to the "R" scale; a result of zero or below is
         ' rejected further down.
-        EXP_FACTOR = Calc_T(CT_UNITS, "R", CVal(DAT_TF.Text))
+        FLOW_TEMPERATURE = Calc_T(CT_UNITS, "R", CVal(DAT_TF.Text))
 
         ' The method item data is 3, 2 or 1, as added in Load, and Calc_Diaphragm receives it
         ' unchanged.
@@ -248,7 +248,7 @@ Friend Class CalcDiaphragm
             Exit Sub
         End If
 
-        If CVALUE <= 0 And CALC_ITEM <> CALC_ITEM_Q Then
+        If FLOW_RATE <= 0 And CALC_ITEM <> CALC_ITEM_Q Then
             MsgBox("Unacceptable Flow Rate Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_Q.Focus()
             Exit Sub
@@ -257,7 +257,7 @@ Friend Class CalcDiaphragm
         ' The checks run in order and stop at the first failure, focusing the box to correct. The
         ' last one requires the absolute inlet pressure to be at least the differential, so that
         ' inlet minus differential is not negative.
-        If EXP_FACTOR <= 0 Then
+        If FLOW_TEMPERATURE <= 0 Then
             MsgBox("Unacceptable Flowing Temperature Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_TF.Focus()
             Exit Sub
@@ -283,7 +283,7 @@ Friend Class CalcDiaphragm
         ' at the last solved pressure, and the loop stops when the pressure moves less than P_TOL.
         ' ITER_COUNTER starts at 0 and the loop ends once a non-converged pass sees 10, so there
         ' are at most 11 solver calls. Other items leave after one pass.
-        OLD_GAUGE_PRESSURE = CPM_VALUE
+        OLD_ABS_PRESSURE = CPM_VALUE
         ITER_COUNTER = 0
 
         Do
@@ -326,7 +326,7 @@ Friend Class CalcDiaphragm
                 If CALC_ITEM = CALC_ITEM_P And ITER_COUNTER = 0 Then
                     ZF = 1
                 Else
-                    ZF = Calc_ZF(Z_METHOD, CPM_VALUE, PATM, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, EXP_FACTOR, PRP_FILE, ROE, IGNORED, 0, 1)
+                    ZF = Calc_ZF(Z_METHOD, CPM_VALUE, PATM, CB_PRESSURE, CB_TEMPERATURE, SG_TOTAL, FLOW_TEMPERATURE, PRP_FILE, ROE, IGNORED, 0, 1)
                 End If
 
                 If ZF < 0 Then
@@ -341,8 +341,8 @@ Friend Class CalcDiaphragm
             If calc_type = 1 Then
 
                 calc_tbl_diaph_mtr_idx = LOCAL_METER_IDX
-                calc_tbl_diaph_z1 = CQF_VALUE
-                calc_tbl_tf = EXP_FACTOR
+                calc_tbl_diaph_z1 = CONV_ELEVATION
+                calc_tbl_tf = FLOW_TEMPERATURE
                 calc_tbl_sg = SG_TOTAL
                 calc_tbl_pb = CB_PRESSURE
                 calc_tbl_tb = CB_TEMPERATURE
@@ -371,10 +371,10 @@ Friend Class CalcDiaphragm
             End If
 
             ' Calc_Diaphragm solves in place: the solved quantity is read back from the same
-            ' variable that was passed in (CPM_VALUE, CDP_VALUE or CVALUE). SIZSIZ receives the
-            ' capacity adjustment factor. Zero means success, and -1 and -2 are the specific
-            ' failures reported below.
-            Select Case Calc_Diaphragm(CALC_METHOD, CALC_ITEM_STR, LOCAL_METER_IDX, CPM_VALUE, CDP_VALUE, CVALUE, EXP_FACTOR, SG_TOTAL, CB_PRESSURE, CB_TEMPERATURE, ZB, ZF, SIZSIZ, 1)
+            ' variable that was passed in (CPM_VALUE, CDP_VALUE or FLOW_RATE). CAPACITY_FACTOR
+            ' receives the capacity adjustment factor. Zero means success, and -1 and -2 are the
+            ' specific failures reported below.
+            Select Case Calc_Diaphragm(CALC_METHOD, CALC_ITEM_STR, LOCAL_METER_IDX, CPM_VALUE, CDP_VALUE, FLOW_RATE, FLOW_TEMPERATURE, SG_TOTAL, CB_PRESSURE, CB_TEMPERATURE, ZB, ZF, CAPACITY_FACTOR, 1)
 
                 Case 0
                     'Do Nothing Just Continue
@@ -398,7 +398,7 @@ Friend Class CalcDiaphragm
                 Case CALC_ITEM_P
                     ' On convergence the atmospheric offset is removed and the pressure is
                     ' converted back to the selected unit before display.
-                    If System.Math.Abs(CPM_VALUE - OLD_GAUGE_PRESSURE) < P_TOL Then
+                    If System.Math.Abs(CPM_VALUE - OLD_ABS_PRESSURE) < P_TOL Then
                         CPM_VALUE = CPM_VALUE - PATM
                         DAT_P.Text = Format(CPM_VALUE / P_CONV, DEC(10).FORMAT_STR)
                         Exit Do
@@ -407,7 +407,7 @@ Friend Class CalcDiaphragm
                         Exit Sub
                     End If
 
-                    OLD_GAUGE_PRESSURE = CPM_VALUE
+                    OLD_ABS_PRESSURE = CPM_VALUE
                     ITER_COUNTER = ITER_COUNTER + 1
 
                 Case CALC_ITEM_DP
@@ -417,7 +417,7 @@ Friend Class CalcDiaphragm
                     Exit Do
 
                 Case CALC_ITEM_Q
-                    DAT_Q.Text = Format(CVALUE / Q_CONV, DEC(6).FORMAT_STR)
+                    DAT_Q.Text = Format(FLOW_RATE / Q_CONV, DEC(6).FORMAT_STR)
                     Exit Do
 
                 Case Else
@@ -429,7 +429,7 @@ Friend Class CalcDiaphragm
 
         ' Reached only when the loop exits normally. The button caption loses its asterisks to
         ' show the result is current.
-        DAT_CALC.Text = Format(SIZSIZ, DEC(37).FORMAT_STR)
+        DAT_CALC.Text = Format(CAPACITY_FACTOR, DEC(37).FORMAT_STR)
         CALC_DONE = 1
         CMD_CALC.Text = "Ca&lculate"
 
