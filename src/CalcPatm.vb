@@ -453,13 +453,13 @@ Friend Class CalcPatm
         '-----------------------------------------
         Select Case calc_type
             ' Table mode passes the method id, its text, the calculated item (as a string) and
-            ' table index 13 through shared globals, then opens a new CalcTable. CALC_DONE is left
-            ' unchanged on this path.
+            ' table index CALC_TABLE_PATM through shared globals, then opens a new CalcTable.
+            ' CALC_DONE is left unchanged on this path.
             Case 1
                 calc_tbl_calc_method = LST_SEL
                 calc_tbl_calc_method_str = LST_METHOD.Text
                 calc_tbl_calc_item = Format(CALC_ITEM)
-                calc_table_idx = 13
+                calc_table_idx = CALC_TABLE_PATM
                 form_calc_table = New CalcTable
                 form_calc_table.show()
             Case Else
