@@ -353,7 +353,7 @@ Friend Class CalcDiaphragm
                 calc_tbl_calc_method = CALC_METHOD
                 calc_tbl_calc_method_str = MakeStr(LST_METHOD.Text)
                 calc_tbl_gp = GP
-                calc_table_idx = 3
+                calc_table_idx = CALC_TABLE_DIAPH
 
                 If Pus_Is_Abs(UNIT_LST_PUS.Text) Then
                     calc_tbl_units_are_abs = True

@@ -704,7 +704,7 @@ Friend Class CalcHydrate
                 FNCT_TABLE.calc_tbl_prp = PRP
                 FNCT_TABLE.calc_tbl_calc_method_str = LST_METHOD.Text
                 FNCT_TABLE.calc_tbl_gp = GP
-                FNCT_TABLE.calc_table_idx = 12
+                FNCT_TABLE.calc_table_idx = CALC_TABLE_HYDRATE
                 ' Tells the table whether the pressure unit is absolute, using the same test as
                 ' the atmospheric pressure step.
                 FNCT_TABLE.calc_tbl_units_are_abs = False

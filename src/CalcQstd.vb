@@ -403,7 +403,7 @@ Friend Class CalcQstd
 					calc_tbl_gp = GP
 					calc_tbl_qstd_qus1 = LOCAL_QF_US
 					calc_tbl_qstd_qus2 = LOCAL_QB_US
-					calc_table_idx = 11
+					calc_table_idx = CALC_TABLE_QSTD
 
 					' reassign the units if there is something that needs
 					' to be handled as special cases

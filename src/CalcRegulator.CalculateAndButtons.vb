@@ -341,7 +341,7 @@ Partial Friend Class CalcRegulator
                     calc_tbl_reg_size_type = DAT_LST_ST.Text
                     calc_tbl_gp = GP
 
-                    calc_table_idx = 1
+                    calc_table_idx = CALC_TABLE_REG
 
                     form_calc_table = New CalcTable
 

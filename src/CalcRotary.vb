@@ -285,7 +285,7 @@ Friend Class CalcRotary
                     FNCT_TABLE.calc_tbl_calc_method_str = FNCT_APP.MakeStr(LST_METHOD.Text)
 
                     FNCT_TABLE.calc_tbl_gp = GP
-                    FNCT_TABLE.calc_table_idx = 5
+                    FNCT_TABLE.calc_table_idx = CALC_TABLE_ROTARY
                     FNCT_TABLE.calc_tbl_units_are_abs = CBool(FNCT_CALCFACT.Pus_Is_Abs(UNIT_LST_PUS.Text))
 
                     ' The reference is kept so that any later Clear_Form or closing of this form

@@ -241,7 +241,7 @@ Friend Class CalcSonic
                 FNCT_TABLE.calc_tbl_gp = GP
                 FNCT_TABLE.calc_tbl_sonic_detail = TOOL_TIP
                 FNCT_TABLE.calc_tbl_calc_method_str = LST_METHOD.Text  '6.1.9
-                FNCT_TABLE.calc_table_idx = 9
+                FNCT_TABLE.calc_table_idx = CALC_TABLE_SOS
                 ' Tells the table whether the pressure units are absolute.
                 If (FNCT_CALCFACT.Pus_Is_Abs(UNIT_LST_PUS.Text) <> 0) Then
                     'units are abs

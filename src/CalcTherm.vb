@@ -929,7 +929,7 @@ LOAD_ERR:
                     calc_tbl_prp = PRP_CALC
                     calc_tbl_calc_method_str = LST_METHOD.Text
                     calc_tbl_gp = GP
-                    calc_table_idx = 14
+                    calc_table_idx = CALC_TABLE_THERM
                     calc_tbl_units_are_abs = Pus_Is_Abs(UNIT_LST_PUS.Text)
                     thermo_form = Me
                     ' The window is kept in form_calc_table so the next Clear_Form closes it. This

@@ -191,7 +191,7 @@ Friend Class CalcZFactor
                 calc_tbl_gp = GP
                 ' calc_table_idx and calc_tbl_units_are_abs are also read by CalcTable; the latter
                 ' says whether the pressure unit is absolute.
-                calc_table_idx = 8
+                calc_table_idx = CALC_TABLE_ZF
                 If Pus_Is_Abs(UNIT_LST_PUS.Text) Then
                     calc_tbl_units_are_abs = True
                 Else
