@@ -167,9 +167,9 @@ Partial Friend Class CalcHDD
     Dim PIPE_D As Single
     Dim PIPE_DI As Single
     Dim PIPE_W As Single
-    Dim PIPE_ID As Single
-    Dim PIPE_SG As Single
-    Dim PIPE_CTS As Single
+    Dim PIPE_ROUGH As Single
+    Dim PIPE_EFF As Single
+    Dim PIPE_SMYS As Single
     Dim PIPE_ST As String
     Dim Units_Desired As String
     Dim Old_Value As Single
@@ -179,7 +179,7 @@ Partial Friend Class CalcHDD
     PIPE_ST = DAT_LST_OD.Text
     ' Find_D fills the pipe dimensions by reference and returns False for an unknown code, in
     ' which case the thickness box is left as is but unflagged.
-    If FNCT_PROP.Find_D(PIPE_ST, PIPE_D, PIPE_W, PIPE_DI, PIPE_ID, PIPE_SG, PIPE_CTS) Then
+    If FNCT_PROP.Find_D(PIPE_ST, PIPE_D, PIPE_W, PIPE_DI, PIPE_ROUGH, PIPE_EFF, PIPE_SMYS) Then
       Units_Desired = UNIT_LST_DUS.Text
       ' The stored wall is divided by the DUS factor for the chosen unit. For example, a wall of
       ' 0.5 with a factor of 2 shows 0.25, with digits set by DEC(1). Writing the box fires

@@ -46,7 +46,7 @@ Partial Friend Class CalcHDD
 		Dim MAX_PUL_STRENGTH As Double
 		Dim CRIT_COL_PRESS As Single, PPI_COLLAPSE_RATE As Single, COLLAPSE_PRESS As Single
 		Dim ENT_PULL As Single, APEX_1_PULL As Single, APEX_2_PULL As Single, EXT_PULL As Single, ALLOW_PULL As Single
-		Dim SMYS As Single = 0
+		Dim ROUGH As Single = 0
 		' PTS_ARRAY, Z_ARRAY, STA_ARRAY and KEY_PTS start empty and are passed to Calc_PPI_HDD
 		' with the other outputs; they are read only after that call returns 0, so they are
 		' expected to come back filled.
@@ -81,10 +81,10 @@ Partial Friend Class CalcHDD
 		'CONDUIT PROPERTIES
 		Dim prev_OD As String
 		prev_OD = DAT_LST_OD.Text
-		' A diameter that Find_D recognises supplies OD, wall thickness, inside diameter and SMYS
+		' A diameter that Find_D recognises supplies OD, wall thickness, inside diameter and roughness
 		' together; otherwise the typed values are used, e.g. OD 10 and wall 0.5 give D = 10 - 2 *
 		' 0.5 = 9.
-		If FNCT_PROP.Find_D(prev_OD, OD, PIPE_THICK, D, SMYS, 0, 0) = False Then
+		If FNCT_PROP.Find_D(prev_OD, OD, PIPE_THICK, D, ROUGH, 0, 0) = False Then
 			OD = CVal(prev_OD) * DUS
 			PIPE_THICK = CVal(DAT_THICK.Text) * DUS
 			D = OD - (2 * PIPE_THICK)

@@ -490,13 +490,13 @@ ERR_PRN:
 
     ''' <summary>
     ''' When the pipe units change, the thickness label follows them. If Find_D recognises the
-    ''' current size code, the wall thickness is recomputed from I_MONYD, divided by the Calc_Fact
+    ''' current size code, the wall thickness is recomputed from I_WT, divided by the Calc_Fact
     ''' factor for the new units and formatted with DEC(1). Results are then cleared.
     ''' </summary>
     Private Sub UNIT_LST_DUS_SelectedIndexChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles UNIT_LST_DUS.SelectedIndexChanged
         Const PROCEDURE As String = "UNIT_LST_DUS_SelectedIndexChanged"
 
-        Dim I_OD, I_MONYD As Single
+        Dim I_OD, I_WT As Single
         Dim TTX1 As String
 
         'Update Pipe Units
@@ -505,10 +505,10 @@ ERR_PRN:
         'Update Wall Thickness...
         TTX1 = DAT_LST_OD.Text
 
-        Dim TD As Single, MAWP As Single, SMYS As Single, FS As Single
-        If (Find_D(TTX1, I_OD, I_MONYD, TD, MAWP, SMYS, FS) = True) Then
+        Dim I_ID As Single, I_ROUGH As Single, I_EFF As Single, I_SMYS As Single
+        If (Find_D(TTX1, I_OD, I_WT, I_ID, I_ROUGH, I_EFF, I_SMYS) = True) Then
 
-            DAT_THICK.Text = Format(I_MONYD / Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), DEC(1).FORMAT_STR)
+            DAT_THICK.Text = Format(I_WT / Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), DEC(1).FORMAT_STR)
         End If
 
         'Clear The Form...
