@@ -116,7 +116,7 @@ Friend Class CalcHoopStress
         Dim CALCFLAG As String
         Dim CODE As String
         Dim CALC_MODE As Short
-        Dim DN As Single
+        Dim ROUGH As Single
         Dim D1 As Single
         Dim ID As Single
         Dim OD As Single
@@ -151,8 +151,8 @@ Friend Class CalcHoopStress
         CODE = DAT_LST_OD.Text
 			
         ' When Find_D recognises the code, the diameter and wall thickness come from the values it
-        ' leaves in OD, T, ID and DN. Text typed in DAT_THICK is then not used for the solve.
-        If FNCT_PROP.Find_D(CODE, OD, T, ID, DN, 0.0#, 0.0#) = True Then
+        ' leaves in OD, T, ID and ROUGH. Text typed in DAT_THICK is then not used for the solve.
+        If FNCT_PROP.Find_D(CODE, OD, T, ID, ROUGH, 0.0#, 0.0#) = True Then
             'FOUND IN DEFAULT PIPE PROPERTY FILE...
             Select Case CALC_MODE
                 Case 0 'ID
@@ -608,13 +608,13 @@ L1:
         '    the wall thickness unit accordingly.
         '=================================================
         Dim CODE As String
-        Dim OD As Single
         Dim ID As Single
+        Dim ROUGH As Single
         Dim T1 As Single
-        Dim DN As Single
+        Dim OD As Single
 
         CODE = Me.DAT_LST_OD.Text
-        If FNCT_PROP.Find_D(CODE, DN, T1, OD, ID, 0.0#, 0.0#) = True Then
+        If FNCT_PROP.Find_D(CODE, OD, T1, ID, ROUGH, 0.0#, 0.0#) = True Then
             'FOUND IN DEFAULT PIPE PROPERTY FILE...
             DAT_THICK.Text = Format(T1 / FNCT_CALCFACT.Calc_Fact("DUS", (UNIT_LST_DUS.Text), 0.0#), FNCT_DEC.DEC(1).FORMAT_STR)
             FNCT_FORMS.Set_Calc(DAT_THICK, 1, 0, TT)
@@ -741,10 +741,10 @@ L1:
         FORM_LOADING = 0
     End Sub
     Private Sub CalcHoopStress_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim DN As Single
-        Dim D1 As Single
-        Dim ID As Single
         Dim OD As Single
+        Dim WALL As Single
+        Dim ROUGH As Single
+        Dim ID As Single
         ' Shared data is applied only on the first paint and only when PREF(2) is on.
         ' Ck_Shared_Form returning 0 means no update, 2 means the same calculator (copied by
         ' Set_Shared_Form), and any other value copies the fields one by one.
@@ -773,8 +773,8 @@ L1:
                                     ' A known code takes its thickness from the third value Find_D
                                     ' returns, the same position Calculate reads as T, and the
                                     ' field is marked as computed.
-                                    FNCT_PROP.Find_D(.CODE, DN, D1, OD, ID, 0.0#, 0.0#)
-                                    DAT_THICK.Text = Format(D1 / FNCT_CALCFACT.Calc_Fact("DUS", .DUS, 0.0#), FNCT_DEC.DEC(1).FORMAT_STR)
+                                    FNCT_PROP.Find_D(.CODE, OD, WALL, ID, ROUGH, 0.0#, 0.0#)
+                                    DAT_THICK.Text = Format(WALL / FNCT_CALCFACT.Calc_Fact("DUS", .DUS, 0.0#), FNCT_DEC.DEC(1).FORMAT_STR)
                                     FNCT_FORMS.Set_Calc(DAT_THICK, 1, 0, TT)
                                 End If
                                 FNCT_LIST.Set_List(UNIT_LST_DUS, .DUS)
