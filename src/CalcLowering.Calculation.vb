@@ -26,7 +26,7 @@ Partial Class CalcLowering
         Dim ID As Single
         Dim OD As Single
         Dim thk As Single
-        Dim D_Nom As Single = 0
+        Dim Rough As Single = 0
 
         ' VALUES RETURNED FROM THE API-1117 CALC
         Dim Theetaf As Single
@@ -112,7 +112,7 @@ Partial Class CalcLowering
         ' Find_D is tried first with the selected diameter text. Only when it returns False
         ' are the typed diameter and thickness used, and the inside diameter is then derived:
         ' 8.625 and 0.25 give 8.625 - 0.5 = 8.125.
-        If Not Find_D(DAT_LST_OD1, OD, thk, ID, D_Nom, 0, 0) Then
+        If Not Find_D(DAT_LST_OD1, OD, thk, ID, Rough, 0, 0) Then
             OD = CVal(DAT_LST_OD1) * SF_LUS
             thk = CVal(DAT_THICK.Text) * SF_LUS
             ID = OD - 2 * thk
