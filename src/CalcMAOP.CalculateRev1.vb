@@ -10,8 +10,8 @@ Partial Friend Class CalcMAOP
     ''' error code.
     ''' </summary>
     Private Sub Calculate_REV1()
-        Dim DIAM As Single, DW As Single
-        Dim WT As Single, SMYS As Single
+        Dim DIAM As Single, WT As Single
+        Dim PIPE_ID As Single, ROUGH As Single
         Dim MAOP As Single
         Dim MSAOP As Single
         Dim OD_STR As String
@@ -58,9 +58,9 @@ Partial Friend Class CalcMAOP
 '       Retrieve OD:
         OD_STR = DAT_LST_OD.Text
         ' The diameter is parsed from the text and scaled here only when Find_D reports no match.
-        ' Otherwise the value left in DIAM after that call is used. WT and SMYS are not read again
-        ' in this method.
-        If (Not Find_D(OD_STR, DIAM, DW, WT, SMYS)) Then
+        ' Otherwise the value left in DIAM after that call is used. WT, PIPE_ID and ROUGH are not
+        ' read again in this method.
+        If (Not Find_D(OD_STR, DIAM, WT, PIPE_ID, ROUGH)) Then
 '           Unlisted Pipe Pipe Size OD:
             DIAM = CVal(OD_STR) * OD_UTS_FACT
         End If

@@ -23,7 +23,7 @@ Partial Class CalcMAOP
     ''' </summary>
     Private Sub Calculate()
         Dim DSN As Single
-        Dim PROP_P As Single, PROP_H As Single, PROP_L As Single
+        Dim PROP_WT As Single, PROP_ID As Single, PROP_ROUGH As Single
         Dim VAL As String
         Dim MAOP_CALC As Single
         Dim UNT_FACT_VAR As Single
@@ -69,7 +69,7 @@ Partial Class CalcMAOP
         ' picked in UNIT_LST_DUS.
         UNT_FACT_VAR = Calc_Fact("DUS", (UNIT_LST_DUS.Text), 0)
         VAL = DAT_LST_OD.Text
-        If Not Find_D(VAL, DSN, PROP_P, PROP_H, PROP_L, 0, 0) Then
+        If Not Find_D(VAL, DSN, PROP_WT, PROP_ID, PROP_ROUGH, 0, 0) Then
             DSN = CVal(VAL) * UNT_FACT_VAR
         End If
         ' The design pressure is always scaled by the factor for UNIT_LST_PUS1. PR_CODE only
