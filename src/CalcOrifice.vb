@@ -25,7 +25,7 @@ Partial Friend Class CalcOrifice
     ''' field and both velocities back to the form.
     ''' </summary>
     Private Sub Calculate(ByRef calc_type As Short)
-        Dim d, dat_sched, dat_schedb, d20 As Single
+        Dim d, tube_od, tube_wt, tube_rough As Single
         Dim q As Double
         Dim zs, pb, rb, sg, mu, cpcv, hv As Single
         Dim patm_method, z_method As Short
@@ -55,7 +55,7 @@ Partial Friend Class CalcOrifice
         dr = DAT_LST_TUBE.Text
         ' If the tube text matches a known entry, Find_D fills d from it. Otherwise the text
         ' itself is read as a number and scaled by the selected diameter unit.
-        If Not FNCT_PROP.Find_D(dr, dat_sched, dat_schedb, d, d20, 0, 0) Then
+        If Not FNCT_PROP.Find_D(dr, tube_od, tube_wt, d, tube_rough, 0, 0) Then
             d = FNCT_CVAL.CVal(dr) * d_unit
         End If
 
@@ -204,7 +204,7 @@ Partial Friend Class CalcOrifice
                 calc_tbl_calc_method_str = FNCT_APP.MakeStr(LST_METHOD.Text)
                 calc_tbl_gp = GP
                 calc_tbl_tbl_name = "Capacity Table For: " & dr & ", Orifice Size = " & DAT_ORF.Text & " " & UNIT_LST_DUS.Text & ", " & calc_tbl_calc_method_str
-                calc_table_idx = 6
+                calc_table_idx = CALC_TABLE_ORIFICE
 
                 If FNCT_CALCFACT.Pus_Is_Abs(UNIT_LST_PUS.Text) <> 0 Then calc_tbl_units_are_abs = True Else calc_tbl_units_are_abs = False
 
