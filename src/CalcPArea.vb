@@ -209,14 +209,14 @@ Friend Class CalcPArea
 	''' </summary>
 	Private Sub DAT_LST_OD_SelectedIndexChanged_rev1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
-		Dim dum_piper As Single
+		Dim dum_pipeod As Single
 		Dim pipethick As Single
-		Dim piperad As Single
-		Dim dum_pipewall As Single
-		Dim dum_RSO As Single
-		Dim dum_PD As Single
+		Dim pipeid As Single
+		Dim dum_piperough As Single
+		Dim dum_pipeeff As Single
+		Dim dum_pipesmys As Single
 		'
-		If Find_D((DAT_LST_OD.Text), dum_piper, pipethick, piperad, dum_pipewall, dum_RSO, dum_PD) Then
+		If Find_D((DAT_LST_OD.Text), dum_pipeod, pipethick, pipeid, dum_piperough, dum_pipeeff, dum_pipesmys) Then
 			DAT_THICK.Text = Format(pipethick / Calc_Fact("DUS", (UNIT_LST_DUS.Text), 0), DEC(1).FORMAT_STR)
 			Call Set_Calc(DAT_THICK, 1, 0, TT)
 		Else
@@ -309,10 +309,10 @@ Friend Class CalcPArea
 	''' </summary>
 	Private Sub CalcPArea_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 		'
-		Dim dum_piper As Single
+		Dim dum_pipeod As Single
 		Dim pipethick As Single
-		Dim piperad As Single
-		Dim dum_pipewall As Single
+		Dim pipeid As Single
+		Dim dum_piperough As Single
 		'
 		If FIRST_PAINT Then
 			If PREF(PREF_IDX_SHARE_DATA) Then 'Check For Shared Variables...
@@ -329,7 +329,7 @@ Friend Class CalcPArea
 									If .THICK <> "" Then DAT_THICK.Text = .THICK
 								Else
 									DAT_LST_OD.Text = .CODE
-									Call Find_D(.CODE, dum_piper, pipethick, piperad, dum_pipewall, 0, 0)
+									Call Find_D(.CODE, dum_pipeod, pipethick, pipeid, dum_piperough, 0, 0)
 									DAT_THICK.Text = Format(pipethick / Calc_Fact("DUS", .DUS, 0), DEC(1).FORMAT_STR)
 								End If
 								'
@@ -670,14 +670,14 @@ Err_Handler:
 		Dim pipewall As Single
 		Dim piperi As Single
 		Dim calcarea As Single
-		Dim pipeave As Single
+		Dim piperough As Single
 		Dim factdus As Single
 		Dim factaus As Single
 		'
 		'Set The Pipe Data...
 		factdus = Calc_Fact("DUS", (UNIT_LST_DUS.Text), 0)
 		'
-		If Not Find_D((DAT_LST_OD.Text), pipexi, pipewall, piperi, pipeave, 0, 0) Then
+		If Not Find_D((DAT_LST_OD.Text), pipexi, pipewall, piperi, piperough, 0, 0) Then
 			pipexi = CVal(DAT_LST_OD.Text) * factdus
 		End If
 		'
