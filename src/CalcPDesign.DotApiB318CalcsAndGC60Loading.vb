@@ -25,8 +25,8 @@ Partial Friend Class CalcPDesign
         Dim DESIGN_TYPE As String
         Dim WALL_T As Single
         Dim DESIGN_DF As Single
-        Dim HDS As Single
-        Dim DP As Single
+        Dim ID As Single
+        Dim ROUGH As Single
 
         Dim OD_STR As String
         Dim OD_UNITS As String
@@ -40,7 +40,7 @@ Partial Friend Class CalcPDesign
         Dim P_MAX As Single
 
         OD = 0
-        HDS = 0
+        ID = 0
         WALL_T = 0
 
         Calculate_DOT_T = 0
@@ -52,7 +52,7 @@ Partial Friend Class CalcPDesign
         ' instead, both scaled by the diameter unit factor. The wall shares that factor because
         ' its unit label follows the diameter unit.
         OD_STR = DAT_LST_OD.Text
-        If Not Find_D(OD_STR, OD, WALL_T, HDS, DP, 0, 0) Then
+        If Not Find_D(OD_STR, OD, WALL_T, ID, ROUGH, 0, 0) Then
             OD = CVal(OD_STR) * OD_DIV
             WALL_T = CVal(DAT_THICK.Text) * OD_DIV
         End If
@@ -344,8 +344,8 @@ Partial Friend Class CalcPDesign
         Dim OD As Single
         Dim DESIGN_DF As Single
         Dim WALL_T As Single
-        Dim HDS As Single
-        Dim DP As Single
+        Dim ID As Single
+        Dim ROUGH As Single
 
         Dim OD_STR As String
         Dim OD_UNITS As String
@@ -365,7 +365,7 @@ Partial Friend Class CalcPDesign
         OD_DIV = Calc_Fact("DUS", OD_UNITS, 0)
 
         OD_STR = DAT_LST_OD.Text
-        If Not Find_D(OD_STR, OD, WALL_T, HDS, DP, 0, 0) Then
+        If Not Find_D(OD_STR, OD, WALL_T, ID, ROUGH, 0, 0) Then
             OD = CVal(OD_STR) * OD_DIV
             WALL_T = CVal(DAT_THICK.Text) * OD_DIV
         End If

@@ -399,7 +399,7 @@ Partial Friend Class CalcPDesign
         Dim HDS_U, dp_u, K_HDS1, OD, K_TSF As Single
         Dim HS_LB, TEMP As String
         Dim K_DP, THICK, UNIT_HDS, T_DF As Single
-        Dim PIPE_ID, PIPE_WT As Single
+        Dim PIPE_ID, PIPE_ROUGH As Single
 
         Calculate_CSA_WT = 0
 
@@ -412,7 +412,7 @@ Partial Friend Class CalcPDesign
         TEMP = DAT_LST_OD.Text
         ' When Find_D recognises the list text, OD and THICK come from it and UNIT_HDS is not
         ' applied to them. Only typed sizes are parsed from the boxes and scaled.
-        If Not FNCT_PROP.Find_D(TEMP, OD, THICK, PIPE_ID, PIPE_WT, 0, 0) Then
+        If Not FNCT_PROP.Find_D(TEMP, OD, THICK, PIPE_ID, PIPE_ROUGH, 0, 0) Then
             OD = CVal(TEMP) * UNIT_HDS
             THICK = CVal(DAT_THICK.Text) * UNIT_HDS
         End If

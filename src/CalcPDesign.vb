@@ -37,11 +37,11 @@ Partial Friend Class CalcPDesign
         'Check for US List Values and assign variable values
         TUS = DAT_LST_OD.Text
         Dim COMP_D As Single
-        Dim COMP_WT As Single
+        Dim COMP_ROUGH As Single
         ' When the text is a known size code, D and T come from the lookup and the thickness box
         ' is not read. Otherwise the text is taken as a plain diameter number and the typed
         ' thickness is used.
-        If FNCT_PROP.Find_D(TUS, D, T, COMP_D, COMP_WT, 0, 0) = False Then
+        If FNCT_PROP.Find_D(TUS, D, T, COMP_D, COMP_ROUGH, 0, 0) = False Then
             D = FNCT_CVAL.CVal(TUS) * DUS_FACT
             T = FNCT_CVAL.CVal(DAT_THICK.Text) * DUS_FACT
         End If
@@ -336,17 +336,17 @@ Partial Friend Class CalcPDesign
     End Sub
 	''' <summary>
 	''' On a table hit, this fills the thickness converted to display units. It also fills the
-	''' strength when the lookup returns a nonzero WT. Set_Calc receives 1 for the thickness when it
+	''' strength when the lookup returns a nonzero SMYS. Set_Calc receives 1 for the thickness when it
 	''' came from the table and 0 when it did not.
 	''' </summary>
 	Private Sub DAT_LST_OD_SelectedIndexChanged_rev1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim D_X, T_X, COMP_D, COMP_WT, NOT_PIPE_TABLE, WT As Single
+        Dim D_X, T_X, COMP_D, COMP_ROUGH, EFF, SMYS As Single
         Dim CODE As String
         'Check For List Item
         CODE = DAT_LST_OD.Text
-        If FNCT_PROP.Find_D(CODE, D_X, T_X, COMP_D, COMP_WT, NOT_PIPE_TABLE, WT) Then
+        If FNCT_PROP.Find_D(CODE, D_X, T_X, COMP_D, COMP_ROUGH, EFF, SMYS) Then
             DAT_THICK.Text = Format(T_X / FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), FNCT_DEC.DEC(1).FORMAT_STR)
-            If Not WT = 0 Then DAT_HDS.Text = Format(WT / FNCT_CALCFACT.Calc_Fact("PUS", UNIT_LST_PUS.Text, 0), FNCT_DEC.DEC(33).FORMAT_STR)
+            If Not SMYS = 0 Then DAT_HDS.Text = Format(SMYS / FNCT_CALCFACT.Calc_Fact("PUS", UNIT_LST_PUS.Text, 0), FNCT_DEC.DEC(33).FORMAT_STR)
             Set_Calc(DAT_THICK, 1, 0, TT)
         Else
             Set_Calc(DAT_THICK, 0, 0, TT)
@@ -437,7 +437,7 @@ Partial Friend Class CalcPDesign
         FORM_LOADING = 0
     End Sub
     Private Sub CalcPDesign_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim D, T, DPR, HRR As Single
+        Dim D, T, ID, ROUGH As Single
         If FIRST_PAINT = 0 Then GoTo EXIT_SUB
         If PREF(PREF_IDX_SHARE_DATA) Then
             ' A result of 0 imports nothing and 2 calls Set_Shared_Form. Any other result copies
@@ -457,7 +457,7 @@ Partial Friend Class CalcPDesign
                                 If .THICK <> "" Then DAT_THICK.Text = .THICK
                             Else
                                 DAT_LST_OD.Text = .CODE
-                                Find_D(.CODE, D, T, DPR, HRR, 0, 0)
+                                Find_D(.CODE, D, T, ID, ROUGH, 0, 0)
                                 DAT_THICK.Text = Format(T / FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), FNCT_DEC.DEC(1).FORMAT_STR)
                             End If
                             ' The unit handler is called directly, so its handling runs for the
