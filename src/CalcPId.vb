@@ -236,10 +236,10 @@ Friend Class CalcPId
 
         If TEMP_METHOD <> 1 Then
             Dim DEVICE_OD As Single, DEVICE_THICK As Single, DEVICE_ID As Single
-            Dim DEVICE_SLEN As Single, DEVICE_WT As Single, DEVICE_VOL As Single
+            Dim DEVICE_ROUGH As Single, DEVICE_EFF As Single, DEVICE_SMYS As Single
 
             Dim TEMP_CODE As String : TEMP_CODE = DAT_LST_OD.Text
-            If Find_D(TEMP_CODE, DEVICE_OD, DEVICE_THICK, DEVICE_ID, DEVICE_SLEN, DEVICE_WT, DEVICE_VOL) = True Then
+            If Find_D(TEMP_CODE, DEVICE_OD, DEVICE_THICK, DEVICE_ID, DEVICE_ROUGH, DEVICE_EFF, DEVICE_SMYS) = True Then
                 DAT_THICK.Text = Format(DEVICE_THICK / Calc_Fact("DUS", Me.UNIT_LST_DUS.Text, 0), DEC(1).FORMAT_STR)
                 Set_Calc(DAT_THICK, 1, 0, Me.TT)
             Else
@@ -337,7 +337,7 @@ Friend Class CalcPId
 
     Private Sub CalcPId_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
-        Dim TEMP_OD As Single, TEMP_THICK As Single, TEMP_ID As Single, TEMP_SLEN As Single
+        Dim TEMP_OD As Single, TEMP_THICK As Single, TEMP_ID As Single, TEMP_ROUGH As Single
 
         ' Shared data is applied once, on the first paint after Load.
         If FIRST_PAINT <> 0 Then
@@ -354,7 +354,7 @@ Friend Class CalcPId
                     Case Else
                         With SHARED_PIPE_DATA
                             If MakeStr(.CODE) <> "" Then
-                                Dim TEMP_WT As Single, TEMP_VOL As Single
+                                Dim TEMP_EFF As Single, TEMP_SMYS As Single
 
                                 ' A code not in the pipe table is treated as a typed diameter, and
                                 ' the shared thickness text is copied as is. A table code instead
@@ -365,9 +365,9 @@ Friend Class CalcPId
                                     If .THICK <> "" Then Me.DAT_THICK.Text = .THICK
                                 Else
                                     Me.DAT_LST_OD.Text = .CODE
-                                    TEMP_WT = 0
-                                    TEMP_VOL = 0
-                                    Call Find_D(.CODE, TEMP_OD, TEMP_THICK, TEMP_ID, TEMP_SLEN, TEMP_WT, TEMP_VOL)
+                                    TEMP_EFF = 0
+                                    TEMP_SMYS = 0
+                                    Call Find_D(.CODE, TEMP_OD, TEMP_THICK, TEMP_ID, TEMP_ROUGH, TEMP_EFF, TEMP_SMYS)
                                     DAT_THICK.Text = CStr(TEMP_THICK / Calc_Fact("DUS", .DUS, 0))
                                     DAT_ID.Text = CStr(TEMP_ID / Calc_Fact("DUS", .DUS, 0))
                                 End If
@@ -544,11 +544,11 @@ SAVE_ERR:
 
         Dim TEMP_CODE As String : TEMP_CODE = DAT_LST_OD.Text
         Dim OD As Single, DR As Single, ID As Single
-        Dim SLEN As Single, WT As Single, VOL As Single
+        Dim ROUGH As Single, EFF As Single, SMYS As Single
         ' A table code supplies the outside diameter; otherwise the code text is read as a
         ' diameter in the display unit. The table thickness lands in DR but is replaced on the
         ' next line.
-        If Find_D(TEMP_CODE, OD, DR, ID, SLEN, WT, VOL) = False Then OD = CVal(TEMP_CODE) * TEMP_FACT
+        If Find_D(TEMP_CODE, OD, DR, ID, ROUGH, EFF, SMYS) = False Then OD = CVal(TEMP_CODE) * TEMP_FACT
 
         DR = CVal(DAT_THICK.Text)
         ' The checks below require each input to be positive unless it is the calculated item.
@@ -826,12 +826,12 @@ PRINTERR: 'Error Handler
         Dim TEMP_CODE As String : TEMP_CODE = DAT_LST_OD.Text
 
         'GET THE DIMENSION DATA
-        Dim DEVICE_OD As Single, DEVICE_WT As Single, DEVICE_ID As Single, DEVICE_SLEN As Single
-        Dim DEVICE_WEIGHT As Single, DEVICE_VOL As Single
+        Dim DEVICE_OD As Single, DEVICE_WT As Single, DEVICE_ID As Single, DEVICE_ROUGH As Single
+        Dim DEVICE_EFF As Single, DEVICE_SMYS As Single
         ' For a table code, outside diameter and wall come from Find_D unscaled, and the typed
         ' thickness is ignored. Otherwise both are read from the boxes and multiplied by the unit
         ' factor.
-        If Find_D(TEMP_CODE, DEVICE_OD, DEVICE_WT, DEVICE_ID, DEVICE_SLEN, DEVICE_WEIGHT, DEVICE_VOL) = False Then
+        If Find_D(TEMP_CODE, DEVICE_OD, DEVICE_WT, DEVICE_ID, DEVICE_ROUGH, DEVICE_EFF, DEVICE_SMYS) = False Then
             DEVICE_OD = CVal(TEMP_CODE) * TEMP_FACT
             DEVICE_WT = CVal(DAT_THICK.Text) * TEMP_FACT
         End If
@@ -926,10 +926,10 @@ PRINTERR: 'Error Handler
 
         'GET THE DIMENSION DATA
         Dim OD As Single, DT As Single, ID As Single
-        Dim SLEN As Single, WT As Single, VOL As Single
+        Dim ROUGH As Single, EFF As Single, SMYS As Single
         ' Only the outside diameter comes from the table. The table thickness is overwritten by
         ' the typed one, scaled by the unit factor.
-        If Find_D(TEMP_CODE, OD, DT, ID, SLEN, WT, VOL) = False Then OD = CVal(TEMP_CODE) * TEMP_FACT
+        If Find_D(TEMP_CODE, OD, DT, ID, ROUGH, EFF, SMYS) = False Then OD = CVal(TEMP_CODE) * TEMP_FACT
         DT = CVal(DAT_THICK.Text) * TEMP_FACT
         ID = CVal(DAT_ID.Text) * TEMP_FACT
 
