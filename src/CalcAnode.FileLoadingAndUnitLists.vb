@@ -375,16 +375,16 @@ Partial Friend Class CalcAnode
     Private Sub DAT_LST_OD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DAT_LST_OD.SelectedIndexChanged
 
         Dim tmp_str As String
-        Dim ln_ct_sng As Single
-        Dim ln_id_sng As Single
         Dim ln_od_sng As Single
         Dim ln_wt_sng As Single
-        Dim ln_sg_sng As Single
-        Dim ln_rref_sng As Single
+        Dim ln_id_sng As Single
+        Dim ln_rough_sng As Single
+        Dim ln_eff_sng As Single
+        Dim ln_smys_sng As Single
 
 
         tmp_str = DAT_LST_OD.Text
-        FNCT_PROP.Find_D(tmp_str, ln_ct_sng, ln_id_sng, ln_od_sng, ln_wt_sng, ln_sg_sng, ln_rref_sng)
+        FNCT_PROP.Find_D(tmp_str, ln_od_sng, ln_wt_sng, ln_id_sng, ln_rough_sng, ln_eff_sng, ln_smys_sng)
 
         Call Clear_Form()
     End Sub

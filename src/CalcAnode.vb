@@ -33,7 +33,7 @@ Partial Friend Class CalcAnode
 
         Dim LV, I As Single
         Dim NANODE As Integer
-        Dim DV, DF, DZ, DY, LZ, TF, LF, XX As Single
+        Dim DV, DF, PIPE_WT, PIPE_ID, LZ, PIPE_ROUGH, LF, XX As Single
         Dim UF As Single
         Dim RIV, ROV, ROS As Single
         Dim SL, SRF, LZF, RF, ISF, RN, RP, EN, TW As Single
@@ -64,7 +64,7 @@ Partial Friend Class CalcAnode
         D_STR = DAT_LST_OD.Text
         ' When Find_D returns true, DV holds whatever it set and DF is not applied. Otherwise the
         ' text is parsed as a number and scaled by DF, so DF must be read before this line.
-        If Not Find_D(D_STR, DV, DZ, DY, TF, 0, 0) Then
+        If Not Find_D(D_STR, DV, PIPE_WT, PIPE_ID, PIPE_ROUGH, 0, 0) Then
             'D_TBL Value NOT Found.
             DV = CVal(D_STR) * DF
         End If
