@@ -377,9 +377,9 @@ Partial Friend Class CalcBendStress
     End Sub
     Private Sub DAT_LST_OD_SelectedIndexChanged_rev1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
-        Dim D, T, D2, D3, D4, D5 As Single
+        Dim D, T, DI, R, E, SMYS As Single
 
-        If Find_D(DAT_LST_OD.Text, D, T, D2, D3, D4, D5) = True Then
+        If Find_D(DAT_LST_OD.Text, D, T, DI, R, E, SMYS) = True Then
             DAT_THICK.Text = Format(T / Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), DEC(1).FORMAT_STR)
         End If
 

@@ -25,7 +25,7 @@ Partial Class CalcBendStress
         Dim PIPE_OD As Single
         Dim PIPE_WT As Single
         Dim PIPE_DIA As Single
-        Dim PIPE_VAL As Single
+        Dim PIPE_ROUGH As Single
         Dim TEMP_STR As String
         Dim LEN_FACT As Single
         Dim LOAD_FACT As Single
@@ -62,7 +62,7 @@ Partial Class CalcBendStress
         ' Find_D tries the text as a listed pipe size and fills OD, wall and inside diameter; only
         ' when that fails is the text read as a number, e.g. OD 10 and wall 0.5 give an inside
         ' diameter of 10 - 0.5 - 0.5 = 9.
-        If FNCT_PROP.Find_D(TEMP_STR, PIPE_OD, PIPE_WT, PIPE_DIA, PIPE_VAL, 0, 0) = False Then
+        If FNCT_PROP.Find_D(TEMP_STR, PIPE_OD, PIPE_WT, PIPE_DIA, PIPE_ROUGH, 0, 0) = False Then
             PIPE_OD = FNCT_CVAL.CVal(TEMP_STR) * LEN_FACT
             ' Get Pipe Wall Thickness.
             PIPE_WT = FNCT_CVAL.CVal(DAT_THICK.Text) * LEN_FACT
