@@ -27,9 +27,9 @@ Partial Friend Class CalcBlowDown
         Dim VARP As Single
         Dim VARP1 As Single
         Dim VARP2 As Single
-        Dim VAR_NOM As Single
-        Dim VAR_ID As Single
-        Dim VAR_AUX As Single
+        Dim VAR_OD As Single
+        Dim VAR_WT As Single
+        Dim VAR_ROUGH As Single
         ' Stack outlet diameters in internal units. Stacks 2 and 3 stay 0 when unchecked, and that
         ' 0 is what the solver receives.
         Dim VARD_OUT As Single
@@ -80,7 +80,7 @@ Partial Friend Class CalcBlowDown
         '
         ' ** Get the composition values - The values are returned in the call...
         '
-        Call FNCT_COMP.Get_Comp_Values(COMP_SEG, 97, VARD, VARL, VAR_AUX, 0, 0, 0, 0)
+        Call FNCT_COMP.Get_Comp_Values(COMP_SEG, 97, VARD, VARL, VAR_ROUGH, 0, 0, 0, 0)
 
         ' get factors for selected units...
         UNIT_SET = UNIT_LST_DUS.Text
@@ -98,7 +98,7 @@ Partial Friend Class CalcBlowDown
         ' Find_D returns True when the text matches a listed pipe, writing that pipe's diameter
         ' into VARD_OUT by reference. Otherwise the text is taken as a bare number in the selected
         ' diameter units.
-        If (FNCT_PROP.Find_D(STR_DAT, VAR_NOM, VAR_ID, VARD_OUT, VAR_AUX, 0, 0) = True) Then
+        If (FNCT_PROP.Find_D(STR_DAT, VAR_OD, VAR_WT, VARD_OUT, VAR_ROUGH, 0, 0) = True) Then
             '
             ' ** no need to do anything - value assigned in call
             '
@@ -114,7 +114,7 @@ Partial Friend Class CalcBlowDown
         If (CK_D2.CheckState <> System.Windows.Forms.CheckState.Unchecked) Then
             STR_DAT = DAT_LST_D2.Text
 
-            If (FNCT_PROP.Find_D(STR_DAT, VAR_NOM, VAR_ID, VARD2_OUT, VAR_AUX, 0, 0) = True) Then
+            If (FNCT_PROP.Find_D(STR_DAT, VAR_OD, VAR_WT, VARD2_OUT, VAR_ROUGH, 0, 0) = True) Then
                 '
                 ' ** no need to do anything - value assigned in call
                 '
@@ -131,7 +131,7 @@ Partial Friend Class CalcBlowDown
         If ((CK_D3.CheckState <> System.Windows.Forms.CheckState.Unchecked) And CK_D3.Enabled = True) Then
             STR_DAT = DAT_LST_D3.Text
 
-            If (FNCT_PROP.Find_D(STR_DAT, VAR_NOM, VAR_ID, VARD3_OUT, VAR_AUX, 0, 0) = True) Then
+            If (FNCT_PROP.Find_D(STR_DAT, VAR_OD, VAR_WT, VARD3_OUT, VAR_ROUGH, 0, 0) = True) Then
                 '
                 ' ** no need to do anything - value assigned in call
                 '
