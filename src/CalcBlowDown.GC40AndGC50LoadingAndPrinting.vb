@@ -209,8 +209,7 @@ Partial Friend Class CalcBlowDown
 		
 		Dim inp3 As String
 		
-		Dim inpptr, inpline As Short
-		Dim interval As Short
+		Dim inpptr, PAGE_NO As Short
 		
 		' inpptr is the status code passed to Do_Print_Msg. It is 0 for a normal finish, -2 when a
 		' cancel was requested, and -3 when a print error was cancelled.
@@ -226,11 +225,11 @@ Partial Friend Class CalcBlowDown
 		
 		Dim PVAR As BASE_PROP_OK
 		
-		inpline = 1
-		Do_Print_Title("Blowdown Time Calculation", LOCAL_TITLE, inpline)
-		Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, inpline)
-		Do_Print_Filename(FILENAME, inpline)
-		Do_Print_Calc_Title(0, inpline, "")
+		PAGE_NO = 1
+		Do_Print_Title("Blowdown Time Calculation", LOCAL_TITLE, PAGE_NO)
+		Do_Print_Project(1, LOCAL_PROJECT, LOCAL_PREPARED, LOCAL_REVIEWED, PAGE_NO)
+		Do_Print_Filename(FILENAME, PAGE_NO)
+		Do_Print_Calc_Title(0, PAGE_NO, "")
 		
 		' print the notes
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
@@ -238,54 +237,54 @@ Partial Friend Class CalcBlowDown
 		' add the valve conditions
 		Do_Print_Comp_List(COMP_SEG, _
 			"Pipe Segments...", "No Components Defined For The Pipe Segments.", _
-			0, "", 1, inpline)
+			0, "", 1, PAGE_NO)
 		
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
 		
 		' add the temp and PRESS1 values
-		Do_Print_Notes("Conditions...", 0, inpline, 0)
-		Do_One_Line("  Initial Pressure", DAT_PI.Text & " " & UNIT_LST_PUS.Text, inpline, 0)
-		Do_One_Line("  Final Pressure", DAT_PF.Text & " " & UNIT_LST_PUS.Text, inpline, 0)
+		Do_Print_Notes("Conditions...", 0, PAGE_NO, 0)
+		Do_One_Line("  Initial Pressure", DAT_PI.Text & " " & UNIT_LST_PUS.Text, PAGE_NO, 0)
+		Do_One_Line("  Final Pressure", DAT_PF.Text & " " & UNIT_LST_PUS.Text, PAGE_NO, 0)
 		
 		
-		Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, inpline)
-		Do_One_Line("  Average Temperature", DAT_T.Text & " " & UNIT_LST_TUS.Text, inpline, 0)
+		Do_Print_Patm(GP.PATM_METHOD, "  " & LBL_Z.Text, DAT_Z.Text, UNIT_LST_ZUS.Text, PAGE_NO)
+		Do_One_Line("  Average Temperature", DAT_T.Text & " " & UNIT_LST_TUS.Text, PAGE_NO, 0)
 		
 		' add the input values
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
 		' add the stack values
-		Do_Print_Notes("Stack Data...", 0, inpline, 0)
+		Do_Print_Notes("Stack Data...", 0, PAGE_NO, 0)
 		inp3 = ""
 		' Stack 1 is numbered only when stack 2 is enabled. A single stack prints as "Stack
 		' Diameter".
 		If CK_D2.CheckState <> 0 Then
 			inp3 = "1 - "
 		End If
-		Do_One_Line("  Stack " & inp3 & "Diameter", DAT_LST_DIN.Text & " " & UNIT_LST_DUS.Text, inpline, 0)
-		Do_One_Line("  Choke Factor", DAT_LST_CHOKE.Text, inpline, 0)
+		Do_One_Line("  Stack " & inp3 & "Diameter", DAT_LST_DIN.Text & " " & UNIT_LST_DUS.Text, PAGE_NO, 0)
+		Do_One_Line("  Choke Factor", DAT_LST_CHOKE.Text, PAGE_NO, 0)
 		
 		If CK_D2.CheckState <> 0 Then
 			inp3 = "2 - "
-			Do_One_Line("  Stack " & inp3 & "Diameter", DAT_LST_D2.Text & " " & UNIT_LST_DUS.Text, inpline, 0)
-			Do_One_Line("  Choke Factor", DAT_LST_CF2.Text, inpline, 0)
+			Do_One_Line("  Stack " & inp3 & "Diameter", DAT_LST_D2.Text & " " & UNIT_LST_DUS.Text, PAGE_NO, 0)
+			Do_One_Line("  Choke Factor", DAT_LST_CF2.Text, PAGE_NO, 0)
 		End If
 		' Stack 3 is printed whenever its own box is checked, whatever the state of stack 2.
 		If CK_D3.CheckState <> 0 Then
 			inp3 = "3 - "
-			Do_One_Line("  Stack " & inp3 & "Diameter", DAT_LST_D3.Text & " " & UNIT_LST_DUS.Text, inpline, 0)
-			Do_One_Line("  Choke Factor", DAT_LST_CF3.Text, inpline, 0)
+			Do_One_Line("  Stack " & inp3 & "Diameter", DAT_LST_D3.Text & " " & UNIT_LST_DUS.Text, PAGE_NO, 0)
+			Do_One_Line("  Choke Factor", DAT_LST_CF3.Text, PAGE_NO, 0)
 		End If
 		
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
 		' add the time value
-		Do_Print_Notes("Time...", 0, inpline, 0)
-		Do_One_Line("  Elapsed Time To Blowdown To Final Pressure", DAT_TIME.Text & " " & UNIT_LST_TIMEUS.Text, inpline, 0)
+		Do_Print_Notes("Time...", 0, PAGE_NO, 0)
+		Do_One_Line("  Elapsed Time To Blowdown To Final Pressure", DAT_TIME.Text & " " & UNIT_LST_TIMEUS.Text, PAGE_NO, 0)
 		
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
 		' add the calculated results title
-		Do_Print_Notes("Calculated Values...", 0, inpline, 0)
-		Do_One_Line("  Vented Volume", DAT_VOLOUT.Text & " " & UNIT_LST_VOLUS.Text, inpline, 0)
-		Do_One_Line("  Remaining Volume", DAT_VOLREM.Text, inpline, 0)
+		Do_Print_Notes("Calculated Values...", 0, PAGE_NO, 0)
+		Do_One_Line("  Vented Volume", DAT_VOLOUT.Text & " " & UNIT_LST_VOLUS.Text, PAGE_NO, 0)
+		Do_One_Line("  Remaining Volume", DAT_VOLREM.Text, PAGE_NO, 0)
 		
 		PVAR.PB = 0
 		PVAR.TB = 0
@@ -298,9 +297,9 @@ Partial Friend Class CalcBlowDown
 		PVAR.PATM_METHOD = 1
 		PVAR.ZF = 0
 		PVAR.Z_METHOD = 1
-		Print_Base_Props(GP, PVAR, PATM, ZF1, inpline, 1)
+		Print_Base_Props(GP, PVAR, PATM, ZF1, PAGE_NO, 1)
 		
-		Do_Print_Notes_Title(inpline)
+		Do_Print_Notes_Title(PAGE_NO)
 		
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
 		
@@ -310,37 +309,36 @@ Partial Friend Class CalcBlowDown
 			' print the notes
 			Select Case CALC_ITEM
 				Case 0
-					Do_Print_Notes("The Initial Pressure value was calculated.", 0, inpline, 0)
+					Do_Print_Notes("The Initial Pressure value was calculated.", 0, PAGE_NO, 0)
 				Case 1
-					Do_Print_Notes("The Final Pressure value was calculated.", 0, inpline, 0)
+					Do_Print_Notes("The Final Pressure value was calculated.", 0, PAGE_NO, 0)
 				Case 2
-					Do_Print_Notes("The Stack Diameter value was calculated.", 0, inpline, 0)
+					Do_Print_Notes("The Stack Diameter value was calculated.", 0, PAGE_NO, 0)
 				Case 3
-					Do_Print_Notes("The Choke Factor value was calculated.", 0, inpline, 0)
+					Do_Print_Notes("The Choke Factor value was calculated.", 0, PAGE_NO, 0)
 				Case 8
-					Do_Print_Notes("The Elapsed Time To Blowdown To Final Pressure value was calculated.", 0, inpline, 0)
+					Do_Print_Notes("The Elapsed Time To Blowdown To Final Pressure value was calculated.", 0, PAGE_NO, 0)
 			End Select
 			If IGNORED Then
 				PRINT_Y = PRINT_Y + PRINT_LSPACE
-				Do_Print_Notes("*** At Least One Calculation Violation Was Ignored ***", 0, inpline, 0)
+				Do_Print_Notes("*** At Least One Calculation Violation Was Ignored ***", 0, PAGE_NO, 0)
 			End If
 		Else
-			Do_Print_Notes("*** Calculation Not Completed ***", 0, inpline, 0)
+			Do_Print_Notes("*** Calculation Not Completed ***", 0, PAGE_NO, 0)
 		End If
 		
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
-		Do_Print_Notes("References:", 0, inpline, 0)
-		Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, inpline, 0)
-		Do_Print_Notes("Compressibility Factor Method - " & Get_Z_Eq_Ref(GP.Z_METHOD), 0.1, inpline, 0)
-		Do_Print_Notes("Blowdown Values - Oil, Gas & Petrochem Equipment, January 1977.", 0.1, inpline, 0)
-		Do_Print_Notes("Volume Values - Derived. See the Calculation Reference for documentation.", 0.1, inpline, 0)
+		Do_Print_Notes("References:", 0, PAGE_NO, 0)
+		Do_Print_Notes("Atmospheric Pressure Method - " & Get_Patm_Eq_Ref(GP.PATM_METHOD), 0.1, PAGE_NO, 0)
+		Do_Print_Notes("Compressibility Factor Method - " & Get_Z_Eq_Ref(GP.Z_METHOD), 0.1, PAGE_NO, 0)
+		Do_Print_Notes("Blowdown Values - Oil, Gas & Petrochem Equipment, January 1977.", 0.1, PAGE_NO, 0)
+		Do_Print_Notes("Volume Values - Derived. See the Calculation Reference for documentation.", 0.1, PAGE_NO, 0)
 		
 		PRINT_Y = PRINT_Y + PRINT_LSPACE
-		Do_Print_Notes("Calculation Notes:", 0, inpline, 0)
-		Do_Print_Notes(LOCAL_NOTES, 0.1, inpline, 0)
+		Do_Print_Notes("Calculation Notes:", 0, PAGE_NO, 0)
+		Do_Print_Notes(LOCAL_NOTES, 0.1, PAGE_NO, 0)
 		
-		interval = -inpline
-		Do_Print_Prgm(interval)
+		Do_Print_Prgm(-PAGE_NO)
 		
 		' Lets pending window messages run, so a cancel request can set APP_CANCEL before it is
 		' tested.
