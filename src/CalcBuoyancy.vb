@@ -92,8 +92,8 @@ Partial Friend Class CalcBuoyancy
             Dim F_SG As Single
             Dim PIPE_DIAM As Single
             Dim PIPE_VOL As Single
-            Dim PIPE_WT_FACT As Single
-            Dim PIPE_VOL_SOLID As Single
+            Dim PIPE_ID As Single
+            Dim PIPE_ROUGH As Single
             Dim D As Object
             Dim UNITFACT As Single
             Dim UNITS As Object
@@ -107,12 +107,12 @@ Partial Friend Class CalcBuoyancy
             D = DAT_LST_OD.Text
             Dim PIPE_WALL As Single
             ' When the outside-diameter text is a code that Find_D recognises, diameter, wall and
-            ' PIPE_WT_FACT come from its data and DAT_THICK is never read. Otherwise the text is
-            ' parsed as a number, and PIPE_WT_FACT becomes the bore: OD 10 with wall 0.5 gives 9.
-            If FNCT_PROP.Find_D(D, PIPE_DIAM, PIPE_WALL, PIPE_WT_FACT, PIPE_VOL_SOLID, 0, 0) = False Then
+            ' bore (PIPE_ID) come from its data and DAT_THICK is never read. Otherwise the text is
+            ' parsed as a number, and the bore is OD less two walls: OD 10 with wall 0.5 gives 9.
+            If FNCT_PROP.Find_D(D, PIPE_DIAM, PIPE_WALL, PIPE_ID, PIPE_ROUGH, 0, 0) = False Then
                 PIPE_DIAM = FNCT_CVAL.CVal(D) * UNITFACT
                 PIPE_WALL = FNCT_CVAL.CVal(DAT_THICK.Text) * UNITFACT
-                PIPE_WT_FACT = PIPE_DIAM - 2 * PIPE_WALL
+                PIPE_ID = PIPE_DIAM - 2 * PIPE_WALL
             End If
             F_WT = DAT_LST_SG.Text
             F_SG = FNCT_CVAL.CVal(F_WT)
@@ -143,7 +143,7 @@ Partial Friend Class CalcBuoyancy
             ' the bore, leaving the wall's share. For OD 10 and bore 9: 100π/576 − 81π/576 =
             ' 19π/576 ≈ 0.10363.
             PIPE_VOL = PIPE_DIAM * PIPE_DIAM * 3.141592654 / 576
-            PIPE_WT_AR = PIPE_VOL - PIPE_WT_FACT * PIPE_WT_FACT * 3.141592654 / 576
+            PIPE_WT_AR = PIPE_VOL - PIPE_ID * PIPE_ID * 3.141592654 / 576
             ' Wall term times density. With 0.10363 and density 490 this gives about 50.78 before
             ' the weight-unit factor.
             PIPE_WT_AIR = PIPE_WT_AR * PIPE_DEN
@@ -339,13 +339,13 @@ Partial Friend Class CalcBuoyancy
 
         Private Sub DAT_LST_OD_SelectedIndexChanged_rev1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
             Dim PIPE_DIAM As Single
+            Dim PIPE_ID As Single
+            Dim PIPE_ROUGH As Single
             Dim PIPE_WALL As Single
-            Dim NEG_BUOY As Single
-            Dim NEG_WALL As Single
             Dim PIPE_VALS As String
             PIPE_VALS = DAT_LST_OD.Text
-            If FNCT_PROP.Find_D(PIPE_VALS, PIPE_DIAM, NEG_WALL, PIPE_WALL, NEG_BUOY, 0, 0) = True Then
-                DAT_THICK.Text = Format(NEG_WALL / FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), FNCT_DEC.DEC(1).FORMAT_STR)
+            If FNCT_PROP.Find_D(PIPE_VALS, PIPE_DIAM, PIPE_WALL, PIPE_ID, PIPE_ROUGH, 0, 0) = True Then
+                DAT_THICK.Text = Format(PIPE_WALL / FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), FNCT_DEC.DEC(1).FORMAT_STR)
                 Call FNCT_FORMS.Set_Calc(DAT_THICK, 1, 0, TT)
             Else
                 Call FNCT_FORMS.Set_Calc(DAT_THICK, 0, 0, TT)
@@ -450,8 +450,8 @@ Partial Friend Class CalcBuoyancy
         Private Sub CalcBuoyancy_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
             Dim PIPE_DIAM As Single
             Dim PIPE_WALL As Single
-            Dim W_FACT As Single
-            Dim DUMMY As Single
+            Dim PIPE_ID As Single
+            Dim PIPE_ROUGH As Single
             If FIRST_PAINT Then
                 If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                     Select Case Ck_Shared_Form(FORMNO)
@@ -471,7 +471,7 @@ Partial Friend Class CalcBuoyancy
                                         Call FNCT_FORMS.Set_Calc(DAT_THICK, 0, 0, TT)
                                     Else
                                         DAT_LST_OD.Text = .CODE
-                                        Call FNCT_PROP.Find_D(.CODE, PIPE_DIAM, PIPE_WALL, W_FACT, DUMMY, 0, 0)
+                                        Call FNCT_PROP.Find_D(.CODE, PIPE_DIAM, PIPE_WALL, PIPE_ID, PIPE_ROUGH, 0, 0)
                                         DAT_THICK.Text = CStr(PIPE_WALL)
                                         Call FNCT_FORMS.Set_Calc(DAT_THICK, 1, 0, TT)
 
