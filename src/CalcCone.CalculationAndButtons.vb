@@ -13,7 +13,7 @@ Partial Class CalcCone
 	Private Sub Calculate(ByRef calc_type As Short)
 		Dim cone_d, tube_d, dp As Single
 		Dim q As Double
-		Dim tube_x1, tube_x2, tube_x3 As Single
+		Dim tube_od, tube_wt, tube_rough As Single
 		Dim p_std, tbase, sg, mu, cpcv, gp_hv As Single
 		Dim gp_patm_method, z_method As Short
 		Dim j As Short
@@ -42,7 +42,7 @@ Partial Class CalcCone
 		pcode = DAT_LST_TUBE.Text
 		' When the tube text matches a known size/type code, Find_D supplies the diameter.
 		' Otherwise the text itself is read as a number and scaled by the diameter unit factor.
-		If FNCT_PROP.Find_D(pcode, tube_x1, tube_x2, tube_d, tube_x3, 0, 0) Then
+		If FNCT_PROP.Find_D(pcode, tube_od, tube_wt, tube_d, tube_rough, 0, 0) Then
 		Else
 			tube_d = FNCT_CVAL.CVal(pcode) * d_fact
 		End If
