@@ -89,8 +89,8 @@ Partial Friend Class CalcEFV
         Dim PO As Single
         Dim EFV_RGH As Single
         Dim Z_UND As Single
-        Dim PIPE_ND As Single
         Dim PIPE_OD As Single
+        Dim PIPE_WT As Single
         Dim PIPE_RGH As Single
         Dim PIPE_EFF As Single
         Dim EQL As Single
@@ -193,7 +193,7 @@ Partial Friend Class CalcEFV
         PIPE_STR = LST_PIPESIZE.Text
         ' Find_D supplies the pipe inside diameter DI and the roughness used by the
         ' equivalent-length and maximum-length steps.
-        If (FNCT_PROP.Find_D(PIPE_STR, PIPE_ND, PIPE_OD, DI, PIPE_RGH, PIPE_EFF, 0) = False) Then
+        If (FNCT_PROP.Find_D(PIPE_STR, PIPE_OD, PIPE_WT, DI, PIPE_RGH, PIPE_EFF, 0) = False) Then
             calc_msg = "Unacceptable Pipe Size/Type Code."
             MsgBox(calc_msg & "..", MsgBoxStyle.Critical, "LantaNia Error...")
             LST_PIPESIZE.Focus()
