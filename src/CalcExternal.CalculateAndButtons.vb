@@ -30,9 +30,9 @@ Partial Friend Class CalcExternal
 		Dim MAILS As String = ""
 		Dim D2, D4, D5, D7, D8, D12, D13, D14, D16, D17, D19, D20 As Single
 		Dim D9, D23 As Short
-		Dim D21, D22, D24, D25 As Single
+		Dim D21, PIPE_WT, D24, D25 As Single
 		Dim D27, D28 As String
-		Dim D29, D34, D35 As Single
+		Dim D29, PIPE_ID, PIPE_ROUGH As Single
 		Dim MOD_C As String = ""
 		
 		'DOES GLOBAL COMBINED STRESS FOR ALL METHODS
@@ -52,9 +52,9 @@ Partial Friend Class CalcExternal
 		D27 = DAT_LST_OD.Text
 		' When FIND_D reports no match, the diameter and wall thickness come from the text boxes
 		' instead, both scaled by the same factor D2.
-		If Not FNCT_PROP.FIND_D(D27, D, D22, D34, D35, 0, 0) Then
+		If Not FNCT_PROP.FIND_D(D27, D, PIPE_WT, PIPE_ID, PIPE_ROUGH, 0, 0) Then
 			D = CVAL(D27) * D2
-			D22 = CVAL(DAT_THICK.Text) * D2
+			PIPE_WT = CVAL(DAT_THICK.Text) * D2
 		End If
 		
 		D4 = FNCT_CALCFACT.CALC_FACT("PUS", (UNIT_LST_PUS.Text), 0)
@@ -116,7 +116,7 @@ Partial Friend Class CalcExternal
 				
 		End Select
 		
-		If D22 <= 0 And MOD_C <> "T" Then
+		If PIPE_WT <= 0 And MOD_C <> "T" Then
 			MsgBox("Unacceptable Wall Thickness Value.", MsgBoxStyle.Critical, "LantaNia Error...")
 			TB.SelectedIndex = 0
 			DAT_THICK.Focus()
@@ -209,12 +209,12 @@ Partial Friend Class CalcExternal
 			Case 0 'GPTC
 				' The solver returns the hoop stresses in G and S. Methods 1 and 5 share the API
 				' solver below, which returns G plus the fatigue stresses FA and FB.
-				FNCT_GPTC.CALC_GPTC(D, D22, D16, D13, D7, D5, D9, D23, CShort(LST_FACT.SelectedIndex), D8, G, S, D17, MOD_C)
+				FNCT_GPTC.CALC_GPTC(D, PIPE_WT, D16, D13, D7, D5, D9, D23, CShort(LST_FACT.SelectedIndex), D8, G, S, D17, MOD_C)
 			Case 1, 5 'API 1102
 				' CShort of a Boolean gives -1 for True and 0 for False, so EXCLUDE is -1 when the
 				' bore option is checked.
 				EXCLUDE = CShort(OPT_BORE.Checked)
-				FNCT_API_1102.CALC_API_1102(D, D22, D16, D13, D7, D5, D9, D23, CShort(LST_FACT.SelectedIndex), D24, D8, G, FA, FB, MOD_C, EXCLUDE, CALC_METHOD)
+				FNCT_API_1102.CALC_API_1102(D, PIPE_WT, D16, D13, D7, D5, D9, D23, CShort(LST_FACT.SelectedIndex), D24, D8, G, FA, FB, MOD_C, EXCLUDE, CALC_METHOD)
 		End Select
 		
 		' Each solved value is divided by the factor it was multiplied by, so it returns to the
@@ -223,7 +223,7 @@ Partial Friend Class CalcExternal
 			Case 0 'OD
 				DAT_LST_OD.Text = Format(D / D2, FNCT_DEC.DEC(1).FORMAT_STR)
 			Case 1 'THICK
-				DAT_THICK.Text = Format(D22 / D2, FNCT_DEC.DEC(1).FORMAT_STR)
+				DAT_THICK.Text = Format(PIPE_WT / D2, FNCT_DEC.DEC(1).FORMAT_STR)
 			Case 4 'P
 				DAT_P.Text = Format(D16 / D4, FNCT_DEC.DEC(10).FORMAT_STR)
 			Case 6 'WIDTH

@@ -333,11 +333,11 @@ Partial Friend Class CalcExternal
 	
 	Private Sub DAT_LST_OD_SelectedIndexChanged_rev1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		Dim POD As Single
-		Dim TIP, WT, PSI, SMAX, SMIN As Single
+		Dim PWALL, PBORE, PROUGH, PEFF, PYIELD As Single
 		
 		Clear_Form()
-		If Find_D(DAT_LST_OD.Text, POD, TIP, WT, PSI, SMAX, SMIN) Then
-			DAT_THICK.Text = Format(TIP / Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), DEC(1).FORMAT_STR)
+		If Find_D(DAT_LST_OD.Text, POD, PWALL, PBORE, PROUGH, PEFF, PYIELD) Then
+			DAT_THICK.Text = Format(PWALL / Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), DEC(1).FORMAT_STR)
 			Set_Calc(DAT_THICK, 1, 0, TT)
 		Else
 			Set_Calc(DAT_THICK, 0, 0, TT)
@@ -595,7 +595,7 @@ Partial Friend Class CalcExternal
 	End Sub
 	
 	Private Sub CalcExternal_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-		Dim TPOD, TTIP, TWT, TPSI As Single
+		Dim TPOD, TPWALL, TPBORE, TPROUGH As Single
 		
 		If FIRST_PAINT Then
 			
@@ -620,8 +620,8 @@ Partial Friend Class CalcExternal
 									DAT_LST_OD.Text = .CODE
 									' If the code is in the table, the thickness comes from the
 									' Find_D lookup and the shared THICK value is ignored.
-									Find_D(.CODE, TPOD, TTIP, TWT, TPSI, 0, 0)
-									DAT_THICK.Text = Format(TTIP / Calc_Fact("DUS", .DUS, 0), DEC(1).FORMAT_STR)
+									Find_D(.CODE, TPOD, TPWALL, TPBORE, TPROUGH, 0, 0)
+									DAT_THICK.Text = Format(TPWALL / Calc_Fact("DUS", .DUS, 0), DEC(1).FORMAT_STR)
 								End If
 								If .DUS <> "" Then
 									Set_List(UNIT_LST_DUS, .DUS)

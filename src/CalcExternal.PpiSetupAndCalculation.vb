@@ -280,14 +280,14 @@ Partial Friend Class CalcExternal
     Public Sub Calc_PPI_Ext_rev1()   ''Calculate PPI External Load for Flexible and Rigid Pipe
         Dim DISP_TEXT, DIGITS As String '' Check Input Diameter Check Input Deflection
         Dim FACT, CHK_DEPTH, DEPTH_FACT, DENS, DIAMETER, THICK, MIN, MINFACT As Single
-        Dim MAX, MAXFACT, WALL, WALLFACT, WYS, WPS As Single
+        Dim MAX, ROUGH, WALL, WALLFACT, WYS, WPS As Single
         Dim LOSS, SHLOSS, CB, WD, SMYS, SRS As Single
         Dim STR_LOAD_FACT, AREA, AREA_FACT, CONTACT, WPIPSTEEL As Single '' External Pressure Limit
         Dim PMAX, EX_HOOP, WSS, BUCKLE_LIMIT, LOAD_FACT, LOAD, FCVY As Single
         Dim WW, WF, WCAP As Single
         Dim PSMYS, PSMAX, FCVYS, FCS As Single
         Dim SHLOAD, YS_FACT, ENT_PRESS As Single
-        Dim SHSTRESS As String
+        Dim OD_STR As String
 
         Dim WMA, WE, CRTYPE As Single '' Add Weight And Cross Ref Stress Due To Earth Load
         Dim DEF_ALW, DEF, BUCKLOAD, EXSTRESS, EFACT, PPI, SPIPE As Single   ''Deflection And Buckling Limits
@@ -306,12 +306,12 @@ Partial Friend Class CalcExternal
 
         FACT = FNCT_CALCFACT.Calc_Fact("DUS", UNIT_FACT, 0)
 
-        SHSTRESS = DAT_LST_OD.Text
+        OD_STR = DAT_LST_OD.Text
         ' When Find_D returns False, the list text itself is parsed as a typed diameter and the
         ' thickness comes from DAT_THICK. Both are scaled by FACT.
-        If Not (FNCT_PROP.Find_D(SHSTRESS, DIAMETER, THICK, MINFACT, MAXFACT, 0, 0)) Then
+        If Not (FNCT_PROP.Find_D(OD_STR, DIAMETER, THICK, MINFACT, ROUGH, 0, 0)) Then
 
-            DIAMETER = FNCT_CVAL.CVal(SHSTRESS) * FACT
+            DIAMETER = FNCT_CVAL.CVal(OD_STR) * FACT
             THICK = FNCT_CVAL.CVal(DAT_THICK.Text) * FACT
 
         End If

@@ -8,7 +8,7 @@ Partial Friend Class CalcExternal
     ''' runtime error jumps to the handler, which shows one generic message.
     ''' </summary>
     Public Sub Calc_PPI_Ext() '9.7.02
-        Dim SOD, STH, SSY, SMY, SL, SW, SF, SPU As Single
+        Dim SOD, STH, SID, SROUGH, SL, SW, SF, SPU As Single
         Dim ConvPUS As Single, ConvLBUS As Single
         Dim PS As Short
         Dim BEG_UNITS, FindStr, Result_Str, DUS_Str As String
@@ -26,7 +26,7 @@ Partial Friend Class CalcExternal
         FindStr = DAT_LST_OD.Text
         ' When Find_D returns False, the OD text itself is parsed as a number, and both OD and
         ' thickness are scaled by SL.
-        If Not FNCT_PROP.Find_D(FindStr, SOD, STH, SSY, SMY, 0, 0) Then
+        If Not FNCT_PROP.Find_D(FindStr, SOD, STH, SID, SROUGH, 0, 0) Then
             SOD = FNCT_CVAL.CVal(FindStr) * SL
             STH = FNCT_CVAL.CVal(DAT_THICK.Text) * SL
         End If
