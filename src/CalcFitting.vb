@@ -113,9 +113,9 @@ Friend Class CalcFitting
         Dim EQ_NO As Short
         Dim EQ_ITEM As Short
         Dim GP_PATM_METHOD As Short
-        Dim L_FACT As Single
+        Dim PIPE_EFF As Single
         Dim Z_METHOD As Short
-        Dim Q_CNV As Single
+        Dim FLOW_ZF As Single
         Dim str_result As String
 
         Dim GP_PRP_FILE As String = ""
@@ -219,15 +219,15 @@ Friend Class CalcFitting
             Exit Sub
         End If
 
-        ' Inputs are already in base units, so the length and flow factors passed to Calc_Pipe are
-        ' 1.
-        L_FACT = 1
-        Q_CNV = 1
+        ' Both Calc_Pipe passes below take a pipe efficiency of 1 and a flowing compressibility
+        ' factor (ZF) of 1.
+        PIPE_EFF = 1
+        FLOW_ZF = 1
 
         ' str_result tells Calc_Pipe which of Q_CALC, P1_CALC or P2_CALC to solve, and the display
         ' below reads that variable back. Elevation and PATM are passed twice, once for each end.
         ' A nonzero return is treated as an unusable flow equation.
-        If Calc_Pipe(EQ_NO, str_result, EQ_D_CALC, EQ_L_CALC, L_FACT, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, GP_PB, GP_TB, TS1_CNV, GP_SG, GP_MU, GP_CPCV, PATM, PATM, Q_CNV, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+        If Calc_Pipe(EQ_NO, str_result, EQ_D_CALC, EQ_L_CALC, PIPE_EFF, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, GP_PB, GP_TB, TS1_CNV, GP_SG, GP_MU, GP_CPCV, PATM, PATM, FLOW_ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
             MsgBox("Unacceptable Pipe Flow Equation.", 16, "LantaNia Error...")
             LST_FLOWEQ.Focus()
             Exit Sub
@@ -266,7 +266,7 @@ Friend Class CalcFitting
             ' Same equation, flow and pressures, but solving "L" over the pipe's diameter, so
             ' PIPE_L_CALC is the straight length with the fitting's pressure drop. It is shown in
             ' UNITS_PIPEL, which tracks UNIT_LST_LUS.
-            If Calc_Pipe(EQ_NO, "L", PIPE_D_CALC, PIPE_L_CALC, L_FACT, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, GP_PB, GP_TB, TS1_CNV, GP_SG, GP_MU, GP_CPCV, PATM, PATM, Q_CNV, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+            If Calc_Pipe(EQ_NO, "L", PIPE_D_CALC, PIPE_L_CALC, PIPE_EFF, EQ_R_CALC, Q_CALC, P1_CALC, P2_CALC, ZDAT_CNV, ZDAT_CNV, GP_PB, GP_TB, TS1_CNV, GP_SG, GP_MU, GP_CPCV, PATM, PATM, FLOW_ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                 MsgBox("Error Calculating Equivalent Length.", 16, "LantaNia Error...")
             Else
                 'Calc OK - Show result...
