@@ -428,11 +428,11 @@ Get_File: 'Get File Format Version
 
         Dim EQ As Short
         Dim dia_bm As Single
-        Dim dia_id As Single
+        Dim pipe_rough As Single
         Dim PIPE_CODE As String
         Dim length_wt As Single
-        Dim width_wm As Single
-        Dim height_hm As Single
+        Dim pipe_eff As Single
+        Dim pipe_smys As Single
 
         Dim DELTA_D As Single
         Dim Laux As Single
@@ -448,9 +448,9 @@ Get_File: 'Get File Format Version
                             dia_bm, _
                             length_wt, _
                             BASE_D, _
-                            dia_id, _
-                            width_wm, _
-                            height_hm) = 0 Then BASE_D = FNCT_CVAL.CVal(PIPE_CODE) _
+                            pipe_rough, _
+                            pipe_eff, _
+                            pipe_smys) = 0 Then BASE_D = FNCT_CVAL.CVal(PIPE_CODE) _
                                                        * FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0)
 
         ' Sums the component list for this method into a diameter change and an extra length,

@@ -13,7 +13,7 @@ Partial Friend Class CalcPipeFlow
     ''' </summary>
     Public Function Get_T_Vars(ByRef METHOD As Short, ByRef JT As Short, ByRef DEPTH As Single, ByRef TAMB As Single, ByRef PARAM_1 As Single, ByRef PARAM_2 As Single, ByRef PARAM_3 As Single, ByRef PARAM_4 As Single, ByRef PARAM_5 As Single, ByRef PARAM_6 As Single, ByRef PARAM_7 As Single) As Short
 
-        Dim DIAM As Single, DI As Single, w As Single
+        Dim DIAM As Single, DI As Single, PIPE_ROUGH As Single
 
         Get_T_Vars = 1
         ' CheckState is 0 when unchecked, so any nonzero value means the JT effect is on.
@@ -45,7 +45,7 @@ Partial Friend Class CalcPipeFlow
                 ' PARAM_6 comes from Find_D for the chosen pipe size. On failure the GoTo skips
                 ' the final Rankine to Fahrenheit step, leaving TAMB unconverted while the result
                 ' is 0.
-                If Not Find_D(DAT_LST_D.Text, DIAM, PARAM_6, DI, w, 0, 0) Then
+                If Not Find_D(DAT_LST_D.Text, DIAM, PARAM_6, DI, PIPE_ROUGH, 0, 0) Then
                     MsgBox("Unacceptable Pipe Wall Thickness - Temperature Calculation Will Not Be Performed.", vbExclamation + vbOKOnly, "LantaNia Error...")
                     Get_T_Vars = 0
                     GoTo Get_T_Vars_Exit
