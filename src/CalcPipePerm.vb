@@ -88,19 +88,19 @@ Friend Class CalcPipePerm
 		Dim L As Single
 		Dim P As Double
 		Dim CTR As Short
-		Dim SEG_ARRAY As Single
+		Dim WALL As Single
 		Dim ENDPOS As Short
 		Dim LEN_ENDPOS As Short
 		Dim UNITS As String
 		Dim LEN_UNITS As String
 		Dim STR As String
 		Dim COMP As String
-		Dim ORIF_AREA As Single
+		Dim PIPE_ID As Single
 		Dim PIPE_D As Single
 		Dim PIPE_V1 As Single
 		Dim PIPE_V2 As Single
 		Dim ID As Single
-		Dim OLP As Single
+		Dim ROUGH As Single
         Dim P_PUS As Single
         Dim M_PUS As Single
         Dim KF As Double
@@ -134,18 +134,18 @@ Friend Class CalcPipePerm
                 ENDPOS = InStr(1, UNITS, "  L: ")
                 STR = Strings.Left(UNITS, ENDPOS - 1) ' Get The Pipe Type Description
                 STR = Mid(STR, 4) ' Get The Actual Pipe Specification Selected
-                ' Find_D looks up the spec and returns D and SEG_ARRAY by reference; a spec it
+                ' Find_D looks up the spec and returns D and WALL by reference; a spec it
                 ' does not find adds nothing to AREA.
-                If Find_D(STR, D, SEG_ARRAY, ORIF_AREA, OLP, 0, 0) = True Then
+                If Find_D(STR, D, WALL, PIPE_ID, ROUGH, 0, 0) = True Then
                     LEN_ENDPOS = InStr(ENDPOS + 5, UNITS, " ") ' Find The First Blank Space After The Begin Of The Length Value
                     ' If no space follows the length, LEN_ENDPOS is 0, the Mid length is negative
                     ' and the error handler runs.
                     L = CVal(Mid(UNITS, ENDPOS + 5, LEN_ENDPOS - (ENDPOS + 5))) ' Value Between "L: " & First Space
                     LEN_UNITS = Mid(UNITS, LEN_ENDPOS + 1) ' Read All Data After The Space
                     L = L * Calc_Fact("LUS", LEN_UNITS, 0)
-                    ' Each segment adds D times length over SEG_ARRAY, with the length already in
+                    ' Each segment adds D times length over WALL, with the length already in
                     ' the converted length unit.
-                    AREA = AREA + (D * L / SEG_ARRAY)
+                    AREA = AREA + (D * L / WALL)
                 End If
             End If
         Next
@@ -231,7 +231,7 @@ ERROR_HANDLER:
 
     ''' <summary>
     ''' Works like Calculate but converts pressures to atmospheres by dividing by the "ATMOSPHERE"
-    ''' factor. It sums a term built from pi times D squared over 576 times length over SEG_ARRAY
+    ''' factor. It sums a term built from pi times D squared over 576 times length over WALL
     ''' times 1000, then scales by the base-to-reference pressure ratio and by TB_RONN over the base
     ''' temperature.
     ''' </summary>
@@ -244,19 +244,19 @@ ERROR_HANDLER:
 		Dim L As Single
 		Dim P As Double
 		Dim CTR As Short
-		Dim SEG_ARRAY As Single
+		Dim WALL As Single
 		Dim ENDPOS As Short
 		Dim LEN_ENDPOS As Short
 		Dim UNITS As String
 		Dim LEN_UNITS As String
 		Dim STR As String
 		Dim COMP As String
-		Dim ORIF_AREA As Single
+		Dim PIPE_ID As Single
 		Dim PIPE_D As Single
 		Dim PIPE_V1 As Single
 		Dim PIPE_V2 As Single
 		Dim ID As Single
-		Dim OLP As Single
+		Dim ROUGH As Single
 		Dim P_PSI As Single
 		Dim M_PSI As Single
 		Dim PB_PSI As Single
@@ -282,14 +282,14 @@ ERROR_HANDLER:
 				ENDPOS = InStr(1, UNITS, "  L: ")
 				STR = Strings.Left(UNITS, ENDPOS - 1) ' Get The Pipe Type Description
 				STR = Mid(STR, 4) ' Get The Actual Pipe Specification Selected
-                If Find_D(STR, D, SEG_ARRAY, ORIF_AREA, OLP, 0, 0) = True Then
+                If Find_D(STR, D, WALL, PIPE_ID, ROUGH, 0, 0) = True Then
                     LEN_ENDPOS = InStr(ENDPOS + 5, UNITS, " ") ' Find The First Blank Space After The Begin Of The Length Value
                     L = CVal(Mid(UNITS, ENDPOS + 5, LEN_ENDPOS - (ENDPOS + 5))) ' Value Between "L: " & First Space
                     LEN_UNITS = Mid(UNITS, LEN_ENDPOS + 1) ' Read All Data After The Space
                     L = L * Calc_Fact("LUS", LEN_UNITS, 0)
-                    ' Each segment adds pi D²/576 times L over SEG_ARRAY·1000; the item text is
+                    ' Each segment adds pi D²/576 times L over WALL·1000; the item text is
                     ' parsed exactly as in Calculate.
-                    AREA = AREA + 3.141592654 * D ^ 2 / 576 * L / (SEG_ARRAY * 1000)
+                    AREA = AREA + 3.141592654 * D ^ 2 / 576 * L / (WALL * 1000)
                 End If
             End If
         Next
