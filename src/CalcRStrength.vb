@@ -277,13 +277,13 @@ Friend Class CalcRStrength
     Dim CODE As String
     Dim WALL As Single
     Dim PDIA As Single
-    Dim PMAOP As Single
-    Dim PWPD As Single
+    Dim PIPE_EFF As Single
+    Dim PIPE_SMYS As Single
     CODE = DAT_LST_OD.Text
     ' Find_D returns the wall in base units. For a known code it is divided by the DUS1 factor, so
     ' DAT_THICK shows it in the chosen thickness unit. Set_Calc gets 1 for a looked-up wall and 0
     ' otherwise; a typed or unknown code leaves DAT_THICK's text as it was.
-    If Find_D((CODE), PDIA, WALL, 0, 0, PMAOP, PWPD) Then
+    If Find_D((CODE), PDIA, WALL, 0, 0, PIPE_EFF, PIPE_SMYS) Then
       DAT_THICK.Text = VB.Format(WALL / Calc_Fact("DUS", UNIT_LST_DUS1.Text, 0), DEC(1).FORMAT_STR)
       Call Set_Calc(DAT_THICK, 1, 0, TT)
     Else
@@ -434,7 +434,7 @@ Friend Class CalcRStrength
     If FIRST_PAINT Then
       If PREF(PREF_IDX_SHARE_DATA) Then
         Dim pipe_idx As Short
-        Dim dummy As Single
+        Dim pipe_wall As Single
         Select Case Ck_Shared_Form(FORMNO)
           Case 0 'do nothing
           Case 2
@@ -454,8 +454,8 @@ Friend Class CalcRStrength
                   End If
                 Else
                   DAT_LST_OD.Text = .CODE
-                  Call Find_D(.CODE, Nothing, dummy, Nothing, Nothing, Nothing, Nothing)
-                  DAT_THICK.Text = dummy
+                  Call Find_D(.CODE, Nothing, pipe_wall, Nothing, Nothing, Nothing, Nothing)
+                  DAT_THICK.Text = pipe_wall
                 End If
 
                 Call Set_List(UNIT_LST_DUS1, .DUS)
