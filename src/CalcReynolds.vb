@@ -120,7 +120,7 @@ Friend Class CalcReynolds
 		Dim DUS_FACT As Single
 		Dim DAT_D As String
 		Dim ODD As Single
-		Dim ND1 As Single
+		Dim WALL As Single
 		Dim D1 As Single
 		Dim RGH As Single
 		Dim C1 As Single
@@ -139,7 +139,7 @@ Friend Class CalcReynolds
 		Dim VEL As Single
 		Dim VEL_MAX As Single
 		Dim RE As Double
-		Dim TB1 As Single
+		Dim PF As Single
 		Dim PB As Single
 		Dim TB As Single
 		Dim SG As Single
@@ -168,7 +168,7 @@ Friend Class CalcReynolds
 		DAT_D = DAT_LST_D.Text
 		' A pipe code found in the table fills the diameter D1 and the roughness RGH from the
 		' table. Any other text is read as a plain number in the chosen diameter unit.
-		If FNCT_PROP.Find_D(DAT_D, ODD, ND1, D1, RGH, 0, 0) = False Then
+		If FNCT_PROP.Find_D(DAT_D, ODD, WALL, D1, RGH, 0, 0) = False Then
 			D1 = FNCT_CVAL.CVal(DAT_D) * DUS_FACT
 		End If
 		
@@ -221,9 +221,9 @@ Friend Class CalcReynolds
 			Exit Sub
 		End If
 		
-		' TB1 is the absolute flowing pressure in the common pressure unit. For example, a static
+		' PF is the absolute flowing pressure in the common pressure unit. For example, a static
 		' pressure of 50 plus an atmospheric pressure of 14 gives 64.
-		TB1 = P1 + PATM
+		PF = P1 + PATM
 		' Each range check is skipped for the value being solved for, because that box may be
 		' empty or stale. Temperature is always checked.
 		If (D1 <= 0) And (CALC_ITEM <> 0) Then
@@ -238,7 +238,7 @@ Friend Class CalcReynolds
 			Exit Sub
 		End If
 		
-		If (TB1 < 0) And (CALC_ITEM <> 2) Then
+		If (PF < 0) And (CALC_ITEM <> 2) Then
 			MsgBox("Unacceptable Pressure Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 			DAT_P.Focus()
 			Exit Sub
@@ -278,8 +278,8 @@ Friend Class CalcReynolds
 		End Select
 		
 		' Velocity is computed after the solve, so it uses the solved diameter or flow. Besides
-		' the base values, it takes the absolute flowing pressure TB1 and the temperature T1.
-		VEL = FNCT_CALC.Calc_Velocity(Q1, D1, PB, TB1, T1, TB, ZF, C1, 0)
+		' the base values, it takes the absolute flowing pressure PF and the temperature T1.
+		VEL = FNCT_CALC.Calc_Velocity(Q1, D1, PB, PF, T1, TB, ZF, C1, 0)
 		VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(PKF, T1, SG, 0, 0)
 		' The critical value depends only on diameter and roughness, so it follows the solved
 		' diameter when CALC_ITEM is 0.
@@ -422,14 +422,11 @@ CALC_ERR:
         Handles Me.Paint
 
 
-        Dim SF As Short
-
         Dim SHARE_STAT As Short
 
         If FIRST_PAINT <> 0 Then
             If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
-                SF = FORMNO
-                SHARE_STAT = FNCT_SHARED.Ck_Shared_Form(SF)
+                SHARE_STAT = FNCT_SHARED.Ck_Shared_Form(FORMNO)
                 Select Case SHARE_STAT
                     Case 0
                     Case 2
