@@ -130,7 +130,7 @@ Friend Class CalcSDesign
         Dim PUS As String
         Dim P As Single
         Dim T As Single
-        Dim DLV As Single
+        Dim ROUGH As Single
         Dim EJ As Single
         Dim EELV As Single
 
@@ -148,7 +148,7 @@ Friend Class CalcSDesign
         ' from that pipe's data and anything typed in DAT_THICK is not used. Otherwise the text is
         ' parsed as a number and the typed thickness is used. ID is derived as OD minus twice the
         ' wall; for example, 8.625 and 0.25 give 8.125.
-        If FNCT_PROP.Find_D(CODE, OD, T, ID, DLV, 0, 0) = False Then
+        If FNCT_PROP.Find_D(CODE, OD, T, ID, ROUGH, 0, 0) = False Then
             OD = FNCT_CVAL.CVal(CODE) * CALCDFD
             T = FNCT_CVAL.CVal(CStr(DAT_THICK.Text)) * CALCDFD
             ID = OD - (2.0# * T)
@@ -582,12 +582,12 @@ Friend Class CalcSDesign
             Dim OD As Single
             Dim T As Single
             Dim ID As Single
-            Dim DRLV As Single
-            Dim DPLV As Single
-            Dim DMLV As Single
+            Dim ROUGH As Single
+            Dim EFF As Single
+            Dim SMYS As Single
             '*****Look for a list index value
             CODE = DAT_LST_OD.Text
-            If FNCT_PROP.Find_D(CODE, OD, T, ID, DRLV, DPLV, DMLV) Then
+            If FNCT_PROP.Find_D(CODE, OD, T, ID, ROUGH, EFF, SMYS) Then
                 '*****Found
                 DAT_THICK.Text = Format$(CDbl(T) / FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0), FNCT_DEC.DEC(1).FORMAT_STR)
                 FNCT_FORMS.Set_Calc(DAT_THICK, 1, 0, TT)
@@ -787,7 +787,7 @@ Friend Class CalcSDesign
                             Dim D As Single
                             Dim T As Single
                             Dim ID As Single
-                            Dim DLV As Single
+                            Dim ROUGH As Single
                             If FNCT_APP.MakeStr(.CODE) <> "" Then
                                 ' Get_Pipe_Idx is negative for a custom code, so the shared
                                 ' thickness text is used as it is. For a catalog code the
@@ -801,7 +801,7 @@ Friend Class CalcSDesign
                                     '*****set the form values To the pipe
                                     DAT_LST_OD.Text = .CODE
                                     '*****find thickness
-                                    FNCT_PROP.Find_D(.CODE, D, T, ID, DLV, 0, 0)
+                                    FNCT_PROP.Find_D(.CODE, D, T, ID, ROUGH, 0, 0)
                                     DAT_THICK.Text = CStr(T)
 
                                 End If
