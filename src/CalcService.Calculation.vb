@@ -108,13 +108,13 @@ Partial Friend Class CalcService
 
         ' DIAMETER VALUE
         Dim D As Single
-        Dim D_VAL1, D_VAL2, D_VAL3 As Single
-        Dim EQL As Single
+        Dim D_VAL1, WALL, ROUGH As Single
+        Dim EFF As Single
         Dim X As String = DAT_LST_D.Text
-        ' Find_D treats the text as a listed pipe size. On success it fills D, D_VAL1..D_VAL3
-        ' and EQL directly. Otherwise the text is read as a number in the chosen diameter
+        ' Find_D treats the text as a listed pipe size. On success it fills D, D_VAL1, WALL, ROUGH
+        ' and EFF directly. Otherwise the text is read as a number in the chosen diameter
         ' unit, so "2" with a factor of 1 gives D = 2.
-        If Find_D(X, D_VAL1, D_VAL2, D, D_VAL3, EQL, 0) = True Then
+        If Find_D(X, D_VAL1, WALL, D, ROUGH, EFF, 0) = True Then
         Else
             D = CVal(X) * DFact
         End If
@@ -152,9 +152,9 @@ Partial Friend Class CalcService
 
         ' E - EFFICIENCY
         Dim EFVFLAG As Short
-        ' Any EQL value that Find_D returned is replaced here by the efficiency entry scaled
+        ' Any EFF value that Find_D returned is replaced here by the efficiency entry scaled
         ' by its unit factor.
-        EQL = CVal(DAT_E.Text) * Calc_Fact("EUS", UNIT_LST_EUS.Text, 0)
+        EFF = CVal(DAT_E.Text) * Calc_Fact("EUS", UNIT_LST_EUS.Text, 0)
 
         ' CALCULATE VELOCITY EQUATION FITTING CONSTANT LENGTH
         Dim CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS As Single
@@ -220,12 +220,12 @@ Partial Friend Class CalcService
         End If
 
         ' GET TAP TO CHECK EQUIVALENT PIPE L
-        TAPPRESS = EQL
+        TAPPRESS = EFF
         ' Whatever pressure values the lookups returned, all four pressure arguments later
-        ' passed to Calc_Service carry the efficiency value EQL.
-        EFVPRESS = EQL
-        COMPPRESS = EQL
-        RISERPRESS = EQL
+        ' passed to Calc_Service carry the efficiency value EFF.
+        EFVPRESS = EFF
+        COMPPRESS = EFF
+        RISERPRESS = EFF
 
         'CHECK TYPE OF CALC AND GET VALUES
         Select Case CALC_ITEM
@@ -302,7 +302,7 @@ Partial Friend Class CalcService
         End If
 
         ' CHECK EFFICIENCY
-        If EQL <= 0 Then
+        If EFF <= 0 Then
             ' Efficiency must be positive in every mode, since it feeds every pressure
             ' argument of the solver.
             MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -412,7 +412,7 @@ Partial Friend Class CalcService
         ' by the later steps. A return of 0 means success. Codes -1 to -5 name the failing
         ' segment (tap, EFV, service pipe, components, riser). CalcERRs values report
         ' insufficient downstream pressure or a failed load calculation.
-        Select Case Calc_Service(locDesc, P1, PD, Q, T, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, D, L, D_VAL3, EQL, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS, PATM, P1A, PATM, P2A, CALC_EQ, EFVRESP, EFVCONTRESP, P1CALC, P2CALC, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K)
+        Select Case Calc_Service(locDesc, P1, PD, Q, T, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, D, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS, PATM, P1A, PATM, P2A, CALC_EQ, EFVRESP, EFVCONTRESP, P1CALC, P2CALC, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K)
             ' Success falls through to the post-processing.
             Case 0
             Case -1
@@ -496,7 +496,7 @@ Partial Friend Class CalcService
 
 
                 ' SIZE PIPE
-                EQLPIPESIZE = Calc_Pipe_Sizes(CALC_EQ, D, L, EQL, D_VAL3, Q, P1CALC, P2CALC, PATM, PATM, _
+                EQLPIPESIZE = Calc_Pipe_Sizes(CALC_EQ, D, L, EFF, ROUGH, Q, P1CALC, P2CALC, PATM, PATM, _
                        BASE_P, BASE_T, T, GAS_SG, GAS_VISC, P1A, P2A, ZF, 0, GAS_K, T, T, _
                        LengthF, VUS, VELMAX, VEUS, DEC(9).FORMAT_STR, BASE_UNIT, MTRLINDX, Calc_Multi, _
                        DTMP, D2, LVAL, CALCLEN)
@@ -540,7 +540,7 @@ Partial Friend Class CalcService
         ' The minimum severed load comes from re-running the solver for flow with a
         ' termination gauge pressure of 0, using D2. Any nonzero return sets MINLD to -1,
         ' which is shown as "*Not Calculated*".
-        If Calc_Service("Q", P1, 0, MINLD, T, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, D2, L, D_VAL3, EQL, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS, PATM, P1A, PATM, P2A, CALC_EQ, 0, 0, 0, 0, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K) = 0 Then
+        If Calc_Service("Q", P1, 0, MINLD, T, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, D2, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS, PATM, P1A, PATM, P2A, CALC_EQ, 0, 0, 0, 0, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K) = 0 Then
             ' The outlet velocity is taken at P2A alone because the gauge pressure is zero. If
             ' it exceeds the sonic velocity from Calc_Sonic_GPSA, MINLD is replaced by the
             ' flow at sonic velocity through DPIPE.
@@ -656,7 +656,7 @@ Partial Friend Class CalcService
                 ' shown, and 0 continues.
                 Dim ReturnVal As Short = Calc_EFV_Max(P1, QMAX_EFV, T, _
                          TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, _
-                          D2, CALCULATED_EFV_Length, D_VAL3, EQL, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, _
+                          D2, CALCULATED_EFV_Length, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, _
                               BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K, ZF, PATM, P1A, PATM, P2A, _
                                VEL, CALC_EQ, Calc_Multi, EFVFLAG, EFVRESP, EFVCONTRESP)
 
