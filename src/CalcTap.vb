@@ -16,7 +16,7 @@ Partial Friend Class CalcTap
 	''' </summary>
 	Private Sub Calculate()
 
-		Dim PIPE_TYPE, PIPE_ROUGH, PIPE_ID, PIPE_AREA As Single
+		Dim PIPE_OD, PIPE_WALL, PIPE_ID, PIPE_ROUGH As Single
 		Dim TAP_FLOW_REGIME As Short
 		Dim TAP_FLOW_RESULT As Single
 		Dim PB, TB, SG, MU, CPCV, HV As Single
@@ -193,9 +193,9 @@ Partial Friend Class CalcTap
 		' A size code that Find_D cannot resolve, or a nonzero Calc_Pipe return, only shows a
 		' message; the regime, velocity and solved item are still written, and CALC_DONE is still
 		' set.
-		If Find_D(LST_SIZE.Text, PIPE_TYPE, PIPE_ROUGH, PIPE_ID, PIPE_AREA, 0, 0) = False Then
+		If Find_D(LST_SIZE.Text, PIPE_OD, PIPE_WALL, PIPE_ID, PIPE_ROUGH, 0, 0) = False Then
 			MsgBox("Error Calculating Equivalent Length.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-		ElseIf Calc_Pipe(CShort(Get_List_Itemdata(LST_FLOWEQ)), "L", PIPE_ID, PIPE_LEN, SHAPE_FACT, PIPE_AREA, QACT, PATM_ACT, PATM_P, ZA, ZA, PB, TB, TAU, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+		ElseIf Calc_Pipe(CShort(Get_List_Itemdata(LST_FLOWEQ)), "L", PIPE_ID, PIPE_LEN, SHAPE_FACT, PIPE_ROUGH, QACT, PATM_ACT, PATM_P, ZA, ZA, PB, TB, TAU, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
 			MsgBox("Error Calculating Equivalent Length.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 		Else
 			' The length is converted out of internal units with the factor of UNIT_LST_LUS, not
