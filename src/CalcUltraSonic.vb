@@ -112,10 +112,10 @@ Partial Friend Class CalcUltraSonic
 	''' </summary>
 	Private Sub Calculate()
 
-        Dim r As Single, PR_V1 As Single, PB As Single, TB As Single, GP_SG As Single, GP_MU As Single
+        Dim D As Single, PR_V1 As Single, PB As Single, TB As Single, GP_SG As Single, GP_MU As Single
         Dim GP_CPCV As Single, GP_HV As Single, CK_PATM As Short, GP_Z_METHOD As Short
         Dim E_STRING As String, LUS As Single, mus As Single, PR_P As Single, q As Double
-        Dim qus As Single, E_METER_DATA As String, T As Single, vel As Single, X As Single
+        Dim qus As Single, PIPE_CODE As String, T As Single, vel As Single, X As Single
         Dim ZB As Single, CK_METHOD As Short, zus As String, z As Single, P_UNIT As String
         Dim MP_OK As Double, CK_EMF As Short, velus As Single, PRP_FILE As String = ""
         Dim t_unit As String
@@ -129,15 +129,15 @@ Partial Friend Class CalcUltraSonic
         ' Factor that turns the diameter box unit into the internal length; reused at the end to
         ' turn a solved diameter back into display units.
         LUS = FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0)
-        E_METER_DATA = DAT_LST_D.Text
-        ' A recognised pipe code in DAT_LST_D gives the diameter r straight from the pipe table,
+        PIPE_CODE = DAT_LST_D.Text
+        ' A recognised pipe code in DAT_LST_D gives the diameter D straight from the pipe table,
         ' already in internal units, so LUS is not applied to it.
-        If FNCT_PROP.Find_D(E_METER_DATA, 0, 0, r, 0, 0, 0) Then
+        If FNCT_PROP.Find_D(PIPE_CODE, 0, 0, D, 0, 0, 0) Then
             'Do Nothing
         Else
             ' Otherwise the text is taken as a number in the displayed unit; for example "10" with
-            ' an LUS of 2 gives r = 20.
-            r = FNCT_CVAL.CVal(DAT_LST_D.Text) * LUS
+            ' an LUS of 2 gives D = 20.
+            D = FNCT_CVAL.CVal(DAT_LST_D.Text) * LUS
         End If
         ' The unit text is kept because Pus_Is_Abs needs it below to decide whether atmospheric
         ' pressure must be added.
@@ -218,7 +218,7 @@ Partial Friend Class CalcUltraSonic
             End Select
             ' Each range check skips the item being solved, since its box holds an old or empty
             ' value that will be overwritten.
-            If (r <= 0) And CALC_ITEM <> CALC_IDX_ID Then
+            If (D <= 0) And CALC_ITEM <> CALC_IDX_ID Then
                 VB.MsgBox("Unacceptable Inside Diameter Value.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_LST_D.Focus()
                 Exit Sub
@@ -306,7 +306,7 @@ Partial Friend Class CalcUltraSonic
                     ' Method 0 ("Generic Ultrasonic Meter Flow") is the only row Load adds; any
                     ' other value stops with a message.
                     If CK_METHOD = 0 Then
-                        If FNCT_METER.Bean_Ultrasonic(E_STRING, r, PR_P, q, vel, X, T, PB, TB, ZB, ZF, PR_V1) <> 0 Then
+                        If FNCT_METER.Bean_Ultrasonic(E_STRING, D, PR_P, q, vel, X, T, PB, TB, ZB, ZF, PR_V1) <> 0 Then
                             VB.MsgBox("Calculation Error.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
                             Exit Sub
                         End If
@@ -344,7 +344,7 @@ Partial Friend Class CalcUltraSonic
                         Case CALC_IDX_ID
                             ' A solved diameter is written as a number, which replaces any pipe
                             ' code that was in the box.
-                            DAT_LST_D.Text = Format(r / LUS, FNCT_DEC.DEC(1).FORMAT_STR)
+                            DAT_LST_D.Text = Format(D / LUS, FNCT_DEC.DEC(1).FORMAT_STR)
                             Exit Do
                         Case Else
                             Exit Do
