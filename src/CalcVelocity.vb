@@ -141,7 +141,7 @@ Friend Class CalcVelocity
 
         'LOCALS
         Dim WHAT_TO_CALC As String = "" 'CALCULATION VARIABLE
-        Dim D, KVIS, DVIS, VELMAX, PB, TB, SG, MU, CPCV, HV As Single 'VALUES
+        Dim D, OD, WALL, ROUGH, PB, TB, SG, MU, CPCV, HV As Single 'VALUES
         Dim VEL, P, T, Z1, ZUSTOTAL, PFPC, SOS As Single 'VALUES
         Dim Q As Double 'VALUES
         Dim PUS_FACT, AUS_FACT, QUS_FACT, VEL_FACT As Single 'UNIT CONVERSION FACTORS
@@ -193,7 +193,7 @@ Friend Class CalcVelocity
                 LSTCALC = DAT_LST_D.Text
                 ' The size text is first looked up as a pipe size/type code; only when the lookup
                 ' fails is it parsed as a number and scaled by the diameter unit factor.
-                If FNCT_PROP.Find_D(LSTCALC, KVIS, DVIS, D, VELMAX, 0, 0) = False Then D = FNCT_CVAL.CVal(LSTCALC) * AUS_FACT
+                If FNCT_PROP.Find_D(LSTCALC, OD, WALL, D, ROUGH, 0, 0) = False Then D = FNCT_CVAL.CVal(LSTCALC) * AUS_FACT
 
                 'AREA BASED MODE
 
