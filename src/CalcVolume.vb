@@ -809,9 +809,9 @@ SAVE_ABORT:
 		Dim V_D As Single
 		Dim V_Z As Single
 		Dim Z_ELEV As Single
-		Dim P_Z As Single
+		Dim PF As Single
 		Dim ZUS As String
-		Dim Z_Z As Single
+		Dim TF As Single
 		Dim PRS As Single
 		Dim TMP As Single
 		Dim SG As Single
@@ -842,9 +842,9 @@ SAVE_ABORT:
         Dim DUS As String = UNIT_LST_DUS.Text
         ' DK is passed to Calc_Fact along with the diameter unit.
         Dim DK As Single = 0
-        Dim DC As Single
+        Dim ROUGH As Single
         Dim DI As Single
-        Dim DO_Renamed As Single
+        Dim WALL As Single
         Dim DNOMN As String = DAT_LST_WIDTH.Text
         Dim D_Factor As Single
 
@@ -854,7 +854,7 @@ SAVE_ABORT:
         ' If Find_D recognises DNOMN as a pipe code, the table's inside diameter DI is used.
         ' Otherwise the text is parsed as a number and scaled. For example, "6" with a factor of 1
         ' gives 6, which becomes 0.5 after the division by 12 below.
-        If Not Find_D(DNOMN, V_W, DO_Renamed, DI, DC, 0, 0) Then
+        If Not Find_D(DNOMN, V_W, WALL, DI, ROUGH, 0, 0) Then
             V_W = CVal(DNOMN) * D_Factor
         Else
             V_W = DI
@@ -884,10 +884,10 @@ SAVE_ABORT:
         Z_ELEV = V_Z * Calc_Fact("LUS", ZUS, 0)
 
         '*** CALC PRESSURE
-        P_Z = CVal(DAT_P.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0)
+        PF = CVal(DAT_P.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0)
 
         '*** CALC TEMPERATURE
-        Z_Z = Calc_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
+        TF = Calc_T(UNIT_LST_TUS.Text, "R", CVal(DAT_T.Text))
 
         '*** COMPUTE THE BASE CONDITIONS
         If Get_GP_Calc_Values(GP, PRS, TMP, SG, VIS, CPCV, HV, PRP_FILE, PA_METHOD, Z_METHOD, 0) < 0 Then
@@ -925,10 +925,10 @@ SAVE_ABORT:
         End If
 
         ' The filled pressure becomes the converted entry plus PATM. For example, 50 + 14.7 =
-        ' 64.7. This value feeds VF = VE × P_Z/PRS × TMP/Z_Z × ZB/ZF, computed just before the
-        ' display. With VE = 10, P_Z = 64.7, PRS = 14.7, TMP = Z_Z and ZB = ZF = 1, VF = 10 ×
+        ' 64.7. This value feeds VF = VE × PF/PRS × TMP/TF × ZB/ZF, computed just before the
+        ' display. With VE = 10, PF = 64.7, PRS = 14.7, TMP = TF and ZB = ZF = 1, VF = 10 ×
         ' 4.401 ≈ 44.0.
-        P_Z = P_Z + PATM
+        PF = PF + PATM
 
         '*** CHECK DATA
         If V_W <= 0 Then
@@ -954,16 +954,16 @@ SAVE_ABORT:
                     Exit Sub
                 End If
             End If
-            ' P_Z < PATM can only happen when the converted filled pressure was negative. A zero
+            ' PF < PATM can only happen when the converted filled pressure was negative. A zero
             ' entry is accepted and gives a filled pressure equal to atmospheric.
-            If P_Z < PATM Then
+            If PF < PATM Then
                 MsgBox("Unacceptable Filled Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_P.Focus()
                 Exit Sub
             End If
-            ' Z_Z is the temperature after Calc_T converts it to "R", so any entry that converts
+            ' TF is the temperature after Calc_T converts it to "R", so any entry that converts
             ' to zero or below is refused.
-            If Z_Z <= 0 Then
+            If TF <= 0 Then
                 MsgBox("Unacceptable Filled Temperature Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 DAT_T.Focus()
                 Exit Sub
@@ -990,8 +990,8 @@ SAVE_ABORT:
                     Exit Sub
                 End If
             Else
-                ' The filled-state factor is evaluated at the absolute filled pressure P_Z.
-                ZF = Calc_ZF(Z_METHOD, P_Z, PATM, PRS, TMP, SG, Z_Z, PRP_FILE, GSG, GAS_TYPE, 0, 1)
+                ' The filled-state factor is evaluated at the absolute filled pressure PF.
+                ZF = Calc_ZF(Z_METHOD, PF, PATM, PRS, TMP, SG, TF, PRP_FILE, GSG, GAS_TYPE, 0, 1)
 
                 ' A return of 0 means the method is unsupported and stops the run. A negative
                 ' return is an error, and the value falls back to 1 so the calculation can
@@ -1040,7 +1040,7 @@ SAVE_ABORT:
             End Select
 
             '*** CALCULATE FILLED VOLUME
-            VF_VOL = VE_VOL * P_Z / PRS * TMP / Z_Z * ZB / ZF
+            VF_VOL = VE_VOL * PF / PRS * TMP / TF * ZB / ZF
 
             '*** CALC VOLUME CONVERSION
             VOLUS = UNIT_LST_VOLUS.Text
