@@ -452,7 +452,7 @@ Z_LOOP:     '<------------------------------------------------------------------
                 calc_tbl_pipeflow_size_type = DAT_LST_D.Text
                 calc_tbl_calc_item = CALC_ITEM_STR
                 calc_tbl_gp = GP
-                calc_table_idx = 10
+                calc_table_idx = CALC_TABLE_PIPEFLOW
                 If Pus_Is_Abs(UNIT_LST_PUS.Text) Then
                     calc_tbl_units_are_abs = True
                 Else
