@@ -260,9 +260,9 @@ Friend Class CalcPArea
 	Private Sub CalcPArea_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
 		If CANCEL_OK Then Exit Sub
 		If PREF(PREF_IDX_SHARE_DATA) = False Then Exit Sub
-		SHARED_FORMNO = 87
+		SHARED_FORMNO = FORMNO
 		SHARED_FORM = Me
-		Call Clear_Share(APPFORM(87).STYLE)
+		Call Clear_Share(APPFORM(FORMNO).STYLE)
 		With SHARED_PIPE_DATA
 			.CODE = DAT_LST_OD.Text
 			.THICK = DAT_THICK.Text

@@ -494,7 +494,7 @@ Partial Friend Class CalcPAve
 
                 ' First check if there are any shared data
 
-                If Ck_Shared_Form(62) Then
+                If Ck_Shared_Form(FORMNO) Then
 
                     With SHARED_PIPE_DATA
 
@@ -526,7 +526,7 @@ Partial Friend Class CalcPAve
         ' after the form under FRM_INI_PATH.
         If CANCEL_OK = 0 Then Save_Data(FRM_INI_PATH & Me.Name & ".ini")
 
-        Save_Form(Me, 62, 0, 1)
+        Save_Form(Me, FORMNO, 0, 1)
         BASE_BLOCK = 0
 
     End Sub

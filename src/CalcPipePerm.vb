@@ -530,8 +530,7 @@ ERROR_HANDLER:
 		CMD_CALC.Text = "*** Ca&lculate ***"
 		Place_Form(Me, FORMNO, 0.5, 0.5, 1, 0)
 		Enable_Help_CMD(Me.Name, CMD_HELP)
-		' Index 67 equals FORMNO.
-		APPFORM(67).STYLE = 1
+		APPFORM(FORMNO).STYLE = 1
 		Make_List_Units(UNIT_LST_PUS, "PUS", -1)
 		Make_List_Units(UNIT_LST_PERMUS, "PERMUS", -1)
 		Make_List_Units(UNIT_LST_VOLUS, "VOLUS", -1)
@@ -550,7 +549,7 @@ ERROR_HANDLER:
 			If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
 				' A result of 0 loads nothing, 2 registers this window as the shared form, and any
 				' other value copies SHARED_PIPE_DATA into the inputs.
-				Select Case Ck_Shared_Form((67))
+				Select Case Ck_Shared_Form(FORMNO)
 					Case 0
 					Case 2: Set_Shared_Form(Me)
 					Case Else

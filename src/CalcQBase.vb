@@ -94,7 +94,7 @@ Friend Class CalcQBase
     Private Const VER_NO As String = "GC61_BASEX"   ' Defines The File Version
     ''' <summary>
     ''' Index of this form in APPFORM and the number passed to Place_Form, Save_Form and
-    ''' Ck_Shared_Form; Deactivate writes the same number, 66, into SHARED_FORMNO.
+    ''' Ck_Shared_Form; Deactivate writes it into SHARED_FORMNO.
     ''' </summary>
     Private Const FORMNO As Short = 66              ' Defines The Form Index Number
     Private Const FORM_TITLE As String = "Base Conditions Conversion"   ' Defines The Calculation Name
@@ -639,8 +639,8 @@ Friend Class CalcQBase
         ' *** Check The Shared Data Option
         If PREF(PREF_IDX_SHARE_DATA) = 0 Then Exit Sub
 
-        ' Registers this form as the source of shared data; 66 is the same number as FORMNO.
-        SHARED_FORMNO = 66
+        ' Registers this form as the source of shared data.
+        SHARED_FORMNO = FORMNO
         SHARED_FORM = Me
 
         ' Clear_Share receives the STYLE set to 6 in Load before the shared fields are filled.

@@ -103,8 +103,8 @@ Friend Class CalcRStrength
   ''' </summary>
   Const VER_NO As String = "GC60_RST"
   ''' <summary>
-  ''' Passed to Place_Form, Save_Form and Ck_Shared_Form. Load and Deactivate use the same value as
-  ''' a literal for APPFORM and SHARED_FORMNO.
+  ''' Passed to Place_Form, Save_Form and Ck_Shared_Form. Load and Deactivate use it also
+  ''' for APPFORM and SHARED_FORMNO.
   ''' </summary>
   Const FORMNO As Short = 109
   Const FORM_TITLE As String = "Remaining Strength Of Corroded Pipe"
@@ -328,9 +328,9 @@ Friend Class CalcRStrength
 
     ' SHARED_FORMNO and SHARED_FORM record this form as the source. Clear_Share is given the style
     ' that Load set to 1.
-    SHARED_FORMNO = 109
+    SHARED_FORMNO = FORMNO
     SHARED_FORM = Me
-    Clear_Share(APPFORM(109).STYLE)
+    Clear_Share(APPFORM(FORMNO).STYLE)
 
     With SHARED_PIPE_DATA
       ' The pipe fields are skipped when the diameter label mentions Ratio. The pressure and its
@@ -363,7 +363,7 @@ Friend Class CalcRStrength
     Call Enable_Help_CMD(Me.Name, CMD_HELP)
 
     ' Deactivate passes this style to Clear_Share.
-    APPFORM(109).STYLE = 1
+    APPFORM(FORMNO).STYLE = 1
 
     '  Set Up the Calculation Method List Box
     With LST_METHOD

@@ -29,8 +29,7 @@ Friend Class SetBaseCond
     Private Const VER_NO As String = "GC60_BASE"
 
     ''' <summary>
-    ''' Placement slot passed to Place_Form on load; the close handler passes the same number 3 to
-    ''' Save_Form.
+    ''' Placement slot passed to Place_Form on load and by the close handler to Save_Form.
     ''' </summary>
     Private Const FORMNO As Short = 3
 
@@ -234,7 +233,7 @@ Friend Class SetBaseCond
     ''' Stores form placement under slot 3, the same number as FORMNO.
     ''' </summary>
     Private Sub SetBaseCond_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        Call FNCT_FORMS.Save_Form(Me, 3, 0, 1)
+        Call FNCT_FORMS.Save_Form(Me, FORMNO, 0, 1)
     End Sub
 
     ''' <summary>
