@@ -538,8 +538,8 @@ Partial Friend Class CalcBendStress
                 ' whole shared form through Set_Shared_Form. Any other value means pipe data is
                 ' taken field by field, each only when its shared text is not empty.
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
                     Case Else
                         With SHARED_PIPE_DATA

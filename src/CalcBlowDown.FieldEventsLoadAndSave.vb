@@ -372,8 +372,8 @@ Partial Friend Class CalcBlowDown
             'SHARING?
             If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
                     Case Else
                         With SHARED_PIPE_DATA

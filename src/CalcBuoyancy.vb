@@ -455,8 +455,8 @@ Partial Friend Class CalcBuoyancy
             If FIRST_PAINT Then
                 If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                     Select Case Ck_Shared_Form(FORMNO)
-                        Case 0
-                        Case 2
+                        Case SHARE_FORMNO.NONE
+                        Case SHARE_FORMNO.SAME
                             Call FNCT_SHARED.Set_Shared_Form(Me)
                         Case Else
                             With SHARED_PIPE_DATA

@@ -898,11 +898,11 @@ Input_Data_Error:
                 ' copies the non-empty fields of SHARED_METER_DATA into the boxes.
                 Select Case Ck_Shared_Form(FORMNO)
 
-                    Case 0
+                    Case SHARE_FORMNO.NONE
                         'No Data Shared...
                         'Do Nothing
 
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         'Data From This Form Shared...
                         FORM_PTR = Me
                         Call Set_Shared_Form(FORM_PTR)

@@ -674,9 +674,9 @@ Partial Friend Class CalcEFV
         If (PREF(PREF_IDX_SHARE_DATA) = 0) Then GoTo SKIP_PAINT
 
         Select Case Ck_Shared_Form(FORMNO)
-            Case 0
+            Case SHARE_FORMNO.NONE
                 GoTo SKIP_PAINT
-            Case 2
+            Case SHARE_FORMNO.SAME
                 Set_Shared_Form(Me)
                 GoTo SKIP_PAINT
         End Select

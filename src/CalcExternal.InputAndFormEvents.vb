@@ -605,8 +605,8 @@ Partial Friend Class CalcExternal
 				' means this form published it, so Set_Shared_Form restores it. Any other value
 				' means another calculator published it, and its fields are copied in.
 				Select Case Ck_Shared_Form(FORMNO)
-					Case 0 '-- not set
-					Case 2 '-- same form
+					Case SHARE_FORMNO.NONE '-- not set
+					Case SHARE_FORMNO.SAME '-- same form
 						Set_Shared_Form(Me)
 					Case Else '-- different form
 						With SHARED_PIPE_DATA

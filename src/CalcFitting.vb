@@ -607,8 +607,8 @@ LOCAL_ERR:
                 ' Ck_Shared_Form decides the action: 0 does nothing, 2 calls Set_Shared_Form, and
                 ' any other value copies SHARED_PIPE_DATA field by field, skipping blanks.
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
                     Case Else
                         With SHARED_PIPE_DATA

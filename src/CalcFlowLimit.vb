@@ -726,9 +726,9 @@ Calc_Error:
 
                 Select Case Ck_Shared_Form(FORMNO)
 
-                    Case 0
+                    Case SHARE_FORMNO.NONE
 
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         SHARE_INPUT = Me
                         Set_Shared_Form(SHARE_INPUT)
 

@@ -751,9 +751,9 @@ L1:
         If FIRST_PAINT <> 0 Then
             If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
-                    Case 0
+                    Case SHARE_FORMNO.NONE
                         'NO UPDATE IF WE CLEAR SHARED VALUES...
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         'SHARE DATA IF WE ARE THE SAME CALCULATOR
                         Set_Shared_Form(Me)
                     Case Else

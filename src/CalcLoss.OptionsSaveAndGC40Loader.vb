@@ -15,9 +15,9 @@ Partial Friend Class CalcLoss
         If FIRST_PAINT <> 0 Then
             If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
+                    Case SHARE_FORMNO.NONE
 
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
 
                     Case Else

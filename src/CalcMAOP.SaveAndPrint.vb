@@ -11,8 +11,8 @@ Partial Friend Class CalcMAOP
         If FIRST_PAINT <> False Then
             If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2 : Set_Shared_Form(Me)
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME : Set_Shared_Form(Me)
                     Case Else
                         With SHARED_PIPE_DATA
                             ' An empty CODE skips the material and diameter. The material is

@@ -325,10 +325,10 @@ Partial Friend Class CalcMonitor
 				' A result of 0 restores nothing and 2 hands the form to Set_Shared_Form. Any
 				' other value copies SHARED_STA_DATA into the controls, group by group.
 				Select Case Ck_Shared_Form(FORMNO)
-					Case 0
+					Case SHARE_FORMNO.NONE
 						
 						
-					Case 2
+					Case SHARE_FORMNO.SAME
 						Set_Shared_Form(Me)
 						
 					Case Else

@@ -446,12 +446,12 @@ Partial Friend Class CalcOrifice
 
     Select Case Ck_Shared_Form(FORMNO)
 
-      Case Is = 0
+      Case Is = SHARE_FORMNO.NONE
         FIRST_PAINT = False
         CHANGED = False
         Exit Sub
 
-      Case Is = 2
+      Case Is = SHARE_FORMNO.SAME
         Set_Shared_Form(Me)
         FIRST_PAINT = False
         CHANGED = False

@@ -443,8 +443,8 @@ Partial Friend Class CalcPDesign
             ' A result of 0 imports nothing and 2 calls Set_Shared_Form. Any other result copies
             ' the shared pipe and pressure values into the fields.
             Select Case Ck_Shared_Form(FORMNO)
-                Case Is = 0
-                Case Is = 2
+                Case Is = SHARE_FORMNO.NONE
+                Case Is = SHARE_FORMNO.SAME
                     Set_Shared_Form(Me)
                 Case Else
                     With SHARED_PIPE_DATA

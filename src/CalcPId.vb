@@ -346,9 +346,9 @@ Friend Class CalcPId
                 ' shared form through Set_Shared_Form, and any other value copies only the shared
                 ' pipe fields.
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
+                    Case SHARE_FORMNO.NONE
 
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         Call Set_Shared_Form(Me)
 
                     Case Else

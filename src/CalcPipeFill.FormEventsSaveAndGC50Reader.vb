@@ -151,8 +151,8 @@ Partial Friend Class CalcPipeFill
                 ' value copies SHARED_PIPE_DATA field by field.
                 Select Case Ck_Shared_Form(FORMNO)
 
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
 
                         Set_Shared_Form(Me)
 

@@ -210,8 +210,8 @@ Partial Friend Class CalcPipeFlow
         If FIRST_PAINT Then
             If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         FNCT_SHARED.Set_Shared_Form(Me)
                     Case Else
 

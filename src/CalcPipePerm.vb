@@ -550,8 +550,8 @@ ERROR_HANDLER:
 				' A result of 0 loads nothing, 2 registers this window as the shared form, and any
 				' other value copies SHARED_PIPE_DATA into the inputs.
 				Select Case Ck_Shared_Form(FORMNO)
-					Case 0
-					Case 2: Set_Shared_Form(Me)
+					Case SHARE_FORMNO.NONE
+					Case SHARE_FORMNO.SAME: Set_Shared_Form(Me)
 					Case Else
 						With SHARED_PIPE_DATA
 							If .P1 <> "" Then

@@ -309,8 +309,8 @@ Partial Friend Class CalcPipePurge
         If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
             ' check if this form has been updated - otherwise use form's current values
             Select Case Ck_Shared_Form(FORMNO)
-                Case 0
-                Case 2
+                Case SHARE_FORMNO.NONE
+                Case SHARE_FORMNO.SAME
                     Set_Shared_Form(Me)
                 Case Else
                     Dim X1 As Single

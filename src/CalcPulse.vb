@@ -553,8 +553,8 @@ L5:
         If FIRST_PAINT Then
             If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2 : Set_Shared_Form(Me)
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME : Set_Shared_Form(Me)
                     Case Else
                         With SHARED_METER_DATA
                             ' Check if from Pitot...

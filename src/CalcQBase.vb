@@ -724,8 +724,8 @@ Friend Class CalcQBase
                 ' form to Set_Shared_Form, and any other value copies fields from
                 ' SHARED_METER_VOLUME_DATA.
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Call Set_Shared_Form(Me)
                     Case Else
                         With SHARED_METER_VOLUME_DATA

@@ -504,8 +504,8 @@ Friend Class CalcQCompare
                 Select Case FNCT_SH.Ck_Shared_Form(FORMNO)
                     ' Ck_Shared_Form result 0 loads nothing, 2 hands the form to Set_Shared_Form,
                     ' and any other value copies the meter volume fields below.
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         FNCT_SH.Set_Shared_Form(Me)
                     Case Else
                         With FNCT_SH.SHARED_METER_VOLUME_DATA

@@ -834,9 +834,9 @@ Friend Class CalcQstd
 				' SHARED_METER_VOLUME_DATA.
 				Select Case Ck_Shared_Form(FORMNO)
 
-					Case 0
+					Case SHARE_FORMNO.NONE
 						' noop
-					Case 2
+					Case SHARE_FORMNO.SAME
 						Set_Shared_Form(Me)
 					Case Else
 

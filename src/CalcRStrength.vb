@@ -436,8 +436,8 @@ Friend Class CalcRStrength
         Dim pipe_idx As Short
         Dim pipe_wall As Single
         Select Case Ck_Shared_Form(FORMNO)
-          Case 0 'do nothing
-          Case 2
+          Case SHARE_FORMNO.NONE 'do nothing
+          Case SHARE_FORMNO.SAME
             Call Set_Shared_Form(Me)
           Case Else
             With SHARED_PIPE_DATA

@@ -42,9 +42,9 @@ Partial Friend Class CalcRegRlf2Cut
 CHECK_SHARED: 
 		'シェアされているフォームかチェック
 		Select Case Ck_Shared_Form(FORM_INDEX)
-			Case 0
+			Case SHARE_FORMNO.NONE
 				GoTo INITIALIZE
-			Case 2
+			Case SHARE_FORMNO.SAME
 				Call Set_Shared_Form(Me)
 				GoTo INITIALIZE
 		End Select

@@ -281,8 +281,8 @@ Partial Friend Class CalcRegulator
 		If FIRST_PAINT Then
 			If PREF(PREF_IDX_SHARE_DATA) Then
 				Select Case Ck_Shared_Form(FORMNO)
-					Case 0 'no shared data for this ID (FORMNO)
-					Case 2 'send this form's data to the shared structure
+					Case SHARE_FORMNO.NONE 'no shared data for this ID (FORMNO)
+					Case SHARE_FORMNO.SAME 'send this form's data to the shared structure
 						Call Set_Shared_Form(Me)
 					Case Else 'get data from the shared structure
 						With SHARED_STA_DATA

@@ -428,8 +428,8 @@ CALC_ERR:
             If FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 SHARE_STAT = FNCT_SHARED.Ck_Shared_Form(FORMNO)
                 Select Case SHARE_STAT
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         FNCT_SHARED.Set_Shared_Form(Me)
                     Case Else
                         With FNCT_SHARED.SHARED_PIPE_DATA

@@ -658,9 +658,9 @@ CALC_ERROR:
             If FIRST_PAINT Then
                 If PREF(PREF_IDX_SHARE_DATA) Then
                     Select Case Ck_Shared_Form(FORMNO)
-                        Case 0
+                        Case SHARE_FORMNO.NONE
 
-                        Case 2
+                        Case SHARE_FORMNO.SAME
                             Call Set_Shared_Form(Me)
                         Case Else
                             If .P <> "" Then

@@ -776,9 +776,9 @@ Friend Class CalcSDesign
         If FIRST_PAINT <> 0 Then
             If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
+                    Case SHARE_FORMNO.NONE
                         '***** Setting not found.
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         '***** Set the shared form to this form.
                         Set_Shared_Form(Me)
                     Case Else

@@ -465,7 +465,7 @@ Private Sub CMD_BCOND_Click(ByVal eventSender As System.Object, ByVal eventArgs 
         ' Ck_Shared_Form accepts this form; a unit is set only when its value is non-empty.
         If (FIRST_PAINT <> 0) Then
             If (FNCT_GLOBAL.PREF(PREF_IDX_SHARE_DATA) <> 0) Then
-                If (FNCT_SHARED.Ck_Shared_Form(FORMNO) <> 0) Then
+                If (FNCT_SHARED.Ck_Shared_Form(FORMNO) <> SHARE_FORMNO.NONE) Then
                     With FNCT_SHARED.SHARED_GP_DATA
                         If (.EQ_Z <> "") Then FNCT_LIST.Set_List(LST_METHOD, .EQ_Z)
                         If (.PAVE <> "") Then

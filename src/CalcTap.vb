@@ -337,8 +337,8 @@ L3:     Set_App_Wait(CShort(0))
 
                     Select Case Ck_Shared_Form(FORMNO)
 
-                        Case 0
-                        Case 2 : Set_Shared_Form(Me)
+                        Case SHARE_FORMNO.NONE
+                        Case SHARE_FORMNO.SAME : Set_Shared_Form(Me)
                         Case Else
                             Set_List(LST_SIZE, .CODE)
                             Set_List(UNIT_LST_DUS, .DUS)

@@ -679,8 +679,8 @@ L8:     Set_App_Wait(0)
                 ' Ck_Shared_Form returning 0 does nothing, 2 calls Set_Shared_Form, and any other
                 ' value copies the non-empty shared entries together with their units.
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
                     Case Else
                         With SHARED_METER_DATA

@@ -721,8 +721,8 @@ L9:
                 ' Set_Patm runs before the Z value is set, and Set_ZF before ZB/ZF, because both
                 ' rebuild or show the controls that receive them.
                 Select Case FNCT_SHARED.Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Call FNCT_SHARED.Set_Shared_Form(Me)
                     Case Else
                         With FNCT_SHARED.SHARED_METER_DATA

@@ -466,9 +466,9 @@ ERROR_LABEL:
 
             If PREF(PREF_IDX_SHARE_DATA) <> 0 Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0  'No Shared Data Or Form Not The Same As Current Form
+                    Case SHARE_FORMNO.NONE  'No Shared Data Or Form Not The Same As Current Form
 
-                    Case 2  'Update The Form 
+                    Case SHARE_FORMNO.SAME  'Update The Form 
                         Set_Shared_Form(Me)
                     Case Else
                         With SHARED_PIPE_DATA

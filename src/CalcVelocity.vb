@@ -1103,11 +1103,11 @@ L6:
 
                     'SKIP SHARED VARIABLES
 
-                    Case 0
+                    Case SHARE_FORMNO.NONE
 
                         'THIS FORM CALLED SHARE
 
-                    Case 2
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
 
                         'SHARE SHARED VARIABLES WITH THIS FORM

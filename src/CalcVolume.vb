@@ -281,9 +281,9 @@ Friend Class CalcVolume
                     ' form through Set_Shared_Form, and any other value copies the shared fields
                     ' into the controls.
                     Select Case (Ck_Shared_Form(FORMNO))
-                        Case 0
+                        Case SHARE_FORMNO.NONE
 
-                        Case 2
+                        Case SHARE_FORMNO.SAME
                             '*** SET SHARED FORM
                             Set_Shared_Form(Me)
 

@@ -179,8 +179,8 @@ Friend Class MatchDev
             ' from SHARED_STA_DATA. Each field is skipped when its shared text is empty.
             If PREF(PREF_IDX_SHARE_DATA) Then
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Set_Shared_Form(Me)
                     Case Else
                         With SHARED_STA_DATA

@@ -353,8 +353,8 @@ Friend Class MatchMeter
                 ' the form to Set_Shared_Form, and any other value copies SHARED_METER_DATA field
                 ' by field.
                 Select Case Ck_Shared_Form(FORMNO)
-                    Case 0
-                    Case 2
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME
                         Call Set_Shared_Form(Me)
                     Case Else
                         With SHARED_METER_DATA

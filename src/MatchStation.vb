@@ -137,8 +137,8 @@ Friend Class MatchStation
                 ' unit.
                 Select Case Ck_Shared_Form(FORMNO)
 
-                    Case 0
-                    Case 2 : Set_Shared_Form(Me)
+                    Case SHARE_FORMNO.NONE
+                    Case SHARE_FORMNO.SAME : Set_Shared_Form(Me)
                     Case Else
                         With SHARED_STA_DATA
 
