@@ -124,7 +124,7 @@ Partial Friend Class CalcService
         Dim DPIPE As Single = D
 
         ' EVAL CHARACTERISTICS
-        Dim EFV_PIPESIZE As String = ""
+        Dim EFV_FILENAME As String = ""
 
         ' LUS - LENGTH UNIT STRING
         Dim VUS As String = UNIT_LST_LUS.Text
@@ -157,12 +157,12 @@ Partial Friend Class CalcService
         EFF = CVal(DAT_E.Text) * Calc_Fact("EUS", UNIT_LST_EUS.Text, 0)
 
         ' CALCULATE VELOCITY EQUATION FITTING CONSTANT LENGTH
-        Dim CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS As Single
+        Dim CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF As Single
 
         ' GET PRESSURE DROP EQUATION
         Dim CALC_EQ As Short
         ' The pressure-drop equation index comes from the list item data. Get_Comp_Values then
-        ' fills CONST_EQ_D, CONST_EQ_L and COMPVAL from the COMP_FIT list for that equation.
+        ' fills CONST_EQ_D, CONST_EQ_L and COMPROUGH from the COMP_FIT list for that equation.
         CALC_EQ = Get_List_Itemdata(DAT_LST_EQ)
 
         ' GET SINGLE\MULTIPLE FLOW SELECTION
@@ -178,7 +178,7 @@ Partial Friend Class CalcService
         CONST_EQ_L = 0
 
         ' IF PIPE COMPONENT INFO IN ARRAY
-        Call Get_Comp_Values(COMP_FIT, CALC_EQ, CONST_EQ_D, CONST_EQ_L, COMPVAL, 0, 0, 0, 0)
+        Call Get_Comp_Values(COMP_FIT, CALC_EQ, CONST_EQ_D, CONST_EQ_L, COMPROUGH, 0, 0, 0, 0)
 
         ' Q - FLOW RATE
         Dim QUS As String = UNIT_LST_QUS.Text
@@ -195,37 +195,37 @@ Partial Friend Class CalcService
 
         ' GET TAP INFO
         Dim FTG As Long = Get_List_Itemdata(DAT_LST_TAP)
-        Dim TAPPRESS, TAPDIAM, TAPKVAL, TAPVAL As Single
-        ' Item data of zero means no tap is selected. TAPDIAM and TAPKVAL then stay 0, and the
+        Dim TAPEFF, TAPDIAM, TAPLNGTH, TAPROUGH As Single
+        ' Item data of zero means no tap is selected. TAPDIAM and TAPLNGTH then stay 0, and the
         ' tap checks and equivalent-length term are skipped.
         If FTG Then
-            Call Find_Ftg(DAT_LST_TAP.Text, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS)
+            Call Find_Ftg(DAT_LST_TAP.Text, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF)
         End If
         ' GET EFV INFO
         Dim FTGI As Long = Get_List_Itemdata(DAT_LST_EFV)
-        Dim EFVPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVRESET As Single
+        Dim EFVEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVRESET As Single
         If FTGI Then
-            ' Find_EFV also returns EFV_PIPESIZE, which names the .efv data file read below.
+            ' Find_EFV also returns EFV_FILENAME, which names the .efv data file read below.
             ' With no EFV selected it stays empty.
-            Call Find_EFV(DAT_LST_EFV.Text, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, EFV_PIPESIZE)
+            Call Find_EFV(DAT_LST_EFV.Text, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, EFV_FILENAME)
         End If
 
         ' GET RISER FITTING
         Dim FTGU As Long = Get_List_Itemdata(DAT_LST_RISER)
-        Dim FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS As Single
+        Dim FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF As Single
         If FTGU Then
             ' The riser lookup returns a diameter and a length. A zero diameter means no riser
             ' and skips its checks and its equivalent-length term.
-            Call Find_Ftg(DAT_LST_RISER.Text, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS)
+            Call Find_Ftg(DAT_LST_RISER.Text, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF)
         End If
 
         ' GET TAP TO CHECK EQUIVALENT PIPE L
-        TAPPRESS = EFF
-        ' Whatever pressure values the lookups returned, all four pressure arguments later
+        TAPEFF = EFF
+        ' Whatever efficiencies the lookups returned, all four efficiency arguments later
         ' passed to Calc_Service carry the efficiency value EFF.
-        EFVPRESS = EFF
-        COMPPRESS = EFF
-        RISERPRESS = EFF
+        EFVEFF = EFF
+        COMPEFF = EFF
+        RISEREFF = EFF
 
         'CHECK TYPE OF CALC AND GET VALUES
         Select Case CALC_ITEM
@@ -271,15 +271,15 @@ Partial Friend Class CalcService
         End If
 
         ' CHECK TAPS
-        If TAPDIAM <> 0 And TAPKVAL <= 0 Then
+        If TAPDIAM <> 0 And TAPLNGTH <= 0 Then
             ' A tap or EFV is present when its diameter is nonzero, and it then must have a
-            ' positive K value.
+            ' positive equivalent length.
             MsgBox("Unacceptable Tap Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_LST_TAP.Focus()
             GoTo CLEANUP
         End If
         ' CHECK EFV
-        If EFVDIAM <> 0 And EFVKVAL <= 0 Then
+        If EFVDIAM <> 0 And EFVLNGTH <= 0 Then
             MsgBox("Unacceptable EFV Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_LST_EFV.Focus()
             GoTo CLEANUP
@@ -303,7 +303,7 @@ Partial Friend Class CalcService
 
         ' CHECK EFFICIENCY
         If EFF <= 0 Then
-            ' Efficiency must be positive in every mode, since it feeds every pressure
+            ' Efficiency must be positive in every mode, since it feeds every efficiency
             ' argument of the solver.
             MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_E.Focus()
@@ -412,7 +412,7 @@ Partial Friend Class CalcService
         ' by the later steps. A return of 0 means success. Codes -1 to -5 name the failing
         ' segment (tap, EFV, service pipe, components, riser). CalcERRs values report
         ' insufficient downstream pressure or a failed load calculation.
-        Select Case Calc_Service(locDesc, P1, PD, Q, T, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, D, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS, PATM, P1A, PATM, P2A, CALC_EQ, EFVRESP, EFVCONTRESP, P1CALC, P2CALC, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K)
+        Select Case Calc_Service(locDesc, P1, PD, Q, T, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, D, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF, PATM, P1A, PATM, P2A, CALC_EQ, EFVRESP, EFVCONTRESP, P1CALC, P2CALC, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K)
             ' Success falls through to the post-processing.
             Case 0
             Case -1
@@ -540,7 +540,7 @@ Partial Friend Class CalcService
         ' The minimum severed load comes from re-running the solver for flow with a
         ' termination gauge pressure of 0, using D2. Any nonzero return sets MINLD to -1,
         ' which is shown as "*Not Calculated*".
-        If Calc_Service("Q", P1, 0, MINLD, T, TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, D2, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, FTGDIAM, FTGLNGTH, FTGVAL, RISERPRESS, PATM, P1A, PATM, P2A, CALC_EQ, 0, 0, 0, 0, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K) = 0 Then
+        If Calc_Service("Q", P1, 0, MINLD, T, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, D2, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF, PATM, P1A, PATM, P2A, CALC_EQ, 0, 0, 0, 0, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K) = 0 Then
             ' The outlet velocity is taken at P2A alone because the gauge pressure is zero. If
             ' it exceeds the sonic velocity from Calc_Sonic_GPSA, MINLD is replaced by the
             ' flow at sonic velocity through DPIPE.
@@ -558,11 +558,11 @@ Partial Friend Class CalcService
         ' CALCULATE EQUIVALENT PIPE LENGTH OF OTHER COMPONENTS
 
         Dim CALCEQPLENGTH As Single = 0
-        ' Each present element's diameter and K or length value is turned into an equivalent
+        ' Each present element's diameter and equivalent length is turned into an equivalent
         ' length of DTMP pipe for the chosen equation, and the results are summed. A tap and a
         ' riser alone give two terms; elements with zero diameter add nothing.
-        If TAPDIAM <> 0 Then CALCEQPLENGTH = CALCEQPLENGTH + Equiv_Pipe_L(DTMP, TAPDIAM, TAPKVAL, CALC_EQ)
-        If EFVDIAM <> 0 Then CALCEQPLENGTH = CALCEQPLENGTH + Equiv_Pipe_L(DTMP, EFVDIAM, EFVKVAL, CALC_EQ)
+        If TAPDIAM <> 0 Then CALCEQPLENGTH = CALCEQPLENGTH + Equiv_Pipe_L(DTMP, TAPDIAM, TAPLNGTH, CALC_EQ)
+        If EFVDIAM <> 0 Then CALCEQPLENGTH = CALCEQPLENGTH + Equiv_Pipe_L(DTMP, EFVDIAM, EFVLNGTH, CALC_EQ)
         If CONST_EQ_D <> 0 Then CALCEQPLENGTH = CALCEQPLENGTH + Equiv_Pipe_L(DTMP, CONST_EQ_D, CONST_EQ_L, CALC_EQ)
         If FTGDIAM <> 0 Then CALCEQPLENGTH = CALCEQPLENGTH + Equiv_Pipe_L(DTMP, FTGDIAM, FTGLNGTH, CALC_EQ)
         ' CALCULATE VELOCITY NECCESSARY FOR CALC_ITEM_2 = TRUE CALCULATION
@@ -579,12 +579,12 @@ Partial Friend Class CalcService
         Dim QMIN_EFV As Single
         Dim QMAX_EFV, MINSEV_EFV As Double
         Dim CALCULATED_EFV_Length As Single
-        Dim TOT_USECOMP, TOT_USECOMPL, TOT_USECOMPV As Single
+        Dim TOT_USECOMPD, TOT_USECOMPL, TOT_USECOMPR As Single
         Dim EQV As Single
-        ' The EFV data file path is PROP_PATH, then the EFV pipe size name, then ".efv". When
+        ' The EFV data file path is PROP_PATH, then the EFV data file name, then ".efv". When
         ' File_Ck returns 0, every EFV output is set to -1, so each field shows "*Not
         ' Calculated*".
-        Dim tmpEfvFile As String = PROP_PATH & EFV_PIPESIZE & ".efv"
+        Dim tmpEfvFile As String = PROP_PATH & EFV_FILENAME & ".efv"
         If File_Ck(tmpEfvFile, 0) = 0 Then
             QMIN_EFV = -1
             QMAX_EFV = -1
@@ -596,17 +596,17 @@ Partial Friend Class CalcService
             ' BEGIN EFV CALCULATIONS
 
             ' GET MIN CAPACITY EFV
-            QMIN_EFV = Get_EFV_Val(EFV_PIPESIZE, "QMIN", EFVRESP, BASE_P, BASE_T)
+            QMIN_EFV = Get_EFV_Val(EFV_FILENAME, "QMIN", EFVRESP, BASE_P, BASE_T)
 
             ' GET MAX CAPACITY EFV
-            QMAX_EFV = Get_EFV_Val(EFV_PIPESIZE, "QMAX", EFVRESP, BASE_P, BASE_T)
+            QMAX_EFV = Get_EFV_Val(EFV_FILENAME, "QMAX", EFVRESP, BASE_P, BASE_T)
 
             ' GET MINIMUM SEVERED LINE FLOW RATE FOR SELECTED EFV
-            MINSEV_EFV = Get_EFV_Val(EFV_PIPESIZE, "BYPASS", EFVRESP, BASE_P, BASE_T)
+            MINSEV_EFV = Get_EFV_Val(EFV_FILENAME, "BYPASS", EFVRESP, BASE_P, BASE_T)
 
             ' CALCULATE CUBIC FEET OF FREE STATE VOLUME NOMINAL SERVICE LINE
             ' REPRESENTS THE FREE STATE VOLUME IN ft3 or Sm3
-            Call Get_Comp_Values(COMP_FIT, 97, TOT_USECOMP, TOT_USECOMPL, TOT_USECOMPV, 0, 0, 0, 0)
+            Call Get_Comp_Values(COMP_FIT, 97, TOT_USECOMPD, TOT_USECOMPL, TOT_USECOMPR, 0, 0, 0, 0)
             ' The free-state volume adds three parts. The first is the DTMP pipe over LVAL at
             ' base conditions. The second is the D2 termination pipe over CALCLEN. The third
             ' is the component volume at supply absolute pressure P1 + P1A, using the diameter
@@ -618,13 +618,13 @@ Partial Friend Class CalcService
             VOL2 = Calc_Vol(D2, CALCLEN, BASE_P, BASE_T, 1, BASE_P, BASE_T, VH)
 
             ' GET CUBIC FEET OF FREE STATE VOLUME COMPONENTS
-            VOL3 = Calc_Vol(TOT_USECOMP, TOT_USECOMPL, P1 + P1A, T, ZF, BASE_P, BASE_T, VH)
+            VOL3 = Calc_Vol(TOT_USECOMPD, TOT_USECOMPL, P1 + P1A, T, ZF, BASE_P, BASE_T, VH)
 
             ' CALCULATE TOTAL FREE STATE VOLUME
             EQV = VOL1 + VOL2 + VOL3
 
             ' GET EFV RESET TIME
-            EFVRESET = Get_EFV_Val(EFV_PIPESIZE, "RESET", EFVRESP, BASE_P, BASE_T)
+            EFVRESET = Get_EFV_Val(EFV_FILENAME, "RESET", EFVRESP, BASE_P, BASE_T)
             ' A reset value of 0 from the file means derive it with Calc_EFV_Reset from the
             ' bypass flow MINSEV_EFV, and a zero bypass gives -2. Any other file value is
             ' multiplied by EQV after Calc_Vol_Vol converts EQV at supply absolute pressure: a
@@ -655,8 +655,8 @@ Partial Friend Class CalcService
                 ' from QMAX_EFV and the line data. A return of -1 aborts before any result is
                 ' shown, and 0 continues.
                 Dim ReturnVal As Short = Calc_EFV_Max(P1, QMAX_EFV, T, _
-                         TAPDIAM, TAPKVAL, TAPVAL, TAPPRESS, EFVDIAM, EFVKVAL, EFVVAL, EFVPRESS, _
-                          D2, CALCULATED_EFV_Length, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPVAL, COMPPRESS, _
+                         TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, _
+                          D2, CALCULATED_EFV_Length, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, _
                               BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K, ZF, PATM, P1A, PATM, P2A, _
                                VEL, CALC_EQ, Calc_Multi, EFVFLAG, EFVRESP, EFVCONTRESP)
 
