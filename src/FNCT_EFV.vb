@@ -393,19 +393,19 @@ Module FNCT_EFV
     '               D1     - Tubing Internal Inside Diameter (inches)
     '               L1     - Segment 1 Length (ft)
     '               R1     - Segment 1 Roughness (inches)
-    '               E1     - Segment 1 Elevation Change (ft)
+    '               E1     - Segment 1 Efficiency
     '               D2     - Segment 2 Internal Inside Diameter (inches)
     '               L2     - Segment 2 Length (ft)
     '               R2     - Segment 2 Roughness (inches)
-    '               E2     - Segment 2 Elevation Change (ft)
+    '               E2     - Segment 2 Efficiency
     '               D3     - Segment 3 Internal Inside Diameter (inches)
     '               L3     - Segment 3 Length (ft)
     '               R3     - Segment 3 Roughness (inches)
-    '               E3     - Segment 3 Elevation Change (ft)
+    '               E3     - Segment 3 Efficiency
     '               D4     - Segment 4 Internal Inside Diameter (inches)
     '               L4     - Segment 4 Length (ft)
     '               R4     - Segment 4 Roughness (inches)
-    '               E4     - Segment 4 Elevation Change (ft)
+    '               E4     - Segment 4 Efficiency
     '               PB     - Base pressure (psia)
     '               TB     - Base temperature (R)
     '               SG     - specific gravity
