@@ -81,35 +81,35 @@ Partial Class CalcRegRlf2Cut
         Dim INLET_RLF1 As Single
         Dim INLET_RLF2 As Single
 
-        Dim G_SUP1 As Single
-        Dim T_SUP1 As Single
-        Dim TK_SUP1 As Single
-        Dim G_INT1 As Single
-        Dim T_INT1 As Single
-        Dim TK_INT1 As Single
-        Dim G_STK1 As Single
-        Dim T_STK1 As Single
-        Dim TK_STK1 As Single
-        Dim G_SUP2 As Single
-        Dim T_SUP2 As Single
-        Dim TK_SUP2 As Single
-        Dim G_INT2 As Single
-        Dim T_INT2 As Single
-        Dim TK_INT2 As Single
-        Dim G_STK2 As Single
-        Dim T_STK2 As Single
-        Dim TK_STK2 As Single
-        Dim G_OUTLET As Single
-        Dim T_OUTLET As Single
-        Dim TK_OUTLET As Single
-        Dim T_INT1_HDR As Single
-        Dim G_INT1_HDR As Single
-        Dim T_INT1_BR As Single
-        Dim G_INT1_BR As Single
-        Dim T_INT2_HDR As Single
-        Dim G_INT2_HDR As Single
-        Dim T_INT_BR As Single
-        Dim G_INT_BR As Single
+        Dim D_SUP1 As Single
+        Dim L_SUP1 As Single
+        Dim R_SUP1 As Single
+        Dim D_INT1 As Single
+        Dim L_INT1 As Single
+        Dim R_INT1 As Single
+        Dim D_STK1 As Single
+        Dim L_STK1 As Single
+        Dim R_STK1 As Single
+        Dim D_SUP2 As Single
+        Dim L_SUP2 As Single
+        Dim R_SUP2 As Single
+        Dim D_INT2 As Single
+        Dim L_INT2 As Single
+        Dim R_INT2 As Single
+        Dim D_STK2 As Single
+        Dim L_STK2 As Single
+        Dim R_STK2 As Single
+        Dim D_OUTLET As Single
+        Dim L_OUTLET As Single
+        Dim R_OUTLET As Single
+        Dim L_INT1_HDR As Single
+        Dim D_INT1_HDR As Single
+        Dim L_INT1_BR As Single
+        Dim D_INT1_BR As Single
+        Dim L_INT2_HDR As Single
+        Dim D_INT2_HDR As Single
+        Dim L_INT2_BR As Single
+        Dim D_INT2_BR As Single
 
         Dim INPUT_VAL As Single
         Dim Z_DOWN1 As Single
@@ -183,7 +183,7 @@ Partial Class CalcRegRlf2Cut
 
         ' The four trailing zero arguments fill the header and branch slots. Only the intermediate
         ' sections read those slots back.
-        FNCT_COMP.Get_Comp_Values(COMP_SUP1, EQ_SUP1, G_SUP1, T_SUP1, TK_SUP1, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP1, EQ_SUP1, D_SUP1, L_SUP1, R_SUP1, 0, 0, 0, 0)
 
         ' FACT_SUP1 comes from the supply efficiency unit and is reused for every efficiency on
         ' the form, including the second stage's. All efficiency entries are therefore read in
@@ -261,7 +261,7 @@ Partial Class CalcRegRlf2Cut
         EQ_INT1 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT1)
 
         N_INT1 = COMP_INT1.Items.Count
-        FNCT_COMP.Get_Comp_Values(COMP_INT1, EQ_INT1, G_INT1, T_INT1, TK_INT1, T_INT1_HDR, G_INT1_HDR, T_INT1_BR, G_INT1_BR)
+        FNCT_COMP.Get_Comp_Values(COMP_INT1, EQ_INT1, D_INT1, L_INT1, R_INT1, L_INT1_HDR, D_INT1_HDR, L_INT1_BR, D_INT1_BR)
 
         MINQ_DOWN_K = FNCT_CVAL.CVal(DAT_MINQ_DOWN.Text) * FACTOR_Q_K
 
@@ -323,7 +323,7 @@ Partial Class CalcRegRlf2Cut
         EQ_STK1 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_STK1)
         N_STK1 = COMP_STK1.Items.Count
 
-        FNCT_COMP.Get_Comp_Values(COMP_STK1, EQ_STK1, G_STK1, T_STK1, TK_STK1, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_STK1, EQ_STK1, D_STK1, L_STK1, R_STK1, 0, 0, 0, 0)
 
         ' INLET_RLF1 holds the specified first-stage stack outlet pressure. It is the target the
         ' first-stage flow search must reach and the lower bound for several of its checks.
@@ -404,7 +404,7 @@ Partial Class CalcRegRlf2Cut
         ' is checked only in this case, because an empty supply section is never passed to
         ' Calc_Pipe.
         If N_SUP1 <> 0 Then
-            If G_SUP1 <= 0 Or T_SUP1 <= 0 Then
+            If D_SUP1 <= 0 Or L_SUP1 <= 0 Then
                 MsgBox("Unacceptable First Stage Supply Components.", vbCritical, "LantaNia Error...")
 
                 TB_TOP.SelectedIndex = TB_1ST
@@ -450,7 +450,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If N_INT1 <> 0 Then
-            If G_INT1 <= 0 Or T_INT1 <= 0 Then
+            If D_INT1 <= 0 Or L_INT1 <= 0 Then
                 MsgBox("Unacceptable First Stage Intermediate Components.", vbCritical, "LantaNia Error...")
 
                 TB_TOP.SelectedIndex = TB_1ST
@@ -483,7 +483,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If N_STK1 <> 0 Then
-            If G_STK1 <= 0 Or T_STK1 <= 0 Then
+            If D_STK1 <= 0 Or L_STK1 <= 0 Then
 
                 MsgBox("Unacceptable First Stage Stack Components.", vbCritical, "LantaNia Error...")
 
@@ -614,7 +614,7 @@ Partial Class CalcRegRlf2Cut
         ' inside the search it is also sized with the first-stage intermediate efficiency.
         N_SUP2 = COMP_SUP2.Items.Count
 
-        FNCT_COMP.Get_Comp_Values(COMP_SUP2, EQ_INT1, G_SUP2, T_SUP2, TK_SUP2, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP2, EQ_INT1, D_SUP2, L_SUP2, R_SUP2, 0, 0, 0, 0)
 
         I = 1
         REG_CODE2 = FNCT_PROP.Find_Prop_IDX(I, DAT_LST_REG2.Text)
@@ -644,8 +644,8 @@ Partial Class CalcRegRlf2Cut
 
         N_INT2 = COMP_INT2.Items.Count
         ' This read also returns the header and branch values for the second-stage intermediate
-        ' list. T_INT_BR and G_INT_BR hold the second-stage branch values.
-        FNCT_COMP.Get_Comp_Values(COMP_INT2, EQ_INT2, G_INT2, T_INT2, TK_INT2, T_INT2_HDR, G_INT2_HDR, T_INT_BR, G_INT_BR)
+        ' list. L_INT2_BR and D_INT2_BR hold the second-stage branch values.
+        FNCT_COMP.Get_Comp_Values(COMP_INT2, EQ_INT2, D_INT2, L_INT2, R_INT2, L_INT2_HDR, D_INT2_HDR, L_INT2_BR, D_INT2_BR)
 
         OUTLET_RLF2 = CSng(FNCT_CVAL.CVal(DAT_INT2.Text) * FACTOR_PUS_REG2)
 
@@ -701,14 +701,14 @@ Partial Class CalcRegRlf2Cut
         EQ_STK2 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_STK1)
 
         N_STK2 = COMP_STK2.Items.Count
-        FNCT_COMP.Get_Comp_Values(COMP_STK2, EQ_STK2, G_STK2, T_STK2, TK_STK2, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_STK2, EQ_STK2, D_STK2, L_STK2, R_STK2, 0, 0, 0, 0)
 
         INLET_RLF2 = CSng(FNCT_CVAL.CVal(DAT_QOUTP_STK2.Text) * FACTOR_PUS_RLF2)
 
         ' The outlet piping is read with the second-stage intermediate equation. It is evaluated
         ' only after the search, at the minimum downstream flow.
         N_OUTLET = COMP_OUTLET.Items.Count
-        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, EQ_INT2, G_OUTLET, T_OUTLET, TK_OUTLET, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, EQ_INT2, D_OUTLET, L_OUTLET, R_OUTLET, 0, 0, 0, 0)
 
         MINQ_DOWN_K = FNCT_CVAL.CVal(DAT_MINQ_DOWN.Text) * FACTOR_Q_K
 
@@ -757,7 +757,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If N_SUP2 <> 0 Then
-            If G_SUP2 <= 0 Or T_SUP2 <= 0 Then
+            If D_SUP2 <= 0 Or L_SUP2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Supply Components.", vbCritical, "LantaNia Error...")
 
                 TB_TOP.SelectedIndex = TB_2ND
@@ -790,7 +790,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If N_INT2 <> 0 Then
-            If G_INT2 <= 0 Or T_INT2 <= 0 Then
+            If D_INT2 <= 0 Or L_INT2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Intermediate Components.", vbCritical, "LantaNia Error...")
 
                 TB_TOP.SelectedIndex = TB_2ND
@@ -835,7 +835,7 @@ Partial Class CalcRegRlf2Cut
         End If
         If N_OUTLET <> 0 Then
 
-            If G_OUTLET <= 0 Or T_OUTLET <= 0 Then
+            If D_OUTLET <= 0 Or L_OUTLET <= 0 Then
                 MsgBox("Unacceptable Outlet Components.", vbCritical, "LantaNia Error...")
 
                 TB_TOP.SelectedIndex = TB_OUT
@@ -865,7 +865,7 @@ Partial Class CalcRegRlf2Cut
 
         End If
         If N_STK2 <> 0 Then
-            If G_STK2 <= 0 Or T_STK2 <= 0 Then
+            If D_STK2 <= 0 Or L_STK2 <= 0 Then
                 MsgBox("Unacceptable Second Cut Stack Components.", vbCritical, "LantaNia Error...")
 
                 TB_TOP.SelectedIndex = TB_2ND
@@ -985,7 +985,7 @@ Partial Class CalcRegRlf2Cut
                             ' downstream pressure, here INPUT_VAL. The "P1" calls after the search
                             ' solve the other way, from a known downstream pressure back to the
                             ' upstream one.
-                            FNCT_PIPECALC.Calc_Pipe(EQ_SUP1, "P2", G_SUP1, T_SUP1, EFF_SUP1_K, TK_SUP1, Q_TOTAL, UP_PRESS, INPUT_VAL, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_SUP1, "P2", D_SUP1, L_SUP1, EFF_SUP1_K, R_SUP1, Q_TOTAL, UP_PRESS, INPUT_VAL, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
                             INPUT_VAL = UP_PRESS
                         End If
@@ -1022,14 +1022,14 @@ Partial Class CalcRegRlf2Cut
                         ' zero T_ value passes the pressure through unchanged, and with no
                         ' intermediate components the relief inlet equals the regulator outlet.
                         If N_INT1 <> 0 Then
-                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", G_INT1, T_INT1, EFF_INT1_K, TK_INT1, Q_TOTAL, setp_down1, Z_DOWN1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                            If T_INT1_HDR <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", G_INT1_HDR, T_INT1_HDR, EFF_INT1_K, TK_INT1, Q_RLF1 * COUNT_RLF1, Z_DOWN1, P_HDR1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1, L_INT1, EFF_INT1_K, R_INT1, Q_TOTAL, setp_down1, Z_DOWN1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            If L_INT1_HDR <> 0 Then
+                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1_HDR, L_INT1_HDR, EFF_INT1_K, R_INT1, Q_RLF1 * COUNT_RLF1, Z_DOWN1, P_HDR1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 P_HDR1 = Z_DOWN1
                             End If
-                            If T_INT1_BR <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", G_INT1_BR, T_INT1_BR, EFF_INT1_K, TK_INT1, Q_RLF1, P_HDR1, INLET_P_RLF1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            If L_INT1_BR <> 0 Then
+                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1_BR, L_INT1_BR, EFF_INT1_K, R_INT1, Q_RLF1, P_HDR1, INLET_P_RLF1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 INLET_P_RLF1 = P_HDR1
                             End If
@@ -1067,7 +1067,7 @@ Partial Class CalcRegRlf2Cut
                             End If
 
                             If N_STK1 <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P2", G_STK1, T_STK1, EFF_STK1_K, TK_STK1, Q_RLF1, OUT_RLF1, OUT_STK1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P2", D_STK1, L_STK1, EFF_STK1_K, R_STK1, Q_RLF1, OUT_RLF1, OUT_STK1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 OUT_STK1 = OUT_RLF1
                             End If
@@ -1153,7 +1153,7 @@ Partial Class CalcRegRlf2Cut
                             ' The second-stage supply starts from Z_DOWN1, the first-stage
                             ' intermediate outlet pressure left by the first-stage search. It uses
                             ' the first-stage intermediate equation and efficiency.
-                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", G_SUP2, T_SUP2, EFF_INT1_K, TK_SUP2, Q_FAIL_2, Z_DOWN1, OUT_SUP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_SUP2, L_SUP2, EFF_INT1_K, R_SUP2, Q_FAIL_2, Z_DOWN1, OUT_SUP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
                             OUT_SUP2 = Z_DOWN1
                         End If
@@ -1185,14 +1185,14 @@ Partial Class CalcRegRlf2Cut
                         ' at Q_FAIL_2, the header at the combined relief flow, and the branch at
                         ' one valve's flow.
                         If N_INT2 <> 0 Then
-                            FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", G_INT2, T_INT2, EFF_INT2_K, TK_INT2, Q_FAIL_2, setp_down2, OUT_INT2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                            If T_INT2_HDR <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", G_INT2_HDR, T_INT2_HDR, EFF_INT2_K, TK_INT2, Q_RLF2 * COUNT_RLF2, OUT_INT2, P_HDR2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", D_INT2, L_INT2, EFF_INT2_K, R_INT2, Q_FAIL_2, setp_down2, OUT_INT2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            If L_INT2_HDR <> 0 Then
+                                FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", D_INT2_HDR, L_INT2_HDR, EFF_INT2_K, R_INT2, Q_RLF2 * COUNT_RLF2, OUT_INT2, P_HDR2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 P_HDR2 = OUT_INT2
                             End If
-                            If T_INT_BR <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", G_INT_BR, T_INT_BR, EFF_INT2_K, TK_INT2, Q_RLF2, P_HDR2, INLET_P_RLF2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            If L_INT2_BR <> 0 Then
+                                FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", D_INT2_BR, L_INT2_BR, EFF_INT2_K, R_INT2, Q_RLF2, P_HDR2, INLET_P_RLF2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 INLET_P_RLF2 = P_HDR2
                             End If
@@ -1223,7 +1223,7 @@ Partial Class CalcRegRlf2Cut
                             End If
 
                             If N_STK2 <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P2", G_STK2, T_STK2, EFF_STK1_K, TK_STK2, Q_RLF2, OUT_RLF2, OUT_STK2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P2", D_STK2, L_STK2, EFF_STK1_K, R_STK2, Q_RLF2, OUT_RLF2, OUT_STK2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
                                 OUT_STK2 = OUT_RLF2
                             End If
@@ -1299,14 +1299,14 @@ Partial Class CalcRegRlf2Cut
             ' pressure at the final per-valve flow. This replaces the value from the search, and
             ' with no stack components the relief outlet simply equals the stack outlet.
             If N_STK1 <> 0 Then
-                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P1", G_STK1, T_STK1, EFF_STK1_K, TK_STK1, Q_RLF1, OUT_RLF1, OUT_STK1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P1", D_STK1, L_STK1, EFF_STK1_K, R_STK1, Q_RLF1, OUT_RLF1, OUT_STK1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             Else
                 OUT_RLF1 = OUT_STK1
             End If
 
             OUT_STK2 = INLET_RLF2
             If N_STK2 <> 0 Then
-                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P1", G_STK2, T_STK2, EFF_STK1_K, TK_STK2, Q_RLF2, OUT_RLF2, OUT_STK2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P1", D_STK2, L_STK2, EFF_STK1_K, R_STK2, Q_RLF2, OUT_RLF2, OUT_STK2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             Else
                 OUT_RLF2 = OUT_STK2
             End If
@@ -1327,17 +1327,17 @@ Partial Class CalcRegRlf2Cut
                 ' the branch and the header. The main run is then walked back at Q_TOTAL, giving
                 ' P_INT1_MAX at the regulator outlet.
                 If N_INT1 <> 0 Then
-                    If T_INT1_BR <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P1", G_INT1_BR, T_INT1_BR, EFF_INT1_K, TK_INT1, Q_RLF1, P_TEMP2, P_UP2_MAX, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If L_INT1_BR <> 0 Then
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P1", D_INT1_BR, L_INT1_BR, EFF_INT1_K, R_INT1, Q_RLF1, P_TEMP2, P_UP2_MAX, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_TEMP2 = P_UP2_MAX
                     End If
-                    If T_INT1_HDR <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P1", G_INT1_HDR, T_INT1_HDR, EFF_INT1_K, TK_INT1, Q_RLF1 * COUNT_RLF1, P_TEMP1, P_TEMP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If L_INT1_HDR <> 0 Then
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P1", D_INT1_HDR, L_INT1_HDR, EFF_INT1_K, R_INT1, Q_RLF1 * COUNT_RLF1, P_TEMP1, P_TEMP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_TEMP1 = P_TEMP2
                     End If
-                    FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P1", G_INT1, T_INT1, EFF_INT1_K, TK_INT1, Q_TOTAL, P_INT1_MAX, P_TEMP1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P1", D_INT1, L_INT1, EFF_INT1_K, R_INT1, Q_TOTAL, P_INT1_MAX, P_TEMP1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P_INT1_MAX = P_UP2_MAX
                 End If
@@ -1353,17 +1353,17 @@ Partial Class CalcRegRlf2Cut
                 ON_OFF_2 = 1
                 P_DOWN_MAX = SETP_RLF2_K
                 If N_INT2 <> 0 Then
-                    If T_INT_BR <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", G_INT_BR, T_INT_BR, EFF_INT2_K, TK_INT2, Q_RLF2, P_TEMP2, P_DOWN_MAX, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If L_INT2_BR <> 0 Then
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", D_INT2_BR, L_INT2_BR, EFF_INT2_K, R_INT2, Q_RLF2, P_TEMP2, P_DOWN_MAX, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_TEMP2 = P_DOWN_MAX
                     End If
-                    If T_INT2_HDR <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", G_INT2_HDR, T_INT2_HDR, EFF_INT2_K, TK_INT2, Q_RLF2 * COUNT_RLF2, P_TEMP1, P_TEMP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If L_INT2_HDR <> 0 Then
+                        FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", D_INT2_HDR, L_INT2_HDR, EFF_INT2_K, R_INT2, Q_RLF2 * COUNT_RLF2, P_TEMP1, P_TEMP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_TEMP1 = P_TEMP2
                     End If
-                    FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", G_INT2, T_INT2, EFF_INT2_K, TK_INT2, MINQ_DOWN_K, P_INT2_MAX, P_TEMP1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P1", D_INT2, L_INT2, EFF_INT2_K, R_INT2, MINQ_DOWN_K, P_INT2_MAX, P_TEMP1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P_INT2_MAX = P_DOWN_MAX
                 End If
@@ -1375,18 +1375,18 @@ Partial Class CalcRegRlf2Cut
             '
             '************************************************************
 
-            Calc_Max_RV(OUTLET_RLF1, PATM, RELF_CODE1, FACTOR_RLF1, SETP_RLF1_K, DP_MIN_RLF1_K, MAX_Q_RLF1, INLET_RLF1, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, G_STK1, T_STK1, EFF_STK1_K, TK_STK1, ELEV_Z)
+            Calc_Max_RV(OUTLET_RLF1, PATM, RELF_CODE1, FACTOR_RLF1, SETP_RLF1_K, DP_MIN_RLF1_K, MAX_Q_RLF1, INLET_RLF1, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, D_STK1, L_STK1, EFF_STK1_K, R_STK1, ELEV_Z)
             ' Calc_Max_RV returns one valve's capacity, so it is multiplied by the stage's valve
             ' count to give the combined relief capacity.
             MAX_Q_RLF1 = MAX_Q_RLF1 * COUNT_RLF1
 
-            Calc_Max_RV(OUTLET_RLF2, PATM, RELF_CODE2, FACTOR_RLF2, SETP_RLF2_K, DP_MIN_RLF2_K, MAX_Q_RLF2, INLET_RLF2, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, G_STK2, T_STK2, EFF_STK1_K, TK_STK2, ELEV_Z)
+            Calc_Max_RV(OUTLET_RLF2, PATM, RELF_CODE2, FACTOR_RLF2, SETP_RLF2_K, DP_MIN_RLF2_K, MAX_Q_RLF2, INLET_RLF2, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, D_STK2, L_STK2, EFF_STK1_K, R_STK2, ELEV_Z)
             MAX_Q_RLF2 = MAX_Q_RLF2 * COUNT_RLF2
 
             ' Each regulator's capacity is computed from its stage's supply pressure and relief
             ' reset pressure: UP_PRESS for the first regulator and P_UP2_MAX for the second.
-            FNCT_REG.Calc_Max_Reg(UP_PRESS, RESETP_RLF1_K, PATM, REG_CODE1, CG_REG1, MAX_Q_REG1, TEMP_REG1, pb, tb, sg, mu, cpcv, ZF, EQ_SUP1, G_SUP1, T_SUP1, EFF_SUP1_K, TK_SUP1, ELEV_Z)
-            FNCT_REG.Calc_Max_Reg(P_UP2_MAX, RESETP_RLF2_K, PATM, REG_CODE2, CG_REG2, MAX_Q_REG2, TEMP_REG1, pb, tb, sg, mu, cpcv, ZF, EQ_INT1, G_SUP2, T_SUP2, EFF_INT1_K, TK_SUP2, ELEV_Z)
+            FNCT_REG.Calc_Max_Reg(UP_PRESS, RESETP_RLF1_K, PATM, REG_CODE1, CG_REG1, MAX_Q_REG1, TEMP_REG1, pb, tb, sg, mu, cpcv, ZF, EQ_SUP1, D_SUP1, L_SUP1, EFF_SUP1_K, R_SUP1, ELEV_Z)
+            FNCT_REG.Calc_Max_Reg(P_UP2_MAX, RESETP_RLF2_K, PATM, REG_CODE2, CG_REG2, MAX_Q_REG2, TEMP_REG1, pb, tb, sg, mu, cpcv, ZF, EQ_INT1, D_SUP2, L_SUP2, EFF_INT1_K, R_SUP2, ELEV_Z)
             ' The second regulator's capacity is capped at the first regulator's capacity.
             If MAX_Q_REG2 > MAX_Q_REG1 Then
                 MAX_Q_REG2 = MAX_Q_REG1
@@ -1395,7 +1395,7 @@ Partial Class CalcRegRlf2Cut
             If N_OUTLET <> 0 Then
                 ' The outlet piping carries only the minimum downstream flow. Its inlet is the
                 ' maximum downstream pressure found above.
-                FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", G_OUTLET, T_OUTLET, EFF_INT2_K, TK_OUTLET, MINQ_DOWN_K, P_DOWN_MAX, OUT_DOWN, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                FNCT_PIPECALC.Calc_Pipe(EQ_INT2, "P2", D_OUTLET, L_OUTLET, EFF_INT2_K, R_OUTLET, MINQ_DOWN_K, P_DOWN_MAX, OUT_DOWN, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             Else
                 OUT_DOWN = P_DOWN_MAX
             End If
@@ -1412,76 +1412,76 @@ Partial Class CalcRegRlf2Cut
             '   CALCULATE MAXIMUM THROUGHPUT VELOCITY VALUES
             '
             '************************************************************
-            If G_SUP1 <> 0 Then
+            If D_SUP1 <> 0 Then
                 ' Each velocity uses the section's flow and absolute pressure. It is computed only
                 ' when the section's G_ value is nonzero, and is shown as 0 otherwise.
-                VEL_SUP1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, G_SUP1, pb, INPUT_VAL + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_SUP1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, D_SUP1, pb, INPUT_VAL + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_SUP1 = 0
             End If
 
-            If G_INT1 <> 0 Then
-                VEL_INT1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, G_INT1, pb, Z_DOWN1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_INT1 <> 0 Then
+                VEL_INT1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, D_INT1, pb, Z_DOWN1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_INT1 = 0
             End If
 
             ' A header or branch velocity replaces VEL_INT1 when it is larger. The first-stage
             ' intermediate display therefore shows the highest of the main run, header and branch.
-            If G_INT1_HDR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1 * COUNT_RLF1, G_INT1_HDR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_INT1_HDR <> 0 Then
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1 * COUNT_RLF1, D_INT1_HDR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             End If
             If VEL_HDR > VEL_INT1 Then
                 VEL_INT1 = VEL_HDR
             End If
 
-            If G_INT1_BR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1, G_INT1_BR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_INT1_BR <> 0 Then
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1, D_INT1_BR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             End If
             If VEL_HDR > VEL_INT1 Then
                 VEL_INT1 = VEL_HDR
             End If
 
-            If G_STK1 <> 0 Then
-                VEL_STK1 = FNCT_CALC.Calc_Velocity(Q_RLF1, G_STK1, pb, INLET_RLF1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_STK1 <> 0 Then
+                VEL_STK1 = FNCT_CALC.Calc_Velocity(Q_RLF1, D_STK1, pb, INLET_RLF1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_STK1 = 0
             End If
 
-            If G_SUP2 <> 0 Then
-                VEL_SUP2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, G_SUP2, pb, OUT_SUP2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_SUP2 <> 0 Then
+                VEL_SUP2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, D_SUP2, pb, OUT_SUP2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_SUP2 = 0
             End If
 
-            If G_INT2 <> 0 Then
-                VEL_INT2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, G_INT2, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_INT2 <> 0 Then
+                VEL_INT2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, D_INT2, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_INT2 = 0
             End If
 
-            If G_INT2_HDR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2 * COUNT_RLF2, G_INT2_HDR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_INT2_HDR <> 0 Then
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2 * COUNT_RLF2, D_INT2_HDR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             End If
             If VEL_HDR > VEL_INT2 Then
                 VEL_INT2 = VEL_HDR
             End If
 
-            If G_INT_BR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2, G_INT_BR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_INT2_BR <> 0 Then
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2, D_INT2_BR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             End If
             If VEL_HDR > VEL_INT2 Then
                 VEL_INT2 = VEL_HDR
             End If
 
-            If G_STK2 <> 0 Then
-                VEL_STK2 = FNCT_CALC.Calc_Velocity(Q_RLF2, G_STK2, pb, INLET_RLF2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_STK2 <> 0 Then
+                VEL_STK2 = FNCT_CALC.Calc_Velocity(Q_RLF2, D_STK2, pb, INLET_RLF2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_STK2 = 0
             End If
 
-            If G_OUTLET <> 0 Then
-                VEL_DOWN = FNCT_CALC.Calc_Velocity(MINQ_DOWN_K, G_OUTLET, pb, OUT_DOWN + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+            If D_OUTLET <> 0 Then
+                VEL_DOWN = FNCT_CALC.Calc_Velocity(MINQ_DOWN_K, D_OUTLET, pb, OUT_DOWN + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
             Else
                 VEL_DOWN = 0
             End If
