@@ -62,43 +62,43 @@ Partial Class CalcRegRlf2Cut
         Dim TEMP_VALUE As Single
         Dim ELEV_P As Single
         Dim CALC_TEMP As Single
-        Dim SUP_DP_1 As Single
-        Dim SUP_QOUTP_1 As Single
-        Dim SUP_VEL_1 As Single
+        Dim SUP_D_1 As Single
+        Dim SUP_L_1 As Single
+        Dim SUP_R_1 As Single
         Dim REG_FACT_1 As Single
         Dim REG_PS_1 As Single
         Dim REG_OUTP_1 As Single
         Dim INT_EFF_1 As Single
-        Dim INT_DP_1 As Single
-        Dim INT_QOUTP_1 As Single
-        Dim INT_VEL_1 As Single
-        Dim INT_ROF_1 As Single
-        Dim INT_ROF_DP_1 As Single
-        Dim INT_ROF_VEL_1 As Single
-        Dim INT_ROF_Q_1 As Single
+        Dim INT_D_1 As Single
+        Dim INT_L_1 As Single
+        Dim INT_R_1 As Single
+        Dim INT_HDR_L_1 As Single
+        Dim INT_HDR_D_1 As Single
+        Dim INT_BR_L_1 As Single
+        Dim INT_BR_D_1 As Single
         Dim INT_P_1 As Single
         Dim RLF_FACT_1 As Single
         Dim RLF_PS_1 As Single
         Dim DP_RESET_1 As Single
         Dim DP_MIN_1 As Single
         Dim STK_EFF_1 As Single
-        Dim STK_DP_1 As Single
-        Dim STK_QOUTP_1 As Single
-        Dim STK_VEL_1 As Single
+        Dim STK_D_1 As Single
+        Dim STK_L_1 As Single
+        Dim STK_R_1 As Single
         Dim STK_OUTP_1 As Single
-        Dim SUP_DP_2 As Single
-        Dim SUP_QOUTP_2 As Single
-        Dim SUP_VEL_2 As Single
+        Dim SUP_D_2 As Single
+        Dim SUP_L_2 As Single
+        Dim SUP_R_2 As Single
         Dim REG_FACT_2 As Single
         Dim REG_PS_2 As Single
         Dim INT_EFF_2 As Single
-        Dim INT_DP_2 As Single
-        Dim INT_QOUTP_2 As Single
-        Dim INT_VEL_2 As Single
-        Dim INT_ROF_2 As Single
-        Dim INT_ROF_DP_2 As Single
-        Dim INT_ROF_VEL_2 As Single
-        Dim INT_ROF_Q_2 As Single
+        Dim INT_D_2 As Single
+        Dim INT_L_2 As Single
+        Dim INT_R_2 As Single
+        Dim INT_HDR_L_2 As Single
+        Dim INT_HDR_D_2 As Single
+        Dim INT_BR_L_2 As Single
+        Dim INT_BR_D_2 As Single
         Dim INT_P_2 As Single
         Dim RLF_FACT_2 As Single
         Dim RLF_PS_2 As Single
@@ -106,13 +106,13 @@ Partial Class CalcRegRlf2Cut
         Dim DP_MIN_2 As Single
         Dim ROF_BUP_2 As Single
         Dim STK_EFF_2 As Single
-        Dim STK_DP_2 As Single
-        Dim STK_QOUTP_2 As Single
-        Dim STK_VEL_2 As Single
+        Dim STK_D_2 As Single
+        Dim STK_L_2 As Single
+        Dim STK_R_2 As Single
         Dim STK_OUTP_2 As Single
-        Dim OUT_DP As Single
-        Dim OUT_QOUTP As Single
-        Dim OUT_VEL As Single
+        Dim OUT_D As Single
+        Dim OUT_L As Single
+        Dim OUT_R As Single
         Dim QF_1 As Single
         Dim SUP_P2_1 As Single
         Dim INT_P2_1 As Single
@@ -130,11 +130,11 @@ Partial Class CalcRegRlf2Cut
         Dim REG_Q_STEP As Double
         Dim ORIFICE_Q_STEP As Double
 
-        ' The totals Get_Comp_Values leaves in SUP_DP_1, SUP_QOUTP_1 and SUP_VEL_1 are what the
+        ' The totals Get_Comp_Values leaves in SUP_D_1, SUP_L_1 and SUP_R_1 are what the
         ' supply checks below test and what the supply Calc_Pipe call in the flow loop uses.
         SUP_EQN_1 = CShort(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_SUP1))
         SUP_COMPS_1 = CShort(COMP_SUP1.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_SUP1, SUP_EQN_1, SUP_DP_1, SUP_QOUTP_1, SUP_VEL_1, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP1, SUP_EQN_1, SUP_D_1, SUP_L_1, SUP_R_1, 0, 0, 0, 0)
         ' One "EUS" factor from the supply unit list scales all three efficiency entries: supply
         ' (KVA), intermediate and stack. So every stage's efficiency is read in the unit chosen on
         ' the supply tab.
@@ -196,7 +196,7 @@ Partial Class CalcRegRlf2Cut
         INT_EFF_1 = FNCT_CVAL.CVal(DAT_EFF_INT1.Text) * CONV_FACT
         INT_EQN_1 = CShort(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT1))
         INT_COMPS_1 = CShort(COMP_INT1.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_INT1, INT_EQN_1, INT_DP_1, INT_QOUTP_1, INT_VEL_1, INT_ROF_1, INT_ROF_DP_1, INT_ROF_VEL_1, INT_ROF_Q_1)
+        FNCT_COMP.Get_Comp_Values(COMP_INT1, INT_EQN_1, INT_D_1, INT_L_1, INT_R_1, INT_HDR_L_1, INT_HDR_D_1, INT_BR_L_1, INT_BR_D_1)
         ' MIN_Q is the flow that stays with the downstream side. Only flow above it is shared
         ' among the first-stage relief valves in the loop.
         MIN_Q = FNCT_CVAL.CVal(DAT_MINQ_DOWN.Text) * CONV_FACT_Q
@@ -236,7 +236,7 @@ Partial Class CalcRegRlf2Cut
         STK_EFF_1 = FNCT_CVAL.CVal(DAT_EFF_STK1.Text) * CONV_FACT
         STK_EQN_1 = CShort(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_STK1))
         STK_COMPS_1 = CShort(COMP_STK1.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_STK1, STK_EQN_1, STK_DP_1, STK_QOUTP_1, STK_VEL_1, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_STK1, STK_EQN_1, STK_D_1, STK_L_1, STK_R_1, 0, 0, 0, 0)
         ' The first-stage stack outlet pressure is converted with the relief valve's pressure unit
         ' factor, not the supply unit factor.
         STK_OUTP_1 = FNCT_CVAL.CVal(DAT_QOUTP_STK1.Text) * CONV_FACT_RLF_1
@@ -299,7 +299,7 @@ Partial Class CalcRegRlf2Cut
         Else
             ' A section with components must report a positive pressure-drop value and a positive
             ' flow value; zero or negative totals are treated as unusable component data.
-            If SUP_DP_1 <= 0 Or SUP_QOUTP_1 <= 0 Then
+            If SUP_D_1 <= 0 Or SUP_L_1 <= 0 Then
                 MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_SUP
@@ -332,7 +332,7 @@ Partial Class CalcRegRlf2Cut
                 End If
             End If
         Else
-            If INT_DP_1 <= 0 Or INT_QOUTP_1 <= 0 Then
+            If INT_D_1 <= 0 Or INT_L_1 <= 0 Then
                 MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_INT
@@ -354,7 +354,7 @@ Partial Class CalcRegRlf2Cut
                 End If
             End If
         Else
-            If STK_DP_1 <= 0 Or STK_QOUTP_1 <= 0 Then
+            If STK_D_1 <= 0 Or STK_L_1 <= 0 Then
                 MsgBox("Unacceptable First Stage Stack Piping Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_STK
@@ -464,7 +464,7 @@ Partial Class CalcRegRlf2Cut
         'START CALCULATION
         'GET DOWNSTREAM PIPING INFO - REF CASE
         SUP_COMPS_2 = CShort(COMP_SUP2.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_SUP2, INT_EQN_1, SUP_DP_2, SUP_QOUTP_2, SUP_VEL_2, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP2, INT_EQN_1, SUP_D_2, SUP_L_2, SUP_R_2, 0, 0, 0, 0)
 
         'GET DOWNSTREAM REGULATOR INFO - REF CASE
         REG_IDX_2 = FNCT_PROP.Find_Prop_IDX(1, DAT_LST_REG2.Text)
@@ -488,7 +488,7 @@ Partial Class CalcRegRlf2Cut
         INT_EFF_2 = FNCT_CVAL.CVal(DAT_EFF_INT2.Text) * CONV_FACT
         INT_EQN_2 = CShort(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT2))
         INT_COMPS_2 = CShort(COMP_INT2.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_INT2, INT_EQN_2, INT_DP_2, INT_QOUTP_2, INT_VEL_2, INT_ROF_2, INT_ROF_DP_2, INT_ROF_VEL_2, INT_ROF_Q_2)
+        FNCT_COMP.Get_Comp_Values(COMP_INT2, INT_EQN_2, INT_D_2, INT_L_2, INT_R_2, INT_HDR_L_2, INT_HDR_D_2, INT_BR_L_2, INT_BR_D_2)
         ' The second-stage intermediate pressure is converted with the second regulator's pressure
         ' factor, not a supply factor.
         INT_P_2 = FNCT_CVAL.CVal(DAT_INT2.Text) * CONV_FACT_REG_2
@@ -531,12 +531,12 @@ Partial Class CalcRegRlf2Cut
         STK_EFF_2 = FNCT_CVAL.CVal(DAT_EFF_STK1.Text) * CONV_FACT
         STK_EQN_2 = CShort(FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_STK1))
         STK_COMPS_2 = CShort(COMP_STK2.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_STK2, STK_EQN_2, STK_DP_2, STK_QOUTP_2, STK_VEL_2, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_STK2, STK_EQN_2, STK_D_2, STK_L_2, STK_R_2, 0, 0, 0, 0)
         STK_OUTP_2 = FNCT_CVAL.CVal(DAT_QOUTP_STK2.Text) * CONV_FACT_RLF_2
 
         ' The outlet piping list is read with the second-stage intermediate equation code.
         OUT_COMPS = CShort(COMP_OUTLET.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, INT_EQN_2, OUT_DP, OUT_QOUTP, OUT_VEL, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, INT_EQN_2, OUT_D, OUT_L, OUT_R, 0, 0, 0, 0)
         ' MIN_Q is read again from the same field with the same factor, so it keeps the value
         ' already validated above.
         MIN_Q = FNCT_CVAL.CVal(DAT_MINQ_DOWN.Text) * CONV_FACT_Q
@@ -575,7 +575,7 @@ Partial Class CalcRegRlf2Cut
         Else
             ' A non-empty second-stage supply list with a non-positive pressure-drop or flow total
             ' is rejected with -1, not offered the -99 prompt.
-            If SUP_DP_2 <= 0 Or SUP_QOUTP_2 <= 0 Then
+            If SUP_D_2 <= 0 Or SUP_L_2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_SUP
@@ -597,7 +597,7 @@ Partial Class CalcRegRlf2Cut
                 End If
             End If
         Else
-            If INT_DP_2 <= 0 Or INT_QOUTP_2 <= 0 Then
+            If INT_D_2 <= 0 Or INT_L_2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_INT
@@ -629,7 +629,7 @@ Partial Class CalcRegRlf2Cut
                 End If
             End If
         Else
-            If STK_DP_2 <= 0 Or STK_QOUTP_2 <= 0 Then
+            If STK_D_2 <= 0 Or STK_L_2 <= 0 Then
                 MsgBox("Unacceptable Second Stage Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_STK
@@ -651,7 +651,7 @@ Partial Class CalcRegRlf2Cut
                 End If
             End If
         Else
-            If OUT_DP <= 0 Or OUT_QOUTP <= 0 Then
+            If OUT_D <= 0 Or OUT_L <= 0 Then
                 MsgBox("Unacceptable Outlet Piping Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
@@ -739,7 +739,7 @@ Q_VALUE_LOOP_4:
                 ' pressure SUP_P2_1 at this flow. With no components the inlet pressure passes
                 ' through unchanged.
                 If SUP_COMPS_1 <> 0 Then
-                    FNCT_PIPECALC.Calc_Pipe(SUP_EQN_1, "P2", SUP_DP_1, SUP_QOUTP_1, KVA, SUP_VEL_1, REG_Q_1, MAXP_1, SUP_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    FNCT_PIPECALC.Calc_Pipe(SUP_EQN_1, "P2", SUP_D_1, SUP_L_1, KVA, SUP_R_1, REG_Q_1, MAXP_1, SUP_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     SUP_P2_1 = MAXP_1
                 End If
@@ -771,19 +771,19 @@ Q_VALUE_LOOP_4:
                 If INT_COMPS_1 <> 0 Then
                     ' The intermediate piping carries the full trial flow from the regulator
                     ' outlet to INT_P2_1.
-                    FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_DP_1, INT_QOUTP_1, INT_EFF_1, INT_VEL_1, REG_Q_1, REG_OUTP_1, INT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_D_1, INT_L_1, INT_EFF_1, INT_R_1, REG_Q_1, REG_OUTP_1, INT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     'GET FLASH VOLUME DOWN INTERMEDIATE PIPING - IF ANY
-                    If INT_ROF_1 <> 0 Then
+                    If INT_HDR_L_1 <> 0 Then
                         ' When relief orifice piping is present it carries the relief share,
                         ' ORIFICE_Q_STEP times the count, from INT_P2_1 to ROF_P2_1.
-                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_ROF_DP_1, INT_ROF_1, INT_EFF_1, INT_VEL_1, ORIFICE_Q_STEP * RLF_COUNT_1, INT_P2_1, ROF_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_HDR_D_1, INT_HDR_L_1, INT_EFF_1, INT_R_1, ORIFICE_Q_STEP * RLF_COUNT_1, INT_P2_1, ROF_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         ' Without that piping, the intermediate pressure passes straight through
                         ' to ROF_P2_1.
                         ROF_P2_1 = INT_P2_1
                     End If
-                    If INT_ROF_VEL_1 <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_ROF_Q_1, INT_ROF_VEL_1, INT_EFF_1, INT_VEL_1, ORIFICE_Q_STEP, ROF_P2_1, INT_OUT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    If INT_BR_L_1 <> 0 Then
+                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_BR_D_1, INT_BR_L_1, INT_EFF_1, INT_R_1, ORIFICE_Q_STEP, ROF_P2_1, INT_OUT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         INT_OUT_P2_1 = ROF_P2_1
                     End If
@@ -826,7 +826,7 @@ Q_VALUE_LOOP_4:
                         ' The stack piping carries one valve's share from the relief outlet to
                         ' STK_P2_1. With no stack components, the relief outlet pressure is used
                         ' directly.
-                        FNCT_PIPECALC.Calc_Pipe(STK_EQN_1, "P2", STK_DP_1, STK_QOUTP_1, STK_EFF_1, STK_VEL_1, ORIFICE_Q_STEP, RLF_P2_1, STK_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(STK_EQN_1, "P2", STK_D_1, STK_L_1, STK_EFF_1, STK_R_1, ORIFICE_Q_STEP, RLF_P2_1, STK_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         STK_P2_1 = RLF_P2_1
                     End If
