@@ -14,12 +14,12 @@ Partial Friend Class CalcRegRlf2Cut
         ' message and sets CALC_ERR to -9 before leaving through the common exit.
         On Error GoTo Err_Renamed
         Dim CHK, CHK1 As Single
-        Dim INDX, INDX1, INDX2 As Short
-        Dim PIDX, TIDX, CIDX As Single
-        Dim PIDX1, TIDX1, CIDX1 As Single
-        Dim PIDX2, TIDX2, CIDX2 As Single
-        Dim PIDX3, TIDX3, CIDX3 As Single
-        Dim PIDX4, TIDX4, CIDX4 As Single
+        Dim EQN_SUP1, EQN_INT1, EQN_INT2 As Short
+        Dim D_SUP1, L_SUP1, R_SUP1 As Single
+        Dim D_INT1, L_INT1, R_INT1 As Single
+        Dim D_SUP2, L_SUP2, R_SUP2 As Single
+        Dim D_INT2, L_INT2, R_INT2 As Single
+        Dim D_OUT, L_OUT, R_OUT As Single
         Dim P_ISTK, P_OSTK As Single
         Dim P_SUP1, P_FACT, P_SF, P_SF2 As Single
         Dim P_UNITS, P_REG1, P_REG2, P_RLF1, P_RLF2 As String
@@ -54,14 +54,14 @@ Partial Friend Class CalcRegRlf2Cut
         ' *** First Stage Components ***
         ' *****************************
 
-        INDX = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_SUP1)
+        EQN_SUP1 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_SUP1)
         ' N_COMP1 counts the components listed for the first stage supply pipe; when it is zero,
         ' the pipe calculation is skipped and the inlet pressure passes through unchanged.
         N_COMP1 = CShort(COMP_SUP1.Items.Count)
-        ' Fills PIDX, TIDX and CIDX for the supply pipe from its component list and the chosen
-        ' equation index; PIDX and TIDX must be positive whenever the list is not empty, as
-        ' checked below.
-        FNCT_COMP.Get_Comp_Values(COMP_SUP1, INDX, PIDX, TIDX, CIDX)
+        ' Fills the supply pipe's diameter D_SUP1, length L_SUP1 and roughness R_SUP1 from its
+        ' component list and the chosen equation index; D_SUP1 and L_SUP1 must be positive whenever
+        ' the list is not empty, as checked below.
+        FNCT_COMP.Get_Comp_Values(COMP_SUP1, EQN_SUP1, D_SUP1, L_SUP1, R_SUP1)
 
         ' This factor comes from the supply unit list, yet it also converts both intermediate
         ' efficiencies, so all three efficiencies use the supply pipe's unit.
@@ -138,12 +138,12 @@ Partial Friend Class CalcRegRlf2Cut
 
         EFF_INT1 = FNCT_CVAL.CVal(DAT_EFF_INT1.Text) * UNITS_FACT ' Pipe ID Units Conversion Factor
 
-        ' INDX1 is the equation choice for the first stage intermediate pipe; it is also used to
+        ' EQN_INT1 is the equation choice for the first stage intermediate pipe; it is also used to
         ' read and compute the second stage supply pipe further on.
-        INDX1 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT1)
+        EQN_INT1 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT1)
         N_COMP2 = CShort(COMP_INT1.Items.Count)
 
-        FNCT_COMP.Get_Comp_Values(COMP_INT1, INDX1, PIDX1, TIDX1, CIDX1)
+        FNCT_COMP.Get_Comp_Values(COMP_INT1, EQN_INT1, D_INT1, L_INT1, R_INT1)
 
         P_RLF1 = UNIT_LST_PUS_RLF1.Text
 
@@ -187,9 +187,9 @@ Partial Friend Class CalcRegRlf2Cut
         End If
 
         If (N_COMP1 <> 0) Then
-            ' When components are present, both indexes from Get_Comp_Values must be positive
-            ' before Calc_Pipe may use them.
-            If ((PIDX <= 0) Or (TIDX <= 0)) Then
+            ' When components are present, the diameter and length from Get_Comp_Values must be
+            ' positive before Calc_Pipe may use them.
+            If ((D_SUP1 <= 0) Or (L_SUP1 <= 0)) Then
                 Call MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_SUP
@@ -224,7 +224,7 @@ Partial Friend Class CalcRegRlf2Cut
         End If
 
         If (N_COMP2 <> 0) Then
-            If ((PIDX1 <= 0) Or (TIDX1 <= 0)) Then
+            If ((D_INT1 <= 0) Or (L_INT1 <= 0)) Then
                 Call MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_INT
@@ -309,9 +309,9 @@ Partial Friend Class CalcRegRlf2Cut
         ' *****************************
 
         N_COMP3 = CShort(COMP_SUP2.Items.Count)
-        ' The second stage supply components are read with INDX1, the first stage intermediate
+        ' The second stage supply components are read with EQN_INT1, the first stage intermediate
         ' equation index, and the pipe calculation below uses that same index and EFF_INT1.
-        FNCT_COMP.Get_Comp_Values(COMP_SUP2, INDX1, PIDX2, TIDX2, CIDX2)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP2, EQN_INT1, D_SUP2, L_SUP2, R_SUP2)
 
         ' The second regulator is looked up in the same property table, and a zero index again
         ' means its code is not there.
@@ -335,18 +335,18 @@ Partial Friend Class CalcRegRlf2Cut
         ' Converted with the supply pipe factor UNITS_FACT, like the other efficiencies.
         EFF_INT2 = FNCT_CVAL.CVal(DAT_EFF_INT2.Text) * UNITS_FACT
 
-        INDX2 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT2)
+        EQN_INT2 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT2)
         N_COMP4 = CShort(COMP_INT2.Items.Count)
 
-        FNCT_COMP.Get_Comp_Values(COMP_INT2, INDX2, PIDX3, TIDX3, CIDX3)
+        FNCT_COMP.Get_Comp_Values(COMP_INT2, EQN_INT2, D_INT2, L_INT2, R_INT2)
 
         P_RLF2 = UNIT_LST_PUS_RLF2.Text
         P_OSTK = FNCT_CVAL.CVal(DAT_QOUTP_STK2.Text)
 
         N_COMP5 = CShort(COMP_OUTLET.Items.Count)
-        ' The outlet pipe shares INDX2 with the second stage intermediate pipe and later also uses
-        ' EFF_INT2.
-        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, INDX2, PIDX4, TIDX4, CIDX4)
+        ' The outlet pipe shares EQN_INT2 with the second stage intermediate pipe and later also
+        ' uses EFF_INT2.
+        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, EQN_INT2, D_OUT, L_OUT, R_OUT)
 
         '********************************************************************************
         S_DOWN = FNCT_CVAL.CVal(DAT_MAXQ_DOWN.Text) * Q_FACT
@@ -367,7 +367,7 @@ Partial Friend Class CalcRegRlf2Cut
         End If
 
         If (N_COMP3 <> 0) Then
-            If ((PIDX2 <= 0) Or (TIDX2 <= 0)) Then
+            If ((D_SUP2 <= 0) Or (L_SUP2 <= 0)) Then
                 Call MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_SUP
@@ -391,7 +391,7 @@ Partial Friend Class CalcRegRlf2Cut
         End If
 
         If (N_COMP4 <> 0) Then
-            If ((PIDX3 <= 0) Or (TIDX3 <= 0)) Then
+            If ((D_INT2 <= 0) Or (L_INT2 <= 0)) Then
                 Call MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_INT
@@ -425,7 +425,7 @@ Partial Friend Class CalcRegRlf2Cut
         End If
 
         If (N_COMP5 <> 0) Then
-            If ((PIDX4 <= 0) Or (TIDX4 <= 0)) Then ' Changed 6/20/2023
+            If ((D_OUT <= 0) Or (L_OUT <= 0)) Then ' Changed 6/20/2023
                 Call MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
@@ -490,7 +490,7 @@ Partial Friend Class CalcRegRlf2Cut
             ' Solves for the pipe outlet pressure ("P2") from inlet P_SUP1 at flow S_DOWN, and the
             ' result is taken from V_OUT1. The same elevation and the same PATM are given for both
             ' ends, so no change in height is modelled.
-            FNCT_PIPECALC.Calc_Pipe(INDX, "P2", PIDX, TIDX, EFF_SUP1, CIDX, S_DOWN, P_SUP1, V_OUT1,
+            FNCT_PIPECALC.Calc_Pipe(EQN_SUP1, "P2", D_SUP1, L_SUP1, EFF_SUP1, R_SUP1, S_DOWN, P_SUP1, V_OUT1,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             ' With no components there is no pipe loss, so the regulator inlet equals the supply
@@ -527,7 +527,7 @@ Partial Friend Class CalcRegRlf2Cut
 
         ' The intermediate pipe starts from the regulator outlet pressure P_OUT and yields V_OUT2.
         If (N_COMP2 <> 0) Then
-            FNCT_PIPECALC.Calc_Pipe(INDX1, "P2", PIDX1, TIDX1, EFF_INT1, CIDX1, S_DOWN, P_OUT, V_OUT2,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT1, "P2", D_INT1, L_INT1, EFF_INT1, R_INT1, S_DOWN, P_OUT, V_OUT2,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             V_OUT2 = P_OUT
@@ -536,7 +536,7 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP3 <> 0) Then
             ' The second stage supply pipe continues from the first intermediate outlet V_OUT2; an
             ' empty section leaves V_SUP2 equal to V_OUT2.
-            FNCT_PIPECALC.Calc_Pipe(INDX1, "P2", PIDX2, TIDX2, EFF_INT1, CIDX2, S_DOWN, V_OUT2, V_SUP2,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT1, "P2", D_SUP2, L_SUP2, EFF_INT1, R_SUP2, S_DOWN, V_OUT2, V_SUP2,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             V_SUP2 = V_OUT2
@@ -565,14 +565,14 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP4 <> 0) Then
             ' The second stage intermediate and outlet pipes carry the chain on from P_OUT2 to
             ' P_DOWN, the pressure delivered downstream.
-            FNCT_PIPECALC.Calc_Pipe(INDX2, "P2", PIDX3, TIDX3, EFF_INT2, CIDX3, S_DOWN, P_OUT2, V_INT2,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT2, "P2", D_INT2, L_INT2, EFF_INT2, R_INT2, S_DOWN, P_OUT2, V_INT2,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             V_INT2 = P_OUT2
         End If
 
         If (N_COMP5 <> 0) Then
-            FNCT_PIPECALC.Calc_Pipe(INDX2, "P2", PIDX4, TIDX4, EFF_INT2, CIDX4, S_DOWN, V_INT2, P_DOWN,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT2, "P2", D_OUT, L_OUT, EFF_INT2, R_OUT, S_DOWN, V_INT2, P_DOWN,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             P_DOWN = V_INT2
@@ -585,17 +585,17 @@ Partial Friend Class CalcRegRlf2Cut
         VEL_FACT = FNCT_CALCFACT.Calc_Fact("VELUS", TEMP_STR)
 
         '********************************************************************************
-        If (PIDX <> 0) Then
-            ' The velocity is worked out from the flow, the pipe data index and the section's
-            ' absolute outlet pressure; a zero PIDX, as with an empty list, skips the call and
+        If (D_SUP1 <> 0) Then
+            ' The velocity is worked out from the flow, the pipe diameter and the section's
+            ' absolute outlet pressure; a zero D_SUP1, as with an empty list, skips the call and
             ' shows zero.
-            V_OUTS = FNCT_CALC.Calc_Velocity(S_DOWN, PIDX, PB, V_OUT1 + PATM, T_SUP, TB, ZF, ZF_CALC)
+            V_OUTS = FNCT_CALC.Calc_Velocity(S_DOWN, D_SUP1, PB, V_OUT1 + PATM, T_SUP, TB, ZF, ZF_CALC)
         Else
             V_OUTS = 0
         End If
 
-        If (PIDX1 <> 0) Then
-            V_INTS = FNCT_CALC.Calc_Velocity(S_DOWN, PIDX1, PB, V_OUT2 + PATM, T_SUP, TB, ZF, ZF_CALC)
+        If (D_INT1 <> 0) Then
+            V_INTS = FNCT_CALC.Calc_Velocity(S_DOWN, D_INT1, PB, V_OUT2 + PATM, T_SUP, TB, ZF, ZF_CALC)
         Else
             V_INTS = 0
         End If
@@ -604,22 +604,22 @@ Partial Friend Class CalcRegRlf2Cut
         ' velocity is zero.
         V_STKS = 0
 
-        If (PIDX2 <> 0) Then
-            V_SUPD = FNCT_CALC.Calc_Velocity(S_DOWN, PIDX2, PB, V_SUP2 + PATM, T_SUP, TB, ZF, ZF_CALC)
+        If (D_SUP2 <> 0) Then
+            V_SUPD = FNCT_CALC.Calc_Velocity(S_DOWN, D_SUP2, PB, V_SUP2 + PATM, T_SUP, TB, ZF, ZF_CALC)
         Else
             V_SUPD = 0
         End If
 
-        If (PIDX3 <> 0) Then
-            V_INTD = FNCT_CALC.Calc_Velocity(S_DOWN, PIDX3, PB, V_INT2 + PATM, T_SUP, TB, ZF, ZF_CALC)
+        If (D_INT2 <> 0) Then
+            V_INTD = FNCT_CALC.Calc_Velocity(S_DOWN, D_INT2, PB, V_INT2 + PATM, T_SUP, TB, ZF, ZF_CALC)
         Else
             V_INTD = 0
         End If
 
         V_STKD = 0
 
-        If (PIDX4 <> 0) Then
-            V_DOWN = FNCT_CALC.Calc_Velocity(S_DOWN, PIDX4, PB, P_DOWN + PATM, T_SUP, TB, ZF, ZF_CALC)
+        If (D_OUT <> 0) Then
+            V_DOWN = FNCT_CALC.Calc_Velocity(S_DOWN, D_OUT, PB, P_DOWN + PATM, T_SUP, TB, ZF, ZF_CALC)
         Else
             V_DOWN = 0
         End If
