@@ -16,28 +16,28 @@ Partial Class CalcRegRlf2Cut
     ''' </summary>
     Private Function Calc_UpFail_DnNorm(ByRef ALLOW_EMPTY As Short) As Short
 
-        Dim W1 As Single
+        Dim D1 As Single
         Dim L1 As Single
-        Dim Sup_Volt As Single
-        Dim W2 As Single
+        Dim Sup_Rough As Single
+        Dim D2 As Single
         Dim L2 As Single
-        Dim Int_Volt As Single
-        Dim Stk_W As Single
+        Dim Int_Rough As Single
+        Dim Stk_D As Single
         Dim Stk_L As Single
-        Dim Stk_Volt As Single
-        Dim Sup2_W As Single
+        Dim Stk_Rough As Single
+        Dim Sup2_D As Single
         Dim Sup2_L As Single
-        Dim Dwn_Volt As Single
-        Dim Int2_W As Single
+        Dim Sup2_Rough As Single
+        Dim Int2_D As Single
         Dim Int2_L As Single
-        Dim Int2_Volt As Single
-        Dim Out_W As Single
+        Dim Int2_Rough As Single
+        Dim Out_D As Single
         Dim Out_L As Single
-        Dim Out_Volt As Single
+        Dim Out_Rough As Single
         Dim Hdr_L As Single
-        Dim Hdr_W As Single
+        Dim Hdr_D As Single
         Dim Lat_L As Single
-        Dim Lat_W As Single
+        Dim Lat_D As Single
         Dim err As Short
 
         Dim I As Long
@@ -156,7 +156,7 @@ Partial Class CalcRegRlf2Cut
         ' The item count is kept so later checks can tell an empty supply list, whose pressure
         ' then passes straight through, from a list whose summed values are invalid.
         Ck_Sup = CShort(COMP_SUP1.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_SUP1, Sup_EQN, W1, L1, Sup_Volt)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP1, Sup_EQN, D1, L1, Sup_Rough)
 
         ' Eff_Fact is read once from the supply efficiency unit list and is reused to scale the
         ' intermediate, stack and second-stage efficiency entries as well.
@@ -229,7 +229,7 @@ Partial Class CalcRegRlf2Cut
         ' Besides the totals for the intermediate piping, this call gives separate header and
         ' lateral width and length pairs; a zero length for either later skips that branch and
         ' passes its pressure straight through.
-        FNCT_COMP.Get_Comp_Values(COMP_INT1, Int_EQN, W2, L2, Int_Volt, Hdr_L, Hdr_W, Lat_L, Lat_W)
+        FNCT_COMP.Get_Comp_Values(COMP_INT1, Int_EQN, D2, L2, Int_Rough, Hdr_L, Hdr_D, Lat_L, Lat_D)
 
         ' Int1_MAOP is the intermediate pressure field converted with the first-stage regulator
         ' units; it feeds Calc_Max_RV after the search.
@@ -283,7 +283,7 @@ Partial Class CalcRegRlf2Cut
         Stk_EQN = CShort(I)
 
         Ck_Stk = CShort(COMP_STK1.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_STK1, Stk_EQN, Stk_W, Stk_L, Stk_Volt)
+        FNCT_COMP.Get_Comp_Values(COMP_STK1, Stk_EQN, Stk_D, Stk_L, Stk_Rough)
 
         ' RV_PIN is the pressure at the stack outlet, in relief valve units; the search works
         ' backwards from this point to the station inlet.
@@ -341,7 +341,7 @@ Partial Class CalcRegRlf2Cut
         ' Widths and lengths come from the component totals, so a nonempty list must sum to
         ' positive values before a pipe equation can use them.
         If Ck_Sup <> 0 Then
-            If W1 <= 0 Or L1 <= 0 Then
+            If D1 <= 0 Or L1 <= 0 Then
                 Call MsgBox("Unacceptable First Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_SUP
@@ -380,7 +380,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If Ck_Int <> 0 Then
-            If W2 <= 0 Or L2 <= 0 Then
+            If D2 <= 0 Or L2 <= 0 Then
                 Call MsgBox("Unacceptable First Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_INT
@@ -405,7 +405,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If Ck_Stk <> 0 Then
-            If Stk_W <= 0 Or Stk_L <= 0 Then
+            If Stk_D <= 0 Or Stk_L <= 0 Then
                 Call MsgBox("Unacceptable First Stage Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_STK
@@ -493,7 +493,7 @@ Partial Class CalcRegRlf2Cut
         Ck_Pout = CShort(COMP_SUP2.Items.Count)
         ' The second-stage supply list is read now but is validated later, after the regulator and
         ' relief count checks.
-        FNCT_COMP.Get_Comp_Values(COMP_SUP2, Int_EQN, Sup2_W, Sup2_L, Dwn_Volt)
+        FNCT_COMP.Get_Comp_Values(COMP_SUP2, Int_EQN, Sup2_D, Sup2_L, Sup2_Rough)
 
         '	Check Reg 2 Size/Type.
 
@@ -519,7 +519,7 @@ Partial Class CalcRegRlf2Cut
         Int2_EQN = CShort(I)
 
         Ck_Int2 = CShort(COMP_INT2.Items.Count)
-        FNCT_COMP.Get_Comp_Values(COMP_INT2, Int2_EQN, Int2_W, Int2_L, Int2_Volt)
+        FNCT_COMP.Get_Comp_Values(COMP_INT2, Int2_EQN, Int2_D, Int2_L, Int2_Rough)
 
         Rlf2_UNITS = UNIT_LST_PUS_RLF2.Text
         Rlf2_Fact = FNCT_CALCFACT.Calc_Fact("PUS", Rlf2_UNITS)
@@ -531,7 +531,7 @@ Partial Class CalcRegRlf2Cut
 
         '	Check The Outlet Piping Data.
 
-        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, Int2_EQN, Out_W, Out_L, Out_Volt)
+        FNCT_COMP.Get_Comp_Values(COMP_OUTLET, Int2_EQN, Out_D, Out_L, Out_Rough)
 
         ' MinQ is the flow the downstream system keeps drawing; it sets the lower bound of the
         ' search and is the only flow carried by the second stage.
@@ -562,7 +562,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If Ck_Pout <> 0 Then
-            If Sup2_W <= 0 Or Sup2_L <= 0 Then
+            If Sup2_D <= 0 Or Sup2_L <= 0 Then
                 Call MsgBox("Unacceptable Second Stage Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_SUP
@@ -587,7 +587,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If Ck_Int2 <> 0 Then
-            If Int2_W <= 0 Or Int2_L <= 0 Then
+            If Int2_D <= 0 Or Int2_L <= 0 Then
                 Call MsgBox("Unacceptable Second Stage Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_2ND
                 TB_BOTTOM2.SelectedIndex = TB_INT
@@ -623,7 +623,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If Ck_Out <> 0 Then
-            If Out_W <= 0 Or Out_L <= 0 Then
+            If Out_D <= 0 Or Out_L <= 0 Then
                 Call MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_OUT
 
@@ -736,7 +736,7 @@ Partial Class CalcRegRlf2Cut
                         ' pressure RV_PIN to the pressure MIP at the relief valve outlet, for one
                         ' valve's flow.
                         Call FNCT_PIPECALC.Calc_Pipe(Stk_EQN, "P1",
-                                            Stk_W, Stk_L, Stk_Pout, Stk_Volt, MBP, MIP, RV_PIN,
+                                            Stk_D, Stk_L, Stk_Pout, Stk_Rough, MBP, MIP, RV_PIN,
                                             Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                     Else
                         MIP = RV_PIN
@@ -776,7 +776,7 @@ Partial Class CalcRegRlf2Cut
 
                         If Lat_L <> 0 Then
                             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                                Lat_W, Lat_L, PD_vdot, Int_Volt, MBP, D_LI, D_L,
+                                                Lat_D, Lat_L, PD_vdot, Int_Rough, MBP, D_LI, D_L,
                                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                         Else
                             D_LI = D_L
@@ -784,14 +784,14 @@ Partial Class CalcRegRlf2Cut
 
                         If Hdr_L <> 0 Then
                             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                                Hdr_W, Hdr_L, PD_vdot, Int_Volt, MBP * RV_No, D_LD, D_LI,
+                                                Hdr_D, Hdr_L, PD_vdot, Int_Rough, MBP * RV_No, D_LD, D_LI,
                                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                         Else
                             D_LD = D_LI
                         End If
 
                         Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                                   W2, L2, PD_vdot, Int_Volt, Reg1_Set_P, Reg1_Pout, D_LD,
+                                                   D2, L2, PD_vdot, Int_Rough, Reg1_Set_P, Reg1_Pout, D_LD,
                                                    Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
 
                     Else
@@ -825,7 +825,7 @@ Partial Class CalcRegRlf2Cut
                     ' pressure this trial flow would need.
                     If Ck_Sup <> 0 Then
                         Call FNCT_PIPECALC.Calc_Pipe(Sup_EQN, "P1",
-                                                   W1, L1, Sup_vdot, Sup_Volt, Reg1_Set_P, Sup_InP, Reg1_InP,
+                                                   D1, L1, Sup_vdot, Sup_Rough, Reg1_Set_P, Sup_InP, Reg1_InP,
                                                    Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                     Else
                         Sup_InP = Reg1_InP
@@ -895,7 +895,7 @@ Success_out:
         ' outlet pressure RV_PIN.
         If Ck_Stk <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Stk_EQN, "P1",
-                Stk_W, Stk_L, Stk_Pout, Stk_Volt, MBP, MIP, StkOUT_MaxP,
+                Stk_D, Stk_L, Stk_Pout, Stk_Rough, MBP, MIP, StkOUT_MaxP,
                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             MIP = StkOUT_MaxP
@@ -910,7 +910,7 @@ Success_out:
             If Ck_Int <> 0 Then
                 If Lat_L <> 0 Then
                     Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                        Lat_W, Lat_L, PD_vdot, Int_Volt, MBP, D_LI, D_L,
+                                        Lat_D, Lat_L, PD_vdot, Int_Rough, MBP, D_LI, D_L,
                                         Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                 Else
                     D_LI = D_L
@@ -918,14 +918,14 @@ Success_out:
 
                 If Hdr_L <> 0 Then
                     Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                        Hdr_W, Hdr_L, PD_vdot, Int_Volt, MBP * RV_No, D_LD, D_LI,
+                                        Hdr_D, Hdr_L, PD_vdot, Int_Rough, MBP * RV_No, D_LD, D_LI,
                                         Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                 Else
                     D_LD = D_LI
                 End If
 
                 Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                        W2, L2, PD_vdot, Int_Volt, Reg1_Set_P, Reg1_Pout, D_LD,
+                                        D2, L2, PD_vdot, Int_Rough, Reg1_Set_P, Reg1_Pout, D_LD,
                                         Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
 
             Else
@@ -938,7 +938,7 @@ Success_out:
         ' RV_Q is assigned nowhere else in this method, so the relief capacity shown at DAT_RLFV1
         ' depends on this call.
         Call Calc_Max_RV(Int1_MAOP, PATM, RV_IDX, RV_KLF, RV_POUT, Min_P_Rlf, RV_Q, RV_PIN, Reg1_IN_TEMP,
-                         sg, cpcv, ZF, Stk_EQN, Stk_W, Stk_L, Stk_Pout, Stk_Volt, Elev_LUS)
+                         sg, cpcv, ZF, Stk_EQN, Stk_D, Stk_L, Stk_Pout, Stk_Rough, Elev_LUS)
 
         '	Calculate The Downstream Pressures And Check The Maximum Values.
 
@@ -947,7 +947,7 @@ Success_out:
             ' pressure to the downstream pressure, for the minimum flow only. It starts at the
             ' header outlet pressure D_LD.
             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P2",
-                                Sup2_W, Sup2_L, PD_vdot, Dwn_Volt, MinQ, D_LD, Reg2_Pin,
+                                Sup2_D, Sup2_L, PD_vdot, Sup2_Rough, MinQ, D_LD, Reg2_Pin,
                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Reg2_Pin = D_LD
@@ -970,7 +970,7 @@ Success_out:
 
         If Ck_Int2 <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Int2_EQN, "P2",
-                                Int2_W, Int2_L, PU2_vdot, Int2_Volt, MinQ, Reg2_Pout, Int2_Pout,
+                                Int2_D, Int2_L, PU2_vdot, Int2_Rough, MinQ, Reg2_Pout, Int2_Pout,
                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Int2_Pout = Reg2_Pout
@@ -978,7 +978,7 @@ Success_out:
 
         If Ck_Out <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Int2_EQN, "P2",
-                                Out_W, Out_L, PU2_vdot, Out_Volt, MinQ, Int2_Pout, Dwn_POut,
+                                Out_D, Out_L, PU2_vdot, Out_Rough, MinQ, Int2_Pout, Dwn_POut,
                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Dwn_POut = Int2_Pout
@@ -990,10 +990,10 @@ Success_out:
         ' cin_vel converts internal velocities to the chosen display units, and every velocity
         ' shown is divided by it.
         cin_vel = FNCT_CALCFACT.Calc_Fact("VELUS", vel_units)
-        If W1 <> 0 Then
+        If D1 <> 0 Then
             ' Supply velocity is evaluated at the absolute pressure at the regulator inlet, the
             ' outlet end of the supply run.
-            vel1 = FNCT_CALC.Calc_Velocity(Reg1_Set_P, W1,
+            vel1 = FNCT_CALC.Calc_Velocity(Reg1_Set_P, D1,
                                              pb, Reg1_InP + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         Else
             vel1 = 0
@@ -1001,56 +1001,56 @@ Success_out:
 
         ' The intermediate main, header and lateral are all evaluated at the relief inlet pressure
         ' D_L, and the largest of the three is shown as the intermediate velocity.
-        If W2 <> 0 Then
-            vel2 = FNCT_CALC.Calc_Velocity(Reg1_Set_P, W2, pb,
+        If D2 <> 0 Then
+            vel2 = FNCT_CALC.Calc_Velocity(Reg1_Set_P, D2, pb,
                                              D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         Else
             vel2 = 0
         End If
 
-        If Hdr_W <> 0 Then
+        If Hdr_D <> 0 Then
             Rlf_vel = FNCT_CALC.Calc_Velocity(
-                MBP * RV_No, Hdr_W, pb, D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MBP * RV_No, Hdr_D, pb, D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         End If
 
         ' Rlf_vel starts at 0, so a zero header width leaves the header out of this comparison.
         If Rlf_vel > vel2 Then vel2 = Rlf_vel
 
-        If Lat_W <> 0 Then
-            Rlf_vel = FNCT_CALC.Calc_Velocity(MBP, Lat_W,
+        If Lat_D <> 0 Then
+            Rlf_vel = FNCT_CALC.Calc_Velocity(MBP, Lat_D,
                                              pb, D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         End If
 
         If Rlf_vel > vel2 Then vel2 = Rlf_vel
 
         ' Stack velocity uses one valve's flow at the stack outlet pressure.
-        If Stk_W <> 0 Then
-            Stk_vel = FNCT_CALC.Calc_Velocity(MBP, Stk_W,
+        If Stk_D <> 0 Then
+            Stk_vel = FNCT_CALC.Calc_Velocity(MBP, Stk_D,
                                              pb, RV_PIN + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         Else
             Stk_vel = 0
         End If
 
-        If Sup2_W <> 0 Then
+        If Sup2_D <> 0 Then
             Sup2_vel = FNCT_CALC.Calc_Velocity(
-                MinQ, Sup2_W, pb, Reg2_Pin + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MinQ, Sup2_D, pb, Reg2_Pin + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         Else
             Sup2_vel = 0
         End If
 
 
-        If Int2_W <> 0 Then
+        If Int2_D <> 0 Then
             Int2_vel = FNCT_CALC.Calc_Velocity(
-                MinQ, Int2_W, pb, Int2_Pout + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MinQ, Int2_D, pb, Int2_Pout + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         Else
             Int2_vel = 0
         End If
 
         ' No flow passes the second relief valve, so its stack velocity is set to 0.
         Stk2_vel = 0
-        If Out_W <> 0 Then
+        If Out_D <> 0 Then
             Out_vel = FNCT_CALC.Calc_Velocity(
-                MinQ, Out_W, pb, Dwn_POut + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MinQ, Out_D, pb, Dwn_POut + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
         Else
             Out_vel = 0
         End If
