@@ -25,17 +25,17 @@ Partial Friend Class CalcRegRlf2Cut
         Dim P_Reg1_In As Single 'First Stage Regulator Inlet Pressure
         Dim P_INT1_Out As Single 'First Stage Intermediate Piping Outlet Pressure
         Dim Q_RLF As Double 'Flow Rate Per Relief Valve
-        Dim F_SUP1 As Single 'First Stage Supply Piping Factor
+        Dim R_SUP1 As Single 'First Stage Supply Piping Roughness
         Dim D_SUP2 As Single, D_INT2 As Single, D_STK2 As Single 'Second Stage Piping Diameters
         Dim L_SUP2 As Single, L_INT2 As Single, L_STK2 As Single 'Second Stage Piping Lengths
         Dim P_Reg2_In As Single 'Second Stage Regulator Inlet Pressure
         Dim P_Reg2_Out As Single 'Second Stage Regulator Outlet Pressure
         Dim P_INT2_Out As Single 'Second Stage Intermediate Piping Outlet Pressure
         Dim P_RLF_Out As Single 'Relief Valve Outlet Pressure
-        Dim F_SUP2 As Single, F_INT2 As Single, F_STK2 As Single 'Second Stage Piping Factors
+        Dim R_SUP2 As Single, R_INT2 As Single, R_STK2 As Single 'Second Stage Piping Roughnesses
         Dim P_STK2_Exit As Single 'Second Stage Stack Outlet Pressure For Display
-        Dim D_INT1 As Single, L_INT1 As Single, F_INT1 As Single 'First Stage Intermediate Piping Values
-        Dim D_OUT As Single, L_OUT As Single, F_OUT As Single 'Outlet Piping Values
+        Dim D_INT1 As Single, L_INT1 As Single, R_INT1 As Single 'First Stage Intermediate Piping Values
+        Dim D_OUT As Single, L_OUT As Single, R_OUT As Single 'Outlet Piping Values
         Dim P_Down_Out As Single 'Downstream Outlet Pressure
         Dim Q_RLF_Max As Double 'Relief Valve Maximum Capacity
         Dim Pop_Flag As Short 'Relief Valve Popping Flag
@@ -114,10 +114,10 @@ Partial Friend Class CalcRegRlf2Cut
         ' The item count decides later whether this pipe run is calculated or treated as a
         ' zero-loss pass-through.
         NoComps_SUP1 = COMP_SUP1.Items.Count
-        ' Fills diameter, length and factor from the component list; the four trailing zeros are
+        ' Fills diameter, length and roughness from the component list; the four trailing zeros are
         ' used only for the second stage intermediate run, which also returns header and branch
         ' geometry.
-        Get_Comp_Values(COMP_SUP1, Eqn_SUP1, D_SUP1, L_SUP1, F_SUP1, 0, 0, 0, 0)
+        Get_Comp_Values(COMP_SUP1, Eqn_SUP1, D_SUP1, L_SUP1, R_SUP1, 0, 0, 0, 0)
         'Calculate The Efficiency Conversion Factor
         CF_Eff = Calc_Fact("EUS", UNIT_LST_EUS_SUP1.Text, 0)
         ' Every efficiency entry on the form is scaled by this single factor taken from the supply
@@ -176,7 +176,7 @@ Partial Friend Class CalcRegRlf2Cut
         NoComps_INT1 = COMP_INT1.Items.Count
         ' Intermediate runs use their own equation choice, which is also reused for the second
         ' stage supply piping below.
-        Get_Comp_Values(COMP_INT1, Eqn_INT1, D_INT1, L_INT1, F_INT1, 0, 0, 0, 0)
+        Get_Comp_Values(COMP_INT1, Eqn_INT1, D_INT1, L_INT1, R_INT1, 0, 0, 0, 0)
         'Get The First Stage Relief Valve Pressure Unit
         Units_RLF1 = UNIT_LST_PUS_RLF1.Text
         'Get The First Stage Stack Outlet Pressure
@@ -269,7 +269,7 @@ Partial Friend Class CalcRegRlf2Cut
         NoComps_SUP2 = COMP_SUP2.Items.Count
         ' Second stage supply piping is read with the first stage intermediate equation, and it is
         ' later calculated with that equation and efficiency.
-        Get_Comp_Values(COMP_SUP2, Eqn_INT1, D_SUP2, L_SUP2, F_SUP2, 0, 0, 0, 0)
+        Get_Comp_Values(COMP_SUP2, Eqn_INT1, D_SUP2, L_SUP2, R_SUP2, 0, 0, 0, 0)
         'Get The Second Stage Regulator
         Reg2_Idx = Find_Prop_IDX(1, DAT_LST_REG2.Text)
         If Reg2_Idx = 0 Then
@@ -294,7 +294,7 @@ Partial Friend Class CalcRegRlf2Cut
         NoComps_INT2 = COMP_INT2.Items.Count
         ' Besides the main run totals, this call returns separate header and branch lengths and
         ' diameters, used to split the relief flow path.
-        Get_Comp_Values(COMP_INT2, Eqn_INT2, D_INT2, L_INT2, F_INT2, L_Hdr_INT2, D_Hdr_INT2, L_Br_INT2, D_Br_INT2)
+        Get_Comp_Values(COMP_INT2, Eqn_INT2, D_INT2, L_INT2, R_INT2, L_Hdr_INT2, D_Hdr_INT2, L_Br_INT2, D_Br_INT2)
         'Get The Second Stage Intermediate MAOP
         MAOP_INT2 = CVal(DAT_INT2.Text) * CF_Reg2
         'Get The Second Stage Relief Valve
@@ -337,14 +337,14 @@ Partial Friend Class CalcRegRlf2Cut
         'Get The Stack Piping Equation & Components
         Eqn_STK = Get_List_Itemdata(DAT_LST_EQN_STK1)
         NoComps_STK2 = COMP_STK2.Items.Count
-        Get_Comp_Values(COMP_STK2, Eqn_STK, D_STK2, L_STK2, F_STK2, 0, 0, 0, 0)
+        Get_Comp_Values(COMP_STK2, Eqn_STK, D_STK2, L_STK2, R_STK2, 0, 0, 0, 0)
         'Get The Stack Outlet Pressure
         P_STK2_Out = CVal(DAT_QOUTP_STK2.Text) * CF_RLF2
         'Get The Outlet Piping Components
         NoComps_OUTLET = COMP_OUTLET.Items.Count
         ' Outlet piping is calculated with the second stage intermediate equation and efficiency,
         ' so it has no equation choice of its own.
-        Get_Comp_Values(COMP_OUTLET, Eqn_INT2, D_OUT, L_OUT, F_OUT, 0, 0, 0, 0)
+        Get_Comp_Values(COMP_OUTLET, Eqn_INT2, D_OUT, L_OUT, R_OUT, 0, 0, 0, 0)
         'Get The Minimum Downstream Flow Rate
         Q_Down = CVal(DAT_MINQ_DOWN.Text) * CF_Flow
         'Verify Stack Outlet Pressure
@@ -463,7 +463,7 @@ Partial Friend Class CalcRegRlf2Cut
                         ' Pipe calls name the unknown pressure: P2 solves the outlet from the
                         ' inlet, and P1 solves the inlet from the outlet, with both in the
                         ' argument order inlet then outlet.
-                        Calc_Pipe(Eqn_SUP1, "P2", D_SUP1, L_SUP1, Eff_SUP1, F_SUP1, Q_Trial, P_Supply, P_Reg1_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(Eqn_SUP1, "P2", D_SUP1, L_SUP1, Eff_SUP1, R_SUP1, Q_Trial, P_Supply, P_Reg1_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_Reg1_In = P_Supply
                     End If
@@ -486,7 +486,7 @@ Partial Friend Class CalcRegRlf2Cut
                     'Get The Relief Valve Outlet Pressure
                     P_STK2_Exit = P_STK2_Out
                     If NoComps_STK2 <> 0 Then
-                        Calc_Pipe(Eqn_STK, "P1", D_STK2, L_STK2, Eff_STK, F_STK2, Q_RLF, P_RLF_Out, P_STK2_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(Eqn_STK, "P1", D_STK2, L_STK2, Eff_STK, R_STK2, Q_RLF, P_RLF_Out, P_STK2_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_RLF_Out = P_STK2_Out
                     End If
@@ -508,20 +508,20 @@ Partial Friend Class CalcRegRlf2Cut
                         If L_Br_INT2 <> 0 Then
                             ' The branch carries one valve's flow back from the relief inlet; a
                             ' zero branch length passes the pressure through unchanged.
-                            Calc_Pipe(Eqn_INT2, "P1", D_Br_INT2, L_Br_INT2, Eff_INT2, F_INT2, Q_RLF, P_Br_In, P_RLF_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            Calc_Pipe(Eqn_INT2, "P1", D_Br_INT2, L_Br_INT2, Eff_INT2, R_INT2, Q_RLF, P_Br_In, P_RLF_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
                             P_Br_In = P_RLF_In
                         End If
                         If L_Hdr_INT2 <> 0 Then
                             ' The header carries all relief valves' flow, which excludes the
                             ' downstream demand.
-                            Calc_Pipe(Eqn_INT2, "P1", D_Hdr_INT2, L_Hdr_INT2, Eff_INT2, F_INT2, Q_RLF * RLF_Count, P_INT2_Out, P_Br_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            Calc_Pipe(Eqn_INT2, "P1", D_Hdr_INT2, L_Hdr_INT2, Eff_INT2, R_INT2, Q_RLF * RLF_Count, P_INT2_Out, P_Br_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
                             P_INT2_Out = P_Br_In
                         End If
                         ' The main intermediate run carries the full trial flow, relief plus
                         ' downstream, from the second regulator outlet.
-                        Calc_Pipe(Eqn_INT2, "P1", D_INT2, L_INT2, Eff_INT2, F_INT2, Q_Trial, P_Reg2_Out, P_INT2_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(Eqn_INT2, "P1", D_INT2, L_INT2, Eff_INT2, R_INT2, Q_Trial, P_Reg2_Out, P_INT2_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_Br_In = P_RLF_In
                         P_INT2_Out = P_Br_In
@@ -538,14 +538,14 @@ Partial Friend Class CalcRegRlf2Cut
                     If NoComps_SUP2 <> 0 Then
                         ' Second stage supply piping reuses the first stage intermediate equation
                         ' and efficiency.
-                        Calc_Pipe(Eqn_INT1, "P1", D_SUP2, L_SUP2, Eff_INT1, F_SUP2, Q_Trial, P_INT1_Out, P_Reg2_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(Eqn_INT1, "P1", D_SUP2, L_SUP2, Eff_INT1, R_SUP2, Q_Trial, P_INT1_Out, P_Reg2_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_INT1_Out = P_Reg2_In
                     End If 'NoComps_SUP2<>0
                     If P_INT1_Out > P_Reg1_Out Then Iter_Stat = -1 : Exit For
                     'Get The First Stage Intermediate Piping Inlet Pressure
                     If NoComps_INT1 <> 0 Then
-                        Calc_Pipe(Eqn_INT1, "P1", D_INT1, L_INT1, Eff_INT1, F_INT1, Q_Trial, P_INT1_In, P_INT1_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(Eqn_INT1, "P1", D_INT1, L_INT1, Eff_INT1, R_INT1, Q_Trial, P_INT1_In, P_INT1_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_INT1_In = P_INT1_Out
                     End If 'NoComps_INT1<>0
@@ -595,19 +595,19 @@ Partial Friend Class CalcRegRlf2Cut
             Pop_Flag = 1
             If NoComps_INT2 <> 0 Then
                 If L_Br_INT2 <> 0 Then
-                    Calc_Pipe(Eqn_INT2, "P1", D_Br_INT2, L_Br_INT2, Eff_INT2, F_INT2, Q_RLF, P_Br_In, P_RLF_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Calc_Pipe(Eqn_INT2, "P1", D_Br_INT2, L_Br_INT2, Eff_INT2, R_INT2, Q_RLF, P_Br_In, P_RLF_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P_Br_In = P_RLF_In
                 End If
                 If L_Hdr_INT2 <> 0 Then
-                    Calc_Pipe(Eqn_INT2, "P1", D_Hdr_INT2, L_Hdr_INT2, Eff_INT2, F_INT2, Q_RLF * RLF_Count, P_INT2_Out, P_Br_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Calc_Pipe(Eqn_INT2, "P1", D_Hdr_INT2, L_Hdr_INT2, Eff_INT2, R_INT2, Q_RLF * RLF_Count, P_INT2_Out, P_Br_In, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     P_INT2_Out = P_Br_In
                 End If
                 ' After popping, the main intermediate run is recalculated for the relief flow
                 ' plus the minimum downstream flow, giving the second regulator outlet at the
                 ' popping point.
-                Calc_Pipe(Eqn_INT2, "P1", D_INT2, L_INT2, Eff_INT2, F_INT2, Q_RLF * RLF_Count + Q_Down, P_Reg2_Out, P_INT2_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                Calc_Pipe(Eqn_INT2, "P1", D_INT2, L_INT2, Eff_INT2, R_INT2, Q_RLF * RLF_Count + Q_Down, P_Reg2_Out, P_INT2_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             Else
                 P_Br_In = P_RLF_In
                 P_INT2_Out = P_Br_In
@@ -615,12 +615,12 @@ Partial Friend Class CalcRegRlf2Cut
             End If 'NoComps_INT2<>0
         End If
         'Get The Relief Valve Maximum Capacity
-        Calc_Max_RV(MAOP_INT2, PATM, RLF_Idx, RLF_Fact, P_RLF_Set, P_RLF_MinDP, Q_RLF_Max, P_STK2_Out, Temp_Abs, sg, cpcv, ZF, Eqn_STK, D_STK2, L_STK2, Eff_STK, F_STK2, Elev_Base)
+        Calc_Max_RV(MAOP_INT2, PATM, RLF_Idx, RLF_Fact, P_RLF_Set, P_RLF_MinDP, Q_RLF_Max, P_STK2_Out, Temp_Abs, sg, cpcv, ZF, Eqn_STK, D_STK2, L_STK2, Eff_STK, R_STK2, Elev_Base)
         'Get The Downstream Outlet Pressure
         If NoComps_OUTLET <> 0 Then
             ' Downstream outlet pressure is found forward from the intermediate outlet at the
             ' minimum downstream flow only, since relief flow leaves before this piping.
-            Calc_Pipe(Eqn_INT2, "P2", D_OUT, L_OUT, Eff_INT2, F_OUT, Q_Down, P_INT2_Out, P_Down_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+            Calc_Pipe(Eqn_INT2, "P2", D_OUT, L_OUT, Eff_INT2, R_OUT, Q_Down, P_INT2_Out, P_Down_Out, Elev_Base, Elev_Base, pb, tb, Temp_Abs, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
         Else
             P_Down_Out = P_INT2_Out
         End If
