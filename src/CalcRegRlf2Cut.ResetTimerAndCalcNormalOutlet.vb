@@ -60,8 +60,8 @@ Partial Class CalcRegRlf2Cut
         Dim MAXC As Single
         Dim Q As Single
         Dim DP12 As Single
-        Dim DPI As Single
-        Dim OP2 As Single
+        Dim DCOMP As Single
+        Dim LCOMP As Single
         Dim RCOMP As Single
         Dim MAXV As Single
         Dim UNIT_QUS As Single
@@ -74,7 +74,7 @@ Partial Class CalcRegRlf2Cut
         ' value into the selected unit.
         RVAL = Calc_Fact("PUS", UNIT_STR, 0)
         CMP_CNT = COMP_OUTLET.Items.Count
-        Call Get_Comp_Values(COMP_OUTLET, EQ_812, DPI, OP2, RCOMP, 0, 0, 0, 0)
+        Call Get_Comp_Values(COMP_OUTLET, EQ_812, DCOMP, LCOMP, RCOMP, 0, 0, 0, 0)
         Q_STR = UNIT_LST_QUS.Text
 
 
@@ -97,7 +97,7 @@ Partial Class CalcRegRlf2Cut
         End If
 
         If CMP_CNT <> 0 Then
-            If DPI <= 0.0# Or OP2 <= 0.0# Then
+            If DCOMP <= 0.0# Or LCOMP <= 0.0# Then
                 MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_OUT
                 COMP_OUTLET.Focus()
@@ -114,7 +114,7 @@ Partial Class CalcRegRlf2Cut
         ' outlet pressure DP12.
         If Calc_Pipe(EQ_812, "P2", D_812, L_812, E_812, R_812, DOWN_Q, P8, Q, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) = 0 Then
             If CMP_CNT <> 0 Then
-                If Calc_Pipe(EQ_812, "P2", DPI, OP2, E_812, RCOMP, DOWN_Q, Q, DP12, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                If Calc_Pipe(EQ_812, "P2", DCOMP, LCOMP, E_812, RCOMP, DOWN_Q, Q, DP12, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                     MsgBox("Error Calculating Outlet Piping Values.", MsgBoxStyle.Critical, "LantaNia Error...")
                     Calc_Normal_Outlet = -4
                     GoTo EXIT_CALC
@@ -128,9 +128,9 @@ Partial Class CalcRegRlf2Cut
             VEL_STR = UNIT_LST_VELUS.Text
             UNIT_VELUS = Calc_Fact("VELUS", VEL_STR, 0)
             ' The velocity uses absolute pressure, which is why PATM is added to DP12. A zero
-            ' DPI skips the call and reports zero.
-            If DPI <> 0.0# Then
-                MAXV = Calc_Velocity(DOWN_Q, DPI, pb, DP12 + PATM, TF, tb, ZF, UNIT_FACT, 0)
+            ' DCOMP skips the call and reports zero.
+            If DCOMP <> 0.0# Then
+                MAXV = Calc_Velocity(DOWN_Q, DCOMP, pb, DP12 + PATM, TF, tb, ZF, UNIT_FACT, 0)
             Else
                 MAXV = 0.0#
             End If
