@@ -30,7 +30,7 @@ Partial Friend Class CalcRegRlf
         ' final pass after the bracket is narrower than Q_TOL.
         Dim VEL_X, TX, DQX, QX, Q_RLF, Q_TOT As Double
         Dim JNC, ITER, RD, INC, RC, RT, RV, STATUS As Short
-        Dim COMP_SUP, COMP_INTM, COMP_STK, COMP_DN As Short
+        Dim EQ_CODE_SUP, EQ_CODE_INT, EQ_CODE_STK, EQ_CODE_DN As Short
         Dim COMP_DIS_SUP, COMP_DIS_INT, COMP_DIS_STK, COMP_DIS_DN As Short
         ' VEL_CHK and NO_WARN are copied from PREF(1) and PREF(12). INT_CTRL records which end of
         ' the intermediate piping the relief search holds at its allowable pressure.
@@ -47,10 +47,10 @@ Partial Friend Class CalcRegRlf
         ' The list's item data code selects how Get_Comp_Values reads the supply components into
         ' DIN_SUP, L_SUP and K_SUP. The item count is kept separately so that an empty section can
         ' be warned about and bypassed below.
-        COMP_SUP = Get_List_Itemdata(DAT_LST_EQ_SUP)
+        EQ_CODE_SUP = Get_List_Itemdata(DAT_LST_EQ_SUP)
         COMP_DIS_SUP = COMP_SUPPLY.Items.Count
 
-        Call Get_Comp_Values(COMP_SUPPLY, COMP_SUP, DIN_SUP, L_SUP, K_SUP, 0, 0, 0, 0)
+        Call Get_Comp_Values(COMP_SUPPLY, EQ_CODE_SUP, DIN_SUP, L_SUP, K_SUP, 0, 0, 0, 0)
 
         ' One efficiency unit factor is applied to the supply, intermediate and stack efficiencies
         ' alike.
@@ -105,7 +105,7 @@ Partial Friend Class CalcRegRlf
         '******************************************************************************************
         'Intermediate piping.
         '******************************************************************************************
-        COMP_INTM = Get_List_Itemdata(DAT_LST_EQ_INT)
+        EQ_CODE_INT = Get_List_Itemdata(DAT_LST_EQ_INT)
 
         EFF_INT = CVal(DAT_EFF_INT.Text) * CF_EFF
 
@@ -119,7 +119,7 @@ Partial Friend Class CalcRegRlf
         ' The intermediate read also fills L34/D34, used below for the section from the
         ' intermediate pipe to the tee, and L_RV/D_RV, used for the lateral that carries one
         ' valve's flow from the tee to its relief valve.
-        Call Get_Comp_Values(COMP_INT, COMP_INTM, DIN_INT, L_INT, K_INT, L34, D34, L_RV, D_RV)
+        Call Get_Comp_Values(COMP_INT, EQ_CODE_INT, DIN_INT, L_INT, K_INT, L34, D34, L_RV, D_RV)
 
         '******************************************************************************************
         'Find relief valve.
@@ -171,13 +171,13 @@ Partial Friend Class CalcRegRlf
         '*******************************************************************************************
         'Check stack piping
         '*******************************************************************************************
-        COMP_STK = Get_List_Itemdata(DAT_LST_EQ_STK)
+        EQ_CODE_STK = Get_List_Itemdata(DAT_LST_EQ_STK)
 
         EFF_STK = CVal(DAT_EFF_STK.Text) * CF_EFF
 
         COMP_DIS_STK = COMP_STACK.Items.Count
 
-        Call Get_Comp_Values(COMP_STACK, COMP_STK, DIN_STK, L_STK, K_STK, 0, 0, 0, 0)
+        Call Get_Comp_Values(COMP_STACK, EQ_CODE_STK, DIN_STK, L_STK, K_STK, 0, 0, 0, 0)
 
         '***********************************************************************************************
         'Vent pressure at the stack outlet.
@@ -187,11 +187,11 @@ Partial Friend Class CalcRegRlf
         '*******************************************************************************************
         ' Check outlet piping:
         '*******************************************************************************************
-        COMP_DN = COMP_INTM
+        EQ_CODE_DN = EQ_CODE_INT
 
         COMP_DIS_DN = COMP_OUT.Items.Count
 
-        Call Get_Comp_Values(COMP_OUT, COMP_DN, DIN_DN, L_DN, K_DN, 0, 0, 0, 0)
+        Call Get_Comp_Values(COMP_OUT, EQ_CODE_DN, DIN_DN, L_DN, K_DN, 0, 0, 0, 0)
 
         '*******************************************************************************************
         ' Check input data
@@ -418,7 +418,7 @@ Partial Friend Class CalcRegRlf
                         ' In the "P2" mode Calc_Pipe fills the downstream pressure argument from
                         ' the upstream one, here P2X from P1 at REG_Q. The "P1" mode used later
                         ' fills the upstream argument from the downstream one.
-                        Call Calc_Pipe(COMP_SUP, "P2", DIN_SUP, L_SUP, EFF_SUP, K_SUP, REG_Q, P1, P2X, Z_LEN, Z_LEN, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, _
+                        Call Calc_Pipe(EQ_CODE_SUP, "P2", DIN_SUP, L_SUP, EFF_SUP, K_SUP, REG_Q, P1, P2X, Z_LEN, Z_LEN, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, _
                                        ZF, 0, 0, 0, 0, 0, Nothing)
 
                         If VEL_CHK <> 0 Then
@@ -624,7 +624,7 @@ NEXT_REG_Q:
 
                             ' P3 is fixed at the intermediate allowable pressure, so P4 is derived
                             ' from it at the total relief flow.
-                            Call Calc_Pipe(COMP_INTM, "P2", DIN_INT, L_INT, EFF_INT, K_INT, Q_TOT, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
+                            Call Calc_Pipe(EQ_CODE_INT, "P2", DIN_INT, L_INT, EFF_INT, K_INT, Q_TOT, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
                                            ZF, 0, 0, 0, 0, 0, Nothing)
 
                             If VEL_CHK <> 0 Then
@@ -667,7 +667,7 @@ NEXT_REG_Q:
 
                             End If
 
-                            Call Calc_Pipe(COMP_INTM, "P1", DIN_INT, L_INT, EFF_INT, K_INT, Q_TOT, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
+                            Call Calc_Pipe(EQ_CODE_INT, "P1", DIN_INT, L_INT, EFF_INT, K_INT, Q_TOT, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
                                            ZF, 0, 0, 0, 0, 0, Nothing)
 
                         Else
@@ -698,7 +698,7 @@ NEXT_REG_Q:
                 If COMP_DIS_INT <> 0 Then
                     If Not (D34 = 0) Or Not (L34 = 0) Then
 
-                        Call Calc_Pipe(COMP_INTM, "P2", D34, L34, EFF_INT, K_INT, Q_TOT, P4, P_TEE, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
+                        Call Calc_Pipe(EQ_CODE_INT, "P2", D34, L34, EFF_INT, K_INT, Q_TOT, P4, P_TEE, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
                                        ZF, 0, 0, 0, 0, 0, Nothing)
 
                         If VEL_CHK <> 0 Then
@@ -716,7 +716,7 @@ NEXT_REG_Q:
 
                     If Not (D_RV = 0) And Not (L_RV = 0) Then
 
-                        Call Calc_Pipe(COMP_INTM, "P2", D_RV, L_RV, EFF_INT, K_INT, RLF_Q, P_TEE, P_RV, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
+                        Call Calc_Pipe(EQ_CODE_INT, "P2", D_RV, L_RV, EFF_INT, K_INT, RLF_Q, P_TEE, P_RV, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, _
                                        ZF, 0, 0, 0, 0, 0, Nothing)
 
                         If VEL_CHK <> 0 Then
@@ -803,7 +803,7 @@ NEXT_REG_Q:
 
                         ' Derives the stack inlet pressure P5X from the outlet pressure P6X at one
                         ' valve's flow.
-                        Call Calc_Pipe(COMP_STK, "P1", DIN_STK, L_STK, EFF_STK, K_STK, RLF_Q, P5X, P6X, Z_LEN, Z_LEN, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, _
+                        Call Calc_Pipe(EQ_CODE_STK, "P1", DIN_STK, L_STK, EFF_STK, K_STK, RLF_Q, P5X, P6X, Z_LEN, Z_LEN, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, _
                                        ZF, 0, 0, 0, 0, 0, Nothing)
 
                     Else
@@ -924,7 +924,7 @@ NEXT_RLF_Q:
 
                         If Not (DIN_SUP = 0) And Not (L_SUP = 0) Then
 
-                            Call Calc_Pipe(COMP_SUP, "P2", DIN_SUP, L_SUP, EFF_SUP, K_SUP, Q_IN, P1, P2, Z_LEN, Z_LEN, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, _
+                            Call Calc_Pipe(EQ_CODE_SUP, "P2", DIN_SUP, L_SUP, EFF_SUP, K_SUP, Q_IN, P1, P2, Z_LEN, Z_LEN, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, _
                                            ZF, 0, 0, 0, 0, 0, Nothing)
 
                             If VEL_CHK <> 0 Then
@@ -1016,7 +1016,7 @@ NEXT_RLF_Q:
                                     End If
                                 End If
 
-                                Call Calc_Pipe(COMP_STK, "P1", DIN_STK, L_STK, EFF_STK, K_STK, Q_STACK, P5, P6, Z_LEN, Z_LEN, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, _
+                                Call Calc_Pipe(EQ_CODE_STK, "P1", DIN_STK, L_STK, EFF_STK, K_STK, Q_STACK, P5, P6, Z_LEN, Z_LEN, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, _
                                                ZF, 0, 0, 0, 0, 0, Nothing)
 
                             Else
@@ -1087,7 +1087,7 @@ NEXT_RLF_Q:
 
                                 End If
 
-                                Call Calc_Pipe(COMP_INTM, "P1", D_RV, L_RV, EFF_INT, K_INT, Q_STACK, P_TEE, P_RV, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
+                                Call Calc_Pipe(EQ_CODE_INT, "P1", D_RV, L_RV, EFF_INT, K_INT, Q_STACK, P_TEE, P_RV, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
                                                PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                             Else
@@ -1107,7 +1107,7 @@ NEXT_RLF_Q:
 
                                 End If
 
-                                Call Calc_Pipe(COMP_INTM, "P1", D34, L34, EFF_INT, K_INT, Q_TOT, P4, P_TEE, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
+                                Call Calc_Pipe(EQ_CODE_INT, "P1", D34, L34, EFF_INT, K_INT, Q_TOT, P4, P_TEE, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
                                                PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                             Else
@@ -1127,7 +1127,7 @@ NEXT_RLF_Q:
 
                                 End If
 
-                                Call Calc_Pipe(COMP_INTM, "P1", DIN_INT, L_INT, EFF_INT, K_INT, Q_IN, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
+                                Call Calc_Pipe(EQ_CODE_INT, "P1", DIN_INT, L_INT, EFF_INT, K_INT, Q_IN, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
                                                PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                             Else
@@ -1239,7 +1239,7 @@ NEXT_REG_Q_MAX:
 
                             If Not (DIN_SUP = 0) And Not (L_SUP = 0) Then
 
-                                Call Calc_Pipe(COMP_SUP, "P2", DIN_SUP, L_SUP, EFF_SUP, K_SUP, Q_IN, P1, P2, Z_LEN, Z_LEN, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, _
+                                Call Calc_Pipe(EQ_CODE_SUP, "P2", DIN_SUP, L_SUP, EFF_SUP, K_SUP, Q_IN, P1, P2, Z_LEN, Z_LEN, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, _
                                                ZF, 0, 0, 0, 0, 0, Nothing)
 
                                 If VEL_CHK <> 0 Then
@@ -1312,7 +1312,7 @@ NEXT_REG_Q_MAX:
 
                                 End If
 
-                                Call Calc_Pipe(COMP_STK, "P1", DIN_STK, L_STK, EFF_STK, K_STK, Q_STACK, P5, P6, Z_LEN, Z_LEN, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, _
+                                Call Calc_Pipe(EQ_CODE_STK, "P1", DIN_STK, L_STK, EFF_STK, K_STK, Q_STACK, P5, P6, Z_LEN, Z_LEN, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, _
                                                ZF, 0, 0, 0, 0, 0, Nothing)
 
                             Else
@@ -1372,7 +1372,7 @@ NEXT_REG_Q_MAX:
 
                             If Not (D_RV = 0) And Not (L_RV = 0) Then
 
-                                Call Calc_Pipe(COMP_INTM, "P1", D_RV, L_RV, EFF_INT, K_INT, Q_STACK, P_TEE, P_RV, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
+                                Call Calc_Pipe(EQ_CODE_INT, "P1", D_RV, L_RV, EFF_INT, K_INT, Q_STACK, P_TEE, P_RV, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
                                                PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                 If VEL_CHK <> 0 Then
@@ -1391,7 +1391,7 @@ NEXT_REG_Q_MAX:
 
                             If Not (D34 = 0) Or Not (L34 = 0) Then
 
-                                Call Calc_Pipe(COMP_INTM, "P1", D34, L34, EFF_INT, K_INT, Q_TOT, P4, P_TEE, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
+                                Call Calc_Pipe(EQ_CODE_INT, "P1", D34, L34, EFF_INT, K_INT, Q_TOT, P4, P_TEE, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
                                                PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                 If VEL_CHK <> 0 Then
@@ -1410,7 +1410,7 @@ NEXT_REG_Q_MAX:
 
                             If Not (DIN_INT = 0) And Not (L_INT = 0) Then
 
-                                Call Calc_Pipe(COMP_INTM, "P1", DIN_INT, L_INT, EFF_INT, K_INT, Q_IN, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
+                                Call Calc_Pipe(EQ_CODE_INT, "P1", DIN_INT, L_INT, EFF_INT, K_INT, Q_IN, P3, P4, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, _
                                                PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                                 If VEL_CHK <> 0 Then
@@ -1525,7 +1525,7 @@ NEXT_REG_Q_MAX_2:
         '******************************************************************************************
         'Calculate pressure drop in downstream piping.
         '******************************************************************************************
-        Call Calc_Pipe(COMP_DN, "P2", DIN_DN, L_DN, EFF_INT, K_DN, Q_OUT, P4, P7, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, _
+        Call Calc_Pipe(EQ_CODE_DN, "P2", DIN_DN, L_DN, EFF_INT, K_DN, Q_OUT, P4, P7, Z_LEN, Z_LEN, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, _
                        0, 0, 0, 0, 0, Nothing)
 
         '******************************************************************************************

@@ -7,12 +7,12 @@ Partial Friend Class CalcRegRlf
   Public Function Calc_Max_Vel(ByRef Q_IN As Double, ByRef Q_OUT As Double, ByRef Q_STACK As Double, ByRef Q_MAX As Double, ByRef Q_MIN As Double, ByRef P1 As Single, ByRef P2 As Single, ByRef P3 As Single, ByRef P4 As Single, ByRef P5 As Single, ByRef P_STACK As Single, ByRef P7 As Single, ByRef REG_Q As Double, ByRef VEL12 As Single, ByRef VEL34 As Single, ByRef VEL47 As Single, ByRef VEL56 As Single, ByRef VEL_REG As Single, ByRef VEL_RV As Single, ByRef TF12 As Single, ByRef TF34 As Single, ByRef TF56 As Single, ByRef CG_REQ As Single, ByRef REG_MODE As Short, ByRef ALLOW_EMPTY As Short, ByRef pb As Single, ByRef tb As Single, ByRef sg As Single, ByRef mu As Single, ByRef cpcv As Single, ByRef patm_method As Short) As Short
     '****************************************************************************************************************
     Dim ITER As Short
-    Dim IN_B, OUT_B, IN_CL, OUT_CL, DS_B, DS_CL As Single
+    Dim IN_LEN, OUT_LEN, IN_ROUGH, OUT_ROUGH, DS_LEN, DS_ROUGH As Single
     Dim EQ_TYPE As Short
-    Dim IN_F, OUT_F, DS_F As Single
-    Dim OUT_MONEL, OUT_PLVO, OUT_RF, OUT_BSPF As Single
+    Dim IN_DIAM, OUT_DIAM, DS_DIAM As Single
+    Dim OUT_LEN_B1, OUT_DIAM_B1, OUT_LEN_B2, OUT_DIAM_B2 As Single
     Dim OUT_CG, EFF1, EFF2 As Single
-    Dim IN_TYPE, IN_EQ_TYPE As Short
+    Dim IN_TYPE, DS_EQ_TYPE As Short
     Dim ITERx As Short
     Dim E_FACT, P_FACT, Q_FACT As Single
     Dim MAXxx, MINxx As Double
@@ -36,7 +36,7 @@ Partial Friend Class CalcRegRlf
     '---GET SUPPLY COMPONENT DATA----------------------------------------------
     IN_TYPE = Get_List_Itemdata(DAT_LST_EQ_SUP)
     IN_NC = COMP_SUPPLY.Items.Count
-    Get_Comp_Values(COMP_SUPPLY, IN_TYPE, IN_F, IN_B, IN_CL, 0, 0, 0, 0)
+    Get_Comp_Values(COMP_SUPPLY, IN_TYPE, IN_DIAM, IN_LEN, IN_ROUGH, 0, 0, 0, 0)
     ' The one factor from UNIT_LST_EUS scales both EFF1 and EFF2.
     E_FACT = Calc_Fact("EUS", UNIT_LST_EUS.Text, 0)
     EFF1 = CVal(DAT_EFF_SUP.Text) * E_FACT
@@ -102,17 +102,17 @@ Partial Friend Class CalcRegRlf
     '---GET INTERMEDIATE COMPONENT DATA-----------------------------------
     OUT_NC = COMP_INT.Items.Count
     EQ_TYPE = Get_List_Itemdata(DAT_LST_EQ_INT)
-    Get_Comp_Values(COMP_INT, EQ_TYPE, OUT_F, OUT_B, OUT_CL, OUT_MONEL, OUT_PLVO, OUT_RF, OUT_BSPF)
+    Get_Comp_Values(COMP_INT, EQ_TYPE, OUT_DIAM, OUT_LEN, OUT_ROUGH, OUT_LEN_B1, OUT_DIAM_B1, OUT_LEN_B2, OUT_DIAM_B2)
     EFF2 = CVal(DAT_EFF_INT.Text) * E_FACT
 
     '---GET OUTLET COMPONENT DATA-----------------------------------------
     EQ_TYPE = Get_List_Itemdata(DAT_LST_EQ_INT)
     ' The outlet components are read, and the outlet pipe is later calculated, with the
     ' intermediate equation type from DAT_LST_EQ_INT.
-    IN_EQ_TYPE = EQ_TYPE
+    DS_EQ_TYPE = EQ_TYPE
 
     DS_NC = COMP_OUT.Items.Count
-    Get_Comp_Values(COMP_OUT, IN_EQ_TYPE, DS_F, DS_B, DS_CL, 0, 0, 0, 0)
+    Get_Comp_Values(COMP_OUT, DS_EQ_TYPE, DS_DIAM, DS_LEN, DS_ROUGH, 0, 0, 0, 0)
     Q_MIN = CVal(DAT_QMIN_OUT.Text) * Q_FACT
     Q_MAX = CVal(DAT_QMAX_OUT.Text) * Q_FACT
 
@@ -149,10 +149,10 @@ Partial Friend Class CalcRegRlf
       End If
     End If
 
-    ' Only a non-empty section must have positive IN_F and IN_B, and the same rule is repeated for
-    ' the intermediate and outlet sections.
+    ' Only a non-empty section must have positive IN_DIAM and IN_LEN, and the same rule is
+    ' repeated for the intermediate and outlet sections.
     If IN_NC <> 0 Then
-      If IN_F <= 0 Or IN_B <= 0 Then
+      If IN_DIAM <= 0 Or IN_LEN <= 0 Then
         MsgBox("Unacceptable Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
         TAB.SelectedIndex = 1
         COMP_SUPPLY.Focus()
@@ -171,7 +171,7 @@ Partial Friend Class CalcRegRlf
     End If
 
     If OUT_NC <> 0 Then
-      If OUT_F <= 0 Or OUT_B <= 0 Then
+      If OUT_DIAM <= 0 Or OUT_LEN <= 0 Then
         MsgBox("Unacceptable Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
         TAB.SelectedIndex = 3
         COMP_INT.Focus()
@@ -190,7 +190,7 @@ Partial Friend Class CalcRegRlf
     End If
 
     If DS_NC <> 0 Then
-      If DS_F <= 0 Or DS_B <= 0 Then
+      If DS_DIAM <= 0 Or DS_LEN <= 0 Then
         MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
         TAB.SelectedIndex = 6
         COMP_OUT.Focus()
@@ -296,15 +296,15 @@ Partial Friend Class CalcRegRlf
 
         '---CALCULATE 2ND PRESSURE AS REQUIRED-------------------------------------------------------------------------------------------------------------------------------------------------------------------
         If IN_NC <> 0 Then
-          If IN_F <> 0 And IN_B <> 0 Then
+          If IN_DIAM <> 0 And IN_LEN <> 0 Then
             ' Calc_Pipe runs in "P2" mode from P1 at Q_OUT and leaves the supply outlet pressure
             ' in P2. A nonzero return aborts with -5.
-            If Calc_Pipe(IN_TYPE, "P2", IN_F, IN_B, EFF1, IN_CL, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+            If Calc_Pipe(IN_TYPE, "P2", IN_DIAM, IN_LEN, EFF1, IN_ROUGH, Q_OUT, P1, P2, ELEV, ELEV, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
               Calc_Max_Vel = -5 : GoTo CALC_EXIT
             End If
 
             CHOKE = Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-            VEL = Calc_Velocity(Q_OUT, IN_F, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
+            VEL = Calc_Velocity(Q_OUT, IN_DIAM, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
             ' Any exit from the For leaves ITERx and Q_OUT at the first failing point, and the
             ' range update after the loop relies on both.
             If VEL > CHOKE Then Exit For
@@ -346,13 +346,13 @@ Partial Friend Class CalcRegRlf
 
         '---NOW CHECK OTHER VELOCITIES IF EXIST ALL AT MAX PRESSURE-----------------------------------------------------------------------------------------------------------------------
         If OUT_NC <> 0 Then
-          If OUT_F <> 0 And OUT_B <> 0 Then
-            If Calc_Pipe(EQ_TYPE, "P2", OUT_F, OUT_B, EFF2, OUT_CL, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+          If OUT_DIAM <> 0 And OUT_LEN <> 0 Then
+            If Calc_Pipe(EQ_TYPE, "P2", OUT_DIAM, OUT_LEN, EFF2, OUT_ROUGH, Q_OUT, P3, P4, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
               Calc_Max_Vel = -5 : GoTo CALC_EXIT
             End If
 
             CHOKE = Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-            VEL = Calc_Velocity(Q_OUT, OUT_F, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
+            VEL = Calc_Velocity(Q_OUT, OUT_DIAM, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
             If VEL > CHOKE Then Exit For
           Else
             P4 = P3
@@ -362,15 +362,15 @@ Partial Friend Class CalcRegRlf
         End If
 
         If DS_NC <> 0 Then
-          If DS_F <> 0 And DS_B <> 0 Then
+          If DS_DIAM <> 0 And DS_LEN <> 0 Then
             ' The outlet section starts from P4 and uses EQ_TYPE and EFF2, the intermediate
             ' equation type and efficiency.
-            If Calc_Pipe(EQ_TYPE, "P2", DS_F, DS_B, EFF2, DS_CL, Q_OUT, P4, P7, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+            If Calc_Pipe(EQ_TYPE, "P2", DS_DIAM, DS_LEN, EFF2, DS_ROUGH, Q_OUT, P4, P7, ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
               Calc_Max_Vel = -5 : GoTo CALC_EXIT
             End If
 
             CHOKE = Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-            VEL = Calc_Velocity(Q_OUT, DS_F, pb, P7 + PATM, TF34, tb, ZF, ZB, 0)
+            VEL = Calc_Velocity(Q_OUT, DS_DIAM, pb, P7 + PATM, TF34, tb, ZF, ZB, 0)
             If VEL > CHOKE Then Exit For
           Else
             P7 = P4
@@ -423,17 +423,17 @@ Partial Friend Class CalcRegRlf
     REG_Q = Q_OUT
 
     '---CALC VELOCITIES---------------------------------------------------------------------------------------------------------------------------------------------------
-    If Not IN_F = 0 Then
+    If Not IN_DIAM = 0 Then
       ' These reported velocities pass 1 where the search checks passed ZB, and they use the
       ' pressures left from the last point evaluated.
-      VEL12 = Calc_Velocity(Q_IN, IN_F, pb, P2 + PATM, TF12, tb, ZF, 1, 0)
+      VEL12 = Calc_Velocity(Q_IN, IN_DIAM, pb, P2 + PATM, TF12, tb, ZF, 1, 0)
     Else
       VEL12 = 0
     End If
 
 
-    If Not OUT_F = 0 Then
-      VEL34 = Calc_Velocity(Q_IN, OUT_F, pb, P4 + PATM, TF34, tb, ZF, 1, 0)
+    If Not OUT_DIAM = 0 Then
+      VEL34 = Calc_Velocity(Q_IN, OUT_DIAM, pb, P4 + PATM, TF34, tb, ZF, 1, 0)
     Else
       VEL34 = 0
     End If
@@ -441,8 +441,8 @@ Partial Friend Class CalcRegRlf
     ' VEL56 and VEL_RV are always returned as 0 here.
     VEL56 = 0
 
-    If Not DS_F = 0 Then
-      VEL47 = Calc_Velocity(Q_OUT, DS_F, pb, P7 + PATM, TF34, tb, ZF, 1, 0)
+    If Not DS_DIAM = 0 Then
+      VEL47 = Calc_Velocity(Q_OUT, DS_DIAM, pb, P7 + PATM, TF34, tb, ZF, 1, 0)
     Else
       VEL47 = 0
     End If

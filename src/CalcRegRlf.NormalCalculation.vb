@@ -26,12 +26,12 @@ Partial Friend Class CalcRegRlf
         Dim n_COMP_INT As Short '  # COMPS ENTERED IN INTERMEDIATE PIPING
         Dim n_COMP_OUT As Short '  # COMPS ENTERED IN OUTLET PIPING
         Dim n_VALVES As Short
-        Dim p_up, t_up, cv_up As Single ' UP END PROPERTIES...
-        Dim p_int, t_int, cv_int As Single ' INTERMEDIATE PROPERTIES...
-        Dim p_out, t_out, cv_out As Single ' OUTLET END PROPERTIES...
+        Dim len_up, rough_up, diam_up As Single ' UP END PROPERTIES...
+        Dim len_int, rough_int, diam_int As Single ' INTERMEDIATE PROPERTIES...
+        Dim len_out, rough_out, diam_out As Single ' OUTLET END PROPERTIES...
 
         ' INT COMP...
-        Dim Q34, DP34, mf34, er_pct34 As Single
+        Dim len_b1_int, len_b2_int, diam_b1_int, diam_b2_int As Single
 
         ' MISC...
         Dim EFF_CALC As Single ' UP PIPE EFF
@@ -70,9 +70,9 @@ Partial Friend Class CalcRegRlf
 
         K_EQ_Q12 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQ_SUP)
         n_COMP_UP = COMP_SUPPLY.Items.Count
-        ' The supply call passes zeros for the trailing flow arguments; only cv_up, p_up and t_up
-        ' are used from it.
-        FNCT_COMP.Get_Comp_Values(COMP_SUPPLY, K_EQ_Q12, cv_up, p_up, t_up, 0, 0, 0, 0)
+        ' The supply call passes zeros for the trailing branch arguments; only diam_up, len_up and
+        ' rough_up are used from it.
+        FNCT_COMP.Get_Comp_Values(COMP_SUPPLY, K_EQ_Q12, diam_up, len_up, rough_up, 0, 0, 0, 0)
 
         ' CONVERT DAT_EFF TO DEC...
         fact_eus = Calc_Fact("EUS", UNIT_LST_EUS.Text, 0)
@@ -145,7 +145,7 @@ Partial Friend Class CalcRegRlf
         K_EQ_Q34 = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQ_INT)
 
         n_COMP_INT = COMP_INT.Items.Count
-        FNCT_COMP.Get_Comp_Values(COMP_INT, K_EQ_Q34, cv_int, p_int, t_int, Q34, mf34, DP34, er_pct34)
+        FNCT_COMP.Get_Comp_Values(COMP_INT, K_EQ_Q34, diam_int, len_int, rough_int, len_b1_int, diam_b1_int, len_b2_int, diam_b2_int)
 
         ' CONVERT DAT_EFF TO DEC...
         EFF_CALC34 = CVal(DAT_EFF_INT.Text) * fact_eus
@@ -175,7 +175,7 @@ Partial Friend Class CalcRegRlf
         K_EQ_CP_DWN = K_EQ_Q34
         n_COMP_OUT = COMP_OUT.Items.Count
 
-        FNCT_COMP.Get_Comp_Values(COMP_OUT, K_EQ_CP_DWN, cv_out, p_out, t_out, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_OUT, K_EQ_CP_DWN, diam_out, len_out, rough_out, 0, 0, 0, 0)
 
         Q_MIN = CVal(DAT_QMIN_OUT.Text) * fact_qus
 
@@ -221,7 +221,7 @@ Partial Friend Class CalcRegRlf
         ' A segment that has components must report positive cv and p totals, or the piping solve
         ' below would get unusable geometry.
         If n_COMP_UP <> 0 Then
-            If (cv_up <= 0) Or (p_up <= 0) Then
+            If (diam_up <= 0) Or (len_up <= 0) Then
                 MsgBox("Unacceptable Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
 
                 TAB.SelectedIndex = 1
@@ -243,7 +243,7 @@ Partial Friend Class CalcRegRlf
         End If
 
         If n_COMP_INT <> 0 Then
-            If (cv_int <= 0) Or (p_int <= 0) Then
+            If (diam_int <= 0) Or (len_int <= 0) Then
                 MsgBox("Unacceptable Intermediate Components.", MsgBoxStyle.Critical, "LantaNia Error...")
 
                 TAB.SelectedIndex = 3
@@ -266,7 +266,7 @@ Partial Friend Class CalcRegRlf
         End If
 
         If n_COMP_OUT <> 0 Then
-            If (cv_out <= 0) Or (p_out <= 0) Then
+            If (diam_out <= 0) Or (len_out <= 0) Then
                 MsgBox("Unacceptable Outlet Components.", MsgBoxStyle.Critical, "LantaNia Error...")
 
                 TAB.SelectedIndex = 6
@@ -395,7 +395,7 @@ Partial Friend Class CalcRegRlf
         If n_COMP_UP <> 0 Then
             ' Calc_Pipe is asked for "P2", the outlet pressure of the supply run starting from P1
             ' at flow Q_IN. Any nonzero return aborts with -5.
-            If FNCT_PIPECALC.Calc_Pipe(K_EQ_Q12, "P2", cv_up, p_up, EFF_CALC, t_up, Q_IN, P1, P2, buffer_zuscvt, buffer_zuscvt, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+            If FNCT_PIPECALC.Calc_Pipe(K_EQ_Q12, "P2", diam_up, len_up, EFF_CALC, rough_up, Q_IN, P1, P2, buffer_zuscvt, buffer_zuscvt, pb, tb, TF12, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                 Calc_Normal = -5
                 GoTo PROC_EXIT
             End If
@@ -437,7 +437,7 @@ Partial Friend Class CalcRegRlf
 
                 ' The intermediate run is solved from P3 to P4 at the post-regulator temperature
                 ' TF34.
-                If FNCT_PIPECALC.Calc_Pipe(K_EQ_Q34, "P2", cv_int, p_int, EFF_CALC34, t_int, Q_IN, P3, P4, buffer_zuscvt, buffer_zuscvt, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                If FNCT_PIPECALC.Calc_Pipe(K_EQ_Q34, "P2", diam_int, len_int, EFF_CALC34, rough_int, Q_IN, P3, P4, buffer_zuscvt, buffer_zuscvt, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                     Calc_Normal = -5
                     GoTo PROC_EXIT
                 End If
@@ -457,7 +457,7 @@ Partial Friend Class CalcRegRlf
 
                 ' The outlet run starts from P4 and reuses the intermediate efficiency and
                 ' temperature TF34.
-                If FNCT_PIPECALC.Calc_Pipe(K_EQ_CP_DWN, "P2", cv_out, p_out, EFF_CALC34, t_out, Q_IN, P4, P7, buffer_zuscvt, buffer_zuscvt, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                If FNCT_PIPECALC.Calc_Pipe(K_EQ_CP_DWN, "P2", diam_out, len_out, EFF_CALC34, rough_out, Q_IN, P4, P7, buffer_zuscvt, buffer_zuscvt, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                     Calc_Normal = -5
                     GoTo PROC_EXIT
                 End If
@@ -472,7 +472,7 @@ Partial Friend Class CalcRegRlf
         ' The maximum regulator flow is solved from the supply pressure and the set pressure,
         ' including the supply piping drop. Failure leaves the sentinel REG_Q = -1 instead of
         ' aborting.
-        If FNCT_REG.Calc_Max_Reg(P1, pset_reg, PATM, k_reg, CG_VAL, REG_Q, TF12, pb, tb, sg, mu, cpcv, ZF, K_EQ_Q12, cv_up, p_up, EFF_CALC, t_up, buffer_zuscvt) <> 0 Then
+        If FNCT_REG.Calc_Max_Reg(P1, pset_reg, PATM, k_reg, CG_VAL, REG_Q, TF12, pb, tb, sg, mu, cpcv, ZF, K_EQ_Q12, diam_up, len_up, EFF_CALC, rough_up, buffer_zuscvt) <> 0 Then
 
             ' MAX FLOW NOT SOLVED...
             REG_Q = -1
@@ -483,16 +483,16 @@ Partial Friend Class CalcRegRlf
         FNCT_REG.Calc_Reg("CG", k_reg, CG_REQ, Q_IN, (P2 + PATM), (P3 + PATM), PATM, pb, tb, sg, TF12, cpcv, 1, 0, 0, 0)
 
         ' *** GET VEL @ EACH NODE ***
-        If cv_up <> 0 Then
+        If diam_up <> 0 Then
             ' Each velocity uses the absolute pressure at the downstream end of its segment (P2,
             ' P4, P7). A zero cv, meaning no components, gives a velocity of 0.
-            VEL12 = FNCT_CALC.Calc_Velocity(Q_IN, cv_up, pb, P2 + PATM, TF12, tb, ZF, 1, 0)
+            VEL12 = FNCT_CALC.Calc_Velocity(Q_IN, diam_up, pb, P2 + PATM, TF12, tb, ZF, 1, 0)
         Else
             VEL12 = 0
         End If
 
-        If cv_int <> 0 Then
-            VEL34 = FNCT_CALC.Calc_Velocity(Q_IN, cv_int, pb, P4 + PATM, TF34, tb, ZF, 1, 0)
+        If diam_int <> 0 Then
+            VEL34 = FNCT_CALC.Calc_Velocity(Q_IN, diam_int, pb, P4 + PATM, TF34, tb, ZF, 1, 0)
         Else
             VEL34 = 0
         End If
@@ -502,8 +502,8 @@ Partial Friend Class CalcRegRlf
         VEL56 = 0
 
 
-        If cv_out <> 0 Then
-            VEL47 = FNCT_CALC.Calc_Velocity(Q_OUT, cv_out, pb, P7 + PATM, TF34, tb, ZF, 1, 0)
+        If diam_out <> 0 Then
+            VEL47 = FNCT_CALC.Calc_Velocity(Q_OUT, diam_out, pb, P7 + PATM, TF34, tb, ZF, 1, 0)
         Else
             VEL47 = 0
         End If
