@@ -492,7 +492,8 @@ CHK_ERROR:
         Get_Out_Pipe = 1
         On Error GoTo CHK_ERROR
 
-        ' Fills EQ, D, L and R from the items in the outlet list box.
+        ' Fills D, L and R from the items in the outlet list box, for the equation code EQ the
+        ' caller passes.
         Get_Comp_Values(Me.COMP_OUT, EQ, D, L, R, 0, 0, 0, 0)
         ' The typed flow is multiplied by the factor for the unit chosen in UNIT_LST_QUS. Q_OUT_CK
         ' keeps the same value.
