@@ -26,7 +26,7 @@ Partial Friend Class CalcPipeFlow
     ''' </summary>
     Private Sub Calculate(ByRef calc_type As Short)
 
-        Dim D_INPUT, PIPE_OD, PIPE_WALL, PIPE_ROUGH, DEN_VAL, COMP_D, COMP_L, COMP_E, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD As Single
+        Dim D_INPUT, PIPE_OD, PIPE_WALL, PIPE_ROUGH, DEN_VAL, COMP_D, COMP_L, COMP_R, AGA_COMP_D_MIN, AGA_L_SIZED, AGA_COMP_L_ADD As Single
         Dim Pb, Tb, Sg, VISC, KAPPA, HHV As Single
         Dim PATM_CALCTYPE, Z_CALCTYPE As Short
         Dim D_FACT, R_FACT, R_INPUT, L_FACT, L_INPUT, E_FACT, AGA_E_INPUT, Q_FACT, P_FACT, P1_INPUT, P2_INPUT As Single
@@ -201,7 +201,7 @@ Partial Friend Class CalcPipeFlow
         If CK_COMP.CheckState = CheckState.Unchecked Then
             If COMP.Items.Count Then
                 COMP_MET_VAL = Get_List_Itemdata(LST_METHOD)
-                Call Get_Comp_Values(COMP, COMP_MET_VAL, COMP_D, COMP_L, COMP_E, 0, 0, 0, 0)
+                Call Get_Comp_Values(COMP, COMP_MET_VAL, COMP_D, COMP_L, COMP_R, 0, 0, 0, 0)
                 If D_INPUT > COMP_D Then
                     L_ADD = COMP_L
                     COMP_MET_VAL = Get_List_Itemdata(LST_METHOD)

@@ -434,9 +434,9 @@ Get_File: 'Get File Format Version
         Dim pipe_eff As Single
         Dim pipe_smys As Single
 
-        Dim DELTA_D As Single
+        Dim COMP_DIAMETER As Single
         Dim Laux As Single
-        Dim Saux As Single
+        Dim COMP_ROUGHNESS As Single
 
         EQ = FNCT_LIST.Get_List_Itemdata(LST_METHOD)
 
@@ -453,10 +453,10 @@ Get_File: 'Get File Format Version
                             pipe_smys) = 0 Then BASE_D = FNCT_CVAL.CVal(PIPE_CODE) _
                                                        * FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0)
 
-        ' Sums the component list for this method into a diameter change and an extra length,
-        ' which Equiv_Pipe_L then turns into an added pipe length for BASE_D.
-        FNCT_COMP.Get_Comp_Values(COMP, EQ, DELTA_D, Laux, Saux, 0, 0, 0, 0)
-        Laux = FNCT_CALC.Equiv_Pipe_L(BASE_D, DELTA_D, Laux, EQ)
+        ' Sums the component list for this method into its diameter, length and roughness;
+        ' Equiv_Pipe_L then turns that length at COMP_DIAMETER into an added pipe length for BASE_D.
+        FNCT_COMP.Get_Comp_Values(COMP, EQ, COMP_DIAMETER, Laux, COMP_ROUGHNESS, 0, 0, 0, 0)
+        Laux = FNCT_CALC.Equiv_Pipe_L(BASE_D, COMP_DIAMETER, Laux, EQ)
 
         ' Dividing by the LUS factor shows the added length in the selected unit, e.g. a Laux of
         ' 30 with a factor of 2 shows 15.
