@@ -29,11 +29,11 @@ Partial Friend Class CalcPipePurge
 
         Dim DIAM_SEG As Single
         Dim LENGTH_SEG As Single
-        Dim NUM_90LR_SEG As Single
+        Dim ROUGH_SEG As Single
 
         Dim DIAM_VENT As Single
         Dim LENGTH_VENT As Single
-        Dim NUM_90LR_VENT As Single
+        Dim ROUGH_VENT As Single
 
         Dim P_OUT As Single
         Dim PSUP As Single
@@ -114,13 +114,13 @@ Partial Friend Class CalcPipePurge
         ' These are zeroed so that values left in place by Get_Comp_Values start from zero.
         DIAM_SEG = 0.0#
         LENGTH_SEG = 0.0#
-        NUM_90LR_SEG = 0
+        ROUGH_SEG = 0
 
         Call FNCT_COMP.Get_Comp_Values(COMP_SEG,
                                        IND_EQ,
                                        DIAM_SEG,
                                        LENGTH_SEG,
-                                       NUM_90LR_SEG,
+                                       ROUGH_SEG,
                                        0,
                                        0,
                                        0,
@@ -143,7 +143,7 @@ Partial Friend Class CalcPipePurge
                                        IND_EQ,
                                        DIAM_VENT,
                                        LENGTH_VENT,
-                                       NUM_90LR_VENT,
+                                       ROUGH_VENT,
                                        0,
                                        0,
                                        0,
@@ -534,13 +534,13 @@ Partial Friend Class CalcPipePurge
                                              DIAM_SEG,
                                              LENGTH_SEG,
                                              EPIPE,
-                                             NUM_90LR_SEG,
+                                             ROUGH_SEG,
                                              TM,
                                              ELEV,
                                              DIAM_VENT,
                                              LENGTH_VENT,
                                              [EVENT],
-                                             NUM_90LR_VENT,
+                                             ROUGH_VENT,
                                              GP_PB,
                                              GP_TB,
                                              MW_IN,
@@ -602,13 +602,13 @@ Partial Friend Class CalcPipePurge
                                              DIAM_SEG,
                                              LENGTH_SEG,
                                              EPIPE,
-                                             NUM_90LR_SEG,
+                                             ROUGH_SEG,
                                              TM,
                                              ELEV,
                                              DIAM_VENT,
                                              LENGTH_VENT,
                                              [EVENT],
-                                             NUM_90LR_VENT,
+                                             ROUGH_VENT,
                                              GP_PB,
                                              GP_TB,
                                              MW_IN,
