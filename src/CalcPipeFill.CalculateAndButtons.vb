@@ -88,7 +88,7 @@ Partial Friend Class CalcPipeFill
         ' after Calc_Fill returns, so its entered value is not validated.
         P_FINAL = CVal(DAT_PF.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0.0#)
 		
-		' - LOAD EQUIPMENT TYPE DATA.
+		' - LOAD FLOW EQUATION CODE.
         EQ = Get_List_Itemdata(LST_EQ)
 		
         ' - LOAD VENT COMPONENT PROPERTIES.
