@@ -97,8 +97,8 @@ Friend Class CalcPipePerm
 		Dim COMP As String
 		Dim PIPE_ID As Single
 		Dim PIPE_D As Single
-		Dim PIPE_V1 As Single
-		Dim PIPE_V2 As Single
+		Dim PIPE_L As Single
+		Dim PIPE_R As Single
 		Dim ID As Single
 		Dim ROUGH As Single
         Dim P_PUS As Single
@@ -113,7 +113,7 @@ Friend Class CalcPipePerm
         ' Reference temperature of 73 in F, converted to R, multiplied into KF below.
         TB_R = Calc_T("F", "R", 73)
 
-        Get_Comp_Values(COMP_SEG, 99, PIPE_D, PIPE_V1, PIPE_V2, 0, 0, 0, 0)
+        Get_Comp_Values(COMP_SEG, 99, PIPE_D, PIPE_L, PIPE_R, 0, 0, 0, 0)
 
 
         ' Pressure and permeability in the units the conversion factors target; CVal of an empty
@@ -253,8 +253,8 @@ ERROR_HANDLER:
 		Dim COMP As String
 		Dim PIPE_ID As Single
 		Dim PIPE_D As Single
-		Dim PIPE_V1 As Single
-		Dim PIPE_V2 As Single
+		Dim PIPE_L As Single
+		Dim PIPE_R As Single
 		Dim ID As Single
 		Dim ROUGH As Single
 		Dim P_PSI As Single
@@ -268,7 +268,7 @@ ERROR_HANDLER:
 		PATM_ATM = PATM / Calc_Fact("PUS", "ATMOSPHERE", 0)
 		TB_RONN = 519.67
 
-		Get_Comp_Values(COMP_SEG, 99, PIPE_D, PIPE_V1, PIPE_V2, 0, 0, 0, 0)
+		Get_Comp_Values(COMP_SEG, 99, PIPE_D, PIPE_L, PIPE_R, 0, 0, 0, 0)
 
 		P_PSI = CVal(DAT_P.Text) * Calc_Fact("PUS", UNIT_LST_PUS.Text, 0) / Calc_Fact("PUS", "ATMOSPHERE", 0)
 		M_PSI = CVal(DAT_PERM.Text) * Calc_Fact("PERMUS", UNIT_LST_PERMUS.Text, 0)
