@@ -18,7 +18,7 @@ Partial Friend Class CalcLoss
 		
 		
 Dim DIMD1 As Single
-Dim RELEFF2, DIAM2, LEN2, RELROUGH2 As Single
+Dim RELEFF2, DIAM2, LEN2, ROUGH2 As Single
 Dim DEP_Q2max As Double
 
 Dim PLOW As Single
@@ -43,7 +43,7 @@ Dim EQ_GAS As Short
 Dim IPATM As Short
 Dim PB, TB, SG, MU, CPCV, HV As Single
 
-Dim DIAM1, LEN1, RELEFF, RELROUGH1 As Single
+Dim DIAM1, LEN1, RELEFF, ROUGH1 As Single
 Dim TLOW, T2 As Single
 Dim UFACT, QFACT As Single
 Dim Q1_SI, Q2_SI, QSTOTAL As Double
@@ -178,7 +178,7 @@ Dim PRP_FILE As String = ""
 	EQ_COMP = Get_List_Itemdata(LST_EQ)
 	' Supply 1 diameter, length and roughness come from the component chosen in COMP_1. The same
 	' EQ_COMP flow equation is used for both supplies.
-	Call Get_Comp_Values(COMP_1, EQ_COMP, DIAM1, LEN1, RELROUGH1, 0, 0, 0, 0)
+	Call Get_Comp_Values(COMP_1, EQ_COMP, DIAM1, LEN1, ROUGH1, 0, 0, 0, 0)
 	
 	put_str = UNIT_LST_QUS2.Text
 	NCONV = Calc_Fact("QUS", put_str, 0)
@@ -203,7 +203,7 @@ Dim PRP_FILE As String = ""
 	' PUFACT and DEP_Q2max at 0, so the supply 2 terms drop out of later checks and sums.
 	If CK_2WAY.CheckState = CheckState.Unchecked Then GoTo RDLINESP
 	ICNT = -1
-	Call Get_Comp_Values(COMP_2, EQ_COMP, DIAM2, LEN2, RELROUGH2, 0, 0, 0, 0)
+	Call Get_Comp_Values(COMP_2, EQ_COMP, DIAM2, LEN2, ROUGH2, 0, 0, 0, 0)
 	
 	' Supply 2 reuses the supply 1 pipe efficiency.
 	RELEFF2 = RELEFF
@@ -476,7 +476,7 @@ CALCAGAIN:
 			' A supply whose inlet pressure is not above the trial break pressure adds no flow.
 			If PLOW > PBREAKTEMP Then
 				'Calc Pipe Flow At Current Pressure
-				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
+				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
 				If IFAULT <> 0 Then
 					Call Set_App_Wait(0)
 					MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -493,7 +493,7 @@ CALCAGAIN:
 			End If
 			If PUFACT > PBREAKTEMP Then
 				If ICNT <> 0 Then
-					Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, RELROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
+					Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, ROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
 				Else
 					Q2_SI = 0
 				End If
@@ -540,7 +540,7 @@ CALCAGAIN:
 		' QTOL is still 0 and the error message replaces the results.
 		QSTOTAL = Q1_SI + Q2_SI
 	Else
-		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, RELROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
+		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
 		If IFAULT <> 0 Then
 			Call Set_App_Wait(0)
 			MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -553,7 +553,7 @@ CALCAGAIN:
 			If Q1_SI > DEP_Q Then Q1_SI = DEP_Q
 		End If
 		If ICNT <> 0 Then
-			Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, RELROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
+			Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, ROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
 		Else
 			Q2_SI = 0
 		End If
