@@ -19,9 +19,9 @@ Partial Friend Class CalcRlfSys
         Dim p_calc_atm_rlf, z_calc_atm_rlf As Short
         Dim opt_set, chk_up, one_flag As Short
         Dim iter2, iter4, iter5 As Short
-        Dim d_up, l_up, thk_up As Single
+        Dim d_up, l_up, rough_up As Single
         Dim d_hdr_up, l_hdr_up, d_vin_up, l_vin_up As Single
-        Dim d_stk, l_stk, thk_stk As Single
+        Dim d_stk, l_stk, rough_stk As Single
         Dim eff_up, eff_stk As Single
         Dim c_cust_fact, c_q_fact, c_rlf_cust, c_vel_fact As Single
         Dim c_pb_rlf, c_tb_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, c_hv_rlf As Single
@@ -58,7 +58,7 @@ Partial Friend Class CalcRlfSys
         ' skips all supply pipe calls.
         no_supply_up = COMP_UP.Items.Count 'Check If There Any Items In The Supply List.
         ' Get The Upstream Piping System Information.
-        FNCT_COMP.Get_Comp_Values(COMP_UP, eqn_ref_up, d_up, l_up, thk_up, l_hdr_up, d_hdr_up, l_vin_up, d_vin_up)
+        FNCT_COMP.Get_Comp_Values(COMP_UP, eqn_ref_up, d_up, l_up, rough_up, l_hdr_up, d_hdr_up, l_vin_up, d_vin_up)
         ' Calculate The Supply Component Efficiency Factor.
         eff_up = CVal(DAT_EFF_UP.Text) * Calc_Fact("EUS", Me.UNIT_LST_EUS.Text, 0)
         ' Convert The Upstream Capacity Value To Customary Units. 
@@ -133,9 +133,9 @@ Partial Friend Class CalcRlfSys
         ' Initialize Stack Piping System Variables.
         eqn_ref_stk = FNCT_LIST.Get_List_Itemdata(DAT_LST_QEQN_STK) 'Get Stack Piping Equation Reference Value. 
         no_stack_stk = COMP_STACK.Items.Count 'Check If There Any Items In The Stack List.
-        ' The stack needs only diameter, length and thickness, so the header and valve-inlet slots
+        ' The stack needs only diameter, length and roughness, so the header and valve-inlet slots
         ' are passed as zeros.
-        FNCT_COMP.Get_Comp_Values(COMP_STACK, eqn_ref_stk, d_stk, l_stk, thk_stk, 0, 0, 0, 0)
+        FNCT_COMP.Get_Comp_Values(COMP_STACK, eqn_ref_stk, d_stk, l_stk, rough_stk, 0, 0, 0, 0)
         eff_stk = CVal(DAT_EFF_STK.Text) * Calc_Fact("EUS", UNIT_LST_EUS.Text, 0)
 
         ' With the box checked, the stack outlet pressure is zero, so the stack discharges at PATM
@@ -210,7 +210,7 @@ Partial Friend Class CalcRlfSys
         If (no_supply_up <> 0) Then
             ' Sizes are checked only when the list has items; an empty list was already accepted
             ' above.
-            If ((d_up <= 0 Or l_up <= 0 Or thk_up < 0)) Then
+            If ((d_up <= 0 Or l_up <= 0 Or rough_up < 0)) Then
                 MsgBox("Unacceptable Supply Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TAB.SelectedIndex = 1
                 COMP_UP.Focus()
@@ -261,7 +261,7 @@ Partial Friend Class CalcRlfSys
 
         ' Check That Stack System Values Have Been Entered.
         If no_stack_stk <> 0 Then
-            If ((d_stk <= 0 Or l_stk <= 0 Or thk_stk < 0)) Then
+            If ((d_stk <= 0 Or l_stk <= 0 Or rough_stk < 0)) Then
                 MsgBox("Unacceptable Stack Components.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TAB.SelectedIndex = 3
                 COMP_STACK.Focus()
@@ -367,7 +367,7 @@ Partial Friend Class CalcRlfSys
                         ' In "P1" mode the known downstream pressure pout_calc_stk is given. The
                         ' stack inlet is then read from pout_rlf, which is used as the valve
                         ' outlet pressure.
-                        Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, rough_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
 
                     Else
                         ' Without a sized stack, the valve outlet sits at the stack outlet
@@ -415,7 +415,7 @@ Partial Friend Class CalcRlfSys
                         End If
                         ' The valve inlet pipe's upstream pressure comes back in pout_hdr_up, the
                         ' downstream end of the header.
-                        Calc_Pipe(eqn_ref_up, "P1", d_vin_up, l_vin_up, eff_up, thk_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(eqn_ref_up, "P1", d_vin_up, l_vin_up, eff_up, rough_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         pout_hdr_up = pin_rlf
                     End If
@@ -427,7 +427,7 @@ Partial Friend Class CalcRlfSys
                         End If
                         ' The header flow q_rlf * no_rlf equals q_up - q_dn. Its upstream end is
                         ' returned in pout_nom_up.
-                        Calc_Pipe(eqn_ref_up, "P1", d_hdr_up, l_hdr_up, eff_up, thk_up, q_rlf * no_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Calc_Pipe(eqn_ref_up, "P1", d_hdr_up, l_hdr_up, eff_up, rough_up, q_rlf * no_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         pout_nom_up = pout_hdr_up
                     End If
@@ -439,7 +439,7 @@ Partial Friend Class CalcRlfSys
                         calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                         Exit Select
                     End If
-                    Calc_Pipe(eqn_ref_up, "P1", d_up, l_up, eff_up, thk_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Calc_Pipe(eqn_ref_up, "P1", d_up, l_up, eff_up, rough_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     ' With no supply piping, all supply pressures equal the valve inlet pressure.
                     pout_hdr_up = pin_rlf
@@ -507,7 +507,7 @@ Partial Friend Class CalcRlfSys
                                     ' In "P2" mode the known upstream pressure pin_nom_up is
                                     ' given, and the downstream pressure is read afterwards from
                                     ' pout_nom_up.
-                                    Calc_Pipe(eqn_ref_up, "P2", d_up, l_up, eff_up, thk_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_up, "P2", d_up, l_up, eff_up, rough_up, q_up, pin_nom_up, pout_nom_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
                                         ' With opt_set on, a velocity above sos_calc at the
                                         ' downstream end marks this trial flow as too high.
@@ -529,7 +529,7 @@ Partial Friend Class CalcRlfSys
                                 End If
 
                                 If d_hdr_up <> 0 And l_hdr_up <> 0 Then
-                                    Calc_Pipe(eqn_ref_up, "P2", d_hdr_up, l_hdr_up, eff_up, thk_up, q_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_up, "P2", d_hdr_up, l_hdr_up, eff_up, rough_up, q_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
                                         If Calc_Velocity(q_up, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
@@ -544,7 +544,7 @@ Partial Friend Class CalcRlfSys
                                 q_rlf = q_rlf / no_rlf
 
                                 If d_vin_up <> 0 And l_vin_up <> 0 Then
-                                    Calc_Pipe(eqn_ref_up, "P2", d_vin_up, l_vin_up, eff_up, thk_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_up, "P2", d_vin_up, l_vin_up, eff_up, rough_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
                                         If Calc_Velocity(q_up, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
@@ -602,7 +602,7 @@ Partial Friend Class CalcRlfSys
                                     ' The stack pressure is carried forward from the valve outlet.
                                     ' Its velocity is checked against the sonic speed at the
                                     ' exhaust temperature, not against sos_calc.
-                                    Calc_Pipe(eqn_ref_stk, "P2", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                    Calc_Pipe(eqn_ref_stk, "P2", d_stk, l_stk, eff_stk, rough_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
                                         If Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_calc_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, 1, 0) > Calc_Sonic_GPSA(c_kappa_rlf, t_calc_rlf, c_gs_rlf) Then
                                             calc_code_up = -3
@@ -716,7 +716,7 @@ Partial Friend Class CalcRlfSys
             If (one_flag <> 0) Then
                 ' This overwrites the valve outlet pressure found by either mode, so the displayed
                 ' valve outlet and stack inlet come from this pass.
-                Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, thk_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                Calc_Pipe(eqn_ref_stk, "P1", d_stk, l_stk, eff_stk, rough_stk, q_rlf, pout_rlf, pout_calc_stk, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_calc_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             End If
         Else
             ' With no stack diameter, the stack velocity shows as zero.
