@@ -55,7 +55,7 @@ Partial Friend Class CalcBlowDown
         Dim UNIT_FACT_VOLUS As Single
         Dim UNIT_FACT_TIMEUS As Single
         Dim STR_DAT As String
-        Dim CHK_SF As Single
+        Dim GAS_DENSITY As Single
         Dim VZ As Single
 
         Dim TEMP_MPRESS As Single
@@ -78,7 +78,7 @@ Partial Friend Class CalcBlowDown
         ' the end of a complete run sets it back to 1.
         CALC_OK = -1
         '
-        ' ** Get the composition values - The values are returned in the call...
+        ' ** Get the component values - The values are returned in the call...
         '
         Call FNCT_COMP.Get_Comp_Values(COMP_SEG, 97, VARD, VARL, VAR_ROUGH, 0, 0, 0, 0)
 
@@ -464,7 +464,7 @@ Partial Friend Class CalcBlowDown
         Call Calc_Walworth_Modified(VARLBL, VARD, VARL, VARP1, VARP2, VARD_OUT, VARD2_OUT, VARD3_OUT, VARP, CF2, CF3, TEMP_MGRAV, VART)
 
         ' calculate z factor for P1 and Pf - atmospheric calc method is allowed for this calc...
-        ZF1 = FNCT_ZF.Calc_ZF(Z_METHOD, VARP1 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, PRP_FILE, CHK_SF, IGNORED, 0, 1)  ' calculate z factor value...
+        ZF1 = FNCT_ZF.Calc_ZF(Z_METHOD, VARP1 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, PRP_FILE, GAS_DENSITY, IGNORED, 0, 1)  ' calculate z factor value...
         ' A zero compressibility factor means the chosen method is unsupported, so the run stops
         ' before any volume is computed. A negative value is only an error and falls back to 1.
         If ZF1 = 0 Then
@@ -483,7 +483,7 @@ Partial Friend Class CalcBlowDown
 
         ' ZF2 uses VARP2 as returned by the solver, so when P2 was solved this is the computed
         ' final pressure. Only the negative-error fallback is applied here.
-        ZF2 = FNCT_ZF.Calc_ZF(Z_METHOD, VARP2 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, PRP_FILE, CHK_SF, IGNORED, 0, 1)    ' calculate z factor value...
+        ZF2 = FNCT_ZF.Calc_ZF(Z_METHOD, VARP2 + PATM, PATM, TEMP_MPRESS, TEMP_MTEMP, TEMP_MGRAV, T, PRP_FILE, GAS_DENSITY, IGNORED, 0, 1)    ' calculate z factor value...
         If ZF2 < 0 Then
             '
             ' an error occurred - set zf value to unity
