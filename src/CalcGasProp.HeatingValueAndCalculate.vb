@@ -315,7 +315,7 @@ Partial Friend Class CalcGasProp
         Dim I, Z_METHOD As Short
         Dim SUM, Hv, PBC, TBC, SG, MU, CPCV, UCAL, H2, SGI As Single
         Dim FTBTT, MUI As Single
-        Dim ZF_VAL As Single
+        Dim ROE As Single
         Dim CVALUE() As Single
         Dim VBT, PRP_FILE, DUM_VBT As String
         Dim RTN_CODE As Short
@@ -663,7 +663,7 @@ CTDC_SKIP_A:
                 ' path is passed to Calc_ZF.
                 Call Save_Data(FNCT_GLOBAL.INI_PATH & "gp_temp.prp")
 
-                ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PBC, PATM, PBC, TBC, SGI, TBC, FNCT_GLOBAL.INI_PATH & "gp_temp.prp", ZF_VAL, IGNORED, 0, 1)
+                ZB = FNCT_ZF.Calc_ZF(Z_METHOD, PBC, PATM, PBC, TBC, SGI, TBC, FNCT_GLOBAL.INI_PATH & "gp_temp.prp", ROE, IGNORED, 0, 1)
 
                 ' A zero result is treated as an unsupported method and aborts; a negative one
                 ' falls back to 1 with a warning, and positive values are used as returned.
