@@ -823,8 +823,8 @@ SAVE_ABORT:
 		Dim CPCV As Single
 		Dim HV As Single
         Dim PRP_FILE As String = ""
-        Dim GAS_TYPE As Short
-        Dim GSG As Single
+        Dim IGNORED As Short
+        Dim ROE As Single
         Dim PA_METHOD As Short
         Dim Z_METHOD As Short
 		Dim I As Short
@@ -991,7 +991,7 @@ SAVE_ABORT:
                 End If
             Else
                 ' The filled-state factor is evaluated at the absolute filled pressure PF.
-                ZF = Calc_ZF(Z_METHOD, PF, PATM, PRS, TMP, SG, TF, PRP_FILE, GSG, GAS_TYPE, 0, 1)
+                ZF = Calc_ZF(Z_METHOD, PF, PATM, PRS, TMP, SG, TF, PRP_FILE, ROE, IGNORED, 0, 1)
 
                 ' A return of 0 means the method is unsupported and stops the run. A negative
                 ' return is an error, and the value falls back to 1 so the calculation can
@@ -1007,7 +1007,7 @@ SAVE_ABORT:
 
                 ' The base factor is obtained from the same routine at base conditions, PRS and
                 ' TMP. Here only a negative result is handled; it falls back to 1.
-                ZB = Calc_ZF(Z_METHOD, PRS, PATM, PRS, TMP, SG, TMP, PRP_FILE, GSG, GAS_TYPE, 0, 1)
+                ZB = Calc_ZF(Z_METHOD, PRS, PATM, PRS, TMP, SG, TMP, PRP_FILE, ROE, IGNORED, 0, 1)
 
                 Select Case (ZB)
                     Case Is < 0
