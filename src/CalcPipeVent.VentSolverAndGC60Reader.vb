@@ -43,7 +43,7 @@ Partial Friend Class CalcPipeVent
         '                    IGNORED -> IGNORED Or Not (0=No, 1=Yes) Option.
         '                    VENTS -> Number Of Vents (1 thru 99).
         ' ********************************************************************************
-        Dim ZF, TMP_FLOAT As Single
+        Dim ZF, ROE As Single
         ' VA is the gas volume left in the vessel after the latest step and carries over between
         ' steps and windows; TA is the time step (1, or 0.1 for short vents).
         Dim VA, TA As Double
@@ -92,7 +92,7 @@ Partial Friend Class CalcPipeVent
                 ' Z-factor at the initial absolute pressure. Zero means the method is unsupported:
                 ' the routine leaves with Calc_Vent still 0 and ET and VF untouched. A negative
                 ' value is replaced by 1 after the message.
-                ZF1 = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                ZF1 = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1))
                 If ZF1 = 0 Then
                     Call MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
                     GoTo PIPE_EXIT
@@ -101,7 +101,7 @@ Partial Friend Class CalcPipeVent
                     ZF1 = 1
                 End If
                 ' Z-factor at the bottom pressure PC; only negative results are replaced here.
-                ZF2 = CSng(Calc_ZF(Calc_Z, PC + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                ZF2 = CSng(Calc_ZF(Calc_Z, PC + PATM, PATM, PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1))
                 If ZF2 < 0 Then
                     Call MsgBox("An Error Occurred Calculating The Compressibility Factor Value - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
                     ZF2 = 1
@@ -238,7 +238,7 @@ CALC_VENT_TIME_EXIT:
 
                 ' Same handling as in the ET branch: zero leaves with Calc_Vent 0 and PF and VF
                 ' untouched, and a negative value becomes 1.
-                ZF = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                ZF = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1))
                 If ZF = 0 Then
                     Call MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
                     GoTo PIPE_EXIT
@@ -273,7 +273,7 @@ CALC_VENT_TIME_EXIT:
 
                     ' Recomputed at the new pressure for the next step; a zero or negative result
                     ' is set to 1 without any message.
-                    ZF = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, TMP_FLOAT, IGNORED, 0, 1))
+                    ZF = CSng(Calc_ZF(Calc_Z, P_NOW + PATM, PATM, PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1))
                     If ZF <= 0 Then
                         ZF = 1
                     End If
