@@ -96,7 +96,7 @@ Class CalcPulse
     ''' generic message and leaves the result boxes as they were.
     ''' </summary>
     Private Sub Calculate()
-        Dim ER_, PUS As Single
+        Dim ER_, PF As Single
         Dim ZVAL As Single
         Dim Z As Single
         Dim TF As Single
@@ -121,7 +121,7 @@ Class CalcPulse
         ' Factor from the selected pressure unit to internal units; it is kept in PC so a solved
         ' pressure can be converted back at the end.
         PC = Calc_Fact("PUS", PUS_UNITS, 0)
-        PUS = CVal(DAT_SP.Text) * PC
+        PF = CVal(DAT_SP.Text) * PC
 
         ' Get Meter Factor...
         VOLUS1 = 1# / Calc_Fact("VOLUS", UNIT_LST_VOLUS1.Text, 0)
@@ -173,7 +173,7 @@ Class CalcPulse
         End If
 
         ' Now set absolute static pressure...
-        PUS += PATM
+        PF += PATM
 
         ' Get TF...
         TF = Calc_T(UNIT_LST_TUS.Text, "R", CVal(DAT_TF.Text))
@@ -186,7 +186,7 @@ Class CalcPulse
             ' pressure and base temperature. A return of 0 means the selected Z method is
             ' unsupported here and stops the solve. A negative value means a failed computation,
             ' which is replaced by 1.0 after a warning.
-            ZF = Calc_ZF(Z_METHOD_, PUS, PATM, PBASE_, TB_, SPGR_, TF, PRP_FILE, ROE, IGNORED, 0, 1)      ' Get ZF...
+            ZF = Calc_ZF(Z_METHOD_, PF, PATM, PBASE_, TB_, SPGR_, TF, PRP_FILE, ROE, IGNORED, 0, 1)      ' Get ZF...
             Select Case ZF
                 Case 0
                     MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
@@ -228,7 +228,7 @@ Class CalcPulse
                 MsgBox("Unacceptable Volume Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_VOL.Focus() : Exit Sub
             ElseIf TF <= 0 Then
                 MsgBox("Unacceptable Flowing Temperature Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_TF.Focus() : Exit Sub
-            ElseIf PUS < 0 Then
+            ElseIf PF < 0 Then
                 MsgBox("Unacceptable Static Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_SP.Focus() : Exit Sub
             ElseIf ZF <= 0 Then
                 MsgBox("Unacceptable Flowing Compressibility Factor.", MsgBoxStyle.Critical, "LantaNia Error...") : DAT_ZF.Focus() : Exit Sub
@@ -246,7 +246,7 @@ Class CalcPulse
                     If PULSE_CALC <> 0 Then MsgBox("No Calculation Method Selected.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
                     ' Eq_AGA7_Pulse always returns 0, so the branch always reaches L0. The solved
                     ' value comes back through the ByRef argument matching CALC_ITEM.
-                    If Eq_AGA7_Pulse(CALC_ITEM, ER_, COUNT, Q, PUS, TF, PBASE_, TB_, ZB, ZF) = 0 Then GoTo L0
+                    If Eq_AGA7_Pulse(CALC_ITEM, ER_, COUNT, Q, PF, TF, PBASE_, TB_, ZB, ZF) = 0 Then GoTo L0
                     MsgBox("Calculation Error.", MsgBoxStyle.Critical, "LantaNia Error...") : Exit Sub
 L0:
                     ' Finish with results...
@@ -258,9 +258,9 @@ L0:
                         Case Is = 1
                             ' The solved pressure is absolute; taking off PATM and dividing by PC
                             ' shows it again in the gauge or absolute unit the user selected.
-                            PUS -= PATM
-                            DAT_SP.Text = Format(PUS / PC, DEC(10).FORMAT_STR)
-                            PUS += PATM
+                            PF -= PATM
+                            DAT_SP.Text = Format(PF / PC, DEC(10).FORMAT_STR)
+                            PF += PATM
                         Case Is = 2
                             ' COUNT was rounded to a whole number inside Eq_AGA7_Pulse.
                             DAT_CNT.Text = Format(COUNT, DEC(7).FORMAT_STR)
@@ -271,8 +271,8 @@ L0:
                     ' The pressure factor is PF/PB with absolute pressures. The total factor
                     ' multiplies in TB/TF and ZB/ZF. For example, 100/14.73 = 6.789; × 520/530
                     ' (0.981) = 6.661; × 0.998/0.985 (1.013) ≈ 6.749.
-                    DAT_CALC1.Text = Format(PUS / PBASE_, DEC(37).FORMAT_STR)
-                    DAT_CALC2.Text = Format((PUS / PBASE_) * (TB_ / TF) * (ZB / ZF), DEC(37).FORMAT_STR)
+                    DAT_CALC1.Text = Format(PF / PBASE_, DEC(37).FORMAT_STR)
+                    DAT_CALC2.Text = Format((PF / PBASE_) * (TB_ / TF) * (ZB / ZF), DEC(37).FORMAT_STR)
                     ' Marks the results as current and drops the asterisks that Clear_Form put on
                     ' the button.
                     CALC_DONE = 1
