@@ -17,7 +17,7 @@ Partial Friend Class CalcCompressor
 		Dim exp_hp As Single
 		Dim p1_old As Single
 		Dim F As Short
-		Dim dzf As Single
+		Dim roe As Single
 		Calc_Comp_Theoretic_Isentropic = 0
 		' Gauge inputs become absolute by adding PATM. Every formula below works on p1a and p2a,
 		' and the P1 and P2 results are turned back into gauge by subtracting PATM.
@@ -71,7 +71,7 @@ Partial Friend Class CalcCompressor
 					' ZF depends on suction pressure, so it is recomputed at the new p1a and the
 					' ratio is solved again on the next pass. At most 10 passes run, with the
 					' early exit tested against p1_old, and a non-positive ZF is replaced by 1.
-					ZF = Calc_ZF(z_method, p1a, PATM, PB, TB, SG, TF, prp, dzf, 1, 0, 1)
+					ZF = Calc_ZF(z_method, p1a, PATM, PB, TB, SG, TF, prp, roe, 1, 0, 1)
 					If ZF <= 0 Then ZF = 1
 				Next F
 				P1 = p1a - PATM
@@ -249,7 +249,7 @@ LOOPEXIT3:
 		Dim exp_hp As Single
 		Dim p1_old As Single
 		Dim F As Short
-		Dim dzf, eprev As Single
+		Dim roe, eprev As Single
 		Dim DONE As Short
 		
 		Calc_Comp_Theoretic_Polytropic = 0
@@ -306,7 +306,7 @@ LOOPEXIT3:
 					End If
 					' As in the isentropic solver, ZF is refreshed at each new suction estimate,
 					' and a non-positive value falls back to 1.
-					ZF = Calc_ZF(z_method, p1a, PATM, GP.PB, GP.TB, GP.SG, TF, GP.PRP, dzf, 1, 0, 1)
+					ZF = Calc_ZF(z_method, p1a, PATM, GP.PB, GP.TB, GP.SG, TF, GP.PRP, roe, 1, 0, 1)
 					If ZF <= 0 Then ZF = 1
 				Next F
 				P1 = p1a - PATM
@@ -412,7 +412,7 @@ ExitSub:
 		Dim ct As Short
 		Dim p1a, p2a, ratio, HPA, ert, p_base, p2_delta As Single
 		Dim F1, F2 As Short
-		Dim dzf, HPdiff As Single
+		Dim roe, HPdiff As Single
 		
 		Calc_Comp_ROT_old = 0
 		p1a = P1 + PATM
@@ -450,7 +450,7 @@ ExitSub:
 						ert = 0.022 * p1a / 100
 						' ZF is refreshed per grid point because it depends on the trial suction
 						' pressure, and non-positive values fall back to 1.
-						ZF = Calc_ZF(Calc_Z, p1a, PATM, GP.PB, GP.TB, GP.SG, TF, GP.PRP, dzf, 1, 0, 1)
+						ZF = Calc_ZF(Calc_Z, p1a, PATM, GP.PB, GP.TB, GP.SG, TF, GP.PRP, roe, 1, 0, 1)
 						If ZF <= 0 Then ZF = 1
 						HPA = CSng(0.000024 * Q * (PB * TF * ZF) / (14.73 * TB) * (ratio / (ratio + ratio * ert)) * (5.16 + 124.0# * Log10(ratio)) / (0.97 - 0.03 * ratio) / E)
 						If HPA < 0 Then HPA = 10 ^ 16
