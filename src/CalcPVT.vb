@@ -515,11 +515,11 @@ Friend Class CalcPVT
     ''' </summary>
     Public Sub Calc_PVT(ByRef CALC_VAR As String, ByRef P1 As Single, ByRef Q1 As Double, ByRef T1 As Single, ByRef P2 As Single, ByRef Q2 As Double, ByRef T2 As Single, ByRef PB As Single, ByRef TB As Single, ByRef STD1 As Single, ByRef STD2 As Single, ByRef ZF_METHOD As Short, ByRef ZF1 As Single, ByRef ZF2 As Single, ByRef PATM1 As Single, ByRef PATM2 As Single, ByRef SG As Single, ByRef PRP As String, ByRef IGNORED As Short)
 
-        ' ITERATIONS and IGNORE_ERRORS are passed ByRef to every Calc_ZF call; ITERATIONS is
+        ' CK_OK and ZF_VERBOSE go to every Calc_ZF call; ZF_VERBOSE is taken ByRef there and is
         ' raised back to zero whenever a call leaves it negative.
-        Dim ITERATIONS As Short = 1
-        Dim IGNORE_ERRORS As Short = 0
-        Dim ZF, NEW_P, NEW_ZF As Single
+        Dim ZF_VERBOSE As Short = 1
+        Dim CK_OK As Short = 0
+        Dim ZF, NEW_P, ROE As Single
         Dim TEMP As Short
 
         ' Before solving, compressibility is computed only at the states whose pressure and
@@ -527,8 +527,8 @@ Friend Class CalcPVT
         ' unknowns both states.
         Select Case CALC_VAR
             Case "P1"
-                ZF2 = Calc_ZF(ZF_METHOD, P2, PATM2, PB, TB, SG, T2, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-                If ITERATIONS < 0 Then ITERATIONS = 0
+                ZF2 = Calc_ZF(ZF_METHOD, P2, PATM2, PB, TB, SG, T2, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+                If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
                 ' A factor of exactly zero means the method is not supported, and the jump to
                 ' Calc_Start skips solving and goes straight to the base volumes. A negative
                 ' factor means the value could not be worked out, so it is replaced by 1.0 and
@@ -542,8 +542,8 @@ Friend Class CalcPVT
                         ZF2 = 1.0
                 End Select
             Case "P2"
-                ZF1 = Calc_ZF(ZF_METHOD, P1, PATM1, PB, TB, SG, T1, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-                If ITERATIONS < 0 Then ITERATIONS = 0
+                ZF1 = Calc_ZF(ZF_METHOD, P1, PATM1, PB, TB, SG, T1, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+                If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
                 Select Case ZF1
                     Case 0.0 'Error - Method not supported...
                         MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -553,8 +553,8 @@ Friend Class CalcPVT
                         ZF1 = 1.0
                 End Select
             Case Else
-                ZF1 = Calc_ZF(ZF_METHOD, P1, PATM1, PB, TB, SG, T1, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-                If ITERATIONS < 0 Then ITERATIONS = 0
+                ZF1 = Calc_ZF(ZF_METHOD, P1, PATM1, PB, TB, SG, T1, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+                If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
                 Select Case ZF1
                     Case 0.0 'Error - Method not supported...
                         MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -563,8 +563,8 @@ Friend Class CalcPVT
                         MsgBox("An Error Occurred Calculating The Compressibility Factor Value For Condition 1 - The Value Will Be Set To Unity (1.0).", MsgBoxStyle.Critical, "LantaNia Error...")
                         ZF1 = 1.0
                 End Select
-                ZF2 = Calc_ZF(ZF_METHOD, P2, PATM2, PB, TB, SG, T2, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-                If ITERATIONS < 0 Then ITERATIONS = 0
+                ZF2 = Calc_ZF(ZF_METHOD, P2, PATM2, PB, TB, SG, T2, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+                If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
                 Select Case ZF2
                     Case 0.0 'Error - Method not supported...
                         MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -576,8 +576,8 @@ Friend Class CalcPVT
         End Select
         ' The base factor is taken at PB and TB, using condition 1's atmospheric pressure, and is
         ' used only in the base-volume formulas at Calc_Start.
-        ZF = Calc_ZF(ZF_METHOD, PB, PATM1, PB, TB, SG, TB, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-        If ITERATIONS < 0 Then ITERATIONS = 0
+        ZF = Calc_ZF(ZF_METHOD, PB, PATM1, PB, TB, SG, TB, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+        If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
         Select Case ZF
             Case 0.0 'Error - Method not supported...
                 MsgBox("The Selected Compressibility Factor Method Is Not Supported By This Calculation Routine - Select Another & Try Again.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -597,8 +597,8 @@ Friend Class CalcPVT
                     NEW_P = P2
                     TEMP = 0
 Cal_P1:
-                    ZF1 = Calc_ZF(ZF_METHOD, NEW_P, PATM1, PB, TB, SG, T1, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-                    If ITERATIONS < 0 Then ITERATIONS = 0
+                    ZF1 = Calc_ZF(ZF_METHOD, NEW_P, PATM1, PB, TB, SG, T1, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+                    If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
                     ' A failed or unsupported factor inside the loop is replaced by 1, which keeps
                     ' the division defined.
                     If ZF1 <= 0 Then ZF1 = 1
@@ -628,8 +628,8 @@ Cal_P1:
                     NEW_P = P1
                     TEMP = 0
 Cal_P2:
-                    ZF2 = Calc_ZF(ZF_METHOD, NEW_P, PATM2, PB, TB, SG, T2, PRP, NEW_ZF, IGNORED, IGNORE_ERRORS, ITERATIONS)
-                    If ITERATIONS < 0 Then ITERATIONS = 0
+                    ZF2 = Calc_ZF(ZF_METHOD, NEW_P, PATM2, PB, TB, SG, T2, PRP, ROE, IGNORED, CK_OK, ZF_VERBOSE)
+                    If ZF_VERBOSE < 0 Then ZF_VERBOSE = 0
                     If ZF2 <= 0 Then ZF2 = 1
                     P2 = P1 * (Q1 * T2 * ZF2) / (Q2 * T1 * ZF1)
                     If Math.Abs((P2 - NEW_P)) < P_TOL Then GoTo Calc_Start
