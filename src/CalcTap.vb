@@ -24,9 +24,9 @@ Partial Friend Class CalcTap
 		Dim CODE As String = ""
 		Dim DUS_FACT, QFACT, P1FACT, EFACT, TAP_D As Single
 		Dim QACT As Double
-		Dim DP, PRF, PATM_ACT, PATM_P As Single
+		Dim DP, PRF, P1_ABS, P2_ABS As Single
 		Dim TUS, DUS, QUS, PUS, ZUS, EUS, VELUS As String
-		Dim TAP_Z, ZA, TAU As Single
+		Dim TAP_Z, ZA, TF As Single
 		Dim SHAPE_FACT As Single
 		Dim PRP As String = ""
 		Dim TAP_VEL As Single
@@ -65,7 +65,7 @@ Partial Friend Class CalcTap
 
         TUS = UNIT_LST_TUS.Text
 		' Temperature is converted by Calc_T into "R" rather than by a multiplying factor.
-		TAU = Calc_T(TUS, "R", CVal(DAT_T.Text))
+		TF = Calc_T(TUS, "R", CVal(DAT_T.Text))
 
         EUS = UNIT_LST_EUS.Text
 		EFACT = Calc_Fact("EUS", EUS, 0)
@@ -97,9 +97,9 @@ Partial Friend Class CalcTap
 		End If
 
 		' Inlet absolute pressure is line pressure plus atmosphere, and outlet is inlet less the
-		' drop; for example PRF 50, PATM 14.7 and DP 5 give PATM_ACT 64.7 and PATM_P 59.7.
-		PATM_ACT = PRF + PATM
-		PATM_P = PATM_ACT - DP
+		' drop; for example PRF 50, PATM 14.7 and DP 5 give P1_ABS 64.7 and P2_ABS 59.7.
+		P1_ABS = PRF + PATM
+		P2_ABS = P1_ABS - DP
 
 		' Each check is skipped for the item being solved, since its box may be blank or zero;
 		' line pressure and temperature are always checked because they are never solved for.
@@ -127,7 +127,7 @@ Partial Friend Class CalcTap
 			Exit Sub
 		End If
 
-		If TAU <= 0 Then
+		If TF <= 0 Then
 			MsgBox("Unacceptable Flowing Temperature Value.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 			DAT_T.Focus()
 			Exit Sub
@@ -146,7 +146,7 @@ Partial Friend Class CalcTap
 		End If
 
 		' Compressibility is evaluated at the inlet absolute pressure and the flowing temperature.
-		ZF = Calc_ZF(Z_METHOD, PATM_ACT, PATM, PB, TB, SG, TAU, PRP, ROE, IGNORED, 0, 1)
+		ZF = Calc_ZF(Z_METHOD, P1_ABS, PATM, PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
 
 		' Zero means the method chosen in base conditions is not handled here, and the run stops;
 		' a negative value is a failed evaluation, replaced with 1 so the run can go on.
@@ -168,7 +168,7 @@ Partial Friend Class CalcTap
 			Case 6 : CODE = "E"
 		End Select
 
-		TAP_FLOW_RESULT = Eq_Bean(CODE, QACT, TAP_D, PATM_ACT, PATM_P, TB, PB, TAU, SG, CPCV, SHAPE_FACT)
+		TAP_FLOW_RESULT = Eq_Bean(CODE, QACT, TAP_D, P1_ABS, P2_ABS, TB, PB, TF, SG, CPCV, SHAPE_FACT)
 
 		' A result of 1 marks critical flow and 0 sub-critical; -1 means the flow rate is above
 		' the critical value, and the jump to L2 skips every output.
@@ -181,9 +181,9 @@ Partial Friend Class CalcTap
 		VELUS = UNIT_LST_VELUS.Text
 		' A zero diameter skips the velocity call and reports 0.
 		If TAP_D <> 0 Then
-			' The velocity uses the outlet pressure PATM_P, and Calc_Sonic_GPSA supplies a sonic
-			' value from CPCV, TAU and SG as the last argument.
-			TAP_VEL = Calc_Velocity(QACT, TAP_D, PB, PATM_P, TAU, TB, ZF, 1, Calc_Sonic_GPSA(CPCV, TAU, SG))
+			' The velocity uses the outlet pressure P2_ABS, and Calc_Sonic_GPSA supplies a sonic
+			' value from CPCV, TF and SG as the last argument.
+			TAP_VEL = Calc_Velocity(QACT, TAP_D, PB, P2_ABS, TF, TB, ZF, 1, Calc_Sonic_GPSA(CPCV, TF, SG))
 		Else
 			TAP_VEL = 0
 		End If
@@ -195,7 +195,7 @@ Partial Friend Class CalcTap
 		' set.
 		If Find_D(LST_SIZE.Text, PIPE_OD, PIPE_WALL, PIPE_ID, PIPE_ROUGH, 0, 0) = False Then
 			MsgBox("Error Calculating Equivalent Length.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
-		ElseIf Calc_Pipe(CShort(Get_List_Itemdata(LST_FLOWEQ)), "L", PIPE_ID, PIPE_LEN, SHAPE_FACT, PIPE_ROUGH, QACT, PATM_ACT, PATM_P, ZA, ZA, PB, TB, TAU, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+		ElseIf Calc_Pipe(CShort(Get_List_Itemdata(LST_FLOWEQ)), "L", PIPE_ID, PIPE_LEN, SHAPE_FACT, PIPE_ROUGH, QACT, P1_ABS, P2_ABS, ZA, ZA, PB, TB, TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
 			MsgBox("Error Calculating Equivalent Length.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
 		Else
 			' The length is converted out of internal units with the factor of UNIT_LST_LUS, not
@@ -209,7 +209,7 @@ Partial Friend Class CalcTap
 		End Select
 
 		' Set_Calc_Color compares TAP_VEL with VEL_LIMIT to choose the velocity text colour.
-		VEL_LIMIT = Calc_Velocity_Limit(CPCV, TAU, SG, 0, 0)
+		VEL_LIMIT = Calc_Velocity_Limit(CPCV, TF, SG, 0, 0)
 		DAT_VEL.ForeColor = Set_VB_Color(Set_Calc_Color(TAP_VEL, VEL_LIMIT, 0))
 		DAT_VEL.Text = VB.Format(TAP_VEL / Calc_Fact("VELUS", VELUS, 0), Dec(14).FORMAT_STR)
 
@@ -220,8 +220,8 @@ Partial Friend Class CalcTap
 			Case 0 : DAT_D.Text = VB.Format(TAP_D / DUS_FACT, Dec(1).FORMAT_STR)
 			Case 1 : DAT_Q.Text = VB.Format(QACT / QFACT, Dec(6).FORMAT_STR)
 			' The drop is worked out again from the two absolute pressures after the solve, and
-			' its colour comes from Set_Calc_Color applied to PATM_P.
-			Case 3 : DP = PATM_ACT - PATM_P : DAT_DP.ForeColor = Set_VB_Color(Set_Calc_Color(0, PATM_P, 0)) : DAT_DP.Text = VB.Format(DP / P1FACT, Dec(10).FORMAT_STR)
+			' its colour comes from Set_Calc_Color applied to P2_ABS.
+			Case 3 : DP = P1_ABS - P2_ABS : DAT_DP.ForeColor = Set_VB_Color(Set_Calc_Color(0, P2_ABS, 0)) : DAT_DP.Text = VB.Format(DP / P1FACT, Dec(10).FORMAT_STR)
 			Case 6 : DAT_SHAPE.Text = VB.Format(SHAPE_FACT / EFACT, Dec(2).FORMAT_STR)
 		End Select
 
