@@ -89,7 +89,7 @@ Friend Class CalcZFactor
         Dim ELEV, ELEV_FT, ZBASE, ZCALC As Single
         Dim ERR_STR As String = ""
         Dim Z_FLAG As Short = 1
-        Dim Z_ITER As Short = 0
+        Dim IGNORED As Short = 0
         Dim Z_OPT As Short = 1
         Dim PRP As String = ""
 
@@ -202,7 +202,7 @@ Friend Class CalcZFactor
                 Exit Sub
         End Select
 
-        ZCALC = Calc_ZF(METHOD, PAVE, PATM, PB, TB, SG, TAVE, PRP, ROE, Z_ITER, Z_OPT, Z_FLAG)
+        ZCALC = Calc_ZF(METHOD, PAVE, PATM, PB, TB, SG, TAVE, PRP, ROE, IGNORED, Z_OPT, Z_FLAG)
         ' A negative flag from the first call is reset to 0 before the same variable is passed to
         ' the base-condition call.
         If Z_FLAG < 0 Then Z_FLAG = 0
@@ -217,7 +217,7 @@ Friend Class CalcZFactor
             Case Else
                 ' Base compressibility uses base pressure and base temperature for both the
                 ' pressure and temperature arguments, with RHO_BASE in the density slot.
-                ZBASE = Calc_ZF(METHOD, PB, PATM, PB, TB, SG, TB, PRP, RHO_BASE, Z_ITER, Z_OPT, Z_FLAG)
+                ZBASE = Calc_ZF(METHOD, PB, PATM, PB, TB, SG, TB, PRP, RHO_BASE, IGNORED, Z_OPT, Z_FLAG)
                 If ZBASE < 0 Then
                     MsgBox("An Error Occurred Calculating The Base Compressibility Factor Value - Check The Entered Values.", MsgBoxStyle.Critical, "LantaNia Error...")
                 Else
