@@ -89,7 +89,7 @@ Friend Class CalcPFactor
 		
 		Dim CALC_VAR As String
 		Dim PFF, VFF, ELEV_CONV, PBF, VBF As Single
-		Dim PFC, VFC, ELEV, PB, VBC, ZFF As Single
+		Dim PFC, VFC, ELEV, PB, VBC, ROE As Single
 		Dim PBC, TB, VISC As Single
 		
 		Dim PRP As String
@@ -219,7 +219,7 @@ Friend Class CalcPFactor
 		
 		' Every argument is a base-condition value (PB and TB from GP, PATM, SG, PRP). The meter
 		' pressure typed by the user does not enter the compressibility factor.
-		ZF = FNCT_ZF.Calc_ZF(ZF_METHOD, PB, PATM, PB, TB, SG, TB, PRP, ZFF, IGNORED, 0, 1)
+		ZF = FNCT_ZF.Calc_ZF(ZF_METHOD, PB, PATM, PB, TB, SG, TB, PRP, ROE, IGNORED, 0, 1)
 		
 		Select Case ZF
 			Case 0
