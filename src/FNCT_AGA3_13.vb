@@ -33,7 +33,7 @@ Module FNCT_AGA3_13
         Dim BETA, CDF, D, EV, M, MU_REF, N, Q_BETA, Q_ITER, RE, RED, Y1, EXPF, X1 As Double
         Dim BT As Double
         Dim PS, TS As Single
-        Dim FR As Single
+        Dim PF1 As Single
         Dim ZAIR As Single
         ' Set to 1 by the flow solver once a Newton step has moved the estimate. It stays 0 if the
         ' first step already converges.
@@ -50,11 +50,11 @@ Module FNCT_AGA3_13
         ZAIR = AGA3_13_ZSAIR
 
         ' With PTAP = 3, PF is taken as the upstream pressure. Otherwise DP/27.707 is added, so PF
-        ' 100 and DP 100 give FR ≈ 103.609.
+        ' 100 and DP 100 give PF1 ≈ 103.609.
         If PTAP = 3 Then
-            FR = PF
+            PF1 = PF
         Else
-            FR = PF + (DP / 27.707)
+            PF1 = PF + (DP / 27.707)
         End If
 
         'Calculate Diameters & Ratios
@@ -80,7 +80,7 @@ Module FNCT_AGA3_13
         End Select
 
         ' Calculate essential variables
-        Y1 = Calc_AGA3_13_Y(BETA, CPCV, DP, FR, X1, 3, DPTAP)
+        Y1 = Calc_AGA3_13_Y(BETA, CPCV, DP, PF1, X1, 3, DPTAP)
 
         ' Z_METHOD 11 keeps the ZF, ZB and ZS values the caller passed in. Otherwise they are
         ' computed at flowing, base and standard conditions, in that order.
@@ -89,7 +89,7 @@ Module FNCT_AGA3_13
             Case Else
                 ' A zero result means the method is unsupported and aborts the routine. A negative
                 ' result falls back to 1.0 and the routine continues.
-                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, FR, PA, PS, TS, SG, TF, PRP, ROE, IGNORED, 1, verbose)
+                ZF = FNCT_ZF.Calc_ZF(Z_METHOD, PF1, PA, PS, TS, SG, TF, PRP, ROE, IGNORED, 1, verbose)
                 If ZF = 0 Then
                     If verbose <> 0 Then
                         verbose = -1
@@ -163,7 +163,7 @@ Module FNCT_AGA3_13
             Case "ORF"
                 If Q > 0.0 And ZF > 0.0 Then
                     ' EXPF holds every flow term except Cd, Ev, Y1 and bore squared, so each pass
-                    ' multiplies only those in. It uses PF, not FR.
+                    ' multiplies only those in. It uses PF, not PF1.
                     EXPF = 7709.61 * ((PF * ZS * DP) / (SGE * ZF * TF)) ^ 0.5
                     ' The Reynolds number depends only on the target flow and the run diameter, so
                     ' it is computed once before the loop.
@@ -177,7 +177,7 @@ Module FNCT_AGA3_13
                             BETA = BT / D
                             CDF = Calc_AGA3_13_CD(D, BETA, RE)
                             EV = 1.0 / (1.0 - BETA ^ 4) ^ 0.5
-                            Y1 = Calc_AGA3_13_Y(BETA, CPCV, DP, FR, X1, 3, DPTAP)
+                            Y1 = Calc_AGA3_13_Y(BETA, CPCV, DP, PF1, X1, 3, DPTAP)
                         Else
                             EV = 0.0
                             Y1 = 1.0
@@ -220,7 +220,7 @@ Module FNCT_AGA3_13
                     Do
                         ' Y1 is re-evaluated at the last DP until successive values differ by less
                         ' than 0.01, for at most 20 passes.
-                        Y1 = Calc_AGA3_13_Y(BETA, CPCV, COPFC, FR, X1, 3, DPTAP)
+                        Y1 = Calc_AGA3_13_Y(BETA, CPCV, COPFC, PF1, X1, 3, DPTAP)
                         DP = EXPF / (Y1 ^ 2)
 
                         If Abs(DP - COPFC) < 0.01 Then
@@ -308,12 +308,12 @@ Module FNCT_AGA3_13
         DETAIL = DETAIL & ("  Compressibility Factor (Zf) = " & Format(ZF, DEC(18).FORMAT_STR)) & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Tube Reynolds Number (ReD) = " & Format(RE, "0")) & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Orifice Reynolds Number (Red) = " & Format(RED, "0")) & FNCT_PRINT.LINEFEED & FNCT_PRINT.LINEFEED
-        DETAIL = DETAIL & ("  Static Upstream Pressure (Pf1) = " & Format(FR, DEC(10).FORMAT_STR) & " Psi (abs)") & FNCT_PRINT.LINEFEED
+        DETAIL = DETAIL & ("  Static Upstream Pressure (Pf1) = " & Format(PF1, DEC(10).FORMAT_STR) & " Psi (abs)") & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Atmospheric Pressure (Patm) = " & Format(PA, DEC(10).FORMAT_STR) & " Psi (abs)") & FNCT_PRINT.LINEFEED & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Standard Pressure (Ps) = " & Format(PS, DEC(10).FORMAT_STR) & " Psi (abs)") & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Standard Temperature (Ts) = " & Format(TS, DEC(13).FORMAT_STR) & " Fahrenheit") & FNCT_PRINT.LINEFEED & FNCT_PRINT.LINEFEED
-        ' The extension uses FR and the final DP.
-        DETAIL = DETAIL & ("  Extension ((hw*Pf1)^0.5) = " & Format((DP * FR) ^ 0.5, FORMAT_STR)) & FNCT_PRINT.LINEFEED & FNCT_PRINT.LINEFEED
+        ' The extension uses PF1 and the final DP.
+        DETAIL = DETAIL & ("  Extension ((hw*Pf1)^0.5) = " & Format((DP * PF1) ^ 0.5, FORMAT_STR)) & FNCT_PRINT.LINEFEED & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Volumetric Flow Rate, Standard (Qs) = " & Format(Q_BETA, DEC(6).FORMAT_STR) & " Cfh") & FNCT_PRINT.LINEFEED
         DETAIL = DETAIL & ("  Volumetric Flow Rate, Base (Qb) = " & Format(Q, DEC(6).FORMAT_STR) & " Cfh") & FNCT_PRINT.LINEFEED & FNCT_PRINT.LINEFEED
 
