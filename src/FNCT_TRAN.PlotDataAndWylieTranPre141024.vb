@@ -47,7 +47,7 @@ Partial Module FNCT_TRAN
             ByRef DAT As TextBox, _
             ByRef [IGNORED] As Short) As Short
 
-        Dim XC As Single, DELQ2 As Double, ADSTK As Single, K5 As Short, M_PRNT As Short
+        Dim XC As Single, DELQ2 As Double, ROE As Single, K5 As Short, M_PRNT As Short
         Dim M_AVG As Single, QROOT As Double, ERR_Q As Single, ERR_H As Single
 
         Dim T As Single = 0.0F
@@ -85,7 +85,7 @@ Partial Module FNCT_TRAN
         '********UNSTEADY FLOW SUBROUTINE**********
         OUT_TXT = ""
 
-        Dim LFT() As Single
+        Dim PATM() As Single
         Dim SN As Short
         Dim PP As Single, G As Single
         Dim NPDIFF As Integer
@@ -120,7 +120,7 @@ Partial Module FNCT_TRAN
 
         SN = NPDIFF + 1
 
-        ReDim LFT(SN)
+        ReDim PATM(SN)
         ReDim HD_ACT(SN)
         ' Initial plot capacity, e.g. SN = 11 and T_CNT = 3 give 330 entries.
         TM = CInt(SN) * T_CNT * 10
@@ -130,7 +130,7 @@ Partial Module FNCT_TRAN
         PLOT_DAT(0).T = SN '# Nodes
         ' Elevations accumulate from Z1(1) using only each pipe's rise Z2 - Z1. So a pipe from 100
         ' to 160 ft with N = 3 adds 20 ft per node.
-        LFT(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
+        PATM(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
         HD_ACT(1) = Z1(1)
         PLOT_DAT(1).Z = HD_ACT(1)
         K = 0
@@ -143,12 +143,12 @@ Partial Module FNCT_TRAN
             K = K + N(I)
             For J = K8 To K
                 HD_ACT(J + 1) = HD_ACT(J) + DHD
-                LFT(J + 1) = Calc_Patm(HD_ACT(J + 1), HD_ACT(J + 1), PATM_METHOD)
+                PATM(J + 1) = Calc_Patm(HD_ACT(J + 1), HD_ACT(J + 1), PATM_METHOD)
                 PLOT_DAT(J + 1).Z = HD_ACT(J + 1)
             Next J
         Next I
         ' Absolute inlet pressure: gauge P1 plus atmospheric pressure at node 1.
-        PP = P1 + LFT(1)
+        PP = P1 + PATM(1)
 
         'ERROR TOLERANCE OF PRESSURE***************
         DQ = 1.0F
@@ -206,7 +206,7 @@ START_SOLUTION: 'START OF SOLUTION TO THE PROBLEM
                 If Calc_Z Then
                     ' Compressibility uses the segment's upstream pressure; a non-positive result
                     ' becomes 1. WCF keeps the last segment's value for later use.
-                    ZF = Calc_ZF(Calc_Z, FIJ(J), LFT(J), PB, TB, SG, TF, PRP, ADSTK, IGNORED, 0, 1)
+                    ZF = Calc_ZF(Calc_Z, FIJ(J), PATM(J), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
                     If ZF <= 0 Then ZF = 1
                     WCF = (ZF * R / SG * TF) ^ 0.5
                 End If
@@ -283,13 +283,13 @@ START_SOLUTION: 'START OF SOLUTION TO THE PROBLEM
             With PLOT_DAT(M_PRNT_CNT)
                 .T = T
                 ' Gauge pressure in user units: absolute minus local atmospheric, over PU.
-                .P = (HIJ(I) - LFT(I)) / PU
+                .P = (HIJ(I) - PATM(I)) / PU
                 .Q = QQ(I) / (QU * DQM)
                 .E = HD_ACT(I)
                 .L = LIP(I)
             End With
 
-            SUM_TXT = SUM_TXT + vbTab + "   " + Format(I, "") + vbTab & vbTab & Format((HIJ(I) - LFT(I)) / PU, "0.00") + vbTab & vbTab & Format(QQ(I) / (QU * DQM), "0.000") + LINEFEED
+            SUM_TXT = SUM_TXT + vbTab + "   " + Format(I, "") + vbTab & vbTab & Format((HIJ(I) - PATM(I)) / PU, "0.00") + vbTab & vbTab & Format(QQ(I) / (QU * DQM), "0.000") + LINEFEED
         Next I
         SUM_TXT = SUM_TXT + LINEFEED : SUM_TXT = SUM_TXT + LINEFEED
         SUM_TXT = SUM_TXT + "Unsteady/Transient State Results..." + LINEFEED
@@ -312,12 +312,12 @@ PRNT_UNSTEADY:
             End If
             With PLOT_DAT(M_PRNT_CNT)
                 .T = T
-                .P = (HIJ(I) - LFT(I)) / PU
+                .P = (HIJ(I) - PATM(I)) / PU
                 .Q = QQ(I) / (QU * DQM)
                 .E = HD_ACT(I)
             End With
 
-            OUT_TXT = OUT_TXT + vbTab + "   " + Format(I, "") + vbTab & vbTab & Format((HIJ(I) - LFT(I)) / PU, "0.00") + vbTab & vbTab & Format(QQ(I) / (QU * DQM), "0.000") + LINEFEED
+            OUT_TXT = OUT_TXT + vbTab + "   " + Format(I, "") + vbTab & vbTab & Format((HIJ(I) - PATM(I)) / PU, "0.00") + vbTab & vbTab & Format(QQ(I) / (QU * DQM), "0.000") + LINEFEED
         Next I
 
 ' At each period boundary the step is resized. Otherwise control goes straight to STOP_TT, and
@@ -540,7 +540,7 @@ STOP_TT:
 DONE_UNSTADY:
         ' The header gets sample count, printed step count and total length, so the caller knows
         ' how many PLOT_DAT entries hold data.
-        Erase LFT, HD_ACT, AA2, QQ, JJT, FIJ, HIJ, B, QD, D_INC, AIJ, DFIJ, HPR, TIJ
+        Erase PATM, HD_ACT, AA2, QQ, JJT, FIJ, HIJ, B, QD, D_INC, AIJ, DFIJ, HPR, TIJ
 
         PLOT_DAT(0).P = M_PRNT_CNT
         PLOT_DAT(0).Q = M_CNT

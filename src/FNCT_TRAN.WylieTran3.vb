@@ -38,7 +38,7 @@ Partial Friend Module FNCT_TRAN
         '*
         '******************************************************************************************************
 
-        Dim ZD, Z_ADJ As Single
+        Dim ZD, ROE As Single
         ' JJ is set only when a new period is entered (PER_IDX - 1), and it is the period whose
         ' start time T_INC(JJ) the current steps follow.
         Dim JJ, Q_INCIC As Short
@@ -264,7 +264,7 @@ Partial Friend Module FNCT_TRAN
                     ' non-positive result falls back to 1. USPEED is recomputed per increment, so
                     ' after this loop it holds the last increment's value, which the step-size
                     ' code then uses.
-                    Z_VF = Calc_ZF(Calc_Z, QM1(J), ATM_PSF(J), PB, TB, SG, TF, PRP, Z_ADJ, IGNORED, 0, 1)
+                    Z_VF = Calc_ZF(Calc_Z, QM1(J), ATM_PSF(J), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
                     If Z_VF <= 0 Then Z_VF = 1
                     USPEED = ((Z_VF * RGAS) / SG * TF) ^ 0.5
                 End If

@@ -74,7 +74,7 @@ Partial Module FNCT_TRAN
         Dim Z_INC As Single
         Dim ZV() As Single
 
-        Dim H() As Single
+        Dim PATM() As Single
         Dim H_O() As Single
         Dim H_LST() As Single
         Dim PI() As Single
@@ -114,7 +114,7 @@ Partial Module FNCT_TRAN
         Dim R_GAS As Single
         Dim RHO_FAC As Single
         Dim FRIC As Single
-        Dim ZF As Single
+        Dim ROE As Single
         Dim QEXP As Single
 
         Dim FC As Short = 0
@@ -170,7 +170,7 @@ Partial Module FNCT_TRAN
         Next
         JNTS = SEGS + 1
         'Set up the pressure and elevation arrays
-        ReDim H(JNTS)
+        ReDim PATM(JNTS)
         ReDim PS(JNTS)
 
         'Set up the plot data array
@@ -184,7 +184,7 @@ Partial Module FNCT_TRAN
 
         'Calculate pressures and elevations at all segment junction points
         'and the total pipeline system length
-        H(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
+        PATM(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
         PS(1) = Z1(1)
         ' K holds the last segment index of the previous pipe, so CNT1..K are the segments of pipe
         ' I, and node J+1 is the downstream end of segment J.
@@ -197,13 +197,13 @@ Partial Module FNCT_TRAN
             K = K + N(I)
             For J = CNT1 To K
                 PS(J + 1) = Z1(I) - Z_INC * (J - CNT1 + 1)
-                H(J + 1) = Calc_Patm(PS(J + 1), PS(J + 1), PATM_METHOD)
+                PATM(J + 1) = Calc_Patm(PS(J + 1), PS(J + 1), PATM_METHOD)
             Next J
         Next I
 
         ' H0 is the supply pressure on the solver's basis: P1 plus the node-1 value from
-        ' Calc_Patm. Reported pressures subtract H(I) again to return to the basis of P1.
-        H0 = P1 + H(1)
+        ' Calc_Patm. Reported pressures subtract PATM(I) again to return to the basis of P1.
+        H0 = P1 + PATM(1)
 
         DT_ITR = 1
         ' CMAX, the pressure tolerance for every Newton step, grows with H0. Example: H0 = 50
@@ -290,7 +290,7 @@ AGAIN:
 
                 'Get the pipeline conditions for this case
                 If Calc_Z Then
-                    C = Calc_ZF(Calc_Z, H_LST(J), H(J), PB, TB, SG, TF, PRP, ZF, IGNORED, 0, 1)
+                    C = Calc_ZF(Calc_Z, H_LST(J), PATM(J), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
                     ' A non-positive factor from Calc_ZF falls back to 1, so the square root that
                     ' forms A stays real.
                     If C <= 0 Then C = 1
@@ -373,13 +373,13 @@ AGAIN:
                 .T = ET
                 ' The plot record stores the same display-unit pressure and flow as the text
                 ' report, plus the node elevation.
-                .P = (PI(I) - H(I)) / PU
+                .P = (PI(I) - PATM(I)) / PU
                 .Q = QJ(I) / (QU * Q_MULT)
                 .E = PS(I)
                 .L = DT_INC(I)
             End With
 
-            TMPS = TMPS & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format(((PI(I) - H(I)) / PU), "0.00") & vbTab & vbTab & Format(QJ(I) / (QU * Q_MULT), "0.000") & LINEFEED
+            TMPS = TMPS & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format(((PI(I) - PATM(I)) / PU), "0.00") & vbTab & vbTab & Format(QJ(I) / (QU * Q_MULT), "0.000") & LINEFEED
         Next
 
         TMPS = TMPS & LINEFEED
@@ -405,12 +405,12 @@ PRNT2:
             End If
             With PLOT_DAT(JC)
                 .T = ET
-                .P = (PI(I) - H(I)) / PU
+                .P = (PI(I) - PATM(I)) / PU
                 .Q = QJ(I) / (QU * Q_MULT)
                 .E = PS(I)
             End With
 
-            OUT_TXT = OUT_TXT & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format(((PI(I) - H(I)) / PU), "0.00") & vbTab & vbTab & Format(QJ(I) / (QU * Q_MULT), "0.000") & LINEFEED
+            OUT_TXT = OUT_TXT & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format(((PI(I) - PATM(I)) / PU), "0.00") & vbTab & vbTab & Format(QJ(I) / (QU * Q_MULT), "0.000") & LINEFEED
         Next
 
 
@@ -741,7 +741,7 @@ INIT_SS:
 BAD_SOL:
 
         'Set any local array variables to nothing
-        Erase H
+        Erase PATM
         Erase PS
         Erase QI
         Erase QJ

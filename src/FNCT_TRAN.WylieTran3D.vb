@@ -13,7 +13,7 @@ Partial Module FNCT_TRAN
 
 		Dim DQ As Double
 		Dim DRF As Single
-		Dim ZFTOL As Single
+		Dim ROE As Single
 		Dim ECS As Short
 		Dim ISSF As Short
 		Dim ITRM As Single
@@ -47,7 +47,7 @@ Partial Module FNCT_TRAN
 		Dim I_CONV As Short
 		Dim IER As Short = 0
 		OUT_TXT = ""
-		Dim T() As Single
+		Dim PATM() As Single
 		Dim N_NODE As Short
 		Dim PX1, G As Single
 		Dim N_SEG As Integer
@@ -81,7 +81,7 @@ Partial Module FNCT_TRAN
 			N_SEG = N_SEG + N(IZ)
 		Next IZ
 		N_NODE = N_SEG + 1
-		ReDim T(N_NODE)
+		ReDim PATM(N_NODE)
 		ReDim Z(N_NODE)
 		'=============================================================
 
@@ -91,10 +91,10 @@ Partial Module FNCT_TRAN
 		ReDim PLOT_DAT(IP_CNT)
 		PLOT_DAT(0).T = N_NODE
 
-		' T() holds the atmospheric pressure at each node's elevation from Calc_Patm. It is added
+		' PATM() holds the atmospheric pressure at each node's elevation from Calc_Patm. It is added
 		' to the gauge inlet pressure so the solver works in absolute pressure, and subtracted
 		' again whenever pressures are reported.
-		T(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
+		PATM(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
 		Z(1) = Z1(1)
 		PLOT_DAT(1).Z = Z(1)
 		NI = 0
@@ -108,14 +108,14 @@ Partial Module FNCT_TRAN
 			NI = NI + N(IZ)
 			For NM = N_INC_LAST To NI
 				Z(NM + 1) = Z(NM) + DX
-				T(NM + 1) = Calc_Patm(Z(NM + 1), Z(NM + 1), PATM_METHOD)
+				PATM(NM + 1) = Calc_Patm(Z(NM + 1), Z(NM + 1), PATM_METHOD)
 				PLOT_DAT(NM + 1).Z = Z(NM + 1)
 			Next NM
 		Next IZ
 		'=============================================================
 
 		'=============================================================
-		PX1 = P1 + T(1)
+		PX1 = P1 + PATM(1)
 
 		TOL_DT = 1.0
 		' BETA is the pressure convergence tolerance, scaled to the inlet absolute pressure:
@@ -202,7 +202,7 @@ SS_CALC_TH:
 				' if the result is not positive. WAVE_C follows ZF, so the last value computed
 				' carries into the transient.
 				If Calc_Z <> 0 Then
-					ZF = Calc_ZF(Calc_Z, CA_OLD(NM), T(NM), PB, TB, SG, TF, PRP, ZFTOL, IGNORED, 0, 1)
+					ZF = Calc_ZF(Calc_Z, CA_OLD(NM), PATM(NM), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
 					If ZF <= 0.0 Then ZF = 1.0
 					WAVE_C = Math.Pow((ZF * CONV_ERR) / SG * TF, 0.5)
 				End If
@@ -273,13 +273,13 @@ SS_CALC_TH:
 			End If
 			With PLOT_DAT(SUM_NODE_CNT)
 				.T = FT0
-				.P = (CA(IZ) - T(IZ)) / PU
+				.P = (CA(IZ) - PATM(IZ)) / PU
 				.Q = CQ(IZ) / (QU * C)
 				.E = Z(IZ)
 				' CX is filled only for segments, so the last node's .L is zero.
 				.L = CX(IZ)
 			End With
-			SS_TXT = SS_TXT & vbTab & "   " & Format$(IZ) & vbTab & vbTab & Format$((CA(IZ) - T(IZ)) / PU, "0.00") & vbTab & vbTab & Format$(CQ(IZ) / (QU * C), "0.000") & LINEFEED
+			SS_TXT = SS_TXT & vbTab & "   " & Format$(IZ) & vbTab & vbTab & Format$((CA(IZ) - PATM(IZ)) / PU, "0.00") & vbTab & vbTab & Format$(CQ(IZ) / (QU * C), "0.000") & LINEFEED
 		Next IZ
 		SS_TXT = SS_TXT & LINEFEED
 		SS_TXT = SS_TXT & LINEFEED
@@ -304,11 +304,11 @@ PRINT_HEAD:
 			End If
 			With PLOT_DAT(SUM_NODE_CNT)
 				.T = FT0
-				.P = (CA(IZ) - T(IZ)) / PU
+				.P = (CA(IZ) - PATM(IZ)) / PU
 				.Q = CQ(IZ) / (QU * C)
 				.E = Z(IZ)
 			End With
-			OUT_TXT = OUT_TXT & vbTab & "   " & Format$(IZ) & vbTab & vbTab & Format$((CA(IZ) - T(IZ)) / PU, "0.00") & vbTab & vbTab & Format$(CQ(IZ) / (QU * C), "0.000") & LINEFEED
+			OUT_TXT = OUT_TXT & vbTab & "   " & Format$(IZ) & vbTab & vbTab & Format$((CA(IZ) - PATM(IZ)) / PU, "0.00") & vbTab & vbTab & Format$(CQ(IZ) / (QU * C), "0.000") & LINEFEED
 		Next IZ
 		'===================================================================
 
@@ -567,7 +567,7 @@ EXIT_Calc_Wylie_Tran_3D:
 
 		' Every exit path arrives here, including normal completion, convergence failures and
 		' cancel, so the work arrays are always released.
-		Erase T
+		Erase PATM
 		Erase Z
 
 		'=============================================================

@@ -25,7 +25,7 @@ Partial Module FNCT_TRAN
         Dim TMP_SNGL As Single
         Dim QQ_NR As Double
         Dim CONVER As Short
-        Dim DEV As Single
+        Dim ROE As Single
         Dim PAT, SS_FND_FULL As Short
         Dim AEXP As Single
         Dim QUAD_ROOT As Double
@@ -241,7 +241,7 @@ Partial Module FNCT_TRAN
                     ' Compressibility is taken at the segment's upstream pressure, and a
                     ' non-positive result falls back to 1. B is recomputed per segment, so after
                     ' this loop B holds the last segment's value for the time stepping.
-                    C = Calc_ZF(Calc_Z, PSQ_INTRA(T), PATM_BEG(T), PB, TB, SG, TF, PRP, DEV, IGNORED, 0, 1)
+                    C = Calc_ZF(Calc_Z, PSQ_INTRA(T), PATM_BEG(T), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
                     If (C <= 0) Then C = 1
                     B = (C * R / SG * TF) ^ 0.5
                 End If

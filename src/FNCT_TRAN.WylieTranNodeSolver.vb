@@ -54,7 +54,7 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
         'Define working variable types...
         Dim TIME_TOL, AVG_FPF As Single
         Dim Q_DELTA As Double
-        Dim DZ As Single
+        Dim ROE As Single
         Dim PER_IDX, SS_FLAG As Short
         Dim VEL_SEG2, VEL_SEG As Single
         Dim T_ELAPSED, T_STEP As Single
@@ -81,7 +81,7 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
         Dim CF_R As Single
         Dim ZMN1, ZMN2, ZMN3, ZMN4, ZMN5, ZMN6 As Double
         Dim N_LOOP, ITER_CNT As Short
-        Dim DS() As Single
+        Dim PATM() As Single
         Dim NODE_CNT As Integer
         Dim P_CALC, GRAV As Single
         Dim SEG_CNT As Integer
@@ -99,7 +99,7 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
         Dim SEG_IDX As Short
         Dim PIPE_FRIC() As Double
         Dim EMSG As Short = 1
-        Dim USE_CALCZ As Short = 0
+        Dim CK_OK As Short = 0
 
         'Define initial constants...
         T_ELAPSED = 0.0#
@@ -126,7 +126,7 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
             SEG_CNT = SEG_CNT + N(I)
         Next I
         NODE_CNT = SEG_CNT + 1
-        ReDim DS(NODE_CNT)
+        ReDim PATM(NODE_CNT)
         ReDim X(NODE_CNT)
         ' Sets the starting PLOT_DAT capacity. For example, 6 nodes and 4 periods give 240 rows.
         SV_CNT = NODE_CNT * T_CNT * 10 'Increment for array redimensioning (10 time periods)...
@@ -135,7 +135,7 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
         ' Row 0 is a header rather than a plot point. At the end .P receives the row count, .Q the
         ' printed step count and .L the total length.
         PLOT_DAT(0).T = NODE_CNT 'Store total number of nodes for later calculations (like sum of nodal flows)...
-        DS(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
+        PATM(1) = Calc_Patm(Z1(1), Z1(1), PATM_METHOD)
         X(1) = Z1(1)
         PLOT_DAT(1).Z = X(1) / ZU
         PT = 0
@@ -150,15 +150,15 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
             'Calculate elevations and atmospheric pressures of nodes and junctions...
             For K = N_START To PT
                 X(K + 1) = X(K) + DX_DIST
-                DS(K + 1) = Calc_Patm(X(K + 1), X(K + 1), PATM_METHOD)
+                PATM(K + 1) = Calc_Patm(X(K + 1), X(K + 1), PATM_METHOD)
                 ' These .Z values fill rows 1..NODE_CNT, the same rows the time-zero results fill
                 ' next, so each of those rows keeps its node's elevation.
                 PLOT_DAT(K + 1).Z = X(K + 1) / ZU
             Next K
         Next I
         ' Adding node 1's atmospheric pressure makes all solver pressures absolute. Outputs
-        ' subtract DS(I) again.
-        P_CALC = P1 + DS(1)
+        ' subtract PATM(I) again.
+        P_CALC = P1 + PATM(1)
         ' VEL_LIM becomes the pressure tolerance for the Newton loops and, times 10, for the
         ' settling test. For example, P_CALC = 114.7 gives 0.01.
         Select Case P_CALC 'Establish pressure convergence criteria...
@@ -232,7 +232,7 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
             For K = N_START To PT
                 'Perform a CALC_ZF calculation, if specified...
                 If Calc_Z Then
-                    Z_FACT = Calc_ZF(Calc_Z, SV_P(K), DS(K), PB, TB, SG, TF, PRP, DZ, IGNORED, USE_CALCZ, EMSG)
+                    Z_FACT = Calc_ZF(Calc_Z, SV_P(K), PATM(K), PB, TB, SG, TF, PRP, ROE, IGNORED, CK_OK, EMSG)
                     If EMSG < 0 Then EMSG = 0
                     Select Case Z_FACT
                         Case Is <= 0.0#
@@ -305,14 +305,14 @@ ByRef PLOT_DAT() As PLOT_DATA, ByRef TIMEUS As String, ByRef EQ As Short, ByRef 
             End If
             With PLOT_DAT(PLOT_CNT)
                 .T = T_ELAPSED
-                .P = (P_MAT(I) - DS(I)) / PU
+                .P = (P_MAT(I) - PATM(I)) / PU
                 .Q = Q_MAT(I) / (QU * Q_FACT)
                 .E = X(I)
                 ' Only time-zero rows carry .L. DX(NODE_CNT) is never set, so the last node's row
                 ' gets 0.
                 .L = DX(I)
             End With
-            OUT_TXT0 = OUT_TXT0 & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format((P_MAT(I) - DS(I)) / PU, "0.00") & vbTab & vbTab & Format(Q_MAT(I) / (QU * Q_FACT), "0.000") & LINEFEED
+            OUT_TXT0 = OUT_TXT0 & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format((P_MAT(I) - PATM(I)) / PU, "0.00") & vbTab & vbTab & Format(Q_MAT(I) / (QU * Q_FACT), "0.000") & LINEFEED
         Next I
         OUT_TXT0 = OUT_TXT0 & LINEFEED
         OUT_TXT0 = OUT_TXT0 & LINEFEED
@@ -337,11 +337,11 @@ PRINT_DAT:
             End If
             With PLOT_DAT(PLOT_CNT)
                 .T = T_ELAPSED
-                .P = (P_MAT(I) - DS(I)) / PU
+                .P = (P_MAT(I) - PATM(I)) / PU
                 .Q = Q_MAT(I) / (QU * Q_FACT)
                 .E = X(I)
             End With
-            OUT_TXT = OUT_TXT & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format((P_MAT(I) - DS(I)) / PU, "0.00") & vbTab & vbTab & Format(Q_MAT(I) / (QU * Q_FACT), "0.000") & LINEFEED
+            OUT_TXT = OUT_TXT & vbTab & "   " & Format(I, "") & vbTab & vbTab & Format((P_MAT(I) - PATM(I)) / PU, "0.00") & vbTab & vbTab & Format(Q_MAT(I) / (QU * Q_FACT), "0.000") & LINEFEED
         Next I
 
 ' Marching ends normally here with ITER_CNT still 0.
@@ -583,7 +583,7 @@ TIME_MARCH:   'Point to return to when updating TIME...
 ' Every outcome, including failure codes and cancellation, comes through here. The summary and
 ' time-zero text are placed before the transient blocks.
 CALC_DONE:
-        Erase DS, X, SV_Q, Q_MAT, Q_ITER, SV_P, P_MAT, NODE_USE_CNT, QU_VALS, ELEV_S, EXP_S, FRIC, VEL_FACT, D, PIPE_FRIC
+        Erase PATM, X, SV_Q, Q_MAT, Q_ITER, SV_P, P_MAT, NODE_USE_CNT, QU_VALS, ELEV_S, EXP_S, FRIC, VEL_FACT, D, PIPE_FRIC
         PLOT_DAT(0).P = PLOT_CNT
         PLOT_DAT(0).Q = PRT_CNT
         PLOT_DAT(0).L = L_TOT

@@ -18,7 +18,7 @@ Partial Module FNCT_TRAN
                                          ByRef IGNORED As Short) As Short
 
         Dim KE_BAR As Single
-        Dim CNV As Single
+        Dim ROE As Single
         Dim I_DTIME As Short
         ' Set to 1 during a step when every node's flow and pressure changed by no more than the
         ' tolerances since the previous step.
@@ -254,7 +254,7 @@ Partial Module FNCT_TRAN
                 ' the wave speed used for that segment's S_ELEV and C. A non-positive Z falls back
                 ' to 1.
                 If Calc_Z <> 0 Then
-                    Z = Calc_ZF(Calc_Z, P_REAL_OLD(I_NODE), PATM(I_NODE), PB, TB, SG, TF, PRP, CNV, IGNORED, 0, 1)
+                    Z = Calc_ZF(Calc_Z, P_REAL_OLD(I_NODE), PATM(I_NODE), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
                     If Z <= 0 Then Z = 1
                     FPSEC_C = (Z * TBASE / SG * TF) ^ 0.5
                 End If

@@ -49,7 +49,7 @@ Partial Module FNCT_TRAN
     Public Function Calc_Wylie_Tran_Org(ByRef SEG_CNT As Short, ByRef ST() As String, ByRef D_1() As Single, ByRef L() As Single, ByRef E() As Single, ByRef Z1() As Single, ByRef Z2() As Single, ByRef P1 As Single, ByRef TF As Single, ByRef T_MAX As Single, ByRef T_CNT As Short, ByRef Q_INC() As Double, ByRef T_INC() As Single, ByRef PB As Single, ByRef TB As Single, ByRef SG As Single, ByRef U As Single, ByRef Calc_Z As Short, ByRef PRP As String, ByRef PATM_METHOD As Short, ByRef OUT_TXT As String, ByRef QU As Single, ByRef QUS As String, ByRef PU As Single, ByRef PUS As String, ByRef LU As Single, ByRef LUS As String, ByVal DSPLY_INC As Short, ByRef PLOT_DAT() As PLOT_DATA, ByRef PLOT_IDX As Integer, ByRef PLOT_STEP As Integer, ByRef TIMEUS As String, ByRef EQ As Short, ByRef IGNORED As Short) As Short
         'This function calculates unsteady (transient) flow in a pipe system.
         Dim N_NODE As Short
-        Dim FLD, ZF_AUX As Single
+        Dim FLD, ROE As Single
         Dim T_PER, STDY_FLG As Short
         Dim T As Single = 0
         Dim DT As Single = 1
@@ -204,7 +204,7 @@ RESTART:
                 ' The Z factor is taken at the segment's upstream pressure, and a nonpositive
                 ' result falls back to 1. After this loop, C holds the value from the last
                 ' segment.
-                ZF = FNCT_ZF.Calc_ZF(Calc_Z, P_OLD(J), PATM(J), PB, TB, SG, TF, PRP, ZF_AUX, IGNORED, 0, 1)
+                ZF = FNCT_ZF.Calc_ZF(Calc_Z, P_OLD(J), PATM(J), PB, TB, SG, TF, PRP, ROE, IGNORED, 0, 1)
                 If ZF <= 0 Then ZF = 1
                 C = (ZF * R_GAS / SG * TF) ^ 0.5
             End If
