@@ -83,7 +83,7 @@ Friend Class CalcVelocity
     ''' data and FormClosed does not rewrite the startup file.
     ''' </summary>
     Private CANCEL_OK As Short 'FORM EXIT OK FLAG
-    Private ROE As Single 'REYNOLDS NUMBER (FLOWING)
+    Private ROE As Single 'GAS DENSITY (CALC_ZF'S ROE)
     Private ROESTP As Single 'REYNOLDS NUMBER @ MAX/MIN VELOCITY
     ''' <summary>
     ''' Reset to 0 at the start of Calculate and passed by reference to Calc_ZF; a nonzero value
