@@ -213,14 +213,14 @@ Module FNCT_CALC
         'Finds a matching group of sizes (in a pipe group) to meet velocity criteria for installing two or more sizes of pipe 
         'Returns a string describing pipe length and size for both sizes.
         '
-        Dim O_MOPTR As Short, P_ID As Short, O_DMIN As Single, T_MOPTR As Short, I As Short, MP1 As Single, MP2 As Short, RFLAG As Short
+        Dim O_MOPTR As Short, P_ID As Short, O_DMIN As Single, T_MOPTR As Short, I As Short, UP_D As Single, MP2 As Short, RFLAG As Short
         Dim TL As Single, BL As Single, BZ2 As Single
         Dim X As Short, TEMPP As Short, TEMPD As Single
         Dim P2_1 As Single, P2A_1 As Single, T2_1 As Single 'Pressure, atmospheric pressure and temperature at the size change
         Dim CP2 As Single 'Calculated outlet pressure of the composite line
 
         Dim BL_COMP As Single
-        Dim MC_OPTR As Single, BT_MOPTR As Short, MC_VEL As Single, MC_LOOP As Single
+        Dim DN_D As Single, BT_MOPTR As Short, MC_VEL As Single, MC_LOOP As Single
         Dim BC_OPTR As Single
         Dim PIDS() As Short, PIDFLAG() As Single
 
@@ -305,19 +305,19 @@ Module FNCT_CALC
                 End If
                 'Minimum size found, now check the next smaller size
 
-                MP1 = O_DMIN
+                UP_D = O_DMIN
                 MP2 = O_MOPTR
                 COMP_D1 = O_DMIN
                 COMP_D2 = COMP_D1
                 COMP_L1 = L
                 ' The next smaller size becomes the downstream section; at position 1 this reads
-                ' the empty index 0, so MC_OPTR becomes 0.
-                MC_OPTR = PIDFLAG(T_MOPTR - 1) 'set max composite diameter to next smallest size...
+                ' the empty index 0, so DN_D becomes 0.
+                DN_D = PIDFLAG(T_MOPTR - 1) 'set max composite diameter to next smallest size...
                 BT_MOPTR = PIDS(T_MOPTR - 1)
-                If MC_OPTR <> 0 Then
+                If DN_D <> 0 Then
                     'Check velocity at this point...
                     'CALCULATE VELOCITY as compared to velocity criteria
-                    MC_VEL = Calc_Velocity(Q, MC_OPTR, PB, P2 + P2A, TF, TB, ZF, 1, 0)
+                    MC_VEL = Calc_Velocity(Q, DN_D, PB, P2 + P2A, TF, TB, ZF, 1, 0)
                 Else
                     MC_VEL = 0
                 End If
@@ -332,26 +332,26 @@ Module FNCT_CALC
                 ' The size change moves in steps of 1/2000 of the length, so the loop runs at most
                 ' about 2000 times.
                 BC_OPTR = L / 2000
-                COMP_D2 = MC_OPTR
+                COMP_D2 = DN_D
 
                 'Move the size change along the line in small steps until the outlet pressure
                 'of the two sections matches the required outlet pressure
 
                 Set_App_Wait(-1)
-                ' Each pass solves the upstream section of size MP1 and length TL from P1 to the
+                ' Each pass solves the upstream section of size UP_D and length TL from P1 to the
                 ' size-change conditions P2_1, BZ2, P2A_1 and T2_1. It then carries those into the
-                ' downstream section of size MC_OPTR and length BL, which gives the composite
+                ' downstream section of size DN_D and length BL, which gives the composite
                 ' outlet pressure CP2.
                 For MC_LOOP = 0 To L Step BC_OPTR
                     ' Calc_Pipe is run in its "P2" mode, and any nonzero return is treated as a
                     ' failure that ends the sizing.
-                    If Calc_Pipe(EQ, "P2", MP1, TL, E, R, Q, P1, P2_1, Z1, BZ2, PB, TB, TF, SG, V, CPCV, P1A, P2A_1, ZF, CALC_TEMP, 0, 0, T1, T2_1, Nothing) <> 0 Then
+                    If Calc_Pipe(EQ, "P2", UP_D, TL, E, R, Q, P1, P2_1, Z1, BZ2, PB, TB, TF, SG, V, CPCV, P1A, P2A_1, ZF, CALC_TEMP, 0, 0, T1, T2_1, Nothing) <> 0 Then
                         Calc_Pipe_Sizes_rev2 = "N/A - Error Calculating Composite Sizes." 'Hopefully This Doesn't Come Up
                         Set_App_Wait(0)
                         GoTo exit_function
                     End If
 
-                    If Calc_Pipe(EQ, "P2", MC_OPTR, BL + BL_COMP, E, R, Q, P2_1, CP2, BZ2, Z2, PB, TB, TF, SG, V, CPCV, P2A_1, P2A, ZF, CALC_TEMP, 0, 0, T2_1, T2, Nothing) <> 0 Then
+                    If Calc_Pipe(EQ, "P2", DN_D, BL + BL_COMP, E, R, Q, P2_1, CP2, BZ2, Z2, PB, TB, TF, SG, V, CPCV, P2A_1, P2A, ZF, CALC_TEMP, 0, 0, T2_1, T2, Nothing) <> 0 Then
                         Calc_Pipe_Sizes_rev2 = "N/A - Error Calculating Composite Sizes." 'Hopefully This Doesn't Come Up
                         Set_App_Wait(0)
                         GoTo exit_function
@@ -399,7 +399,7 @@ Module FNCT_CALC
                 If BL < 0.001 Then
                     BL = 0
                     TL = L
-                    MC_OPTR = 0
+                    DN_D = 0
                     RFLAG = 0
                 End If
                 If TL <> L Then BL = L - TL
@@ -410,7 +410,7 @@ Module FNCT_CALC
                         ' The length is divided by L_FACT and formatted with FDEC_L, so it is
                         ' reported in the caller's display units.
                         Calc_Pipe_Sizes_rev2 = MakeStr(PIPE(MP2).TYPE) & " - " & Format(L / L_FACT, FDEC_L) & " " & L_UNITS
-                        MC_OPTR = O_DMIN
+                        DN_D = O_DMIN
                     Case 1
                         Calc_Pipe_Sizes_rev2 = MakeStr(PIPE(MP2).TYPE) & " - " & Format(TL / L_FACT, FDEC_L) & " " & L_UNITS & ", " & MakeStr(PIPE(BT_MOPTR).TYPE) & " - " & Format(BL / L_FACT, FDEC_L) & " " & L_UNITS
                     Case 2
