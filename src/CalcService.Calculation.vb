@@ -53,14 +53,14 @@ Partial Friend Class CalcService
         P1 = CVal(DAT_PS.Text) * Pfact
 
         ' ZUS - ELEVATION UNIT STRING
-        Dim LFact, PATM As Single
+        Dim LFact, Z_SUPPLY As Single
         ' The supply elevation is scaled with the length-unit table but read with the
-        ' elevation unit text. PATM therefore holds an elevation, and that value goes to
-        ' Calc_Patm and is passed twice to Calc_Service.
+        ' elevation unit text. Z_SUPPLY goes to Calc_Patm and is passed to Calc_Service as
+        ' the elevation of both ends.
         LFact = Calc_Fact("LUS", UNIT_LST_ZUS.Text, 0)
 
         ' SUPPLY ELEVATION
-        PATM = CVal(DAT_ZS.Text) * LFact
+        Z_SUPPLY = CVal(DAT_ZS.Text) * LFact
 
         ' GET BASE CONDITIONS AND GAS PROPERTIES
         Dim BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K, GAS_AUX As Single
@@ -86,7 +86,7 @@ Partial Friend Class CalcService
             If BASE_UNIT = 11 Then
                 P1A = CVal(DAT_ZS.Text) * Calc_Fact("PUS", UNIT_LST_ZUS.Text, 0)
             Else
-                P1A = Calc_Patm(PATM, PATM, BASE_UNIT)
+                P1A = Calc_Patm(Z_SUPPLY, Z_SUPPLY, BASE_UNIT)
             End If
         End If
         ' CHECK ACCEPTABLE ATMOSPHERIC PRESSURE
@@ -397,13 +397,13 @@ Partial Friend Class CalcService
         Dim EQLPIPESIZE As String = ""
         Dim INT16 As Short
         Dim RESP As Single
-        Dim VH As Single
+        Dim ZB As Single
         INT16 = 0
         RESP = 0
-        ' ZF and VH start at 1 here before they are passed to the velocity, sizing and volume
+        ' ZF and ZB start at 1 here before they are passed to the velocity, sizing and volume
         ' routines below.
         ZF = 1
-        VH = 1
+        ZB = 1
 
         ' CALCULATE SINGLE ELEMENT
         Dim EFVRESP, EFVCONTRESP, P1CALC, P2CALC As Single
@@ -412,7 +412,7 @@ Partial Friend Class CalcService
         ' by the later steps. A return of 0 means success. Codes -1 to -5 name the failing
         ' segment (tap, EFV, service pipe, components, riser). CalcERRs values report
         ' insufficient downstream pressure or a failed load calculation.
-        Select Case Calc_Service(locDesc, P1, PD, Q, T, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, D, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF, PATM, P1A, PATM, P2A, CALC_EQ, EFVRESP, EFVCONTRESP, P1CALC, P2CALC, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K)
+        Select Case Calc_Service(locDesc, P1, PD, Q, T, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, D, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF, Z_SUPPLY, P1A, Z_SUPPLY, P2A, CALC_EQ, EFVRESP, EFVCONTRESP, P1CALC, P2CALC, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K)
             ' Success falls through to the post-processing.
             Case 0
             Case -1
@@ -482,7 +482,7 @@ Partial Friend Class CalcService
 
                 ' CALCULATE VELOCITY
                 If P2CALC > -P2A Then
-                    VEL = Calc_Velocity(Q, D, BASE_P, P2CALC + P2A, T, BASE_T, ZF, VH, 0)
+                    VEL = Calc_Velocity(Q, D, BASE_P, P2CALC + P2A, T, BASE_T, ZF, ZB, 0)
                 Else
                     MsgBox("Unable To Calculate Velocity Value - Cannot Calculate Pipe Size.", MsgBoxStyle.Critical, "LantaNia Error...")
                     GoTo CLEANUP
@@ -490,13 +490,13 @@ Partial Friend Class CalcService
 
                 ' RECALCULATE PIPE DIAMETER
                 If VEL > VELMAX Then
-                    D = Calc_Velocity_D(Q, VELMAX, BASE_P, P2CALC + P2A, T, BASE_T, ZF, VH)
+                    D = Calc_Velocity_D(Q, VELMAX, BASE_P, P2CALC + P2A, T, BASE_T, ZF, ZB)
                     EQPIPELDS = "(Sized By Velocity)"
                 End If
 
 
                 ' SIZE PIPE
-                EQLPIPESIZE = Calc_Pipe_Sizes(CALC_EQ, D, L, EFF, ROUGH, Q, P1CALC, P2CALC, PATM, PATM, _
+                EQLPIPESIZE = Calc_Pipe_Sizes(CALC_EQ, D, L, EFF, ROUGH, Q, P1CALC, P2CALC, Z_SUPPLY, Z_SUPPLY, _
                        BASE_P, BASE_T, T, GAS_SG, GAS_VISC, P1A, P2A, ZF, 0, GAS_K, T, T, _
                        LengthF, VUS, VELMAX, VEUS, DEC(9).FORMAT_STR, BASE_UNIT, MTRLINDX, Calc_Multi, _
                        DTMP, D2, LVAL, CALCLEN)
@@ -540,16 +540,16 @@ Partial Friend Class CalcService
         ' The minimum severed load comes from re-running the solver for flow with a
         ' termination gauge pressure of 0, using D2. Any nonzero return sets MINLD to -1,
         ' which is shown as "*Not Calculated*".
-        If Calc_Service("Q", P1, 0, MINLD, T, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, D2, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF, PATM, P1A, PATM, P2A, CALC_EQ, 0, 0, 0, 0, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K) = 0 Then
+        If Calc_Service("Q", P1, 0, MINLD, T, TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, D2, L, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, FTGDIAM, FTGLNGTH, FTGROUGH, RISEREFF, Z_SUPPLY, P1A, Z_SUPPLY, P2A, CALC_EQ, 0, 0, 0, 0, BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K) = 0 Then
             ' The outlet velocity is taken at P2A alone because the gauge pressure is zero. If
             ' it exceeds the sonic velocity from Calc_Sonic_GPSA, MINLD is replaced by the
             ' flow at sonic velocity through DPIPE.
-            VEL = Calc_Velocity(MINLD, DPIPE, BASE_P, P2A, T, BASE_T, ZF, VH, 0)
+            VEL = Calc_Velocity(MINLD, DPIPE, BASE_P, P2A, T, BASE_T, ZF, ZB, 0)
             SONICVEL = Calc_Sonic_GPSA(GAS_K, T, GAS_SG)
             ' CHECK MAXIMUM VELOCITY
             If VEL > SONICVEL Then
                 'RECALCULATE MIN LD
-                MINLD = Calc_Velocity_Q(SONICVEL, DPIPE, BASE_P, P2A, T, BASE_T, ZF, VH)
+                MINLD = Calc_Velocity_Q(SONICVEL, DPIPE, BASE_P, P2A, T, BASE_T, ZF, ZB)
             End If
         Else
             MINLD = -1
@@ -571,7 +571,7 @@ Partial Friend Class CalcService
         ' converted with VELF. Otherwise VEL stays 0.
         If CALC_ITEM_2 Then ' IF CONSTANT VELOCITY MODE IS SELECTED
             If PD > -P2A Then       ' CHECK NEGATIVE PRESSURE
-                VEL = (Calc_Velocity(Q, DPIPE, BASE_P, P2CALC + P2A, T, BASE_T, ZF, VH, 0) / VELF)
+                VEL = (Calc_Velocity(Q, DPIPE, BASE_P, P2CALC + P2A, T, BASE_T, ZF, ZB, 0) / VELF)
             End If
         End If
 
@@ -612,13 +612,13 @@ Partial Friend Class CalcService
             ' is the component volume at supply absolute pressure P1 + P1A, using the diameter
             ' and length from the Get_Comp_Values call with code 97.
             Dim VOL1, VOL2, VOL3 As Double
-            VOL1 = Calc_Vol(DTMP, LVAL, BASE_P, BASE_T, 1, BASE_P, BASE_T, VH)
+            VOL1 = Calc_Vol(DTMP, LVAL, BASE_P, BASE_T, 1, BASE_P, BASE_T, ZB)
 
             ' GET CUBIC FEET OF FREE STATE VOLUME EFV TERMINATION PIPE
-            VOL2 = Calc_Vol(D2, CALCLEN, BASE_P, BASE_T, 1, BASE_P, BASE_T, VH)
+            VOL2 = Calc_Vol(D2, CALCLEN, BASE_P, BASE_T, 1, BASE_P, BASE_T, ZB)
 
             ' GET CUBIC FEET OF FREE STATE VOLUME COMPONENTS
-            VOL3 = Calc_Vol(TOT_USECOMPD, TOT_USECOMPL, P1 + P1A, T, ZF, BASE_P, BASE_T, VH)
+            VOL3 = Calc_Vol(TOT_USECOMPD, TOT_USECOMPL, P1 + P1A, T, ZF, BASE_P, BASE_T, ZB)
 
             ' CALCULATE TOTAL FREE STATE VOLUME
             EQV = VOL1 + VOL2 + VOL3
@@ -657,7 +657,7 @@ Partial Friend Class CalcService
                 Dim ReturnVal As Short = Calc_EFV_Max(P1, QMAX_EFV, T, _
                          TAPDIAM, TAPLNGTH, TAPROUGH, TAPEFF, EFVDIAM, EFVLNGTH, EFVROUGH, EFVEFF, _
                           D2, CALCULATED_EFV_Length, ROUGH, EFF, CONST_EQ_D, CONST_EQ_L, COMPROUGH, COMPEFF, _
-                              BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K, ZF, PATM, P1A, PATM, P2A, _
+                              BASE_P, BASE_T, GAS_SG, GAS_VISC, GAS_K, ZF, Z_SUPPLY, P1A, Z_SUPPLY, P2A, _
                                VEL, CALC_EQ, Calc_Multi, EFVFLAG, EFVRESP, EFVCONTRESP)
 
                 If ReturnVal = -1 Then
