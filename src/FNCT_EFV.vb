@@ -412,12 +412,10 @@ Module FNCT_EFV
     '               MU     - viscosity (CP)
     '               CPCV   - heat capacity ratio of gas
     '               ZF     - gas compressibility factor (-1 to re-calculate)
-    '               Z1     - Primary receiver compressibility factor
-    '                            (Used if ZF = -1)
-    '               P1A    - @ seg1 inlet pressure (psia)
-    '               Z2     - Secondary receiver compressibility factor
-    '                            (Used if ZF = -1)
-    '               P2A    - @ seg2 inlet pressure (psia)
+    '               Z1     - Inlet elevation
+    '               P1A    - Atmospheric pressure at the inlet (psia)
+    '               Z2     - Outlet elevation
+    '               P2A    - Atmospheric pressure at the outlet (psia)
     '               VEL    - Maximum Velocity Base (ft/sec)
     '               EQ     - 1 = Full Equation, 2 = AGA 7
     '               MULTI_OK  - 1 to all for line sizes other than tubing size
