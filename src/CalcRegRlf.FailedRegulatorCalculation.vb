@@ -22,7 +22,7 @@ Partial Friend Class CalcRegRlf
         Dim P_MIN_VENT, P_SET, P_VENT, P_PASS, P_RESET, P_ALLOW_INT As Single
         Dim Z_LEN, Z_ELEV As Single
         Dim Z_UNITS As String
-        Dim CF, DPS, D_RLF, D_REG As Single
+        Dim ZB_VEL, DPS, D_RLF, D_REG As Single
         Dim VEL_SOS12, VEL_SOS34, VEL_MAX As Single
         ' Search state shared by all three searches: DQX is the lower end of the flow bracket, QX
         ' the upper end, TX a tenth of their span and INC the step index. STATUS holds 0 while no
@@ -348,9 +348,10 @@ Partial Friend Class CalcRegRlf
 
         STATUS = 0
 
-        ' CF and ZF are fixed at 1. ZF is passed to every pipe, regulator, relief and velocity
-        ' call below, and CF to the final regulator and relief velocity outputs.
-        CF = 1
+        ' ZB_VEL and ZF are fixed at 1. ZF is passed to every pipe, regulator, relief and velocity
+        ' call below, and ZB_VEL, as the base Z factor, to the final regulator and relief velocity
+        ' outputs.
+        ZB_VEL = 1
 
         ZF = 1
 
@@ -1593,7 +1594,7 @@ NEXT_REG_Q_MAX_2:
         If Not (D_VEL = 0) Then
             D_VEL = D_VEL * Calc_Fact("DUS", REG(RC).DUS, 0)
 
-            VEL_REG = Calc_Velocity(Q_IN, D_VEL, pb, P3 + PATM, TF34, tb, ZF, CF, 0)
+            VEL_REG = Calc_Velocity(Q_IN, D_VEL, pb, P3 + PATM, TF34, tb, ZF, ZB_VEL, 0)
 
             If VEL_REG > VEL_SOS34 Then VEL_REG = VEL_SOS34
         Else
@@ -1605,7 +1606,7 @@ NEXT_REG_Q_MAX_2:
         D_VEL = RLF(RV).D_OUT * Calc_Fact("DUS", RLF(RV).AUS, 0)
 
         If Not (D_VEL = 0) Then
-            VEL_RV = Calc_Velocity(Q_STACK, D_VEL, pb, P5 + PATM, TF56, tb, ZF, CF, 0)
+            VEL_RV = Calc_Velocity(Q_STACK, D_VEL, pb, P5 + PATM, TF56, tb, ZF, ZB_VEL, 0)
         Else
             VEL_RV = -1
         End If

@@ -17,7 +17,7 @@ Partial Friend Class CalcRegRlf
     Dim E_FACT, P_FACT, Q_FACT As Single
     Dim MAXxx, MINxx As Double
     Dim REG_LST_IDX As Short
-    Dim P_SET, BPD_REG, BPD As Single
+    Dim P_SET, BPD_REG, REG_DIAM As Single
     Dim ITER_DONE As Short
     Dim ELEV, Z_VAL As Single
     Dim Z_UNIT As String
@@ -276,10 +276,10 @@ Partial Friend Class CalcRegRlf
     ' The search starts from the range 0 to 9999999999 flow units and narrows it tenfold on each
     ' pass.
     MINxx = 0
-    ' BPD is REG(...).D scaled by the DUS factor. It is clamped at 0, so a negative entry switches
-    ' off the regulator velocity check.
-    BPD = REG(REG_LST_IDX).D * Calc_Fact("DUS", REG(REG_LST_IDX).DUS, 0)
-    If BPD < 0 Then BPD = 0
+    ' REG_DIAM is REG(...).D scaled by the DUS factor. It is clamped at 0, so a negative entry
+    ' switches off the regulator velocity check.
+    REG_DIAM = REG(REG_LST_IDX).D * Calc_Fact("DUS", REG(REG_LST_IDX).DUS, 0)
+    If REG_DIAM < 0 Then REG_DIAM = 0
 
     Do
 
@@ -337,10 +337,10 @@ Partial Friend Class CalcRegRlf
         ' is used for every section after the regulator.
         TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
 
-        ' When BPD is 0, the regulator velocity limit is not checked at all.
-        If Not BPD = 0 Then
+        ' When REG_DIAM is 0, the regulator velocity limit is not checked at all.
+        If Not REG_DIAM = 0 Then
           CHOKE = Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-          VEL = Calc_Velocity(Q_OUT, BPD, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
+          VEL = Calc_Velocity(Q_OUT, REG_DIAM, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
           If VEL > CHOKE Then Exit For
         End If
 
@@ -447,12 +447,12 @@ Partial Friend Class CalcRegRlf
       VEL47 = 0
     End If
 
-    ' BPD is read again here without the clamp. When REG(...).D is zero, VEL_REG is set to -1
-    ' rather than 0.
-    BPD = REG(REG_LST_IDX).D
-    If Not BPD = 0 Then
-      BPD = BPD * Calc_Fact("DUS", REG(REG_LST_IDX).DUS, 0)
-      VEL_REG = Calc_Velocity(Q_OUT, BPD, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
+    ' REG_DIAM is read again here without the clamp. When REG(...).D is zero, VEL_REG is set to
+    ' -1 rather than 0.
+    REG_DIAM = REG(REG_LST_IDX).D
+    If Not REG_DIAM = 0 Then
+      REG_DIAM = REG_DIAM * Calc_Fact("DUS", REG(REG_LST_IDX).DUS, 0)
+      VEL_REG = Calc_Velocity(Q_OUT, REG_DIAM, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
     Else
       VEL_REG = -1
     End If

@@ -48,8 +48,9 @@ Partial Friend Class CalcRegRlf
         ' field, so all pressures share the supply pressure unit selection.
         Dim fact_eus, fact_qus, fact_pus As Single ' UNIT CONVERSION FACTORS...
 
-        ' ZF1 is held at 1 and is passed only to the regulator velocity call.
-        Dim ZF1 As Single ' LOCAL Z-FACTOR
+        ' ZB_VEL is held at 1 and is passed, as the base Z factor, only to the regulator velocity
+        ' call.
+        Dim ZB_VEL As Single ' LOCAL BASE Z-FACTOR
 
         ' REG/RLF CALCS...
         Dim pset_reg, dp_reg As Single
@@ -378,12 +379,12 @@ Partial Friend Class CalcRegRlf
 
         ' DEFAULT TO MAX FLOW OUT
         Q_OUT = Q_MAX
-        ' The whole chain is solved at the maximum outlet flow, with no stack flow. ZF and ZF1
+        ' The whole chain is solved at the maximum outlet flow, with no stack flow. ZF and ZB_VEL
         ' start at 1 on every call.
         Q_IN = Q_OUT
         Q_STACK = 0
         ZF = 1
-        ZF1 = 1
+        ZB_VEL = 1
 
         ' -1 marks the stack temperature as not computed in this path.
         TF56 = -1
@@ -515,7 +516,7 @@ Partial Friend Class CalcRegRlf
             ' taken at the regulator outlet (P3 absolute) at the outlet flow.
             d_reg = d_reg * Calc_Fact("DUS", FNCT_PROP.REG(k_reg).DUS, 0)
 
-            VEL_REG = FNCT_CALC.Calc_Velocity(Q_OUT, d_reg, pb, P3 + PATM, TF34, tb, ZF, ZF1, 0)
+            VEL_REG = FNCT_CALC.Calc_Velocity(Q_OUT, d_reg, pb, P3 + PATM, TF34, tb, ZF, ZB_VEL, 0)
         Else
             ' -1 marks that no regulator diameter is available.
             VEL_REG = -1
