@@ -132,8 +132,8 @@ Partial Friend Class CalcMonitor
         ' CK_P3 holds the outlet pressure from the upstream regulator, IN_P2 the inlet pressure
         ' the downstream regulator needs, and AMB_P3 the previous pass's value for the convergence
         ' test.
-        Dim CK_P3, IN_P2, AMB_P3, P_TOLx As Single
-        CalcErr = 0 : EMP_PSV = 0 : ZF = 1 : P_TOLx = 1
+        Dim CK_P3, IN_P2, AMB_P3, ZB As Single
+        CalcErr = 0 : EMP_PSV = 0 : ZF = 1 : ZB = 1
         ' Set_App_Wait(-1) is paired with the Set_App_Wait(0) call at EXIT_SUB, which every exit
         ' after this point reaches.
         Set_App_Wait(-1)
@@ -400,22 +400,22 @@ Partial Friend Class CalcMonitor
         If SUPPLY_PIPE_ID <> 0 Then
             ' Each pipe velocity uses the pressure at one fixed point (P2, P4, P6 or P7) and that
             ' section's temperature. A zero diameter, meaning no data, gives a velocity of 0.
-            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, P_TOLx, 0)
+            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
         Else
             VEL_12 = 0
         End If
         If INTER_PIPE_ID <> 0 Then
-            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, P_TOLx, 0)
+            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
         Else
             VEL_34 = 0
         End If
         If OUTLET_PIPE_ID <> 0 Then
-            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, P_TOLx, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_56 = 0
         End If
         If OUT_PIPE_ID <> 0 Then
-            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, P_TOLx, 0)
+            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_67 = 0
         End If
@@ -427,14 +427,14 @@ Partial Friend Class CalcMonitor
         ' with no flow section.
         If REG_D <> 0 Then
             REG_D = REG_D * Calc_Fact("DUS", REG(UP_REG).DUS, 0)
-            VEL_UP = Calc_Velocity(Q_OUT, REG_D, pb, P3 + PATM, TF34, tb, ZF, P_TOLx, 0)
+            VEL_UP = Calc_Velocity(Q_OUT, REG_D, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
         Else
             VEL_UP = -1
         End If
         REG_D = REG(DN_REG).D
         If REG_D <> 0 Then
             REG_D = REG_D * Calc_Fact("DUS", REG(DN_REG).DUS, 0)
-            VEL_DN = Calc_Velocity(Q_OUT, REG_D, pb, P5 + PATM, TF56, tb, ZF, P_TOLx, 0)
+            VEL_DN = Calc_Velocity(Q_OUT, REG_D, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_DN = -1
         End If

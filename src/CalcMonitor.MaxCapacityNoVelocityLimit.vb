@@ -68,7 +68,7 @@ Partial Class CalcMonitor
         Const UNKNOW As Short = 2
         Dim QDOWN As Double, QUPP As Double, I As Short, J As Short
         Dim D1 As Single, DN As Single, DELQ As Double
-        Dim SET_P As Single, ZF1 As Single
+        Dim SET_P As Single, ZB As Single
         Dim p5mod As Single
         ' SON_DN holds the sonic velocity last computed and V_DN the trial velocity compared with
         ' it. Some pipe checks reuse a SON_DN computed for an earlier section.
@@ -218,10 +218,10 @@ Partial Class CalcMonitor
         ' KK starts at zero, and only a search that narrows the bracket below Q_TOL sets it to 2.
         KK = 0
         ' ZF is not declared in this method, so it is reset to 1 here before every pipe and
-        ' velocity call reads it. ZF1 is set the same way.
+        ' velocity call reads it. ZB is set the same way.
         ZF = 1
 
-        ZF1 = 1
+        ZB = 1
 
         ' The upstream regulator's D is scaled by the factor Calc_Fact returns for its DUS
         ' setting. A zero result disables the regulator velocity check and makes VEL_UP come back
@@ -291,7 +291,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF12, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -347,7 +347,7 @@ Partial Class CalcMonitor
                                 If D1 <> 0 Then
 
                                     SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                    V_DN = Calc_Velocity(Q_OUT, D1, pb, P3 + PATM, TF34, tb, ZF, ZF1, 0)
+                                    V_DN = Calc_Velocity(Q_OUT, D1, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
 
                                     If V_DN > SON_DN Then Exit For
                                 End If
@@ -364,7 +364,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -409,7 +409,7 @@ Partial Class CalcMonitor
                                 If DN <> 0 Then
 
                                     SON_DN = Calc_Sonic_GPSA(cpcv, TF56, sg) ' Calculates Sonic Velocity
-                                    V_DN = Calc_Velocity(Q_OUT, DN, pb, P5 + PATM, TF56, tb, ZF, ZF1, 0)
+                                    V_DN = Calc_Velocity(Q_OUT, DN, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
 
                                     If V_DN > SON_DN Then Exit For
                                 End If
@@ -429,7 +429,7 @@ Partial Class CalcMonitor
                                         ' Only the velocity is recomputed here. It is compared
                                         ' with the last SON_DN, which is the TF56 value when DN is
                                         ' nonzero and the earlier TF34 value otherwise.
-                                        V_DN = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -457,7 +457,7 @@ Partial Class CalcMonitor
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -558,7 +558,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF12, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -598,7 +598,7 @@ Partial Class CalcMonitor
                                 If D1 <> 0 Then
 
                                     SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                    V_DN = Calc_Velocity(Q_OUT, D1, pb, P3 + PATM, TF34, tb, ZF, ZF1, 0)
+                                    V_DN = Calc_Velocity(Q_OUT, D1, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
 
                                     If V_DN > SON_DN Then Exit For
                                 End If
@@ -611,7 +611,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -643,7 +643,7 @@ Partial Class CalcMonitor
                                 If DN <> 0 Then
 
                                     SON_DN = Calc_Sonic_GPSA(cpcv, TF56, sg) ' Calculates Sonic Velocity
-                                    V_DN = Calc_Velocity(Q_OUT, DN, pb, P5 + PATM, TF56, tb, ZF, ZF1, 0)
+                                    V_DN = Calc_Velocity(Q_OUT, DN, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
 
                                     If V_DN > SON_DN Then Exit For
                                 End If
@@ -657,7 +657,7 @@ Partial Class CalcMonitor
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -681,7 +681,7 @@ Partial Class CalcMonitor
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -769,7 +769,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF12, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(QOUT_UP, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_UP, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -819,7 +819,7 @@ Partial Class CalcMonitor
                                 If D1 <> 0 Then
 
                                     SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                    V_DN = Calc_Velocity(QOUT_UP, D1, pb, P3 + PATM, TF34, tb, ZF, ZF1, 0)
+                                    V_DN = Calc_Velocity(QOUT_UP, D1, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
 
                                     If V_DN > SON_DN Then Exit For
                                 End If
@@ -913,7 +913,7 @@ Partial Class CalcMonitor
                                     If USE_SOS <> 0 Then
 
                                         SON_DN = Calc_Sonic_GPSA(cpcv, TF34, sg) ' Calculates Sonic Velocity
-                                        V_DN = Calc_Velocity(QOUT_DN, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_DN, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -941,7 +941,7 @@ Partial Class CalcMonitor
                                 If DN <> 0 Then
 
                                     SON_DN = Calc_Sonic_GPSA(cpcv, TF56, sg) ' Calculates Sonic Velocity
-                                    V_DN = Calc_Velocity(QOUT_DN, DN, pb, P5 + PATM, TF56, tb, ZF, ZF1, 0)
+                                    V_DN = Calc_Velocity(QOUT_DN, DN, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
 
                                     If V_DN > SON_DN Then Exit For
                                 End If
@@ -954,7 +954,7 @@ Partial Class CalcMonitor
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(QOUT_DN, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_DN, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -977,7 +977,7 @@ Partial Class CalcMonitor
 
                                     If USE_SOS <> 0 Then
 
-                                        V_DN = Calc_Velocity(QOUT_DN, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+                                        V_DN = Calc_Velocity(QOUT_DN, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
 
                                         If V_DN > SON_DN Then Exit For
                                     End If
@@ -1097,25 +1097,25 @@ Partial Class CalcMonitor
         If SUPPLY_PIPE_ID <> 0 Then ' UPSTREAM NON REGULATOR
             ' Each pipe's velocity uses the final flow and the absolute pressure at one of its
             ' ends: P2, P4, P6 and P7 for the four pipes. A zero diameter reports 0 for that pipe.
-            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZF1, 0)
+            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
         Else
             VEL_12 = 0
         End If
 
         If INTER_PIPE_ID <> 0 Then ' P4
-            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZF1, 0)
+            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
         Else
             VEL_34 = 0
         End If
 
         If OUTLET_PIPE_ID <> 0 Then ' P 6
-            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZF1, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_56 = 0
         End If
 
         If OUT_PIPE_ID <> 0 Then ' Outlet Pipe
-            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZF1, 0)
+            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_67 = 0
         End If
@@ -1123,13 +1123,13 @@ Partial Class CalcMonitor
         ' The regulator velocities use their outlet pressures P3 and P5. A regulator whose scaled
         ' size is zero reports -1 rather than 0.
         If D1 <> 0 Then 'VELOCITY THROUGH UPSTREAM REGULATOR
-            VEL_UP = Calc_Velocity(Q_OUT, D1, pb, P3 + PATM, TF34, tb, ZF, ZF1, 0)
+            VEL_UP = Calc_Velocity(Q_OUT, D1, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
         Else
             VEL_UP = -1
         End If
 
         If DN <> 0 Then 'VELOCITY THROUGH DOWNSTREAM REGULATOR
-            VEL_DN = Calc_Velocity(Q_OUT, DN, pb, P5 + PATM, TF56, tb, ZF, ZF1, 0)
+            VEL_DN = Calc_Velocity(Q_OUT, DN, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
         Else
             VEL_DN = -1
         End If

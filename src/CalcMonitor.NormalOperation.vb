@@ -105,7 +105,7 @@ Partial Friend Class CalcMonitor
         Dim cvm As Single 'use for checking outlet pressure
         Dim Calc_2 As Short 'flag to determin if pipes two, three, and four should be computed
         
-        Dim vel_abs As Single
+        Dim ZB As Single
         
         ' Starts at 1 (success). Each Get_ call below overwrites it, and any result other than 1
         ' ends the run with that code.
@@ -203,7 +203,7 @@ Partial Friend Class CalcMonitor
         ' previous run.
         ZF = 1 'set initial flowing compressibility factor to 1
         
-        vel_abs = 1
+        ZB = 1
         
         'calculate pipe diameters
         UP_REG_DIA = REG(UP_REG).D * Calc_Fact("DUS", REG(UP_REG).DUS, 0)
@@ -591,25 +591,25 @@ Partial Friend Class CalcMonitor
         If SUPPLY_PIPE_ID = 0 Then
             VEL_12 = 0
         Else
-            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, (P2 + PATM), TF12, tb, ZF, vel_abs, 0)
+            VEL_12 = Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, (P2 + PATM), TF12, tb, ZF, ZB, 0)
         End If
         
         If (INTER_PIPE_ID = 0) Then
             VEL_34 = 0
         Else
-            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, (P4 + PATM), TF34, tb, ZF, vel_abs, 0)
+            VEL_34 = Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, (P4 + PATM), TF34, tb, ZF, ZB, 0)
         End If
         
         If (OUTLET_PIPE_ID = 0) Then
             VEL_56 = 0
         Else
-            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, (P6 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_56 = Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, (P6 + PATM), TF56, tb, ZF, ZB, 0)
         End If
         
         If (OUT_PIPE_ID = 0) Then
             VEL_67 = 0
         Else
-            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, (P7 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_67 = Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, (P7 + PATM), TF56, tb, ZF, ZB, 0)
         End If
         
         ' A regulator whose diameter came out as zero or negative reports -1 instead of a
@@ -617,13 +617,13 @@ Partial Friend Class CalcMonitor
         If (UP_REG_DIA = 0) Then
             VEL_UP = -1
         Else
-            VEL_UP = Calc_Velocity(Q_OUT, UP_REG_DIA, pb, (P3 + PATM), TF34, tb, ZF, vel_abs, 0)
+            VEL_UP = Calc_Velocity(Q_OUT, UP_REG_DIA, pb, (P3 + PATM), TF34, tb, ZF, ZB, 0)
         End If
         
         If (DN_REG_DIA = 0) Then
             VEL_DN = -1
         Else
-            VEL_DN = Calc_Velocity(Q_OUT, DN_REG_DIA, pb, (P5 + PATM), TF56, tb, ZF, vel_abs, 0)
+            VEL_DN = Calc_Velocity(Q_OUT, DN_REG_DIA, pb, (P5 + PATM), TF56, tb, ZF, ZB, 0)
         End If
         
         ' Final drop check on the upstream regulator. When UP_MIN_DP is 1, the drop is measured
