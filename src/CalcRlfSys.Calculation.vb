@@ -25,9 +25,9 @@ Partial Friend Class CalcRlfSys
         Dim eff_up, eff_stk As Single
         Dim c_cust_fact, c_q_fact, c_rlf_cust, c_vel_fact As Single
         Dim c_pb_rlf, c_tb_rlf, c_gs_rlf, c_mu_rlf, c_kappa_rlf, c_hv_rlf As Single
-        Dim z1_rlf, z_calc, zf_rlf As Single
+        Dim z1_rlf, z_calc, zb_rlf As Single
         Dim t_temp1, t_calc_rlf As Single
-        Dim l3_vin_vlv, a_rlf As Single
+        Dim l3_vin_vlv, d_rlf As Single
         Dim p1_rlf, dp_rlf2, s_start, dp_min_rlf, dp_reset_rlf As Single
         Dim pin_nom_up, pout_nom_up, pout_hdr_up, pin_rlf, pout_rlf As Single
         Dim pout_calc_stk, pout_nom_stk, p_sonic_stk As Single
@@ -179,9 +179,9 @@ Partial Friend Class CalcRlfSys
             Exit Sub
         End If
 
-        ' ZF and zf_rlf are set to 1.0 before any velocity or pipe call that takes them.
+        ' ZF and zb_rlf are set to 1.0 before any velocity or pipe call that takes them.
         ZF = 1.0
-        zf_rlf = 1.0
+        zb_rlf = 1.0
 
         ' Set Default Calculated Values For Relief System Temperatures.
         t_calc_rlf = t_temp1
@@ -359,9 +359,9 @@ Partial Friend Class CalcRlfSys
                         ' If the per-valve flow at the nominal outlet pressure is faster than
                         ' sound, the outlet pressure is replaced by the pressure at which
                         ' Calc_Velocity_P gives exactly sos_calc, less PATM.
-                        If Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_nom_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf, d_stk, c_pb_rlf, pout_nom_stk + PATM, t_calc_rlf, c_tb_rlf, ZF, zb_rlf, 0) > sos_calc Then
                             If (opt_set) Then
-                                pout_calc_stk = Calc_Velocity_P(q_rlf, d_stk, c_pb_rlf, sos_calc, t_calc_rlf, c_tb_rlf, ZF, zf_rlf) - PATM
+                                pout_calc_stk = Calc_Velocity_P(q_rlf, d_stk, c_pb_rlf, sos_calc, t_calc_rlf, c_tb_rlf, ZF, zb_rlf) - PATM
                             End If
                         End If
                         ' In "P1" mode the known downstream pressure pout_calc_stk is given. The
@@ -409,7 +409,7 @@ Partial Friend Class CalcRlfSys
                         ' with sos_calc. Exceeding it sets -2 and leaves the Select, which skips
                         ' the success code below. Unlike the stack check, this does not depend on
                         ' opt_set.
-                        If Calc_Velocity(q_rlf, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, zb_rlf, 0) > sos_calc Then
                             calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                             Exit Select
                         End If
@@ -421,7 +421,7 @@ Partial Friend Class CalcRlfSys
                     End If
 
                     If l_hdr_up <> 0 Then
-                        If Calc_Velocity(q_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, zb_rlf, 0) > sos_calc Then
                             calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                             Exit Select
                         End If
@@ -435,7 +435,7 @@ Partial Friend Class CalcRlfSys
 
                     ' The main pipe carries the full q_up, including the draw-off. Its upstream
                     ' end, pin_nom_up, is the solved inlet pressure.
-                    If Calc_Velocity(q_up, d_up, c_pb_rlf, pout_nom_up + PATM, t_temp1, c_tb_rlf, ZF, zf_rlf, 0) > sos_calc Then
+                    If Calc_Velocity(q_up, d_up, c_pb_rlf, pout_nom_up + PATM, t_temp1, c_tb_rlf, ZF, zb_rlf, 0) > sos_calc Then
                         calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                         Exit Select
                     End If
@@ -805,9 +805,9 @@ Partial Friend Class CalcRlfSys
             DAT_MAXV_UP.Text = Format(v_up / c_vel_fact, FNCT_DEC.DEC(14).FORMAT_STR)
 
             ' Calculate The Relief Valve Outlet Velocity.
-            a_rlf = FNCT_PROP.RLF(calc_code).D_OUT * Calc_Fact("AUS", FNCT_PROP.RLF(calc_code).AUS, 0)
-            If a_rlf <> 0 Then
-                v_rlf = Calc_Velocity(q_rlf, a_rlf, c_pb_rlf, pout_rlf + PATM, t_calc_rlf, c_tb_rlf, 1, 1, sos_calc)
+            d_rlf = FNCT_PROP.RLF(calc_code).D_OUT * Calc_Fact("AUS", FNCT_PROP.RLF(calc_code).AUS, 0)
+            If d_rlf <> 0 Then
+                v_rlf = Calc_Velocity(q_rlf, d_rlf, c_pb_rlf, pout_rlf + PATM, t_calc_rlf, c_tb_rlf, 1, 1, sos_calc)
             Else
                 v_rlf = -1
             End If
