@@ -33,7 +33,7 @@ Dim ZBREAK_SI As Single
 Dim DEP_SPD As Single
 Dim DEP_Q As Double
 
-Dim PUFACT As Single
+Dim P2_IN As Single
 Dim PSI As Single
 
 Dim IFAULT As Short
@@ -55,13 +55,13 @@ Dim AA, Q_CALC, PBREAKTEMP As Single
 Dim NCONV As Single
 Dim QTOL As Short
 
-Dim PIN_out1 As Single
+Dim POUT_out1 As Single
 Dim POUT_out2 As Single
 Dim put_str As String
 Dim NITER As Short
 
 Dim Q_DIFF As Single
-Dim EQIPA As Single
+Dim ZF As Single
 
 Dim shape_cor As Single
 Dim DEP_SPD2 As Single
@@ -89,7 +89,7 @@ Dim PRP_FILE As String = ""
 	DIMD = 0
 	IBRK = 0
 	RED_DIMD = 0
-	PIN_out1 = 0
+	POUT_out1 = 0
 	POUT_out2 = 0
 	
 	'Calculate Combined Time To Break In Hours For Volume Loss
@@ -200,7 +200,7 @@ Dim PRP_FILE As String = ""
 	'Read Supply 2 Component Number (1) Id Data From Combo Boxes
 	ICNT = 0
 	' ICNT is -1 when a second supply feeds the break and 0 otherwise. Skipping leaves DIAM2,
-	' PUFACT and DEP_Q2max at 0, so the supply 2 terms drop out of later checks and sums.
+	' P2_IN and DEP_Q2max at 0, so the supply 2 terms drop out of later checks and sums.
 	If CK_2WAY.CheckState = CheckState.Unchecked Then GoTo RDLINESP
 	ICNT = -1
 	Call Get_Comp_Values(COMP_2, EQ_COMP, DIAM2, LEN2, ROUGH2, 0, 0, 0, 0)
@@ -208,7 +208,7 @@ Dim PRP_FILE As String = ""
 	' Supply 2 reuses the supply 1 pipe efficiency.
 	RELEFF2 = RELEFF
 	
-	PUFACT = CVal(DAT_P2.Text) * PATM_CONV1
+	P2_IN = CVal(DAT_P2.Text) * PATM_CONV1
 
 	'Convert Inlet Temperature Value To Absolute Temperature
 	T2 = Calc_T((UNIT_LST_TUS.Text), "R", CVal(DAT_T2.Text))
@@ -331,7 +331,7 @@ RDLINESP:
 			Exit Sub
 		End If
 		
-		If PUFACT < - P2A Then
+		If P2_IN < - P2A Then
 			MsgBox("Unacceptable Supply 2 Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
 			TAB.SelectedIndex = 2
 			DAT_P2.Focus()
@@ -435,13 +435,13 @@ RDLINESP:
 		End If
 	End If
 
-	EQIPA = 1
+	ZF = 1
 	' NITER counts restarts of the narrowing search, capped at 100.
 	NITER = 0
 	' The upper search bound is the higher of the supply inlet gauge pressures.
 	If ICNT <> 0 Then
-		If PUFACT > PLOW Then
-			PSI = PUFACT
+		If P2_IN > PLOW Then
+			PSI = P2_IN
 		Else
 			PSI = PLOW
 		End If
@@ -476,7 +476,7 @@ CALCAGAIN:
 			' A supply whose inlet pressure is not above the trial break pressure adds no flow.
 			If PLOW > PBREAKTEMP Then
 				'Calc Pipe Flow At Current Pressure
-				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
+				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, ZF, 0, DEP_SPD, POUT_out1, 0, 0, Nothing)
 				If IFAULT <> 0 Then
 					Call Set_App_Wait(0)
 					MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -491,9 +491,9 @@ CALCAGAIN:
 			If DEP_Q <> 0 Then
 				If Q1_SI > DEP_Q Then Q1_SI = DEP_Q
 			End If
-			If PUFACT > PBREAKTEMP Then
+			If P2_IN > PBREAKTEMP Then
 				If ICNT <> 0 Then
-					Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, ROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
+					Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, ROUGH2, Q2_SI, P2_IN, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, ZF, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
 				Else
 					Q2_SI = 0
 				End If
@@ -540,7 +540,7 @@ CALCAGAIN:
 		' QTOL is still 0 and the error message replaces the results.
 		QSTOTAL = Q1_SI + Q2_SI
 	Else
-		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, EQIPA, 0, DEP_SPD, PIN_out1, 0, 0, Nothing)
+		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, ZF, 0, DEP_SPD, POUT_out1, 0, 0, Nothing)
 		If IFAULT <> 0 Then
 			Call Set_App_Wait(0)
 			MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -553,7 +553,7 @@ CALCAGAIN:
 			If Q1_SI > DEP_Q Then Q1_SI = DEP_Q
 		End If
 		If ICNT <> 0 Then
-			Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, ROUGH2, Q2_SI, PUFACT, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, EQIPA, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
+			Call Calc_Pipe(EQ_COMP, "Q", DIAM2, LEN2, RELEFF2, ROUGH2, Q2_SI, P2_IN, PBREAKTEMP, Z2_CONV, ZBREAK_SI, PB, TB, T2, SG, MU, CPCV, P2A, P3A, ZF, 0, DEP_SPD2, POUT_out2, 0, 0, Nothing)
 		Else
 			Q2_SI = 0
 		End If
@@ -584,11 +584,11 @@ CALCAGAIN:
 	' For a severed break only, nonzero pressures returned by Calc_Pipe set the reported break
 	' pressure. With two supplies, Calc_Pave combines the absolute values, and P3A is then
 	' subtracted to give gauge pressure again.
-	If PIN_out1 <> 0 Or POUT_out2 <> 0 Then
+	If POUT_out1 <> 0 Or POUT_out2 <> 0 Then
 		If ICNT <> 0 Then
-			PBREAKTEMP = Calc_Pave((PIN_out1 + P3A), (POUT_out2 + P3A)) - P3A
+			PBREAKTEMP = Calc_Pave((POUT_out1 + P3A), (POUT_out2 + P3A)) - P3A
 		Else
-			PBREAKTEMP = PIN_out1
+			PBREAKTEMP = POUT_out1
 		End If
 	End If
 	
@@ -600,7 +600,7 @@ SCK_ZB:
 	LOSTVOL = QSTOTAL * DUR_TIME
 	DAT_LOSTVOL.Text = Format(LOSTVOL / Calc_Fact("VOLUS", (UNIT_LST_VOLUS2.Text), 0), DEC(16).FORMAT_STR)
 	
-	DAT_POUT1.Text = Format(PIN_out1 / PATM_CONV1, DEC(10).FORMAT_STR) & " " & UNIT_LST_PUS.Text
+	DAT_POUT1.Text = Format(POUT_out1 / PATM_CONV1, DEC(10).FORMAT_STR) & " " & UNIT_LST_PUS.Text
 	DAT_POUT2.Text = Format(POUT_out2 / PATM_CONV1, DEC(10).FORMAT_STR) & " " & UNIT_LST_PUS.Text
 
 	If OPT_PUNCTURE.Checked = True Then
