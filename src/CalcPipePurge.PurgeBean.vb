@@ -119,8 +119,8 @@ Partial Friend Class CalcPipePurge
             LP_CALC As Short,
             LP_FLAG As Short		'Calculation Flow Flags
 
-        Dim PDROP_VAL As Single,
-            PT_DROP As Single,
+        Dim VENT_VEL As Single,
+            SEG_VEL As Single,
             P_INLET As Single
 
         Dim REPORT_TXT As String
@@ -339,12 +339,12 @@ FIND_DELTA_P:
                                 ' returns the downstream junction pressure P_JUNCT_PIPE.
                                 If Calc_Pipe(EQ, "P2", D1, L1, E1, R1, Q_TRIAL,
                                 P_SUPPLY, P_JUNCT_PIPE, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
-                                ZF_LOC, 0, PT_DROP, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
+                                ZF_LOC, 0, SEG_VEL, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
 
                                 ' Vent pipe: returns the upstream pressure P_JUNCT_VENT needed to
                                 ' push the same Q_TRIAL out at the outlet pressure.
                                 If Calc_Pipe(EQ, "P1", D2, L2, E2, R2, Q_TRIAL, P_JUNCT_VENT, PO_SAVE, Z1, Z1, PB,
-                                        TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, PDROP_VAL, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
+                                        TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, VENT_VEL, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -1
 
                                 If Q_TRIAL <> 0 Then
                                     ' When the two junction pressures agree within P_TOL, Q_TRIAL is

@@ -8,7 +8,7 @@ Partial Friend Class CalcPipePurge
 		Dim STATUS As Short
 		Dim J As Double
 		Dim Volume, Q, QI As Double
-		Dim VEL, V_OLD, PIN, POUT, PIN_OLD, DP, PRES_INC As Single
+		Dim VEL, V_OLD, PIN, POUT, PIN_OLD, DP, VEL_PIPE As Single
 		Dim SONIC, V_WORK, L, FS, V_STRAT_PIPE As Single
 		Dim D_MAX, D, D_COMP, D_SLUG As Single
 		Dim UNIT_TEXT As String
@@ -24,15 +24,15 @@ Partial Friend Class CalcPipePurge
 		Dim V_PURGE, V_CRIT, V_STRAT As Single
 		Dim PIN_INIT, PIN_PREV As Single
 		Dim SG_LOW, MU_LOW As Single
-		Dim MARGIN_VAL1 As Single
-		Dim USE_VEL_FACT As Single
+		Dim ZF_LOC As Single
+		Dim ZB_LOC As Single
 		Dim RE_MIN, RE_MAX As Double
 		Dim RE_TEMP As Double
 		Dim QF As Double
 		Dim TEMP_FACT As Single
 		Dim TEXT1 As String
 		
-		USE_VEL_FACT = 1
+		ZB_LOC = 1
 		
 		' A zero stack count becomes one and is written back to the caller, so the later division
 		' QI / STACKS always has a nonzero divisor.
@@ -106,8 +106,8 @@ Partial Friend Class CalcPipePurge
 			MU_LOW = MU2
 		End If
 		
-		MARGIN_VAL1 = 1
-		USE_VEL_FACT = 1
+		ZF_LOC = 1
+		ZB_LOC = 1
 		V_STRAT_PIPE = 0
 		For J = 0 To COMP_SEG.Items.Count - 1
 			D_COMP = FNCT_COMP.Get_Comp_D(COMP_SEG.Items.Item(J).ToString)
@@ -138,8 +138,8 @@ Partial Friend Class CalcPipePurge
 				V_PURGE = 44#
 			Case 3
 				PIN_OLD = PIN
-				If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D1, L1, E1, R2, Q, PIN_OLD, DP, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, MARGIN_VAL1, 0, 0, 0, 0, 0, Nothing) <> 0 Then STATUS = -7
-				V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_OLD + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+				If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D1, L1, E1, R2, Q, PIN_OLD, DP, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then STATUS = -7
+				V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_OLD + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 			Case 4
 				V_PURGE = VEL_MIN
 			Case 5
@@ -171,10 +171,10 @@ Partial Friend Class CalcPipePurge
 					' The flow that reaches RE_MIN at base conditions is turned into a velocity at
 					' the gauge pressure of the previous pass plus PATM.
 					Q = FNCT_PIPECALC.Calc_Re_Q(SG1, RE_MIN, PB, MU1, D_MAX, TB)
-					V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_PREV + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+					V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_PREV + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 				Case 3
-					If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D1, L1, E1, R2, Q, PIN_PREV, DP, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, MARGIN_VAL1, 0, 0, 0, 0, 0, Nothing) <> 0 Then STATUS = -7
-					V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_PREV + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+					If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D1, L1, E1, R2, Q, PIN_PREV, DP, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then STATUS = -7
+					V_PURGE = FNCT_CALC.Calc_Velocity(Q, D_MAX, PB, (PIN_PREV + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 			End Select
 			
 			System.Diagnostics.Debug.WriteLine("D" & Str(D) & Str(L) & Str(E1))
@@ -199,10 +199,10 @@ Partial Friend Class CalcPipePurge
 				' 200 with a step of 10.
 				For J = 0 To 100
 					PIN = PIN_OLD + (J * V_OLD)
-					If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D, L, E1, R1, QI, PIN, POUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, MARGIN_VAL1, 0, PRES_INC, PRES_DOWN, 0, 0, Nothing) <> 0 Then
+					If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D, L, E1, R1, QI, PIN, POUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, VEL_PIPE, PRES_DOWN, 0, 0, Nothing) <> 0 Then
 						STATUS = -1
 					End If
-					VEL_COMP = FNCT_CALC.Calc_Velocity(QI, D_MAX, PB, (PIN + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+					VEL_COMP = FNCT_CALC.Calc_Velocity(QI, D_MAX, PB, (PIN + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 					System.Diagnostics.Debug.WriteLine("q" & Str((QI / (PIN + PATM))) & Str(PIN))
 					Select Case STYLE
 						' Style 3 accepts the first point, so PIN stays at PIN_OLD and only the
@@ -267,14 +267,14 @@ L176:
 		For J = 0 To COMP_SEG.Items.Count - 1
 			D = FNCT_COMP.Get_Comp_D(COMP_SEG.Items.Item(J).ToString)
 			
-			VEL = FNCT_CALC.Calc_Velocity(QI, D, PB, (PIN + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+			VEL = FNCT_CALC.Calc_Velocity(QI, D, PB, (PIN + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 			
 			If (VEL < VI_PIPE) Then VI_PIPE = VEL
 			
-			VEL = FNCT_CALC.Calc_Velocity(QI, D, PB, (DP + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+			VEL = FNCT_CALC.Calc_Velocity(QI, D, PB, (DP + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 			If (VEL > VF_PIPE) Then VF_PIPE = VEL
 			
-			VEL = FNCT_CALC.Calc_Velocity(QI, D, PB, FNCT_CALC.Calc_Pave(PIN + PATM, DP + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+			VEL = FNCT_CALC.Calc_Velocity(QI, D, PB, FNCT_CALC.Calc_Pave(PIN + PATM, DP + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 			
 			L = FNCT_COMP.Get_Comp_L(COMP_SEG.Items.Item(J).ToString)
 			If (VEL <> 0) Then ET = ET + L / VEL
@@ -293,9 +293,9 @@ L176:
 			For J = 0 To COMP_VENT.Items.Count - 1
 				
 				D = FNCT_COMP.Get_Comp_D(COMP_VENT.Items.Item(J).ToString)
-				VEL = FNCT_CALC.Calc_Velocity((QI / STACKS), D, PB, (DP + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+				VEL = FNCT_CALC.Calc_Velocity((QI / STACKS), D, PB, (DP + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 				If (VEL < VI_STACK) Then VI_STACK = VEL
-				VEL = FNCT_CALC.Calc_Velocity((QI / STACKS), D, PB, (POUT + PATM), TF, TB, MARGIN_VAL1, USE_VEL_FACT, 0)
+				VEL = FNCT_CALC.Calc_Velocity((QI / STACKS), D, PB, (POUT + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
 				If (VEL > VF_STACK) Then VF_STACK = VEL
 				
 				RE_TEMP = FNCT_PIPECALC.Calc_Re(SG_LOW, QI, PB, MU_LOW, D, TB)
@@ -312,7 +312,7 @@ L176:
 		
 		' The initial-content volume uses D1 and L1 as Get_Comp_Values leaves them, at the outlet
 		' pressure.
-		Volume = FNCT_CALC.Calc_Vol(D1, L1, ((POUT + PATM)), TF, MARGIN_VAL1, PB, TB, USE_VEL_FACT)
+		Volume = FNCT_CALC.Calc_Vol(D1, L1, ((POUT + PATM)), TF, ZF_LOC, PB, TB, ZB_LOC)
 		' For example, ET = 120 with MARGIN_VAL = 1.5 and DISP_EFF = 0.75 gives 240. Results under
 		' 1 are raised to 1.
 		ET = ET * MARGIN_VAL / DISP_EFF
@@ -323,7 +323,7 @@ L176:
 			If (D1 > D_SLUG) Then D_SLUG = D1
 		Next 
 		' The slug volume is a length SLUG_L of the widest segment at the inlet pressure.
-		QF = FNCT_CALC.Calc_Vol(D_SLUG, SLUG_L, ((PIN + PATM)), TF, MARGIN_VAL1, PB, TB, USE_VEL_FACT)
+		QF = FNCT_CALC.Calc_Vol(D_SLUG, SLUG_L, ((PIN + PATM)), TF, ZF_LOC, PB, TB, ZB_LOC)
 		
 		UNIT_TEXT = UNIT_LST_VOLUS.Text
 		' Every block divides the internal value by the factor that Calc_Fact returns for the unit

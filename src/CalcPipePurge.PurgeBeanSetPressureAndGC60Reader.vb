@@ -29,7 +29,7 @@ Partial Friend Class CalcPipePurge
 		Dim RE_SEG As Double
 		Dim UNIT_NAME As String
 		Dim FLAME_SPEED As Single
-		Dim VB_LOC As Single
+		Dim ZB_LOC As Single
 		Dim FACT As Single
 		Dim Q_TRIAL As Double
 		Dim Q_STEP As Double
@@ -69,7 +69,7 @@ Partial Friend Class CalcPipePurge
 		' velocity, pipe and volume call below.
 		ZF = 1
 		
-		VB_LOC = 1
+		ZB_LOC = 1
 		
 		'CALC Stratification Velocity
 		Dim STRAT_VEL As Single
@@ -138,7 +138,7 @@ Partial Friend Class CalcPipePurge
 					
 					' The highest pipe velocity is taken at the smallest segment diameter D_SEG_MIN
 					' and the absolute pipe outlet pressure.
-					MAX_VEL = Calc_Velocity(Q_TRIAL, D_SEG_MIN, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
+					MAX_VEL = Calc_Velocity(Q_TRIAL, D_SEG_MIN, PB, P2_I + PATM, TF, TB, ZF, ZB_LOC, 0)
 					'Check that velocity does not exceed sonic velocity
 					If SONICPIPE Then
 						' Going above sonic speed counts as overshoot, so the next interval lies
@@ -172,7 +172,7 @@ Partial Friend Class CalcPipePurge
 					End If
 					
 					'Check that velocity does not exceed sonic velocity (SONIC_VEL_STACK)
-					VEL_STACK_MAX = Calc_Velocity(Q_TRIAL, D_VENT_MIN, PB, P_STACK + PATM, TF, TB, ZF, VB_LOC, 0)
+					VEL_STACK_MAX = Calc_Velocity(Q_TRIAL, D_VENT_MIN, PB, P_STACK + PATM, TF, TB, ZF, ZB_LOC, 0)
 					' The stack velocity at the smallest vent diameter is checked against
 					' SONIC_VEL_STACK, but only when the stack sonic flag is set.
 					If SONICSTACK Then
@@ -224,15 +224,15 @@ Partial Friend Class CalcPipePurge
 		Loop 
 		
 		'Final Velocity Check
-		MIN_VEL = Calc_Velocity(MIN_FLOW, D_SEG_MAX, PB, P1 + PATM, TF, TB, ZF, VB_LOC, 0)
+		MIN_VEL = Calc_Velocity(MIN_FLOW, D_SEG_MAX, PB, P1 + PATM, TF, TB, ZF, ZB_LOC, 0)
 		' Pipe velocities for the report: minimum at the largest segment diameter and inlet
 		' pressure, maximum at the smallest diameter and pipe outlet pressure.
-		MAX_VEL = Calc_Velocity(MIN_FLOW, D_SEG_MIN, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
+		MAX_VEL = Calc_Velocity(MIN_FLOW, D_SEG_MIN, PB, P2_I + PATM, TF, TB, ZF, ZB_LOC, 0)
 		
 		' The stack minimum uses the largest vent diameter at P2_I and the maximum uses the
 		' smallest vent diameter at P2_O.
-		VEL_STACK_MIN = Calc_Velocity(MIN_FLOW, D_VENT_MAX, PB, P2_I + PATM, TF, TB, ZF, VB_LOC, 0)
-		VEL_STACK_MAX = Calc_Velocity(MIN_FLOW, D_VENT_MIN, PB, P2_O + PATM, TF, TB, ZF, VB_LOC, 0)
+		VEL_STACK_MIN = Calc_Velocity(MIN_FLOW, D_VENT_MAX, PB, P2_I + PATM, TF, TB, ZF, ZB_LOC, 0)
+		VEL_STACK_MAX = Calc_Velocity(MIN_FLOW, D_VENT_MIN, PB, P2_O + PATM, TF, TB, ZF, ZB_LOC, 0)
 		
 		Dim PIPE_CHOKED, STACK_CHOKED As Short
 		PIPE_CHOKED = 0
@@ -254,7 +254,7 @@ Partial Friend Class CalcPipePurge
 		ET = 0
 		For J = 0 To COMP_SEG.Items.Count() - 1
 			D_COMP = FNCT_COMP.Get_Comp_D(COMP_SEG.Items(J).ToString())
-			VEL = Calc_Velocity(MIN_FLOW, D_COMP, PB, Calc_Pave(P1 + PATM, P2_I + PATM), TF, TB, ZF, VB_LOC, 0)
+			VEL = Calc_Velocity(MIN_FLOW, D_COMP, PB, Calc_Pave(P1 + PATM, P2_I + PATM), TF, TB, ZF, ZB_LOC, 0)
 			L_COMP = FNCT_COMP.Get_Comp_L(COMP_SEG.Items(J).ToString())
 			If Not VEL = 0 Then ET = ET + L_COMP / VEL
 			RE_SEG = Calc_Re(SG1, MIN_FLOW, PB, MU1, D_COMP, TB)
@@ -280,8 +280,8 @@ Partial Friend Class CalcPipePurge
 		
 		' Initial content volume is taken at stack outlet pressure; slug volume uses the largest
 		' segment diameter, the slug length and the inlet pressure.
-		VOL_INIT = Calc_Vol(D1, L1, P_STACK + PATM, TF, ZF, PB, TB, VB_LOC)
-		VOL_SLUG = Calc_Vol(D_SEG_MAX, SLUG_L, P1 + PATM, TF, ZF, PB, TB, VB_LOC)
+		VOL_INIT = Calc_Vol(D1, L1, P_STACK + PATM, TF, ZF, PB, TB, ZB_LOC)
+		VOL_SLUG = Calc_Vol(D_SEG_MAX, SLUG_L, P1 + PATM, TF, ZF, PB, TB, ZB_LOC)
 		UNIT_NAME = UNIT_LST_VOLUS.Text
 		' Each reported value is divided by Calc_Fact for the unit picked in the matching list.
 		FACT = Calc_Fact("VOLUS", UNIT_NAME, 0)

@@ -17,7 +17,7 @@ Partial Friend Class CalcPipePurge
         Dim D_COMP As Single
         Dim MIN_FLOW, Q_MAX, Q_MIN, VOL_SLUG, INCR, Q_STEP, Q_TRIAL, VOL_INIT, MIN_RE, MAX_RE, RE_SEG As Double
         Dim UNIT_NAME, REPORT_TXT As String
-        Dim UNIT_FACT, V_FACT, L_TEMP, SONIC_VEL_STACK, SONIC_VEL_PIPE As Single
+        Dim UNIT_FACT, ZB_LOC, L_TEMP, SONIC_VEL_STACK, SONIC_VEL_PIPE As Single
         Dim CALC_INCREMENT As Short
         Dim MAX_V, MIN_V, V_PIPE_MIN As Single
         Dim PIPE_CHOKED, STACK_CHOKED, VEL_MIN_MET As Short
@@ -36,7 +36,7 @@ Partial Friend Class CalcPipePurge
         ' otherwise a speed of zero is reported.
         If (SG1 <> 1 And SG1 <> 0.967F) Or (SG2 <> 1 And SG2 <> 0.967F) Then BASE_SPEED_FLAME = Calc_Flame_Speed(PRP)
         ZF = 1
-        V_FACT = 1
+        ZB_LOC = 1
 
         MAX_PURGE_BEAN_D = 0
         ' Starts high so the first component replaces it; with an empty list the start values
@@ -105,7 +105,7 @@ Ln35:
             ' A flow of zero gives no velocity, so that point is skipped.
             If Q_TRIAL <> 0.0# Then
                 ' The narrowest vent at the outlet pressure gives the highest stack velocity.
-                VEL_STACK_MAX = Calc_Velocity(Q_TRIAL, MIN_VENT_BEAN_D, PB, P_STACK + PATM, TF, TB, ZF, V_FACT)
+                VEL_STACK_MAX = Calc_Velocity(Q_TRIAL, MIN_VENT_BEAN_D, PB, P_STACK + PATM, TF, TB, ZF, ZB_LOC)
                 If V2_CHOKE Then
                     If VEL_STACK_MAX > SONIC_VEL_STACK Then
                         V_CHK = -2
@@ -127,7 +127,7 @@ Ln35:
                 End If
                 ' The narrowest purge component at the mid pressure gives the highest pipe
                 ' velocity.
-                MAX_V = Calc_Velocity(Q_TRIAL, MIN_PURGE_BEAN_D, PB, P_MID + PATM, TF, TB, ZF, V_FACT)
+                MAX_V = Calc_Velocity(Q_TRIAL, MIN_PURGE_BEAN_D, PB, P_MID + PATM, TF, TB, ZF, ZB_LOC)
                 If V1_CHOKE Then
                     If MAX_V > SONIC_VEL_PIPE Then
                         V_CHK = -2
@@ -136,7 +136,7 @@ Ln35:
                 End If
                 ' The widest component at the supply pressure gives the lowest pipe velocity,
                 ' which is the value matched to MIN_V.
-                V_PIPE_MIN = Calc_Velocity(Q_TRIAL, MAX_PURGE_BEAN_D, PB, P_SUPPLY + PATM, TF, TB, ZF, V_FACT)
+                V_PIPE_MIN = Calc_Velocity(Q_TRIAL, MAX_PURGE_BEAN_D, PB, P_SUPPLY + PATM, TF, TB, ZF, ZB_LOC)
                 If Math.Abs(V_PIPE_MIN - MIN_V) < FLOW_MATCH_TOL Then
                     V_CHK = 1
                     GoTo Ln42
@@ -188,10 +188,10 @@ Ln39:
 Ln45:
         ' Velocities are recomputed at the accepted flow, using the pressures left by the last
         ' trial.
-        V_PIPE_MIN = Calc_Velocity(MIN_FLOW, MAX_PURGE_BEAN_D, PB, P_SUPPLY + PATM, TF, TB, ZF, V_FACT)
-        MAX_V = Calc_Velocity(MIN_FLOW, MIN_PURGE_BEAN_D, PB, P_MID + PATM, TF, TB, ZF, V_FACT)
-        VEL_STACK_MIN = Calc_Velocity(MIN_FLOW, MAX_VENT_BEAN_D, PB, P_MID + PATM, TF, TB, ZF, V_FACT)
-        VEL_STACK_MAX = Calc_Velocity(MIN_FLOW, MIN_VENT_BEAN_D, PB, STACK_PRESSURE + PATM, TF, TB, ZF, V_FACT)
+        V_PIPE_MIN = Calc_Velocity(MIN_FLOW, MAX_PURGE_BEAN_D, PB, P_SUPPLY + PATM, TF, TB, ZF, ZB_LOC)
+        MAX_V = Calc_Velocity(MIN_FLOW, MIN_PURGE_BEAN_D, PB, P_MID + PATM, TF, TB, ZF, ZB_LOC)
+        VEL_STACK_MIN = Calc_Velocity(MIN_FLOW, MAX_VENT_BEAN_D, PB, P_MID + PATM, TF, TB, ZF, ZB_LOC)
+        VEL_STACK_MAX = Calc_Velocity(MIN_FLOW, MIN_VENT_BEAN_D, PB, STACK_PRESSURE + PATM, TF, TB, ZF, ZB_LOC)
 
         PIPE_CHOKED = 0
         If MAX_V >= SONIC_VEL_PIPE Then PIPE_CHOKED = 1
@@ -210,7 +210,7 @@ Ln45:
         For INCR = 0 To COMP_SEG.Items.Count() - 1
             D_COMP = Get_Comp_D((COMP_SEG.Items(INCR).ToString))
             ' Each segment velocity uses the average of the supply and mid pressures.
-            SEG_VELOCITY = Calc_Velocity(MIN_FLOW, D_COMP, PB, Calc_Pave(P_SUPPLY + PATM, P_MID + PATM), TF, TB, ZF, V_FACT)
+            SEG_VELOCITY = Calc_Velocity(MIN_FLOW, D_COMP, PB, Calc_Pave(P_SUPPLY + PATM, P_MID + PATM), TF, TB, ZF, ZB_LOC)
             L_TEMP = Get_Comp_L((COMP_SEG.Items(INCR).ToString))
             If SEG_VELOCITY <> 0.0# Then ET = ET + L_TEMP / SEG_VELOCITY
             RE_SEG = Calc_Re(SG1, MIN_FLOW, PB, MU1, D_COMP, TB)
@@ -233,8 +233,8 @@ Ln45:
 
         ' VOL_INIT is the content volume at the vent outlet pressure. VOL_SLUG is a slug of length
         ' SLUG_L in the widest component at the supply pressure.
-        VOL_INIT = Calc_Vol(D1, L1, P_STACK + PATM, TF, ZF, PB, TB, V_FACT)
-        VOL_SLUG = Calc_Vol(MAX_PURGE_BEAN_D, SLUG_L, P_SUPPLY + PATM, TF, ZF, PB, TB, V_FACT)
+        VOL_INIT = Calc_Vol(D1, L1, P_STACK + PATM, TF, ZF, PB, TB, ZB_LOC)
+        VOL_SLUG = Calc_Vol(MAX_PURGE_BEAN_D, SLUG_L, P_SUPPLY + PATM, TF, ZF, PB, TB, ZB_LOC)
 
         UNIT_NAME = UNIT_LST_VOLUS.Text
         UNIT_FACT = Calc_Fact("VOLUS", UNIT_NAME)

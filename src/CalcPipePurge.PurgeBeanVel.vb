@@ -13,11 +13,11 @@ Partial Friend Class CalcPipePurge
 		Dim SONIC_LIM As Short
 		Dim VEL_TARGET As Single
 		Dim VEL_REQ As Single
-		Dim P_LOSS As Single
+		Dim VEL_PIPE As Single
 		Dim P_OUT As Single
 		Dim ERR_CODE As Short
 		Dim ZF As Single
-		Dim P_IN As Single
+		Dim P_VENT_OUT As Single
 		Dim P_START As Single
 		Dim P_PURGE As Single
 		Dim IDX As Double
@@ -53,8 +53,8 @@ Partial Friend Class CalcPipePurge
 		' Zero stacks would make Q_FLOW / STACKS divide by zero further down, so one stack is
 		' assumed, and the caller's variable changes too.
 		If STACKS = 0 Then STACKS = 1
-		P_IN = PO
-		P_START = P_IN
+		P_VENT_OUT = PO
+		P_START = P_VENT_OUT
 
 		Select Case STYLE
 			Case 3
@@ -145,7 +145,7 @@ Partial Friend Class CalcPipePurge
 				P_PURGE = P_LO + IDX * P_STEP
 				' In "Q" mode Calc_Pipe returns the flow for this supply pressure; a pipe
 				' error sets ERR_CODE to -1 but does not stop the search.
-				PIPE_ERR = FNCT_PIPECALC.Calc_Pipe(EQ, "Q", DIA, L_PIPE, E1, R1, Q_FLOW, P_PURGE, P_IN, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF, 0, P_LOSS, P_OUT, 0, 0, Nothing)
+				PIPE_ERR = FNCT_PIPECALC.Calc_Pipe(EQ, "Q", DIA, L_PIPE, E1, R1, Q_FLOW, P_PURGE, P_VENT_OUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF, 0, VEL_PIPE, P_OUT, 0, 0, Nothing)
 				If PIPE_ERR <> 0 Then ERR_CODE = -1
 				' Adding PATM turns the gauge pressure into an absolute one for the density
 				' correction.
@@ -208,7 +208,7 @@ Partial Friend Class CalcPipePurge
 				DIA = FNCT_COMP.Get_Comp_D(COMP_VENT.Items(IDX).ToString())
 				VEL = FNCT_CALC.Calc_Velocity(Q_FLOW / STACKS, DIA, PB, P_START + PATM, TF, TB, ZF, ZB, 0)
 				If VEL < VEL_STACK_MIN Then VEL_STACK_MIN = VEL
-				VEL = FNCT_CALC.Calc_Velocity(Q_FLOW / STACKS, DIA, PB, P_IN + PATM, TF, TB, ZF, ZB, 0)
+				VEL = FNCT_CALC.Calc_Velocity(Q_FLOW / STACKS, DIA, PB, P_VENT_OUT + PATM, TF, TB, ZF, ZB, 0)
 				If VEL > VEL_STACK_MAX Then VEL_STACK_MAX = VEL
 			Next
 		Else
@@ -221,9 +221,9 @@ Partial Friend Class CalcPipePurge
 		End If
 
 		' Overwrites D1, L1 and R2 from the segment list, then takes the initial gas volume at
-		' the inlet absolute pressure.
+		' the vent outlet absolute pressure.
 		FNCT_COMP.Get_Comp_Values(COMP_SEG, 97, D1, L1, R2, 0, 0, 0, 0)
-		VOL_INIT = FNCT_CALC.Calc_Vol(D1, L1, P_IN + PATM, TF, ZF, PB, TB, ZB)
+		VOL_INIT = FNCT_CALC.Calc_Vol(D1, L1, P_VENT_OUT + PATM, TF, ZF, PB, TB, ZB)
 
 		' The margin lengthens the time and the displacement efficiency shortens its effect,
 		' e.g. 120 × 1.5 / 0.75 = 240. The result is floored at 1, and DISP_EFF must be

@@ -168,9 +168,9 @@ Partial Friend Class CalcPipePurge
     ''' Sizes a purge iteratively and writes the report to DAT_CALC. Sonic speed, flame speed and
     ''' stratification are found first. Then the ITS loop repeats until the inlet pressure (or, for
     ''' STYLE 3, the stack inlet pressure) stops changing. Each pass turns segment velocities into a
-    ''' flow, then solves the stack inlet pressure PB0 from PBP and the inlet pressure PIN from PB0.
-    ''' Because the arguments are ByRef, the writes to STACKS, VEL_FACT, ET, D1, L1 and R2 reach the
-    ''' caller.
+    ''' flow, then solves the stack inlet pressure P_STACK_IN from P_STACK_OUT and the inlet
+    ''' pressure PIN from P_STACK_IN. Because the arguments are ByRef, the writes to STACKS,
+    ''' VEL_FACT, ET, D1, L1 and R2 reach the caller.
     ''' </summary>
     Public Function Calc_Purge_Bean_Q(ByRef STYLE As Short, ByRef EQ As Short, ByRef D1 As Single, ByRef L1 As Single, ByRef E1 As Single, ByRef TF As Single, ByRef Z1 As Single, ByRef D2 As Single, ByRef L2 As Single, ByRef E2 As Single, ByRef R2 As Single, ByRef PB As Single, ByRef TB As Single, ByRef SG1 As Single, ByRef MU1 As Single, ByRef CPCV1 As Single, ByRef SG2 As Single, ByRef MU2 As Single, ByRef CPCV2 As Single, ByRef PATM As Single, ByRef Calc_Z As Short, ByRef PRP As String, ByRef PO As Single, ByRef VI As Double, ByRef VF As Double, ByRef ET As Single, ByRef IGNORED As Short, ByRef STACKS As Short, ByRef DISP_EFF As Single, ByRef MARGIN_VAL As Single, ByRef SLUG_L As Single, ByRef VEL_FACT As Single, ByRef VEL_MIN As Single) As Short
         Dim PRES As Short
@@ -179,12 +179,12 @@ Partial Friend Class CalcPipePurge
         Dim q As Double
         Dim VMAX As Double
         Dim CNT As Short
-        Dim PB0 As Single
-        Dim PBP As Single
+        Dim P_STACK_IN As Single
+        Dim P_STACK_OUT As Single
         Dim VMIN As Single
-        Dim RE As Single
+        Dim ZF_LOC As Single
         Dim VEL_ALL As Single
-        Dim Z12 As Single
+        Dim ZB_LOC As Single
         Dim VS As Single
         Dim VOLUME As Double
         Dim PIPE_VOLUME As Double
@@ -192,11 +192,11 @@ Partial Friend Class CalcPipePurge
         Dim Del As Single
         Dim VEL_CRIT As Single
         Dim LEN_TOT As Single
-        Dim VEL_MAX As Double
+        Dim Q_DESIGN As Double
         Dim VEL_MIN_P As Single
         Dim VEL_MIN_S As Single
         Dim VEL_MAX_P As Single
-        Dim VEL_MAX_S As Double
+        Dim Q_SEG_MAX As Double
         Dim VEL_MIN_VENT As Single
         Dim VEL_MAX_VENT As Single
         Dim DISPLACED_MAX As Double
@@ -215,13 +215,13 @@ Partial Friend Class CalcPipePurge
         Dim I As Double
         Dim ERR As Short
 
-        Z12 = 1
+        ZB_LOC = 1
         ' Zero stacks is treated as one, so the divisions by STACKS below never divide by zero.
         ' The caller's value is also changed.
         If STACKS = 0 Then STACKS = 1
 
-        PBP = PO
-        PB0 = PBP
+        P_STACK_OUT = PO
+        P_STACK_IN = P_STACK_OUT
 
         ' STYLE 3 starts from an inlet pressure taken from the VEL_MIN argument and forces
         ' VEL_FACT to 1. Every other style starts with the inlet pressure equal to the stack
@@ -230,9 +230,9 @@ Partial Friend Class CalcPipePurge
             Case 3
                 PIN = VEL_MIN
                 VEL_FACT = 1
-                PIN_MIN = PB0
+                PIN_MIN = P_STACK_IN
             Case Else
-                PIN = PB0
+                PIN = P_STACK_IN
                 PIN_MIN = PIN
         End Select
 
@@ -267,14 +267,14 @@ Partial Friend Class CalcPipePurge
         End If
 
         'Find maximum velocity in the stack as a final limit.
-        RE = 1 : Z12 = 1
+        ZF_LOC = 1 : ZB_LOC = 1
         ' Converts the flame speed, times VEL_FACT, into a flow through the stack diameter at
         ' outlet pressure, or through the pipe diameter when D2 is 0. The result is multiplied by
         ' STACKS to give a total flow.
         If D2 > 0 Then
-            VMAX = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D2, PB, PBP + PATM, TF, TB, RE, Z12) * STACKS
+            VMAX = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D2, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC) * STACKS
         Else
-            VMAX = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D1, PB, PBP + PATM, TF, TB, RE, Z12) * STACKS
+            VMAX = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D1, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC) * STACKS
         End If
         '------------------------------------------------------------------------
 
@@ -297,7 +297,7 @@ ITS:
         ' Counts passes through the ITS label. It is compared with RN and starts at 0.
         CNT = CNT + 1
         VOLUME = 0
-        VEL_MAX_S = 0
+        Q_SEG_MAX = 0
         VEL_MIN_S = 0
         ' The per-pass maxima are reset so that each iteration is judged only on the current PIN.
         VS_LIMITED = 0
@@ -327,16 +327,16 @@ ITS:
                             If RE_CRIT < 4000 Then RE_CRIT = 4000
                     End Select
                     q = Calc_Re_Q(SG1, RE_CRIT, PB, MU1, D, TB)
-                    VEL = FNCT_CALC.Calc_Velocity(q, D, PB, PIN + PATM, TF, TB, RE, Z12, 0)
+                    VEL = FNCT_CALC.Calc_Velocity(q, D, PB, PIN + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                 Case 2
                     VEL = 44
                 Case 3 'Single units operated one at a time.
                     ' For STYLE 3, solves the flow q through the main pipe D1 from PIN down to
-                    ' PB0. A failed solve sets ERR to -7 but the pass continues.
-                    If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D1, L1, E1, R2, q, PIN, PB0, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, RE, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                    ' P_STACK_IN. A failed solve sets ERR to -7 but the pass continues.
+                    If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D1, L1, E1, R2, q, PIN, P_STACK_IN, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                         ERR = -7
                     End If
-                    VEL = FNCT_CALC.Calc_Velocity(q, D, PB, PIN + PATM, TF, TB, RE, Z12, 0)
+                    VEL = FNCT_CALC.Calc_Velocity(q, D, PB, PIN + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                 Case 4
                     VEL = VEL_MIN
                 Case 5
@@ -352,20 +352,20 @@ ITS:
             ' Despite its name, VEL_MIN_S keeps the largest capped segment velocity. The report
             ' prints it as the style's minimum velocity.
             If VEL > VEL_MIN_S Then VEL_MIN_S = VEL
-            ' Converts the capped velocity back into a flow for this segment's diameter. VEL_MAX_S
+            ' Converts the capped velocity back into a flow for this segment's diameter. Q_SEG_MAX
             ' keeps the largest flow over all segments.
-            q = FNCT_CALC.Calc_Velocity_Q(VEL, D, PB, PIN + PATM, TF, TB, RE, Z12) * VEL_FACT
-            If q > VEL_MAX_S Then VEL_MAX_S = q
+            q = FNCT_CALC.Calc_Velocity_Q(VEL, D, PB, PIN + PATM, TF, TB, ZF_LOC, ZB_LOC) * VEL_FACT
+            If q > Q_SEG_MAX Then Q_SEG_MAX = q
 
         Next I
 
         STACK_LIMITED = 0
-        DISPLACED_MAX = VEL_MAX_S
+        DISPLACED_MAX = Q_SEG_MAX
         ' If the flow per stack would exceed sonic velocity in the stack, the displaced flow is
         ' reduced to the flow that gives sonic velocity in D2. The value 2 is recorded as a stack
         ' limit.
-        If FNCT_CALC.Calc_Velocity(VEL_MAX_S / STACKS, D2, PB, PBP + PATM, TF, TB, RE, Z12, 0) > VS Then
-            q = FNCT_CALC.Calc_Velocity_Q(VS, D2, PB, PBP + PATM, TF, TB, RE, Z12)
+        If FNCT_CALC.Calc_Velocity(Q_SEG_MAX / STACKS, D2, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC, 0) > VS Then
+            q = FNCT_CALC.Calc_Velocity_Q(VS, D2, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC)
             If q < DISPLACED_MAX Then DISPLACED_MAX = q
             STACK_LIMITED = 2
         End If
@@ -377,21 +377,21 @@ ITS:
         'Assume the flow rate for the stack from the maximum purge flow rate
         'of the complete system, and recalculate the fuel gas supply pipe pressure drop
         'so the a proper PSTACK can be back calculated.
-        VEL_MAX = VMAX
+        Q_DESIGN = VMAX
         ' The design flow is the larger of the flame-speed flow VMAX and the displaced flow summed
         ' over all stacks.
-        If DISPLACED_MAX * STACKS > VEL_MAX Then VEL_MAX = DISPLACED_MAX * STACKS
+        If DISPLACED_MAX * STACKS > Q_DESIGN Then Q_DESIGN = DISPLACED_MAX * STACKS
 
         If D2 > 0 Then
-            ' Back-calculates the stack inlet pressure PB0 from the outlet PBP at the design flow.
-            ' Without a stack diameter, PB0 simply equals PBP.
-            If FNCT_PIPECALC.Calc_Pipe(EQ, "P1", D2, L2, E2, R2, VEL_MAX, PB0, PBP, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, RE, 0, 0, 0, 0, 0, Nothing) <> 0 Then ERR = -1
+            ' Back-calculates the stack inlet pressure P_STACK_IN from the outlet P_STACK_OUT at the
+            ' design flow. Without a stack diameter, P_STACK_IN simply equals P_STACK_OUT.
+            If FNCT_PIPECALC.Calc_Pipe(EQ, "P1", D2, L2, E2, R2, Q_DESIGN, P_STACK_IN, P_STACK_OUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then ERR = -1
         Else
-            PB0 = PBP
+            P_STACK_IN = P_STACK_OUT
         End If
 
         'Calculate the pipeline inlet pressure from the max purge flow rate
-        If FNCT_PIPECALC.Calc_Pipe(EQ, "P1", D1, L1, E1, R2, VEL_MAX, PIN, PB0, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, RE, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+        If FNCT_PIPECALC.Calc_Pipe(EQ, "P1", D1, L1, E1, R2, Q_DESIGN, PIN, P_STACK_IN, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then
             ' A failed inlet pressure solve records -2. Iteration still continues with whatever
             ' PIN now holds.
             ERR = -2
@@ -399,11 +399,11 @@ ITS:
 
         Select Case STYLE
             Case 3 'Sinlge units operated one at a time.
-                ' STYLE 3 converges on PB0. PIN_MIN holds the previous pass's PB0, and the loop
+                ' STYLE 3 converges on P_STACK_IN. PIN_MIN holds the previous pass's P_STACK_IN, and the loop
                 ' repeats while the change exceeds P_TOL and passes remain.
-                If Abs(PIN_MIN - PB0) > P_TOL Then
+                If Abs(PIN_MIN - P_STACK_IN) > P_TOL Then
                     If CNT < RN Then
-                        PIN_MIN = PB0
+                        PIN_MIN = P_STACK_IN
                         GoTo ITS
                     End If
                 Else
@@ -440,12 +440,12 @@ ITS:
                 D = FNCT_COMP.Get_Comp_D(S)
 
                 '============================================================
-                VEL = FNCT_CALC.Calc_Velocity(VEL_MAX, D, PB, PIN + PATM, TF, TB, RE, Z12, 0)
+                VEL = FNCT_CALC.Calc_Velocity(Q_DESIGN, D, PB, PIN + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                 If VEL < VEL_MIN_P Then VEL_MIN_P = VEL
-                VEL = FNCT_CALC.Calc_Velocity(VEL_MAX, D, PB, PB0 + PATM, TF, TB, RE, Z12, 0)
+                VEL = FNCT_CALC.Calc_Velocity(Q_DESIGN, D, PB, P_STACK_IN + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                 If VEL > VEL_MAX_P Then VEL_MAX_P = VEL
                 '============================================================
-                VEL = FNCT_CALC.Calc_Velocity(VEL_MAX, D, PB, FNCT_CALC.Calc_Pave(PIN + PATM, PB0 + PATM), TF, TB, RE, Z12, 0)
+                VEL = FNCT_CALC.Calc_Velocity(Q_DESIGN, D, PB, FNCT_CALC.Calc_Pave(PIN + PATM, P_STACK_IN + PATM), TF, TB, ZF_LOC, ZB_LOC, 0)
                 S = COMP_SEG.Items(I).ToString
                 LEN_TOT = FNCT_COMP.Get_Comp_L(S)
 
@@ -471,11 +471,11 @@ ITS:
                     S = COMP_VENT.Items(I).ToString
                     D = FNCT_COMP.Get_Comp_D(S)
 
-                    ' The design flow is split evenly across stacks. The minimum is taken at PB0
-                    ' and the maximum at PBP.
-                    VEL = FNCT_CALC.Calc_Velocity(VEL_MAX / STACKS, D, PB, PB0 + PATM, TF, TB, RE, Z12, 0)
+                    ' The design flow is split evenly across stacks. The minimum is taken at P_STACK_IN
+                    ' and the maximum at P_STACK_OUT.
+                    VEL = FNCT_CALC.Calc_Velocity(Q_DESIGN / STACKS, D, PB, P_STACK_IN + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                     If VEL < VEL_MIN_VENT Then VEL_MIN_VENT = VEL
-                    VEL = FNCT_CALC.Calc_Velocity(VEL_MAX / STACKS, D, PB, PBP + PATM, TF, TB, RE, Z12, 0)
+                    VEL = FNCT_CALC.Calc_Velocity(Q_DESIGN / STACKS, D, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
                     If VEL > VEL_MAX_VENT Then VEL_MAX_VENT = VEL
 
                 Next I
@@ -491,7 +491,7 @@ ITS:
             Call Get_Comp_Values(COMP_SEG, 97, D1, L1, R2, 0, 0, 0, 0)
             ' The initial content volume uses the D1 and L1 that Get_Comp_Values just wrote, at
             ' outlet pressure. These writes also reach the caller.
-            PIPE_VOLUME = Calc_Vol(D1, L1, PBP + PATM, TF, RE, PB, TB, Z12)
+            PIPE_VOLUME = Calc_Vol(D1, L1, P_STACK_OUT + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
             ' Scales the transit time by margin over displacement efficiency. ET = 20, MARGIN_VAL
             ' = 1.5 and DISP_EFF = 0.75 give 40. The result is floored at 1.
             ET = ET * MARGIN_VAL / DISP_EFF
@@ -503,7 +503,7 @@ ITS:
                 If D1 > D_MAX_SEG Then D_MAX_SEG = D1
             Next I
 
-            SLUG_VOLUME = Calc_Vol(D_MAX_SEG, SLUG_L, PIN + PATM, TF, RE, PB, TB, Z12)
+            SLUG_VOLUME = Calc_Vol(D_MAX_SEG, SLUG_L, PIN + PATM, TF, ZF_LOC, PB, TB, ZB_LOC)
             S = UNIT_LST_VOLUS.Text
             TXT_UNITS = "VOLUS"
             ' Internal values are divided by the factor for the unit chosen in each list. This
@@ -514,7 +514,7 @@ ITS:
             ' The purge medium volume is the purge time times the design flow, with the flow
             ' divided by 3600 before the unit factor.
             TXT = TXT & "  Volume Of Purge Medium Used = " _
-                            & Format$(ET * VEL_MAX / 3600 / FACT, ".0") & " " _
+                            & Format$(ET * Q_DESIGN / 3600 / FACT, ".0") & " " _
                             & S & LINEFEED & LINEFEED
             'Modifications for Release 6.0ddb
             '===========================================================================
@@ -530,11 +530,11 @@ ITS:
                 Case 4
                     TXT = TXT _
                     & "  Calculated Flow Rate = " _
-                    & Format$(VEL_MAX / FACT, "0.000") & " " & S & LINEFEED & LINEFEED
+                    & Format$(Q_DESIGN / FACT, "0.000") & " " & S & LINEFEED & LINEFEED
                 Case Else
                     TXT = TXT _
                     & "  Required Minimum Flow Rate = " _
-                    & Format$(VEL_MAX / FACT, "0.000") & " " & S & LINEFEED & LINEFEED
+                    & Format$(Q_DESIGN / FACT, "0.000") & " " & S & LINEFEED & LINEFEED
             End Select
 
             S = UNIT_LST_VELUS.Text
@@ -604,10 +604,10 @@ ITS:
 
             TXT = TXT & LINEFEED _
             & "Stack Inlet Pressure = " _
-            & Format$(PB0 / FACT, "0.00") & " " & S & LINEFEED
+            & Format$(P_STACK_IN / FACT, "0.00") & " " & S & LINEFEED
             TXT = TXT _
             & "Stack Outlet Pressure = " _
-            & Format$(PBP / FACT, "0.00") & " " & S & LINEFEED
+            & Format$(P_STACK_OUT / FACT, "0.00") & " " & S & LINEFEED
             TXT = TXT & LINEFEED
 
             S = UNIT_LST_PUS.Text
