@@ -63,8 +63,8 @@ Err_Handler:
                             ByRef TF As Single, ByRef SG As Single, ByRef CPCV As Single, ByRef ZF As Single,
                             ByRef EQ56 As Short, ByRef D56 As Single, ByRef L56 As Single, ByRef E56 As Single,
                             ByRef R56 As Single, ByRef Z1 As Single) As Short
-        Dim P2 As Single
-        Dim P1 As Single
+        Dim P_RLF_OUT As Single
+        Dim P_VENT_OUT As Single
         Dim IVENT As Short
         Dim QSTEP As Double
         Dim Q1 As Double
@@ -92,8 +92,8 @@ Err_Handler:
         icount = 0
 
         ' Each pass samples 11 evenly spaced flows from Q1 to Q2. For example, the first pass
-        ' steps about 1e9 from 0.1; if P1 first falls below P_STACK at k = 3, the next bracket is
-        ' about 2e9 to 3e9, stepping near 1e8.
+        ' steps about 1e9 from 0.1; if P_VENT_OUT first falls below P_STACK at k = 3, the next
+        ' bracket is about 2e9 to 3e9, stepping near 1e8.
         Do
             icount = icount + 1
             QSTEP = (Q2 - Q1) / 10
@@ -104,7 +104,7 @@ Err_Handler:
                 ' Z1 is original inlet
 
                 ' inlet has no other devices
-                err_no = Calc_Relief("P2", RLF_INDEX, CV, Q_MAX, VENT_LIM, P2, TF, pb, tb, PATM, SG, CPCV, ZF, err_num, SET_P_RLF, verbose, ignored)
+                err_no = Calc_Relief("P2", RLF_INDEX, CV, Q_MAX, VENT_LIM, P_RLF_OUT, TF, pb, tb, PATM, SG, CPCV, ZF, err_num, SET_P_RLF, verbose, ignored)
 
                 If err_no = -2367 Then
                     IRES = -1
@@ -113,28 +113,28 @@ Err_Handler:
 
                 Call Ck_Verbose(verbose)
 
-                ' P2 is gauge
-                P2 = P2 - PATM
+                ' P_RLF_OUT is gauge
+                P_RLF_OUT = P_RLF_OUT - PATM
 
                 ' Below stack pressure nothing vents, so this flow is already too high.
-                If P2 < P_STACK Then
+                If P_RLF_OUT < P_STACK Then
                     ' no flow
                     IVENT = -1
                     Exit For
                 End If
-                ' Now get P1 in the vent.
-                If MAOP_INT <> 0 AndAlso MAOP_INT - P2 < MIN_DP Then P2 = MAOP_INT - MIN_DP
-                ' When D56 is nonzero, Calc_Pipe derives P1 from the capped P2 across the vent
-                ' piping at Q_MAX; otherwise no pipe loss is applied.
+                ' Now get P_VENT_OUT at the vent outlet.
+                If MAOP_INT <> 0 AndAlso MAOP_INT - P_RLF_OUT < MIN_DP Then P_RLF_OUT = MAOP_INT - MIN_DP
+                ' When D56 is nonzero, Calc_Pipe derives P_VENT_OUT from the capped P_RLF_OUT across
+                ' the vent piping at Q_MAX; otherwise no pipe loss is applied.
                 If D56 Then
-                    Calc_Pipe(EQ56, "P2", D56, L56, E56, R56, Q_MAX, P2, P1, Z1, Z1, pb, tb, TF, SG, mu, CPCV, PATM, PATM, ZF, 0, 0, 0.0#, 0, 0, Nothing)
+                    Calc_Pipe(EQ56, "P2", D56, L56, E56, R56, Q_MAX, P_RLF_OUT, P_VENT_OUT, Z1, Z1, pb, tb, TF, SG, mu, CPCV, PATM, PATM, ZF, 0, 0, 0.0#, 0, 0, Nothing)
                 Else
-                    P1 = P2
+                    P_VENT_OUT = P_RLF_OUT
                 End If
-                If Math.Abs(P1 - P_STACK) < P_TOL Then
+                If Math.Abs(P_VENT_OUT - P_STACK) < P_TOL Then
                     IVENT = 1
                     Exit For
-                ElseIf P1 < P_STACK Then
+                ElseIf P_VENT_OUT < P_STACK Then
                     IVENT = -1
                     Exit For
                 ElseIf IVENT = 2 Then
@@ -142,8 +142,8 @@ Err_Handler:
                 End If
 Continue2:
             Next k
-            ' -1 means the limit was crossed and the bracket narrows; 1 (P1 within P_TOL) or 2
-            ' means done; 0 means no sample crossed, which becomes a failure.
+            ' -1 means the limit was crossed and the bracket narrows; 1 (P_VENT_OUT within P_TOL)
+            ' or 2 means done; 0 means no sample crossed, which becomes a failure.
             If IVENT >= 0 Then Exit Do
             ' now reset Q1 to Q_MAX - QSTEP
             Q1 = Q_MAX - QSTEP
