@@ -78,8 +78,8 @@ Partial Class CalcRegRlf2Cut
         Dim DP_MIN_RLF1_K As Single
         Dim DP_MIN_RLF2_K As Single
         Dim BUILD_RLF2_K As Single
-        Dim INLET_RLF1 As Single
-        Dim INLET_RLF2 As Single
+        Dim SPEC_OUT_STK1 As Single
+        Dim SPEC_OUT_STK2 As Single
 
         Dim D_SUP1 As Single
         Dim L_SUP1 As Single
@@ -111,8 +111,8 @@ Partial Class CalcRegRlf2Cut
         Dim L_INT2_BR As Single
         Dim D_INT2_BR As Single
 
-        Dim INPUT_VAL As Single
-        Dim Z_DOWN1 As Single
+        Dim OUT_SUP1 As Single
+        Dim OUT_INT1 As Single
         Dim P_HDR1 As Single
         Dim INLET_P_RLF1 As Single
         Dim OUT_RLF1 As Single
@@ -131,7 +131,7 @@ Partial Class CalcRegRlf2Cut
         Dim P_UP2_MAX As Single
         Dim P_DOWN_MAX As Single
 
-        Dim VTEMP As Single
+        Dim ZB As Single
         Dim VEL_SUP1 As Single
         Dim VEL_INT1 As Single
         Dim VEL_STK1 As Single
@@ -325,9 +325,9 @@ Partial Class CalcRegRlf2Cut
 
         FNCT_COMP.Get_Comp_Values(COMP_STK1, EQ_STK1, D_STK1, L_STK1, R_STK1, 0, 0, 0, 0)
 
-        ' INLET_RLF1 holds the specified first-stage stack outlet pressure. It is the target the
+        ' SPEC_OUT_STK1 holds the specified first-stage stack outlet pressure. It is the target the
         ' first-stage flow search must reach and the lower bound for several of its checks.
-        INLET_RLF1 = CSng(FNCT_CVAL.CVal(DAT_QOUTP_STK1.Text) * FACTOR_PUS_RLF1)
+        SPEC_OUT_STK1 = CSng(FNCT_CVAL.CVal(DAT_QOUTP_STK1.Text) * FACTOR_PUS_RLF1)
 
         ' PATM has to be known before the -PATM range checks that follow. Method 11 converts the
         ' raw elevation entry with a pressure factor and uses it directly; every other method
@@ -366,7 +366,7 @@ Partial Class CalcRegRlf2Cut
 
         ' A gauge pressure below -PATM would be below zero absolute. This check and the similar
         ' pressure checks below refuse such values.
-        If INLET_RLF1 < -PATM Then
+        If SPEC_OUT_STK1 < -PATM Then
 
             MsgBox("Unacceptable First Stage Stack Outlet Pressure Value.", vbCritical, "LantaNia Error...")
 
@@ -703,7 +703,7 @@ Partial Class CalcRegRlf2Cut
         N_STK2 = COMP_STK2.Items.Count
         FNCT_COMP.Get_Comp_Values(COMP_STK2, EQ_STK2, D_STK2, L_STK2, R_STK2, 0, 0, 0, 0)
 
-        INLET_RLF2 = CSng(FNCT_CVAL.CVal(DAT_QOUTP_STK2.Text) * FACTOR_PUS_RLF2)
+        SPEC_OUT_STK2 = CSng(FNCT_CVAL.CVal(DAT_QOUTP_STK2.Text) * FACTOR_PUS_RLF2)
 
         ' The outlet piping is read with the second-stage intermediate equation. It is evaluated
         ' only after the search, at the minimum downstream flow.
@@ -712,7 +712,7 @@ Partial Class CalcRegRlf2Cut
 
         MINQ_DOWN_K = FNCT_CVAL.CVal(DAT_MINQ_DOWN.Text) * FACTOR_Q_K
 
-        If INLET_RLF2 < -PATM Then
+        If SPEC_OUT_STK2 < -PATM Then
 
             MsgBox("Unacceptable Second Stage Stack Outlet Pressure Value.", vbCritical, "LantaNia Error...")
 
@@ -935,7 +935,7 @@ Partial Class CalcRegRlf2Cut
         H = 0
         ITER = 0
         ZF = 1
-        VTEMP = 1
+        ZB = 1
         ' The first pass assumes the second stage carries only the minimum downstream flow, so all
         ' other first-stage flow goes to the first-stage relief valves. Each later pass uses the
         ' previous pass's second-stage result instead.
@@ -982,17 +982,17 @@ Partial Class CalcRegRlf2Cut
                     If Q_TOTAL > 0 Then
                         If N_SUP1 <> 0 Then
                             ' In "P2" mode Calc_Pipe is given the upstream pressure and writes the
-                            ' downstream pressure, here INPUT_VAL. The "P1" calls after the search
+                            ' downstream pressure, here OUT_SUP1. The "P1" calls after the search
                             ' solve the other way, from a known downstream pressure back to the
                             ' upstream one.
-                            FNCT_PIPECALC.Calc_Pipe(EQ_SUP1, "P2", D_SUP1, L_SUP1, EFF_SUP1_K, R_SUP1, Q_TOTAL, UP_PRESS, INPUT_VAL, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_SUP1, "P2", D_SUP1, L_SUP1, EFF_SUP1_K, R_SUP1, Q_TOTAL, UP_PRESS, OUT_SUP1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
-                            INPUT_VAL = UP_PRESS
+                            OUT_SUP1 = UP_PRESS
                         End If
                         ' Once the supply outlet falls below the regulator set pressure, this flow
                         ' and any higher flow are treated as too high. SOLN1 = -1 stops the scan
                         ' at the first such sample.
-                        If INPUT_VAL < SETP_REG1_K Then
+                        If OUT_SUP1 < SETP_REG1_K Then
                             SOLN1 = -1
                             Exit For
                         End If
@@ -1000,7 +1000,7 @@ Partial Class CalcRegRlf2Cut
                         ' The regulator is given an absolute inlet, inlet gauge plus PATM.
                         ' setp_down1 comes back holding the outlet, which the next statement
                         ' returns to gauge by subtracting PATM. A zero return aborts with -3.
-                        If FNCT_REG.Calc_Reg("P2", REG_CODE1, CG_REG1, Q_TOTAL, INPUT_VAL + PATM, setp_down1, PATM, pb, tb, sg, TEMP_REG1, cpcv, 1, ZF_FLAG, 0, 0) = 0 Then
+                        If FNCT_REG.Calc_Reg("P2", REG_CODE1, CG_REG1, Q_TOTAL, OUT_SUP1 + PATM, setp_down1, PATM, pb, tb, sg, TEMP_REG1, cpcv, 1, ZF_FLAG, 0, 0) = 0 Then
                             MsgBox("Error Calculating First Stage Regulator Values.", vbCritical, "LantaNia Error...")
                             Calc_Fail_Fail_2 = -3
                             GoTo ERROR_EXIT1
@@ -1012,7 +1012,7 @@ Partial Class CalcRegRlf2Cut
 
                         ' A regulator outlet below the stack discharge pressure leaves no pressure
                         ' drop to drive the relief path, so the flow is too high.
-                        If setp_down1 < INLET_RLF1 Then
+                        If setp_down1 < SPEC_OUT_STK1 Then
                             SOLN1 = -1
                             Exit For
                         End If
@@ -1022,11 +1022,11 @@ Partial Class CalcRegRlf2Cut
                         ' zero T_ value passes the pressure through unchanged, and with no
                         ' intermediate components the relief inlet equals the regulator outlet.
                         If N_INT1 <> 0 Then
-                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1, L_INT1, EFF_INT1_K, R_INT1, Q_TOTAL, setp_down1, Z_DOWN1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1, L_INT1, EFF_INT1_K, R_INT1, Q_TOTAL, setp_down1, OUT_INT1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             If L_INT1_HDR <> 0 Then
-                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1_HDR, L_INT1_HDR, EFF_INT1_K, R_INT1, Q_RLF1 * COUNT_RLF1, Z_DOWN1, P_HDR1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                                FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1_HDR, L_INT1_HDR, EFF_INT1_K, R_INT1, Q_RLF1 * COUNT_RLF1, OUT_INT1, P_HDR1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                             Else
-                                P_HDR1 = Z_DOWN1
+                                P_HDR1 = OUT_INT1
                             End If
                             If L_INT1_BR <> 0 Then
                                 FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_INT1_BR, L_INT1_BR, EFF_INT1_K, R_INT1, Q_RLF1, P_HDR1, INLET_P_RLF1, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
@@ -1034,8 +1034,8 @@ Partial Class CalcRegRlf2Cut
                                 INLET_P_RLF1 = P_HDR1
                             End If
                         Else
-                            Z_DOWN1 = setp_down1
-                            P_HDR1 = Z_DOWN1
+                            OUT_INT1 = setp_down1
+                            P_HDR1 = OUT_INT1
                             INLET_P_RLF1 = P_HDR1
                         End If
 
@@ -1061,7 +1061,7 @@ Partial Class CalcRegRlf2Cut
                             FNCT_MSG.Ck_Verbose(verbose)
 
                             OUT_RLF1 = OUT_RLF1 - PATM
-                            If OUT_RLF1 < INLET_RLF1 Then
+                            If OUT_RLF1 < SPEC_OUT_STK1 Then
                                 SOLN1 = -1
                                 Exit For
                             End If
@@ -1075,13 +1075,13 @@ Partial Class CalcRegRlf2Cut
                             ' A stack outlet within P_TOL of the specified pressure is the
                             ' solution. SOLN1 = 1 ends the scan with every pressure variable still
                             ' holding the values for this flow, and the results use these values.
-                            If Math.Abs(OUT_STK1 - INLET_RLF1) < FNCT_GLOBAL.P_TOL Then
+                            If Math.Abs(OUT_STK1 - SPEC_OUT_STK1) < FNCT_GLOBAL.P_TOL Then
                                 SOLN1 = 1
                                 Exit For
                             End If
                             ' A stack outlet below the target means this per-valve flow is larger
                             ' than the stack can pass at the specified discharge pressure.
-                            If OUT_STK1 < INLET_RLF1 Then
+                            If OUT_STK1 < SPEC_OUT_STK1 Then
                                 SOLN1 = -1
                                 Exit For
                             End If
@@ -1150,17 +1150,17 @@ Partial Class CalcRegRlf2Cut
                     Q_RLF2 = (Q_FAIL_2 - MINQ_DOWN_K) / COUNT_RLF2
                     If Q_FAIL_2 > 0 Then
                         If N_SUP2 <> 0 Then
-                            ' The second-stage supply starts from Z_DOWN1, the first-stage
+                            ' The second-stage supply starts from OUT_INT1, the first-stage
                             ' intermediate outlet pressure left by the first-stage search. It uses
                             ' the first-stage intermediate equation and efficiency.
-                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_SUP2, L_SUP2, EFF_INT1_K, R_SUP2, Q_FAIL_2, Z_DOWN1, OUT_SUP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                            FNCT_PIPECALC.Calc_Pipe(EQ_INT1, "P2", D_SUP2, L_SUP2, EFF_INT1_K, R_SUP2, Q_FAIL_2, OUT_INT1, OUT_SUP2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
-                            OUT_SUP2 = Z_DOWN1
+                            OUT_SUP2 = OUT_INT1
                         End If
-                        ' The second-stage bounds all compare against INLET_RLF2, the specified
+                        ' The second-stage bounds all compare against SPEC_OUT_STK2, the specified
                         ' second-stage stack outlet pressure. Any pressure along the path already
                         ' below it marks the flow as too high.
-                        If OUT_SUP2 < INLET_RLF2 Then
+                        If OUT_SUP2 < SPEC_OUT_STK2 Then
                             SOLN2 = -1
                             Exit For
                         End If
@@ -1176,7 +1176,7 @@ Partial Class CalcRegRlf2Cut
                         End If
 
                         setp_down2 = setp_down2 - PATM
-                        If setp_down2 < INLET_RLF2 Then
+                        If setp_down2 < SPEC_OUT_STK2 Then
                             SOLN2 = -1
                             Exit For
                         End If
@@ -1202,7 +1202,7 @@ Partial Class CalcRegRlf2Cut
                             INLET_P_RLF2 = P_HDR2
                         End If
 
-                        If INLET_P_RLF2 < INLET_RLF2 Then
+                        If INLET_P_RLF2 < SPEC_OUT_STK2 Then
                             SOLN2 = -1
                             Exit For
                         End If
@@ -1217,7 +1217,7 @@ Partial Class CalcRegRlf2Cut
                             FNCT_MSG.Ck_Verbose(verbose)
 
                             OUT_RLF2 = OUT_RLF2 - PATM
-                            If OUT_RLF2 < INLET_RLF2 Then
+                            If OUT_RLF2 < SPEC_OUT_STK2 Then
                                 SOLN2 = -1
                                 Exit For
                             End If
@@ -1230,11 +1230,11 @@ Partial Class CalcRegRlf2Cut
 
                             ' Matching the second-stage stack outlet within P_TOL ends this search
                             ' with every second-stage pressure left at the matched flow.
-                            If Math.Abs(OUT_STK2 - INLET_RLF2) < FNCT_GLOBAL.P_TOL Then
+                            If Math.Abs(OUT_STK2 - SPEC_OUT_STK2) < FNCT_GLOBAL.P_TOL Then
                                 SOLN2 = 1
                                 Exit For
                             End If
-                            If OUT_STK2 < INLET_RLF2 Then
+                            If OUT_STK2 < SPEC_OUT_STK2 Then
                                 SOLN2 = -1
                                 Exit For
                             End If
@@ -1294,7 +1294,7 @@ Partial Class CalcRegRlf2Cut
         Else
 
             'RELIEF VALVE OUTLET PRESSURES AT THE SPECIFIED STACK OUTLET PRESSURES
-            OUT_STK1 = INLET_RLF1
+            OUT_STK1 = SPEC_OUT_STK1
             ' Working back in "P1" mode from the specified stack outlet gives the relief outlet
             ' pressure at the final per-valve flow. This replaces the value from the search, and
             ' with no stack components the relief outlet simply equals the stack outlet.
@@ -1304,7 +1304,7 @@ Partial Class CalcRegRlf2Cut
                 OUT_RLF1 = OUT_STK1
             End If
 
-            OUT_STK2 = INLET_RLF2
+            OUT_STK2 = SPEC_OUT_STK2
             If N_STK2 <> 0 Then
                 FNCT_PIPECALC.Calc_Pipe(EQ_STK1, "P1", D_STK2, L_STK2, EFF_STK1_K, R_STK2, Q_RLF2, OUT_RLF2, OUT_STK2, ELEV_Z, ELEV_Z, pb, tb, TEMP_REG1, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             Else
@@ -1375,12 +1375,12 @@ Partial Class CalcRegRlf2Cut
             '
             '************************************************************
 
-            Calc_Max_RV(OUTLET_RLF1, PATM, RELF_CODE1, FACTOR_RLF1, SETP_RLF1_K, DP_MIN_RLF1_K, MAX_Q_RLF1, INLET_RLF1, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, D_STK1, L_STK1, EFF_STK1_K, R_STK1, ELEV_Z)
+            Calc_Max_RV(OUTLET_RLF1, PATM, RELF_CODE1, FACTOR_RLF1, SETP_RLF1_K, DP_MIN_RLF1_K, MAX_Q_RLF1, SPEC_OUT_STK1, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, D_STK1, L_STK1, EFF_STK1_K, R_STK1, ELEV_Z)
             ' Calc_Max_RV returns one valve's capacity, so it is multiplied by the stage's valve
             ' count to give the combined relief capacity.
             MAX_Q_RLF1 = MAX_Q_RLF1 * COUNT_RLF1
 
-            Calc_Max_RV(OUTLET_RLF2, PATM, RELF_CODE2, FACTOR_RLF2, SETP_RLF2_K, DP_MIN_RLF2_K, MAX_Q_RLF2, INLET_RLF2, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, D_STK2, L_STK2, EFF_STK1_K, R_STK2, ELEV_Z)
+            Calc_Max_RV(OUTLET_RLF2, PATM, RELF_CODE2, FACTOR_RLF2, SETP_RLF2_K, DP_MIN_RLF2_K, MAX_Q_RLF2, SPEC_OUT_STK2, TEMP_REG1, sg, cpcv, ZF, EQ_STK1, D_STK2, L_STK2, EFF_STK1_K, R_STK2, ELEV_Z)
             MAX_Q_RLF2 = MAX_Q_RLF2 * COUNT_RLF2
 
             ' Each regulator's capacity is computed from its stage's supply pressure and relief
@@ -1415,13 +1415,13 @@ Partial Class CalcRegRlf2Cut
             If D_SUP1 <> 0 Then
                 ' Each velocity uses the section's flow and absolute pressure. It is computed only
                 ' when the section's G_ value is nonzero, and is shown as 0 otherwise.
-                VEL_SUP1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, D_SUP1, pb, INPUT_VAL + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_SUP1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, D_SUP1, pb, OUT_SUP1 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_SUP1 = 0
             End If
 
             If D_INT1 <> 0 Then
-                VEL_INT1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, D_INT1, pb, Z_DOWN1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_INT1 = FNCT_CALC.Calc_Velocity(Q_TOTAL, D_INT1, pb, OUT_INT1 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_INT1 = 0
             End If
@@ -1429,59 +1429,59 @@ Partial Class CalcRegRlf2Cut
             ' A header or branch velocity replaces VEL_INT1 when it is larger. The first-stage
             ' intermediate display therefore shows the highest of the main run, header and branch.
             If D_INT1_HDR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1 * COUNT_RLF1, D_INT1_HDR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1 * COUNT_RLF1, D_INT1_HDR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             End If
             If VEL_HDR > VEL_INT1 Then
                 VEL_INT1 = VEL_HDR
             End If
 
             If D_INT1_BR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1, D_INT1_BR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF1, D_INT1_BR, pb, P_HDR1 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             End If
             If VEL_HDR > VEL_INT1 Then
                 VEL_INT1 = VEL_HDR
             End If
 
             If D_STK1 <> 0 Then
-                VEL_STK1 = FNCT_CALC.Calc_Velocity(Q_RLF1, D_STK1, pb, INLET_RLF1 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_STK1 = FNCT_CALC.Calc_Velocity(Q_RLF1, D_STK1, pb, SPEC_OUT_STK1 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_STK1 = 0
             End If
 
             If D_SUP2 <> 0 Then
-                VEL_SUP2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, D_SUP2, pb, OUT_SUP2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_SUP2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, D_SUP2, pb, OUT_SUP2 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_SUP2 = 0
             End If
 
             If D_INT2 <> 0 Then
-                VEL_INT2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, D_INT2, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_INT2 = FNCT_CALC.Calc_Velocity(Q_FAIL_2, D_INT2, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_INT2 = 0
             End If
 
             If D_INT2_HDR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2 * COUNT_RLF2, D_INT2_HDR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2 * COUNT_RLF2, D_INT2_HDR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             End If
             If VEL_HDR > VEL_INT2 Then
                 VEL_INT2 = VEL_HDR
             End If
 
             If D_INT2_BR <> 0 Then
-                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2, D_INT2_BR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_HDR = FNCT_CALC.Calc_Velocity(Q_RLF2, D_INT2_BR, pb, OUT_INT2 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             End If
             If VEL_HDR > VEL_INT2 Then
                 VEL_INT2 = VEL_HDR
             End If
 
             If D_STK2 <> 0 Then
-                VEL_STK2 = FNCT_CALC.Calc_Velocity(Q_RLF2, D_STK2, pb, INLET_RLF2 + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_STK2 = FNCT_CALC.Calc_Velocity(Q_RLF2, D_STK2, pb, SPEC_OUT_STK2 + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_STK2 = 0
             End If
 
             If D_OUTLET <> 0 Then
-                VEL_DOWN = FNCT_CALC.Calc_Velocity(MINQ_DOWN_K, D_OUTLET, pb, OUT_DOWN + PATM, TEMP_REG1, tb, ZF, VTEMP, 0)
+                VEL_DOWN = FNCT_CALC.Calc_Velocity(MINQ_DOWN_K, D_OUTLET, pb, OUT_DOWN + PATM, TEMP_REG1, tb, ZF, ZB, 0)
             Else
                 VEL_DOWN = 0
             End If
@@ -1497,7 +1497,7 @@ Partial Class CalcRegRlf2Cut
             ' Displayed pressures are divided by the same unit factor used when the entry was
             ' read, so they appear in the user's chosen unit.
             DAT_INP_SUP1.Text = Format(UP_PRESS / FACTOR_PUS1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_SUP1
-            DAT_OUTP_SUP1.Text = Format(INPUT_VAL / FACTOR_PUS1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_SUP1
+            DAT_OUTP_SUP1.Text = Format(OUT_SUP1 / FACTOR_PUS1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_SUP1
 
             DAT_Q_SUP1.Text = Format(Q_TOTAL / FACTOR_Q_K, FNCT_DEC.DEC(6).FORMAT_STR) & QUS
             DAT_MAXVEL_SUP1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_SUP1, VEL_LIMIT, 0))
@@ -1510,7 +1510,7 @@ Partial Class CalcRegRlf2Cut
             DAT_Q_REG1.Text = DAT_Q_SUP1.Text
 
             DAT_INP_INT1.Text = DAT_OUTP_REG1.Text
-            DAT_OUTP_INT1.Text = Format(Z_DOWN1 / FACTOR_PUS_REG1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_REG1
+            DAT_OUTP_INT1.Text = Format(OUT_INT1 / FACTOR_PUS_REG1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_REG1
             DAT_Q_INT1.Text = DAT_Q_SUP1.Text
 
             DAT_MAXVEL_INT1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_INT1, VEL_LIMIT, 0))
@@ -1544,7 +1544,7 @@ Partial Class CalcRegRlf2Cut
             DAT_OP_RLF1.Text = TXTTEMP_1
 
             DAT_INP_STK1.Text = DAT_OUTP_RLF1.Text
-            DAT_OUTP_STK1.Text = Format(INLET_RLF1 / FACTOR_PUS_RLF1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_RLF1
+            DAT_OUTP_STK1.Text = Format(SPEC_OUT_STK1 / FACTOR_PUS_RLF1, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_RLF1
             DAT_Q_STK1.Text = DAT_Q_RLF1.Text
 
             DAT_MAXVEL_STK1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_STK1, VEL_LIMIT, 0))
@@ -1632,7 +1632,7 @@ Partial Class CalcRegRlf2Cut
             DAT_OP_RLF2.Text = TXTTEMP_1
 
             DAT_INP_STK2.Text = DAT_OUTP_RLF2.Text
-            DAT_OUTP_STK2.Text = Format(INLET_RLF2 / FACTOR_PUS_RLF2, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_RLF2
+            DAT_OUTP_STK2.Text = Format(SPEC_OUT_STK2 / FACTOR_PUS_RLF2, FNCT_DEC.DEC(10).FORMAT_STR) & PUS_RLF2
             DAT_Q_STK2.Text = DAT_Q_RLF2.Text
 
             DAT_MAXVEL_STK2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL_STK2, VEL_LIMIT, 0))
