@@ -57,7 +57,7 @@ Partial Class CalcRegRlf2Cut
         Dim CONV_FACT_RLF_2 As Single
         Dim CONV_FACT_RLF As Single
 
-        Dim KVA As Single
+        Dim SUP_EFF_1 As Single
         Dim MAXP_1 As Single
         Dim TEMP_VALUE As Single
         Dim ELEV_P As Single
@@ -136,10 +136,10 @@ Partial Class CalcRegRlf2Cut
         SUP_COMPS_1 = CShort(COMP_SUP1.Items.Count)
         FNCT_COMP.Get_Comp_Values(COMP_SUP1, SUP_EQN_1, SUP_D_1, SUP_L_1, SUP_R_1, 0, 0, 0, 0)
         ' One "EUS" factor from the supply unit list scales all three efficiency entries: supply
-        ' (KVA), intermediate and stack. So every stage's efficiency is read in the unit chosen on
-        ' the supply tab.
+        ' (SUP_EFF_1), intermediate and stack. So every stage's efficiency is read in the unit
+        ' chosen on the supply tab.
         CONV_FACT = FNCT_CALCFACT.Calc_Fact("EUS", UNIT_LST_EUS_SUP1.Text, 0)
-        KVA = FNCT_CVAL.CVal(DAT_EFF_SUP1.Text) * CONV_FACT
+        SUP_EFF_1 = FNCT_CVAL.CVal(DAT_EFF_SUP1.Text) * CONV_FACT
         Q_UNIT = UNIT_LST_QUS.Text
         CONV_FACT_Q = FNCT_CALCFACT.Calc_Fact("QUS", Q_UNIT, 0)
         SUP_P_UNIT = UNIT_LST_PUS_SUP1.Text
@@ -307,9 +307,9 @@ Partial Class CalcRegRlf2Cut
                 Calc_Fail_Fail_3 = -1
                 GoTo CalcFinished
             Else
-                ' The supply efficiency is checked only when supply components exist, because KVA
-                ' is used only in the supply Calc_Pipe call.
-                If KVA <= 0 Then
+                ' The supply efficiency is checked only when supply components exist, because
+                ' SUP_EFF_1 is used only in the supply Calc_Pipe call.
+                If SUP_EFF_1 <= 0 Then
                     MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                     TB_TOP.SelectedIndex = TB_1ST
                     TB_BOTTOM1.SelectedIndex = TB_SUP
@@ -739,7 +739,7 @@ Q_VALUE_LOOP_4:
                 ' pressure SUP_P2_1 at this flow. With no components the inlet pressure passes
                 ' through unchanged.
                 If SUP_COMPS_1 <> 0 Then
-                    FNCT_PIPECALC.Calc_Pipe(SUP_EQN_1, "P2", SUP_D_1, SUP_L_1, KVA, SUP_R_1, REG_Q_1, MAXP_1, SUP_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    FNCT_PIPECALC.Calc_Pipe(SUP_EQN_1, "P2", SUP_D_1, SUP_L_1, SUP_EFF_1, SUP_R_1, REG_Q_1, MAXP_1, SUP_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     SUP_P2_1 = MAXP_1
                 End If
