@@ -83,15 +83,15 @@ Partial Friend Class CalcRegRlf2Cut
         Dim P_6 As Single
         Dim P_10 As Single
         Dim PB2 As Single
-        Dim Q_POUT1 As Single
+        Dim P_STK_OUT As Single
 
         Dim DP_MIN As Single
-        Dim DP_CAL As Single
-        Dim DP_7 As Single
-        Dim DP_8 As Single
-        Dim DP_9 As Single
+        Dim P_REG_IN As Single
+        Dim P_SUP_IN As Single
+        Dim P_INT_OUT As Single
+        Dim P_HDR_OUT As Single
         Dim DQ_4 As Double
-        Dim DQ_RLV As Single
+        Dim P_RLV_IN As Single
         Dim DQ_MAX As Double
         Dim DQ_REGMAX As Double
         Dim POPPING As Short = 0
@@ -263,7 +263,7 @@ Partial Friend Class CalcRegRlf2Cut
         Call Get_Comp_Values(COMP_STK1, EQ_56, D_56, L_56, R_56, 0, 0, 0, 0)
 
         '                         FACTOR THE STACK OUTLET PRESSURE
-        Q_POUT1 = CVal(DAT_QOUTP_STK1.Text) * PFACT_6
+        P_STK_OUT = CVal(DAT_QOUTP_STK1.Text) * PFACT_6
 
         '                          CALCULATE THE ATMOSPHERIC PRESSURE IF NEEDED
         Select Case patm_method
@@ -287,7 +287,7 @@ Partial Friend Class CalcRegRlf2Cut
         End If
 
         '********************* CHECK THE OUTLET PRESSURE OF THE STACK UNIT  *************
-        If Q_POUT1 < -PATM Then
+        If P_STK_OUT < -PATM Then
             MsgBox(
                 "Unacceptable First Stage Stack Outlet Pressure Value.", vbOKOnly + vbCritical,
                 "LantaNia Error...")
@@ -530,7 +530,7 @@ Partial Friend Class CalcRegRlf2Cut
 
         '******************* CHECK THE FIRST STAGE RELIEF VALVE SET PRESSURE PLUS PB VALUE  
         '******************* AGAINST THE STACK OUTLET PRESSURE (MUST BE >)
-        If P_5 < Q_POUT1 Then
+        If P_5 < P_STK_OUT Then
             MsgBox(
                 "The First Stage Relief Valve Set Pressure Plus Minimum Build-Up Pressure Is Less Than The Stack Outlet Pressure Value.",
                 vbOKOnly + vbCritical, "LantaNia Error...")
@@ -619,7 +619,7 @@ Partial Friend Class CalcRegRlf2Cut
         Dim DQ_2 As Double
         Dim DQ_3 As Double
         Dim Q_HI As Double
-        Dim ITR As Single
+        Dim ZB As Single
 
         '****************** CHECK IF THE MINIMUM DOWNSTREAM FLOW VALUE EXCEEDS
         '                                       THE CAPACITY OF THE FIRST STAGE **********
@@ -640,9 +640,9 @@ Partial Friend Class CalcRegRlf2Cut
         ' The search starts just above Q_3 so that the relief stacks carry a small positive flow
         ' at the first point.
         DQ_2 = Q_3 + 0.1
-        ' ZF and ITR are set to 1 so every run of the search starts from the same values.
+        ' ZF and ZB are set to 1 so every run of the search starts from the same values.
         ZF = 1
-        ITR = 1
+        ZB = 1
         J_11 = 0
         ' The wait state set here is cleared on both the CALC_EXIT and CALC_ERROR paths.
         FNCT_APP.Set_App_Wait(True)
@@ -665,17 +665,16 @@ Partial Friend Class CalcRegRlf2Cut
                     ' stack components P_6 takes P_10.
                     If Not J_56 = 0 Then
                         Call Calc_Pipe(
-                            EQ_56, "P1", D_56, L_56, E_56, R_56, DQ_4, P_6, Q_POUT1, Z1, Z1, PB, TB,
+                            EQ_56, "P1", D_56, L_56, E_56, R_56, DQ_4, P_6, P_STK_OUT, Z1, Z1, PB, TB,
                             TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         P_6 = P_10
                     End If
 
                     ' Calc_Relief receives the absolute stack inlet pressure and the per-stack
-                    ' flow and returns the relief valve inlet pressure in DQ_RLV; despite its
-                    ' name, that variable holds a pressure.
+                    ' flow and returns the relief valve inlet pressure in P_RLV_IN.
                     err_no = Calc_Relief(
-                        "P1", DC_3, DC_5, DQ_4, DQ_RLV, P_6 + PATM, TF, PB, TB, PATM, SG, CPCV, ZF, ICNT,
+                        "P1", DC_3, DC_5, DQ_4, P_RLV_IN, P_6 + PATM, TF, PB, TB, PATM, SG, CPCV, ZF, ICNT,
                         P_5, VERBOSE, IGNORED)
 
                     ' Code -2367 from Calc_Relief is handled as a runtime error and returns -9;
@@ -687,12 +686,12 @@ Partial Friend Class CalcRegRlf2Cut
 
                     Call Ck_Verbose(VERBOSE)
 
-                    DQ_RLV -= PATM '                 BACK TO A GAUGE VALUE FOR COMPARES
+                    P_RLV_IN -= PATM '                 BACK TO A GAUGE VALUE FOR COMPARES
 
                     ' A pressure on the walk back that already exceeds the inlet pressure means
                     ' this flow is too large; J_11 = -1 ends the pass so the next pass can narrow
                     ' in below this flow.
-                    If DQ_RLV > PMAX Then
+                    If P_RLV_IN > PMAX Then
                         J_11 = -1
                         Exit For
                     End If
@@ -705,25 +704,25 @@ Partial Friend Class CalcRegRlf2Cut
                     If Not J_34 = 0 Then
                         If Not L_BRN = 0 Then
                             Call Calc_Pipe(
-                                EQ_34, "P1", D_BRN, L_BRN, E_34, R_34, DQ_4, DP_9, DQ_RLV, Z1, Z1, PB,
+                                EQ_34, "P1", D_BRN, L_BRN, E_34, R_34, DQ_4, P_HDR_OUT, P_RLV_IN, Z1, Z1, PB,
                                 TB, TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
-                            DP_9 = DQ_RLV
+                            P_HDR_OUT = P_RLV_IN
                         End If
                         If Not L_HDR = 0 Then
                             Call Calc_Pipe(
-                                EQ_34, "P1", D_HDR, L_HDR, E_34, R_34, DQ_4 * NO_RLF, DP_8, DP_9, Z1, Z1, PB, TB,
+                                EQ_34, "P1", D_HDR, L_HDR, E_34, R_34, DQ_4 * NO_RLF, P_INT_OUT, P_HDR_OUT, Z1, Z1, PB, TB,
                                 TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         Else
-                            DP_8 = DP_9
+                            P_INT_OUT = P_HDR_OUT
                         End If
                         Call Calc_Pipe(
-                            EQ_34, "P1", D_34, L_34, E_34, R_34, Q_IN, P3, DP_8, Z1, Z1, PB, TB,
+                            EQ_34, "P1", D_34, L_34, E_34, R_34, Q_IN, P3, P_INT_OUT, Z1, Z1, PB, TB,
                             TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
-                        DP_9 = DQ_RLV
-                        DP_8 = DP_9
-                        P3 = DP_8
+                        P_HDR_OUT = P_RLV_IN
+                        P_INT_OUT = P_HDR_OUT
+                        P3 = P_INT_OUT
                     End If
 
                     If P3 > PMAX Then
@@ -734,7 +733,7 @@ Partial Friend Class CalcRegRlf2Cut
                     '************************ CALCULATE THE REGULATOR OUTLET **************************************************************
 
                     If Calc_Reg(
-                        "P1", DC_1, CG_F, Q_IN, DP_CAL, P3 + PATM, PATM, PB, TB, SG, TF, CPCV, 1, ICNT,
+                        "P1", DC_1, CG_F, Q_IN, P_REG_IN, P3 + PATM, PATM, PB, TB, SG, TF, CPCV, 1, ICNT,
                         2, 0) = 0 Then
                         MsgBox(
                             "Error Calculating First Stage Regulator Values.",
@@ -744,10 +743,10 @@ Partial Friend Class CalcRegRlf2Cut
                         GoTo CALC_EXIT
                     End If
 
-                    ' DP_CAL is turned back to a gauge value before it is compared with PMAX.
-                    DP_CAL -= PATM
+                    ' P_REG_IN is turned back to a gauge value before it is compared with PMAX.
+                    P_REG_IN -= PATM
 
-                    If DP_CAL > PMAX Then
+                    If P_REG_IN > PMAX Then
                         J_11 = -1
                         Exit For
                     End If
@@ -755,7 +754,7 @@ Partial Friend Class CalcRegRlf2Cut
                     '************************* CALCULATE THE SUPPLY OUTLET *************************************************************
                     If Not J_12 = 0 Then
                         If Calc_Pipe(
-                            EQ_12, "P1", D_12, L_12, E_12, R_12, Q_IN, DP_7, DP_CAL, Z1, Z1, PB,
+                            EQ_12, "P1", D_12, L_12, E_12, R_12, Q_IN, P_SUP_IN, P_REG_IN, Z1, Z1, PB,
                             TB, TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                             MsgBox(
                                 "Error Calculating First Stage Supply Piping Values.",
@@ -767,19 +766,19 @@ Partial Friend Class CalcRegRlf2Cut
                     Else
                         ' With no supply components, the supply piping has no pressure drop, so the
                         ' computed inlet pressure is the regulator inlet value.
-                        DP_7 = DP_CAL
+                        P_SUP_IN = P_REG_IN
                     End If
 
                     ' The search has converged when the computed inlet pressure is within P_TOL of
                     ' PMAX; Q_IN is then the failure flow, and J_11 = 1 ends the search.
-                    If Math.Abs(PMAX - DP_7) < P_TOL Then
+                    If Math.Abs(PMAX - P_SUP_IN) < P_TOL Then
                         J_11 = 1
                         Exit For
                     End If
 
                     ' A computed inlet pressure above the available inlet pressure means Q_IN
                     ' overshoots.
-                    If DP_7 > PMAX Then
+                    If P_SUP_IN > PMAX Then
                         J_11 = -1
                         Exit For
                     End If
@@ -827,37 +826,37 @@ Partial Friend Class CalcRegRlf2Cut
             ' open. The valve is marked as popping, its inlet is set to P_5, and the branch,
             ' header and intermediate pressures are recomputed from that value using the last
             ' per-stack flow.
-            If DQ_RLV < P_2 Then
-                DQ_RLV = P_5
+            If P_RLV_IN < P_2 Then
+                P_RLV_IN = P_5
                 POPPING = 1
                 If Not J_34 = 0 Then
                     If Not L_BRN = 0 Then
                         Call Calc_Pipe(
-                            EQ_34, "P1", D_BRN, L_BRN, E_34, R_34, DQ_4, DP_9, DQ_RLV, Z1, Z1, PB,
+                            EQ_34, "P1", D_BRN, L_BRN, E_34, R_34, DQ_4, P_HDR_OUT, P_RLV_IN, Z1, Z1, PB,
                             TB, TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
-                        DP_9 = DQ_RLV
+                        P_HDR_OUT = P_RLV_IN
                     End If
                     If Not L_HDR = 0 Then
                         Call Calc_Pipe(
-                            EQ_34, "P1", D_HDR, L_HDR, E_34, R_34, DQ_4 * NO_RLF, DP_8, DP_9, Z1, Z1, PB, TB, TF,
+                            EQ_34, "P1", D_HDR, L_HDR, E_34, R_34, DQ_4 * NO_RLF, P_INT_OUT, P_HDR_OUT, Z1, Z1, PB, TB, TF,
                             SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
-                        DP_8 = DP_9
+                        P_INT_OUT = P_HDR_OUT
                     End If
                     Call Calc_Pipe(
-                        EQ_34, "P1", D_34, L_34, E_34, R_34, Q_IN, P3, DP_8, Z1, Z1, PB, TB, TF,
+                        EQ_34, "P1", D_34, L_34, E_34, R_34, Q_IN, P3, P_INT_OUT, Z1, Z1, PB, TB, TF,
                         SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
-                    DP_9 = DQ_RLV
-                    DP_8 = DP_9
-                    P3 = DP_8
+                    P_HDR_OUT = P_RLV_IN
+                    P_INT_OUT = P_HDR_OUT
+                    P3 = P_INT_OUT
                 End If
             End If
 
             '           CALCULATE THE FIRST STAGE MAXIMUM POSSIBLE RELIEF CAPACITY (DQ_MAX)
             Call Calc_Max_RV(
-                DP_3, PATM, DC_3, DC_5, P_5, DP_MIN, DQ_MAX, Q_POUT1, TF, SG, CPCV, ZF, EQ_56, D_56,
+                DP_3, PATM, DC_3, DC_5, P_5, DP_MIN, DQ_MAX, P_STK_OUT, TF, SG, CPCV, ZF, EQ_56, D_56,
                 L_56, E_56, R_56, Z1)
             DQ_MAX = DQ_MAX * NO_RLF
 
@@ -874,10 +873,10 @@ Partial Friend Class CalcRegRlf2Cut
 
             '                                          SUPPLY VELOCITY         
             If Not D_12 = 0 Then
-                ' The supply velocity uses the regulator inlet pressure DP_CAL, the pressure at
+                ' The supply velocity uses the regulator inlet pressure P_REG_IN, the pressure at
                 ' the downstream end of the supply run.
                 VEL_CALC1 = Calc_Velocity(
-                    Q_IN, D_12, PB, DP_CAL + PATM, TF, TB, ZF, ITR, 0)
+                    Q_IN, D_12, PB, P_REG_IN + PATM, TF, TB, ZF, ZB, 0)
             Else
                 VEL_CALC1 = 0
             End If
@@ -885,7 +884,7 @@ Partial Friend Class CalcRegRlf2Cut
             '                                INTERMEDIATE VELOCITY         
             If Not D_34 = 0 Then
                 VEL_CALC2 = Calc_Velocity(
-                    Q_IN, D_34, PB, DP_8 + PATM, TF, TB, ZF, ITR, 0)
+                    Q_IN, D_34, PB, P_INT_OUT + PATM, TF, TB, ZF, ZB, 0)
             Else
                 VEL_CALC2 = 0
             End If
@@ -893,12 +892,12 @@ Partial Friend Class CalcRegRlf2Cut
             '                         CALCULATE THE HEADER & BRANCH VELOCITIES AND FIND THE MAXIMUM VALUE
 
             If Not D_HDR = 0 Then
-                VEL_CALC4 = Calc_Velocity(DQ_4 * NO_RLF, D_HDR, PB, DP_9 + PATM, TF, TB, ZF, ITR, 0)
+                VEL_CALC4 = Calc_Velocity(DQ_4 * NO_RLF, D_HDR, PB, P_HDR_OUT + PATM, TF, TB, ZF, ZB, 0)
             End If
             If VEL_CALC4 > VEL_CALC2 Then VEL_CALC2 = VEL_CALC4
 
             If Not D_BRN = 0 Then
-                VEL_CALC4 = Calc_Velocity(DQ_4, D_BRN, PB, DQ_RLV + PATM, TF, TB, ZF, ITR, 0)
+                VEL_CALC4 = Calc_Velocity(DQ_4, D_BRN, PB, P_RLV_IN + PATM, TF, TB, ZF, ZB, 0)
             End If
             If VEL_CALC4 > VEL_CALC2 Then VEL_CALC2 = VEL_CALC4
 
@@ -906,7 +905,7 @@ Partial Friend Class CalcRegRlf2Cut
 
             If Not D_56 = 0 Then
                 ' The stack velocity uses the per-stack flow at the stack outlet pressure.
-                VEL_CALC3 = Calc_Velocity(DQ_4, D_56, PB, Q_POUT1 + PATM, TF, TB, ZF, ITR, 0)
+                VEL_CALC3 = Calc_Velocity(DQ_4, D_56, PB, P_STK_OUT + PATM, TF, TB, ZF, ZB, 0)
             Else
                 VEL_CALC3 = 0
             End If
@@ -919,7 +918,7 @@ Partial Friend Class CalcRegRlf2Cut
 
             '                        DISPLAY THE FIRST STAGE SUPPLY OUTPUT ON THE SCREEN      *
             DAT_INP_SUP1.Text = Format(PMAX / PFACT_0, DEC(10).FORMAT_STR) & PUS_0
-            DAT_OUTP_SUP1.Text = Format(DP_CAL / PFACT_0, DEC(10).FORMAT_STR) & PUS_0
+            DAT_OUTP_SUP1.Text = Format(P_REG_IN / PFACT_0, DEC(10).FORMAT_STR) & PUS_0
             DAT_Q_SUP1.Text = Format(Q_IN / Q_FACT, DEC(6).FORMAT_STR) & " " & QUS
             DAT_MAXVEL_SUP1.ForeColor = Set_VB_Color(
                 Set_Calc_Color(VEL_CALC1, VEL_LIMIT, 0))
@@ -930,14 +929,14 @@ Partial Friend Class CalcRegRlf2Cut
             DAT_OUTP_REG1.Text = Format(P3 / PFACT_3, DEC(10).FORMAT_STR) & " " & PUS_3
             DAT_Q_REG1.Text = DAT_Q_SUP1.Text
             DAT_INP_INT1.Text = DAT_OUTP_REG1.Text
-            DAT_OUTP_INT1.Text = Format(DP_8 / PFACT_3, DEC(10).FORMAT_STR) & " " & PUS_3
+            DAT_OUTP_INT1.Text = Format(P_INT_OUT / PFACT_3, DEC(10).FORMAT_STR) & " " & PUS_3
             DAT_Q_INT1.Text = DAT_Q_SUP1.Text
             DAT_MAXVEL_INT1.ForeColor = Set_VB_Color(
                 Set_Calc_Color(VEL_CALC2, VEL_LIMIT, 0))
             DAT_MAXVEL_INT1.Text = Format(VEL_CALC2 / VEL_FACT, DEC(14).FORMAT_STR) & VELUS
 
             '              DISPLAY THE FIRST STAGE RELIEF VALVE PRESSURE CONDITIONS ON THE SCREEN       *
-            DAT_INP_RLF1.Text = Format(DQ_RLV / PFACT_3, DEC(10).FORMAT_STR) & " " & PUS_3
+            DAT_INP_RLF1.Text = Format(P_RLV_IN / PFACT_3, DEC(10).FORMAT_STR) & " " & PUS_3
             DAT_OUTP_RLF1.Text = Format(P_6 / PFACT_6, DEC(10).FORMAT_STR) & PUS_6
             DAT_Q_RLF1.Text = Format(DQ_4 / Q_FACT, DEC(6).FORMAT_STR) & " " & QUS
 
@@ -959,7 +958,7 @@ Partial Friend Class CalcRegRlf2Cut
             ' This warns when the differential across the relief valve (its inlet pressure less
             ' the stack inlet pressure) is below DP_MIN; with DP_MIN at 0 the warning needs a
             ' negative differential.
-            If DQ_RLV - P_6 < DP_MIN Then
+            If P_RLV_IN - P_6 < DP_MIN Then
                 STR &= " *** The Flowing Differential Across The Relief Valve Is Less Than The Specified Minimum - The Valve May Not Fully Open."
             End If
             DAT_OP_RLF1.Text = STR
@@ -1012,7 +1011,7 @@ Partial Friend Class CalcRegRlf2Cut
 
             '                         DISPLAY THE UPSTREAM PRESSURES AT SUPPLY STAGE 2 ON THE SCREEN
             UP_P = CVal(DAT_UP_SUP2.Text)
-            MAX_P = DP_8 / PFACT_3
+            MAX_P = P_INT_OUT / PFACT_3
             DAT_UP2_MAXC.ForeColor = Set_VB_Color(
                 Set_MAOP_Color(UP_P, MAX_P, 1, REGCODE))
             DAT_UP2_MAXC.Text = Format(MAX_P, DEC(10).FORMAT_STR) & PUS_0
@@ -1026,14 +1025,14 @@ Partial Friend Class CalcRegRlf2Cut
 
             ' The mode decides what P3 returns to the caller: the regulator set pressure for
             ' DIRECT, the simulated regulator outlet for RESTRICT, and the intermediate outlet
-            ' DP_8 for STACK.
+            ' P_INT_OUT for STACK.
             Select Case Get_List_Itemdata(LST_MODE)
                 '                         SET THE RETURNED PRESSURE FOR THE SELECTED MODE            *
                 Case EN_MODE.DIRECT
                     P3 = P_1
                 Case EN_MODE.RESTRICT
                 Case EN_MODE.STACK
-                    P3 = DP_8
+                    P3 = P_INT_OUT
             End Select
 
         End If
