@@ -32,7 +32,7 @@ Partial Class CalcRegRlf2Cut
         Dim EL2 As Short
         Dim E2 As Single
         Dim U As Single, R As Single
-        Dim FF As Single
+        Dim ZB As Single
         Dim VEL_2_34 As Single, VEL_2_23 As Single, VEL_2_32 As Single, VEL_2_45 As Single
         Dim ERR_FACT_U As String
         Dim VEL_FACT As Single, VEL_MAX As Single
@@ -45,7 +45,7 @@ Partial Class CalcRegRlf2Cut
         Dim L_HDR As Single, D_HDR As Single, L_CTL As Single, D_CTL As Single
         Dim D_STK2 As Single, L_STK2 As Single, R_STK2 As Single
         Dim PG2 As Single, PG22 As Single, P_STK As Single
-        Dim Z2 As Single, P22 As Single, P32 As Single, Z4 As Single, Z5 As Single
+        Dim P_HDR_OUT As Single, P22 As Single, P32 As Single, P_SUP2_IN As Single, P_INT1_IN As Single
 
         ' POPPING is set only after a solution is found, when the relief valve cannot stay open at
         ' the solved flow; it chooses the operating message.
@@ -53,7 +53,7 @@ Partial Class CalcRegRlf2Cut
         Calc_Fail_Second = 0
 
         ' With no supply components, the supply piping is treated as having no pressure drop, so
-        ' Z4 equals the regulator inlet pressure PG22.
+        ' P_SUP2_IN equals the regulator inlet pressure PG22.
         NUM_COMP2 = COMP_SUP2.Items.Count
 
         ' The header and controller slots get zeros here; only the intermediate list reads them
@@ -353,9 +353,9 @@ Partial Class CalcRegRlf2Cut
         QE2 = QMIN_2 + 0.1
         '* CALCULATE MAX CUT INITIAL VALUES
         ZF = 1
-        ' FF is passed to every velocity calculation. NC2 = 0 means no trial has converged or
+        ' ZB is passed to every velocity calculation. NC2 = 0 means no trial has converged or
         ' overshot yet.
-        FF = 1
+        ZB = 1
         Q2 = 0
         NC2 = 0
 
@@ -425,23 +425,23 @@ LOOP_CHECK:
                     ' relief flow F * KX. The main intermediate pipe carries the full flow Q_IN.
                     ' Each is solved upstream from the pressure downstream of it.
                     If L_CTL <> 0 Then
-                        Call Calc_Pipe(EL2, "P1", D_CTL, L_CTL, E2, R2, F, Z2, PG2, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EL2, "P1", D_CTL, L_CTL, E2, R2, F, P_HDR_OUT, PG2, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
-                        Z2 = PG2
+                        P_HDR_OUT = PG2
                     End If
 
                     If L_HDR <> 0 Then
-                        Call Calc_Pipe(EL2, "P1", D_HDR, L_HDR, E2, R2, F * KX, P22, Z2, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        Call Calc_Pipe(EL2, "P1", D_HDR, L_HDR, E2, R2, F * KX, P22, P_HDR_OUT, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
-                        P22 = Z2
+                        P22 = P_HDR_OUT
                     End If
 
                     Call Calc_Pipe(EL2, "P1", D2, L22, E2, R2, Q_IN, P32, P22, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
                     ' With no intermediate components there is no drop, so all intermediate
                     ' pressures equal the relief inlet pressure.
-                    Z2 = PG2
-                    P22 = Z2
+                    P_HDR_OUT = PG2
+                    P22 = P_HDR_OUT
                     P32 = P22
                 End If
 
@@ -466,35 +466,35 @@ LOOP_CHECK:
                 If NUM_COMP2 Then
                     ' A nonzero return from Calc_Pipe is treated as failure here (-4); the earlier
                     ' Call statements ignore the result.
-                    If Calc_Pipe(EQ_34, "P1", D_SUP2, L_SUP2, E_34, R_SUP2, Q_IN, Z4, PG22, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+                    If Calc_Pipe(EQ_34, "P1", D_SUP2, L_SUP2, E_34, R_SUP2, Q_IN, P_SUP2_IN, PG22, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
                         MsgBox("Error Calculating Second Stage Supply Piping Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
                         Calc_Fail_Second = -4
                         GoTo L1010
                     End If
                 Else
-                    Z4 = PG22
+                    P_SUP2_IN = PG22
                 End If
 
-                If Z4 > P3 Then
+                If P_SUP2_IN > P3 Then
                     NC2 = -1
                     Exit For
                 End If
 
                 'FIRST STAGE SCRUBBER TO SECOND STAGE REGULATOR LOOP
-                If Calc_Pipe(EQ_34, "P1", D_34, L_34, E_34, R_34, Q_IN, Z5, Z4, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
+                If Calc_Pipe(EQ_34, "P1", D_34, L_34, E_34, R_34, Q_IN, P_INT1_IN, P_SUP2_IN, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) Then
                     MsgBox("Error Calculating First Stage Intermediate Piping Values.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "LantaNia Error...")
                     Calc_Fail_Second = -4
                     GoTo L1010
                 End If
 
-                ' The search converges when the required upstream pressure Z5 is within P_TOL of
-                ' P3.
-                If (Math.Abs(P3 - Z5)) < P_TOL Then
+                ' The search converges when the required upstream pressure P_INT1_IN is within
+                ' P_TOL of P3.
+                If (Math.Abs(P3 - P_INT1_IN)) < P_TOL Then
                     NC2 = 1 'HAVE FOUND THE SOLUTION
                     Exit For
                 End If
 
-                If Z5 > P3 Then
+                If P_INT1_IN > P3 Then
                     NC2 = -1
                     Exit For
                 End If
@@ -544,21 +544,21 @@ L1000:
             POPPING = 1
             If NC_EL2 Then
                 If L_CTL <> 0 Then
-                    Call Calc_Pipe(EL2, "P1", D_CTL, L_CTL, E2, R2, F, Z2, PG2, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Call Calc_Pipe(EL2, "P1", D_CTL, L_CTL, E2, R2, F, P_HDR_OUT, PG2, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
-                    Z2 = PG2
+                    P_HDR_OUT = PG2
                 End If
 
                 If L_HDR <> 0 Then
-                    Call Calc_Pipe(EL2, "P1", D_HDR, L_HDR, E2, R2, F * KX, P22, Z2, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                    Call Calc_Pipe(EL2, "P1", D_HDR, L_HDR, E2, R2, F * KX, P22, P_HDR_OUT, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                 Else
-                    P22 = Z2
+                    P22 = P_HDR_OUT
                 End If
 
                 Call Calc_Pipe(EL2, "P1", D2, L22, E2, R2, F * KX + QMIN_2, P32, P22, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
             Else
-                Z2 = PG2
-                P22 = Z2
+                P_HDR_OUT = PG2
+                P22 = P_HDR_OUT
                 P32 = P22
             End If
         End If
@@ -578,13 +578,13 @@ L1000:
         ' Each segment's velocity uses its flow, its diameter and the absolute pressure at its
         ' downstream end. A zero diameter reports 0.
         If D_SUP2 Then
-            VEL_2_34 = Calc_Velocity(Q_IN, D_SUP2, pb, PG22 + PATM, TF, tb, ZF, FF, 0)
+            VEL_2_34 = Calc_Velocity(Q_IN, D_SUP2, pb, PG22 + PATM, TF, tb, ZF, ZB, 0)
         Else
             VEL_2_34 = 0
         End If
 
         If D2 Then
-            VEL_2_23 = Calc_Velocity(Q_IN, D2, pb, P22 + PATM, TF, tb, ZF, FF, 0)
+            VEL_2_23 = Calc_Velocity(Q_IN, D2, pb, P22 + PATM, TF, tb, ZF, ZB, 0)
         Else
             VEL_2_23 = 0
         End If
@@ -592,14 +592,14 @@ L1000:
         ' The intermediate velocity shown is the largest of the main pipe, header and controller
         ' velocities. VEL_2_32 starts at 0, so a missing header does not change the maximum.
         If D_HDR Then
-            VEL_2_32 = Calc_Velocity(F * KX, D_HDR, pb, Z2 + PATM, TF, tb, ZF, FF, 0)
+            VEL_2_32 = Calc_Velocity(F * KX, D_HDR, pb, P_HDR_OUT + PATM, TF, tb, ZF, ZB, 0)
         End If
 
         If VEL_2_32 > VEL_2_23 Then VEL_2_23 = VEL_2_32
-        If D_CTL Then VEL_2_32 = Calc_Velocity(F, D_CTL, pb, PG2 + PATM, TF, tb, ZF, FF, 0)
+        If D_CTL Then VEL_2_32 = Calc_Velocity(F, D_CTL, pb, PG2 + PATM, TF, tb, ZF, ZB, 0)
         If VEL_2_32 > VEL_2_23 Then VEL_2_23 = VEL_2_32
         If D_STK2 Then
-            VEL_2_45 = Calc_Velocity(F, D_STK2, pb, PS + PATM, TF, tb, ZF, FF, 0)
+            VEL_2_45 = Calc_Velocity(F, D_STK2, pb, PS + PATM, TF, tb, ZF, ZB, 0)
         Else
             VEL_2_45 = 0
         End If
@@ -613,7 +613,7 @@ L1000:
 
         ' Displayed values are internal values divided by the matching unit factor. Supply
         ' pressures use the caller's inlet units PUS_3.
-        DAT_INP_SUP2.Text = Format(Z4 / PFACT_3, DEC(10).FORMAT_STR) & PUS_3
+        DAT_INP_SUP2.Text = Format(P_SUP2_IN / PFACT_3, DEC(10).FORMAT_STR) & PUS_3
         DAT_OUTP_SUP2.Text = Format(PG22 / PFACT_3, DEC(10).FORMAT_STR) & PUS_3
         DAT_Q_SUP2.Text = Format(Q_IN / Q_FACT, DEC(6).FORMAT_STR) & QUS
 
@@ -673,7 +673,7 @@ L1000:
         ' The percentage of MAOP is the required supply inlet pressure divided by the entered MAOP
         ' U. For example, R 90 and U 100 give 90. A U of 0 or less shows a filler instead of
         ' dividing.
-        R = Z4 / PFACT_3
+        R = P_SUP2_IN / PFACT_3
         DAT_UP2_MAXA.ForeColor = Set_VB_Color(Set_MAOP_Color(U, R, 1, REGCODE))
         DAT_UP2_MAXA.Text = Format(U, DEC(10).FORMAT_STR) + PUS_3
         DAT_UP2_MAXC.ForeColor = DAT_UP2_MAXA.ForeColor
