@@ -50,7 +50,7 @@ Partial Class CalcRegRlf2Cut
         Dim RVAL As Single
         Dim DOWN_Q As Double
         Dim PFT As String
-        Dim UNIT_FACT As Single
+        Dim ZB As Single
         Dim UNIT_VELUS As Single
         Dim UNIT_STR As String
         Dim Q_STR As String
@@ -58,8 +58,8 @@ Partial Class CalcRegRlf2Cut
         Dim CMP_CNT As Short
         Dim MAXA As Single
         Dim MAXC As Single
-        Dim Q As Single
-        Dim DP12 As Single
+        Dim P_DOWN_IN As Single
+        Dim P_DOWN_OUT As Single
         Dim DCOMP As Single
         Dim LCOMP As Single
         Dim RCOMP As Single
@@ -107,30 +107,30 @@ Partial Class CalcRegRlf2Cut
         End If
 
         ZF = 1.0#
-        UNIT_FACT = 1.0#
+        ZB = 1.0#
         Call Set_App_Wait(-1)
-        ' The first step takes the line from P8 and puts its end pressure into Q. When
-        ' components exist, the second step runs from Q through them and gives the final
-        ' outlet pressure DP12.
-        If Calc_Pipe(EQ_812, "P2", D_812, L_812, E_812, R_812, DOWN_Q, P8, Q, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) = 0 Then
+        ' The first step takes the line from P8 and puts its end pressure into P_DOWN_IN.
+        ' When components exist, the second step runs from P_DOWN_IN through them and gives
+        ' the final outlet pressure P_DOWN_OUT.
+        If Calc_Pipe(EQ_812, "P2", D_812, L_812, E_812, R_812, DOWN_Q, P8, P_DOWN_IN, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) = 0 Then
             If CMP_CNT <> 0 Then
-                If Calc_Pipe(EQ_812, "P2", DCOMP, LCOMP, E_812, RCOMP, DOWN_Q, Q, DP12, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
+                If Calc_Pipe(EQ_812, "P2", DCOMP, LCOMP, E_812, RCOMP, DOWN_Q, P_DOWN_IN, P_DOWN_OUT, Z1, Z1, pb, tb, TF, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing) <> 0 Then
                     MsgBox("Error Calculating Outlet Piping Values.", MsgBoxStyle.Critical, "LantaNia Error...")
                     Calc_Normal_Outlet = -4
                     GoTo EXIT_CALC
                 End If
             Else
                 ' With no components, the outlet pressure equals the pipe end pressure.
-                DP12 = Q
+                P_DOWN_OUT = P_DOWN_IN
             End If
 
             VEL_NORM = Calc_Velocity_Limit(cpcv, TF, sg, 0, 0)
             VEL_STR = UNIT_LST_VELUS.Text
             UNIT_VELUS = Calc_Fact("VELUS", VEL_STR, 0)
-            ' The velocity uses absolute pressure, which is why PATM is added to DP12. A zero
-            ' DCOMP skips the call and reports zero.
+            ' The velocity uses absolute pressure, which is why PATM is added to P_DOWN_OUT. A
+            ' zero DCOMP skips the call and reports zero.
             If DCOMP <> 0.0# Then
-                MAXV = Calc_Velocity(DOWN_Q, DCOMP, pb, DP12 + PATM, TF, tb, ZF, UNIT_FACT, 0)
+                MAXV = Calc_Velocity(DOWN_Q, DCOMP, pb, P_DOWN_OUT + PATM, TF, tb, ZF, ZB, 0)
             Else
                 MAXV = 0.0#
             End If
@@ -143,9 +143,9 @@ Partial Class CalcRegRlf2Cut
                     PFT = " (Failed)"
             End Select
 
-            DAT_INP_DOWN.Text = Format(Q / RVAL, DEC(10).FORMAT_STR) & UNIT_STR
+            DAT_INP_DOWN.Text = Format(P_DOWN_IN / RVAL, DEC(10).FORMAT_STR) & UNIT_STR
 
-            DAT_OUTP_DOWN.Text = Format(DP12 / RVAL, DEC(10).FORMAT_STR) & UNIT_STR
+            DAT_OUTP_DOWN.Text = Format(P_DOWN_OUT / RVAL, DEC(10).FORMAT_STR) & UNIT_STR
 
             Select Case Get_List_Itemdata(LST_MODE)
                 Case 0
@@ -160,7 +160,7 @@ Partial Class CalcRegRlf2Cut
             MAXA = CVal(DAT_OUTLET.Text)
             ' MAXC is put in display units so it can be compared with MAXA, which is read
             ' straight from the text box in those units.
-            MAXC = Q / RVAL
+            MAXC = P_DOWN_IN / RVAL
 
             DAT_OUT_MAXC.ForeColor = Set_VB_Color(Set_MAOP_Color(MAXA, MAXC, 1, REGCODE))
             DAT_OUT_MAXC.Text = Format(MAXC, DEC(10).FORMAT_STR) & UNIT_STR
