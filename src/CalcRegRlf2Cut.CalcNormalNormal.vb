@@ -33,8 +33,8 @@ Partial Friend Class CalcRegRlf2Cut
         Dim EFF_SUP1, EFF_INT1, EFF_INT2 As Single
         Dim CG_C, CG_C2 As Single
         Dim P_SET1, P_SET2, P_OUT, P_OUT2 As Single
-        Dim V_OUT1, V_OUT2, V_SUP2, V_INT2, P_DOWN As Single
-        Dim ZF_CALC As Single
+        Dim P_SUP1_OUT, P_INT1_OUT, P_SUP2_OUT, P_INT2_OUT, P_DOWN As Single
+        Dim ZB As Single
         Dim V_OUTS, V_INTS, V_STKS, V_SUPD, V_INTD, V_STKD, V_DOWN As Single
         Dim TEMP_STR As String
         Dim VEL_FACT, VEL_LMT As Single
@@ -479,7 +479,7 @@ Partial Friend Class CalcRegRlf2Cut
         ZF = 1.0#
         ' Both compressibility factors are 1, so every pipe, regulator and velocity result below
         ' treats the gas as ideal.
-        ZF_CALC = 1.0#
+        ZB = 1.0#
 
         ' Puts the application into its wait state; both exit paths reset it with Set_App_Wait(0).
         FNCT_APP.Set_App_Wait(-1)
@@ -488,30 +488,30 @@ Partial Friend Class CalcRegRlf2Cut
 
         If (N_COMP1 <> 0) Then
             ' Solves for the pipe outlet pressure ("P2") from inlet P_SUP1 at flow S_DOWN, and the
-            ' result is taken from V_OUT1. The same elevation and the same PATM are given for both
-            ' ends, so no change in height is modelled.
-            FNCT_PIPECALC.Calc_Pipe(EQN_SUP1, "P2", D_SUP1, L_SUP1, EFF_SUP1, R_SUP1, S_DOWN, P_SUP1, V_OUT1,
+            ' result is taken from P_SUP1_OUT. The same elevation and the same PATM are given for
+            ' both ends, so no change in height is modelled.
+            FNCT_PIPECALC.Calc_Pipe(EQN_SUP1, "P2", D_SUP1, L_SUP1, EFF_SUP1, R_SUP1, S_DOWN, P_SUP1, P_SUP1_OUT,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
             ' With no components there is no pipe loss, so the regulator inlet equals the supply
             ' pressure.
-            V_OUT1 = P_SUP1
+            P_SUP1_OUT = P_SUP1
         End If
 
         ' ***********************************
         ' *** First Stage Regulator Values ***
         ' ***********************************
 
-        If (FNCT_REG.Calc_Reg("P2", RIDX, CG_C, S_DOWN, V_OUT1 + PATM, P_OUT, PATM, PB, TB, SG,
+        If (FNCT_REG.Calc_Reg("P2", RIDX, CG_C, S_DOWN, P_SUP1_OUT + PATM, P_OUT, PATM, PB, TB, SG,
                               T_SUP, CPCV, 1.0#, NKS, 0, 0) = 0) Then
             Call MsgBox("Error Calculating First Stage Regulator Values.", MsgBoxStyle.Critical, "LantaNia Error...")
             Calc_Normal_Normal = -3
             GoTo Exit_Renamed
         End If
 
-        ' Calc_Reg works in absolute pressures, taking V_OUT1 plus PATM as its inlet; subtracting
-        ' PATM turns its result back to gauge. For example, with PATM at 14.7, an inlet of 58
-        ' gauge goes in as 72.7, and an absolute result of 24.7 comes back as 10.
+        ' Calc_Reg works in absolute pressures, taking P_SUP1_OUT plus PATM as its inlet;
+        ' subtracting PATM turns its result back to gauge. For example, with PATM at 14.7, an
+        ' inlet of 58 gauge goes in as 72.7, and an absolute result of 24.7 comes back as 10.
         P_OUT = P_OUT - PATM
 
         ' A result above the set pressure is clamped to it. A result at or below set, equality
@@ -525,26 +525,27 @@ Partial Friend Class CalcRegRlf2Cut
             N_STAGE = 1
         End If
 
-        ' The intermediate pipe starts from the regulator outlet pressure P_OUT and yields V_OUT2.
+        ' The intermediate pipe starts from the regulator outlet pressure P_OUT and yields
+        ' P_INT1_OUT.
         If (N_COMP2 <> 0) Then
-            FNCT_PIPECALC.Calc_Pipe(EQN_INT1, "P2", D_INT1, L_INT1, EFF_INT1, R_INT1, S_DOWN, P_OUT, V_OUT2,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT1, "P2", D_INT1, L_INT1, EFF_INT1, R_INT1, S_DOWN, P_OUT, P_INT1_OUT,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
-            V_OUT2 = P_OUT
+            P_INT1_OUT = P_OUT
         End If
 
         If (N_COMP3 <> 0) Then
-            ' The second stage supply pipe continues from the first intermediate outlet V_OUT2; an
-            ' empty section leaves V_SUP2 equal to V_OUT2.
-            FNCT_PIPECALC.Calc_Pipe(EQN_INT1, "P2", D_SUP2, L_SUP2, EFF_INT1, R_SUP2, S_DOWN, V_OUT2, V_SUP2,
+            ' The second stage supply pipe continues from the first intermediate outlet P_INT1_OUT;
+            ' an empty section leaves P_SUP2_OUT equal to P_INT1_OUT.
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT1, "P2", D_SUP2, L_SUP2, EFF_INT1, R_SUP2, S_DOWN, P_INT1_OUT, P_SUP2_OUT,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
-            V_SUP2 = V_OUT2
+            P_SUP2_OUT = P_INT1_OUT
         End If
 
         ' *** Calculate P2 Using First Stage Downstream Pressure ***
 
-        If (FNCT_REG.Calc_Reg("P2", RIDX2, CG_C2, S_DOWN, V_SUP2 + PATM, P_OUT2, PATM, PB, TB, SG,
+        If (FNCT_REG.Calc_Reg("P2", RIDX2, CG_C2, S_DOWN, P_SUP2_OUT + PATM, P_OUT2, PATM, PB, TB, SG,
                               T_SUP, CPCV, 1.0#, NKS, 0, 0) = 0) Then
             Call MsgBox("Error Calculating Second Stage Regulator Values.", MsgBoxStyle.Critical, "LantaNia Error...")
             Calc_Normal_Normal = -3
@@ -565,17 +566,17 @@ Partial Friend Class CalcRegRlf2Cut
         If (N_COMP4 <> 0) Then
             ' The second stage intermediate and outlet pipes carry the chain on from P_OUT2 to
             ' P_DOWN, the pressure delivered downstream.
-            FNCT_PIPECALC.Calc_Pipe(EQN_INT2, "P2", D_INT2, L_INT2, EFF_INT2, R_INT2, S_DOWN, P_OUT2, V_INT2,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT2, "P2", D_INT2, L_INT2, EFF_INT2, R_INT2, S_DOWN, P_OUT2, P_INT2_OUT,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
-            V_INT2 = P_OUT2
+            P_INT2_OUT = P_OUT2
         End If
 
         If (N_COMP5 <> 0) Then
-            FNCT_PIPECALC.Calc_Pipe(EQN_INT2, "P2", D_OUT, L_OUT, EFF_INT2, R_OUT, S_DOWN, V_INT2, P_DOWN,
+            FNCT_PIPECALC.Calc_Pipe(EQN_INT2, "P2", D_OUT, L_OUT, EFF_INT2, R_OUT, S_DOWN, P_INT2_OUT, P_DOWN,
                                     Z_SUP, Z_SUP, PB, TB, T_SUP, SG, MU, CPCV, PATM, PATM, ZF, 0)
         Else
-            P_DOWN = V_INT2
+            P_DOWN = P_INT2_OUT
         End If
 
         ' The velocity limit here depends only on CPCV, the temperature and SG; each section's
@@ -589,13 +590,13 @@ Partial Friend Class CalcRegRlf2Cut
             ' The velocity is worked out from the flow, the pipe diameter and the section's
             ' absolute outlet pressure; a zero D_SUP1, as with an empty list, skips the call and
             ' shows zero.
-            V_OUTS = FNCT_CALC.Calc_Velocity(S_DOWN, D_SUP1, PB, V_OUT1 + PATM, T_SUP, TB, ZF, ZF_CALC)
+            V_OUTS = FNCT_CALC.Calc_Velocity(S_DOWN, D_SUP1, PB, P_SUP1_OUT + PATM, T_SUP, TB, ZF, ZB)
         Else
             V_OUTS = 0
         End If
 
         If (D_INT1 <> 0) Then
-            V_INTS = FNCT_CALC.Calc_Velocity(S_DOWN, D_INT1, PB, V_OUT2 + PATM, T_SUP, TB, ZF, ZF_CALC)
+            V_INTS = FNCT_CALC.Calc_Velocity(S_DOWN, D_INT1, PB, P_INT1_OUT + PATM, T_SUP, TB, ZF, ZB)
         Else
             V_INTS = 0
         End If
@@ -605,13 +606,13 @@ Partial Friend Class CalcRegRlf2Cut
         V_STKS = 0
 
         If (D_SUP2 <> 0) Then
-            V_SUPD = FNCT_CALC.Calc_Velocity(S_DOWN, D_SUP2, PB, V_SUP2 + PATM, T_SUP, TB, ZF, ZF_CALC)
+            V_SUPD = FNCT_CALC.Calc_Velocity(S_DOWN, D_SUP2, PB, P_SUP2_OUT + PATM, T_SUP, TB, ZF, ZB)
         Else
             V_SUPD = 0
         End If
 
         If (D_INT2 <> 0) Then
-            V_INTD = FNCT_CALC.Calc_Velocity(S_DOWN, D_INT2, PB, V_INT2 + PATM, T_SUP, TB, ZF, ZF_CALC)
+            V_INTD = FNCT_CALC.Calc_Velocity(S_DOWN, D_INT2, PB, P_INT2_OUT + PATM, T_SUP, TB, ZF, ZB)
         Else
             V_INTD = 0
         End If
@@ -619,7 +620,7 @@ Partial Friend Class CalcRegRlf2Cut
         V_STKD = 0
 
         If (D_OUT <> 0) Then
-            V_DOWN = FNCT_CALC.Calc_Velocity(S_DOWN, D_OUT, PB, P_DOWN + PATM, T_SUP, TB, ZF, ZF_CALC)
+            V_DOWN = FNCT_CALC.Calc_Velocity(S_DOWN, D_OUT, PB, P_DOWN + PATM, T_SUP, TB, ZF, ZB)
         Else
             V_DOWN = 0
         End If
@@ -636,7 +637,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' Internal values are divided by their input factors so they are shown in the units the
         ' user chose.
         DAT_INP_SUP1.Text = Format(P_SUP1 / P_FACT, FNCT_DEC.DEC(10).FORMAT_STR) & P_UNITS
-        DAT_OUTP_SUP1.Text = Format(V_OUT1 / P_FACT, FNCT_DEC.DEC(10).FORMAT_STR) & P_UNITS
+        DAT_OUTP_SUP1.Text = Format(P_SUP1_OUT / P_FACT, FNCT_DEC.DEC(10).FORMAT_STR) & P_UNITS
         DAT_Q_SUP1.Text = Format(S_DOWN / Q_FACT, FNCT_DEC.DEC(6).FORMAT_STR) & Q_UNITS
 
         DAT_MAXVEL_SUP1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_OUTS, VEL_LMT, 0))
@@ -652,7 +653,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_Q_REG1.Text = DAT_Q_SUP1.Text
         '
         DAT_INP_INT1.Text = DAT_OUTP_REG1.Text
-        DAT_OUTP_INT1.Text = Format(V_OUT2 / P_SF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
+        DAT_OUTP_INT1.Text = Format(P_INT1_OUT / P_SF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_Q_INT1.Text = DAT_Q_SUP1.Text
 
         DAT_MAXVEL_INT1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_INTS, VEL_LMT, 0))
@@ -746,7 +747,7 @@ Partial Friend Class CalcRegRlf2Cut
         ' The second stage supply pipe and regulator results are scaled with P_SF and labelled
         ' with the first regulator's unit, the same unit as the first stage intermediate they
         ' continue from.
-        DAT_OUTP_SUP2.Text = Format(V_SUP2 / P_SF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
+        DAT_OUTP_SUP2.Text = Format(P_SUP2_OUT / P_SF, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG1
         DAT_Q_SUP2.Text = DAT_Q_SUP1.Text
         '
         DAT_MAXVEL_SUP2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_SUPD, VEL_LMT, 0))
@@ -759,7 +760,7 @@ Partial Friend Class CalcRegRlf2Cut
         DAT_INP_INT2.Text = DAT_OUTP_REG2.Text
         ' From the second stage intermediate pipe on, results use the second regulator's factor
         ' P_SF2 and its unit.
-        DAT_OUTP_INT2.Text = Format(V_INT2 / P_SF2, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2
+        DAT_OUTP_INT2.Text = Format(P_INT2_OUT / P_SF2, FNCT_DEC.DEC(10).FORMAT_STR) & P_REG2
         DAT_Q_INT2.Text = DAT_Q_SUP2.Text
 
         DAT_MAXVEL_INT2.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(V_INTD, VEL_LMT, 0))
