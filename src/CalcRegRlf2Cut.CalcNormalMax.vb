@@ -38,7 +38,7 @@ Partial Class CalcRegRlf2Cut
         Dim MAXQ_DOWN As Double
         Dim Q As Double, Q_STEP As Double, qs As Double, UP_Q As Double
         Dim i As Short, PCNT As Short, INTV As Short
-        Dim mAlt As Single, R_CODE As Short
+        Dim ZB As Single, R_CODE As Short
         Dim P_OUTP_SUP1 As Single, P_OUTP_INT1 As Single, P_OUTP_SUP2 As Single, P_OUTP_INT2 As Single, P_OUTLET As Single
         Dim VELLIM As Single, VEL_UNITS As String, C_VEL As Single
         Dim VEL_SUP1 As Single, VEL_INT1 As Single, VEL_STK1 As Single, VEL_SUP2 As Single
@@ -474,12 +474,12 @@ Partial Class CalcRegRlf2Cut
 
         Q = 9999999999.0
         ' The search brackets the highest passing flow between Q_STEP (lower bound, starting at
-        ' 0.1) and Q (upper bound, starting near 1e10). ZF and mAlt are fixed at 1 for every pipe
+        ' 0.1) and Q (upper bound, starting near 1e10). ZF and ZB are fixed at 1 for every pipe
         ' and velocity call.
         i = 0
         Q_STEP = 0.1
         ZF = 1
-        mAlt = 1
+        ZB = 1
         INTV = 0
         ' The wait state is set here and cleared at EXIT_NORMAL_CALC. Every later exit goes
         ' through that label.
@@ -669,7 +669,7 @@ Partial Class CalcRegRlf2Cut
         If D_SUP1 <> 0 Then
             ' Each velocity uses the final flow and the segment's downstream pressure made
             ' absolute. A zero diameter, for example from an empty list, leaves the velocity at 0.
-            VEL_SUP1 = FNCT_CALC.Calc_Velocity(UP_Q, D_SUP1, pb, P_OUTP_SUP1 + PATM, T_CALC, tb, ZF, mAlt, 0)
+            VEL_SUP1 = FNCT_CALC.Calc_Velocity(UP_Q, D_SUP1, pb, P_OUTP_SUP1 + PATM, T_CALC, tb, ZF, ZB, 0)
         Else
             VEL_SUP1 = 0
         End If
@@ -677,7 +677,7 @@ Partial Class CalcRegRlf2Cut
         '*STAGE ONE INTERMEDIATE VELOCITY
 
         If D_INT1 <> 0 Then
-            VEL_INT1 = FNCT_CALC.Calc_Velocity(UP_Q, D_INT1, pb, P_OUTP_INT1 + PATM, T_CALC, tb, ZF, mAlt, 0)
+            VEL_INT1 = FNCT_CALC.Calc_Velocity(UP_Q, D_INT1, pb, P_OUTP_INT1 + PATM, T_CALC, tb, ZF, ZB, 0)
         Else
             D_INT1 = 0
         End If
@@ -688,7 +688,7 @@ Partial Class CalcRegRlf2Cut
         '*STAGE TWO SUPPLY VELOCITY
 
         If D_SUP2 <> 0 Then
-            VEL_SUP2 = FNCT_CALC.Calc_Velocity(UP_Q, D_SUP2, pb, P_OUTP_SUP2 + PATM, T_CALC, tb, ZF, mAlt, 0)
+            VEL_SUP2 = FNCT_CALC.Calc_Velocity(UP_Q, D_SUP2, pb, P_OUTP_SUP2 + PATM, T_CALC, tb, ZF, ZB, 0)
         Else
             VEL_SUP2 = 0
         End If
@@ -696,7 +696,7 @@ Partial Class CalcRegRlf2Cut
         '*STAGE TWO INTERMEDIATE VELOCITY
 
         If D_INT2 <> 0 Then
-            VEL_INT2 = FNCT_CALC.Calc_Velocity(UP_Q, D_INT2, pb, P_OUTP_INT2 + PATM, T_CALC, tb, ZF, mAlt, 0)
+            VEL_INT2 = FNCT_CALC.Calc_Velocity(UP_Q, D_INT2, pb, P_OUTP_INT2 + PATM, T_CALC, tb, ZF, ZB, 0)
         Else
             VEL_INT2 = 0
         End If
@@ -705,7 +705,7 @@ Partial Class CalcRegRlf2Cut
         '*OUTLET VELOCITY
 
         If D_OUT <> 0 Then
-            VEL_DOWN = FNCT_CALC.Calc_Velocity(UP_Q, D_OUT, pb, P_OUTLET + PATM, T_CALC, tb, ZF, mAlt, 0)
+            VEL_DOWN = FNCT_CALC.Calc_Velocity(UP_Q, D_OUT, pb, P_OUTLET + PATM, T_CALC, tb, ZF, ZB, 0)
         Else
             VEL_DOWN = 0
         End If
