@@ -97,7 +97,7 @@ Partial Friend Class CalcRegRlf2Cut
         Dim P_STK2_Out As Single 'Second Stage Stack Outlet Pressure
         Dim P_RLF_Reset As Single 'Relief Valve Reseat Pressure
         Dim P_RLF_MinDP As Single 'Relief Valve Minimum Flowing Differential
-        Dim Gamma_Fact As Single 'Velocity Calculation Factor
+        Dim ZB As Single 'Base Compressibility Factor
         Dim Vel_SUP1 As Single, Vel_INT1 As Single, Vel_STK1 As Single 'First Stage Velocities
         Dim Vel_SUP2 As Single, Vel_INT2 As Single, Vel_STK2 As Single 'Second Stage Velocities
         Dim Vel_Down As Single 'Downstream Velocity
@@ -437,9 +437,9 @@ Partial Friend Class CalcRegRlf2Cut
         Q_Low = Q_Down
         'Set The Starting Compressibility Value
         ZF = 1.0#
-        ' Gamma_Fact stays 1 for every velocity call, and ZF starts at 1 before the pipe routines
+        ' ZB stays 1 for every velocity call, and ZF starts at 1 before the pipe routines
         ' receive it by reference.
-        Gamma_Fact = 1.0#
+        ZB = 1.0#
         Iter_Stat = 0
         'Enable The Wait Cursor
         Set_App_Wait(-1)
@@ -633,28 +633,28 @@ Partial Friend Class CalcRegRlf2Cut
         If D_SUP1 <> 0 Then
             ' Each velocity uses the absolute pressure at the noted point and the flow through
             ' that run; runs with no diameter show zero.
-            Vel_SUP1 = Calc_Velocity(Q_Trial, D_SUP1, pb, P_Reg1_In + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0)
+            Vel_SUP1 = Calc_Velocity(Q_Trial, D_SUP1, pb, P_Reg1_In + PATM, Temp_Abs, tb, ZF, ZB, 0)
         Else
             Vel_SUP1 = 0
         End If
         If D_INT1 <> 0 Then
-            Vel_INT1 = Calc_Velocity(Q_Trial, D_INT1, pb, P_INT1_Out + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0)
+            Vel_INT1 = Calc_Velocity(Q_Trial, D_INT1, pb, P_INT1_Out + PATM, Temp_Abs, tb, ZF, ZB, 0)
         Else
             Vel_INT1 = 0
         End If
         ' The first stage relief stays closed in this case, so its stack velocity is zero.
         Vel_STK1 = 0
-        If D_SUP2 <> 0 Then Vel_SUP2 = Calc_Velocity(Q_Trial, D_SUP2, pb, P_Reg2_In + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0) Else Vel_SUP2 = 0
-        If D_INT2 <> 0 Then Vel_INT2 = Calc_Velocity(Q_Trial, D_INT2, pb, P_INT2_Out + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0) Else Vel_INT2 = 0
+        If D_SUP2 <> 0 Then Vel_SUP2 = Calc_Velocity(Q_Trial, D_SUP2, pb, P_Reg2_In + PATM, Temp_Abs, tb, ZF, ZB, 0) Else Vel_SUP2 = 0
+        If D_INT2 <> 0 Then Vel_INT2 = Calc_Velocity(Q_Trial, D_INT2, pb, P_INT2_Out + PATM, Temp_Abs, tb, ZF, ZB, 0) Else Vel_INT2 = 0
         ' Header and branch velocities are folded into the intermediate velocity, so the displayed
         ' value is the highest of the three.
-        If D_Hdr_INT2 <> 0 Then Vel_Tmp = Calc_Velocity(Q_RLF * RLF_Count, D_Hdr_INT2, pb, P_Br_In + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0)
+        If D_Hdr_INT2 <> 0 Then Vel_Tmp = Calc_Velocity(Q_RLF * RLF_Count, D_Hdr_INT2, pb, P_Br_In + PATM, Temp_Abs, tb, ZF, ZB, 0)
         If Vel_Tmp > Vel_INT2 Then Vel_INT2 = Vel_Tmp
-        If D_Br_INT2 <> 0 Then Vel_Tmp = Calc_Velocity(Q_RLF, D_Br_INT2, pb, P_RLF_In + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0)
+        If D_Br_INT2 <> 0 Then Vel_Tmp = Calc_Velocity(Q_RLF, D_Br_INT2, pb, P_RLF_In + PATM, Temp_Abs, tb, ZF, ZB, 0)
         If Vel_Tmp > Vel_INT2 Then Vel_INT2 = Vel_Tmp
-        If D_STK2 <> 0 Then Vel_STK2 = Calc_Velocity(Q_RLF, D_STK2, pb, P_STK2_Out + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0) Else Vel_STK2 = 0
+        If D_STK2 <> 0 Then Vel_STK2 = Calc_Velocity(Q_RLF, D_STK2, pb, P_STK2_Out + PATM, Temp_Abs, tb, ZF, ZB, 0) Else Vel_STK2 = 0
         'Calculate The Downstream Outlet Velocity Value
-        If D_OUT <> 0 Then Vel_Down = Calc_Velocity(Q_Down, D_OUT, pb, P_Down_Out + PATM, Temp_Abs, tb, ZF, Gamma_Fact, 0) Else Vel_Down = 0
+        If D_OUT <> 0 Then Vel_Down = Calc_Velocity(Q_Down, D_OUT, pb, P_Down_Out + PATM, Temp_Abs, tb, ZF, ZB, 0) Else Vel_Down = 0
         'Prefix The Units Text Values
         Units_Flow = " " & Units_Flow
         Units_Supply = " " & Units_Supply
