@@ -54,11 +54,11 @@ Partial Class CalcRegRlf2Cut
         Dim del_P2 As Double
         Dim Q_Upper As Double
         Dim MaxP As Single
-        Dim MBP As Double
-        Dim MIP As Single
+        Dim Q_RLF As Double
+        Dim Rlf_Pout As Single
         Dim Reg1_cg As Single
         Dim Reg2_cg As Single
-        Dim Reg1_Set_P As Double
+        Dim Q_Trial As Double
         Dim Reg2_Set_P As Single
         Dim Reg1_Q As Double
         Dim Reg1_InP As Single
@@ -66,9 +66,9 @@ Partial Class CalcRegRlf2Cut
         Dim Sup_InP As Single
         Dim Reset_P As Single
         Dim MinQ As Double
-        Dim D_L As Single
-        Dim D_LI As Single
-        Dim D_LD As Single
+        Dim Rlf_Pin As Single
+        Dim Hdr_Pout As Single
+        Dim Int_Pout As Single
 
         Dim Pipe_MAOP As Single
         Dim Calc_MaxP As Single
@@ -91,7 +91,7 @@ Partial Class CalcRegRlf2Cut
         Dim Rlf2_Fact As Single
         Dim Eff_Fact As Single
         Dim cF As Single
-        Dim KQF As Single
+        Dim ZB As Single
 
         Dim Ck_Sup As Short
         Dim Ck_Int As Short
@@ -115,16 +115,16 @@ Partial Class CalcRegRlf2Cut
         Dim RV_IDX As Short
         Dim RV_KLF As Single
         Dim RV_No As Short
-        Dim RV_PIN As Single
+        Dim Stk_Pout As Single
         Dim RV_POUT As Single
         Dim RV_Q As Double
         Dim Min_P_Rlf As Single
         Dim Sup_D_P As Single
 
-        Dim Sup_vdot As Single
-        Dim PD_vdot As Single
-        Dim PU2_vdot As Single
-        Dim Stk_Pout As Single
+        Dim Sup_Eff As Single
+        Dim Int_Eff As Single
+        Dim Int2_Eff As Single
+        Dim Stk_Eff As Single
         Dim StkOUT_MaxP As Single
         Dim Int1_MAOP As Single
         Dim Stk2_Pout As Single
@@ -161,7 +161,7 @@ Partial Class CalcRegRlf2Cut
         ' Eff_Fact is read once from the supply efficiency unit list and is reused to scale the
         ' intermediate, stack and second-stage efficiency entries as well.
         Eff_Fact = FNCT_CALCFACT.Calc_Fact("EUS", UNIT_LST_EUS_SUP1.Text)
-        Sup_vdot = FNCT_CVAL.CVal(DAT_EFF_SUP1.Text) * Eff_Fact
+        Sup_Eff = FNCT_CVAL.CVal(DAT_EFF_SUP1.Text) * Eff_Fact
 
         Q_UNITS = UNIT_LST_QUS.Text
         ' Q1 converts flows entered in the chosen units to internal units, and every flow shown on
@@ -219,9 +219,9 @@ Partial Class CalcRegRlf2Cut
         '	Initialize The Relief Valve Count.
         RV_No = FNCT_CVAL.CVal(DAT_LST_NO_RLF1.Text)
 
-        ' PD_vdot is the efficiency used for every intermediate piping run, including the relief
+        ' Int_Eff is the efficiency used for every intermediate piping run, including the relief
         ' lateral and header branches.
-        PD_vdot = FNCT_CVAL.CVal(DAT_EFF_INT1.Text) * Eff_Fact
+        Int_Eff = FNCT_CVAL.CVal(DAT_EFF_INT1.Text) * Eff_Fact
         I = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT1)
         Int_EQN = CShort(I)
 
@@ -277,7 +277,7 @@ Partial Class CalcRegRlf2Cut
 
         '	Initialize The Stack Piping Parameters.
 
-        Stk_Pout = FNCT_CVAL.CVal(DAT_EFF_STK1.Text) * Eff_Fact
+        Stk_Eff = FNCT_CVAL.CVal(DAT_EFF_STK1.Text) * Eff_Fact
 
         I = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_STK1)
         Stk_EQN = CShort(I)
@@ -285,9 +285,9 @@ Partial Class CalcRegRlf2Cut
         Ck_Stk = CShort(COMP_STK1.Items.Count)
         FNCT_COMP.Get_Comp_Values(COMP_STK1, Stk_EQN, Stk_D, Stk_L, Stk_Rough)
 
-        ' RV_PIN is the pressure at the stack outlet, in relief valve units; the search works
+        ' Stk_Pout is the pressure at the stack outlet, in relief valve units; the search works
         ' backwards from this point to the station inlet.
-        RV_PIN = FNCT_CVAL.CVal(DAT_QOUTP_STK1.Text) * Rlf_Fact
+        Stk_Pout = FNCT_CVAL.CVal(DAT_QOUTP_STK1.Text) * Rlf_Fact
 
         ' patm_method 11 takes the elevation entry as an atmospheric pressure and converts it with
         ' a pressure factor; every other method computes PATM from the elevation.
@@ -311,7 +311,7 @@ Partial Class CalcRegRlf2Cut
             GoTo Err_Exit
         End If
 
-        If RV_PIN < -PATM Then
+        If Stk_Pout < -PATM Then
             Call MsgBox("Unacceptable First Stage Stack Outlet Pressure Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = TB_1ST
             TB_BOTTOM1.SelectedIndex = TB_STK
@@ -353,7 +353,7 @@ Partial Class CalcRegRlf2Cut
 
             ' The supply efficiency is checked only when supply components exist, because an empty
             ' list never reaches Calc_Pipe.
-            If Sup_vdot <= 0 Then
+            If Sup_Eff <= 0 Then
                 Call MsgBox("Unacceptable Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
                 TB_TOP.SelectedIndex = TB_1ST
                 TB_BOTTOM1.SelectedIndex = TB_SUP
@@ -418,7 +418,7 @@ Partial Class CalcRegRlf2Cut
 
         ' Unlike the supply efficiency, the intermediate and stack efficiencies are checked even
         ' when their lists are empty.
-        If PD_vdot <= 0 Then
+        If Int_Eff <= 0 Then
             Call MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = TB_1ST
             TB_BOTTOM1.SelectedIndex = TB_INT
@@ -428,7 +428,7 @@ Partial Class CalcRegRlf2Cut
             GoTo Err_Exit
         End If
 
-        If Stk_Pout <= 0 Then
+        If Stk_Eff <= 0 Then
             Call MsgBox("Unacceptable Stack Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = TB_1ST
             TB_BOTTOM1.SelectedIndex = TB_STK
@@ -514,7 +514,7 @@ Partial Class CalcRegRlf2Cut
         ' absolute and the station inlet pressure.
         Reg2_Set_P = FNCT_CVAL.CVal(DAT_SETP_REG2.Text) * Reg2_Fact
 
-        PU2_vdot = FNCT_CVAL.CVal(DAT_EFF_INT2.Text) * Eff_Fact
+        Int2_Eff = FNCT_CVAL.CVal(DAT_EFF_INT2.Text) * Eff_Fact
         I = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_INT2)
         Int2_EQN = CShort(I)
 
@@ -598,7 +598,7 @@ Partial Class CalcRegRlf2Cut
             End If
         End If
 
-        If PU2_vdot <= 0 Then
+        If Int2_Eff <= 0 Then
             Call MsgBox("Unacceptable Intermediate Efficiency Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TB_TOP.SelectedIndex = TB_2ND
             TB_BOTTOM2.SelectedIndex = TB_INT
@@ -692,14 +692,14 @@ Partial Class CalcRegRlf2Cut
         '	Use A Binary Search Technique To Locate The Flowrate.
 
         J = 0
-        ' del_P2 holds the lower flow bound of the current pass, del_P1 its step, and Reg1_Set_P
+        ' del_P2 holds the lower flow bound of the current pass, del_P1 its step, and Q_Trial
         ' the trial flow.
         del_P2 = MinQ
         ' ZF is reset to 1 before any pipe, relief or regulator call, so every run of the search
         ' starts from the same value.
         ZF = 1
 
-        KQF = 1
+        ZB = 1
         ' err carries the search state: 0 means no limit was reached, -1 a computed pressure
         ' exceeded MaxP, 1 the inlet pressure matched within P_TOL, and 2 the step fell below
         ' Q_TOL so the next valid trial is accepted.
@@ -716,44 +716,44 @@ Partial Class CalcRegRlf2Cut
             del_P1 = (Q_Upper - del_P2) / 10
 
             For L = 0 To 10
-                Reg1_Set_P = del_P2 + L * del_P1
+                Q_Trial = del_P2 + L * del_P1
                 ' A trial flow of zero or less is skipped, which happens at L = 0 whenever the
                 ' lower bound is 0.
-                If Reg1_Set_P <= 0 Then
+                If Q_Trial <= 0 Then
                 Else
 
                     ' Flow above the downstream minimum is vented by the relief valves, split
-                    ' evenly; e.g. a trial of 1200, MinQ 200 and 2 valves give MBP 500 per valve.
-                    MBP = (Reg1_Set_P - MinQ) / RV_No
+                    ' evenly; e.g. a trial of 1200, MinQ 200 and 2 valves give Q_RLF 500 per valve.
+                    Q_RLF = (Q_Trial - MinQ) / RV_No
 
 
                     ' After the lower bound has been reset to 0, a trial flow can fall below MinQ,
                     ' so the per-valve flow is clamped at zero.
-                    If MBP < 0 Then MBP = 0
+                    If Q_RLF < 0 Then Q_RLF = 0
 
                     If Ck_Stk <> 0 Then
                         ' In "P1" mode the pipe call works back from the known stack outlet
-                        ' pressure RV_PIN to the pressure MIP at the relief valve outlet, for one
-                        ' valve's flow.
+                        ' pressure Stk_Pout to the pressure Rlf_Pout at the relief valve outlet,
+                        ' for one valve's flow.
                         Call FNCT_PIPECALC.Calc_Pipe(Stk_EQN, "P1",
-                                            Stk_D, Stk_L, Stk_Pout, Stk_Rough, MBP, MIP, RV_PIN,
+                                            Stk_D, Stk_L, Stk_Eff, Stk_Rough, Q_RLF, Rlf_Pout, Stk_Pout,
                                             Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                     Else
-                        MIP = RV_PIN
+                        Rlf_Pout = Stk_Pout
                     End If
 
 
                     ' Any intermediate pressure above MaxP marks this trial flow as too large; the
                     ' pass stops at this L so the bounds can be narrowed from the previous point.
-                    If MIP > MaxP Then
+                    If Rlf_Pout > MaxP Then
                         err = -1
                         Exit For
                     End If
 
-                    ' Calc_Relief gives in D_L the absolute inlet pressure the valve needs to pass
-                    ' MBP against the absolute outlet MIP + PATM.
-                    err_no = FNCT_RV.Calc_Relief("P1", RV_IDX, RV_KLF, MBP, D_L,
-                        MIP + PATM, Reg1_IN_TEMP, pb, tb, PATM, sg, cpcv, ZF, Msg_Flag, RV_POUT, verbose, ignored)
+                    ' Calc_Relief gives in Rlf_Pin the absolute inlet pressure the valve needs to
+                    ' pass Q_RLF against the absolute outlet Rlf_Pout + PATM.
+                    err_no = FNCT_RV.Calc_Relief("P1", RV_IDX, RV_KLF, Q_RLF, Rlf_Pin,
+                        Rlf_Pout + PATM, Reg1_IN_TEMP, pb, tb, PATM, sg, cpcv, ZF, Msg_Flag, RV_POUT, verbose, ignored)
 
                     ' This one return code goes straight to Err_Handler instead of the normal
                     ' result path.
@@ -763,8 +763,8 @@ Partial Class CalcRegRlf2Cut
 
                     ' The value is converted back to gauge so it can be compared with MaxP and fed
                     ' to the pipe calls, which take gauge pressures with PATM passed separately.
-                    D_L = D_L - PATM
-                    If D_L > MaxP Then
+                    Rlf_Pin = Rlf_Pin - PATM
+                    If Rlf_Pin > MaxP Then
                         err = -1
                         Exit For
                     End If
@@ -776,36 +776,36 @@ Partial Class CalcRegRlf2Cut
 
                         If Lat_L <> 0 Then
                             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                                Lat_D, Lat_L, PD_vdot, Int_Rough, MBP, D_LI, D_L,
+                                                Lat_D, Lat_L, Int_Eff, Int_Rough, Q_RLF, Hdr_Pout, Rlf_Pin,
                                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                         Else
-                            D_LI = D_L
+                            Hdr_Pout = Rlf_Pin
                         End If
 
                         If Hdr_L <> 0 Then
                             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                                Hdr_D, Hdr_L, PD_vdot, Int_Rough, MBP * RV_No, D_LD, D_LI,
+                                                Hdr_D, Hdr_L, Int_Eff, Int_Rough, Q_RLF * RV_No, Int_Pout, Hdr_Pout,
                                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                         Else
-                            D_LD = D_LI
+                            Int_Pout = Hdr_Pout
                         End If
 
                         Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                                   D2, L2, PD_vdot, Int_Rough, Reg1_Set_P, Reg1_Pout, D_LD,
+                                                   D2, L2, Int_Eff, Int_Rough, Q_Trial, Reg1_Pout, Int_Pout,
                                                    Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
 
                     Else
 
-                        D_LI = D_L
-                        D_LD = D_LI
-                        Reg1_Pout = D_LD
+                        Hdr_Pout = Rlf_Pin
+                        Int_Pout = Hdr_Pout
+                        Reg1_Pout = Int_Pout
 
                     End If
 
                     ' In "P1" mode the regulator call finds the absolute inlet pressure Reg1_InP
                     ' needed to pass the trial flow to the absolute outlet Reg1_Pout + PATM.
                     If FNCT_REG.Calc_Reg("P1", Reg1_Size_IDX,
-                       Reg1_cg, Reg1_Set_P, Reg1_InP, Reg1_Pout + PATM,
+                       Reg1_cg, Q_Trial, Reg1_InP, Reg1_Pout + PATM,
                        PATM, pb, tb, sg, Reg1_IN_TEMP, cpcv, 1, Msg_Flag, 0, 0) = 0 Then
                         Call MsgBox("Error Calculating First Stage Regulator Values.", MsgBoxStyle.Critical, "LantaNia Error...")
                         Calc_UpFail_DnNorm = -3
@@ -825,14 +825,14 @@ Partial Class CalcRegRlf2Cut
                     ' pressure this trial flow would need.
                     If Ck_Sup <> 0 Then
                         Call FNCT_PIPECALC.Calc_Pipe(Sup_EQN, "P1",
-                                                   D1, L1, Sup_vdot, Sup_Rough, Reg1_Set_P, Sup_InP, Reg1_InP,
+                                                   D1, L1, Sup_Eff, Sup_Rough, Q_Trial, Sup_InP, Reg1_InP,
                                                    Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                     Else
                         Sup_InP = Reg1_InP
                     End If
 
-                    ' A match within P_TOL ends the search with this trial flow and its MBP as the
-                    ' result.
+                    ' A match within P_TOL ends the search with this trial flow and its Q_RLF as
+                    ' the result.
                     If System.Math.Abs(MaxP - Sup_InP) < P_TOL Then
                         err = 1
                         Exit For
@@ -856,7 +856,7 @@ Partial Class CalcRegRlf2Cut
                 ' The new lower bound is the last grid point before the trip, and the tripping
                 ' point becomes the new upper bound; e.g. bounds 0 to 1000 tripping at 300 give
                 ' 200 to 300 with a step of 10.
-                del_P2 = Reg1_Set_P - del_P1
+                del_P2 = Q_Trial - del_P1
                 If del_P2 < 0 Then
                     del_P2 = 0
                 ElseIf L = 0 Then
@@ -866,10 +866,10 @@ Partial Class CalcRegRlf2Cut
                 ' trial, which starts at the last point that did not trip.
                 If del_P1 < Q_TOL Then
                     err = 2
-                    Q_Upper = Reg1_Set_P - del_P1
+                    Q_Upper = Q_Trial - del_P1
                 Else
                     err = 0
-                    Q_Upper = Reg1_Set_P
+                    Q_Upper = Q_Trial
                 End If
             Else
                 ' Ending a pass with err 0 means no trial up to Q_Upper tripped a limit, so no
@@ -890,67 +890,67 @@ Success_out:
 
         '	Calculate All Intermediate And End Pressures At Each Component End.
 
-        StkOUT_MaxP = RV_PIN
+        StkOUT_MaxP = Stk_Pout
         ' The stack is recomputed for the accepted per-valve flow, starting again from the stack
-        ' outlet pressure RV_PIN.
+        ' outlet pressure Stk_Pout.
         If Ck_Stk <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Stk_EQN, "P1",
-                Stk_D, Stk_L, Stk_Pout, Stk_Rough, MBP, MIP, StkOUT_MaxP,
+                Stk_D, Stk_L, Stk_Eff, Stk_Rough, Q_RLF, Rlf_Pout, StkOUT_MaxP,
                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
-            MIP = StkOUT_MaxP
+            Rlf_Pout = StkOUT_MaxP
         End If
         ' If the relief inlet pressure found is below the reset point, the inlet is taken as set
         ' pressure plus build-up and errno marks popping. The intermediate pressures back to the
-        ' regulator outlet are then recomputed from that value; e.g. Reset_P 45 and D_L 42 give
-        ' D_L 53 when RV_POUT is 53.
-        If D_L < Reset_P Then
-            D_L = RV_POUT
+        ' regulator outlet are then recomputed from that value; e.g. Reset_P 45 and Rlf_Pin 42 give
+        ' Rlf_Pin 53 when RV_POUT is 53.
+        If Rlf_Pin < Reset_P Then
+            Rlf_Pin = RV_POUT
             errno = 1
             If Ck_Int <> 0 Then
                 If Lat_L <> 0 Then
                     Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                        Lat_D, Lat_L, PD_vdot, Int_Rough, MBP, D_LI, D_L,
+                                        Lat_D, Lat_L, Int_Eff, Int_Rough, Q_RLF, Hdr_Pout, Rlf_Pin,
                                         Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                 Else
-                    D_LI = D_L
+                    Hdr_Pout = Rlf_Pin
                 End If
 
                 If Hdr_L <> 0 Then
                     Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                        Hdr_D, Hdr_L, PD_vdot, Int_Rough, MBP * RV_No, D_LD, D_LI,
+                                        Hdr_D, Hdr_L, Int_Eff, Int_Rough, Q_RLF * RV_No, Int_Pout, Hdr_Pout,
                                         Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
                 Else
-                    D_LD = D_LI
+                    Int_Pout = Hdr_Pout
                 End If
 
                 Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P1",
-                                        D2, L2, PD_vdot, Int_Rough, Reg1_Set_P, Reg1_Pout, D_LD,
+                                        D2, L2, Int_Eff, Int_Rough, Q_Trial, Reg1_Pout, Int_Pout,
                                         Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
 
             Else
-                D_LI = D_L
-                D_LD = D_LI
-                Reg1_Pout = D_LD
+                Hdr_Pout = Rlf_Pin
+                Int_Pout = Hdr_Pout
+                Reg1_Pout = Int_Pout
             End If
         End If
 
         ' RV_Q is assigned nowhere else in this method, so the relief capacity shown at DAT_RLFV1
         ' depends on this call.
-        Call Calc_Max_RV(Int1_MAOP, PATM, RV_IDX, RV_KLF, RV_POUT, Min_P_Rlf, RV_Q, RV_PIN, Reg1_IN_TEMP,
-                         sg, cpcv, ZF, Stk_EQN, Stk_D, Stk_L, Stk_Pout, Stk_Rough, Elev_LUS)
+        Call Calc_Max_RV(Int1_MAOP, PATM, RV_IDX, RV_KLF, RV_POUT, Min_P_Rlf, RV_Q, Stk_Pout, Reg1_IN_TEMP,
+                         sg, cpcv, ZF, Stk_EQN, Stk_D, Stk_L, Stk_Eff, Stk_Rough, Elev_LUS)
 
         '	Calculate The Downstream Pressures And Check The Maximum Values.
 
         If Ck_Pout <> 0 Then
             ' From here the second stage is solved forwards in "P2" mode, from a known upstream
             ' pressure to the downstream pressure, for the minimum flow only. It starts at the
-            ' header outlet pressure D_LD.
+            ' intermediate outlet pressure Int_Pout, the header's inlet.
             Call FNCT_PIPECALC.Calc_Pipe(Int_EQN, "P2",
-                                Sup2_D, Sup2_L, PD_vdot, Sup2_Rough, MinQ, D_LD, Reg2_Pin,
+                                Sup2_D, Sup2_L, Int_Eff, Sup2_Rough, MinQ, Int_Pout, Reg2_Pin,
                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
-            Reg2_Pin = D_LD
+            Reg2_Pin = Int_Pout
         End If
 
         ' In "P2" mode the call finds the absolute outlet of the second regulator for MinQ at
@@ -970,7 +970,7 @@ Success_out:
 
         If Ck_Int2 <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Int2_EQN, "P2",
-                                Int2_D, Int2_L, PU2_vdot, Int2_Rough, MinQ, Reg2_Pout, Int2_Pout,
+                                Int2_D, Int2_L, Int2_Eff, Int2_Rough, MinQ, Reg2_Pout, Int2_Pout,
                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Int2_Pout = Reg2_Pout
@@ -978,7 +978,7 @@ Success_out:
 
         If Ck_Out <> 0 Then
             Call FNCT_PIPECALC.Calc_Pipe(Int2_EQN, "P2",
-                                Out_D, Out_L, PU2_vdot, Out_Rough, MinQ, Int2_Pout, Dwn_POut,
+                                Out_D, Out_L, Int2_Eff, Out_Rough, MinQ, Int2_Pout, Dwn_POut,
                                 Elev_LUS, Elev_LUS, pb, tb, Reg1_IN_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0)
         Else
             Dwn_POut = Int2_Pout
@@ -993,47 +993,47 @@ Success_out:
         If D1 <> 0 Then
             ' Supply velocity is evaluated at the absolute pressure at the regulator inlet, the
             ' outlet end of the supply run.
-            vel1 = FNCT_CALC.Calc_Velocity(Reg1_Set_P, D1,
-                                             pb, Reg1_InP + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+            vel1 = FNCT_CALC.Calc_Velocity(Q_Trial, D1,
+                                             pb, Reg1_InP + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         Else
             vel1 = 0
         End If
 
         ' The intermediate main, header and lateral are all evaluated at the relief inlet pressure
-        ' D_L, and the largest of the three is shown as the intermediate velocity.
+        ' Rlf_Pin, and the largest of the three is shown as the intermediate velocity.
         If D2 <> 0 Then
-            vel2 = FNCT_CALC.Calc_Velocity(Reg1_Set_P, D2, pb,
-                                             D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+            vel2 = FNCT_CALC.Calc_Velocity(Q_Trial, D2, pb,
+                                             Rlf_Pin + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         Else
             vel2 = 0
         End If
 
         If Hdr_D <> 0 Then
             Rlf_vel = FNCT_CALC.Calc_Velocity(
-                MBP * RV_No, Hdr_D, pb, D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                Q_RLF * RV_No, Hdr_D, pb, Rlf_Pin + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         End If
 
         ' Rlf_vel starts at 0, so a zero header width leaves the header out of this comparison.
         If Rlf_vel > vel2 Then vel2 = Rlf_vel
 
         If Lat_D <> 0 Then
-            Rlf_vel = FNCT_CALC.Calc_Velocity(MBP, Lat_D,
-                                             pb, D_L + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+            Rlf_vel = FNCT_CALC.Calc_Velocity(Q_RLF, Lat_D,
+                                             pb, Rlf_Pin + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         End If
 
         If Rlf_vel > vel2 Then vel2 = Rlf_vel
 
         ' Stack velocity uses one valve's flow at the stack outlet pressure.
         If Stk_D <> 0 Then
-            Stk_vel = FNCT_CALC.Calc_Velocity(MBP, Stk_D,
-                                             pb, RV_PIN + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+            Stk_vel = FNCT_CALC.Calc_Velocity(Q_RLF, Stk_D,
+                                             pb, Stk_Pout + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         Else
             Stk_vel = 0
         End If
 
         If Sup2_D <> 0 Then
             Sup2_vel = FNCT_CALC.Calc_Velocity(
-                MinQ, Sup2_D, pb, Reg2_Pin + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MinQ, Sup2_D, pb, Reg2_Pin + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         Else
             Sup2_vel = 0
         End If
@@ -1041,7 +1041,7 @@ Success_out:
 
         If Int2_D <> 0 Then
             Int2_vel = FNCT_CALC.Calc_Velocity(
-                MinQ, Int2_D, pb, Int2_Pout + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MinQ, Int2_D, pb, Int2_Pout + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         Else
             Int2_vel = 0
         End If
@@ -1050,7 +1050,7 @@ Success_out:
         Stk2_vel = 0
         If Out_D <> 0 Then
             Out_vel = FNCT_CALC.Calc_Velocity(
-                MinQ, Out_D, pb, Dwn_POut + PATM, Reg1_IN_TEMP, tb, ZF, KQF)
+                MinQ, Out_D, pb, Dwn_POut + PATM, Reg1_IN_TEMP, tb, ZF, ZB)
         Else
             Out_vel = 0
         End If
@@ -1073,7 +1073,7 @@ Success_out:
         DAT_OUTP_SUP1.Text = Format(Reg1_InP / Sup_Fact, DEC(10).FORMAT_STR) & Sup_UNITS
         ' DAT_Q_SUP1 shows the accepted trial flow, the full flow through the failed-open
         ' regulator.
-        DAT_Q_SUP1.Text = Format(Reg1_Set_P / Q1, DEC(6).FORMAT_STR) & Q_UNITS
+        DAT_Q_SUP1.Text = Format(Q_Trial / Q1, DEC(6).FORMAT_STR) & Q_UNITS
 
         DAT_MAXVEL_SUP1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(vel1, vel_Lim, 0))
         DAT_MAXVEL_SUP1.Text = Format(vel1 / cin_vel, DEC(14).FORMAT_STR)
@@ -1086,16 +1086,16 @@ Success_out:
         DAT_Q_REG1.Text = DAT_Q_SUP1.Text
 
         DAT_INP_INT1.Text = DAT_OUTP_REG1.Text
-        DAT_OUTP_INT1.Text = Format(D_LD / Reg1_Fact, DEC(10).FORMAT_STR) & Int_UNITS
+        DAT_OUTP_INT1.Text = Format(Int_Pout / Reg1_Fact, DEC(10).FORMAT_STR) & Int_UNITS
         DAT_Q_INT1.Text = DAT_Q_SUP1.Text
 
         DAT_MAXVEL_INT1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(vel2, vel_Lim, 0))
         DAT_MAXVEL_INT1.Text = Format(vel2 / cin_vel, DEC(14).FORMAT_STR) & vel_units
 
 
-        DAT_INP_RLF1.Text = Format(D_L / Reg1_Fact, DEC(10).FORMAT_STR) & Int_UNITS
-        DAT_OUTP_RLF1.Text = Format(MIP / Rlf_Fact, DEC(10).FORMAT_STR) & Out_UNITS
-        DAT_Q_RLF1.Text = Format(MBP / Q1, DEC(6).FORMAT_STR) & Q_UNITS
+        DAT_INP_RLF1.Text = Format(Rlf_Pin / Reg1_Fact, DEC(10).FORMAT_STR) & Int_UNITS
+        DAT_OUTP_RLF1.Text = Format(Rlf_Pout / Rlf_Fact, DEC(10).FORMAT_STR) & Out_UNITS
+        DAT_Q_RLF1.Text = Format(Q_RLF / Q1, DEC(6).FORMAT_STR) & Q_UNITS
 
         ' errno is nonzero only when the reset branch after the search ran.
         If errno Then
@@ -1110,7 +1110,7 @@ Success_out:
         End If
         ' Example: a relief inlet of 55, an outlet of 52 and a minimum differential of 5 leave a
         ' differential of 3, so the warning is appended.
-        If D_L - MIP < Min_P_Rlf Then
+        If Rlf_Pin - Rlf_Pout < Min_P_Rlf Then
             TempStr = TempStr & " *** The Flowing Differential Across The Relief Valve Is Less Than The Specified Minimum - The Valve May Not Fully Open."
         End If
         DAT_OP_RLF1.Text = TempStr
@@ -1125,8 +1125,8 @@ Success_out:
 
         ' The relief capacity field is coloured by comparing the regulator's full-open flow with
         ' the relief capacity RV_Q.
-        DAT_RLFV1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(Reg1_Set_P, RV_Q, 0))
-        DAT_REG1.Text = Format(Reg1_Set_P / Q1, DEC(6).FORMAT_STR) & Q_UNITS
+        DAT_RLFV1.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(Q_Trial, RV_Q, 0))
+        DAT_REG1.Text = Format(Q_Trial / Q1, DEC(6).FORMAT_STR) & Q_UNITS
         DAT_RLFV1.Text = Format(RV_Q / Q1, DEC(6).FORMAT_STR) & Q_UNITS
 
         ' Pipe MAOP values come straight from their text fields without a unit factor, so the
@@ -1222,9 +1222,9 @@ Success_out:
                DEC(14).FORMAT_STR) & vel_units
 
         Pipe_MAOP = FNCT_CVAL.CVal(DAT_UP_SUP2.Text)
-        ' The second-stage upstream maximum uses the relief inlet pressure D_L, not the
+        ' The second-stage upstream maximum uses the relief inlet pressure Rlf_Pin, not the
         ' second-stage supply pressures.
-        Calc_MaxP = D_L / Reg1_Fact
+        Calc_MaxP = Rlf_Pin / Reg1_Fact
 
         DAT_UP2_MAXC.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_MAOP_Color(Pipe_MAOP, Calc_MaxP, 1, REGCODE))
         DAT_UP2_MAXC.Text = Format(Calc_MaxP, DEC(10).FORMAT_STR) & Int_UNITS
