@@ -128,7 +128,7 @@ Partial Class CalcRegRlf2Cut
         Dim REG_Q_CASE As Double
         Dim REG_Q_CASE_TEMP As Double
         Dim REG_Q_STEP As Double
-        Dim ORIFICE_Q_STEP As Double
+        Dim RLF_Q_1 As Double
 
         ' The totals Get_Comp_Values leaves in SUP_D_1, SUP_L_1 and SUP_R_1 are what the
         ' supply checks below test and what the supply Calc_Pipe call in the flow loop uses.
@@ -730,7 +730,7 @@ Q_VALUE_LOOP_4:
             REG_Q_1 = REG_Q_CASE + P_Case * REG_Q_STEP
             ' The flow above MIN_Q is shared equally among the first-stage relief valves. Example:
             ' REG_Q_1 1000, MIN_Q 100 and 3 valves give 300 per valve.
-            ORIFICE_Q_STEP = (REG_Q_1 - MIN_Q) / RLF_COUNT_1
+            RLF_Q_1 = (REG_Q_1 - MIN_Q) / RLF_COUNT_1
             ' Zero or negative trial flows are skipped without any check, so P_Case 0 of a pass
             ' starting at 0 does nothing.
             If Not (REG_Q_1 <= 0) Then
@@ -775,15 +775,15 @@ Q_VALUE_LOOP_4:
                     'GET FLASH VOLUME DOWN INTERMEDIATE PIPING - IF ANY
                     If INT_HDR_L_1 <> 0 Then
                         ' When relief orifice piping is present it carries the relief share,
-                        ' ORIFICE_Q_STEP times the count, from INT_P2_1 to ROF_P2_1.
-                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_HDR_D_1, INT_HDR_L_1, INT_EFF_1, INT_R_1, ORIFICE_Q_STEP * RLF_COUNT_1, INT_P2_1, ROF_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        ' RLF_Q_1 times the count, from INT_P2_1 to ROF_P2_1.
+                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_HDR_D_1, INT_HDR_L_1, INT_EFF_1, INT_R_1, RLF_Q_1 * RLF_COUNT_1, INT_P2_1, ROF_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         ' Without that piping, the intermediate pressure passes straight through
                         ' to ROF_P2_1.
                         ROF_P2_1 = INT_P2_1
                     End If
                     If INT_BR_L_1 <> 0 Then
-                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_BR_D_1, INT_BR_L_1, INT_EFF_1, INT_R_1, ORIFICE_Q_STEP, ROF_P2_1, INT_OUT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(INT_EQN_1, "P2", INT_BR_D_1, INT_BR_L_1, INT_EFF_1, INT_R_1, RLF_Q_1, ROF_P2_1, INT_OUT_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         INT_OUT_P2_1 = ROF_P2_1
                     End If
@@ -804,9 +804,9 @@ Q_VALUE_LOOP_4:
                 End If
 
                 'GET RELIEF CAPACITY AT HIGHER FLOW VALUE - IF ANY
-                If ORIFICE_Q_STEP > 0 Then
+                If RLF_Q_1 > 0 Then
                     'GET RELIEF CAPACITY
-                    err_no = FNCT_RV.Calc_Relief("P2", RLF_IDX, RLF_FACT_1, ORIFICE_Q_STEP, INT_OUT_P2_1 + PATM, RLF_P2_1, CALC_TEMP, pb, tb, PATM, sg, cpcv, ZF, CALC_TYPE, RLF_PS_1, verbose, ignored)
+                    err_no = FNCT_RV.Calc_Relief("P2", RLF_IDX, RLF_FACT_1, RLF_Q_1, INT_OUT_P2_1 + PATM, RLF_P2_1, CALC_TEMP, pb, tb, PATM, sg, cpcv, ZF, CALC_TYPE, RLF_PS_1, verbose, ignored)
                     ' A return of -2367 from Calc_Relief is sent to the general error handler. Any
                     ' other code goes on to Ck_Verbose with whatever messages the call collected.
                     If err_no = -2367 Then GoTo CalcError
@@ -826,7 +826,7 @@ Q_VALUE_LOOP_4:
                         ' The stack piping carries one valve's share from the relief outlet to
                         ' STK_P2_1. With no stack components, the relief outlet pressure is used
                         ' directly.
-                        FNCT_PIPECALC.Calc_Pipe(STK_EQN_1, "P2", STK_D_1, STK_L_1, STK_EFF_1, STK_R_1, ORIFICE_Q_STEP, RLF_P2_1, STK_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
+                        FNCT_PIPECALC.Calc_Pipe(STK_EQN_1, "P2", STK_D_1, STK_L_1, STK_EFF_1, STK_R_1, RLF_Q_1, RLF_P2_1, STK_P2_1, ELEV_P, ELEV_P, pb, tb, CALC_TEMP, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
                         STK_P2_1 = RLF_P2_1
                     End If
