@@ -10,41 +10,41 @@ Partial Friend Class CalcRegRlf2Cut
         Dim k As Short
         Dim count As Short
         Dim Q_Old, Q_Max, Q_New As Double
-        Dim SET_P_RLF, SET_P_VENT As Single
-        Dim QLOOP As Short
-        Dim NOTE_RLF, NOTE_REC As String
-        Dim ERR1 As Single
-        Dim CRODI As Double
-        Dim RLF_INDEX As Short
-        Dim CV, CV_SV As Single
-        Dim DP As Single
-        Dim MU1, PB1, TB1, MU2 As Single
-        Dim CPCV As Short
-        Dim TF As Single
+        Dim P_STAGE_OUT, Q_FACT As Single
+        Dim VERBOSE_OK As Short
+        Dim QUS, PUS As String
+        Dim PFACT As Single
+        Dim Q_Prev As Double
+        Dim EQ_STK As Short
+        Dim TF, Z1 As Single
+        Dim E_FACT As Single
+        Dim D_INT, E_INT, L_INT, R_INT As Single
+        Dim EQ_INT As Short
+        Dim E_STK As Single
 
-        NOTE_RLF = ""
-        NOTE_REC = ""
+        QUS = ""
+        PUS = ""
 
         count = 0
 
         Q_Old = 0.0#
-        QLOOP = 1
-        CRODI = 0.0
+        VERBOSE_OK = 1
+        Q_Prev = 0.0
 
-        ' Each pass feeds the previous flow CRODI back into Calc_Fail_First and stops once two
+        ' Each pass feeds the previous flow Q_Prev back into Calc_Fail_First and stops once two
         ' successive Calc_Fail_Second flows differ by at most Q_TOL; after 100 passes the last
         ' values are used regardless.
         For k = 1 To 100
             Q_Max = Q_Old
 
-            If Calc_Fail_First(Q_Old, SET_P_RLF, NOTE_REC, ERR1, CRODI, NOTE_RLF, SET_P_VENT, DP, CV_SV, PATM, CV, MU1, PB1, TB1, MU2, CPCV, TF, RLF_INDEX, QLOOP, ALLOW_EMPTY) Then GoTo Err_Handler
-            If Calc_Fail_Second(Q_New, SET_P_RLF, NOTE_REC, ERR1, NOTE_RLF, SET_P_VENT, DP, CV_SV, PATM, CV, MU1, PB1, TB1, MU2, CPCV, TF, RLF_INDEX, QLOOP, ALLOW_EMPTY) Then GoTo Err_Handler
-            If Math.Abs(Q_New - CRODI) <= Q_TOL Then Exit For
-            CRODI = Q_New
+            If Calc_Fail_First(Q_Old, P_STAGE_OUT, PUS, PFACT, Q_Prev, QUS, Q_FACT, E_FACT, Z1, PATM, TF, D_INT, E_INT, L_INT, R_INT, EQ_INT, E_STK, EQ_STK, VERBOSE_OK, ALLOW_EMPTY) Then GoTo Err_Handler
+            If Calc_Fail_Second(Q_New, P_STAGE_OUT, PUS, PFACT, QUS, Q_FACT, E_FACT, Z1, PATM, TF, D_INT, E_INT, L_INT, R_INT, EQ_INT, E_STK, EQ_STK, VERBOSE_OK, ALLOW_EMPTY) Then GoTo Err_Handler
+            If Math.Abs(Q_New - Q_Prev) <= Q_TOL Then Exit For
+            Q_Prev = Q_New
         Next k
 
-        ' Runs once, on the relief set pressure and valve coefficients left by the iteration.
-        If Calc_Normal_Outlet(SET_P_RLF, CV_SV, PATM, CV, MU1, TB1, MU2, PB1, CPCV, ALLOW_EMPTY) Then GoTo Err_Handler
+        ' Runs once, on the stage outlet pressure and intermediate piping left by the iteration.
+        If Calc_Normal_Outlet(P_STAGE_OUT, Z1, PATM, TF, D_INT, L_INT, R_INT, E_INT, EQ_INT, ALLOW_EMPTY) Then GoTo Err_Handler
 
 Sub_Exit:
         Calc_Fail_Fail_1 = count
