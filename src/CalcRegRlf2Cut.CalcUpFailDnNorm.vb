@@ -50,8 +50,8 @@ Partial Class CalcRegRlf2Cut
         Dim Reg1_Size_IDX As Short
         Dim Reg2_Size_IDX As Short
         Dim Msg_Flag As Short
-        Dim del_P1 As Double
-        Dim del_P2 As Double
+        Dim Q_Step As Double
+        Dim Q_Low As Double
         Dim Q_Upper As Double
         Dim MaxP As Single
         Dim Q_RLF As Double
@@ -692,9 +692,9 @@ Partial Class CalcRegRlf2Cut
         '	Use A Binary Search Technique To Locate The Flowrate.
 
         J = 0
-        ' del_P2 holds the lower flow bound of the current pass, del_P1 its step, and Q_Trial
+        ' Q_Low holds the lower flow bound of the current pass, Q_Step its step, and Q_Trial
         ' the trial flow.
-        del_P2 = MinQ
+        Q_Low = MinQ
         ' ZF is reset to 1 before any pipe, relief or regulator call, so every run of the search
         ' starts from the same value.
         ZF = 1
@@ -713,10 +713,10 @@ Partial Class CalcRegRlf2Cut
             J = CShort(J + 1)
             ' Each pass splits the current range into ten steps and tests eleven points; e.g.
             ' bounds 0 and 1000 test 0, 100, 200 and so on up to 1000.
-            del_P1 = (Q_Upper - del_P2) / 10
+            Q_Step = (Q_Upper - Q_Low) / 10
 
             For L = 0 To 10
-                Q_Trial = del_P2 + L * del_P1
+                Q_Trial = Q_Low + L * Q_Step
                 ' A trial flow of zero or less is skipped, which happens at L = 0 whenever the
                 ' lower bound is 0.
                 If Q_Trial <= 0 Then
@@ -856,17 +856,17 @@ Partial Class CalcRegRlf2Cut
                 ' The new lower bound is the last grid point before the trip, and the tripping
                 ' point becomes the new upper bound; e.g. bounds 0 to 1000 tripping at 300 give
                 ' 200 to 300 with a step of 10.
-                del_P2 = Q_Trial - del_P1
-                If del_P2 < 0 Then
-                    del_P2 = 0
+                Q_Low = Q_Trial - Q_Step
+                If Q_Low < 0 Then
+                    Q_Low = 0
                 ElseIf L = 0 Then
-                    del_P2 = 0
+                    Q_Low = 0
                 End If
                 ' Once the step is below Q_TOL, err 2 makes the next pass accept its first valid
                 ' trial, which starts at the last point that did not trip.
-                If del_P1 < Q_TOL Then
+                If Q_Step < Q_TOL Then
                     err = 2
-                    Q_Upper = Q_Trial - del_P1
+                    Q_Upper = Q_Trial - Q_Step
                 Else
                     err = 0
                     Q_Upper = Q_Trial
