@@ -36,7 +36,7 @@ Partial Class CalcRegRlf2Cut
         Dim P_SETP_REG2 As Single, P_OUTP_REG2 As Single
         Dim P_RLF2_UNITS As String, P_QOUTP_STK2 As Single
         Dim MAXQ_DOWN As Double
-        Dim Q As Double, Q_STEP As Double, qs As Double, UP_Q As Double
+        Dim Q As Double, Q_LO As Double, qs As Double, UP_Q As Double
         Dim i As Short, PCNT As Short, INTV As Short
         Dim ZB As Single, R_CODE As Short
         Dim P_OUTP_SUP1 As Single, P_OUTP_INT1 As Single, P_OUTP_SUP2 As Single, P_OUTP_INT2 As Single, P_OUTLET As Single
@@ -473,28 +473,28 @@ Partial Class CalcRegRlf2Cut
         '*SEARCH FOR THE MAXIMUM SYSTEM FLOW
 
         Q = 9999999999.0
-        ' The search brackets the highest passing flow between Q_STEP (lower bound, starting at
+        ' The search brackets the highest passing flow between Q_LO (lower bound, starting at
         ' 0.1) and Q (upper bound, starting near 1e10). ZF and ZB are fixed at 1 for every pipe
         ' and velocity call.
         i = 0
-        Q_STEP = 0.1
+        Q_LO = 0.1
         ZF = 1
         ZB = 1
         INTV = 0
         ' The wait state is set here and cleared at EXIT_NORMAL_CALC. Every later exit goes
         ' through that label.
         FNCT_APP.Set_App_Wait(-1)
-        ' Each pass tests 11 evenly spaced flows from Q_STEP up to Q. The chain stops at the first
+        ' Each pass tests 11 evenly spaced flows from Q_LO up to Q. The chain stops at the first
         ' flow where a pressure falls below what the next regulator needs. The bracket then
         ' shrinks around the failure point, so each pass narrows it about tenfold.
         Do
             i += 1
-            ' qs is one tenth of the bracket width. Example: Q_STEP 0.1 and Q 1000.1 give qs 100.
-            qs = (Q - Q_STEP) / 10
+            ' qs is one tenth of the bracket width. Example: Q_LO 0.1 and Q 1000.1 give qs 100.
+            qs = (Q - Q_LO) / 10
             For PCNT = 0 To 10
                 ' Continuing the example, the flows tested are 0.1, 100.1, 200.1 and so on up to
                 ' 1000.1.
-                UP_Q = Q_STEP + PCNT * qs
+                UP_Q = Q_LO + PCNT * qs
                 ' When the lower bound has been reset to 0, the first point is zero flow. That
                 ' point is skipped instead of being sent to the pipe calculation.
                 If UP_Q <= 0 Then Continue For
@@ -615,12 +615,12 @@ Partial Class CalcRegRlf2Cut
             Select Case INTV
                 Case Is < 0
                     ' The new lower bound is the last point that passed. In the example, a failure
-                    ' at 300.1 gives Q_STEP 200.1 and Q 300.1, so the next qs is 10.
-                    Q_STEP = UP_Q - qs
-                    If Q_STEP < 0 Then
-                        Q_STEP = 0
+                    ' at 300.1 gives Q_LO 200.1 and Q 300.1, so the next qs is 10.
+                    Q_LO = UP_Q - qs
+                    If Q_LO < 0 Then
+                        Q_LO = 0
                     ElseIf PCNT = 0 Then
-                        Q_STEP = 0
+                        Q_LO = 0
                     End If
                     ' Once the step is below the global tolerance, the upper bound is set equal to
                     ' the last passing flow. INTV = 2 then makes the next pass test that flow and
