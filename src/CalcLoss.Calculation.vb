@@ -21,7 +21,7 @@ Dim DIMD1 As Single
 Dim RELEFF2, DIAM2, LEN2, ROUGH2 As Single
 Dim DEP_Q2max As Double
 
-Dim PLOW As Single
+Dim P1_IN As Single
 
 Dim UVOL As Single
 Dim IBRK As Short
@@ -44,7 +44,7 @@ Dim IPATM As Short
 Dim PB, TB, SG, MU, CPCV, HV As Single
 
 Dim DIAM1, LEN1, RELEFF, ROUGH1 As Single
-Dim TLOW, T2 As Single
+Dim T1, T2 As Single
 Dim UFACT, QFACT As Single
 Dim Q1_SI, Q2_SI, QSTOTAL As Double
 Dim ICNT As Short
@@ -60,16 +60,16 @@ Dim POUT_out2 As Single
 Dim put_str As String
 Dim NITER As Short
 
-Dim Q_DIFF As Single
+Dim P_STEP As Single
 Dim ZF As Single
 
 Dim shape_cor As Single
 Dim DEP_SPD2 As Single
 
-Dim PAVE As Single
+Dim TAVE As Single
 Dim Z1_CONV, Z2_CONV As Single
 Dim LOSTVOL As Double
-Dim COSTUS As String
+Dim EQD_TEXT As String
 Dim PTZ As Single
 Dim RED_DIMD As Short
 
@@ -183,12 +183,12 @@ Dim PRP_FILE As String = ""
 	put_str = UNIT_LST_QUS2.Text
 	NCONV = Calc_Fact("QUS", put_str, 0)
 	
-	PLOW = CVal(DAT_P1.Text) * PATM_CONV1
+	P1_IN = CVal(DAT_P1.Text) * PATM_CONV1
 
 	'Convert Inlet Temperature Value To Absolute Temperature
-	TLOW = Calc_T((UNIT_LST_TUS.Text), "R", CVal(DAT_T1.Text))
-	' T2 defaults to the supply 1 temperature, so PAVE equals TLOW when there is only one supply.
-	T2 = TLOW
+	T1 = Calc_T((UNIT_LST_TUS.Text), "R", CVal(DAT_T1.Text))
+	' T2 defaults to the supply 1 temperature, so TAVE equals T1 when there is only one supply.
+	T2 = T1
 
 	Z1_CONV = CVal(DAT_Z1.Text) * PTZ
 	
@@ -244,7 +244,7 @@ RDLINESP:
 		Exit Sub
 	End If
 	' The mean of the two absolute inlet temperatures, passed to Eq_Bean for the orifice flow.
-	PAVE = (TLOW + T2) * 0.5
+	TAVE = (T1 + T2) * 0.5
 	
 	'Check For No Damage Area Value
 	If DIMD <= 0 And IBRK <> 0 Then
@@ -278,13 +278,13 @@ RDLINESP:
 	
 	' Inlet gauge pressure may be negative, but not below -P1A, so the absolute pressure cannot
 	' drop below zero.
-	If PLOW < - P1A Then
+	If P1_IN < - P1A Then
 		MsgBox("Unacceptable Supply 1 Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
 		TAB.SelectedIndex = 1
 		DAT_P1.Focus()
 		Exit Sub
 	End If
-	If TLOW <= 0 Then
+	If T1 <= 0 Then
 		MsgBox("Unacceptable Supply 1 Inlet Temperature.", MsgBoxStyle.Critical, "LantaNia Error...")
 		TAB.SelectedIndex = 1
 		DAT_T1.Focus()
@@ -440,13 +440,13 @@ RDLINESP:
 	NITER = 0
 	' The upper search bound is the higher of the supply inlet gauge pressures.
 	If ICNT <> 0 Then
-		If P2_IN > PLOW Then
+		If P2_IN > P1_IN Then
 			PSI = P2_IN
 		Else
-			PSI = PLOW
+			PSI = P1_IN
 		End If
 	Else
-		PSI = PLOW
+		PSI = P1_IN
 	End If
 	
 	AA = PBREAKTEMP
@@ -464,19 +464,19 @@ CALCAGAIN:
 		
 		' The interval [AA, PSI] is split into ten steps and tested from the low end; e.g. AA = 0
 		' and PSI = 100 test 0, 10, …, 100.
-		Q_DIFF = (PSI - AA) / 10
+		P_STEP = (PSI - AA) / 10
 		
 		For I = 0 To 10
-			PBREAKTEMP = AA + (I * Q_DIFF)
+			PBREAKTEMP = AA + (I * P_STEP)
 
 			' With "Q", Eq_Bean returns in QSTOTAL the flow through the opening from the absolute
 			' break pressure PBREAKTEMP + P3A to atmosphere P3A.
-			Eq_Bean("Q", QSTOTAL, DIMD, PBREAKTEMP + P3A, P3A, TB, PB, PAVE, SG, CPCV, shape_cor)
+			Eq_Bean("Q", QSTOTAL, DIMD, PBREAKTEMP + P3A, P3A, TB, PB, TAVE, SG, CPCV, shape_cor)
 
 			' A supply whose inlet pressure is not above the trial break pressure adds no flow.
-			If PLOW > PBREAKTEMP Then
+			If P1_IN > PBREAKTEMP Then
 				'Calc Pipe Flow At Current Pressure
-				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, ZF, 0, DEP_SPD, POUT_out1, 0, 0, Nothing)
+				IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, P1_IN, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, T1, SG, MU, CPCV, P1A, P3A, ZF, 0, DEP_SPD, POUT_out1, 0, 0, Nothing)
 				If IFAULT <> 0 Then
 					Call Set_App_Wait(0)
 					MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -516,7 +516,7 @@ CALCAGAIN:
 
 			If QSTOTAL > 0 Then
 				If Math.Abs(Q_CALC - QSTOTAL) / QSTOTAL <= 0.01 Then
-					If Q_DIFF < P_TOL * 0.01 Then
+					If P_STEP < P_TOL * 0.01 Then
 						QTOL = -1
 						Exit For
 					End If
@@ -524,12 +524,12 @@ CALCAGAIN:
 			End If
 			
 			' The first trial where the supply falls below the orifice flow brackets the balance
-			' within the last step. The range becomes [PBREAKTEMP - Q_DIFF, PBREAKTEMP] and the
+			' within the last step. The range becomes [PBREAKTEMP - P_STEP, PBREAKTEMP] and the
 			' scan restarts with a step ten times finer; e.g. a crossing at 30 in 0..100 gives
 			' 20..30 in steps of 1. After 100 restarts the scan just runs on to its end.
 			If Q1_SI + Q2_SI < QSTOTAL Then
 				If NITER < 100 Then
-					AA = PBREAKTEMP - Q_DIFF
+					AA = PBREAKTEMP - P_STEP
 					PSI = PBREAKTEMP
 					GoTo CALCAGAIN
 				End If
@@ -540,7 +540,7 @@ CALCAGAIN:
 		' QTOL is still 0 and the error message replaces the results.
 		QSTOTAL = Q1_SI + Q2_SI
 	Else
-		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, PLOW, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, TLOW, SG, MU, CPCV, P1A, P3A, ZF, 0, DEP_SPD, POUT_out1, 0, 0, Nothing)
+		IFAULT = Calc_Pipe(EQ_COMP, "Q", DIAM1, LEN1, RELEFF, ROUGH1, Q1_SI, P1_IN, PBREAKTEMP, Z1_CONV, ZBREAK_SI, PB, TB, T1, SG, MU, CPCV, P1A, P3A, ZF, 0, DEP_SPD, POUT_out1, 0, 0, Nothing)
 		If IFAULT <> 0 Then
 			Call Set_App_Wait(0)
 			MsgBox("Unacceptable Pipe Flow Equation.", MsgBoxStyle.Critical, "LantaNia Error...")
@@ -606,9 +606,9 @@ SCK_ZB:
 	If OPT_PUNCTURE.Checked = True Then
 		' The equivalent diameter goes back to the user's length unit through UFACT, with a note
 		' when it was capped to the combined supply diameter.
-		COSTUS = Format(DIMD / UFACT, DEC(1).FORMAT_STR) & " " & user_area
-		If RED_DIMD <> 0 Then COSTUS = COSTUS & " ***Reduced To Combined Supply Pipe Diameter"
-		DAT_EQD.Text = COSTUS
+		EQD_TEXT = Format(DIMD / UFACT, DEC(1).FORMAT_STR) & " " & user_area
+		If RED_DIMD <> 0 Then EQD_TEXT = EQD_TEXT & " ***Reduced To Combined Supply Pipe Diameter"
+		DAT_EQD.Text = EQD_TEXT
 	End If
 	
 	' Cost is the lost volume times the per-internal-unit cost found in UVOL.
