@@ -55,7 +55,7 @@ Partial Friend Class CalcPipePurge
         ' PO_SAVE keeps the vent outlet pressure fixed, because the pipe calls and the Q_PURGE = 0
         ' test compare against it.
         Dim PO_SAVE As Single,
-            PO_MAX As Single,
+            P_VENT_OUT As Single,
             PS_SAVE As Single
 
         Dim VEL_PIPE_MAX As Single,                 'Maximum Pipe Velocity
@@ -86,7 +86,7 @@ Partial Friend Class CalcPipePurge
 
         Dim FLM_VEL As Single
 
-        Dim THRT_AREA As Single
+        Dim TRANS_FACT As Single
 
         Dim L_COMP As Single
 
@@ -144,7 +144,7 @@ Partial Friend Class CalcPipePurge
         PO_SAVE = PO
 
         'Save the Pressure
-        PO_MAX = PO_SAVE
+        P_VENT_OUT = PO_SAVE
 
         ' Style 3 takes VEL_MIN as the starting supply pressure and ignores the velocity factor.
         ' Other styles leave P_START at 0 below, so the pressure search starts from zero gauge.
@@ -152,9 +152,9 @@ Partial Friend Class CalcPipePurge
             Case 3
                 P_SUPPLY = VEL_MIN
                 VEL_FACT = 1
-                PS_SAVE = PO_MAX
+                PS_SAVE = P_VENT_OUT
             Case Else
-                P_SUPPLY = PO_MAX
+                P_SUPPLY = P_VENT_OUT
                 PS_SAVE = P_SUPPLY
         End Select
 
@@ -243,7 +243,7 @@ Partial Friend Class CalcPipePurge
                 ' pressure. On failure the return code is marked -7, but the calculation
                 ' continues.
                 If Calc_Pipe(EQ, "Q", D1, L1, E1, R2, FLOW,
-                     P_START, PO_MAX, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
+                     P_START, P_VENT_OUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
                      ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -7
                 VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, P_START + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
 
@@ -277,11 +277,11 @@ INPUT_LP:
                             RE_MIN = 4000     'Use a Critical Reynolds Number Limit
                         Case 7
                             'Calculate NPS Reynolds Number
-                            THRT_AREA = 4 * Log10(3.7 * Intern_Diam / R2)
+                            TRANS_FACT = 4 * Log10(3.7 * Intern_Diam / R2)
                             ' Equals (3.7·D/R2)·1.4·4·log10(3.7·D/R2), with a floor of 4000. For D
-                            ' = 12 and R2 = 0.0018 the ratio is about 24667, THRT_AREA is about
+                            ' = 12 and R2 = 0.0018 the ratio is about 24667, TRANS_FACT is about
                             ' 17.57, and RE_MIN is about 606,700.
-                            RE_MIN = (10 ^ (THRT_AREA / 4)) * 1.4 * THRT_AREA
+                            RE_MIN = (10 ^ (TRANS_FACT / 4)) * 1.4 * TRANS_FACT
                             If RE_MIN < 4000 Then RE_MIN = 4000
                     End Select
 
@@ -292,7 +292,7 @@ INPUT_LP:
 
                 Case 3
                     If Calc_Pipe(EQ, "Q", D1, L1, E1, R2, FLOW,
-                           P_PASS_START, PO_MAX, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
+                           P_PASS_START, P_VENT_OUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM,
                            ZF_LOC, 0, 0, 0, 0, 0, Nothing) <> 0 Then Calc_Purge_Bean = -7
                     VEL_REQ = Calc_Velocity(FLOW, Intern_Diam, PB, P_PASS_START + PATM, TF, TB, ZF_LOC, ZB_LOC, 0)
 

@@ -8,7 +8,7 @@ Partial Friend Class CalcPipePurge
 		Dim STATUS As Short
 		Dim J As Double
 		Dim Volume, Q, QI As Double
-		Dim VEL, V_OLD, PIN, POUT, PIN_OLD, DP, VEL_PIPE As Single
+		Dim VEL, P_STEP, PIN, POUT, PIN_OLD, DP, VEL_PIPE As Single
 		Dim SONIC, V_WORK, L, FS, V_STRAT_PIPE As Single
 		Dim D_MAX, D, D_COMP, D_SLUG As Single
 		Dim UNIT_TEXT As String
@@ -16,7 +16,7 @@ Partial Friend Class CalcPipePurge
 		Dim i_TEMP As Short
 		Dim cnt As Short
 		Dim SONIC_LIMIT As Short
-		Dim PRES_INC_COMP As Single
+		Dim VEL_BELOW As Single
 		Dim VEL_COMP As Double
 		Dim PRES_DOWN As Single
 		Dim VI_PIPE, VF_PIPE As Single
@@ -149,7 +149,7 @@ Partial Friend Class CalcPipePurge
 		' Each pass recomputes the target at the last pressure found. Styles 1, 3, 6 and 7 repeat
 		' the pass while that pressure still moves by more than P_TOL.
 		Do 
-			V_OLD = 100
+			P_STEP = 100
 			PIN_PREV = PIN
 			Select Case STYLE
 				Case 1, 6, 7
@@ -188,17 +188,17 @@ Partial Friend Class CalcPipePurge
 				' Each inner pass restarts its scan from PIN_OLD, which the previous pass may have
 				' moved back by one step.
 				PIN = PIN_OLD
-				System.Diagnostics.Debug.WriteLine("c" & Str(cnt) & Str(PIN) & Str(V_OLD))
+				System.Diagnostics.Debug.WriteLine("c" & Str(cnt) & Str(PIN) & Str(P_STEP))
 				cnt = cnt + 1
 				
-				PRES_INC_COMP = 0
+				VEL_BELOW = 0
 				i_TEMP = 0
-				' The scan tries up to 101 inlet pressures spaced V_OLD apart, with the outlet
+				' The scan tries up to 101 inlet pressures spaced P_STEP apart, with the outlet
 				' fixed at POUT. On an overshoot it backs up one step and cuts the step by ten.
 				' For example, from 0 with a step of 100, overshooting at 300 restarts the scan at
 				' 200 with a step of 10.
 				For J = 0 To 100
-					PIN = PIN_OLD + (J * V_OLD)
+					PIN = PIN_OLD + (J * P_STEP)
 					If FNCT_PIPECALC.Calc_Pipe(EQ, "Q", D, L, E1, R1, QI, PIN, POUT, Z1, Z1, PB, TB, TF, SG1, MU1, CPCV1, PATM, PATM, ZF_LOC, 0, VEL_PIPE, PRES_DOWN, 0, 0, Nothing) <> 0 Then
 						STATUS = -1
 					End If
@@ -216,14 +216,14 @@ Partial Friend Class CalcPipePurge
 								Exit For
 							Else
 								If (VEL_COMP > V_PURGE) Then
-									PIN_OLD = PIN - V_OLD
-									V_OLD = V_OLD / 10
+									PIN_OLD = PIN - P_STEP
+									P_STEP = P_STEP / 10
 									i_TEMP = -1
 									Exit For
 								Else
-									' PRES_INC_COMP only records the last velocity that fell below
+									' VEL_BELOW only records the last velocity that fell below
 									' the target.
-									PRES_INC_COMP = VEL_COMP
+									VEL_BELOW = VEL_COMP
 								End If
 							End If
 					End Select

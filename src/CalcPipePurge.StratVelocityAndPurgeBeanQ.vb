@@ -177,7 +177,7 @@ Partial Friend Class CalcPipePurge
         Dim PIN As Single
         Dim VEL As Single
         Dim q As Double
-        Dim VMAX As Double
+        Dim Q_FLAME As Double
         Dim CNT As Short
         Dim P_STACK_IN As Single
         Dim P_STACK_OUT As Single
@@ -257,7 +257,7 @@ Partial Friend Class CalcPipePurge
         '-----------------------------------------------------------------------
         VEL_ALL = 0
         ' A flame speed is computed only when one of the gravities is neither 1 nor 0.967.
-        ' Otherwise VEL_ALL stays 0 and feeds VMAX as such.
+        ' Otherwise VEL_ALL stays 0 and feeds Q_FLAME as such.
         If SG1 <> 1 And SG1 <> 0.967! Then
             VEL_ALL = Calc_Flame_Speed(PRP)
         Else
@@ -272,9 +272,9 @@ Partial Friend Class CalcPipePurge
         ' outlet pressure, or through the pipe diameter when D2 is 0. The result is multiplied by
         ' STACKS to give a total flow.
         If D2 > 0 Then
-            VMAX = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D2, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC) * STACKS
+            Q_FLAME = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D2, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC) * STACKS
         Else
-            VMAX = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D1, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC) * STACKS
+            Q_FLAME = FNCT_CALC.Calc_Velocity_Q(VEL_ALL * VEL_FACT, D1, PB, P_STACK_OUT + PATM, TF, TB, ZF_LOC, ZB_LOC) * STACKS
         End If
         '------------------------------------------------------------------------
 
@@ -377,8 +377,8 @@ ITS:
         'Assume the flow rate for the stack from the maximum purge flow rate
         'of the complete system, and recalculate the fuel gas supply pipe pressure drop
         'so the a proper PSTACK can be back calculated.
-        Q_DESIGN = VMAX
-        ' The design flow is the larger of the flame-speed flow VMAX and the displaced flow summed
+        Q_DESIGN = Q_FLAME
+        ' The design flow is the larger of the flame-speed flow Q_FLAME and the displaced flow summed
         ' over all stacks.
         If DISPLACED_MAX * STACKS > Q_DESIGN Then Q_DESIGN = DISPLACED_MAX * STACKS
 
