@@ -27,7 +27,7 @@ Partial Friend Class CalcMonitor
         Dim ZB, OUT_PIPE_LENGTH, OUT_PIPE_ID, DN_REG_DIA, OUT_ROUGH As Single
 
         Dim VelLimit As Single
-        Dim VelMach As Single
+        Dim VelActual As Single
 
         Dim holdVel12 As Single
         Dim P6_REG, SET_P As Single
@@ -180,10 +180,10 @@ Adnew0:
                         GoTo Vel_Exit
                     End If
                     VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-                    VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
+                    VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
                     ' A supply-pipe velocity above the limit marks this flow as too large. Exit
                     ' For leaves k and Q_OUT at the failing point for the bracket update.
-                    If VelMach > VelLimit Then Exit For
+                    If VelActual > VelLimit Then Exit For
 jn0:
                     ' The regulator inlet must stay at least DP_DN above the controlled set
                     ' pressure, or this flow fails.
@@ -212,8 +212,8 @@ jn0:
                     TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
                     If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
 
                     ' The intermediate pipe is solved at this flow from P3 to give P4. Its return
@@ -223,8 +223,8 @@ jn0:
                         FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
                                                 ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P4 = P3
                     End If
@@ -247,8 +247,8 @@ jn1:
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
                     If DN_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
 
                     If n_down_allow <> 0 Then
@@ -258,8 +258,8 @@ jn1:
                         ' outlet.
                         FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6,
                                                 ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P5 = P6
                     End If
@@ -274,8 +274,8 @@ jn2:
                             Calc_Max_Vel = -5
                             GoTo Vel_Exit
                         End If
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P7 = P6
                     End If
@@ -339,8 +339,8 @@ Adnew1:
                         GoTo Vel_Exit
                     End If
                     VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-                    VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
-                    If VelMach > VelLimit Then Exit For
+                    VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
+                    If VelActual > VelLimit Then Exit For
 jn4:
                     If P2 < SET_P + DP_DN Then Exit For
                     ' In mode 1 the last Calc_Reg argument is fixed at 1 instead of taking
@@ -361,8 +361,8 @@ jn4:
                     TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
                     If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
 
                     If n_int_allow <> 0 Then
@@ -370,8 +370,8 @@ jn4:
                         FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
                                                 ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P4 = P3
                     End If
@@ -387,16 +387,16 @@ jn5:
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
                     If DN_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
 
                     If n_down_allow <> 0 Then
                         If OUTLET_PIPE_ID = 0.0! Or OUTLET_PIPE_LENGTH = 0.0! Then P5 = P6 : GoTo jn6
                         FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_OUT, P5, P6,
                                                 ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P5 = P6
                     End If
@@ -409,8 +409,8 @@ jn6:
                             Calc_Max_Vel = -5
                             GoTo Vel_Exit
                         End If
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P7 = P6
                     End If
@@ -426,15 +426,15 @@ jn7:
                         FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P1", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_OUT, P3, P4,
                                                 ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P3 = P4
                     End If
                     If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_OUT, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
                     If rt = 2 Then GoTo nxt1
 cont1:
@@ -497,8 +497,8 @@ Adnew2:
                         GoTo Vel_Exit
                     End If
                     VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF12, sg, 0, 0)
-                    VelMach = FNCT_CALC.Calc_Velocity(Q_UP, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
-                    If VelMach > VelLimit Then Exit For
+                    VelActual = FNCT_CALC.Calc_Velocity(Q_UP, SUPPLY_PIPE_ID, pb, P2 + PATM, TF12, tb, ZF, ZB, 0)
+                    If VelActual > VelLimit Then Exit For
 jn8:
                     ' UP_MIN_DP selects whether the upstream regulator's inlet margin is measured
                     ' against the upstream or the downstream set pressure.
@@ -519,8 +519,8 @@ jn8:
                     TF34 = TF12 + Calc_T_JT(P2, P3, PATM, PATM)
                     If UP_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_UP, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_UP, UP_REG_DIA, pb, P3 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
                     If rt = 2 Then GoTo nxt2
 cont2:
@@ -586,8 +586,8 @@ Adnew3:
                         FNCT_PIPECALC.Calc_Pipe(EQ_INTER, "P2", INTER_PIPE_ID, INTER_PIPE_LENGTH, INTER_EFF, INTER_PIPE_ROUGH, Q_DN, P3, P4,
                                                 ELEV, ELEV, pb, tb, TF34, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF34, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_DN, INTER_PIPE_ID, pb, P4 + PATM, TF34, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P4 = P3
                     End If
@@ -603,15 +603,15 @@ jn9:
                     TF56 = TF34 + Calc_T_JT(P4, P5, PATM, PATM)
                     If DN_REG_DIA <> 0.0! Then
                         VelLimit = FNCT_CALC.Calc_Velocity_Limit(cpcv, TF56, sg, 0, 0)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_DN, DN_REG_DIA, pb, P5 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     End If
                     If n_down_allow <> 0 Then
                         If OUTLET_PIPE_ID = 0.0! Or OUTLET_PIPE_LENGTH = 0.0! Then P5 = P6 : GoTo jn10
                         FNCT_PIPECALC.Calc_Pipe(EQ_OUTLET, "P1", OUTLET_PIPE_ID, OUTLET_PIPE_LENGTH, OUTLET_EFF, OUTLET_PIPE_ROUGH, Q_DN, P5, P6,
                                                 ELEV, ELEV, pb, tb, TF56, sg, mu, cpcv, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_DN, OUTLET_PIPE_ID, pb, P6 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P5 = P6
                     End If
@@ -624,8 +624,8 @@ jn10:
                             Calc_Max_Vel = -5
                             GoTo Vel_Exit
                         End If
-                        VelMach = FNCT_CALC.Calc_Velocity(Q_DN, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
-                        If VelMach > VelLimit Then Exit For
+                        VelActual = FNCT_CALC.Calc_Velocity(Q_DN, OUT_PIPE_ID, pb, P7 + PATM, TF56, tb, ZF, ZB, 0)
+                        If VelActual > VelLimit Then Exit For
                     Else
                         P7 = P6
                     End If
