@@ -114,10 +114,10 @@ Partial Friend Class CalcUltraSonic
 
         Dim D As Single, PR_V1 As Single, PB As Single, TB As Single, GP_SG As Single, GP_MU As Single
         Dim GP_CPCV As Single, GP_HV As Single, CK_PATM As Short, GP_Z_METHOD As Short
-        Dim E_STRING As String, LUS As Single, mus As Single, PR_P As Single, q As Double
-        Dim qus As Single, PIPE_CODE As String, T As Single, vel As Single, X As Single
+        Dim E_STRING As String, D_FACT As Single, P_FACT As Single, PR_P As Single, q As Double
+        Dim Q_FACT As Single, PIPE_CODE As String, T As Single, vel As Single, X As Single
         Dim ZB As Single, CK_METHOD As Short, zus As String, z As Single, P_UNIT As String
-        Dim MP_OK As Double, CK_EMF As Short, velus As Single, PRP_FILE As String = ""
+        Dim MP_OK As Double, CK_EMF As Short, VEL_FACT As Single, PRP_FILE As String = ""
         Dim t_unit As String
         ' Cleared before each run so a violation flag from an earlier run does not leak into the
         ' report.
@@ -128,30 +128,30 @@ Partial Friend Class CalcUltraSonic
 
         ' Factor that turns the diameter box unit into the internal length; reused at the end to
         ' turn a solved diameter back into display units.
-        LUS = FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0)
+        D_FACT = FNCT_CALCFACT.Calc_Fact("DUS", UNIT_LST_DUS.Text, 0)
         PIPE_CODE = DAT_LST_D.Text
         ' A recognised pipe code in DAT_LST_D gives the diameter D straight from the pipe table,
-        ' already in internal units, so LUS is not applied to it.
+        ' already in internal units, so D_FACT is not applied to it.
         If FNCT_PROP.Find_D(PIPE_CODE, 0, 0, D, 0, 0, 0) Then
             'Do Nothing
         Else
             ' Otherwise the text is taken as a number in the displayed unit; for example "10" with
-            ' an LUS of 2 gives D = 20.
-            D = FNCT_CVAL.CVal(DAT_LST_D.Text) * LUS
+            ' a D_FACT of 2 gives D = 20.
+            D = FNCT_CVAL.CVal(DAT_LST_D.Text) * D_FACT
         End If
         ' The unit text is kept because Pus_Is_Abs needs it below to decide whether atmospheric
         ' pressure must be added.
         P_UNIT = UNIT_LST_PUS.Text
         ' GET THE GAUGE PRESSURE
-        mus = FNCT_CALCFACT.Calc_Fact("PUS", P_UNIT, 0)
+        P_FACT = FNCT_CALCFACT.Calc_Fact("PUS", P_UNIT, 0)
         ' PR_P is still gauge (or absolute) in internal units at this point; PATM is added further
         ' down.
-        PR_P = FNCT_CVAL.CVal(DAT_P.Text) * mus
-        qus = FNCT_CALCFACT.Calc_Fact("QUS", UNIT_LST_QUS.Text, 0)
+        PR_P = FNCT_CVAL.CVal(DAT_P.Text) * P_FACT
+        Q_FACT = FNCT_CALCFACT.Calc_Fact("QUS", UNIT_LST_QUS.Text, 0)
         ' Flow rate is kept as a Double while the other inputs are Single.
-        q = FNCT_CVAL.CVal(DAT_Q.Text) * qus
-        velus = FNCT_CALCFACT.Calc_Fact("VELUS", UNIT_LST_VELUS.Text, 0)
-        vel = FNCT_CVAL.CVal(DAT_VEL.Text) * velus
+        q = FNCT_CVAL.CVal(DAT_Q.Text) * Q_FACT
+        VEL_FACT = FNCT_CALCFACT.Calc_Fact("VELUS", UNIT_LST_VELUS.Text, 0)
+        vel = FNCT_CVAL.CVal(DAT_VEL.Text) * VEL_FACT
         zus = UNIT_LST_ZUS.Text
         z = FNCT_CVAL.CVal(DAT_Z.Text)
         ' Elevation converted to internal length for the atmospheric-pressure calculation; z
@@ -186,8 +186,8 @@ Partial Friend Class CalcUltraSonic
             VB.MsgBox("Unacceptable Atmospheric Pressure Value.", VB.MsgBoxStyle.Critical, "LantaNia Error...")
             DAT_Z.Focus()
         Else
-            ' Turns gauge into absolute pressure; for example, 50 entered with mus = 1 and PATM =
-            ' 14 gives PR_P = 64. The pressure result is written back as (PR_P − PATM) / mus so
+            ' Turns gauge into absolute pressure; for example, 50 entered with P_FACT = 1 and PATM =
+            ' 14 gives PR_P = 64. The pressure result is written back as (PR_P − PATM) / P_FACT so
             ' the user sees gauge again.
             PR_P = PR_P + PATM
             t_unit = UNIT_LST_TUS.Text
@@ -322,7 +322,7 @@ Partial Friend Class CalcUltraSonic
                             ' passes; for example, 64.0 then 64.0004 with a tolerance of 0.001
                             ' ends the loop.
                             If Math.Abs(PR_P - MP_OK) < FNCT_GLOBAL.P_TOL Then
-                                DAT_P.Text = Format((PR_P - PATM) / mus, FNCT_DEC.DEC(10).FORMAT_STR)
+                                DAT_P.Text = Format((PR_P - PATM) / P_FACT, FNCT_DEC.DEC(10).FORMAT_STR)
                                 Exit Do
                             Else
                                 ' The cap stops after 11 meter calls (CK_EMF runs 0 to 10) with a
@@ -336,15 +336,15 @@ Partial Friend Class CalcUltraSonic
                                 End If
                             End If
                         Case CALC_IDX_Q
-                            DAT_Q.Text = Format(q / qus, FNCT_DEC.DEC(6).FORMAT_STR)
+                            DAT_Q.Text = Format(q / Q_FACT, FNCT_DEC.DEC(6).FORMAT_STR)
                             Exit Do
                         Case CALC_IDX_VEL
-                            DAT_VEL.Text = Format(vel / velus, FNCT_DEC.DEC(14).FORMAT_STR)
+                            DAT_VEL.Text = Format(vel / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR)
                             Exit Do
                         Case CALC_IDX_ID
                             ' A solved diameter is written as a number, which replaces any pipe
                             ' code that was in the box.
-                            DAT_LST_D.Text = Format(D / LUS, FNCT_DEC.DEC(1).FORMAT_STR)
+                            DAT_LST_D.Text = Format(D / D_FACT, FNCT_DEC.DEC(1).FORMAT_STR)
                             Exit Do
                         Case Else
                             Exit Do
