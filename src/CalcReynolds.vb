@@ -131,7 +131,7 @@ Friend Class CalcReynolds
 		Dim PUS_FACT As Single
 		Dim P1 As Single
 		Dim ZUS As String
-		Dim ZUS_FACT As Single
+		Dim CONV_ELEVATION As Single
 		Dim Z1 As Single
 		Dim TUS As String
 		Dim T1 As Single
@@ -182,9 +182,9 @@ Friend Class CalcReynolds
 		
 		ZUS = UNIT_LST_ZUS.Text
 		Z1 = FNCT_CVAL.CVal(DAT_Z.Text)
-		' Despite its name, ZUS_FACT holds the converted elevation rather than a factor. For
-		' example, an entry of 100 with a factor of 0.5 gives 50.
-		ZUS_FACT = Z1 * FNCT_CALCFACT.Calc_Fact("LUS", ZUS, 0)
+		' CONV_ELEVATION is the elevation in the common length unit. For example, an entry of 100
+		' with a factor of 0.5 gives 50.
+		CONV_ELEVATION = Z1 * FNCT_CALCFACT.Calc_Fact("LUS", ZUS, 0)
 		
 		TUS = UNIT_LST_TUS.Text
 		' Temperature goes through Calc_T to the unit "R" instead of being multiplied by a factor
@@ -205,14 +205,14 @@ Friend Class CalcReynolds
 		' No atmospheric pressure is added when the pressure unit is absolute. Method 11 treats
 		' DAT_Z as an atmospheric pressure typed in the UNIT_LST_ZUS unit, which Set_Patm relabels
 		' for this case. Other methods derive the pressure from the converted elevation in
-		' ZUS_FACT.
+		' CONV_ELEVATION.
 		If FNCT_CALCFACT.Pus_Is_Abs(PUS) <> 0 Then
 			PATM = 0
 		Else
 			If PATM_METHOD = 11 Then
 				PATM = Z1 * FNCT_CALCFACT.Calc_Fact("PUS", ZUS, 0)
 			Else
-				PATM = FNCT_PATM.Calc_Patm(ZUS_FACT, ZUS_FACT, PATM_METHOD)
+				PATM = FNCT_PATM.Calc_Patm(CONV_ELEVATION, CONV_ELEVATION, PATM_METHOD)
 			End If
 		End If
 		If PATM < 0 Then
