@@ -1015,11 +1015,11 @@ EH:
     Dim FNO As Short
     Dim REC As String
     Dim VER As Single
-    Dim PDIA As String
+    Dim SAVED_THICK As String
 
     REC = ""
     VER = 0
-    PDIA = ""
+    SAVED_THICK = ""
     On Error Resume Next
 
     ' Cleared so Enter does not recalculate the loaded data until Calculate is pressed.
@@ -1038,9 +1038,9 @@ EH:
     Input(FNO, VER)
     Call Set_List_Itemdata(LST_METHOD, CShort(VER))
 
-    ' PDIA holds the saved wall thickness.
+    ' The saved wall thickness; it goes to DAT_THICK below only for a free-text pipe code.
     Input(FNO, VER)
-    PDIA = VB.Format(VER, "0.##########")
+    SAVED_THICK = VB.Format(VER, "0.##########")
 
     Input(FNO, VER)
     DAT_LENGTH.Text = VB.Format(VER, "0.##########")
@@ -1063,7 +1063,7 @@ EH:
     MYNUMBER = Set_List(DAT_LST_OD, REC)
     If Not MYNUMBER Then
       DAT_LST_OD.Text = REC
-      DAT_THICK.Text = PDIA
+      DAT_THICK.Text = SAVED_THICK
     End If
 
     Input(FNO, REC)
