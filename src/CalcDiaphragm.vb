@@ -108,7 +108,7 @@ Friend Class CalcDiaphragm
         Dim CP_UNITS As String
         Dim DP_UNITS As String
         Dim Q_UNITS As String
-        Dim CQF_UNITS As String
+        Dim Z_UNITS As String
         Dim CT_UNITS As String
         Dim PRP_FILE As String = ""
 
@@ -168,9 +168,9 @@ Friend Class CalcDiaphragm
 
         ' DAT_Z holds an elevation, or an atmospheric pressure under atmospheric method 11.
         ' CONV_ELEVATION is that entry converted as a length.
-        CQF_UNITS = UNIT_LST_ZUS.Text
+        Z_UNITS = UNIT_LST_ZUS.Text
         ELEVATION = CVal(DAT_Z.Text)
-        CONV_ELEVATION = ELEVATION * Calc_Fact("LUS", CQF_UNITS, 0)
+        CONV_ELEVATION = ELEVATION * Calc_Fact("LUS", Z_UNITS, 0)
 
         ' Get_GP_Calc_Values unpacks GP into base pressure, base temperature, total specific
         ' gravity, the atmospheric pressure and Z methods, and related values. A negative return
@@ -190,7 +190,7 @@ Friend Class CalcDiaphragm
             PATM = 0
         Else
             If PA_METHOD = 11 Then
-                PATM = ELEVATION * Calc_Fact("PUS", CQF_UNITS, 0)
+                PATM = ELEVATION * Calc_Fact("PUS", Z_UNITS, 0)
             Else
                 PATM = Calc_Patm(CONV_ELEVATION, CONV_ELEVATION, PA_METHOD)
             End If
