@@ -85,7 +85,7 @@ Friend Class CalcPFactor
 	''' </summary>
 	Private Sub Calculate(ByRef VERBOSE As Short)
 		
-		Dim T, C_UNIT, Z_UNIT As String
+		Dim T, C_UNIT, P1_UNIT As String
 		
 		Dim CALC_VAR As String
 		Dim PFF, VFF, ELEV_CONV, PBF, VBF As Single
@@ -102,10 +102,10 @@ Friend Class CalcPFactor
 		IGNORED = 0
 		
 		'Convert All Values To Standard Units
-		Z_UNIT = UNIT_LST_PUS1.Text
+		P1_UNIT = UNIT_LST_PUS1.Text
 		' Each factor is kept separately (PFC, VFC, VBC) so a solved volume can be divided back
 		' into the unit the user selected.
-		PFC = FNCT_CALCFACT.Calc_Fact("PUS", Z_UNIT, 0)
+		PFC = FNCT_CALCFACT.Calc_Fact("PUS", P1_UNIT, 0)
 		PFF = FNCT_CVAL.CVal(DAT_P1.Text) * PFC
 		T = UNIT_LST_VUS1.Text
 		VFC = FNCT_CALCFACT.Calc_Fact("VOLUS", T, 0)
@@ -138,7 +138,7 @@ Friend Class CalcPFactor
 		' An absolute meter-pressure unit needs no atmospheric correction. With method 11 the
 		' elevation box holds an atmospheric pressure typed in its own pressure unit, which
 		' Set_Patm loads. Other methods derive it from the converted elevation.
-		If FNCT_CALCFACT.Pus_Is_Abs(Z_UNIT) Then
+		If FNCT_CALCFACT.Pus_Is_Abs(P1_UNIT) Then
 			PATM = 0
 		Else
 			If PA_METHOD = 11 Then
