@@ -943,9 +943,9 @@ Module FNCT_METER
                     ' The table bore ID is converted from the entry's size units before it is
                     ' passed to the velocity solver.
                     DIA = .ID * Calc_Fact("DUS", .SIZEUS, 0)
-                    ' VEL_MAX fills the velocity slot by reference, so when VAR is "VEL" the
-                    ' solved velocity is written back into the caller's VEL_MAX.
-                    status = Bean_Ultrasonic(VAR, DIA, PF, Q, VEL_MAX, Z, TF, PB, TB, ZB, ZF, FACTOR)
+                    ' VEL, the table velocity capped at the caller's VEL_MAX, fills the velocity
+                    ' slot, so when VAR is "VEL" the solved velocity stays in the local VEL.
+                    status = Bean_Ultrasonic(VAR, DIA, PF, Q, VEL, Z, TF, PB, TB, ZB, ZF, FACTOR)
                 End With
         End Select
         Return status

@@ -346,7 +346,9 @@ Public Class MeterTests
     ''' <summary>
     ''' 5000 cfh at 5 psig, 10-90 % of capacity: of the rotary meters only 5M175 (capacity 5000 * 19.73 / 14.73,
     ''' 90 % = 6027.495) and 11M175 fit; List All shows all ten table meters, the AC-250 diaphragm at 1 in H2O
-    ''' with 90 % of 250 * sqrt(1 / 0.5) * sqrt(19.73 / 14.73) = 368.264 cfh.
+    ''' with 90 % of 250 * sqrt(1 / 0.5) * sqrt(19.73 / 14.73) = 368.264 cfh. With a maximum velocity of 150 ft/s
+    ''' the USM 4in (3.826 in bore) keeps its table's 100 ft/s: 90 % of 100 * 3.826² * 19.73 / (0.05092958 *
+    ''' 14.73) = 34648.679 cfh.
     ''' </summary>
     <Fact>
     Public Sub MatchMakerListsTheTableMetersThatFit()
@@ -367,11 +369,15 @@ Public Class MeterTests
         Dim match = rows(f.CMD_MATCH)
         Assert.Equal({"5M175", "11M175"}, match.Keys)
         Assert.Equal(6027.49, match("5M175"), 2)
-        Ui.Run(Sub() Ui.Pick(f.LST_TYPE, "Any/All"))
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_TYPE, "Any/All")
+                   f.DAT_MAXVEL.Text = "150"
+               End Sub)
         Dim all = rows(f.CMD_ALL)
         Assert.Equal(10, all.Count)
         Assert.Equal(6027.49, all("5M175"), 2)
         Assert.Equal(368.264, all("AC-250"), 2)
+        Assert.Equal(34648.679, all("USM 4in"), 0)
     End Sub
 
     ''' <summary>Sonic nozzle 0.5 in at 100 psig + 14.73, 60 F, G 0.6: 0.6^-0.5 * (0.5 / 0.00893)² * 114.73 / 14.73 = 31523.594 cfh.</summary>
