@@ -1725,10 +1725,10 @@ Calc_Reg_Exit:
                 If (QCSH = 0) Then
                     P1 = P2
                 Else
-                    ' The subcritical estimate is P1 = P2 + Q²/(K²·KF·P2). The choked 2Q/(K·KF)
+                    ' The subcritical estimate is P1 = P2 + Q²/(K²·KF²·P2). The choked 2Q/(K·KF)
                     ' replaces it once the ratio reaches 1.894, and the result is then widened to
                     ' MIN_DP.
-                    P1 = ((P2 * P2) + ((QCSH ^ 2) / ((K ^ 2) * KF))) / P2
+                    P1 = ((P2 * P2) + ((QCSH ^ 2) / ((K ^ 2) * (KF ^ 2)))) / P2
                     If (P1 / P2 >= 1.894) Then
                         'Choked...
                         P1 = (QCSH * 2) / (K * KF)
@@ -4108,7 +4108,7 @@ Calc_Eq_Universal_64_Exit:
                 If (QCSH = 0) Then
                     P1 = P2
                 Else
-                    P1 = ((P2 * P2) + ((QCSH ^ 2) / ((K ^ 2) * KF))) / P2
+                    P1 = ((P2 * P2) + ((QCSH ^ 2) / ((K ^ 2) * (KF ^ 2)))) / P2
                     If (P1 / P2 >= 1.894) Then
                         'Choked...
                         P1 = (QCSH * 2) / (K * KF)

@@ -101,6 +101,49 @@ Public Class ValveTests
     End Sub
 
     ''' <summary>
+    ''' The 627 1in 1/4 regulator with its equation set to Rockwell, then Itron (as the regulator table's
+    ''' editor would), and gravity 0.9 under Base Conditions: 50 psig in, 35 psig out gives Q = Cg *
+    ''' sqrt(0.6 / 0.9) * sqrt(P2 (P1 - P2)) * 519.67 / 520 * 14.65 (Itron 14.7) / 14.73, and that Q solved
+    ''' for the inlet gives 50 psig back.
+    ''' </summary>
+    <Fact>
+    Public Sub RegulatorRockwellInletSolveGivesBackTheInletOfItsFlow()
+        Dim i = Ui.Get(Function() Array.FindIndex(FNCT_PROP.REG, Function(r) FNCT_APP.MakeStr(r.TYPE) = "627 1in 1/4 35-100"))
+        Try
+            Dim f = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
+            Ui.Responder = Answer(Of SetBaseCond)(Sub(b)
+                                                      b.DAT_SG.Text = "0.9"
+                                                      Ui.Click(b.CMD_APPLY)
+                                                  End Sub)
+            Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+            Ui.Responder = Nothing
+            For Each eq In {New With {.Code = FNCT_REG.REG_EQ_RW, .PAir = 14.65}, New With {.Code = FNCT_REG.REG_EQ_ITRON, .PAir = 14.7}}
+                Dim shown = Ui.Get(Function()
+                                       FNCT_PROP.REG(i).EQ_C = eq.Code
+                                       Ui.Click(f.OPT_NORMAL)
+                                       Ui.Pick(f.DAT_LST_ST, "627 1in 1/4 35-100")
+                                       Ui.Click(f.CALC_LBL_Q) : Ui.Click(f.CALC_LBL_PSET)
+                                       Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS1, "Psi") : Ui.Pick(f.UNIT_LST_PUS2, "Psi")
+                                       Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
+                                       f.DAT_PIN.Text = "50" : f.DAT_POUT.Text = "35" : f.DAT_TIN.Text = "60" : f.DAT_Z.Text = "14.73"
+                                       Ui.Click(f.CMD_CALC)
+                                       Return {f.DAT_CGCALC.Text, f.DAT_Q.Text}
+                                   End Function)
+                Dim q = Num(shown(0)) * Math.Sqrt(0.6 / 0.9) * Math.Sqrt(49.73 * 15) * TR / 520 * eq.PAir / 14.73
+                Assert.InRange(Num(shown(1)), q * 0.999, q * 1.001)
+                Assert.Equal(50, Num(Ui.Get(Function()
+                                                Ui.Click(f.CALC_LBL_PIN)
+                                                Ui.Click(f.CMD_CALC)
+                                                Return f.DAT_PIN.Text
+                                            End Function)), 1)
+            Next
+        Finally
+            Ui.Responder = Nothing
+            Ui.Run(Sub() FNCT_PROP.Read_Reg_Prop())
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The Select button offers the shipped fittings; the 2 in steel elbow (2.067 in, 5.17 ft) passes,
     ''' by Weymouth from 10 to 9.9 psig, Q = 1312.5 * Tb/Pb / sqrt(T G) * D^2.667 * sqrt((P1² - P2²) / L)
     ''' cfh, and 2 in schedule 40 pipe (the same bore) gives the same equivalent length.
