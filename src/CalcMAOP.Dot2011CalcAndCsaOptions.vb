@@ -447,10 +447,10 @@ Partial Class CalcMAOP
         End If
 
         ' With a test pressure, the base is TP / X_FACT; for example, TP 150 with factor 1.5 gives
-        ' 100.
+        ' 100. Steel below 100 MOP keeps the TP capped at 100 set above.
         If TP_OK Then
             If X_FACT <> 0 Then
-                MAOP_TEST = TP / X_FACT
+                If MTRL_IDX <> 2 Or MOP >= 100 Then MAOP_TEST = TP / X_FACT
             Else
                 Return -5
             End If

@@ -170,6 +170,20 @@ Public Class PipeDesignTests
     End Sub
 
     ''' <summary>
+    ''' US DOT 192.619 (2011), which the method list no longer offers: steel main in class 1 to run
+    ''' below 100 psi, tested at 150 psi with a 200 psi design pressure, takes the test pressure
+    ''' unreduced but no more than 100 psi.
+    ''' </summary>
+    <Fact>
+    Public Sub MaopOfLowPressureSteelIsTheTestPressureUpTo100()
+        Dim f = Ui.Open(Of CalcMAOP)(Function(m) m.mnu_pipe_maop)
+        Dim args As Object() = {0S, 0S, 2S, 1S, 150.0F, 200.0F, 0.0F, 4.5F, 60.0F, 0.0F, 0.0F,
+                                CInt(#1/2/2000#.ToOADate), CInt(#1/1/2000#.ToOADate), 1S, 0S, 1S, 0S, 0S, 0S, 1S, 0.0F, 0S}
+        Dim maop = Ui.Get(Function() CSng(GetType(CalcMAOP).GetMethod("Calc_MAOP_DOT_2011", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, args)))
+        Assert.Equal(100.0F, maop)
+    End Sub
+
+    ''' <summary>
     ''' A 40 ft span of 12.75 x 0.375 in steel (490 lbf/cf) pinned at both ends under its own weight:
     ''' w = 490 * pi (12.75^2 - 12^2) / 4 / 144 = 49.609 lbf/ft, M = w L^2 / 8 = 9921.8 ft-lbf,
     ''' S = M / Z with Z = pi (12.75^4 - 12^4) / (32 * 12.75) = 43.817 in^3, so 2717 psi; each
