@@ -566,10 +566,8 @@ CK_LIMITS:
         VEL_LIMIT = FNCT_CALC.Calc_Velocity_Limit(CPCV, T, SG, 0, 0)
 
         DAT_VEL.ForeColor = FNCT_COLOR.Set_VB_Color(FNCT_CALC.Set_Calc_Color(VEL, VEL_LIMIT, 0))
-        ' VEL goes back to display units before formatting.
-        VEL = VEL / VEL_FACT
-
-        DAT_VEL.Text = Format(VEL, FNCT_DEC.DEC(14).FORMAT_STR)
+        ' VEL is shown in display units but kept in internal units for the flow mode below.
+        DAT_VEL.Text = Format(VEL / VEL_FACT, FNCT_DEC.DEC(14).FORMAT_STR)
 
 DONE_IT:
 

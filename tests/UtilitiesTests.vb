@@ -275,6 +275,14 @@ Public Class UtilitiesTests
         ' 50 ft/s carries 10000 · 50/27.126 cfh
         Assert.Equal("27.126 1395.758 Feet/sec Sub-Sonic Flow / Non-Choked / Sub-Critical", shown.Split("|"c)(0).Trim())
         Assert.Equal(18432.5, Num(shown.Split("|"c)(1).Trim()), 0)
+        ' 1000000 cfh would run 2712.6 ft/s, so the velocity is held at sonic, here shown in metres/sec
+        Dim choked = Ui.Get(Function()
+                                Ui.Click(f.CALC_LBL_VEL)
+                                f.DAT_Q.Text = "1000000" : Ui.Pick(f.UNIT_LST_VELUS, "Metres/sec")
+                                Ui.Click(f.CMD_CALC)
+                                Return f.DAT_VEL.Text & " " & f.DAT_FLOW.Text
+                            End Function)
+        Assert.Equal("425.427 Sonic / Choked / Critical", choked)
     End Sub
 
     <Fact>
