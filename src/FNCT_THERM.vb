@@ -7,9 +7,9 @@ Module FNCT_THERM
     Public Const idx_therm_calc_item_cv As Short = 3
     Public Const idx_therm_calc_item_cp As Short = 4
     Public Const idx_therm_calc_item_jt As Short = 5
-    Public Const aga10_2003_therm_calc_method As Short = 0
-    Public Const aga8_2017_therm_calc_method As Short = 1
-    Public Const gerg_2008_therm_calc_method As Short = 2
+    Public Const aga10_2003_therm_calc_method As Short = 1
+    Public Const aga8_2017_therm_calc_method As Short = 2
+    Public Const gerg_2008_therm_calc_method As Short = 3
 
     ''' <summary>
     ''' Dispatches on METHOD: 1 goes to Calc_AGA10_Therm, 2 to Calc_AGA8_17_Therm and 3 to

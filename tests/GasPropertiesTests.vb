@@ -171,6 +171,32 @@ Public Class GasPropertiesTests
     End Sub
 
     ''' <summary>
+    ''' Calc_Therm, which no window reaches with FNCT_THERM's method constants (the heater passes 1 for
+    ''' AGA10), runs the method each constant names: for the gas90 mixture at 500 psia, 60 F (519.67 R),
+    ''' Z 0.92, the AGA10 one gives Calc_AGA10_Therm's Cp and the GERG-2008 one Calc_GERG_08_Therm's.
+    ''' </summary>
+    <Fact>
+    Public Sub ThermodynamicMethodConstantsSelectTheirMethod()
+        ' A fresh composition for each call: the GERG-2008 routine clears the array it is given.
+        Dim gas = Function()
+                      Dim pp(23) As Single
+                      pp(11) = 0.9 : pp(5) = 0.05 : pp(16) = 0.02 : pp(12) = 0.02 : pp(4) = 0.01
+                      Return pp
+                  End Function
+        Dim hr, sr, cv, cp, jt, cpAga10, cpGerg As Single
+        Ui.Run(Sub()
+                   FNCT_AGA10_03.Calc_AGA10_Therm(4, 500, 519.67, 0.92, 1, 0, 14.73, gas(), hr, sr, cv, cpAga10, jt, "", "", 1)
+                   FNCT_GERG_08.Calc_GERG_08_Therm(4, 500, 519.67, 0.92, 1, 0, 14.73, gas(), hr, sr, cv, cpGerg, jt, "", "")
+               End Sub)
+        For Each m In {(FNCT_THERM.aga10_2003_therm_calc_method, cpAga10), (FNCT_THERM.gerg_2008_therm_calc_method, cpGerg)}
+            cp = 0
+            Ui.Run(Sub() FNCT_THERM.Calc_Therm(m.Item1, FNCT_THERM.idx_therm_calc_item_cp, 500, 519.67, 0.92, 1, 0, 14.73, gas(), 14.73, 519.67, hr, sr, cv, cp, jt, "", "", ""))
+            Assert.True(m.Item2 > 0)
+            Assert.Equal(m.Item2, cp)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' AGA8-2017 and GERG-2008 call the licensed library's CalcTherm directly (no licence check in
     ''' front). The stand-in's CalcTherm refuses with -99 ("Module Not Enabled Or Licensed."), but Mono 6.8
     ''' cannot marshal the Declare's ByRef String (AnsiBStr) and throws before any result is shown.
