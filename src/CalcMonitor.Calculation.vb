@@ -176,6 +176,9 @@ Partial Friend Class CalcMonitor
             Exit Sub
         End If
 
+        PSET_UP = FNCT_CVAL.CVal(DAT_PSET_UP.Text) * FNCT_CALCFACT.Calc_Fact("PUS", UNIT_LST_PUS2.Text, 0)
+        PSET_DN = FNCT_CVAL.CVal(DAT_PSET_DN.Text) * FNCT_CALCFACT.Calc_Fact("PUS", UNIT_LST_PUS3.Text, 0)
+
         'Prime Pressure Calc
         Select Case OPER_MODE
             ' Comparisons use "<", so an inlet pressure exactly equal to the set pressure passes.

@@ -140,8 +140,9 @@ Public Class StationTests
     End Sub
 
     ''' <summary>
-    ''' The window's own checks: an inlet pressure of 0 is refused before any solving, and with an
-    ''' upstream monitor the upstream set pressure may not be below the downstream one.
+    ''' The window's own checks: an inlet pressure of 0, or one below the downstream (control)
+    ''' regulator's set pressure, is refused before any solving, and with an upstream monitor the
+    ''' upstream set pressure may not be below the downstream one.
     ''' </summary>
     <Fact>
     Public Sub MonitorStationRefusesANilInletAndCrossedSetPressures()
@@ -153,6 +154,13 @@ Public Class StationTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal("Unacceptable Inlet Pressure Value.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_POUT_DN.Text))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_PIN_S.Text = "30"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal("Inlet Pressure Must Be Greater Than The Downstream Regulator Set Pressure.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_POUT_DN.Text))
         count = Ui.Messages.Count
         Ui.Run(Sub()
