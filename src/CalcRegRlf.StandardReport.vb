@@ -144,6 +144,7 @@ Partial Friend Class CalcRegRlf
 
         PRINT_Y += PRINT_LSPACE
 
+        CONTROLLING = (POS <> 1)
         If CONTROLLING Then
             MSG = "Normal Controlling"
         Else

@@ -483,6 +483,7 @@ Public Class StationTests
     ''' J2: each station window, given a station identification, prints its standard report through
     ''' Print Settings and the print options (left at Standard) with its schematic: the piping labels
     ''' land in it, and its regulator and relief valve symbols are the form's blank placeholder images.
+    ''' Regulator &amp; Relief Valve System in its Normal mode prints its regulator as controlling normally.
     ''' </summary>
     <Fact>
     Public Sub StationWindowsPrintTheirSchematicAndStation()
@@ -490,6 +491,7 @@ Public Class StationTests
                                  Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE),
                                  Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE),
                                  Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)}
+        Ui.Run(Sub() Ui.Pick(DirectCast(windows(1), CalcRegRlf).LST_MODE, "Normal - Regulator Controlling Normally, Relief Valve Closed"))
         For Each f In windows
             Dim id = "PRINTED-" & f.GetType().Name.ToUpper()
             Ui.Run(Sub() Named(f, "DAT_STA_ID").Text = id)
@@ -502,6 +504,7 @@ Public Class StationTests
             Assert.Contains("- Standard Report", text)
             Assert.Matches("Schematic\.\.\.[\s\S]*(Piping|Supply 1)\.\.\.[\s\S]*General Data\.\.\.", text)
             Assert.Contains(id, text)
+            If TypeOf f Is CalcRegRlf Then Assert.Matches("Operating Status:\s+Normal Controlling", text)
         Next
     End Sub
 
