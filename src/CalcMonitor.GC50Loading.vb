@@ -25,10 +25,9 @@ Partial Friend Class CalcMonitor
 		Dim ISTR_NUM As Short
 		Dim CZUS As String = ""
 
-		' From here on a failed read skips only its own statement. A failed numeric Input leaves
-		' TEMP_SING holding the previous value, and the next line then formats that earlier value
-		' into the control.
-		On Error Resume Next
+		' From here on a failed open or read jumps to Load_Error, which closes the file and reports
+		' the error; the controls filled before the failed read keep their new values.
+		On Error GoTo Load_Error
 		
 		'** INITIALIZATIONS
 		CALC_OK = 0
@@ -400,7 +399,7 @@ Partial Friend Class CalcMonitor
 		LOCAL_NOTES = CalcNotes.Notes_IO(FILE_IO)
 		
 		FileClose(FILE_IO)
-		' Errors are no longer skipped after this, so a failure in the Z unit selection or in
+		' Errors are no longer handled after this, so a failure in the Z unit selection or in
 		' Clear_Form is raised to the caller.
 		On Error GoTo 0
 		
@@ -409,6 +408,11 @@ Partial Friend Class CalcMonitor
 		' Clear_Form runs only after every control has been filled; Clear_All and a unit change
 		' call it as well.
 		Clear_Form()
+		Exit Sub
+		
+Load_Error:
+		FileClose(FILE_IO)
+		MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 	End Sub
 	
 	Private Sub TB_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TAB.SelectedIndexChanged

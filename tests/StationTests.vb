@@ -203,6 +203,23 @@ Public Class StationTests
         Assert.Equal(p3, Num(g.DAT_POUT_UP), 3)
     End Sub
 
+    ''' <summary>An older-format Regulator &amp; Monitor file cut short after its first lines is reported as unreadable when opened.</summary>
+    <Fact>
+    Public Sub MonitorStationReportsACutShortOlderFile()
+        Dim file = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH) & "valvesb_short.mon"
+        IO.File.WriteAllText(file.Replace("\", "/"), "GC55_MON" & vbCrLf & "LantaNia" & vbCrLf & "0" & vbCrLf)
+        Try
+            Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
+            Dim count = Ui.Messages.Count
+            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
+            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
+            Ui.Responder = Nothing
+            Assert.Contains("| Error Reading Calculation File ", MessagesSince(count))
+        Finally
+            IO.File.Delete(file.Replace("\", "/"))
+        End Try
+    End Sub
+
     Private Shared Sub TypeReliefStation(f As CalcRegRlf, mode As String)
         f.COMP_SUPPLY.Items.Clear() : f.COMP_INT.Items.Clear() : f.COMP_STACK.Items.Clear() : f.COMP_OUT.Items.Clear()
         Ui.Pick(f.LST_MODE, mode)
