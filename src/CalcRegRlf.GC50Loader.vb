@@ -91,8 +91,8 @@ SKIP_GRAY:
 	''' Reads an older data file field by field in a fixed order straight into the controls, so any
 	''' change to the order below shifts every later value. VERNO adds or changes sections: 4 reads
 	''' the previous-data text, above 2 reads pipe equation codes as numbers, and above 1 reads the
-	''' grid block. Because errors are skipped, a short or bad file leaves the remaining controls
-	''' unchanged.
+	''' grid block. A short or bad file stops the load at the failed read, which is reported, and
+	''' leaves the remaining controls unchanged.
 	''' </summary>
 	Public Sub Get_GC50(ByRef DATAFILE As String, ByRef VERNO As Short)
 		
@@ -103,9 +103,9 @@ SKIP_GRAY:
 		UNITSTR_RP = ""
 		DUMMY1 = ""
 		
-		' From here until FileClose, a failed Input or LineInput skips that statement and the read
-		' carries on with the next one.
-		On Error Resume Next
+		' From here until FileClose, a failed open, Input or LineInput jumps to Load_Error, which
+		' closes the file and reports the error.
+		On Error GoTo Load_Error
 		CALC_OK = 0
 		
 		RN = FreeFile
@@ -394,6 +394,11 @@ SKIP_GRAY:
 		' among its entries.
 		Call Set_List(UNIT_LST_ZUS, UNITSTR_ZP)
 		Call Clear_Form()
+		Exit Sub
+		
+Load_Error:
+		FileClose(RN)
+		MsgBox("Error Reading Calculation File " & DATAFILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 	End Sub
 	
 	''' <summary>

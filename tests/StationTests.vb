@@ -233,6 +233,23 @@ Public Class StationTests
         Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QMAX_OUT.Text = "5000" : f.DAT_QMIN_OUT.Text = "0"
     End Sub
 
+    ''' <summary>An older-format Regulator &amp; Relief Valve file cut short after its first lines is reported as unreadable when opened.</summary>
+    <Fact>
+    Public Sub ReliefStationReportsACutShortOlderFile()
+        Dim file = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH) & "valvesb_short.rrs"
+        IO.File.WriteAllText(file.Replace("\", "/"), "GC54_RRS" & vbCrLf & "LantaNia" & vbCrLf & "0" & vbCrLf)
+        Try
+            Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
+            Dim count = Ui.Messages.Count
+            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
+            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
+            Ui.Responder = Nothing
+            Assert.Contains("| Error Reading Calculation File ", MessagesSince(count))
+        Finally
+            IO.File.Delete(file.Replace("\", "/"))
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Regulator 40 psig fed at 80 to 100 psig through 50 ft of 2 in steel, relief valve set at 50 psig,
     ''' 5000 cfh. Normal: at the minimum supply the regulator needs the Fisher Cg from its shown inlet
