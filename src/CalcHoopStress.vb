@@ -695,7 +695,7 @@ L1:
             .P1 = DAT_P.Text
             .PUS = UNIT_LST_PUS.Text
             .HOOP = DAT_HOOP.Text
-            .PUS = UNIT_LST_SUS.Text
+            .HUS = UNIT_LST_SUS.Text
             .SMYS = DAT_SMYS.Text
             .SUS = UNIT_LST_SMYSUS.Text
             .PSMYS = DAT_PSMYS.Text
@@ -789,7 +789,7 @@ L1:
                             End If
                             If .HOOP <> "" Then
                                 DAT_HOOP.Text = .HOOP
-                                FNCT_LIST.Set_List(UNIT_LST_SUS, .PUS)
+                                FNCT_LIST.Set_List(UNIT_LST_SUS, .HUS)
                                 Me.UNIT_LST_SUS_SelectedIndexChanged(Me.UNIT_LST_SUS, New System.EventArgs())
                             End If
                             If .SMYS <> "" Then

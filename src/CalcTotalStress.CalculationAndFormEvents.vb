@@ -168,7 +168,7 @@ BAD_CALC:
 		Clear_Share(APPFORM(FORMNO).STYLE)
 		With SHARED_PIPE_DATA
 			.HOOP = DAT_HOOP.Text
-			.PUS = UNIT_LST_SUS.Text
+			.HUS = UNIT_LST_SUS.Text
 			.T1 = DAT_TOP.Text
 			.TUS = UNIT_LST_TUS.Text
 			.SMYS = DAT_SMYS.Text
@@ -234,7 +234,7 @@ BAD_CALC:
 						Case Else
 							If .HOOP <> "" Then
 								DAT_HOOP.Text = .HOOP
-								Set_List(UNIT_LST_SUS, .PUS)
+								Set_List(UNIT_LST_SUS, .HUS)
 								' Runs the stress unit list's change handler directly, as if the
 								' user had picked the unit.
 								UNIT_LST_SUS_SelectedIndexChanged(eventSender, New System.EventArgs())

@@ -40,6 +40,7 @@ Module FNCT_SHARED
         Dim P1 As String
         Dim P2 As String
         Dim HOOP As String
+        Dim HUS As String
         Dim PUS As String
         Dim Q As String
         Dim QUS As String

@@ -57,6 +57,41 @@ Public Class PipeDesignTests
     End Sub
 
     ''' <summary>
+    ''' With data sharing on, Hoop Stress (1000 psi, hoop stress in kPa) hands the next windows each
+    ''' value with its own unit: Steel Design gets 1000 Psi, Total Pipe Stress the hoop stress in kPa.
+    ''' </summary>
+    <Fact>
+    Public Sub HoopStressSharesItsPressureAndHoopStressEachInItsOwnUnit()
+        Dim kept = Ui.Get(Function() PREF(PREF_IDX_SHARE_DATA))
+        Try
+            Ui.Run(Sub() PREF(PREF_IDX_SHARE_DATA) = 1)
+            Dim f = Ui.Open(Of CalcHoopStress)(Function(m) m.mnu_pipe_hoop)
+            Ui.Run(Sub()
+                       Ui.Pick(f.LST_METHOD, "Based On Outside Diameter Value (Traditional Industry)")
+                       Ui.Pick(f.UNIT_LST_DUS, "Inches")
+                       Ui.Pick(f.UNIT_LST_PUS, "Psi") : Ui.Pick(f.UNIT_LST_SUS, "kPa") : Ui.Pick(f.UNIT_LST_SMYSUS, "Psi")
+                       f.DAT_LST_OD.Text = "12.75" : f.DAT_THICK.Text = "0.25" : f.DAT_P.Text = "1000"
+                       f.DAT_SMYS.Text = "52000" : f.DAT_PSMYS.Text = "72"
+                       Ui.Click(f.CALC_LBL_HOOP)
+                       Ui.Click(f.CMD_CALC)
+                   End Sub)
+            Dim hoop = Ui.Get(Function() f.DAT_HOOP.Text)
+            Dim s = Ui.Open(Of CalcSDesign)(Function(m) m.mnu_pipe_sdesign)
+            Assert.Equal("1000 Psi", Ui.Get(Function()
+                                                 s.Refresh()
+                                                 Return s.DAT_P.Text & " " & s.UNIT_LST_PUS.Text
+                                             End Function))
+            Dim t = Ui.Open(Of CalcTotalStress)(Function(m) m.mnu_pipe_totalstress)
+            Assert.Equal(hoop & " kPa", Ui.Get(Function()
+                                                   t.Refresh()
+                                                   Return t.DAT_HOOP.Text & " " & t.UNIT_LST_SUS.Text
+                                               End Function))
+        Finally
+            Ui.Run(Sub() PREF(PREF_IDX_SHARE_DATA) = kept)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' US DOT 192.105, class 1 (F 0.72), seamless API 5L (E 1), 250 F or less (T 1):
     ''' P = 2 S t / D * F E T = 2 * 52000 * 0.25 / 12.75 * 0.72 = 1468.24 psi.
     ''' </summary>
