@@ -659,11 +659,11 @@ Friend Class CalcQBase
             ' were typed rather than taken from GP.
             If CK_BASE.CheckState = 0 Then
                 .PB1 = DAT_PB2.Text
-                .PUS = UNIT_LST_PUS2.Text
+                .PUS1 = UNIT_LST_PUS2.Text
                 .TB1 = DAT_TB2.Text
-                .TUS = UNIT_LST_TUS2.Text
+                .TUS1 = UNIT_LST_TUS2.Text
                 .QB1 = DAT_VB2.Text
-                .QUS = UNIT_LST_QUS2.Text
+                .QUS1 = UNIT_LST_QUS2.Text
             End If
 
         End With
@@ -752,17 +752,17 @@ Friend Class CalcQBase
                                 ' while it is checked they come from GP.
                                 If .PB1 <> "" Then
                                     DAT_PB2.Text = .PB1
-                                    Set_List(UNIT_LST_PUS2, .PUS)
+                                    Set_List(UNIT_LST_PUS2, .PUS1)
                                 End If
 
                                 If .TB1 <> "" Then
                                     DAT_TB2.Text = .TB1
-                                    Set_List(UNIT_LST_TUS2, .TUS)
+                                    Set_List(UNIT_LST_TUS2, .TUS1)
                                 End If
 
                                 If .QB1 <> "" Then
                                     DAT_VB2.Text = .QB1
-                                    Set_List(UNIT_LST_QUS2, .QUS)
+                                    Set_List(UNIT_LST_QUS2, .QUS1)
                                 End If
 
                             End If

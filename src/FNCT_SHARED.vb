@@ -232,12 +232,15 @@ Module FNCT_SHARED
         Dim PB As String
         Dim PB1 As String
         Dim PUS As String
+        Dim PUS1 As String
         Dim TB As String
         Dim TB1 As String
         Dim TUS As String
+        Dim TUS1 As String
         Dim QB As String
         Dim QB1 As String
         Dim QUS As String
+        Dim QUS1 As String
         Dim PF As String
         Dim PFUS As String
         Dim TF As String

@@ -111,6 +111,35 @@ Public Class MeterTests
         Assert.Equal("-0.54 %", Ui.Get(Function() f.DAT_CALC2.Text))
     End Sub
 
+    ''' <summary>
+    ''' With data sharing on, the base conversion's two conditions in different units (14.73 psia,
+    ''' 60 F, 1000 cf and 101.325 kPa (abs), 15 C, 28.3 mcf) reach the next window each in its own units.
+    ''' </summary>
+    <Fact>
+    Public Sub QBaseSharesEachBaseConditionInItsOwnUnits()
+        Dim kept = Ui.Get(Function() PREF(PREF_IDX_SHARE_DATA))
+        Try
+            Ui.Run(Sub() PREF(PREF_IDX_SHARE_DATA) = 1)
+            Dim f = Ui.Open(Of CalcQBase)(Function(m) m.mnu_meter_qbase)
+            Ui.Run(Sub()
+                       f.CK_BASE.Checked = False
+                       Ui.Pick(f.UNIT_LST_PUS1, "Psi (Abs)") : f.DAT_PB1.Text = "14.73"
+                       Ui.Pick(f.UNIT_LST_TUS1, "Fahrenheit") : f.DAT_TB1.Text = "60"
+                       Ui.Pick(f.UNIT_LST_QUS1, "Cf") : f.DAT_VB1.Text = "1000"
+                       Ui.Pick(f.UNIT_LST_PUS2, "kPa (Abs)") : f.DAT_PB2.Text = "101.325"
+                       Ui.Pick(f.UNIT_LST_TUS2, "Celsius") : f.DAT_TB2.Text = "15"
+                       Ui.Pick(f.UNIT_LST_QUS2, "Mcf") : f.DAT_VB2.Text = "28.3"
+                   End Sub)
+            Dim c = Ui.Open(Of CalcQCompare)(Function(m) m.mnu_meter_qcompare)
+            Assert.Equal("14.73 Psi (Abs), 60 Fahrenheit, 1000 Cf", Ui.Get(Function()
+                                                                                 c.Refresh()
+                                                                                 Return c.DAT_PB1.Text & " " & c.UNIT_LST_PUS1.Text & ", " & c.DAT_TB1.Text & " " & c.UNIT_LST_TUS1.Text & ", " & c.DAT_VB1.Text & " " & c.UNIT_LST_VOLUS1.Text
+                                                                             End Function))
+        Finally
+            Ui.Run(Sub() PREF(PREF_IDX_SHARE_DATA) = kept)
+        End Try
+    End Sub
+
     ''' <summary>The window's own checks refuse a non-numeric pressure and a negative volume.</summary>
     <Fact>
     Public Sub QCompareRefusesBadInputs()
