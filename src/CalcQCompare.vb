@@ -426,7 +426,8 @@ Friend Class CalcQCompare
             'Set data
             If CK_BASE1.CheckState = 0 Then
                 ' First group fills the PB, TB and QB slots; the second group below uses PB1, TB1
-                ' and QB1, which the paint handler reads back into the same boxes.
+                ' and QB1 with their units in PUS1, TUS1 and QUS1, which the paint handler reads
+                ' back into the same boxes.
                 .PB = DAT_PB1.Text
                 .PUS = UNIT_LST_PUS1.Text
                 .TB = DAT_TB1.Text
@@ -436,11 +437,11 @@ Friend Class CalcQCompare
             End If
             If CK_BASE2.CheckState = 0 Then
                 .PB1 = DAT_PB2.Text
-                .PUS = UNIT_LST_PUS2.Text
+                .PUS1 = UNIT_LST_PUS2.Text
                 .TB1 = DAT_TB2.Text
-                .TUS = UNIT_LST_TUS2.Text
+                .TUS1 = UNIT_LST_TUS2.Text
                 .QB1 = DAT_VB2.Text
-                .QUS = UNIT_LST_VOLUS2.Text
+                .QUS1 = UNIT_LST_VOLUS2.Text
             End If
         End With
     End Sub
@@ -529,15 +530,15 @@ Friend Class CalcQCompare
                             If CK_BASE2.CheckState = 0 Then
                                 If .PB1 <> "" Then
                                     DAT_PB2.Text = .PB1
-                                    FNCT_LS.Set_List(UNIT_LST_PUS2, .PUS)
+                                    FNCT_LS.Set_List(UNIT_LST_PUS2, .PUS1)
                                 End If
                                 If .TB1 <> "" Then
                                     DAT_TB2.Text = .TB1
-                                    FNCT_LS.Set_List(UNIT_LST_TUS2, .TUS)
+                                    FNCT_LS.Set_List(UNIT_LST_TUS2, .TUS1)
                                 End If
                                 If .QB1 <> "" Then
                                     DAT_VB2.Text = .QB1
-                                    FNCT_LS.Set_List(UNIT_LST_VOLUS2, .QUS)
+                                    FNCT_LS.Set_List(UNIT_LST_VOLUS2, .QUS1)
                                 End If
                             End If
                         End With

@@ -113,10 +113,11 @@ Public Class MeterTests
 
     ''' <summary>
     ''' With data sharing on, the base conversion's two conditions in different units (14.73 psia,
-    ''' 60 F, 1000 cf and 101.325 kPa (abs), 15 C, 28.3 mcf) reach the next window each in its own units.
+    ''' 60 F, 1000 cf and 101.325 kPa (abs), 15 C, 28.3 mcf) reach the volume comparison each in its
+    ''' own units, and from there a second base conversion.
     ''' </summary>
     <Fact>
-    Public Sub QBaseSharesEachBaseConditionInItsOwnUnits()
+    Public Sub QBaseAndQCompareShareEachBaseConditionInItsOwnUnits()
         Dim kept = Ui.Get(Function() PREF(PREF_IDX_SHARE_DATA))
         Try
             Ui.Run(Sub() PREF(PREF_IDX_SHARE_DATA) = 1)
@@ -131,10 +132,17 @@ Public Class MeterTests
                        Ui.Pick(f.UNIT_LST_QUS2, "Mcf") : f.DAT_VB2.Text = "28.3"
                    End Sub)
             Dim c = Ui.Open(Of CalcQCompare)(Function(m) m.mnu_meter_qcompare)
-            Assert.Equal("14.73 Psi (Abs), 60 Fahrenheit, 1000 Cf", Ui.Get(Function()
-                                                                                 c.Refresh()
-                                                                                 Return c.DAT_PB1.Text & " " & c.UNIT_LST_PUS1.Text & ", " & c.DAT_TB1.Text & " " & c.UNIT_LST_TUS1.Text & ", " & c.DAT_VB1.Text & " " & c.UNIT_LST_VOLUS1.Text
-                                                                             End Function))
+            Assert.Equal("14.73 Psi (Abs), 60 Fahrenheit, 1000 Cf | 101.325 kPa (Abs), 15 Celsius, 28.3 Mcf", Ui.Get(Function()
+                                                                                                                       c.Refresh()
+                                                                                                                       Return c.DAT_PB1.Text & " " & c.UNIT_LST_PUS1.Text & ", " & c.DAT_TB1.Text & " " & c.UNIT_LST_TUS1.Text & ", " & c.DAT_VB1.Text & " " & c.UNIT_LST_VOLUS1.Text & " | " &
+                                                                                                                              c.DAT_PB2.Text & " " & c.UNIT_LST_PUS2.Text & ", " & c.DAT_TB2.Text & " " & c.UNIT_LST_TUS2.Text & ", " & c.DAT_VB2.Text & " " & c.UNIT_LST_VOLUS2.Text
+                                                                                                                   End Function))
+            Dim g = Ui.Open(Of CalcQBase)(Function(m) m.mnu_meter_qbase)
+            Assert.Equal("14.73 Psi (Abs), 60 Fahrenheit, 1000 Cf | 101.325 kPa (Abs), 15 Celsius, 28.3 Mcf", Ui.Get(Function()
+                                                                                                                       g.Refresh()
+                                                                                                                       Return g.DAT_PB1.Text & " " & g.UNIT_LST_PUS1.Text & ", " & g.DAT_TB1.Text & " " & g.UNIT_LST_TUS1.Text & ", " & g.DAT_VB1.Text & " " & g.UNIT_LST_QUS1.Text & " | " &
+                                                                                                                              g.DAT_PB2.Text & " " & g.UNIT_LST_PUS2.Text & ", " & g.DAT_TB2.Text & " " & g.UNIT_LST_TUS2.Text & ", " & g.DAT_VB2.Text & " " & g.UNIT_LST_QUS2.Text
+                                                                                                                   End Function))
         Finally
             Ui.Run(Sub() PREF(PREF_IDX_SHARE_DATA) = kept)
         End Try
