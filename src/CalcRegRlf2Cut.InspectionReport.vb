@@ -33,7 +33,7 @@ Partial Friend Class CalcRegRlf2Cut
         PRINT_Y = PRINT_Y + PRINT_LSPACE
         Do_Three_Line_13("District ID", DAT_DIST_ID.Text, "Station ID", DAT_STA_ID.Text, PAGE_NO)
         Do_Three_Line_13("Location", DAT_LOC.Text, "Legal", DAT_LEGAL.Text, PAGE_NO)
-        Do_One_Line("Station Description", DAT_LEGAL.Text, PAGE_NO, FALSE)
+        Do_One_Line("Station Description", DAT_STA_DESC.Text, PAGE_NO, FALSE)
         Do_One_Line("Previous Inspection Date", DAT_PREV_REV.Text, PAGE_NO, FALSE)
         Do_Print_Filename(FILENAME, PAGE_NO)
 

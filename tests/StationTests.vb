@@ -545,7 +545,7 @@ Public Class StationTests
     ''' <summary>
     ''' J9: the print options a station window opens (SetOutput) choose the report: Inspection Form
     ''' prints the inspection sheet with its field check list and none of the standard report's
-    ''' schematic.
+    ''' schematic; the two-stage window's sheet gives the station description typed, not the legal.
     ''' </summary>
     <Fact>
     Public Sub StationPrintOptionsChooseTheInspectionForm()
@@ -562,5 +562,19 @@ Public Class StationTests
         Assert.Contains("Field Inspection...", text)
         Assert.Matches("Station ID:\s+INSPECTED-1", text)
         Assert.DoesNotContain("Schematic...", text)
+        Dim g = Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE)
+        Ui.Run(Sub()
+                   g.DAT_STA_DESC.Text = "NORTH GATE STATION"
+                   g.DAT_LEGAL.Text = "LOT 7"
+               End Sub)
+        text = SharedFeatureTests.Printed(Function() g.CMD_PRINT, other:=Function(d)
+                                                                        Dim o = TryCast(d, SetOutput)
+                                                                        If o Is Nothing Then Return False
+                                                                        o.OPT_INSPEC.Checked = True
+                                                                        Ui.Click(o.CMD_CONT)
+                                                                        Return True
+                                                                    End Function)
+        Assert.Contains("2 Stage - Inspection", text)
+        Assert.Matches("Station Description:\s+NORTH GATE STATION", text)
     End Sub
 End Class
