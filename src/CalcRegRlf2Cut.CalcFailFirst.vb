@@ -662,13 +662,13 @@ Partial Friend Class CalcRegRlf2Cut
                     If DQ_4 < 0 Then DQ_4 = 0
                     ' The walk runs upstream: from the stack outlet pressure and the per-stack
                     ' flow, Calc_Pipe in "P1" mode gives the stack inlet pressure P_6; with no
-                    ' stack components P_6 takes P_10.
+                    ' stack components P_6 takes P_STK_OUT.
                     If Not J_56 = 0 Then
                         Call Calc_Pipe(
                             EQ_56, "P1", D_56, L_56, E_56, R_56, DQ_4, P_6, P_STK_OUT, Z1, Z1, PB, TB,
                             TF, SG, MU, CPCV, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                     Else
-                        P_6 = P_10
+                        P_6 = P_STK_OUT
                     End If
 
                     ' Calc_Relief receives the absolute stack inlet pressure and the per-stack
@@ -965,7 +965,7 @@ Partial Friend Class CalcRegRlf2Cut
             DAT_INP_STK1.Text = DAT_OUTP_RLF1.Text
 
             '                         DISPLAY THE FIRST STAGE OUTLET VENT PRESSURES ON THE SCREEN                   *
-            DAT_OUTP_STK1.Text = Format(P_10 / PFACT_6, DEC(10).FORMAT_STR) & PUS_6
+            DAT_OUTP_STK1.Text = Format(P_STK_OUT / PFACT_6, DEC(10).FORMAT_STR) & PUS_6
             DAT_Q_STK1.Text = DAT_Q_RLF1.Text
             DAT_MAXVEL_STK1.ForeColor = Set_VB_Color(
                 Set_Calc_Color(VEL_CALC3, VEL_LIMIT, 0))

@@ -339,7 +339,8 @@ Public Class StationTests
     ''' stage failed, the first stage's supply is checked against its MAOP at the 300 psig it was
     ''' calculated at. With both failed, the first relief valve
     ''' pops: the regulator's outlet and the intermediate piping stay at its 120 psig set pressure and
-    ''' the failed flow splits between it and the second stage.
+    ''' the failed flow splits between it and the second stage. Venting into a 10 psig line with no
+    ''' stack piping, its outlet and its stack stand at those 10 psig.
     ''' </summary>
     <Fact>
     Public Sub TwoStageStationFindsItsCapacityAndRelievesEachFailedStage()
@@ -379,6 +380,11 @@ Public Class StationTests
         Assert.StartsWith("Popping", Ui.Get(Function() f.DAT_OP_RLF1.Text))
         Assert.Equal({120.0, 120.0, 120.0}, {Num(f.DAT_OUTP_REG1), Num(f.DAT_OUTP_INT1), Num(f.DAT_INP_RLF1)})
         Assert.Equal(Num(f.DAT_Q_REG1), Num(f.DAT_Q_RLF1) + Num(f.DAT_Q_REG2), 0)
+        Ui.Run(Sub()
+                   f.DAT_QOUTP_STK1.Text = "10"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal({10.0, 10.0, 10.0}, {Num(f.DAT_OUTP_RLF1), Num(f.DAT_INP_STK1), Num(f.DAT_OUTP_STK1)})
     End Sub
 
     ''' <summary>
