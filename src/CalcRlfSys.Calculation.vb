@@ -51,7 +51,7 @@ Partial Friend Class CalcRlfSys
         ' Initialize 
 
         eqn_ref_up = FNCT_LIST.Get_List_Itemdata(DAT_LST_EQN_UP) 'Get Upstream Piping Equation Reference Value. 
-        ' no_rlf is the valve count that the relieved flow is split over. Only negative counts are
+        ' no_rlf is the valve count that the relieved flow is split over. Counts of zero or less are
         ' rejected further down.
         no_rlf = CVal(DAT_LST_NO_V.Text) 'Get Number Of Relief Value Assigned.
         ' An empty supply list makes every supply pressure equal to the valve inlet pressure and
@@ -279,7 +279,7 @@ Partial Friend Class CalcRlfSys
         End If
 
         ' Check The Relief Valve Count Value.
-        If no_rlf < 0 Then
+        If no_rlf <= 0 Then
             MsgBox("Unacceptable Relief Valve Count Value.", MsgBoxStyle.Critical, "LantaNia Error...")
             TAB.SelectedIndex = 2
             DAT_LST_NO_V.Focus()

@@ -447,7 +447,7 @@ Public Class StationTests
         Assert.StartsWith("Continuously Open", Ui.Get(Function() f.DAT_STATUS.Text))
     End Sub
 
-    ''' <summary>The window's own checks: an inlet below the set pressure plus build-up, and a negative build-up, are refused.</summary>
+    ''' <summary>The window's own checks: an inlet below the set pressure plus build-up, a negative build-up and no relief valves are refused.</summary>
     <Fact>
     Public Sub ReliefSystemRefusesAnInletBelowTheSetPressure()
         Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
@@ -464,6 +464,13 @@ Public Class StationTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.EndsWith("Unacceptable Minimum Build-Up Pressure Value.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_Q_V.Text))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_MIN_BUILD.Text = "0" : f.DAT_LST_NO_V.Text = "0"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("Unacceptable Relief Valve Count Value.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_Q_V.Text))
     End Sub
 
