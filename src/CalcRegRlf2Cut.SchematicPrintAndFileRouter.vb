@@ -248,7 +248,7 @@ Fnc_Exit:
                     ' enabled, the area is recomputed in the selected unit. Otherwise the list is
                     ' set to the valve's own unit, the raw A value is shown and the list is
                     ' enabled, so later selections take the first path.
-                    Case 12, 13, 14, 20
+                    Case 12, 13, 14, 19, 20
                         If UNIT_LST_AUS.Enabled Then
                             Convert_Relief_Area_Unit(UNIT_LST_AUS, DAT_CG, DAT_LST_RLF)
                         Else

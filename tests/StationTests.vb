@@ -388,6 +388,41 @@ Public Class StationTests
     End Sub
 
     ''' <summary>
+    ''' A relief valve of the table that uses the AGCO equation, which sizes by orifice area (here the
+    ''' API G 1.5x3 record given that code and a coefficient: the property editor writes no AGCO code),
+    ''' shows in the two-stage window its orifice area with the area unit list, also when chosen after
+    ''' a Fisher valve; the first stage failed, its relief inlet pressure and flow are the same
+    ''' whether the area is shown in square inches or square millimetres.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoStageStationSizesAnAgcoReliefValveByItsArea()
+        Try
+            Dim area = Ui.Get(Function()
+                                  Dim k = Array.FindIndex(FNCT_PROP.RLF, Function(r) FNCT_APP.MakeStr(r.TYPE) = "API G 1.5x3")
+                                  FNCT_PROP.RLF(k).EQ = 19 : FNCT_PROP.RLF(k).P1 = 0.15
+                                  Return Format(FNCT_PROP.RLF(k).A, "0.000")
+                              End Function)
+            Dim f = Open(Of CalcRegRlf2Cut)(Function(m) m.mnu_vf_regrlf2, Function(w) w.CMD_BASE)
+            Ui.Run(Sub()
+                       TypeTwoStageStation(f, "Failed Single - Each Regulator Fails Individually")
+                       f.TB_TOP.SelectedIndex = 1 : f.TB_BOTTOM1.SelectedIndex = 3 ' First Stage, its Relief Valve tab
+                       Ui.Pick(f.DAT_LST_RLF1, "API G 1.5x3")
+                   End Sub)
+            Assert.Equal({area, "True"}, Ui.Get(Function() {f.DAT_FACTOR_RLF1.Text, CStr(f.UNIT_LST_AUS_RLF1.Enabled)}))
+            Ui.Run(Sub() Ui.Click(f.CMD_CALC))
+            Dim p = Num(f.DAT_INP_RLF1), q = Num(f.DAT_Q_RLF1)
+            Assert.InRange(p, 121.0, 300.0)
+            Ui.Run(Sub()
+                       Ui.Pick(f.UNIT_LST_AUS_RLF1, "mm sq")
+                       Ui.Click(f.CMD_CALC)
+                   End Sub)
+            Assert.Equal({1.0, 1.0}, {Math.Round(Num(f.DAT_INP_RLF1) / p, 3), Math.Round(Num(f.DAT_Q_RLF1) / q, 3)})
+        Finally
+            Ui.Run(Sub() FNCT_PROP.Read_Rlf_Prop())
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The window's own checks: a first stage set above the minimum supply pressure is refused in normal
     ''' operation, and a first stage relief valve set below its regulator when the regulator fails.
     ''' </summary>
