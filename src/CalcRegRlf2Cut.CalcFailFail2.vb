@@ -287,10 +287,10 @@ Partial Class CalcRegRlf2Cut
 
         FACTOR_RLF1 = CSng(FNCT_CVAL.CVal(DAT_FACTOR_RLF1.Text))
 
-        ' For relief-valve equations 12, 13, 14 and 19, the entered factor is multiplied by the
+        ' For relief-valve equations 12, 13, 14, 19 and 20, the entered factor is multiplied by the
         ' area-unit factor. Other equations use the factor exactly as typed.
         Select Case FNCT_PROP.RLF(RELF_CODE1).EQ
-            Case 12, 13, 14, 19
+            Case 12, 13, 14, 19, 20
                 FACTOR_RLF1 = CSng(FACTOR_RLF1 * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF1.Text, 0))
         End Select
 
@@ -666,7 +666,7 @@ Partial Class CalcRegRlf2Cut
         FACTOR_RLF2 = CSng(FNCT_CVAL.CVal(DAT_FACT_RLF2.Text))
 
         Select Case FNCT_PROP.RLF(RELF_CODE2).EQ
-            Case 12, 13, 14, 19
+            Case 12, 13, 14, 19, 20
                 FACTOR_RLF2 = CSng(FACTOR_RLF2 * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF2.Text, 0))
         End Select
 

@@ -210,11 +210,11 @@ Partial Class CalcRegRlf2Cut
             Calc_Fail_Fail_3 = -1
             GoTo CalcFinished
         End If
-        ' The relief factor is used as entered unless the valve's equation code is 12 to 14 or 19.
-        ' In that case it is multiplied by the selected "AUS" unit factor.
+        ' The relief factor is used as entered unless the valve's equation code is 12 to 14, 19 or
+        ' 20. In that case it is multiplied by the selected "AUS" unit factor.
         RLF_FACT_1 = CSng(FNCT_CVAL.CVal(DAT_FACTOR_RLF1.Text))
         Select Case FNCT_PROP.RLF(RLF_IDX).EQ
-            Case 12 To 14, 19
+            Case 12 To 14, 19, 20
                 'VALUE IS AREA
                 RLF_FACT_1 = RLF_FACT_1 * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF1.Text, 0)
         End Select
@@ -502,10 +502,10 @@ Partial Class CalcRegRlf2Cut
             GoTo CalcFinished
         End If
         ' Same rule as the first stage: the factor is scaled by the "AUS" unit only for equation
-        ' codes 12 to 14 and 19.
+        ' codes 12 to 14, 19 and 20.
         RLF_FACT_2 = CSng(FNCT_CVAL.CVal(DAT_FACT_RLF2.Text))
         Select Case FNCT_PROP.RLF(RLF_IDX_2).EQ
-            Case 12 To 14, 19
+            Case 12 To 14, 19, 20
                 'VALUE IS AREA
                 RLF_FACT_2 = RLF_FACT_2 * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF2.Text, 0)
         End Select

@@ -224,10 +224,10 @@ Partial Friend Class CalcRegRlf2Cut
 
         '                                           CHECK THE RELIEF CAPACITY
         DC_5 = CVal(DAT_FACTOR_RLF1.Text)
-        ' Only relief equation codes 12 to 14 and 19 scale the relief factor by the selected area
-        ' unit; other codes use the typed factor unchanged.
+        ' Only relief equation codes 12 to 14, 19 and 20 scale the relief factor by the selected
+        ' area unit; other codes use the typed factor unchanged.
         EQ_REG = RLF(DC_3).EQ
-        If (EQ_REG >= 12 And EQ_REG <= 14) Or EQ_REG = 19 Then
+        If (EQ_REG >= 12 And EQ_REG <= 14) Or EQ_REG = 19 Or EQ_REG = 20 Then
             DC_5 *= Calc_Fact("AUS", UNIT_LST_AUS_RLF1.Text, 0)
         End If
 

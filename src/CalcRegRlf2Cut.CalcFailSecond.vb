@@ -111,11 +111,11 @@ Partial Class CalcRegRlf2Cut
             GoTo L1010
         End If
 
-        ' For relief equation types 12, 13, 14 and 19 the factor is converted with the AUS unit
+        ' For relief equation types 12, 13, 14, 19 and 20 the factor is converted with the AUS unit
         ' factor; other types use the entered value as is.
         N_RLF = CVal(DAT_FACT_RLF2.Text)
         Select Case RLF(CV_RLF).EQ
-            Case 12, 13, 14, 19
+            Case 12, 13, 14, 19, 20
                 N_RLF *= Calc_Fact("AUS", UNIT_LST_AUS_RLF2.Text, 0)
             Case Else
                 '* NOTHING

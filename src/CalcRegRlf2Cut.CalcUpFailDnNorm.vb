@@ -248,11 +248,11 @@ Partial Class CalcRegRlf2Cut
             GoTo Err_Exit
         End If
         RV_KLF = FNCT_CVAL.CVal(DAT_FACTOR_RLF1.Text)
-        ' For relief equations 12, 13, 14 and 19 the entered factor is scaled by an area unit
+        ' For relief equations 12, 13, 14, 19 and 20 the entered factor is scaled by an area unit
         ' factor; for every other equation it is used as typed.
         Select Case FNCT_PROP.RLF(RV_IDX).EQ
 
-            Case 12, 13, 14, 19
+            Case 12, 13, 14, 19, 20
                 RV_KLF = RV_KLF * FNCT_CALCFACT.Calc_Fact("AUS", UNIT_LST_AUS_RLF1.Text)
 
         End Select

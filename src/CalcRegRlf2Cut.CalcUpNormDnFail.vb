@@ -307,9 +307,9 @@ Partial Friend Class CalcRegRlf2Cut
         'Get The Relief Valve Factor
         RLF_Fact = CVal(DAT_FACT_RLF2.Text)
         Select Case RLF(RLF_Idx).EQ
-            Case 12, 13, 14, 19 'Factor Is An Area
-                ' For equation codes 12 to 14 and 19 the entered factor is an area, so it takes an
-                ' area unit conversion; other codes use it unscaled.
+            Case 12, 13, 14, 19, 20 'Factor Is An Area
+                ' For equation codes 12 to 14, 19 and 20 the entered factor is an area, so it takes
+                ' an area unit conversion; other codes use it unscaled.
                 RLF_Fact *= Calc_Fact("AUS", UNIT_LST_AUS_RLF2.Text, 0)
         End Select
         Units_RLF2 = UNIT_LST_PUS_RLF2.Text
