@@ -805,7 +805,7 @@ Partial Friend Class CalcRlfSys
             DAT_MAXV_UP.Text = Format(v_up / c_vel_fact, FNCT_DEC.DEC(14).FORMAT_STR)
 
             ' Calculate The Relief Valve Outlet Velocity.
-            d_rlf = FNCT_PROP.RLF(calc_code).D_OUT * Calc_Fact("AUS", FNCT_PROP.RLF(calc_code).AUS, 0)
+            d_rlf = FNCT_PROP.RLF(calc_code).D_OUT * Calc_Fact("DUS", FNCT_PROP.RLF(calc_code).AUS, 0)
             If d_rlf <> 0 Then
                 v_rlf = Calc_Velocity(q_rlf, d_rlf, c_pb_rlf, pout_rlf + PATM, t_calc_rlf, c_tb_rlf, 1, 1, sos_calc)
             Else

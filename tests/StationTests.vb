@@ -482,6 +482,39 @@ Public Class StationTests
         Assert.StartsWith("Continuously Open", Ui.Get(Function() f.DAT_STATUS.Text))
     End Sub
 
+    ''' <summary>
+    ''' The API G 1.5x3 relief valve at 60 psig inlet gives the same flow and outlet velocity when its
+    ''' table record holds its diameters in metres and its area in square metres as when it holds
+    ''' them in inches and square inches (the area shown in square inches either way).
+    ''' </summary>
+    <Fact>
+    Public Sub ReliefSystemTakesAValveRecordInMetres()
+        Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
+        Dim solve = Function()
+                        Ui.Run(Sub()
+                                   Ui.Pick(f.DAT_LST_VALVE, "289H 2in 1-75") : Ui.Pick(f.DAT_LST_VALVE, "API G 1.5x3")
+                                   Ui.Pick(f.UNIT_LST_AUS, "Inches sq")
+                                   Ui.Click(f.CALC_LBL_Q_UP) : f.DAT_PIN_UP.Text = "60"
+                                   Ui.Click(f.CMD_CALC)
+                               End Sub)
+                        Return {Num(f.DAT_Q_UP), Num(f.DAT_OUTV_V)}
+                    End Function
+        Ui.Run(Sub() TypeReliefSystem(f))
+        Dim inches = solve()
+        Assert.True(inches(1) > 0)
+        Try
+            Ui.Run(Sub()
+                       Dim k = Array.FindIndex(FNCT_PROP.RLF, Function(r) FNCT_APP.MakeStr(r.TYPE) = "API G 1.5x3")
+                       FNCT_PROP.RLF(k).AUS = "Metres"
+                       FNCT_PROP.RLF(k).D_IN *= 0.0254F : FNCT_PROP.RLF(k).D_OUT *= 0.0254F : FNCT_PROP.RLF(k).A /= 1550.0F
+                   End Sub)
+            Dim metres = solve()
+            Assert.Equal({1.0, 1.0}, {Math.Round(metres(0) / inches(0), 3), Math.Round(metres(1) / inches(1), 3)})
+        Finally
+            Ui.Run(Sub() FNCT_PROP.Read_Rlf_Prop())
+        End Try
+    End Sub
+
     ''' <summary>The window's own checks: an inlet below the set pressure plus build-up, a negative build-up and no relief valves are refused.</summary>
     <Fact>
     Public Sub ReliefSystemRefusesAnInletBelowTheSetPressure()
