@@ -71,7 +71,7 @@ Friend Class SetBaseCond
         ' FRM_INI_PATH is used as a raw prefix, so it must end with a separator; with the form
         ' name SetBaseCond this gives SetBaseCond.ini inside that folder.
         FILE = FRM_INI_PATH & Me.Name & ".ini"
-        Call Save_Data(FILE)
+        If Not Save_Data(FILE) Then Exit Sub
         Me.Close()
 
     End Sub
@@ -110,7 +110,7 @@ Friend Class SetBaseCond
     ''' </summary>
     Private Sub CMD_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_SAVE.Click
         If Get_File(2) = 0 Then Exit Sub
-        Call Save_Data(FILENAME)
+        If Not Save_Data(FILENAME) Then Exit Sub
         Me.Text = "Base Conditions - " & LCase(FILENAME) & "..."
     End Sub
 
@@ -315,8 +315,9 @@ Friend Class SetBaseCond
     ''' Writes VER_NO, then PRGM_VER, then six numbers: pressure, temperature, viscosity, gravity,
     ''' heat ratio and heating value. The four unit texts and the gas file name follow, then the
     ''' PATM and ZF item data and the real-gas check state. Get_GC60 reads exactly this order.
+    ''' The result tells the caller whether the file was written.
     ''' </summary>
-    Private Sub Save_Data(ByRef FILE As String)
+    Private Function Save_Data(ByRef FILE As String) As Boolean
         Dim FID As Short
 
         ' PREF(9) is updated first, so it holds even when the file cannot be written; a failed open
@@ -352,12 +353,13 @@ Friend Class SetBaseCond
 
         FileClose(FID)
         On Error GoTo 0
-        Exit Sub
+        Save_Data = True
+        Exit Function
 SAVE_ERR:
         FileClose(FID)
         MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Reads the oldest layout: a version line, five integers that are skipped, five numbers with

@@ -564,6 +564,35 @@ Public Class GasPropertiesTests
     End Sub
 
     ''' <summary>
+    ''' Set Base Conditions: a Save into a folder that does not exist is reported and the title does not
+    ''' name the unwritten file; the window stays open with the typed values.
+    ''' </summary>
+    <Fact>
+    Public Sub SetBaseConditionsSaveThatCannotBeWrittenIsReported()
+        Dim bsc = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), "base.bsc")
+        Dim titles As String() = Nothing
+        Dim n = Ui.Messages.Count
+        Ui.Responder = Function(f, words)
+                           If Ui.ChooseFile(f, bsc) Then Return True
+                           Dim b = TryCast(f, SetBaseCond)
+                           If b Is Nothing Then Return False
+                           Dim before = b.Text
+                           b.DAT_P.Text = "14.65"
+                           Ui.Click(b.CMD_SAVE)
+                           titles = {before, b.Text, b.DAT_P.Text}
+                           Ui.Click(b.CMD_CANCEL)
+                           Return True
+                       End Function
+        Try
+            Ui.Run(Sub() Ui.Main.mnu_gp_base.PerformClick())
+        Finally
+            Ui.Responder = Nothing
+        End Try
+        Assert.Contains("Error Saving Calculation File " & bsc & ".", Ui.Messages.Skip(n))
+        Assert.Equal({titles(0), titles(0), "14.65"}, titles)
+    End Sub
+
+    ''' <summary>
     ''' Set Base Conditions from the Gas Properties menu: the gas info shows the file's composition; a
     ''' gas-file Z method without a file is refused; Save, Clear and Open bring the values back; Apply with
     ''' "Apply Conditions To All Calculations" sets PREF(9), so the menu reads "(All)" and a window opened
