@@ -477,7 +477,7 @@ PRINT_ERROR:
 			Case 0
 				Calc_Click(CALC_LBL_PI, DAT_PI)
 			Case 1
-				Calc_Click(CALC_LBL_PI, DAT_PF)
+				Calc_Click(CALC_LBL_PF, DAT_PF)
 			Case 2
 				Calc_Click(CALC_LBL_DIN, DAT_LST_DIN)
 			Case 3

@@ -256,6 +256,40 @@ Public Class PipeFlowTests
     End Sub
 
     ''' <summary>
+    ''' A calculation solved for the final pressure, kept in the older GC50 layout (the same fields after
+    ''' two skip counts), opens with the final pressure marked as the solved field (its label underlined) and the
+    ''' initial one open for entry.
+    ''' </summary>
+    <Fact>
+    Public Sub BlowdownOlderLayoutFileOpensWithItsSolvedField()
+        Dim f = Ui.Open(Of CalcBlowDown)(Function(m) m.mnu_pipe_blowdown)
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_PI.Text = "100" : f.DAT_TIME.Text = "30"
+                   Ui.Click(f.CALC_LBL_PF)
+               End Sub)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "blowdown-" & Guid.NewGuid().ToString("N") & ".bld")
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Dim lines = IO.File.ReadAllLines(file).ToList()
+        lines(0) = "GC50_BLD"
+        lines.InsertRange(2, {"99", "-1"})
+        IO.File.WriteAllLines(file, lines)
+        Dim g = Ui.Open(Of CalcBlowDown)(Function(m) m.mnu_pipe_blowdown)
+        Dim n = Ui.Messages.Count
+        Dim chosen = 0
+        Ui.Responder = Function(d, words)
+                           If chosen > 0 Then Return False
+                           chosen += 1
+                           Return Ui.ChooseFile(d, file)
+                       End Function
+        Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
+        Ui.Responder = Nothing
+        Assert.Equal("Open", String.Join(" | ", Ui.Messages.Skip(n)))
+        Assert.Equal({"100", "30", "True", "False", "True", "False"}, Ui.Get(Function() {g.DAT_PI.Text, g.DAT_TIME.Text, CStr(g.DAT_PF.ReadOnly), CStr(g.DAT_PI.ReadOnly),
+                                                                                 CStr(g.CALC_LBL_PF.Font.Underline), CStr(g.CALC_LBL_PI.Font.Underline)}))
+    End Sub
+
+    ''' <summary>
     ''' 1 mile of 4.026 in pipe at 100 psig: empty 466.78 cf, filled 466.78 x 114.73/14.73 = 3635.66 cf.
     ''' The gas in it weighs its physical volume times its density, 0.6 x 0.07653 lb/cf (air at 14.73
     ''' psia, 60 F) x 114.73/14.73 = 0.35764 lb/cf: 466.78 x 0.35764 = 166.94 lb = 166.94/2.2046 = 75.72 kg.
