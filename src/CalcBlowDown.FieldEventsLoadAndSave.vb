@@ -468,7 +468,7 @@ Partial Friend Class CalcBlowDown
         ' other code has open.
         FNO = FreeFile()
         FileOpen(FNO, FILE, OpenMode.Output)
-        WriteLine(FNO, VER_NO) 'write the program version tab
+        PrintLine(FNO, VER_NO) 'write the program version tab
         WriteLine(FNO, PRGM_VER)
         WriteLine(FNO, CVal(DAT_PI.Text))
         WriteLine(FNO, CVal(DAT_PF.Text))

@@ -256,7 +256,7 @@ Public Class PipeFlowTests
     End Sub
 
     ''' <summary>
-    ''' A calculation solved for the final pressure, kept in the older GC50 layout (the same fields after
+    ''' A calculation solved for the final pressure, as saved and kept in the older GC50 layout (the same fields after
     ''' two skip counts), opens with the final pressure marked as the solved field (its label underlined) and the
     ''' initial one open for entry.
     ''' </summary>
@@ -271,22 +271,28 @@ Public Class PipeFlowTests
         Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
         Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
         Dim lines = IO.File.ReadAllLines(file).ToList()
-        lines(0) = "GC50_BLD"
-        lines.InsertRange(2, {"99", "-1"})
-        IO.File.WriteAllLines(file, lines)
-        Dim g = Ui.Open(Of CalcBlowDown)(Function(m) m.mnu_pipe_blowdown)
-        Dim n = Ui.Messages.Count
-        Dim chosen = 0
-        Ui.Responder = Function(d, words)
-                           If chosen > 0 Then Return False
-                           chosen += 1
-                           Return Ui.ChooseFile(d, file)
-                       End Function
-        Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
-        Ui.Responder = Nothing
-        Assert.Equal("Open", String.Join(" | ", Ui.Messages.Skip(n)))
-        Assert.Equal({"100", "30", "True", "False", "True", "False"}, Ui.Get(Function() {g.DAT_PI.Text, g.DAT_TIME.Text, CStr(g.DAT_PF.ReadOnly), CStr(g.DAT_PI.ReadOnly),
-                                                                                 CStr(g.CALC_LBL_PF.Font.Underline), CStr(g.CALC_LBL_PI.Font.Underline)}))
+        For Each header In {"GC61_BLD", "GC50_BLD"}
+            If header = "GC50_BLD" Then
+                lines(0) = "GC50_BLD"
+                lines.InsertRange(2, {"99", "-1"})
+                IO.File.WriteAllLines(file, lines)
+            End If
+            Dim g = Ui.Open(Of CalcBlowDown)(Function(m) m.mnu_pipe_blowdown)
+            Dim n = Ui.Messages.Count
+            Dim chosen = 0
+            Ui.Responder = Function(d, words) ' a second file dialog, after a refused file, is cancelled
+                               chosen += 1
+                               If chosen = 1 Then Return Ui.ChooseFile(d, file)
+                               If d.GetType().DeclaringType IsNot GetType(CommonDialog) Then Return False
+                               d.Close()
+                               Return True
+                           End Function
+            Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
+            Ui.Responder = Nothing
+            Assert.Equal("Open", String.Join(" | ", Ui.Messages.Skip(n)))
+            Assert.Equal({"100", "30", "True", "False", "True", "False"}, Ui.Get(Function() {g.DAT_PI.Text, g.DAT_TIME.Text, CStr(g.DAT_PF.ReadOnly), CStr(g.DAT_PI.ReadOnly),
+                                                                                     CStr(g.CALC_LBL_PF.Font.Underline), CStr(g.CALC_LBL_PI.Font.Underline)}))
+        Next
     End Sub
 
     ''' <summary>
