@@ -667,7 +667,7 @@ Partial Friend Class CalcLowering
         ' The order of the fields is the file layout, so code that reads the file must follow it
         ' exactly. WriteLine writes values in quoted, comma-delimited form, while PrintLine writes
         ' text as it stands.
-        WriteLine(FNO, VER_NO)
+        PrintLine(FNO, VER_NO)
         WriteLine(FNO, PRGM_VER)
 
         WriteLine(FNO, DAT_LST_OD.Text)
