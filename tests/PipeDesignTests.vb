@@ -603,23 +603,12 @@ Public Class PipeDesignTests
                End Sub)
         Assert.Empty(Ui.Messages.Skip(n))
         Assert.Equal("97.000", Ui.Get(Function() f.GRD_LOPROFILE.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).EndsWith("Mid Point")).Cells(1).Value))
-        ' Saved and opened again in a new window, the calculation comes back (a second file dialog, after a refused file, is cancelled).
+        ' Saved and opened again in a new window, the calculation comes back.
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "lowering-" & Guid.NewGuid().ToString("N") & ".lwr")
         Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
         Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
         Dim g = Ui.Open(Of CalcLowering)(Function(m) m.mnu_pipe_lower)
-        Dim chosen = 0
-        n = Ui.Messages.Count
-        Ui.Responder = Function(d, words)
-                           chosen += 1
-                           If chosen = 1 Then Return Ui.ChooseFile(d, file)
-                           If d.GetType().DeclaringType IsNot GetType(CommonDialog) Then Return False
-                           d.Close()
-                           Return True
-                       End Function
-        Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
-        Ui.Responder = Nothing
-        Assert.Equal("Open", String.Join(" | ", Ui.Messages.Skip(n)))
+        Assert.Equal("Open", Ui.OpenFile(g.CMD_OPEN, file))
         Assert.Equal({"12.75", "0.375", "500"}, Ui.Get(Function() {g.DAT_LST_OD.Text, g.DAT_THICK.Text, g.DAT_P.Text}))
     End Sub
 

@@ -278,18 +278,7 @@ Public Class PipeFlowTests
                 IO.File.WriteAllLines(file, lines)
             End If
             Dim g = Ui.Open(Of CalcBlowDown)(Function(m) m.mnu_pipe_blowdown)
-            Dim n = Ui.Messages.Count
-            Dim chosen = 0
-            Ui.Responder = Function(d, words) ' a second file dialog, after a refused file, is cancelled
-                               chosen += 1
-                               If chosen = 1 Then Return Ui.ChooseFile(d, file)
-                               If d.GetType().DeclaringType IsNot GetType(CommonDialog) Then Return False
-                               d.Close()
-                               Return True
-                           End Function
-            Ui.Run(Sub() Ui.Click(g.CMD_OPEN))
-            Ui.Responder = Nothing
-            Assert.Equal("Open", String.Join(" | ", Ui.Messages.Skip(n)))
+            Assert.Equal("Open", Ui.OpenFile(g.CMD_OPEN, file))
             Assert.Equal({"100", "30", "True", "False", "True", "False"}, Ui.Get(Function() {g.DAT_PI.Text, g.DAT_TIME.Text, CStr(g.DAT_PF.ReadOnly), CStr(g.DAT_PI.ReadOnly),
                                                                                      CStr(g.CALC_LBL_PF.Font.Underline), CStr(g.CALC_LBL_PI.Font.Underline)}))
         Next

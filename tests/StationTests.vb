@@ -203,23 +203,6 @@ Public Class StationTests
         Assert.Equal(p3, Num(g.DAT_POUT_UP), 3)
     End Sub
 
-    ''' <summary>An older-format Regulator &amp; Monitor file cut short after its first lines is reported as unreadable when opened.</summary>
-    <Fact>
-    Public Sub MonitorStationReportsACutShortOlderFile()
-        Dim file = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH) & "valvesb_short.mon"
-        IO.File.WriteAllText(file.Replace("\", "/"), "GC55_MON" & vbCrLf & "LantaNia" & vbCrLf & "0" & vbCrLf)
-        Try
-            Dim f = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
-            Dim count = Ui.Messages.Count
-            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
-            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
-            Ui.Responder = Nothing
-            Assert.Contains("| Error Reading Calculation File ", MessagesSince(count))
-        Finally
-            IO.File.Delete(file.Replace("\", "/"))
-        End Try
-    End Sub
-
     Private Shared Sub TypeReliefStation(f As CalcRegRlf, mode As String)
         f.COMP_SUPPLY.Items.Clear() : f.COMP_INT.Items.Clear() : f.COMP_STACK.Items.Clear() : f.COMP_OUT.Items.Clear()
         Ui.Pick(f.LST_MODE, mode)
@@ -233,20 +216,22 @@ Public Class StationTests
         Ui.Pick(f.UNIT_LST_QUS, "Cfh") : f.DAT_QMAX_OUT.Text = "5000" : f.DAT_QMIN_OUT.Text = "0"
     End Sub
 
-    ''' <summary>An older-format Regulator &amp; Relief Valve file cut short after its first lines is reported as unreadable when opened.</summary>
+    ''' <summary>
+    ''' An older-format Regulator &amp; Monitor or Regulator &amp; Relief Valve file cut short after its first lines
+    ''' is reported as unreadable when opened.
+    ''' </summary>
     <Fact>
-    Public Sub ReliefStationReportsACutShortOlderFile()
-        Dim file = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH) & "valvesb_short.rrs"
-        IO.File.WriteAllText(file.Replace("\", "/"), "GC54_RRS" & vbCrLf & "LantaNia" & vbCrLf & "0" & vbCrLf)
+    Public Sub StationsReportACutShortOlderFile()
+        Dim file = Ui.Get(Function() FNCT_GLOBAL.FILE_PATH).Replace("\", "/") & "valvesb_short"
         Try
-            Dim f = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
-            Dim count = Ui.Messages.Count
-            Ui.Responder = Function(d, words) Ui.ChooseFile(d, file)
-            Ui.Run(Sub() Ui.Click(f.CMD_OPEN))
-            Ui.Responder = Nothing
-            Assert.Contains("| Error Reading Calculation File ", MessagesSince(count))
+            IO.File.WriteAllText(file & ".mon", "GC55_MON" & vbCrLf & "LantaNia" & vbCrLf & "0" & vbCrLf)
+            Dim monitor = Open(Of CalcMonitor)(Function(m) m.mnu_vf_regmon, Function(w) w.CMD_BASE)
+            Assert.Contains("| Error Reading Calculation File ", Ui.OpenFile(monitor.CMD_OPEN, file & ".mon"))
+            IO.File.WriteAllText(file & ".rrs", "GC54_RRS" & vbCrLf & "LantaNia" & vbCrLf & "0" & vbCrLf)
+            Dim relief = Open(Of CalcRegRlf)(Function(m) m.mnu_vf_regrlf, Function(w) w.CMD_BASE)
+            Assert.Contains("| Error Reading Calculation File ", Ui.OpenFile(relief.CMD_OPEN, file & ".rrs"))
         Finally
-            IO.File.Delete(file.Replace("\", "/"))
+            IO.File.Delete(file & ".mon") : IO.File.Delete(file & ".rrs")
         End Try
     End Sub
 
@@ -632,13 +617,14 @@ Public Class StationTests
     Public Sub StationPrintOptionsChooseTheInspectionForm()
         Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
         Ui.Run(Sub() f.DAT_STA_ID.Text = "INSPECTED-1")
-        Dim text = SharedFeatureTests.Printed(Function() f.CMD_PRINT, other:=Function(d)
-                                                                              Dim o = TryCast(d, SetOutput)
-                                                                              If o Is Nothing Then Return False
-                                                                              o.OPT_INSPEC.Checked = True
-                                                                              Ui.Click(o.CMD_CONT)
-                                                                              Return True
-                                                                          End Function)
+        Dim inspection = Function(d As Form)
+                             Dim o = TryCast(d, SetOutput)
+                             If o Is Nothing Then Return False
+                             o.OPT_INSPEC.Checked = True
+                             Ui.Click(o.CMD_CONT)
+                             Return True
+                         End Function
+        Dim text = SharedFeatureTests.Printed(Function() f.CMD_PRINT, other:=inspection)
         Assert.Contains("Relief Valve & Piping System - Inspection", text)
         Assert.Contains("Field Inspection...", text)
         Assert.Matches("Station ID:\s+INSPECTED-1", text)
@@ -648,13 +634,7 @@ Public Class StationTests
                    g.DAT_STA_DESC.Text = "NORTH GATE STATION"
                    g.DAT_LEGAL.Text = "LOT 7"
                End Sub)
-        text = SharedFeatureTests.Printed(Function() g.CMD_PRINT, other:=Function(d)
-                                                                        Dim o = TryCast(d, SetOutput)
-                                                                        If o Is Nothing Then Return False
-                                                                        o.OPT_INSPEC.Checked = True
-                                                                        Ui.Click(o.CMD_CONT)
-                                                                        Return True
-                                                                    End Function)
+        text = SharedFeatureTests.Printed(Function() g.CMD_PRINT, other:=inspection)
         Assert.Contains("2 Stage - Inspection", text)
         Assert.Matches("Station Description:\s+NORTH GATE STATION", text)
     End Sub

@@ -176,6 +176,23 @@ Friend Module Ui
         Return True
     End Function
     ''' <summary>
+    ''' Presses a window's Open button and chooses path; a file dialog asked again after a refused file is
+    ''' cancelled. Returns the messages shown meanwhile.
+    ''' </summary>
+    Public Function OpenFile(open As Control, path As String) As String
+        Dim count = Messages.Count, chosen = 0
+        Responder = Function(d, words)
+                        chosen += 1
+                        If chosen = 1 Then Return ChooseFile(d, path)
+                        If d.GetType().DeclaringType IsNot GetType(CommonDialog) Then Return False
+                        d.Close()
+                        Return True
+                    End Function
+        Run(Sub() Click(open))
+        Responder = Nothing
+        Return String.Join(" | ", Messages.Skip(count))
+    End Function
+    ''' <summary>
     ''' Saves f under FILE_PATH and name, makes change, repaints f and presses Close; returns the last
     ''' message shown, after deleting the saved files.
     ''' </summary>
