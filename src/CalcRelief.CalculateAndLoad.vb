@@ -324,9 +324,9 @@ Partial Friend Class CalcRelief
         'device outlet
         Sonic_VEL = FNCT_SOS.Calc_Sonic_GPSA(CPCV, tout, Sg)
 
-        ' The outlet area comes from the valve record's D_OUT and that record's own area unit. A
-        ' zero area means no velocity, shown as *Not Calculated*.
-        AUS_TEMP = CSng(FNCT_PROP.RLF(RLF_IDX).D_OUT * FNCT_CALCFACT.Calc_Fact("AUS", FNCT_PROP.RLF(RLF_IDX).AUS, 0))
+        ' The outlet diameter comes from the valve record's D_OUT and that record's own unit. A
+        ' zero diameter means no velocity, shown as *Not Calculated*.
+        AUS_TEMP = CSng(FNCT_PROP.RLF(RLF_IDX).D_OUT * FNCT_CALCFACT.Calc_Fact("DUS", FNCT_PROP.RLF(RLF_IDX).AUS, 0))
         If AUS_TEMP <> 0 Then
             VEL = FNCT_CALC.Calc_Velocity(Q, AUS_TEMP, PB, pout, tout, TB, 1, 1, Sonic_VEL)
         Else

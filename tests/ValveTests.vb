@@ -1,4 +1,4 @@
-Imports LantaNia
+﻿Imports LantaNia
 
 ''' <summary>
 ''' Valves &amp; Fittings menu: regulator, fitting, valve, relief valve and EFV values, and the station and
@@ -235,6 +235,21 @@ Public Class ValveTests
         Dim q = GI * 350 * 64.73 * PAIR
         Assert.InRange(Num(shown(2)), q * 0.999, q * 1.001)
         Assert.Equal("Sonic - Critical Flow", shown(3))
+        ' A record that gives its sizes in metres gives the same outlet velocity.
+        Dim velocity = Function() Num(Ui.Get(Function()
+                                                   Ui.Click(f.CMD_CALC)
+                                                   Return f.DAT_VEL.Text
+                                               End Function))
+        Dim inches = velocity()
+        Try
+            Ui.Run(Sub()
+                       Dim k = Array.FindIndex(FNCT_PROP.RLF, Function(r) FNCT_APP.MakeStr(r.TYPE) = "289H 2in 1-75")
+                       FNCT_PROP.RLF(k).AUS = "Metres" : FNCT_PROP.RLF(k).D_OUT *= 0.0254F
+                   End Sub)
+            Assert.Equal(1.0, Math.Round(velocity() / inches, 3))
+        Finally
+            Ui.Run(Sub() FNCT_PROP.Read_Rlf_Prop())
+        End Try
         ' Solved the other way, that flow gives back the valve factor, Cg = Q / (GI * P1).
         Assert.Equal(350, Num(Ui.Get(Function()
                                           Ui.Click(f.CALC_LBL_CG)
