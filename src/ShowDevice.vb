@@ -556,7 +556,7 @@ Friend Class ShowDevice
 			
 			' Rows print in the grid's current order, using the text exactly as it appears in the
 			' cells, padding included.
-			For J = 1 To .RowCount - 1
+			For J = 0 To .RowCount - 1
 				STR_D = PAD & .Rows(J).Cells(0).Value
 				STR_V = .Rows(J).Cells(1).Value
 				

@@ -369,7 +369,7 @@ Public Class SharedFeatureTests
 
     ''' <summary>
     ''' J8: Select Pipe fills the window's pipe code from the pipe table (material, size, code as picked),
-    ''' and the info button shows that pipe's record, which prints.
+    ''' and the info button shows that pipe's record, which prints from its first row.
     ''' </summary>
     <Fact>
     Public Sub SelectedPipeFillsTheWindowAndItsDataIsShown()
@@ -396,7 +396,9 @@ Public Class SharedFeatureTests
         Ui.Run(Sub() Ui.Click(f.CMD_INFO))
         Ui.Responder = Nothing
         Assert.Equal({"Pipe Data - 2 STL S40...", "2 STL S40"}, record)
-        Assert.Contains("2 STL S40", PdfText(before, 40))
+        Dim printed = PdfText(before, 40)
+        Assert.Contains("2 STL S40", printed)
+        Assert.Contains("Size/Type Code", printed)
     End Sub
 
     ''' <summary>
