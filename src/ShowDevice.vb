@@ -1691,6 +1691,7 @@ PRINT_ERROR:
         Dim R As Short
         Dim RowTITLE As String = ""
         With GRD
+            If .CurrentCell Is Nothing Then Exit Sub
             R = .CurrentCell.RowIndex
             RowTITLE = UCase(MakeStr(.Rows(R).Cells(0).Value))
             SP = MakeStr(.Rows(R).Cells(1).Value)
@@ -1971,6 +1972,7 @@ PRINT_ERROR:
 
     Private Sub GRD_DoubleClick_rev1(sender As Object, e As EventArgs)
         Dim RowTITLE As String
+        If GRD.CurrentCell Is Nothing Then Exit Sub
         Dim R As Short = GRD.CurrentCell.RowIndex
 
         Select Case DEV_SHOW.STYLE

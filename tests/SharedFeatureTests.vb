@@ -402,6 +402,40 @@ Public Class SharedFeatureTests
     End Sub
 
     ''' <summary>
+    ''' Set Base Conditions' gas info for a mixture file that does not load shows an empty table; a
+    ''' double-click on it does nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub EmptyDeviceTableTakesADoubleClick()
+        Dim rows = -1, thrown = ""
+        Ui.Responder = Function(d, words)
+                           Dim s = TryCast(d, ShowDevice)
+                           If s IsNot Nothing Then
+                               rows = s.GRD.RowCount
+                               Try
+                                   GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.GRD, {EventArgs.Empty})
+                               Catch ex As TargetInvocationException
+                                   thrown = ex.InnerException.GetType().Name
+                               End Try
+                               Ui.Click(s.CMD_CLOSE)
+                               Return True
+                           End If
+                           Dim b = TryCast(d, SetBaseCond)
+                           If b Is Nothing Then Return False
+                           b.LST_FILE.Text = "no-such-mixture.gas"
+                           Ui.Click(b.CMD_GP_INFO)
+                           Ui.Click(b.CMD_CANCEL)
+                           Return True
+                       End Function
+        Try
+            Ui.Run(Sub() Ui.Main.mnu_gp_base.PerformClick())
+        Finally
+            Ui.Responder = Nothing
+        End Try
+        Assert.Equal({"0", ""}, {CStr(rows), thrown})
+    End Sub
+
+    ''' <summary>
     ''' J10: an empty or non-numeric volume is refused by the window's own check, Clear empties the
     ''' inputs and the file name, and Cancel closes the window without keeping its entries.
     ''' </summary>
