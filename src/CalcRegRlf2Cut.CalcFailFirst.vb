@@ -283,6 +283,7 @@ Partial Friend Class CalcRegRlf2Cut
                 "LantaNia Error...")
             DAT_ELEV_SUP1.Focus()
 
+            Calc_Fail_First = -1
             GoTo CALC_EXIT
         End If
 

@@ -409,7 +409,8 @@ Public Class StationTests
 
     ''' <summary>
     ''' The window's own checks: a first stage set above the minimum supply pressure is refused in normal
-    ''' operation, and a first stage relief valve set below its regulator when the regulator fails.
+    ''' operation, and a first stage relief valve set below its regulator when the regulator fails, as is
+    ''' a negative atmospheric pressure entered, with no stage calculated.
     ''' </summary>
     <Fact>
     Public Sub TwoStageStationRefusesSetPressuresOutOfOrder()
@@ -429,6 +430,13 @@ Public Class StationTests
                End Sub)
         Assert.EndsWith("First Stage Relief Valve Set Pressure Less Than Regulator Set Pressure.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_Q_RLF1.Text))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_SETP_RLF1.Text = "120" : f.DAT_ELEV_SUP1.Text = "-14.73"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("Unacceptable Atmospheric Pressure Value.", MessagesSince(count))
+        Assert.Equal("", Ui.Get(Function() f.DAT_Q_RLF2.Text))
     End Sub
 
     Private Shared Sub TypeReliefSystem(f As CalcRlfSys)
