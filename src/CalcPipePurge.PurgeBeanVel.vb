@@ -131,6 +131,7 @@ Partial Friend Class CalcPipePurge
 			Case 5
 				VEL_TARGET = 3.33
 		End Select
+		VEL_REQ = VEL_TARGET
 
 		' Each pass scans 11 gauge pressures from P_LO in steps of P_STEP. On the first
 		' overshoot it backs up one step and divides the step by ten, e.g. an overshoot at 300

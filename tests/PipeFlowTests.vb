@@ -454,6 +454,25 @@ Public Class PipeFlowTests
         Assert.Matches("Minimum Purge Time = [\d.]+ Minutes", printed)
     End Sub
 
+    ''' <summary>
+    ''' The velocity search, which the method list no longer offers, purging air from 100 ft of 4.026 in
+    ''' pipe with nitrogen at 2 minutes per mile: the report gives the 44 ft/sec it aimed at.
+    ''' </summary>
+    <Fact>
+    Public Sub PurgeVelocitySearchReportsTheVelocityAimedAt()
+        Dim f = Ui.Open(Of CalcPipePurge)(Function(m) m.mnu_pipe_purge)
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_CLR1) : Ui.Click(f.CMD_CLR2)
+               End Sub)
+        AddPiping(f.CMD_ADD1, "4 STL S40", "100", "Feet")
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec")
+                   f.Calc_Purge_Bean_Vel(2S, 4S, 4.026F, 100.0F, 1.0F, 0.0018F, 519.67F, 0.0F, 2.067F, 10.0F, 1.0F, 0.0018F, 14.73F, 519.67F,
+                                         0.967F, 0.000012F, 1.4F, 1.0F, 0.000012F, 1.4F, 14.73F, 0S, "", 0.0F, 0.0R, 0.0R, 0.0F, 0S, 1S, 1.0F, 1.0F, 0.0F, 1.0F, 0.0F)
+               End Sub)
+        Assert.Equal("Minimum Allowed Velocity = 44.0 Feet/sec", Ui.Get(Function() f.DAT_CALC.Text).Split({vbCrLf}, StringSplitOptions.None).Single(Function(l) l.Contains("Allowed")).Trim())
+    End Sub
+
     ''' <summary>The segment windows' own checks: a final pressure above the initial one, no segments, no vents.</summary>
     <Fact>
     Public Sub SegmentWindowsRefuseRisingPressureMissingSegmentsAndNoVents()
