@@ -847,8 +847,11 @@ EH:
             PDOC_STR = VB.Format(PIT_DEPTH * 100, DEC(35).FORMAT_STR) & "% of wall thickness"
             P_MAX_STR = VB.Format(P_MAX / U_PUS, DEC(10).FORMAT_STR)
           ' For both warning codes the routine returned before setting L_MAX and P_MAX, so those
-          ' show N/A, while the depth ratio it did compute is still shown.
+          ' show N/A, while the depth ratio it did compute is still shown. Below 10% no
+          ' restriction applies, so the levels are judged against the entered length and MAOP.
           Case -1
+            L_MAX = BIG_L
+            P_MAX = MAOP
             L_MAX_STR = "N/A"
             PDOC_STR = VB.Format(PIT_DEPTH * 100, DEC(35).FORMAT_STR) & "% of wall thickness"
             P_MAX_STR = "N/A"

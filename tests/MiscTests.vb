@@ -465,7 +465,8 @@ Public Class MiscTests
     ''' B31G-1991, 24 x 0.5 in, 0.2 in deep and 6 in long: d/t 0.4, M = ((0.4 / (1.1 x 0.4 - 0.15))^2 -
     ''' 1)^0.5 = 0.95, safe length 1.12 M (D t)^0.5 = 3.686 in (6 in fails level 0); A = 0.893 L / (D t)^0.5
     ''' = 1.547, P' = 1.1 x 800 (1 - 2/3 d/t) / (1 - 2/3 d/t / (A^2 + 1)^0.5) = 754.58 psi above the 400 psi
-    ''' MAOP (level 1 passes). No depth is refused.
+    ''' MAOP (level 1 passes). Under 10 % of the wall (0.04 in) a warning says no restriction applies, and
+    ''' both levels pass. No depth is refused.
     ''' </summary>
     <Fact>
     Public Sub RemainingStrengthFollowsB31G1991()
@@ -477,6 +478,14 @@ Public Class MiscTests
         Assert.Equal("Level 0 Evaluation = Failed", Ui.Get(Function() f.DAT_LEVEL0.Text))
         Assert.Equal("Level 1 Evaluation = Passed", Ui.Get(Function() f.DAT_LEVEL1.Text))
         Dim n = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_DEPTH.Text = "0.04"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Contains("The Corrosion Depth is less than 10%. No restrictions on operations.", MessagesSince(n))
+        Assert.Equal("Level 0 Evaluation = Passed", Ui.Get(Function() f.DAT_LEVEL0.Text))
+        Assert.Equal("Level 1 Evaluation = Passed", Ui.Get(Function() f.DAT_LEVEL1.Text))
+        n = Ui.Messages.Count
         Ui.Run(Sub()
                    f.DAT_DEPTH.Text = ""
                    Ui.Click(f.CMD_CALC)
