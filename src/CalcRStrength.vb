@@ -92,8 +92,8 @@ Friend Class CalcRStrength
   ''' </summary>
   Dim CHANGED As Short
   ''' <summary>
-  ''' Warning text that Calculate sets only for the two depth warning codes. Print_Handler prints it
-  ''' when CALC_DONE is set.
+  ''' Warning text that Calculate sets for the two depth warning codes and clears otherwise.
+  ''' Print_Handler prints it when CALC_DONE is set.
   ''' </summary>
   Dim CALC_MSG As String
 
@@ -889,9 +889,10 @@ EH:
     DAT_RSTRENGTH.Text = P_MAX_STR
 
     ' The depth warnings come from the 1991 routine's -1 and -2 codes. Each warning is stored in
-    ' CALC_MSG for printing and also shown.
+    ' CALC_MSG for printing and also shown; a run without one clears it.
     Select Case CK_VAL
       Case 0
+        CALC_MSG = ""
       Case -1
         CALC_MSG = "The Corrosion Depth is less than 10%. No restrictions on operations. Arrest further corrosion."
         MsgBox(CALC_MSG, MsgBoxStyle.Exclamation, "LantaNia Warning...")

@@ -466,7 +466,7 @@ Public Class MiscTests
     ''' 1)^0.5 = 0.95, safe length 1.12 M (D t)^0.5 = 3.686 in (6 in fails level 0); A = 0.893 L / (D t)^0.5
     ''' = 1.547, P' = 1.1 x 800 (1 - 2/3 d/t) / (1 - 2/3 d/t / (A^2 + 1)^0.5) = 754.58 psi above the 400 psi
     ''' MAOP (level 1 passes). Under 10 % of the wall (0.04 in) a warning says no restriction applies, and
-    ''' both levels pass. No depth is refused.
+    ''' both levels pass; a later print of the 0.2 in case carries no such warning. No depth is refused.
     ''' </summary>
     <Fact>
     Public Sub RemainingStrengthFollowsB31G1991()
@@ -485,6 +485,12 @@ Public Class MiscTests
         Assert.Contains("The Corrosion Depth is less than 10%. No restrictions on operations.", MessagesSince(n))
         Assert.Equal("Level 0 Evaluation = Passed", Ui.Get(Function() f.DAT_LEVEL0.Text))
         Assert.Equal("Level 1 Evaluation = Passed", Ui.Get(Function() f.DAT_LEVEL1.Text))
+        ' The warning does not outlive it: 0.2 in again prints no warning.
+        Ui.Run(Sub()
+                   f.DAT_DEPTH.Text = "0.2"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.DoesNotContain("Corrosion Depth is less than 10%", SharedFeatureTests.Printed(Function() f.CMD_PRINT))
         n = Ui.Messages.Count
         Ui.Run(Sub()
                    f.DAT_DEPTH.Text = ""
