@@ -140,7 +140,7 @@ Friend Class CalcRStrength
         Case MsgBoxResult.Cancel
           Exit Sub
         Case MsgBoxResult.Yes
-          Call Save_Data(FILENAME)
+          If Not Save_Data(FILENAME) Then Exit Sub
       End Select
     End If
 
@@ -206,10 +206,10 @@ Friend Class CalcRStrength
   Private Sub CMD_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_SAVE.Click
     Dim ANSWER As String
     ' File_IO returns the text CANCEL when the user backs out. Otherwise the data is written to
-    ' FILENAME and the caption is updated.
+    ' FILENAME and, once written, the caption is updated.
     ANSWER = File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1)
     If ANSWER <> "CANCEL" Then
-      Call Save_Data(FILENAME)
+      If Not Save_Data(FILENAME) Then Exit Sub
       Me.Text = "Remaining Strength Of Corroded Pipe - " & LCase(FILENAME) & "..."
     End If
   End Sub
@@ -495,12 +495,13 @@ Friend Class CalcRStrength
   ''' (thickness, length, depth, pressure, MAOP, SMYS), the pipe code and four unit names, the joint
   ''' and safety-factor texts, four note header lines, then the notes. Get_GC60 reads the fields
   ''' back in the same order, so a field added or moved here must be matched there. A failing open
-  ''' or write closes the file and is reported.
+  ''' or write closes the file and is reported; the result tells the caller whether the file was
+  ''' written.
   ''' </summary>
-  Sub Save_Data(ByRef FILE As String)
+  Function Save_Data(ByRef FILE As String) As Boolean
     '
     '  Description:  Save_Data
-    '    This Sub Saves the Data and Calculated Values.
+    '    This Function Saves the Data and Calculated Values.
     '
     Dim FNO As Short
 
@@ -541,11 +542,12 @@ Friend Class CalcRStrength
     FileClose(FNO)
     CHANGED = 0
     On Error GoTo 0
-    Exit Sub
+    Save_Data = True
+    Exit Function
 SAVE_ERR:
     FileClose(FNO)
     MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
-  End Sub
+  End Function
 
   Sub Clear_Form()
 

@@ -517,6 +517,20 @@ Public Class MiscTests
         Assert.Equal(1135.71, Num(Ui.Get(Function() f.DAT_RSTRENGTH.Text)), 1)
     End Sub
 
+    ''' <summary>A Save into a folder that does not exist is reported, and the title does not name the unwritten file.</summary>
+    <Fact>
+    Public Sub RemainingStrengthSaveThatCannotBeWrittenIsReported()
+        Dim f = StrengthWindow()
+        Dim rst = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), "x.rst")
+        Dim before = Ui.Get(Function() f.Text)
+        Dim n = Ui.Messages.Count
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, rst)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Ui.Responder = Nothing
+        Assert.Contains("Error Saving Calculation File " & rst & ".", MessagesSince(n))
+        Assert.Equal(before, Ui.Get(Function() f.Text))
+    End Sub
+
     Private Shared Function Shown(Of T As Form)() As T
         Dim limit = DateTime.Now.AddSeconds(30)
         Do
