@@ -804,8 +804,8 @@ Calc_Error:
 
             RTRN = MsgBox("Save Changes To Calculation File Before Closing.", vbQuestion + vbOKCancel + vbAbortRetryIgnore, "LantaNia Message...")
 
-            ' A Cancel result keeps the form open and a Yes result saves to FILENAME. Any other
-            ' result closes without saving.
+            ' A Cancel result keeps the form open and a Yes result saves to FILENAME (a failed
+            ' write keeps it open too). Any other result closes without saving.
             Select Case RTRN
 
                 Case vbCancel
@@ -814,7 +814,7 @@ Calc_Error:
 
                 Case vbYes
 
-                    Call Save_Data(FILENAME) ' Save data
+                    If Not Save_Data(FILENAME) Then Exit Sub ' Save data
 
             End Select
 
@@ -944,12 +944,12 @@ CMD_PRINT_Exit:
         Dim szAnswer As String
 
         ' File_IO returns "CANCEL" when the save is abandoned. Any other answer saves to FILENAME
-        ' and updates the caption.
+        ' and, once written, updates the caption.
         szAnswer = File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1)
 
         If szAnswer <> "CANCEL" Then
 
-            Call Save_Data(FILENAME)
+            If Not Save_Data(FILENAME) Then Exit Sub
 
             Me.Text = "Pipe Purging & Clearing - " & LCase(FILENAME) & "..."
 

@@ -405,11 +405,12 @@ Partial Friend Class CalcPipePurge
     ''' option codes, both lists, Write_GP output, and then the five report text fields. Any reader
     ''' of this file depends on that order, so new fields belong at the end.
     ''' </summary>
-    Sub Save_Data(ByRef FILE As String)
+    Function Save_Data(ByRef FILE As String) As Boolean
 
         Dim V As Short
         Dim X As Single
-        ' Any failing open or write closes the file and is reported.
+        ' Any failing open or write closes the file and is reported; the result tells the caller
+        ' whether the file was written.
         On Error GoTo SAVE_ERR
 
         ' FreeFile supplies an unused file number, which every following call uses until
@@ -483,12 +484,13 @@ Partial Friend Class CalcPipePurge
 
         FileClose(V)
         On Error GoTo 0
-        Exit Sub
+        Save_Data = True
+        Exit Function
 SAVE_ERR:
         FileClose(V)
         MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
-    End Sub
+    End Function
     ''' <summary>
     ''' Called when an input changes. It marks the form as changed and, outside loading, clears the
     ''' result box and resets the calculate caption to the text set in Load, so an old result is not
