@@ -671,7 +671,8 @@ L6:
 
     ''' <summary>
     ''' Asks to save only when a file name is known and CHANGED is set. Cancel keeps the form open,
-    ''' Yes writes the file, and No closes without saving. FormClosed still writes the startup file.
+    ''' Yes writes the file (a failed write keeps the form open), and No closes without saving.
+    ''' FormClosed still writes the startup file.
     ''' </summary>
     Private Sub CMD_CLOSE_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles CMD_CLOSE.Click
 
@@ -685,7 +686,7 @@ L6:
                     Exit Sub
 
                 Case MsgBoxResult.Yes
-                    Save_Data(FILENAME)
+                    If Not Save_Data(FILENAME) Then Exit Sub
 
             End Select
 
@@ -762,7 +763,7 @@ L6:
 
     ''' <summary>
     ''' File_IO returns "CANCEL" when the save dialog is dismissed; otherwise the data goes to
-    ''' FILENAME and the title is updated.
+    ''' FILENAME and the title is updated once it is written.
     ''' </summary>
     Private Sub CMD_SAVE_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles CMD_SAVE.Click
 
@@ -772,7 +773,7 @@ L6:
 
         'SAVE CURRENT DATA
 
-        Save_Data(FILENAME)
+        If Not Save_Data(FILENAME) Then Exit Sub
         Text = FORM_TITLE & " - " & LCase(FILENAME) & "..."
 
     End Sub
@@ -1195,8 +1196,9 @@ L6:
     ''' method, four units, size unit, elevation unit, size code, calculated item, gas properties,
     ''' then title, project, prepared, reviewed and notes. Adding or moving a line requires the same
     ''' change in Get_GC60. A failed open or write closes the file and is reported.
+    ''' The result tells the caller whether the file was written.
     ''' </summary>
-    Sub Save_Data(ByRef FILE As String)
+    Function Save_Data(ByRef FILE As String) As Boolean
 
         'CALLED BY: FORM_CLOSE, CMD_CLOSE_CLICK & CMD_SAVE_CLICK
 
@@ -1246,12 +1248,13 @@ L6:
         CHANGED = 0
 
         On Error GoTo 0
-        Exit Sub
+        Save_Data = True
+        Exit Function
 SAVE_ERR:
         FileClose(FILE_NO)
         MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Called after almost every edit. It always marks the file changed, and when not loading it

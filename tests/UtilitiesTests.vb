@@ -285,6 +285,28 @@ Public Class UtilitiesTests
         Assert.Equal("425.427 Sonic / Choked / Critical", choked)
     End Sub
 
+    ''' <summary>
+    ''' Velocity: a Save into a folder that does not exist is reported and the title does not name the
+    ''' unwritten file; Close after an edit, answered Yes to saving, reports the failed write and stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub VelocitySaveThatCannotBeWrittenIsReported()
+        Dim vel = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), "flow.vel")
+        Dim f = Ui.Open(Of CalcVelocity)(Function(m) m.mnu_misc_velocity)
+        Dim before = Ui.Get(Function() f.Text)
+        Dim n = Ui.Messages.Count
+        Ui.Responder = Function(d, words) Ui.ChooseFile(d, vel)
+        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub()
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
+                   Ui.Click(f.CMD_CLOSE)
+               End Sub)
+        Dim failed = "Error Saving Calculation File " & vel & "."
+        Assert.EndsWith(failed & " | Save Changes To Calculation File Before Closing. | " & failed, MessagesSince(n))
+        Assert.Equal({before, "False"}, Ui.Get(Function() {f.Text, CStr(f.IsDisposed)}))
+    End Sub
+
     <Fact>
     Public Sub ReynoldsNumberFromTheFlowAndTheDiameterFromTheNumber()
         Dim f = OpenWithBase(Of CalcReynolds)(Function(m) m.mnu_misc_reynolds)
