@@ -2085,15 +2085,11 @@ L3:
     ''' <summary>
     ''' Switches the size row between a pipe-size combo with diameter units and an area box with
     ''' area units. The current size text and unit are kept before the lists are rebuilt and
-    ''' restored afterwards. CK_Calc runs first, before the switch.
+    ''' restored afterwards. CK_Calc runs last, after the switch.
     ''' </summary>
     Private Sub LST_METHOD_SelectedIndexChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles LST_METHOD.SelectedIndexChanged
 
         'THIS ROUTINE LOADS & DISPLAYS THE UNIT & DATA VALUES
-
-        'CHECK CALCULATION
-
-        CK_Calc()
 
         Dim STORE_LIST, STORE_H2O As String
 
@@ -2159,6 +2155,10 @@ L3:
         ' When size is the solved item, the marking moves to whichever size control is now
         ' visible.
         If CALC_ITEM = 0 Then CALC_LBL_SIZE_Click(CALC_LBL_SIZE, New System.EventArgs())
+
+        'CHECK CALCULATION
+
+        CK_Calc()
 
     End Sub
 

@@ -283,6 +283,13 @@ Public Class UtilitiesTests
                                 Return f.DAT_VEL.Text & " " & f.DAT_FLOW.Text
                             End Function)
         Assert.Equal("425.427 Sonic / Choked / Critical", choked)
+        ' Switched to area after Calculate, the same pipe's 21.649 cm sq (first area unit) solves again alike
+        Dim area = Ui.Get(Function()
+                              f.DAT_A.Text = "21.649"
+                              Ui.Pick(f.LST_METHOD, "Area Based")
+                              Return f.UNIT_LST_SUS.Text & " " & f.DAT_VEL.Text & " " & f.DAT_FLOW.Text
+                          End Function)
+        Assert.Equal("cm sq 425.427 Sonic / Choked / Critical", area)
     End Sub
 
     ''' <summary>
