@@ -78,7 +78,7 @@ Partial Friend Class CalcGasProp
 				' Only Yes saves to the open file. No falls through and closes without touching
 				' it.
 				Case MsgBoxResult.Yes
-					Call Save_Data(FILENAME)
+					If Not Save_Data(FILENAME) Then Exit Sub
 			End Select
 		End If
 		' CANCEL_OK = False makes FormClosed write the current inputs to the form's ini file,
@@ -144,10 +144,10 @@ Partial Friend Class CalcGasProp
 			End Select
 		End If
 		' File_IO in mode 2 asks for the target file. Any return other than "CANCEL" counts as
-		' confirmed, and the form-level FILENAME is what is saved to and shown in the title. If
-		' the user answered No above, the result fields are saved as they stand.
+		' confirmed, and the form-level FILENAME is what is saved to and, once written, shown in
+		' the title. If the user answered No above, the result fields are saved as they stand.
 		If FNCT_APP.File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
-			Call Save_Data(FILENAME)
+			If Not Save_Data(FILENAME) Then Exit Sub
 			CHANGED = False
 			Me.Text = "Physical Properties - " & LCase(FILENAME) & "..."
 		End If
@@ -528,8 +528,9 @@ Partial Friend Class CalcGasProp
 	''' The parameter shadows the form-level FILENAME, so the ini path used by FormClosed never
 	''' replaces the open calculation's name. The write order below is the file format: any reader
 	''' must consume the values in exactly this sequence.
+	''' The result tells the caller whether the file was written.
 	''' </summary>
-	Public Sub Save_Data(ByRef FILENAME As String)
+	Public Function Save_Data(ByRef FILENAME As String) As Boolean
 		Dim FNO As Short
 		Call FNCT_APP.Set_App_Wait(True)
 		' A failed open or write stops the save, closes the file, resets the wait state and is
@@ -604,12 +605,13 @@ Partial Friend Class CalcGasProp
 		FileClose(FNO)
 		Call FNCT_APP.Set_App_Wait(False)
 		On Error GoTo 0
-		Exit Sub
+		Save_Data = True
+		Exit Function
 SAVE_ERR:
 		FileClose(FNO)
 		Call FNCT_APP.Set_App_Wait(False)
 		MsgBox("Error Saving Calculation File " & FILENAME & ".", MsgBoxStyle.Critical, "LantaNia Error...")
-	End Sub
+	End Function
 
 	''' <summary>
 	''' Any change of selection calls CK_Calc, including selections made in code while the form is

@@ -122,6 +122,17 @@ Public Class GasPropertiesTests
         Assert.Equal("Save Changes To Calculation File Before Closing.", String.Join(" | ", Ui.Messages.Skip(n)))
     End Sub
 
+    ''' <summary>
+    ''' Physical Properties: a Save into a folder that does not exist is reported and the title does not
+    ''' name the unwritten file; after an edit, Close answered Yes reports it again and keeps the window.
+    ''' </summary>
+    <Fact>
+    Public Sub PhysicalPropertiesSaveThatCannotBeWrittenIsReported()
+        Dim f = MakeGasFile()
+        Assert.Equal("Physical Properties | Error Saving Calculation File gas.prp. | Save Changes To Calculation File Before Closing. | Error Saving Calculation File gas.prp. | open: True",
+                     Ui.SaveAndCloseUnwritable(f, f.CMD_SAVE, f.CMD_CLOSE, "gas.prp", Sub() f.DAT_METHANE.Text = "91"))
+    End Sub
+
     ''' <summary>Presses a message box's Cancel button.</summary>
     Private Shared Function Cancel(f As Form) As Boolean
         Dim buttons = DirectCast(f.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Button())

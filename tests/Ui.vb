@@ -212,6 +212,22 @@ Friend Module Ui
         Next
         Return last
     End Function
+    ''' <summary>
+    ''' Saves f as name in a folder that does not exist, makes change and presses Close (its save
+    ''' question answered Yes); returns the messages shown, then whether f is still open under its title.
+    ''' </summary>
+    Public Function SaveAndCloseUnwritable(f As Form, save As Control, close As Control, name As String, change As Action) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), name)
+        Dim title = [Get](Function() f.Text), count = Messages.Count
+        Responder = Function(d, words) ChooseFile(d, path)
+        Run(Sub() Click(save))
+        Responder = Nothing
+        Run(Sub()
+                change()
+                Click(close)
+            End Sub)
+        Return String.Join(" | ", Messages.Skip(count)).Replace(path, name) & " | open: " & [Get](Function() Not f.IsDisposed AndAlso f.Text = title)
+    End Function
 End Module
 
 ''' <summary>
