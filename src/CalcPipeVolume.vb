@@ -333,13 +333,14 @@ L4:
 
     Private Sub CMD_CLOSE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_CLOSE.Click
         ' A prompt appears only when a file is loaded and something changed. Cancel aborts the
-        ' close; Yes and No both fall through to a normal close, which also writes the .ini state.
+        ' close, and so does a Yes whose save fails; otherwise Yes and No both fall through to a
+        ' normal close, which also writes the .ini state.
         If FILENAME <> "" And CHANGED <> 0 Then
             Select Case MsgBox("Save Changes To Calculation File Before Closing.", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "LantaNia Message...")
                 Case MsgBoxResult.Cancel
                     Exit Sub
                 Case MsgBoxResult.Yes
-                    Call Save_Data(FILENAME)
+                    If Not Save_Data(FILENAME) Then Exit Sub
             End Select
         End If
         CANCEL_OK = False
@@ -393,9 +394,9 @@ L4:
 
     Private Sub CMD_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_SAVE.Click
         ' File_IO returns "CANCEL" when the user abandons the save dialog; otherwise FILENAME is
-        ' used as the target, and the title is refreshed from it.
+        ' used as the target, and the title is refreshed from it once the file is written.
         If File_IO(2, FILE_EXT, FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
-            Call Save_Data(FILENAME)
+            If Not Save_Data(FILENAME) Then Exit Sub
             Text = "Pipe Volume - " & LCase(FILENAME) & "..."
         End If
     End Sub
@@ -585,9 +586,9 @@ L4:
     ''' <summary>
     ''' Writes the file layout that Get_GC60 reads back, so any change in order here must be
     ''' mirrored there. WriteLine gives quoted, comma-separated numbers for Input; PrintLine gives
-    ''' raw lines.
+    ''' raw lines. The result tells the caller whether the file was written.
     ''' </summary>
-    Sub Save_Data(ByRef FILE As String)
+    Function Save_Data(ByRef FILE As String) As Boolean
         Dim FNUM As Short
         Dim CI As Short
 
@@ -636,11 +637,12 @@ L4:
         FileClose(FNUM)
         CHANGED = OFF
         On Error GoTo 0
-        Exit Sub
+        Save_Data = True
+        Exit Function
 SAVE_ERR:
         FileClose(FNUM)
         MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
-    End Sub
+    End Function
 
     Sub Clear_Form()
         ' The flag is set even during load, before the early return.

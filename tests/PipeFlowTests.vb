@@ -320,6 +320,17 @@ Public Class PipeFlowTests
         Assert.Equal(Volume(4.026, 5280, 114.73) * SG * 0.07653 / 2.2046 * 0.99706 * 1.019004, Num(f.DAT_WEIGHT), 1)
     End Sub
 
+    ''' <summary>
+    ''' Pipe Volume: a Save into a folder that does not exist is reported and the title does not name the
+    ''' unwritten file; after an edit, Close answered Yes reports it again and keeps the window.
+    ''' </summary>
+    <Fact>
+    Public Sub VolumeSaveThatCannotBeWrittenIsReported()
+        Dim f = Ui.Open(Of CalcPipeVolume)(Function(m) m.mnu_pipe_volume)
+        Assert.Equal("Pipe Volume | Error Saving Calculation File volume.pvl. | Save Changes To Calculation File Before Closing. | Error Saving Calculation File volume.pvl. | open: True",
+                     Ui.SaveAndCloseUnwritable(f, f.CMD_SAVE, f.CMD_CLOSE, "volume.pvl", Sub() Ui.Click(f.CMD_CLR)))
+    End Sub
+
     Private Shared Function ProfileShown() As Boolean
         Return Ui.Get(Function()
                           Dim p = Application.OpenForms.OfType(Of View_Profile)().FirstOrDefault()
