@@ -473,15 +473,15 @@ L1:
         'SAVE THE DATA AND RESULTS TO DISK ON CLOSE...
         If CALC_FILENAME <> "" And CHANGED <> 0 Then
             ' Style 35 is Yes/No/Cancel with a question icon. Cancel keeps the form open, Yes
-            ' saves to the calculation file, and No closes without saving to the file. The ini
-            ' save in FormClosed still runs in both cases.
+            ' saves to the calculation file (a failed save keeps the form open), and No closes
+            ' without saving to the file. The ini save in FormClosed still runs in both cases.
             Select Case MsgBox("Save Changes To Calculation File Before Closing.", 35, "LantaNia Message...")
                 Case MsgBoxResult.Cancel
                     'DO NOTHING...
                     Exit Sub
                 Case MsgBoxResult.Yes
                     'SAVE DATA...
-                    Save_Data(CALC_FILENAME)
+                    If Not Save_Data(CALC_FILENAME) Then Exit Sub
             End Select
         End If
 
@@ -546,9 +546,9 @@ L1:
     End Sub
     Private Sub CMD_SAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_SAVE.Click
         ' File_IO returns "CANCEL" when no file was chosen. Otherwise the data is written to
-        ' CALC_FILENAME and the title shows its name in lower case.
+        ' CALC_FILENAME and, once it is written, the title shows its name in lower case.
         If File_IO(2, FILE_EXT, CALC_FILENAME, FORM_TITLE, 1) <> "CANCEL" Then
-            Save_Data(CALC_FILENAME)
+            If Not Save_Data(CALC_FILENAME) Then Exit Sub
             Me.Text = FORM_TITLE & " - " & LCase(CALC_FILENAME) & "..."
         End If
     End Sub
@@ -818,10 +818,10 @@ L1:
     ''' <summary>
     ''' Writes the record that Get_GC60 reads back in the same order: the type line, the program
     ''' version line, five numbers, the pipe code, four unit names, the method value, both unknown
-    ''' selectors, the option flag, then the notes. Because errors are skipped, a failed open or
-    ''' write gives no message.
+    ''' selectors, the option flag, then the notes. A failed open or write is reported, and the
+    ''' result tells the caller whether the file was written.
     ''' </summary>
-    Public Sub Save_Data(ByRef FILE As String)
+    Public Function Save_Data(ByRef FILE As String) As Boolean
         '=================================================
         ' Save State Variables to DISK
         '=================================================
@@ -866,11 +866,12 @@ L1:
         FileClose(FILENUM)
         CHANGED = 0
         On Error GoTo 0
-        Exit Sub
+        Save_Data = True
+        Exit Function
 SAVE_ERR:
         FileClose(FILENUM)
         MsgBox("Error Saving Calculation File " & FILE & ".", MsgBoxStyle.Critical, "LantaNia Error...")
-    End Sub
+    End Function
     ''' <summary>
     ''' Reads the oldest layout: a type field, five numbers that are skipped, then hoop stress,
     ''' pressure, thickness and percent, then six strings for units, code and SMYS, then both

@@ -57,6 +57,17 @@ Public Class PipeDesignTests
     End Sub
 
     ''' <summary>
+    ''' Hoop Stress: a Save into a folder that does not exist is reported and the title does not name the
+    ''' unwritten file; after an edit, Close answered Yes reports it again and keeps the window.
+    ''' </summary>
+    <Fact>
+    Public Sub HoopStressSaveThatCannotBeWrittenIsReported()
+        Dim f = Ui.Open(Of CalcHoopStress)(Function(m) m.mnu_pipe_hoop)
+        Assert.Equal("Hoop Stress | Error Saving Calculation File hoop.hop. | Save Changes To Calculation File Before Closing. | Error Saving Calculation File hoop.hop. | open: True",
+                     Ui.SaveAndCloseUnwritable(f, f.CMD_SAVE, f.CMD_CLOSE, "hoop.hop", Sub() Ui.Click(f.CALC_LBL_HOOP)))
+    End Sub
+
+    ''' <summary>
     ''' With data sharing on, Hoop Stress (1000 psi, hoop stress in kPa) hands the next windows each
     ''' value with its own unit: Steel Design gets 1000 Psi, Total Pipe Stress the hoop stress in kPa.
     ''' </summary>
