@@ -325,7 +325,7 @@ Module FNCT_BASE
                                                 ByRef prp As String, ByRef PATM_METHOD_STR As String, ByRef Z_METHOD_STR As String) As Short
         Dim DATAFILE As String, D As String = ""
         Dim GP As BASE_PROP
-        Dim DEC(4) As Short
+        Dim DEC() As Short = {FNCT_DEC.DEC(DEC_P).CNT, FNCT_DEC.DEC(DEC_TMP).CNT, FNCT_DEC.DEC(DEC_MU).CNT, FNCT_DEC.DEC(DEC_SG).CNT, FNCT_DEC.DEC(DEC_SG).CNT}
 
         On Error GoTo filerr
         Get_Base_Vars_For_Printing = 0

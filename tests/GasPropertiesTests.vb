@@ -604,6 +604,21 @@ Public Class GasPropertiesTests
     End Sub
 
     ''' <summary>
+    ''' The saved base conditions as a printout without its own base gets them (14.73 psia, gravity 0.6),
+    ''' with the decimal places of the pressure and gravity settings, not rounded to 15 psia and 1.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedBaseConditionsPrintWithTheirDecimals()
+        Dim shown = Ui.Get(Function()
+                               Dim pb = "", tb = "", v = "", hv = "", sg = "", k = "", prp = "", pm = "", zm = ""
+                               FNCT_BASE.Get_Base_Vars_For_Printing(pb, tb, v, hv, sg, k, prp, pm, zm)
+                               Return {pb, sg}
+                           End Function)
+        Assert.Matches("^14\.730* Psi \(Abs\)$", shown(0))
+        Assert.Matches("^0\.60*$", shown(1))
+    End Sub
+
+    ''' <summary>
     ''' Set Base Conditions from the Gas Properties menu: the gas info shows the file's composition; a
     ''' gas-file Z method without a file is refused; Save, Clear and Open bring the values back; Apply with
     ''' "Apply Conditions To All Calculations" sets PREF(9), so the menu reads "(All)" and a window opened
