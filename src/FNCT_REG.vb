@@ -3281,7 +3281,7 @@ Calc_Eq_Universal_64_Exit:
         Dim OB_TYPE As Short
         Dim OPC_DELTA As Single
         ' The offset type decides how the value is applied. DECIMAL, % or PERCENT make OPC_DELTA a
-        ' multiplier 1 − value × factor (OB_TYPE 0). PERCENT (ABS) makes it 1 − value × 0.1
+        ' multiplier 1 − value × factor (OB_TYPE 0). PERCENT (ABS) makes it 1 − value × 0.01
         ' (OB_TYPE 2). Any other text is treated as a pressure unit, and the value becomes a
         ' pressure to subtract (OB_TYPE 1).
         Select Case UCase(QUS_)
@@ -3290,7 +3290,7 @@ Calc_Eq_Universal_64_Exit:
                 OPC_DELTA = 1 - (PULSE_TYPE * Calc_Fact("EUS", QUS_, 0))
             Case "PERCENT (ABS)"
                 OB_TYPE = 2
-                OPC_DELTA = 1 - (PULSE_TYPE * 0.1)
+                OPC_DELTA = 1 - (PULSE_TYPE * 0.01)
             Case Else
                 'Pressure Offset On P2...
                 OB_TYPE = 1
@@ -4423,7 +4423,7 @@ Calc_Eq_Universal_64_Exit:
                 OPC_DELTA = 1 - (OPC_DELTA * Calc_Fact("EUS", OBUS_, 0))
             Case "PERCENT (ABS)"
                 OB_TYPE = 2
-                OPC_DELTA = 1 - (OPC_DELTA * 0.1)
+                OPC_DELTA = 1 - (OPC_DELTA * 0.01)
             Case Else
                 'Pressure Offset On P2...
                 OB_TYPE = 1
@@ -4600,7 +4600,7 @@ Calc_Eq_Universal_64_Exit:
                 OPC_DELTA = 1 - (OPC_DELTA * Calc_Fact("EUS", OBUS_, 0))
             Case "PERCENT (ABS)"
                 OB_TYPE = 2
-                OPC_DELTA = 1 - (OPC_DELTA * 0.1)
+                OPC_DELTA = 1 - (OPC_DELTA * 0.01)
             Case Else
                 'Pressure Offset On P2...
                 OB_TYPE = 1

@@ -101,6 +101,45 @@ Public Class ValveTests
     End Sub
 
     ''' <summary>
+    ''' A capacity table whose outlet offset is 10 Percent (Abs) scales each absolute outlet by 0.9: rows at 20 and
+    ''' 40 psig out become 31.257 and 49.257 psia, so 150 psig in (10000 to 20000 cfh, and 6000 to 12000 cfh,
+    ''' between the 100 and 200 psig rows) and 25.527 psig out, halfway between, give 12000 cfh.
+    ''' </summary>
+    <Fact>
+    Public Sub RegulatorTablePercentAbsOffsetScalesTheAbsoluteOutlet()
+        Dim i = Ui.Get(Function() Array.FindIndex(FNCT_PROP.REG, Function(r) FNCT_APP.MakeStr(r.TYPE) = "627 1in 3/8 TABLE"))
+        Dim file = FNCT_GLOBAL.PROP_PATH & "g6_offset.rtb"
+        Dim rows = "P1" & vbTab & "P2" & vbTab & "Q" & vbLf & "100" & vbTab & "20" & vbTab & "10000" & vbLf & "200" & vbTab & "20" & vbTab & "20000" & vbLf &
+                   "100" & vbTab & "40" & vbTab & "6000" & vbLf & "200" & vbTab & "40" & vbTab & "12000" & vbLf
+        Dim header = "P1_MIN" & vbTab & "50" & vbLf & "P1_MAX" & vbTab & "500" & vbLf & "P2_MIN" & vbTab & "10" & vbLf & "P2_MAX" & vbTab & "100" & vbLf &
+                     "PUS" & vbTab & "Psi" & vbLf & "QUS" & vbTab & "Cfh" & vbLf & "DROOP" & vbTab & "10" & vbLf & "DRPUS" & vbTab & "Percent (Abs)" & vbLf
+        Dim tables = {"VER" & vbTab & "GC.6.0" & vbLf & "DESC" & vbTab & vbLf & "REF" & vbTab & vbLf & "SG" & vbTab & "0.6" & vbLf & "PATM" & vbTab & "14.73" & vbLf &
+                      "PAUS" & vbTab & "Psi (Abs)" & vbLf & "PB" & vbTab & "14.73" & vbLf & "PBUS" & vbTab & "Psi (Abs)" & vbLf & "TB" & vbTab & "60" & vbLf &
+                      "TBUS" & vbTab & "Fahrenheit" & vbLf & header & rows}
+        Dim f = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
+        Try
+            For Each table In tables
+                IO.File.WriteAllText(file, table)
+                Dim q = Ui.Get(Function()
+                                   FNCT_PROP.REG(i).TABLE_C = "g6_offset"
+                                   Ui.Click(f.OPT_NORMAL)
+                                   Ui.Pick(f.DAT_LST_ST, "627 1in 3/8 TABLE")
+                                   Ui.Click(f.CALC_LBL_Q) : Ui.Click(f.CALC_LBL_PSET)
+                                   Ui.Pick(f.UNIT_LST_QUS, "Cfh") : Ui.Pick(f.UNIT_LST_PUS1, "Psi") : Ui.Pick(f.UNIT_LST_PUS2, "Psi")
+                                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)")
+                                   f.DAT_PIN.Text = "150" : f.DAT_POUT.Text = "25.527" : f.DAT_TIN.Text = "60" : f.DAT_Z.Text = "14.73"
+                                   Ui.Click(f.CMD_CALC)
+                                   Return f.DAT_Q.Text
+                               End Function)
+                Assert.InRange(Num(q), 11995.0, 12005.0)
+            Next
+        Finally
+            IO.File.Delete(file)
+            Ui.Run(Sub() FNCT_PROP.Read_Reg_Prop())
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The 627 1in 1/4 regulator with its equation set to Rockwell, then Itron (as the regulator table's
     ''' editor would), and gravity 0.9 under Base Conditions: 50 psig in, 35 psig out gives Q = Cg *
     ''' sqrt(0.6 / 0.9) * sqrt(P2 (P1 - P2)) * 519.67 / 520 * 14.65 (Itron 14.7) / 14.73, and that Q solved
