@@ -3302,9 +3302,9 @@ Calc_Eq_Universal_64_Exit:
         P1_MIN = P1_MIN + PATM
         P1_MAX = P1_MAX + PATM
 
-        ' Type 0 scales the absolute outlet limits; every other type subtracts OPC_DELTA. Example:
+        ' Types 0 and 2 scale the absolute outlet limits; type 1 subtracts OPC_DELTA. Example:
         ' a pressure offset of 2 in a unit whose factor is 1 lowers both limits by 2.
-        If (OB_TYPE = 0) Then
+        If (OB_TYPE <> 1) Then
             P2_MIN = (P2_MIN + PATM) * OPC_DELTA
             P2_MAX = (P2_MAX + PATM) * OPC_DELTA
         Else
@@ -3338,9 +3338,9 @@ Calc_Eq_Universal_64_Exit:
                 End If
 
                 ' Rows get the same treatment as the limits: the inlet is absolute, and the outlet
-                ' is absolute and then either scaled (type 0) or reduced by the offset.
+                ' is absolute and then either scaled (types 0 and 2) or reduced by the offset.
                 T_P1(REC_CNT) = (GC_P1 + PATM) * PFactor
-                If (OB_TYPE = 0) Then
+                If (OB_TYPE <> 1) Then
                     T_P2(REC_CNT) = (GC_P2 + PATM) * PFactor * OPC_DELTA
                 Else
                     T_P2(REC_CNT) = (GC_P2 + PATM) * PFactor - OPC_DELTA

@@ -101,9 +101,10 @@ Public Class ValveTests
     End Sub
 
     ''' <summary>
-    ''' A capacity table whose outlet offset is 10 Percent (Abs) scales each absolute outlet by 0.9: rows at 20 and
-    ''' 40 psig out become 31.257 and 49.257 psia, so 150 psig in (10000 to 20000 cfh, and 6000 to 12000 cfh,
-    ''' between the 100 and 200 psig rows) and 25.527 psig out, halfway between, give 12000 cfh.
+    ''' A capacity table (GC.6.0, and GC.5.1 with its base temperature in R) whose outlet offset is 10 Percent (Abs)
+    ''' scales each absolute outlet by 0.9: rows at 20 and 40 psig out become 31.257 and 49.257 psia, so 150 psig
+    ''' in (10000 to 20000 cfh, and 6000 to 12000 cfh, between the 100 and 200 psig rows) and 25.527 psig out,
+    ''' halfway between, give 12000 cfh.
     ''' </summary>
     <Fact>
     Public Sub RegulatorTablePercentAbsOffsetScalesTheAbsoluteOutlet()
@@ -115,7 +116,9 @@ Public Class ValveTests
                      "PUS" & vbTab & "Psi" & vbLf & "QUS" & vbTab & "Cfh" & vbLf & "DROOP" & vbTab & "10" & vbLf & "DRPUS" & vbTab & "Percent (Abs)" & vbLf
         Dim tables = {"VER" & vbTab & "GC.6.0" & vbLf & "DESC" & vbTab & vbLf & "REF" & vbTab & vbLf & "SG" & vbTab & "0.6" & vbLf & "PATM" & vbTab & "14.73" & vbLf &
                       "PAUS" & vbTab & "Psi (Abs)" & vbLf & "PB" & vbTab & "14.73" & vbLf & "PBUS" & vbTab & "Psi (Abs)" & vbLf & "TB" & vbTab & "60" & vbLf &
-                      "TBUS" & vbTab & "Fahrenheit" & vbLf & header & rows}
+                      "TBUS" & vbTab & "Fahrenheit" & vbLf & header & rows,
+                       "VER" & vbTab & "GC.5.1" & vbLf & "ID" & vbTab & vbLf & "DATA" & vbTab & vbLf & "SG" & vbTab & "0.6" & vbLf & "PB" & vbTab & "14.73" & vbLf &
+                      "TB" & vbTab & "519.67" & vbLf & header & rows}
         Dim f = Ui.Open(Of CalcRegulator)(Function(m) m.mnu_vf_reg)
         Try
             For Each table In tables
