@@ -145,7 +145,12 @@ Partial Friend Class ViewProp
 
                 'LOAD THE PRESSURE CONTROL/REGULATOR PROPERTY TABLE FROM THE SPECIFIED FILE
                 FNCT_APP.Set_App_Wait(True)
-                Read_Reg_Tbl_GC60(START_ROW, FILE_NAME)
+                Try
+                    Read_Reg_Tbl_GC60(START_ROW, FILE_NAME)
+                Catch ex
+                    MsgBox("Regulator Property Table File Could Not Be Read.", MsgBoxStyle.Critical, "LantaNia Error...")
+                    FIELDS = -1
+                End Try
 
             Case "GC.5.4"
 
@@ -208,7 +213,7 @@ Partial Friend Class ViewProp
         ' structure the writer used to set the record length.
         REG_DATA = FNCT_PROP.REG(0)
 
-        On Error Resume Next
+        On Error GoTo READ_FAIL
 
         'OPEN A FILE FOR INPUT
         FNBR = FreeFile()
@@ -310,6 +315,12 @@ Partial Friend Class ViewProp
                 GRD_PROP.Rows(I).Cells(0).Value = I + 1
             Next
         End If
+        Exit Sub
+
+READ_FAIL:
+        ' Close the file and pass the error on to the caller.
+        FileClose(FNBR)
+        Err.Raise(Err.Number, Err.Source, Err.Description)
 
     End Sub
 

@@ -263,7 +263,8 @@ Public Class PropertyTableTests
     End Function
 
     ''' <summary>
-    ''' Valves &amp; Fittings > Edit Regulator Properties: Find First finds the capacity-table regulator
+    ''' Valves &amp; Fittings > Edit Regulator Properties: the table opened while another program holds
+    ''' it is reported as not read and the grid is kept. Find First finds the capacity-table regulator
     ''' by its code, "like 627" finds the first 627 and Find Next the one after it, and a code not
     ''' in the table is reported. The found record's Table (Control) cell offers the capacity
     ''' tables. Its code changed and kept at the close's question, Regulator Values offers it.
@@ -275,9 +276,15 @@ Public Class PropertyTableTests
         Dim v As ViewProp = Nothing
         Dim found As New List(Of Integer)
         Try
-            Ui.Responder = Function(f, w) Find(f, v, found, "627 1in 3/8 TABLE", "like 627", ">like 627", "NO SUCH REGULATOR") OrElse Keep(f, Nothing)
+            Dim answer As Func(Of Form, String, Boolean) = Function(f, w) Find(f, v, found, "627 1in 3/8 TABLE", "like 627", ">like 627", "NO SUCH REGULATOR") OrElse Keep(f, Nothing)
+            Ui.Responder = answer
             v = OpenTable(Function(m) m.mnu_vf_regprop)
             Dim rows = Codes(v)
+            Using held As New FileStream(table, FileMode.Open, FileAccess.Read, FileShare.Read) ' the table held open by another program
+                Assert.EndsWith("Open | Regulator Property Table File Could Not Be Read.", Ui.OpenFile(v.IMG_OPEN, table))
+            End Using
+            Assert.Equal(rows, Codes(v))
+            Ui.Responder = answer
             Ui.Run(Sub() Ui.Click(v.IMG_FIND))
             Dim table627 = Array.IndexOf(rows, "627 1in 3/8 TABLE")
             Dim all627 = Enumerable.Range(0, rows.Length).Where(Function(i) rows(i).Contains("627")).ToArray()
