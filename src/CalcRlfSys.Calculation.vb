@@ -421,7 +421,7 @@ Partial Friend Class CalcRlfSys
                     End If
 
                     If l_hdr_up <> 0 Then
-                        If Calc_Velocity(q_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, zb_rlf, 0) > sos_calc Then
+                        If Calc_Velocity(q_rlf * no_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, zb_rlf, 0) > sos_calc Then
                             calc_code_up = -2 'Give User Option Of What To Do WHEN The Cv Limit Happens.
                             Exit Select
                         End If

@@ -508,7 +508,10 @@ Public Class StationTests
         End Try
     End Sub
 
-    ''' <summary>The window's own checks: an inlet below the set pressure plus build-up, a negative build-up and no relief valves are refused.</summary>
+    ''' <summary>
+    ''' The window's own checks: an inlet below the set pressure plus build-up, a negative build-up and no relief valves are refused;
+    ''' so is a supply header (1/2 in copper) that is sonic with two API F valves' flow, though it solves with one valve's.
+    ''' </summary>
     <Fact>
     Public Sub ReliefSystemRefusesAnInletBelowTheSetPressure()
         Dim f = Open(Of CalcRlfSys)(Function(m) m.mnu_vf_rlfvlvsys, Function(w) w.CMD_BASE)
@@ -533,6 +536,20 @@ Public Class StationTests
                End Sub)
         Assert.EndsWith("Unacceptable Relief Valve Count Value.", MessagesSince(count))
         Assert.Equal("", Ui.Get(Function() f.DAT_Q_V.Text))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   Ui.Pick(f.DAT_LST_VALVE, "API F 1.5x2") : f.DAT_LST_NO_V.Text = "1"
+                   f.COMP_UP.Items.AddRange({"P: 4 STL S40  L: 100 Feet", "F: Relief Branch - First  Qty: N/A", "P: 1/2 CU TYPE L  L: 5 Feet"})
+                   Ui.Click(f.CALC_LBL_PIN_UP) : f.DAT_Q_UP.Text = "50000"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.DoesNotContain("Could Not Be Completed", MessagesSince(count))
+        count = Ui.Messages.Count
+        Ui.Run(Sub()
+                   f.DAT_LST_NO_V.Text = "2" : f.DAT_Q_UP.Text = "100000"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.EndsWith("The Required Capacity Exceeds The Unchoked Capacity Of The Upstream Piping - The Solution Could Not Be Completed.", MessagesSince(count))
     End Sub
 
     ''' <summary>
