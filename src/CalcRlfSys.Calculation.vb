@@ -531,7 +531,7 @@ Partial Friend Class CalcRlfSys
                                 If d_hdr_up <> 0 And l_hdr_up <> 0 Then
                                     Calc_Pipe(eqn_ref_up, "P2", d_hdr_up, l_hdr_up, eff_up, rough_up, q_rlf, pout_nom_up, pout_hdr_up, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
-                                        If Calc_Velocity(q_up, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
+                                        If Calc_Velocity(q_rlf, d_hdr_up, c_pb_rlf, pout_hdr_up + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
                                             Exit For
                                         End If
@@ -546,7 +546,7 @@ Partial Friend Class CalcRlfSys
                                 If d_vin_up <> 0 And l_vin_up <> 0 Then
                                     Calc_Pipe(eqn_ref_up, "P2", d_vin_up, l_vin_up, eff_up, rough_up, q_rlf, pout_hdr_up, pin_rlf, z_calc, z_calc, c_pb_rlf, c_tb_rlf, t_temp1, c_gs_rlf, c_mu_rlf, c_kappa_rlf, PATM, PATM, ZF, 0, 0, 0, 0, 0, Nothing)
                                     If (opt_set) Then
-                                        If Calc_Velocity(q_up, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
+                                        If Calc_Velocity(q_rlf, d_vin_up, c_pb_rlf, pin_rlf + PATM, t_temp1, c_tb_rlf, ZF, 1, 0) > sos_calc Then
                                             calc_code_up = -3
                                             Exit For
                                         End If

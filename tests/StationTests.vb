@@ -1,4 +1,4 @@
-Imports LantaNia
+﻿Imports LantaNia
 
 ''' <summary>
 ''' The station windows of the Valves &amp; Fittings menu: Regulator &amp; Monitor System, Regulator &amp;
@@ -473,6 +473,27 @@ Public Class StationTests
         Assert.Equal(1, FisherQ(90, 35, 60 + Patm, Patm, 60) / Num(f.DAT_Q_UP), 3)
         Assert.Equal((60 + Patm) / 2 - Patm, Num(f.DAT_OUTP_V), 2)
         Assert.StartsWith("Continuously Open", Ui.Get(Function() f.DAT_STATUS.Text))
+        ' With sonic piping limited, each valve's own 1/2 in inlet pipe carries its share of the flow, so
+        ' each of two valves passes nearly one valve's flow; a 1/2 in header carries the relief flow
+        ' alone, so a draw-off taken before it leaves each valve's flow nearly as it was.
+        Dim kept = Ui.Get(Function() PREF(PREF_IDX_SONIC_PIPE))
+        Try
+            Dim flow = Function(valves As String, header As String, inlet As String, drawOff As String)
+                           Ui.Run(Sub()
+                                      PREF(PREF_IDX_SONIC_PIPE) = 1
+                                      f.COMP_UP.Items.Clear()
+                                      f.COMP_UP.Items.AddRange({"P: 4 STL S40  L: 100 Feet", "F: Relief Branch - First  Qty: N/A", "P: " & header & "  L: 5 Feet", "F: Relief Branch - Second  Qty: N/A", "P: " & inlet & "  L: 5 Feet"})
+                                      Ui.Pick(f.DAT_LST_VALVE, "API G 1.5x3") : f.DAT_LST_NO_V.Text = valves : f.DAT_Q_DN.Text = drawOff
+                                      Ui.Click(f.CMD_CALC)
+                                  End Sub)
+                           Return Num(f.DAT_Q_V)
+                       End Function
+            Assert.InRange(flow("2", "4 STL S40", "1/2 CU TYPE L", "0") / flow("1", "4 STL S40", "1/2 CU TYPE L", "0"), 0.9, 1.0)
+            Dim alone = flow("1", "1/2 CU TYPE L", "4 STL S40", "0")
+            Assert.InRange(flow("1", "1/2 CU TYPE L", "4 STL S40", CStr(Math.Round(alone / 2))) / alone, 0.9, 1.0)
+        Finally
+            Ui.Run(Sub() PREF(PREF_IDX_SONIC_PIPE) = kept)
+        End Try
     End Sub
 
     ''' <summary>
