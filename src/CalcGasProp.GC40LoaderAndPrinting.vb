@@ -349,9 +349,9 @@ Load_Fail:
         End If
 
         ' These flags pick which base properties Print_Base_Props writes; only base pressure and
-        ' base temperature are TRUE here.
-        CMP_CS.PB = TRUE
-        CMP_CS.TB = TRUE
+        ' base temperature are TRUE_ (1) here.
+        CMP_CS.PB = TRUE_
+        CMP_CS.TB = TRUE_
         CMP_CS.V = FALSE
         CMP_CS.SG = FALSE
         CMP_CS.CPCV = FALSE

@@ -1,4 +1,4 @@
-Imports LantaNia
+﻿Imports LantaNia
 
 Public Class GasPropertiesTests
     Inherits UiTest
@@ -100,8 +100,8 @@ Public Class GasPropertiesTests
     ''' <summary>
     ''' GPSA 1998: (0.90 x 1010.0 + 0.05 x 1769.6 + 0.02 x 2516.1) Btu/cf at 14.696 psia x 14.73 / 14.696
     ''' = 1050.226 Btu/cf; ideal gravity (0.9 x 16.043 + 0.05 x 30.07 + 0.02 x 44.097 + 0.02 x 28.0134
-    ''' + 0.01 x 44.01) / 28.9625 = 0.615. The saved file starts with its tag and the methane percent.
-    ''' An edit made after the save still asks to be saved on Close after the window has repainted.
+    ''' + 0.01 x 44.01) / 28.9625 = 0.615. The saved file starts with its tag and the methane percent, and
+    ''' the printout gives the base pressure. An edit made after the save still asks to be saved on Close after the window has repainted.
     ''' </summary>
     <Fact>
     Public Sub PhysicalPropertiesComputesFromTheCompositionAndSavesAGasFile()
@@ -111,6 +111,7 @@ Public Class GasPropertiesTests
         Dim lines = IO.File.ReadAllLines(FNCT_GLOBAL.FILE_PATH & GAS_FILE)
         Assert.Equal("GC61_PRP", lines(0))
         Assert.Equal(90.0, CDbl(lines(2)))
+        Assert.Matches("Base Pressure:\s+14\.730 Psi \(Abs\)", SharedFeatureTests.Printed(Function() f.CMD_PRINT))
         Dim n = Ui.Messages.Count
         Ui.Responder = Function(d, words) words.StartsWith("Save Changes") AndAlso Cancel(d) ' keeps the window and the file
         Ui.Run(Sub()
