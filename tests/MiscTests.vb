@@ -1,4 +1,4 @@
-Imports System.Globalization
+﻿Imports System.Globalization
 Imports System.Reflection
 Imports LantaNia
 
@@ -517,18 +517,15 @@ Public Class MiscTests
         Assert.Equal(1135.71, Num(Ui.Get(Function() f.DAT_RSTRENGTH.Text)), 1)
     End Sub
 
-    ''' <summary>A Save into a folder that does not exist is reported, and the title does not name the unwritten file.</summary>
+    ''' <summary>
+    ''' A Save into a folder that does not exist is reported and the title does not name the unwritten
+    ''' file; Close after an edit, answered Yes to saving, reports the failed write and stays open.
+    ''' </summary>
     <Fact>
     Public Sub RemainingStrengthSaveThatCannotBeWrittenIsReported()
         Dim f = StrengthWindow()
-        Dim rst = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), "x.rst")
-        Dim before = Ui.Get(Function() f.Text)
-        Dim n = Ui.Messages.Count
-        Ui.Responder = Function(d, words) Ui.ChooseFile(d, rst)
-        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-        Ui.Responder = Nothing
-        Assert.Contains("Error Saving Calculation File " & rst & ".", MessagesSince(n))
-        Assert.Equal(before, Ui.Get(Function() f.Text))
+        Assert.Equal("Remaining Strength Of Corroded Pipe | Error Saving Calculation File x.rst. | Save Changes To Calculation File Before Closing. | Error Saving Calculation File x.rst. | open: True",
+                     Ui.SaveAndCloseUnwritable(f, f.CMD_SAVE, f.CMD_CLOSE, "x.rst", Sub() f.DAT_DEPTH.Text = "0.1"))
     End Sub
 
     Private Shared Function Shown(Of T As Form)() As T

@@ -1,4 +1,4 @@
-Imports LantaNia
+﻿Imports LantaNia
 
 ''' <summary>
 ''' The Pipe menu's flow windows: Pipe Flow, Service Line Sizing, Blowdown Time, Volume, Fill Time,
@@ -484,18 +484,15 @@ Public Class PipeFlowTests
         Assert.Equal("Minimum Allowed Velocity = 44.0 Feet/sec", Ui.Get(Function() f.DAT_CALC.Text).Split({vbCrLf}, StringSplitOptions.None).Single(Function(l) l.Contains("Allowed")).Trim())
     End Sub
 
-    ''' <summary>Purging: a Save into a folder that does not exist is reported, and the title does not name the unwritten file.</summary>
+    ''' <summary>
+    ''' Purging: a Save into a folder that does not exist is reported and the title does not name the
+    ''' unwritten file; Close after an edit, answered Yes to saving, reports the failed write and stays open.
+    ''' </summary>
     <Fact>
     Public Sub PurgeSaveThatCannotBeWrittenIsReported()
         Dim f = Ui.Open(Of CalcPipePurge)(Function(m) m.mnu_pipe_purge)
-        Dim prg = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), "x.prg")
-        Dim before = Ui.Get(Function() f.Text)
-        Dim n = Ui.Messages.Count
-        Ui.Responder = Function(d, words) Ui.ChooseFile(d, prg)
-        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-        Ui.Responder = Nothing
-        Assert.Contains("Error Saving Calculation File " & prg & ".", Ui.Messages.Skip(n))
-        Assert.Equal(before, Ui.Get(Function() f.Text))
+        Assert.Equal("Pipe Purging & Clearing | Error Saving Calculation File x.prg. | Save Changes To Calculation File Before Closing. | Error Saving Calculation File x.prg. | open: True",
+                     Ui.SaveAndCloseUnwritable(f, f.CMD_SAVE, f.CMD_CLOSE, "x.prg", Sub() f.CK_ATMOP.Checked = Not f.CK_ATMOP.Checked))
     End Sub
 
     ''' <summary>The segment windows' own checks: a final pressure above the initial one, no segments, no vents.</summary>

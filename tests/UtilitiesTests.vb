@@ -1,4 +1,4 @@
-Imports LantaNia
+﻿Imports LantaNia
 
 ''' <summary>
 ''' Utilities menu (unit and energy conversions, interpolation, extrapolation) and the Miscellaneous
@@ -298,20 +298,9 @@ Public Class UtilitiesTests
     ''' </summary>
     <Fact>
     Public Sub VelocitySaveThatCannotBeWrittenIsReported()
-        Dim vel = IO.Path.Combine(IO.Path.GetTempPath(), "missing-" & Guid.NewGuid().ToString("N"), "flow.vel")
         Dim f = Ui.Open(Of CalcVelocity)(Function(m) m.mnu_misc_velocity)
-        Dim before = Ui.Get(Function() f.Text)
-        Dim n = Ui.Messages.Count
-        Ui.Responder = Function(d, words) Ui.ChooseFile(d, vel)
-        Ui.Run(Sub() Ui.Click(f.CMD_SAVE))
-        Ui.Responder = Nothing
-        Ui.Run(Sub()
-                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")
-                   Ui.Click(f.CMD_CLOSE)
-               End Sub)
-        Dim failed = "Error Saving Calculation File " & vel & "."
-        Assert.EndsWith(failed & " | Save Changes To Calculation File Before Closing. | " & failed, MessagesSince(n))
-        Assert.Equal({before, "False"}, Ui.Get(Function() {f.Text, CStr(f.IsDisposed)}))
+        Assert.Equal("Velocity | Error Saving Calculation File flow.vel. | Save Changes To Calculation File Before Closing. | Error Saving Calculation File flow.vel. | open: True",
+                     Ui.SaveAndCloseUnwritable(f, f.CMD_SAVE, f.CMD_CLOSE, "flow.vel", Sub() Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit")))
     End Sub
 
     <Fact>
