@@ -1269,7 +1269,7 @@ Module FNCT_METER
                     'check if a solution was obtained
                     If (Status = -1) Then
                         If (i >= 100) Then
-                            Exit Select
+                            Exit Do
                         End If
                         'exit the loop if a solution or an error condition has occurred (ZERO flow condition)
                     ElseIf (Status = 0) Then

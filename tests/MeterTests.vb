@@ -346,6 +346,15 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.InRange(CDbl(Ui.Get(Function() f.DAT_Q.Text)), 434390.0, 434393.0)
+        ' The cone solved from a flow whose search bracket narrows to the radius's precision
+        ' before the flow is within tolerance: 8.3 in in an 11.938 in tube at 1000 psig gives
+        ' 11680501 cfh, so 11680000 cfh solves to 8.3 in, not the 1 in left in the field.
+        Ui.Run(Sub()
+                   Ui.Click(f.CALC_LBL_CONE)
+                   f.DAT_LST_TUBE.Text = "11.938" : f.DAT_SP.Text = "1000" : f.DAT_Q.Text = "11680000" : f.DAT_CONE.Text = "1"
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Assert.Equal(8.3, CDbl(Ui.Get(Function() f.DAT_CONE.Text)), 2)
         Assert.Equal("Save Changes To Calculation File Before Closing.",
                      Ui.CloseAfterSaveAndRepaint(f, f.CMD_SAVE, f.CMD_CLOSE, "vcone", Sub() Ui.Pick(f.UNIT_LST_DUS, "Millimetres")))
     End Sub
