@@ -1420,7 +1420,7 @@ Module FNCT_METER
         Select Case calc_item
             Case 2
             Case Else
-                If (dp * 27.707) >= pf Then
+                If dp >= pf Then
                     If verbose Then
                         Call MsgBox("The Differential Pressure Is Greater Than The Inlet Pressure.", MsgBoxStyle.Critical, "LantaNia Error...")
                     End If

@@ -359,6 +359,16 @@ Public Class MeterTests
                      Ui.CloseAfterSaveAndRepaint(f, f.CMD_SAVE, f.CMD_CLOSE, "vcone", Sub() Ui.Pick(f.UNIT_LST_DUS, "Millimetres")))
     End Sub
 
+    ''' <summary>The revised cone routine, given the same V-cone (150 in H2O = 5.41 psi under the 114.73 psia inlet), gives the same 434391.2 cfh.</summary>
+    <Fact>
+    Public Sub ConeRev1GivesTheFlowOfAVCone()
+        Dim q As Double, yStyle, ignored As Short, velPipe, velThroat, roe As Single, detail = ""
+        Dim status = Ui.Get(Function() FNCT_METER.Calc_Cone_rev1(0, 3, yStyle, 4.026, 2.8, 150 / 27.707, q, 114.73, 519.67, 14.73, 519.67, 0.6, 0, 0.0000069, 1, 1, 1.31, 11, "",
+                                                                  519.67, 519.67, 0.0000093, 0.0000062, 0.8, velPipe, velThroat, 1, ignored, 14.73, roe, detail, 0))
+        Assert.Equal(0S, status)
+        Assert.InRange(q, 434390.0, 434393.0)
+    End Sub
+
     ''' <summary>
     ''' AGA-7: 1000 pulses at 10 pulses/cf, 5 psig + 14.73, 60 F: 1000 / 10 * 19.73 / 14.73 = 133.944 cf.
     ''' Static pressure, the unknown of a new window, solved from that volume: 5 psig shown, and the
