@@ -313,9 +313,8 @@ Module FNCT_METER
                             IGNORED = 2
                         End If
                     End If
-                    ' The Else here belongs to the ORF < 0.492 test, so IGNORED becomes 2 whenever
-                    ' the orifice meets the minimum. That can overwrite a 1 set by the ratio check
-                    ' just above.
+                    ' As in the checks above, an orifice under the minimum is marked with 2 when
+                    ' verbose is off.
                     If (ORF < 0.492) Then
                         If verbose Then
                             verbose = -1
@@ -326,9 +325,9 @@ Module FNCT_METER
                                     Calc_Orifice = -1
                                     Exit Function
                             End Select
+                        Else
+                            IGNORED = 2
                         End If
-                    Else
-                        IGNORED = 2
                     End If
                 End If
                 ' The pressure-ratio check is skipped when CALC_ITEM is 2.
@@ -337,8 +336,8 @@ Module FNCT_METER
                 Else
                     ' The ratio is the downstream share of the inlet pressure after DP is divided
                     ' by 27.707. For example, pf = 100 and DP = 554.14 give (100 - 20) / 100 =
-                    ' 0.8, which passes. A ratio below 0.75 prompts the user, and its Else sets
-                    ' IGNORED to 2 only when the ratio is in range.
+                    ' 0.8, which passes. A ratio below 0.75 prompts the user, or is marked with 2
+                    ' when verbose is off.
                     If ((pf - (DP / 27.707)) / pf) < 0.75 Then
                         If verbose Then
                             verbose = -1
@@ -349,9 +348,9 @@ Module FNCT_METER
                                     Calc_Orifice = -1
                                     Exit Function
                             End Select
+                        Else
+                            IGNORED = 2
                         End If
-                    Else
-                        IGNORED = 2
                     End If
 
                 End If

@@ -220,6 +220,35 @@ Public Class MeterTests
         Assert.InRange(CDbl(Ui.Get(Function() f.DAT_DP.Text)), 49.5, 50.5)
     End Sub
 
+    ''' <summary>
+    ''' ISO 5167, flange taps, 2 in bore in a 4.026 in tube, 50 in H2O at 100 psig, AGA8-92 Detailed (gas90): every
+    ''' limit is met (bore over 0.492 in, ratio 0.497, pressure ratio 0.98), so the printed report marks no
+    ''' ignored violation.
+    ''' </summary>
+    <Fact>
+    Public Sub OrificeIsoWithinItsLimitsPrintsNoIgnoredViolation()
+        Dim f = Ui.Open(Of CalcOrifice)(Function(m) m.mnu_meter_orifice)
+        Ui.Responder = GasPropertiesTests.BaseConditionsWith(GasPropertiesTests.GasFile(), "AGA8-92-Detailed")
+        Ui.Run(Sub() Ui.Click(f.CMD_BASE))
+        Ui.Responder = Nothing
+        Ui.Run(Sub()
+                   Ui.Pick(f.LST_METHOD, "International Standard Organization 5167")
+                   Ui.Pick(f.UNIT_LST_DUS, "Inches") : f.DAT_LST_TUBE.Text = "4.026" : f.DAT_ORF.Text = "2"
+                   Ui.Pick(f.UNIT_LST_DPUS, "Inches H2O") : f.DAT_DP.Text = "50"
+                   Ui.Pick(f.UNIT_LST_PUS, "Psi") : f.DAT_SP.Text = "100"
+                   Ui.Pick(f.UNIT_LST_ZUS, "Psi (Abs)") : f.DAT_Z.Text = "14.73"
+                   Ui.Pick(f.UNIT_LST_TUS, "Fahrenheit") : f.DAT_TF.Text = "60"
+                   Ui.Pick(f.UNIT_LST_TRUS, "Fahrenheit") : f.DAT_RT_ORF.Text = "60" : f.DAT_RT_TUBE.Text = "60"
+                   Ui.Pick(f.UNIT_LST_XUS, "In/in-F") : f.DAT_XORF.Text = "0.0000093" : f.DAT_XTUBE.Text = "0.0000062"
+                   f.OPT_FLANGE.Checked = True : Ui.Pick(f.UNIT_LST_QUS, "Cfh")
+                   Ui.Click(f.CALC_LBL_Q)
+                   Ui.Click(f.CMD_CALC)
+               End Sub)
+        Dim printed = SharedFeatureTests.Printed(Function() f.CMD_PRINT)
+        Assert.Contains("The Flow Rate value was calculated.", printed)
+        Assert.DoesNotContain("Violation Was Ignored", printed)
+    End Sub
+
     ''' <summary>Rockwell: AL-425 (425 cfh at 0.5 in H2O, 14.73 psia): 0.5 in H2O at 0.25 psig gives 425 * sqrt(14.98 / 14.73) = 428.591 cfh.</summary>
     <Fact>
     Public Sub DiaphragmGivesTheFlowOfATableMeter()
