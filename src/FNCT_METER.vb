@@ -1251,7 +1251,7 @@ Module FNCT_METER
                                 Y = ((1.0 - BR ^ 4) * CPCV / (CPCV - 1) * DPR ^ (2 / CPCV) * (1.0 - DPR ^ ((CPCV - 1) / CPCV)) /
                                     ((1.0 - BR ^ 4 * DPR ^ (2 / CPCV)) * (1 - DPR))) ^ 0.5
                             Case 3
-                                Y = 1.0 - ((0.755 + (6.787 * BR ^ 4)) * DP / (CPCV * PF))
+                                Y = 1.0 - ((0.755 + (6.787 * BR ^ 8)) * DP / (CPCV * PF))
                         End Select
                         CALC_Q_STD = K * Y * (DP_PF_GUESS / ROE_FLOW) ^ 0.5    '(ft3/sec)
                         CALC_Q_ACT = CALC_Q_STD * (PF * TB * ZB) / (PB * TF * ZF) * 3600.0
@@ -1303,7 +1303,7 @@ Module FNCT_METER
                             Y = ((1.0 - EBR2 ^ 4) * CPCV / (CPCV - 1) * DPR ^ (2 / CPCV) * (1.0 - DPR ^ ((CPCV - 1) / CPCV)) /
                                 ((1.0 - EBR2 ^ 4 * DPR ^ (2 / CPCV)) * (1 - DPR))) ^ 0.5
                         Case 3
-                            Y = 1.0 - ((0.755 + (6.787 * EBR2 ^ 4)) * DP_PF_GUESS_MIN / (CPCV * PF))
+                            Y = 1.0 - ((0.755 + (6.787 * EBR2 ^ 8)) * DP_PF_GUESS_MIN / (CPCV * PF))
                     End Select
 
                     'calculate the corresponding DP value

@@ -384,6 +384,25 @@ Public Class MeterTests
                    Ui.Click(f.CMD_CALC)
                End Sub)
         Assert.Equal(8.3, CDbl(Ui.Get(Function() f.DAT_CONE.Text)), 2)
+        ' A wafer cone (Y = 1 - (0.755 + 6.787 β⁸) ΔP / (k P)) solved back from the flow that 150 in H2O
+        ' and its 2.8 in cone give: the differential is 150 in H2O and the cone 2.8 in again.
+        Dim wafer = Ui.Get(Function()
+                               Ui.Pick(f.LST_METHOD, "McCrometer - Wafer-Cone Flowmeters")
+                               f.DAT_LST_TUBE.Text = "4.026" : f.DAT_CONE.Text = "2.8" : f.DAT_SP.Text = "100" : f.DAT_DP.Text = "150"
+                               Ui.Click(f.CALC_LBL_Q)
+                               Ui.Click(f.CMD_CALC)
+                               Dim q = f.DAT_Q.Text
+                               Ui.Click(f.CALC_LBL_DP)
+                               f.DAT_Q.Text = q
+                               Ui.Click(f.CMD_CALC)
+                               Dim dp = f.DAT_DP.Text
+                               Ui.Click(f.CALC_LBL_CONE)
+                               f.DAT_Q.Text = q : f.DAT_DP.Text = "150"
+                               Ui.Click(f.CMD_CALC)
+                               Return {CDbl(dp), CDbl(f.DAT_CONE.Text)}
+                           End Function)
+        Assert.InRange(wafer(0), 149.5, 150.5)
+        Assert.Equal(2.8, wafer(1), 2)
         Assert.Equal("Save Changes To Calculation File Before Closing.",
                      Ui.CloseAfterSaveAndRepaint(f, f.CMD_SAVE, f.CMD_CLOSE, "vcone", Sub() Ui.Pick(f.UNIT_LST_DUS, "Millimetres")))
     End Sub
