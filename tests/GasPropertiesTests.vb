@@ -1,4 +1,4 @@
-﻿Imports LantaNia
+Imports LantaNia
 
 Public Class GasPropertiesTests
     Inherits UiTest

@@ -1,4 +1,4 @@
-﻿Imports LantaNia
+Imports LantaNia
 
 ''' <summary>
 ''' The Pipe menu's flow windows: Pipe Flow, Service Line Sizing, Blowdown Time, Volume, Fill Time,

@@ -1,4 +1,4 @@
-﻿Imports LantaNia
+Imports LantaNia
 
 ''' <summary>
 ''' The station windows of the Valves &amp; Fittings menu: Regulator &amp; Monitor System, Regulator &amp;

@@ -1,4 +1,4 @@
-﻿Imports LantaNia
+Imports LantaNia
 
 ''' <summary>
 ''' Utilities menu (unit and energy conversions, interpolation, extrapolation) and the Miscellaneous

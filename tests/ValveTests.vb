@@ -1,4 +1,4 @@
-﻿Imports LantaNia
+Imports LantaNia
 
 ''' <summary>
 ''' Valves &amp; Fittings menu: regulator, fitting, valve, relief valve and EFV values, and the station and
