@@ -283,6 +283,10 @@ L176:
 			If (RE_TEMP < RE_MIN) Then RE_MIN = RE_TEMP
 			If (RE_TEMP > RE_MAX) Then RE_MAX = RE_TEMP
 		Next 
+		If (VF_PIPE > SONIC) Then
+			VF_PIPE = SONIC
+			SONIC_LIMIT = 1
+		End If
 		
 		' Each stack carries QI / STACKS, but its Reynolds number is taken at the full QI. With no
 		' vent entries both stack velocities are reported as 0.
@@ -306,6 +310,10 @@ L176:
 		Else
 			VI_STACK = 0
 			VF_STACK = 0
+		End If
+		If (VF_STACK > SONIC) Then
+			VF_STACK = SONIC
+			SONIC_LIMIT = SONIC_LIMIT + 2
 		End If
 		
 		FNCT_COMP.Get_Comp_Values(COMP_SEG, 97, D1, L1, R2, 0, 0, 0, 0)

@@ -485,6 +485,33 @@ Public Class PipeFlowTests
     End Sub
 
     ''' <summary>
+    ''' The older search, which no window calls, with the inlet given (style 3) at 500 psig into 100 ft of
+    ''' 4.026 in pipe venting through a 2 in stack: both velocities pass the sonic velocity, so each is
+    ''' limited to it and marked, and the result says so.
+    ''' </summary>
+    <Fact>
+    Public Sub PurgeOldSearchLimitsPipeAndStackToSonic()
+        Dim f = Ui.Open(Of CalcPipePurge)(Function(m) m.mnu_pipe_purge)
+        Ui.Run(Sub()
+                   Ui.Click(f.CMD_CLR1) : Ui.Click(f.CMD_CLR2)
+               End Sub)
+        AddPiping(f.CMD_ADD1, "4 STL S40", "100", "Feet")
+        AddPiping(f.CMD_ADD2, "2 STL S40", "10", "Feet")
+        Dim status = Ui.Get(Function()
+                                Ui.Pick(f.UNIT_LST_VELUS, "Feet/sec")
+                                Return f.Calc_Purge_Bean_OLD(3S, 4S, 4.026F, 100.0F, 1.0F, 0.0018F, 519.67F, 0.0F, 2.067F, 10.0F, 1.0F, 0.0018F, 14.73F, 519.67F,
+                                         0.967F, 0.000012F, 1.4F, 1.0F, 0.000012F, 1.4F, 14.73F, 0S, "", 0.0F, 0.0R, 0.0R, 0.0F, 0S, 1S, 1.0F, 1.0F, 0.0F, 1.0F, 500.0F)
+                            End Function)
+        Dim lines = Ui.Get(Function() f.DAT_CALC.Text).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).ToList()
+        Dim sonic = lines.Single(Function(l) l.StartsWith("Estimated Sonic Velocity")).Split("="c)(1)
+        Assert.Equal(sonic, lines.Single(Function(l) l.StartsWith("Maximum Pipe Velocity")).Split("="c)(1))
+        Assert.Equal(sonic, lines.Single(Function(l) l.StartsWith("Maximum Stack Velocity")).Split("="c)(1))
+        Assert.Contains("*** Pipe Velocity Limited To Sonic Velocity", lines)
+        Assert.Contains("*** Stack Velocity Limited To Sonic Velocity", lines)
+        Assert.Equal(-6S, status)
+    End Sub
+
+    ''' <summary>
     ''' Purging: a Save into a folder that does not exist is reported and the title does not name the
     ''' unwritten file; Close after an edit, answered Yes to saving, reports the failed write and stays open.
     ''' </summary>
