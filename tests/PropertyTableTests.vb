@@ -15,14 +15,18 @@ Public Class PropertyTableTests
     ''' <summary>The last editor's menu click, which returns when that editor has closed.</summary>
     Private Shared Opening As IAsyncResult
 
-    ''' <summary>Clicks a table's menu item, once the last editor has closed, and returns the editor it opened.</summary>
+    ''' <summary>
+    ''' Clicks a table's menu item, once the last editor has closed, and returns the editor it opened once
+    ''' the watcher has answered it (its caption is among the messages), so the next dialog is the test's.
+    ''' </summary>
     Private Shared Function OpenTable(item As Func(Of Global.LantaNia.LantaNia, ToolStripItem)) As ViewProp
         Ui.Start()
         If Opening IsNot Nothing AndAlso Not Opening.AsyncWaitHandle.WaitOne(10000) Then Throw New TimeoutException("the last property table editor did not close")
+        Dim count = Ui.Messages.Count
         Opening = Ui.Main.BeginInvoke(New Action(Sub() item(Ui.Main).PerformClick()))
         For k = 1 To 100
             Threading.Thread.Sleep(100)
-            Dim v = Ui.Get(Function() Application.OpenForms.OfType(Of ViewProp)().FirstOrDefault(Function(x) x.Visible))
+            Dim v = Ui.Get(Function() Application.OpenForms.OfType(Of ViewProp)().FirstOrDefault(Function(x) x.Visible AndAlso Ui.Messages.Skip(count).Contains(x.Text)))
             If v IsNot Nothing Then Return v
         Next
         Throw New TimeoutException("the property table editor did not open")
