@@ -54,7 +54,15 @@ Public Module Program
         End Using
         Console.WriteLine(Passed & " passed, " & Failed & " failed")
         Console.Out.Flush()
-        Environment.Exit(If(Failed = 0 AndAlso Passed > 0, 0, 1))
+        ExitNow(If(Failed = 0 AndAlso Passed > 0, 0, 1))
         Return 0
     End Function
+
+    ''' <summary>
+    ''' Ends the process at once, once the totals are out: Mono's own shutdown finalizes the program's
+    ''' windows and fonts on the finalizer thread while the UI thread still runs, and has aborted there.
+    ''' </summary>
+    <Runtime.InteropServices.DllImport("libc", EntryPoint:="_exit")>
+    Private Sub ExitNow(status As Integer)
+    End Sub
 End Module

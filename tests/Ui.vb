@@ -246,5 +246,12 @@ Public MustInherit Class UiTest
                    Next
                End Sub)
         Ui.RestoreIni()
+        ' The closed windows' fonts and forms are finalized here, while the UI thread waits: Mono's finalizer
+        ' thread frees their libgdiplus and fontconfig memory, and doing so while the UI thread draws has
+        ' corrupted the native heap in long runs.
+        Ui.Run(Sub()
+                   GC.Collect()
+                   GC.WaitForPendingFinalizers()
+               End Sub)
     End Sub
 End Class
